@@ -1,0 +1,55 @@
+Partial Class AbmArticulos
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents ImageListMENU16x16 As System.Windows.Forms.ImageList
+    Friend WithEvents GRUPO_CENTRAL As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GridLookUpEditSR As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView9 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents txtNroSerie As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtIndiceRotacion As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtPuntoPedido As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtMargenUtilidad As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtPrecioCosto As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtPrecioVenta As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtExistenciaDisponible As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtExistenciaReal As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtExistenciaMinima As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl13 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl11 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridLookUpEditPROVEEDORES As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView5 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridLookUpEditUM As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridLookUpEditMODELOS As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView6 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridLookUpEditRUBROS As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridLookUpEditMARCAS As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridLookUpEditTASAS_IVA As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView7 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridLookUpEditMONEDAS As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView4 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LabelControl14 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl12 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtUltFechaVenta As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtUltFechaCosto As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtFechaAlta As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtDescripcion As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtArticulo As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtUbicacionFisica As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCodSegunProveedor As DevExpress.XtraEditors.TextEdit
+End Class

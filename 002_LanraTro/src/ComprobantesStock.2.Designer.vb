@@ -1,0 +1,52 @@
+Partial Class ComprobantesStock
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GridControlITEMS As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewITEMS As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemGridLookUpEditCODIGOS As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemGridLookUpEditARTICULOS As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents RepositoryItemGridLookUpEdit1View As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemGridLookUpEditDEPOSITOS As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents GridView3 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemGridLookUpEditUM As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents GridView4 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCalcEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents RepositoryItemTextEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents lblEstado As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtLETRA As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtCONTROL As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtFechaComprobante As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents lblEtiqueta As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNroTalonario As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNroComprobante As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtObservaciones As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents GridLookUpEditDEP_DEST As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView5 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridLookUpEditDEP_ORIG As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblConfecciona As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ldlDepDest As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents ldlDepOrigen As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControlDATOS As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtTotal As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemComboBoxTM As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents CheckBoxVALORIZADO As System.Windows.Forms.CheckBox
+    Friend WithEvents txtAnulada As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents BOTONERA As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents lblTotal As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GridLookUpEditEntidades As DevExpress.XtraEditors.GridLookUpEdit
+    Friend WithEvents GridView6 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lblEntidad As DevExpress.XtraEditors.LabelControl
+End Class

@@ -1,0 +1,51 @@
+Partial Class EsquemaAuto
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents CGTI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CGFDD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CGFDI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CGLD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CGLI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CNEDD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CNEDI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CNETI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CNETD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CPTI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CPDD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CPDI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CTB As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CCPT As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CTRDD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CRFAI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CRFAD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CTRTI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CTRDI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CPTTD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CGFTI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CGFTD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents SOLAPAS As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents XtraTabPage1 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage2 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents XtraTabPage3 As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents CPTD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents CTRTD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents RGDD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RGDI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents REI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RED As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RCEDI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RCEDD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RMGDI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RMGDD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RGFTI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RGFTD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RGFDD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RGFDI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RLLDI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RLLTI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RLLDD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RZI As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RVPTD As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents RVPDD As DevExpress.XtraEditors.CheckEdit
+End Class

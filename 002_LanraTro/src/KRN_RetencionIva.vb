@@ -1,0 +1,3 @@
+Module KRN_RetencionIVA
+    Public RetieneIva As String = ""
+End Module

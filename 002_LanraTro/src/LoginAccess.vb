@@ -1,0 +1,190 @@
+Imports KRN_Ping
+
+Partial Public NotInheritable Class LoginAccess
+    Private X3 As New KRN_ProcedimientosAlmacenados.ProcedimientosAlmacenados
+    Private ArchivoINI = New KRN_INI.ArchivosIni(PathPRG & "config.ini")
+    Private ArchivoINIRpt = New KRN_INI.ArchivosIni(PathPRG & "config2K5.dsn")
+    Private FG As New KRN_FuncionesGenerales.FuncionesGenerales
+
+    'determina si hay otra instancia de esta aplicacion ejecutandose.
+    Public Function PrevInstance() As Boolean
+        'retorna True si hay otra instancia de esta aplicacion ejecutandose.
+        Dim currentModuleName As String = _
+            Diagnostics.Process.GetCurrentProcess.MainModule.ModuleName
+        ' For example, "app.exe" gives "app". The running process is counted too, so a second
+        ' instance means Length is 2 or more.
+        Dim appName As String = _
+            IO.Path.GetFileNameWithoutExtension(currentModuleName)
+        Dim procByName() As Process = _
+            Diagnostics.Process.GetProcessesByName(appName)
+        ' A Process array with more than one member means 
+        ' that an instance of this process is already running.
+        Return (procByName.Length > 1)
+    End Function
+
+    Public Sub New()
+        ' This call is required by the designer.
+        InitializeComponent()
+        ' Add any initialization after the InitializeComponent() call.
+        DevExpress.UserSkins.OfficeSkins.Register()
+        Application.EnableVisualStyles()
+        DevExpress.Skins.SkinManager.EnableFormSkins()
+        AddHandler Me.Load, AddressOf Bienvenida_Load
+    End Sub
+    ''' <summary>
+    ''' Activated fires on every activation. The first one only sets mbActivate and leaves, so the
+    ''' startup checks run from the next activation. Because the flag stays set, any later
+    ''' activation of this form runs the whole sequence again.
+    ''' </summary>
+    Private Sub LoginAccess_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+        Dim SQL As KRN_GestorSQL.SQL
+        Dim p1 As KRN_Ping.Ping
+
+        Try
+            'XXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXX
+            'EVITA QUE SE DIBUJE EL FORMULARIO Y SU CONTROLES ANTES DE LOS INICIO.
+            If Not mbActivate Then
+                mbActivate = True
+                Exit Sub
+            End If
+            'XXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXX
+
+            'Configuraciones Cliente
+            '---------------------------------------------------------------
+            Application.DoEvents()
+            LISTA_ESTADO.Text = " > Seteando Directorio Sistema..."
+            Application.DoEvents()
+
+            'INICIALIZA RUTA PARA LA AYUDA...
+            LISTA_ESTADO.Text = " > Seteando Directorio Ayuda..."
+            PathHLP = PARAMETRO_SISTEMA("P_HLP")
+
+            Application.DoEvents()
+
+            'INICIALIZA RUTA PARA LA VISUALIZACION e IMPRESION DE REPORTES...
+            LISTA_ESTADO.Text = " > Seteando Directorio Reportes..."
+            PathRPT = PARAMETRO_SISTEMA("P_RPT")
+
+            Application.DoEvents()
+
+            'INICIALIZA RUTA PARA EL GUARDADO DE IMAGENES...
+            LISTA_ESTADO.Text = " > Seteando Directorio Imagenes..."
+            PathIMG = PARAMETRO_SISTEMA("P_IMG")
+
+            'CORRECCIONES PARA TIEMPO DE SESION
+            RefreshTAS = CType(PARAMETRO_SISTEMA("R_TAS"), Integer)
+            MinutosTAS = CType(PARAMETRO_SISTEMA("M_TAS"), Integer)
+            ' Keeps the refresh interval below the session length. For example, R_TAS=5 and
+            ' M_TAS=5 becomes 1 and 2. A non-numeric value makes CType throw, which ends in the
+            ' Catch block.
+            If (RefreshTAS >= MinutosTAS) Then
+                RefreshTAS = 1
+                MinutosTAS = 2
+            End If
+
+            'BUSCO ID PARA LA PC
+            msPuestoActual = My.Computer.Name
+            ' If the key is absent, "0" is used for both ids.
+            PIDC = ArchivoINI.GetString("CONFIG", "PIDC", "0")
+            PIDS = ArchivoINI.GetString("CONFIG", "PIDS", "0")
+
+
+            'AUTENTIFICAR PUESTO Y SERVIDOR IP ACTIVO
+            Me.Visible = True
+            ' Shows and repaints the form so the status text is visible before the ping blocks the
+            ' thread.
+            Me.Refresh()
+            p1 = New Ping()
+            ' If the server does not answer, the SQL check is never tried.
+            If Not p1.RespuestaIP(msServidorIP) Then
+                LISTA_ESTADO.Text = LISTA_ESTADO.Text & _
+                Now & " [Error] No se encontró un Servidor Disponible, en [" & msServidorIP & "] ." & vbNewLine
+                LISTA_ESTADO.Refresh()
+                HUBO_ERRORES()
+                Exit Sub
+            End If
+            LISTA_ESTADO.Text = LISTA_ESTADO.Text & Now & _
+                " [OK...] Conectado a " & msServidorIP & vbNewLine
+            LISTA_ESTADO.Refresh()
+            p1 = Nothing
+            LISTA_ESTADO.Text = LISTA_ESTADO.Text & Now & _
+                " > Obteniendo ID para " & UCase(msServidorIP) & " ..." & vbNewLine
+            LISTA_ESTADO.Refresh()
+            ' Outside the intranet, "(server)" is appended to UID.
+            If mbIntranet Then
+                NroGUID = UID
+            Else
+                NroGUID = UID & "(server)"
+            End If
+
+            Cursor = Cursors.Hand
+            Application.DoEvents()
+            LISTA_ESTADO.Text = LISTA_ESTADO.Text & Now & _
+                " > Solicitando acceso al Servidor SQL... aguarde unos segundos." & vbNewLine
+            LISTA_ESTADO.Refresh()
+            Application.DoEvents()
+            SQL = New KRN_GestorSQL.SQL()
+            ' The connection is only tested here; the object is released on both paths.
+            If Not SQL.ConectarBaseSql("LanraTro", "<password>") Then
+                LISTA_ESTADO.Text = LISTA_ESTADO.Text & Now & _
+                " [Error] El sistema NO se puede conectar al Servidor SQL..." & vbNewLine
+                LISTA_ESTADO.Refresh()
+                LISTA_ESTADO.Text = LISTA_ESTADO.Text & Now & _
+                    " [Msg..] Verifique si el servicio del servidor SQL se encuentra en ejecución." & vbNewLine
+                LISTA_ESTADO.Refresh()
+                SQL = Nothing
+                HUBO_ERRORES()
+                Exit Sub
+            End If
+            SQL = Nothing
+            Cursor = Cursors.Hand
+            Application.DoEvents()
+            LISTA_ESTADO.Text = LISTA_ESTADO.Text & Now & _
+                " [OK...] Conexion al Servidor SQL exitosa." & vbNewLine
+            LISTA_ESTADO.Refresh()
+            LISTA_ESTADO.Text = LISTA_ESTADO.Text & Now & _
+                 " [Msg..] Ingresando al sistema... aguarde unos segundos." & vbNewLine
+            LISTA_ESTADO.Refresh()
+
+            ' apertura form principal
+            Cursor = Cursors.Default
+            Application.DoEvents()
+
+            ' Read only after the SQL check has passed.
+            msVersionBaseDatos = USR_SQL.LEER_VARIABLE("VERSION")
+
+            'INICIALICE VALORES GRALES DE DEFINICION DE TALTEDEX GRAFICA EN EL ftje
+            If ArchivoINI.GetString("FE", "QR", "?") = "?" Then
+                ' "?" is the default returned for a missing key, so only missing keys are written
+                ' and existing settings are kept.
+                ArchivoINI.WriteString("FE", "QR", "0")
+            End If
+            If ArchivoINI.GetString("FE", "QRSEC", "?") = "?" Then
+                ArchivoINI.WriteString("FE", "QRSEC", "0") 'SERIE DEL GENERADOR DE QR
+            End If
+            If ArchivoINI.GetString("IDE", "TUR_WP9", "?") = "?" Then
+                ArchivoINI.WriteString("IDE", "TUR_WP9", "S")
+            End If
+
+            ' The login form is shown before this form closes.
+            LoginForm.Show()
+            Me.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Stop
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Leaves this form open with the settings and exit buttons usable, instead of going on to
+    ''' login.
+    ''' </summary>
+    Private Sub HUBO_ERRORES()
+        Me.Visible = True
+        Cursor = Cursors.Default
+        Application.DoEvents()
+        btnCONFIGURACION.Enabled = True
+        btnSALIR.Enabled = True
+        btnSALIR.Focus()
+    End Sub
+End Class

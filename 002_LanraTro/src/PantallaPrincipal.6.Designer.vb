@@ -1,0 +1,50 @@
+Partial Class PantallaPrincipal
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents btnRemito As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem53 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAjustePrecios As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem56 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnRecibo As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnOP As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnInicioCajaDiaria As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents AccionesCaja As DevExpress.XtraBars.BarListItem
+    Friend WithEvents ReportesCaja As DevExpress.XtraBars.BarListItem
+    Friend WithEvents btnBancos As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents AccionesBancos As DevExpress.XtraBars.BarListItem
+    Friend WithEvents btnValoresTerceros As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnPlanDeCuentas As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem63 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem64 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnInformesContables As DevExpress.XtraBars.BarListItem
+    Friend WithEvents RibbonPageGroup24 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents CotizaciónDolar As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents txtFechaCot As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents txtHoraCot As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents txtValorCot As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents BarButtonItem65 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAlquileres As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAddAlquiler As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnDelAlquileres As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageCategory1 As DevExpress.XtraBars.Ribbon.RibbonPageCategory
+    Friend WithEvents RibbonPageCategory2 As DevExpress.XtraBars.Ribbon.RibbonPageCategory
+    Friend WithEvents BarButtonItem59 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem66 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BtnEquiposAlquilados As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnConsultaComprobantes As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem35 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnCargaComprobantesItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnIngresarVenta As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnIngresarVentaItem As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnListasPrecios As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageGroup27 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Friend WithEvents btnLinkFtp As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnConsultaPresupuestos As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem37 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnCerrPerIVA1 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnCerrPerIVA2 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnAjusArtLista As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnRemitos As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnChequesPropios As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents RibbonPageGroup25 As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+End Class

@@ -1,0 +1,54 @@
+Partial Class Presupuestos
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents txtSubM_Aust As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtSubC_Aust As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtSubR_Aust As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents btnPasAjustes As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDelAjustes As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnImprimirPreAjustado As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GroupControlACCIONES As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents btnGenerarRemito As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnVerFacturas As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnGenerarFactura As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnGenerarOT As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDuplPre As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtSubO As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtSubR As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtSubC As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtSubM As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl29 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnGestionTurnos As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GridColumn8 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemCheckEditFUERA As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents btnPreTomar As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnEliminTurnos As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblNroSiniestro As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtNroSiniestro As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtCerrado As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtRepuestosCargoSeguro As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemGridLookUpEditACCIONES As DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEdit
+    Friend WithEvents GridView8 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btnAsigRepuestos As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtDiasTaltedex As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents LabelControl30 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl31 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtPlazoEntrega As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents LabelControl32 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtKMS As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtSubS As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents btnPasajeServiciosOt As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnDelServicios As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents txtSubS_Aust As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents txtPorcS As DevExpress.XtraEditors.SpinEdit
+    Friend WithEvents LabelControl10 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControlPAÑOS As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+End Class
