@@ -246,7 +246,7 @@ Partial Public Class AbmArticulos
         If GroupControlWEB.Enabled = False Then Exit Sub
 
         If CheckEditPUBLICAR.Checked Then
-            If CANTIDAD_REGISTROS_MYSQL_LANRATRO("Select GUID from REPUESTOS where GUID='" & EscaparTextoSQL(txtGUID.Text) & "'") > 1 Then Exit Sub
+            If CANTIDAD_REGISTROS_MYSQL_LANRATRO("Select count(*) from REPUESTOS where GUID='" & EscaparTextoSQL(txtGUID.Text) & "'") > 1 Then Exit Sub
 
             If SUBIR_REPUESTO(txtArticulo.Text, txtCodArticulo.Text, IdRegistroActual, txtInfoWeb.Text, txtValorWeb.Text, "", txtGUID.Text) Then
                 XtraMessageBox.Show("Se publicó el artículo correctamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Information)

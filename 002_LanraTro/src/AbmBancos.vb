@@ -86,7 +86,7 @@ Public Class AbmBancos
             tbl.Columns.Add(Campos(contador), GetType(Integer))
 
         Catch
-            System.Err.Clear()
+            Err.Clear()
 
         End Try
 
@@ -137,7 +137,7 @@ Public Class AbmBancos
 
         Catch
             Call PROCESAR_ERROR("CreateDataTable", Err.Number, Err.Description, True, False)
-            System.Err.Clear()
+            Err.Clear()
 
         End Try
 
@@ -238,7 +238,7 @@ Public Class AbmBancos
 
         Catch
             Call PROCESAR_ERROR("CreateDataTableLOCALIDADES", Err.Number, Err.Description, True, False)
-            System.Err.Clear()
+            Err.Clear()
 
         End Try
 

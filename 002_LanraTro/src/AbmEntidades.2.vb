@@ -273,7 +273,7 @@ Partial Public Class AbmEntidades
     ''' <summary>
     ''' CreateRow reads these names by position, so the order must stay in step with it.
     ''' </summary>
-    Public Campos() As String = {"ID_ENTIDAD", "TIPO_ENTIDAD", "NRO_ENTIDAD", "ENTIDAD", "CONTACTO", "DIRECCION", "ID_LOCALIDAD", _
+    Public Campos As New List(Of String) From {"ID_ENTIDAD", "TIPO_ENTIDAD", "NRO_ENTIDAD", "ENTIDAD", "CONTACTO", "DIRECCION", "ID_LOCALIDAD", _
                                  "TEL_TRA", "TEL_CEL", "FAX", "EMAIL", "WEB", "CUIT", "DNI", _
                                  "ID_COND_IVA", "FECHA_ALTA", "OBSERVACIONES", "ACTIVO_B", "TP", "PAGO_CONTADO_B", "REFERENCIA", _
                                  "NRO_IB", "ID_PLAN", "ID_LP", "LIMITE_CREDITO", _

@@ -77,7 +77,7 @@ Partial Public Class AbmItemsInventario
         Dim conn As New SqlConnection(CadenaConexionSQLWindows)
         Dim da As New SqlDataAdapter(strSql, conn)
         Dim ds As New DataSet("consulta")
-        Dim dr As DataRow
+        Dim dr As Object()
 
         Try
             Try
@@ -234,7 +234,7 @@ Partial Public Class AbmItemsInventario
         Dim conn As New SqlConnection(CadenaConexionSQLWindows)
         Dim da As New SqlDataAdapter(strSql, conn)
         Dim ds As New DataSet("consulta")
-        Dim dr As DataRow
+        Dim dr As Object()
         Try
             Try
                 conn.Open()

@@ -136,7 +136,7 @@ Public Class ChequesDisponiblesOP
                         tbl.Rows.Add(CreateRow(myDataSet.Tables("consulta").Rows(i)))
                     Next
                 Catch ex1 As Exception
-                    RALLELOR_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), ex1.Message, True, False)
+                    KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), ex1.Message, True, False)
                 End Try
             End If
 
@@ -145,7 +145,7 @@ Public Class ChequesDisponiblesOP
             objConexSQL.Dispose()
 
         Catch ex As Exception
-            RALLELOR_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), Err.Description, True, False)
+            KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
         End Try
         Return tbl
@@ -183,7 +183,7 @@ Public Class ChequesDisponiblesOP
             ' below.
             If View.GetRowCellValue(e.RowHandle, "FECHA_VTO").ToString = "" Then GoTo L1
             Dim fecha As String = CStr(CDate(View.GetRowCellDisplayText(e.RowHandle, View.Columns("FECHA_VTO"))))
-            Dim objFG As New RALLELOR_FuncionesGenerales.FuncionesGenerales
+            Dim objFG As New KRN_FuncionesGenerales.FuncionesGenerales
             ' With a server date of 1 March, a cheque due 1 April turns red and one due 31 March
             ' does not.
             If CDate(fecha) > DateAdd(DateInterval.Day, 30, objFG.DEVOLVER_FECHA_SERVER(False)) Then

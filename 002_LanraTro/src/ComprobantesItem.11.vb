@@ -107,7 +107,7 @@ Partial Public Class ComprobantesItem
                 ' expiry of 10/05 read on 05/05 gives -5 and the message "Restan 5". When the key
                 ' is missing, the default 01/01/2000 gives a positive value and the expired
                 ' message. When PUNTOVENTA is missing, the key read is "VENC0".
-                Dim dias As Integer = DateDiff(DateInterval.Day, objArchivoIni2.GetString("FE", "VENC" & CInt(objArchivoIni2.GetString("FE", "PUNTOVENTA", "0")), "01/01/2000"), DEVOLVER_FECHA_SERVER(False))
+                Dim dias As Integer = DateDiff(DateInterval.Day, objArchivoIni2.GetString("FE", "VENC" & CInt(objArchivoIni2.GetString("FE", "PUNTOVENTA", "0")), "01/01/2000"), FG.DEVOLVER_FECHA_SERVER(False))
 
                 ' Only the last eleven days raise a warning (-11 through -1). At -12 or earlier no
                 ' message is shown. Zero means it expires today, and any positive value means it

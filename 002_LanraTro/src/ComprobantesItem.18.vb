@@ -5,6 +5,33 @@ Partial Public Class ComprobantesItem
 
 #Region "Campos"
     '---------------------------------------------------------------------------------------------------------
+    ''' <summary>
+    ''' One row for the table named Tabla, with its values in the order of that table's columns:
+    ''' "COMPROBANTE" follows Campos, the others the columns their CreateDataTable adds. Any other
+    ''' name gives Nothing.
+    ''' </summary>
+    Public Function CreateRow(ByVal Tabla As String, ByVal dr As DataRow) As Object()
+        Dim Columnas() As String
+        Select Case Tabla
+            Case "COMPROBANTE"
+                Columnas = Campos
+            Case "ENTIDADES"
+                Columnas = {"ID_ENTIDAD", "ENTIDAD_COMPLETA", "CLASE_ENTIDAD"}
+            Case "ARTICULOS"
+                Columnas = {"ID_ARTICULO", "ARTICULO"}
+            Case "COD ARTICULOS"
+                Columnas = {"ID_ARTICULO", "CODIGO"}
+            Case "CP ITEMS"
+                Columnas = {"ID_IC", "ID_CP", "ID_ARTICULO", "DESCRIPCION", "PUNIT", "CANTIDAD", "PORC_IVA", "IVA", "TOTAL", "ID_PH", "PRECIO_COSTO"}
+            Case Else
+                Return Nothing
+        End Select
+        Dim values(Columnas.Length - 1) As Object
+        For i As Integer = 0 To Columnas.Length - 1
+            values(i) = dr(Columnas(i))
+        Next
+        Return values
+    End Function
 #End Region
 #Region " Ingreso de datos "
 #Region " Numeración del Comprobante "

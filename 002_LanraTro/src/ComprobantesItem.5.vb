@@ -133,8 +133,8 @@ Partial Public Class ComprobantesItem
 
                                                             Dim f_sql As String = "insert into [VDT] (TIPO,NRO_COMPROBANTE,FECHA_EMISION,FECHA_INGRESO,FECHA_VTO,IMPORTE," & _
                                                                   "BANCO,OBSERVACIONES,CUENTA_IMPUTACION,ID_MONEDA,REFERENCIA,CUIT,LIBRADOR,LIBRADO,ENDOSO,ENDOSO2,DIFERIDO_B) values ( " & _
-                                                            "'T','" & Replace(CType(FormaPagoContado.GridViewTARJETAS.GetRowCellValue(i, "NRO_CUPON"), Object).ToString, "'", "''") & "','" & FORMATO_FECHA(DEVOLVER_FECHA_SERVER(False)) & "','" & _
-                                                            FORMATO_FECHA(DEVOLVER_FECHA_SERVER(False)) & "','" & FORMATO_FECHA(DEVOLVER_FECHA_SERVER(False)) & "'," & FORMATO_IMPORTE(CStr(FormaPagoContado.GridViewTARJETAS.GetRowCellValue(i, "IMPORTE"))) & _
+                                                            "'T','" & Replace(CType(FormaPagoContado.GridViewTARJETAS.GetRowCellValue(i, "NRO_CUPON"), Object).ToString, "'", "''") & "','" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "','" & _
+                                                            FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "','" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'," & FORMATO_IMPORTE(CStr(FormaPagoContado.GridViewTARJETAS.GetRowCellValue(i, "IMPORTE"))) & _
                                                             "," & CType(FormaPagoContado.GridViewTARJETAS.GetRowCellValue(i, "ID_TARJETA"), Object) & _
                                                             ",'Pago Contado Tarjeta" & _
                                                             "',0" & _
@@ -190,7 +190,7 @@ Partial Public Class ComprobantesItem
                                                                   "BANCO,OBSERVACIONES,CUENTA_IMPUTACION,ID_MONEDA,REFERENCIA,CUIT,LIBRADOR,LIBRADO,ENDOSO,ENDOSO2,DIFERIDO_B) values ( " & _
                                                             "'C','" & Replace(CType(FormaPagoContado.GridViewCHEQUES.GetRowCellValue(i, "NRO_CHQ"), Object).ToString, "'", "''") & "','" & _
                                                             FORMATO_FECHA(CType(FormaPagoContado.GridViewCHEQUES.GetRowCellValue(i, "FECHA_EMISION"), Object).ToString) & "','" & _
-                                                            FORMATO_FECHA(DEVOLVER_FECHA_SERVER(False)) & "','" & _
+                                                            FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "','" & _
                                                             FORMATO_FECHA(CType(FormaPagoContado.GridViewCHEQUES.GetRowCellValue(i, "FECHA_VTO"), Object).ToString) & "'," & _
                                                             FORMATO_IMPORTE(CStr(FormaPagoContado.GridViewCHEQUES.GetRowCellValue(i, "IMPORTE"))) & _
                                                             ",'" & Replace(FormaPagoContado.GridViewCHEQUES.GetRowCellDisplayText(i, "ID_BANCO"), "'", "''") & _

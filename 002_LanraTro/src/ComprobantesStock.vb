@@ -34,11 +34,6 @@ Partial Public Class ComprobantesStock
     Private ComprobanteStock As String
     Private IdNexoItemLocal As Integer
     Private mbAddNewFlag As Boolean
-    ''' <summary>
-    ''' Declared without a size, the array is Nothing until assigned or ReDim'd. Reading
-    ''' Campos.Length before that throws NullReferenceException.
-    ''' </summary>
-    Private Campos() As String
     Private FG As KRN_FuncionesGenerales.FuncionesGenerales
     Private CaptionBotonera As String
     ''' <summary>

@@ -358,6 +358,16 @@ Public Class CtaCte
     DrawGroupRow(e)
   End Sub
 
+  ''' <summary>
+  ''' Group rows are drawn in bold over the grid's own painting, so each group stands out from its
+  ''' movements.
+  ''' </summary>
+  Private Sub DrawGroupRow(ByVal e As DevExpress.XtraGrid.Views.Base.RowObjectCustomDrawEventArgs)
+    Static Negrita As Font
+    If Negrita Is Nothing Then Negrita = New Font(e.Appearance.Font, FontStyle.Bold)
+    e.Appearance.Font = Negrita
+  End Sub
+
   Private Sub GridViewCTACTE_CustomColumnGroup(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnSortEventArgs) Handles GridViewCTACTE.CustomColumnGroup
 
   End Sub

@@ -109,7 +109,7 @@ Public Class DescargaProformas
                             ' A failure before it leaves the request pending online, and the
                             ' ID_PRO check above stops a second local insert when it is downloaded
                             ' again.
-                            If Not EJECUTAR_SQL_MYSQL_LANRATRO("UPDATE `proformas` SET DESCARGADA=1 WHERE ID_PRO = '" & dr.Item("ID_PRO") & "'") Then
+                            If Not MODIFICAR_DATOS_LANRATRO("UPDATE `proformas` SET DESCARGADA=1 WHERE ID_PRO = '" & dr.Item("ID_PRO") & "'") Then
                                 Stop
                             End If
                         End If

@@ -187,8 +187,8 @@ Module KRN_FuncionesGenerales
             Dim cifra1() As String = {"", IIf(c2 = 0 And c3 = 0, "cien", "ciento"), "doscientos", "trescientos", "cuatrocientos", "quinientos", "seiscientos", "setecientos", "ochocientos", "novecientos"}
             If c1 Then cadena = cifra1(c1)
             ' 11 to 15 are whole words and the units step is skipped for them. 16 to 19 and 21 to
-            ' 29 join a prefix with the unit, e.g. 27 gives "ventisiete".
-            Dim cifra2() As String = {"", IIf(c3 = 0, "diez", IIf(c3 >= 6, "dieci", IIf(c3 = 1, "once", IIf(c3 = 2, "doce", IIf(c3 = 3, "trece", IIf(c3 = 4, "catorce", "quince")))))), IIf(c3 = 0, "veinte", "venti"), "treinta", "cuarenta", "cincuenta", "sesenta", "setenta", "ochenta", "noventa"}
+            ' 29 join a prefix with the unit, e.g. 27 gives "veintisiete".
+            Dim cifra2() As String = {"", IIf(c3 = 0, "diez", IIf(c3 >= 6, "dieci", IIf(c3 = 1, "once", IIf(c3 = 2, "doce", IIf(c3 = 3, "trece", IIf(c3 = 4, "catorce", "quince")))))), IIf(c3 = 0, "veinte", "veinti"), "treinta", "cuarenta", "cincuenta", "sesenta", "setenta", "ochenta", "noventa"}
             If c2 Then cadena = cadena & " " & cifra2(c2)
             If Not (c2 = 1 And c3 < 6) Then
                 Dim cifra3() As String = {"", IIf(c2 <> 1, IIf(unidadmil = 1, "un", "uno"), ""), "dos", "tres", "cuatro", "cinco", "seis", "siete", "ocho", "nueve"}

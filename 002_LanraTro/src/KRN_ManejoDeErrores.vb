@@ -3,7 +3,7 @@ Imports System.Reflection
 Module KRN_ManejoDeErrores
 
     Public Sub PROCESAR_ERROR(ByVal CodInternoArchivoError As String, ByVal NroError As String, _
-                              ByVal Descripcion As String, ByVal MostrarMensaje As Boolean, ByVal FinalizarSistema As Boolean)
+                              ByVal Descripcion As String, Optional ByVal MostrarMensaje As Boolean = True, Optional ByVal FinalizarSistema As Boolean = False)
 
         ' The entry is logged first, so it exists before the dialog or the process exit.
         USR_VariablesGlobalesProyecto.LOG.GUARDAR_LOG(CodInternoArchivoError, NroError, Descripcion)

@@ -31,6 +31,16 @@ Partial Public NotInheritable Class LoginAccess
         DevExpress.Skins.SkinManager.EnableFormSkins()
         AddHandler Me.Load, AddressOf Bienvenida_Load
     End Sub
+
+    ''' <summary>
+    ''' Fills the designer's placeholders with the assembly's title, version and copyright.
+    ''' </summary>
+    Private Sub Bienvenida_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        ApplicationTitle.Text = My.Application.Info.Title
+        Version.Text = String.Format(Version.Text, My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
+        Copyright.Text = My.Application.Info.Copyright
+    End Sub
+
     ''' <summary>
     ''' Activated fires on every activation. The first one only sets mbActivate and leaves, so the
     ''' startup checks run from the next activation. Because the flag stays set, any later

@@ -56,9 +56,6 @@ Partial Public Class OrdenDePago
     ''' </summary>
     Private Const NombreTabla As String = "OP"
 
-    Private m_cambios As Boolean
-    Private m_guardar As Boolean
-    Private m_cancelar As Boolean
 
 
     Private mbAddNewFlag As Boolean

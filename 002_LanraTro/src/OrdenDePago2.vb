@@ -10,9 +10,6 @@ Imports iTextSharp.text.html
 Partial Public Class OrdenDePago
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Shared Function TextoSQL(ByVal valor As Object) As String
-        Return Convert.ToString(valor).Replace("'", "''")
-    End Function
     Private Sub EMITIR_RETENCION(ByVal NroRet As Integer)
         Me.Cursor = Cursors.WaitCursor
         If KRN_PadronWeb.RetieneIB = "P" Then
@@ -76,7 +73,7 @@ Partial Public Class OrdenDePago
                                 Qry = "insert into [OPRGITEM] (NRO,ID_USUARIO,REFERENCIA,FECHA,GRAVADO) values (" & CInt(txtNroOP.Text) & "," & IDUSUARIO & ",'" & _
                                                                 TextoSQL(USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "REFERENCIA", xNRet, False)) & "','" & _
                                                                 FORMATO_FECHA(USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "FECHA", xNRet, False)) & "'," & _
-                                                                FORMATO_IMPORTE(Math.Abs(USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "GRAVADO", xNRet, False))) & ")"
+                                                                FORMATO_IMPORTE(Math.Abs(CDbl(USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "GRAVADO", xNRet, False)))) & ")"
                                 If Not USR_SQL.EJECUTAR_SQL(Qry) Then
                                     Stop
                                 End If
@@ -256,7 +253,7 @@ Partial Public Class OrdenDePago
                 If Lista(Contador).StartsWith("OP-") Then
                     Importe = FORMATO_IMPORTE(Math.Abs(USR_SQL.DEVOLUCION_PRIMARIA("VISTA OP-SALDOS", "CONTROL", "SALDO", Lista(Contador), True) / 1.21))
                 Else
-                    Importe = FORMATO_IMPORTE(Math.Abs(USR_SQL.DEVOLUCION_PRIMARIA("CP", "REFERENCIA", "GRAVADO", Lista(Contador), True)))
+                    Importe = FORMATO_IMPORTE(Math.Abs(CDbl(USR_SQL.DEVOLUCION_PRIMARIA("CP", "REFERENCIA", "GRAVADO", Lista(Contador), True))))
                 End If
                 DEVOLVER_GRAVADO_OP3 = DEVOLVER_GRAVADO_OP3 + Importe
             Catch ex As Exception

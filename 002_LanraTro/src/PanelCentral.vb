@@ -266,7 +266,7 @@ Public Class PanelCentral
         ' The sign of the first balance is flipped before display. Example: -1234.5 is shown with
         ' "n2" as 1,234.50, with grouping and decimal marks taken from the current culture. Both
         ' balances are computed on the UI thread while the wait cursor shows.
-        lbl06.Text = "Cobranzas a realizar hoy $ " & Format(DEVOLVER_SALDOS_VENCIDOS() * -1, "n2")
+        lbl06.Text = "Cobranzas a realizar hoy $ " & Format(DEVOLVER_SALDOS_VENCIDOS(False) * -1, "n2")
         lbl07.Text = "Deudas vencidas $ " & Format(DEVOLVER_SALDOS_VENCIDOS(True), "n2")
         Dim FuncionesGenerales As New KRN_FuncionesGenerales.FuncionesGenerales
         btnObtenerInfo.Text = "Información Obtenida" & Chr(13) & Chr(10) & "( " & Format(FuncionesGenerales.DEVOLVER_FECHA_SERVER(True), "dd/MM/yyyy HH:mm:ss") & " )"

@@ -67,7 +67,7 @@ Partial Public Class Presupuestos
             pSql = pSql & "[COT_FECHA]='" & SIS_FuncionesGenerales.FORMATO_FECHA(txtFechaCot.Text) & "',"
             pSql = pSql & "[OBSERVACIONES]='" & Replace(txtObservaciones.Text & " / Según " & "PRC-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text, "'", "''") & "',"
             pSql = pSql & "[ID_TI]=" & GridLookUpEditIVA.EditValue & ","
-            pSql = pSql & "[SUBTOTAL]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(Subtotal()) & ","
+            pSql = pSql & "[SUBTOTAL]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(Subtotal) & ","
             pSql = pSql & "[DESCUENTO]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(txtBonificacion.Text)) & ","
             pSql = pSql & "[EXENTO]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(txtExento.Text)) & ","
             pSql = pSql & "[GRAVADO]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(txtGravado.Text)) & ","

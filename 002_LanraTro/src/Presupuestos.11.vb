@@ -145,7 +145,7 @@ Partial Public Class Presupuestos
             ' 1. Panels already booked that week for other estimates plus the new count must not
             ' exceed PañosPermitidos. For example, limit 20, others 15, new 6 gives 21, which is
             ' rejected and focus stays in the field.
-            If PañosPermitidos < DEVOLUCION_NRO_PAÑOS_SIN_PRE_ACTUAL(mFecha, DatePart(DateInterval.WeekOfYear, mFecha, FirstDayOfWeek.Monday, FirstWeekOfYear.Jan1), tbl.Rows(0).Item("ID_PRE")) + CInt(Me.txtNroPaños.Text) Then
+            If PañosPermitidos < DEVOLUCION_NRO_PAÑOS_SIN_PRE_ACTUAL(mFecha, DatePart(DateInterval.WeekOfYear, CDate(mFecha), FirstDayOfWeek.Monday, FirstWeekOfYear.Jan1), tbl.Rows(0).Item("ID_PRE")) + CInt(Me.txtNroPaños.Text) Then
                 XtraMessageBox.Show("El número de paños por semana es superado, cambie la cantidad de paños y reintente la operación.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 e.Cancel = True
                 Exit Sub

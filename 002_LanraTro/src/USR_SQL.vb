@@ -317,24 +317,6 @@ Partial Module USR_SQL
         End Try
     End Function
 
-    Private Function EJECUTAR_SQL_PARAMETROS(ByVal mSQL As String, ByVal ParamArray Valores() As Object) As Boolean
-        Try
-            Dim Conexion As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
-            Conexion.Open()
-            Dim Comando As New SqlCommand(mSQL, Conexion)
-            For i As Integer = 0 To Valores.Length - 1
-                Comando.Parameters.AddWithValue("@P" & i, If(Valores(i), ""))
-            Next
-            Comando.ExecuteNonQuery()
-            Conexion.Close()
-            Return True
-        Catch
-            PROCESAR_ERROR("EJECUTAR_SQL", CStr(Err.Number), Err.Description, True, False)
-            Err.Clear()
-            Return False
-        End Try
-    End Function
-
 #End Region
 
 #Region " DEVOLUCIONES DENTRO DEL PROYECTO "
