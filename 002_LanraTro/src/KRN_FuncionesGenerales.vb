@@ -201,7 +201,7 @@ Module KRN_FuncionesGenerales
                 Dim unidadesmil() As String = {"", "mil", IIf(c1 = 0 And c2 = 0 And c3 = 1, "millón", "millones"), "mil millones", "billones", "mil billones"}
                 ' A lone 1 in the millions group becomes "un millón" instead of "uno millón".
                 If c1 = 0 And c2 = 0 And c3 = 1 And unidadmil = 2 Then cadena = "un"
-                cadena = cadena & " " & unidadesmil(unidadmil)
+                cadena = cadena.Trim & " " & unidadesmil(unidadmil)
             End If
             Return cadena.Trim
         End Function

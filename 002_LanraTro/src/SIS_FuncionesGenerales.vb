@@ -96,7 +96,7 @@ Module SIS_FuncionesGenerales
     ''' ignored, so "20-12345678-6" and "20123456786" are read the same.
     ''' </summary>
     Public Function CONTROL_CUIT(ByVal Cuit As String) As Boolean
-        Dim Digitos As String = Replace(Replace(Cuit & "", "-", ""), " ", "")
+        Dim Digitos As String = (Cuit & "").Replace("-", "").Replace(" ", "")
         If Digitos.Length <> 11 OrElse Not Digitos.All(AddressOf Char.IsDigit) Then Return False
         Dim Pesos() As Integer = {5, 4, 3, 2, 7, 6, 5, 4, 3, 2}
         Dim Suma As Integer = 0
