@@ -61,7 +61,7 @@ Partial Public Class GrillaPanel
         ' Inspecciones
         '
         If NombreTablaGrillaPanel = "Inspecciones" Then
-            If FiltroGrillaProformas.RadioGroup1.SelectedIndex = 0 Then
+            If FiltroGrillaInspecciones.RadioGroup1.SelectedIndex = 0 Then
                 With AvisoWebService ' Dice que actualice
                     .Show()
                 End With
