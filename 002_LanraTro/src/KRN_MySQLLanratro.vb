@@ -84,21 +84,24 @@ Module KRN_MySQLLanratro
     End Function
 
     ''' <summary>
-    ''' Publishes an item on the web as a new row of REPUESTOS, keyed by its GUID; IdArticulo is the
-    ''' item's id in the local database.
+    ''' Publishes an item on the web as a new row of REPUESTOS, keyed by its GUID, under this shop's
+    ''' code (variable WS) and for the 90 days that ExtenderVencimientoRepuesto offers by default;
+    ''' IdArticulo is the item's id in the local database.
     ''' </summary>
     Function SUBIR_REPUESTO(ByVal Repuesto As String, ByVal Codigo As String, ByVal IdArticulo As Object, ByVal Informacion As String, _
                             ByVal ValorWeb As Object, ByVal Foto As String, ByVal GUID As String) As Boolean
         If Not CONECTAR_MYSQL_LANRATRO(CadenaConexionMySQLLanraTro) Then Return False
         Try
-            Dim Comando As New MySqlCommand("INSERT INTO REPUESTOS (GUID,REPUESTO,CODIGO,IDSQL,INFO,VALOR_WEB,FOTO) VALUES (@GUID,@REPUESTO,@CODIGO,@IDSQL,@INFO,@VALOR_WEB,@FOTO)", ConexionMySQLLanraTro)
+            Dim Comando As New MySqlCommand("INSERT INTO REPUESTOS (GUID,REPUESTO,CODIGO,IDSQL,INFO_WEB,VALOR_WEB,FOTO,CODTALLER,FECHA_PUBLICACION,FECHA_VENCIMIENTO) " & _
+                                            "VALUES (@GUID,@REPUESTO,@CODIGO,@IDSQL,@INFO_WEB,@VALOR_WEB,@FOTO,@CODTALLER,NOW(),DATE_ADD(CURDATE(), INTERVAL 90 DAY))", ConexionMySQLLanraTro)
             Comando.Parameters.AddWithValue("@GUID", If(GUID, ""))
             Comando.Parameters.AddWithValue("@REPUESTO", If(Repuesto, ""))
             Comando.Parameters.AddWithValue("@CODIGO", If(Codigo, ""))
             Comando.Parameters.AddWithValue("@IDSQL", CInt(IdArticulo))
-            Comando.Parameters.AddWithValue("@INFO", If(Informacion, ""))
-            Comando.Parameters.AddWithValue("@VALOR_WEB", CDec(SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorWeb)))
+            Comando.Parameters.AddWithValue("@INFO_WEB", If(Informacion, ""))
+            Comando.Parameters.AddWithValue("@VALOR_WEB", Decimal.Parse(SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorWeb), Globalization.CultureInfo.InvariantCulture))
             Comando.Parameters.AddWithValue("@FOTO", If(Foto, ""))
+            Comando.Parameters.AddWithValue("@CODTALLER", USR_SQL.LEER_VARIABLE("WS"))
             Comando.ExecuteNonQuery()
             DESCONECTAR_MYSQL_LANRATRO()
             Return True
