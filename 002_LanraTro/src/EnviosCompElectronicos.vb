@@ -2,11 +2,11 @@ Imports System.Data.SqlClient
 Imports DevExpress.XtraEditors
 
 ''' <summary>
-''' Mails the approved electronic sales vouchers to their customers. A voucher counts as sent once
-''' [SUCESOS] holds an "Envío Email" entry for its reference, the entry EnviarEmailPresupuesto
-''' also writes; the list shows either the vouchers still to send or those sent, from a date on.
-''' Each mail goes through SendMailFE with the PDF that "Generar PDF" left under FEPPDF, named as
-''' EnviarEmailComprobante finds it.
+''' Mails the approved electronic sales vouchers (those with a CAE) to their customers. A voucher
+''' counts as sent once [SUCESOS] holds an "Envío Email" entry for its reference, the entry
+''' EnviarEmailPresupuesto also writes; the list shows either the vouchers still to send or those
+''' sent, from a date on. Each mail goes through SendMailFE with the PDF that "Generar PDF" left
+''' under FEPPDF, named as EnviarEmailComprobante finds it.
 ''' </summary>
 Public Class EnviosCompElectronicos
 
@@ -53,7 +53,7 @@ Public Class EnviosCompElectronicos
     Public Function CreateDataTable() As DataTable
 
         Dim SQL As String = "Select ID_CP,FECHA,REFERENCIA,ID_ENTIDAD,ENTIDAD,EMAIL,TOTAL,CAE from [VISTA CP] v " & _
-                            "where PROVEEDOR_B <> 1 and ERROR_FE='Aprobado' and FECHA>=@DESDE and " & _
+                            "where PROVEEDOR_B <> 1 and ERROR_FE='Aprobado' and CAE IS NOT NULL and FECHA>=@DESDE and " & _
                             "(Select COUNT(*) from [SUCESOS] s where s.REFERENCIA=v.REFERENCIA and s.DESCRIPCION LIKE @SUCESO)"
         If RadioGroupESTADO.SelectedIndex = 0 Then
             SQL &= "=0"
