@@ -207,7 +207,7 @@ END //
 CREATE PROCEDURE prSETEAR_TAS(IN APPN VARCHAR(100), IN IDPC VARCHAR(100), IN GUID VARCHAR(100), OUT Retorno TINYINT(1))
 BEGIN
   UPDATE [CONEXIONES] c SET c.TAS = NOW(), c.GUID = GUID WHERE c.UID = IDPC AND c.APPN = APPN;
-  SET Retorno = ROW_COUNT() > 0;
+  SET Retorno = EXISTS (SELECT 1 FROM [CONEXIONES] c WHERE c.UID = IDPC AND c.APPN = APPN);
 END //
 
 -- A backup of database BASE on server IP. A MariaDB routine cannot write a dump file, so this one
