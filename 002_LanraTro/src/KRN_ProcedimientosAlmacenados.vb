@@ -15,9 +15,8 @@ Module KRN_ProcedimientosAlmacenados
         Function prOBTENER_PARAMETRO2(ByVal Tag As String) As String
             Try
                 Dim SQLcon As New SqlConnection
-                ' Declared without a type, so SQLcmd is Object and every call on it is late-bound.
-                ' This compiles only with Option Strict Off.
-                Dim SQLcmd
+                ' Typed: Mono's late binder cannot resolve SQLcmd.Parameters("@Retorno") on an Object.
+                Dim SQLcmd As SqlCommand
                 Dim SQLparametro As SqlParameter
                 Dim SQLparametro2 As SqlParameter
                 Dim SQLresultado As Integer
@@ -85,7 +84,7 @@ Module KRN_ProcedimientosAlmacenados
         Function prTIME_SERVER() As Date
             Try
                 Dim SQLcon As New SqlConnection
-                Dim SQLcmd
+                Dim SQLcmd As SqlCommand
                 Dim SQLparametro As SqlParameter
                 Dim SQLresultado As Integer
                 SQLcon.ConnectionString = CadenaConexionSQLWindows
@@ -201,7 +200,7 @@ Module KRN_ProcedimientosAlmacenados
             'Devuelve 0 si no tiene permisos
             Try
                 Dim SQLcon As New SqlConnection
-                Dim SQLcmd
+                Dim SQLcmd As SqlCommand
                 Dim SQLparametro As SqlParameter
                 Dim SQLparametro2 As SqlParameter
                 Dim SQLparametroRetorno As SqlParameter

@@ -3,8 +3,9 @@
 ' instance such as SQLEXPRESS, and hands each statement on to MariaDB (see Session, Translator).
 '
 '   mono SqlServer.exe [--port 1433] [--ssrp-port 1434] [--bind 127.0.0.1]
-'                      [--mariadb "Server=127.0.0.1;Port=3306"] [--database NAME]
-'                      [--instance SQLEXPRESS] [--verbose]
+'                      [--mariadb "Server=127.0.0.1;Port=3306"] [--instance SQLEXPRESS] [--verbose]
+'
+' The login's user, password and database are MariaDB's (see start.sh, which sets them up).
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
@@ -15,8 +16,6 @@ Friend Class Settings
     Public Bind As String = "127.0.0.1"
     ''' <summary>Where MariaDB is; user, password and database come from each login.</summary>
     Public MariaDb As String = "Server=127.0.0.1;Port=3306"
-    ''' <summary>When set, the MariaDB database used whatever database the login names.</summary>
-    Public Database As String = ""
     Public Instance As String = "SQLEXPRESS"
     Public Verbose As Boolean
     Public DumpCommand As String = "mariadb-dump"
@@ -39,7 +38,6 @@ Friend Class Settings
                 Case "ssrp-port" : s.SsrpPort = CInt(value) : i += 1
                 Case "bind" : s.Bind = value : i += 1
                 Case "mariadb" : s.MariaDb = value : i += 1
-                Case "database" : s.Database = value : i += 1
                 Case "instance" : s.Instance = value : i += 1
                 Case "dump" : s.DumpCommand = value : i += 1
                 Case "client" : s.ClientCommand = value : i += 1

@@ -58,7 +58,6 @@ Friend Class Session
     Private ReadOnly _channel As TdsChannel
     Private ReadOnly _settings As Settings
     Private _db As MySqlConnection
-    Private _loginDatabase As String = ""
     Private _database As String = ""
     Private _user As String = ""
     Private _password As String = ""
@@ -160,21 +159,20 @@ Friend Class Session
         Dim requestedPacketSize As Integer = BitConverter.ToInt32(m, 8)
         _user = LoginField(m, 40, False)
         _password = LoginField(m, 44, True)
-        _loginDatabase = LoginField(m, 68, False)
-        _database = If(_settings.Database <> "", _settings.Database, _loginDatabase)
+        _database = LoginField(m, 68, False)
         Try
             OpenDatabase()
         Catch ex As MySqlException
             Console.Error.WriteLine("login of " & _user & " refused: " & ex.Message)
             If ex.Number = 1049 OrElse ex.Number = 1044 Then
-                WriteError(w, New TdsError(4060, "Cannot open database """ & _loginDatabase & """ requested by the login. The login failed.", 11))
+                WriteError(w, New TdsError(4060, "Cannot open database """ & _database & """ requested by the login. The login failed.", 11))
             Else
                 WriteError(w, New TdsError(18456, "Login failed for user '" & _user & "'.", 14))
             End If
             Done(w, TokenDone, DoneError, 0, 0)
             Return False
         End Try
-        EnvChange(w, 1, _loginDatabase, "master")
+        EnvChange(w, 1, _database, "master")
         Dim collation As New TdsWriter()
         collation.U8(7)
         collation.U8(5)
@@ -768,7 +766,6 @@ Friend Class Session
             Throw New TdsError(102, "Incorrect syntax near '" & words(0).Value & "'.")
         End If
         Dim name As String = Translator.BareName(words(2).Value)
-        If name.Equals(_loginDatabase, StringComparison.OrdinalIgnoreCase) Then name = _database
         Dim path As String = LocalPath(file)
         Dim server As New MySqlConnectionStringBuilder(_settings.MariaDb)
         Dim start As New ProcessStartInfo(If(restore, _settings.ClientCommand, _settings.DumpCommand)) With {
