@@ -95,27 +95,18 @@ Friend Class Session
                     If Not ok Then Exit Do
                     Continue Do
                 End If
-                If (status And (StatusResetConnection Or StatusResetConnectionSkipTran)) <> 0 Then
-                    Reset((status And StatusResetConnection) <> 0, w)
-                End If
-                Select Case type
-                    Case SqlBatch
-                        Dim r As New TdsReader(message)
-                        r.SkipAllHeaders()
-                        Dim sql As String = Encoding.Unicode.GetString(message, r.Position, message.Length - r.Position)
-                        Dim failed As Boolean = Not RunText(sql, Nothing, w, TokenDone)
-                        Finish(w, TokenDone, failed)
-                    Case Rpc
-                        RunRpc(message, w)
-                    Case TransactionManager
-                        Dim failed As Boolean = Not RunTransaction(message, w)
-                        Finish(w, TokenDone, failed)
-                    Case Attention
-                        Done(w, TokenDone, DoneAttention, 0, 0)
-                    Case Else
-                        WriteError(w, New TdsError(4002, "The incoming tabular data stream (TDS) protocol stream is incorrect."))
-                        Finish(w, TokenDone, True)
-                End Select
+                Try
+                    If (status And (StatusResetConnection Or StatusResetConnectionSkipTran)) <> 0 Then
+                        Reset((status And StatusResetConnection) <> 0, w)
+                    End If
+                    Handle(type, message, w)
+                Catch ex As Exception When Not TypeOf ex Is IOException
+                    ' A request this stand-in cannot take: the client gets an error, the session goes on.
+                    Console.Error.WriteLine("request failed: " & ex.ToString())
+                    w = New TdsWriter()
+                    WriteError(w, New TdsError(50000, ex.Message))
+                    Done(w, TokenDone, DoneError, 0, 0)
+                End Try
                 _channel.WriteMessage(TabularResult, w.ToArray())
             Loop
         Catch ex As IOException
@@ -126,6 +117,27 @@ Friend Class Session
             If _db IsNot Nothing Then _db.Dispose()
             _client.Close()
         End Try
+    End Sub
+
+    Private Sub Handle(type As Byte, message As Byte(), w As TdsWriter)
+        Select Case type
+            Case SqlBatch
+                Dim r As New TdsReader(message)
+                r.SkipAllHeaders()
+                Dim sql As String = Encoding.Unicode.GetString(message, r.Position, message.Length - r.Position)
+                Dim failed As Boolean = Not RunText(sql, Nothing, w, TokenDone)
+                Finish(w, TokenDone, failed)
+            Case Rpc
+                RunRpc(message, w)
+            Case TransactionManager
+                Dim failed As Boolean = Not RunTransaction(message, w)
+                Finish(w, TokenDone, failed)
+            Case Attention
+                Done(w, TokenDone, DoneAttention, 0, 0)
+            Case Else
+                WriteError(w, New TdsError(4002, "The incoming tabular data stream (TDS) protocol stream is incorrect."))
+                Finish(w, TokenDone, True)
+        End Select
     End Sub
 
     ' ---- login ----
