@@ -86,7 +86,12 @@ Public Module Programa
             Using udp As New UdpClient(New IPEndPoint(address, settings.SsrpPort))
                 Do
                     Dim from As New IPEndPoint(IPAddress.Any, 0)
-                    Dim request As Byte() = udp.Receive(from)
+                    Dim request As Byte()
+                    Try
+                        request = udp.Receive(from)
+                    Catch ex As SocketException
+                        Continue Do
+                    End Try
                     If request.Length = 0 Then Continue Do
                     Dim instance As String = settings.Instance
                     Select Case request(0)

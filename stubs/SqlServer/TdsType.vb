@@ -41,8 +41,17 @@ Friend Class TdsType
 
     ''' <summary>SQL_Latin1_General_CP1_CI_AS: LCID 0x0409, ignore case/kana/width, sort id 52.</summary>
     Public Shared ReadOnly DefaultCollation As Byte() = {&H9, &H4, &HD0, &H0, &H34}
-    Private Shared ReadOnly Latin As Encoding = Encoding.GetEncoding(28591)
+    Private Shared ReadOnly Latin As Encoding = WindowsLatin()
     Private Shared ReadOnly BaseDate As New Date(1900, 1, 1)
+
+    ''' <summary>Code page 1252 of the collation above (Latin-1 where Mono lacks it).</summary>
+    Private Shared Function WindowsLatin() As Encoding
+        Try
+            Return Encoding.GetEncoding(1252)
+        Catch ex As Exception
+            Return Encoding.GetEncoding(28591)
+        End Try
+    End Function
 
     Public Code As Byte
     Public Length As Integer

@@ -385,9 +385,11 @@ Friend Module Translator
         Dim i As Integer = NextIndex(t, -1)
         If i < 0 OrElse Not t(i).Is_("DELETE") Then Return
         Dim j As Integer = NextIndex(t, i)
-        If j > 0 AndAlso Not t(j).Is_("FROM") AndAlso (t(j).Kind = TokenKind.Word OrElse t(j).Kind = TokenKind.QuotedName) Then
-            t.Insert(j, New SqlToken(TokenKind.Word, "FROM "))
-        End If
+        If j < 0 OrElse t(j).Is_("FROM") OrElse t(j).Is_("TOP") OrElse (t(j).Kind <> TokenKind.Word AndAlso t(j).Kind <> TokenKind.QuotedName) Then Return
+        ' DELETE T FROM T JOIN ... names the table twice and stays as it is.
+        Dim k As Integer = NextIndex(t, j)
+        If k > 0 AndAlso t(k).Is_("FROM") Then Return
+        t.Insert(j, New SqlToken(TokenKind.Word, "FROM "))
     End Sub
 
     Private ReadOnly ClauseWords As String() = {"WHERE", "ORDER", "GROUP", "HAVING", "JOIN", "INNER", "LEFT", "RIGHT", "CROSS", "ON", "UNION", "LIMIT"}
@@ -426,7 +428,7 @@ Friend Module Translator
         Dim day As Integer = CInt(m.Groups(1).Value)
         Dim month As Integer = CInt(m.Groups(2).Value)
         Dim year As Integer = CInt(m.Groups(3).Value)
-        If month < 1 OrElse month > 12 OrElse day < 1 OrElse day > Date.DaysInMonth(year, month) Then Return Nothing
+        If year < 1 OrElse month < 1 OrElse month > 12 OrElse day < 1 OrElse day > Date.DaysInMonth(year, month) Then Return Nothing
         Dim hour As Integer = If(m.Groups(4).Success, CInt(m.Groups(4).Value), 0)
         Dim minute As Integer = If(m.Groups(5).Success, CInt(m.Groups(5).Value), 0)
         Dim second As Integer = If(m.Groups(6).Success, CInt(m.Groups(6).Value), 0)
