@@ -15,8 +15,7 @@ Public Class SqlServerTests
         ' As 001_VELNEVEX builds it (Database=..;Uid=..;Pwd=..;Data Source=<IP>\<INSTANCIA>;...).
         USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = "Database=" & BaseDePrueba & ";Uid=" & USR_VariablesGlobalesProyecto.UserSQL &
             ";Pwd=" & USR_VariablesGlobalesProyecto.PasswordSQL & ";Data Source=127.0.0.1\SQLEXPRESS;Persist Security Info=TRUE;"
-        ' What these tests use, for a database that 002_LanraTro/database has not filled.
-        Ejecutar("CREATE TABLE IF NOT EXISTS [SUCESOS] (ID INT AUTO_INCREMENT PRIMARY KEY, FECHA DATETIME, USUARIO VARCHAR(50), REFERENCIA VARCHAR(100), DESCRIPCION TEXT)")
+        ' Until 002_LanraTro/database/03_procedures.sql is there.
         Ejecutar("CREATE PROCEDURE IF NOT EXISTS prTIME_SERVER(OUT Retorno DATETIME) SET Retorno = NOW()")
     End Sub
 
