@@ -402,9 +402,4 @@ Friend Class TdsType
         If TypeOf value Is Date Then Return DirectCast(value, Date)
         Return Date.Parse(AsText(value), CultureInfo.InvariantCulture)
     End Function
-
-    ''' <summary>The SQL Server name of this type, for messages.</summary>
-    Public Overrides Function ToString() As String
-        Return "0x" & Hex(Code) & "(" & Length & ")"
-    End Function
 End Class

@@ -118,12 +118,6 @@ Friend Class TdsReader
         Return v
     End Function
 
-    Public Function U32() As UInteger
-        Dim v As UInteger = BitConverter.ToUInt32(Data, Position)
-        Position += 4
-        Return v
-    End Function
-
     Public Function I64() As Long
         Dim v As Long = BitConverter.ToInt64(Data, Position)
         Position += 8

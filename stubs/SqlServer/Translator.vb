@@ -25,32 +25,12 @@ Friend Class SqlToken
     Public Function Is_(word As String) As Boolean
         Return (Kind = TokenKind.Word OrElse Kind = TokenKind.Symbol) AndAlso String.Equals(Value, word, StringComparison.OrdinalIgnoreCase)
     End Function
-
-    Public Overrides Function ToString() As String
-        Return Value
-    End Function
 End Class
 
 ''' <summary>One statement of a batch, ready for MariaDB: its text and its positional values.</summary>
 Friend Class Statement
-    Public Tokens As List(Of SqlToken)
     Public Sql As String
     Public Values As New List(Of Object)
-
-    ''' <summary>The first word, upper case (SELECT, INSERT, SET, BACKUP...).</summary>
-    Public ReadOnly Property Verb As String
-        Get
-            For Each t In Tokens
-                If t.Kind <> TokenKind.Space Then Return t.Value.ToUpperInvariant()
-            Next
-            Return ""
-        End Get
-    End Property
-
-    ''' <summary>The significant tokens (no spaces or comments).</summary>
-    Public Function Words() As List(Of SqlToken)
-        Return Tokens.FindAll(Function(t) t.Kind <> TokenKind.Space)
-    End Function
 End Class
 
 Friend Module Translator
@@ -210,7 +190,7 @@ Friend Module Translator
         RewriteTop(t)
         RewriteConcatenation(t)
         RewriteDeleteWithoutFrom(t)
-        Dim st As New Statement With {.Tokens = t}
+        Dim st As New Statement()
         Dim sb As New StringBuilder()
         For Each tok In t
             If tok.Kind = TokenKind.Text Then
