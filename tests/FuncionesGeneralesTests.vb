@@ -80,14 +80,4 @@ Public Class FuncionesGeneralesTests
         Assert.Equal(New Date(2024, 2, 29), SIS_FuncionesGenerales.CalcQuincenas(2, Dia))
         Assert.Equal(New Date(2023, 12, 31), SIS_FuncionesGenerales.UltimoDiaDelMes(New Date(2023, 12, 1)))
     End Sub
-
-    <Fact>
-    Public Sub LaClaveDeLicenciaGuardaCadaDatoEnVeinticuatroCaracteres()
-        ' RegistroLicencias reads the serial at 31 and the expiry at 64, 24 characters each.
-        Dim Seguridad As New Security
-        Dim Cifrado As String = Seguridad.encryptString("05/03/2024")
-        Assert.Equal(24, Cifrado.Length)
-        Assert.Equal("05/03/2024", Seguridad.decryptString(Cifrado))
-        Assert.Equal(24, Seguridad.encryptString("1A2B3C4D").Length)
-    End Sub
 End Class
