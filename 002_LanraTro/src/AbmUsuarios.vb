@@ -232,6 +232,8 @@ Public Class AbmUsuarios
     ''' <summary>
     ''' Opens PerfilPermisos on the chosen profile. PerfilPermisos reads IdPerfilUsuario, which also
     ''' holds the active user's profile for AUTORIZAR_PERMISO, so it is put back afterwards.
+    ''' The profile first gets the SUPERVISOR tags it lacks, unchecked, as at login, so the tree
+    ''' shows what AUTORIZAR_PERMISO grants.
     ''' </summary>
     Private Sub PERMISOS_PERFIL()
 
@@ -247,6 +249,7 @@ Public Class AbmUsuarios
 
         Dim IdPerfilActivo As String = USR_VariablesGlobalesProyecto.IdPerfilUsuario
         USR_VariablesGlobalesProyecto.IdPerfilUsuario = GridLookUpEditPERFILES.EditValue.ToString
+        USR_SQL.SINCRONIZAR_PERFIL(USR_VariablesGlobalesProyecto.IdPerfilUsuario)
         PerfilPermisos.ShowDialog()
         PerfilPermisos.Dispose()
         USR_VariablesGlobalesProyecto.IdPerfilUsuario = IdPerfilActivo
