@@ -52,11 +52,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event CustomDrawGroupRow As RowObjectCustomDrawEventHandler
         Public Event CustomColumnGroup As CustomColumnSortEventHandler
 
+        Private mGroupCount As Integer
+
         ''' <summary>Number of grouped columns (rows are shown ungrouped).</summary>
-        Public ReadOnly Property GroupCount As Integer
+        Public Property GroupCount As Integer
             Get
-                Return Columns.Cast(Of GridColumn)().Count(Function(c) c.GroupIndex >= 0)
+                Return Math.Max(mGroupCount, Columns.Cast(Of GridColumn)().Count(Function(c) c.GroupIndex >= 0))
             End Get
+            Set(value As Integer)
+                mGroupCount = value
+            End Set
         End Property
 
         Public ReadOnly Property VisibleColumns As GridColumnReadOnlyCollection

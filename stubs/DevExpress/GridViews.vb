@@ -100,11 +100,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Event LostFocus As EventHandler
         Public Event Layout As EventHandler
 
-        ''' <summary>The grid that shows this view (Nothing for a lookup's view).</summary>
-        Public ReadOnly Property GridControl As GridControl
+        ''' <summary>The grid that shows this view (Nothing for a lookup's view). The grid shows
+        ''' the view when it is the grid's MainView.</summary>
+        Public Property GridControl As GridControl
             Get
                 Return mGridControl
             End Get
+            Set(value As GridControl)
+                If value Is mGridControl Then Return
+                If value IsNot Nothing AndAlso value.MainView Is Me Then Return
+                mGridControl = value
+            End Set
         End Property
 
         Friend Overridable Sub Attach(grid As GridControl)

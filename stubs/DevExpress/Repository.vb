@@ -138,6 +138,29 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemCollection
         Inherits ObservableItems(Of RepositoryItem)
+
+        ''' <summary>Adds a new repository item for the editor named (TextEdit, CalcEdit,
+        ''' CheckEdit, DateEdit, MemoEdit, ImageComboBoxEdit...) and returns it.</summary>
+        Public Overloads Function Add(editorName As String) As RepositoryItem
+            Dim item As RepositoryItem
+            Select Case editorName
+                Case "CalcEdit" : item = New RepositoryItemCalcEdit()
+                Case "CheckEdit" : item = New RepositoryItemCheckEdit()
+                Case "DateEdit" : item = New RepositoryItemDateEdit()
+                Case "MemoEdit" : item = New RepositoryItemMemoEdit()
+                Case "MemoExEdit" : item = New RepositoryItemMemoExEdit()
+                Case "ImageComboBoxEdit" : item = New RepositoryItemImageComboBox()
+                Case "ComboBoxEdit" : item = New RepositoryItemComboBox()
+                Case "SpinEdit" : item = New RepositoryItemSpinEdit()
+                Case "ButtonEdit" : item = New RepositoryItemButtonEdit()
+                Case "GridLookUpEdit" : item = New RepositoryItemGridLookUpEdit()
+                Case "PictureEdit" : item = New RepositoryItemPictureEdit()
+                Case "RadioGroup" : item = New RepositoryItemRadioGroup()
+                Case Else : item = New RepositoryItemTextEdit()
+            End Select
+            Add(item)
+            Return item
+        End Function
     End Class
 
     Public Class RepositoryItemTextEdit

@@ -52,7 +52,7 @@ Namespace DevExpress.XtraGauges.Win.Gauges.State
         Public Property Name As String = ""
         Public Property Center As Core.Base.PointF2D
         Public Property Size As SizeF
-        Public ReadOnly Property States As New Collection(Of Core.Model.IIndicatorState)
+        Public ReadOnly Property States As New IndicatorStateCollection
         Friend Event Changed As EventHandler
 
         Public Property StateIndex As Integer
@@ -69,6 +69,16 @@ Namespace DevExpress.XtraGauges.Win.Gauges.State
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
+    End Class
+
+    Public Class IndicatorStateCollection
+        Inherits Collection(Of Core.Model.IIndicatorState)
+
+        Public Sub AddRange(states As Core.Model.IIndicatorState())
+            For Each st In states
+                Add(st)
+            Next
         End Sub
     End Class
 

@@ -534,6 +534,15 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
         End Property
 
+        ''' <summary>The footer text of the column's summaries.</summary>
+        Public ReadOnly Property SummaryText As String
+            Get
+                Dim gv = TryCast(View, GridView)
+                If gv Is Nothing Then Return ""
+                Return gv.FooterText(Me)
+            End Get
+        End Property
+
         Public Function GetCaption() As String
             If mCaption <> "" Then Return mCaption
             Return FieldName
