@@ -409,7 +409,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If col Is Nothing Then Return
             Dim item = GetRow(h)
             If item Is Nothing Then
-                e.Value = Nothing
+                e.Value = If(IsCheckColumn(col), CObj(CheckState.Unchecked), Nothing)
                 Return
             End If
             If IsCheckColumn(col) Then
@@ -500,7 +500,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             editor.Visible = True
             editor.BringToFront()
             editor.Focus()
-            If OptionsBehavior.AutoSelectAllInEditor Then editor.SelectAll()
+            If OptionsBehavior.AutoSelectAllInEditor AndAlso editor.IsHandleCreated Then editor.BeginInvoke(New MethodInvoker(AddressOf editor.SelectAll))
         End Sub
 
         Protected Overrides Sub RemoveEditor(editor As BaseEdit)
@@ -592,6 +592,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Friend Sub OnGridCellClick(rowIndex As Integer, columnIndex As Integer, wasCurrent As Boolean)
             If rowIndex < 0 OrElse columnIndex < 0 Then Return
+            ApplyGridCurrentCell()
             Dim col = ColumnOfGridColumn(columnIndex)
             If col Is Nothing OrElse HandleOfGridRow(rowIndex) <> FocusedRowHandle OrElse col IsNot FocusedColumn Then Return
             If IsCheckColumn(col) Then

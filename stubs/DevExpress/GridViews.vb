@@ -558,6 +558,16 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Fills Rows with the list's rows that pass the filters, in the view's order.</summary>
         Private Sub ApplyFilterAndSort()
+            Dim was = mReloading
+            mReloading = True
+            Try
+                ApplyFilterAndSortCore()
+            Finally
+                mReloading = was
+            End Try
+        End Sub
+
+        Private Sub ApplyFilterAndSortCore()
             Rows.Clear()
             If mList Is Nothing Then Return
             If mDataView IsNot Nothing Then
@@ -1196,11 +1206,13 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim wasNew = (item Is mNewRow)
                 If wasNew Then mNewRow = Nothing
                 RaiseEvent RowUpdated(Me, New RowObjectEventArgs(h, item))
-                ReloadRows()
+                ApplyFilterAndSort()
                 If wasNew Then
+                    ' The saved new row keeps the focus in its place among the rows.
                     Dim nh = Rows.IndexOf(item)
                     SetFocusedRowCore(If(nh >= 0, nh, If(Rows.Count > 0, Rows.Count - 1, InvalidHandle)))
                 End If
+                OnRowsReloaded(False)
                 Return True
             End If
             Dim ie As New InvalidRowExceptionEventArgs(h, item, ve.ErrorText)
@@ -1352,13 +1364,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             item.OwnerEdit = ed
             mEditorRowHandle = h
             mEditorColumn = col
-            ed.Updating = True
-            Try
-                Dim v = GetRowCellValue(h, col)
-                ed.EditValue = If(IsDBNull(v), Nothing, v)
-            Finally
-                ed.Updating = False
-            End Try
+            Dim v = GetRowCellValue(h, col)
+            ed.LoadEditValue(If(IsDBNull(v), Nothing, v))
             mEditorModified = False
             mActiveEditor = ed
             PlaceEditor(ed)

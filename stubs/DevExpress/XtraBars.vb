@@ -50,15 +50,16 @@ Namespace DevExpress.XtraBars
 
     Public Delegate Sub ListItemClickEventHandler(sender As Object, e As ListItemClickEventArgs)
 
-    ''' <summary>A command of a bar or ribbon. Each link of it is shown as a tool strip item that
-    ''' follows its Caption, Enabled and Visibility.</summary>
+    ''' <summary>A command of a bar or ribbon. Each link of it is shown as a button (or a menu
+    ''' item inside a sub-item) that follows its Caption, Enabled and Visibility.</summary>
     Public Class BarItem
         Inherits Component
 
         Private mCaption As String = ""
         Private mEnabled As Boolean = True
         Private mVisibility As BarItemVisibility = BarItemVisibility.Always
-        Friend ReadOnly Shown As New List(Of ToolStripItem)
+        Friend ReadOnly Shown As New List(Of Control)
+        Friend ReadOnly ShownMenu As New List(Of ToolStripItem)
 
         Public Property Id As Integer
         Public Property Name As String = ""
@@ -84,7 +85,10 @@ Namespace DevExpress.XtraBars
             End Get
             Set(value As String)
                 mCaption = If(value, "")
-                For Each t In Shown
+                For Each c In Shown
+                    c.Text = mCaption
+                Next
+                For Each t In ShownMenu
                     t.Text = mCaption
                 Next
             End Set
@@ -96,21 +100,26 @@ Namespace DevExpress.XtraBars
             End Get
             Set(value As Boolean)
                 mEnabled = value
-                For Each t In Shown
+                For Each c In Shown
+                    c.Enabled = value
+                Next
+                For Each t In ShownMenu
                     t.Enabled = value
                 Next
             End Set
         End Property
 
+        ''' <summary>Whether the item shows; the ribbon lays its group out again.</summary>
         Public Property Visibility As BarItemVisibility
             Get
                 Return mVisibility
             End Get
             Set(value As BarItemVisibility)
                 mVisibility = value
-                For Each t In Shown
+                For Each t In ShownMenu
                     t.Visible = IsShown
                 Next
+                If Owner IsNot Nothing Then Owner.RequestRebuild()
             End Set
         End Property
 
@@ -130,25 +139,47 @@ Namespace DevExpress.XtraBars
             If Owner IsNot Nothing Then Owner.RaiseItemClick(New ItemClickEventArgs(Me, link))
         End Sub
 
-        ''' <summary>A tool strip item standing for this item in a bar or ribbon group.</summary>
-        Friend Overridable Function CreateToolStripItem(link As BarItemLink, images As ImageList, large As Boolean) As ToolStripItem
-            Dim b As New ToolStripButton(mCaption)
-            Dim img = If(large, If(LargeGlyph, ImageOf(images, LargeImageIndex)), Nothing)
-            If img Is Nothing Then img = If(Glyph, ImageOf(images, ImageIndex))
-            b.Image = img
-            b.TextImageRelation = If(large, TextImageRelation.ImageAboveText, TextImageRelation.ImageBeforeText)
-            b.ImageScaling = ToolStripItemImageScaling.None
-            b.ToolTipText = If(SuperTip IsNot Nothing, SuperTip.ToString(), Hint)
+        ''' <summary>The item's large (or else small) image from the ribbon's image lists.</summary>
+        Friend Function ImageFor(small As ImageList, large As ImageList) As Image
+            Dim img = If(LargeGlyph, ImageOf(large, LargeImageIndex))
+            If img Is Nothing Then img = If(Glyph, ImageOf(small, ImageIndex))
+            Return img
+        End Function
+
+        ''' <summary>A button standing for this item in a ribbon group.</summary>
+        Friend Overridable Function CreateControl(link As BarItemLink, small As ImageList, large As ImageList) As Control
+            Dim b = NewButton(small, large)
             AddHandler b.Click, Sub() OnClick(link)
             Return Track(b)
         End Function
 
-        Friend Function Track(t As ToolStripItem) As ToolStripItem
+        Friend Function NewButton(small As ImageList, large As ImageList) As Button
+            Dim b As New Button With {.Text = mCaption, .Image = ImageFor(small, large), .TextImageRelation = TextImageRelation.ImageAboveText,
+                                      .FlatStyle = FlatStyle.Flat, .Tag = Me}
+            b.FlatAppearance.BorderSize = 0
+            b.Size = New Size(Math.Max(56, TextRenderer.MeasureText(mCaption, b.Font).Width + 14), 64)
+            Return b
+        End Function
+
+        ''' <summary>A menu item standing for this item in a sub-item's menu.</summary>
+        Friend Overridable Function CreateMenuItem(link As BarItemLink, small As ImageList) As ToolStripItem
+            Dim m As New ToolStripMenuItem(mCaption, If(Glyph, ImageOf(small, ImageIndex)))
+            AddHandler m.Click, Sub() OnClick(link)
+            Return TrackMenu(m)
+        End Function
+
+        Friend Function Track(c As Control) As Control
+            c.Enabled = mEnabled
+            Shown.Add(c)
+            AddHandler c.Disposed, Sub() Shown.Remove(c)
+            Return c
+        End Function
+
+        Friend Function TrackMenu(t As ToolStripItem) As ToolStripItem
             t.Enabled = mEnabled
             t.Visible = IsShown
-            t.Tag = Me
-            Shown.Add(t)
-            AddHandler t.Disposed, Sub() Shown.Remove(t)
+            ShownMenu.Add(t)
+            AddHandler t.Disposed, Sub() ShownMenu.Remove(t)
             Return t
         End Function
 
@@ -171,8 +202,10 @@ Namespace DevExpress.XtraBars
         Public Property TextAlignment As StringAlignment
         Public Property AutoSize As Integer
 
-        Friend Overrides Function CreateToolStripItem(link As BarItemLink, images As ImageList, large As Boolean) As ToolStripItem
-            Return Track(New ToolStripLabel(Caption) With {.Image = If(Glyph, ImageOf(images, ImageIndex))})
+        Friend Overrides Function CreateControl(link As BarItemLink, small As ImageList, large As ImageList) As Control
+            Dim l As New Label With {.Text = Caption, .AutoSize = False, .TextAlign = ContentAlignment.MiddleCenter}
+            l.Size = New Size(TextRenderer.MeasureText(Caption, l.Font).Width + 12, 64)
+            Return Track(l)
         End Function
     End Class
 
@@ -186,15 +219,24 @@ Namespace DevExpress.XtraBars
             ItemLinks.Add(item)
         End Sub
 
-        Friend Overrides Function CreateToolStripItem(link As BarItemLink, images As ImageList, large As Boolean) As ToolStripItem
-            Dim d As New ToolStripDropDownButton(Caption) With {.Image = If(large, ImageOf(images, LargeImageIndex), Nothing)}
-            If d.Image Is Nothing Then d.Image = If(Glyph, ImageOf(images, ImageIndex))
-            d.TextImageRelation = If(large, TextImageRelation.ImageAboveText, TextImageRelation.ImageBeforeText)
-            d.ImageScaling = ToolStripItemImageScaling.None
+        Friend Overrides Function CreateControl(link As BarItemLink, small As ImageList, large As ImageList) As Control
+            Dim b = NewButton(small, large)
+            AddHandler b.Click, Sub()
+                                    Dim menu As New ContextMenuStrip
+                                    For Each l In ItemLinks
+                                        menu.Items.Add(l.Item.CreateMenuItem(l, small))
+                                    Next
+                                    menu.Show(b, New Point(0, b.Height))
+                                End Sub
+            Return Track(b)
+        End Function
+
+        Friend Overrides Function CreateMenuItem(link As BarItemLink, small As ImageList) As ToolStripItem
+            Dim m As New ToolStripMenuItem(Caption, If(Glyph, ImageOf(small, ImageIndex)))
             For Each l In ItemLinks
-                d.DropDownItems.Add(l.Item.CreateToolStripItem(l, images, False))
+                m.DropDownItems.Add(l.Item.CreateMenuItem(l, small))
             Next
-            Return Track(d)
+            Return TrackMenu(m)
         End Function
     End Class
 
@@ -208,20 +250,29 @@ Namespace DevExpress.XtraBars
 
         Public Event ListItemClick As ListItemClickEventHandler
 
-        Friend Overrides Function CreateToolStripItem(link As BarItemLink, images As ImageList, large As Boolean) As ToolStripItem
-            Dim d As New ToolStripDropDownButton(Caption) With {.Image = If(large, ImageOf(images, LargeImageIndex), Nothing)}
-            If d.Image Is Nothing Then d.Image = If(Glyph, ImageOf(images, ImageIndex))
-            d.TextImageRelation = If(large, TextImageRelation.ImageAboveText, TextImageRelation.ImageBeforeText)
-            d.ImageScaling = ToolStripItemImageScaling.None
-            AddHandler d.DropDownOpening, Sub()
-                                              d.DropDownItems.Clear()
-                                              For i = 0 To Strings.Count - 1
-                                                  Dim index = i
-                                                  d.DropDownItems.Add(If(Strings(i), "").ToString(), Nothing, Sub() OnListItemClick(index))
-                                              Next
-                                          End Sub
-            d.DropDownItems.Add("")
-            Return Track(d)
+        Private Sub FillMenu(items As ToolStripItemCollection)
+            items.Clear()
+            For i = 0 To Strings.Count - 1
+                Dim index = i
+                items.Add(If(Strings(i), "").ToString(), Nothing, Sub() OnListItemClick(index))
+            Next
+        End Sub
+
+        Friend Overrides Function CreateControl(link As BarItemLink, small As ImageList, large As ImageList) As Control
+            Dim b = NewButton(small, large)
+            AddHandler b.Click, Sub()
+                                    Dim menu As New ContextMenuStrip
+                                    FillMenu(menu.Items)
+                                    menu.Show(b, New Point(0, b.Height))
+                                End Sub
+            Return Track(b)
+        End Function
+
+        Friend Overrides Function CreateMenuItem(link As BarItemLink, small As ImageList) As ToolStripItem
+            Dim m As New ToolStripMenuItem(Caption, If(Glyph, ImageOf(small, ImageIndex)))
+            m.DropDownItems.Add("")
+            AddHandler m.DropDownOpening, Sub() FillMenu(m.DropDownItems)
+            Return TrackMenu(m)
         End Function
 
         Public Sub OnListItemClick(index As Integer)
@@ -240,11 +291,12 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
-    ''' <summary>An item that holds an editor (Edit) with its caption beside it.</summary>
+    ''' <summary>An item that holds an editor (Edit) with its caption above it.</summary>
     Public Class BarEditItem
         Inherits BarItem
 
         Private mEditValue As Object
+        Private ReadOnly mEditors As New List(Of DevExpress.XtraEditors.BaseEdit)
 
         Public Property Edit As RepositoryItem
         Public Property EditHeight As Integer = -1
@@ -257,22 +309,27 @@ Namespace DevExpress.XtraBars
             End Get
             Set(value As Object)
                 mEditValue = value
-                For Each t In Shown
-                    Dim host = TryCast(t, ToolStripControlHost)
-                    Dim ed = If(host Is Nothing, Nothing, TryCast(host.Control, DevExpress.XtraEditors.BaseEdit))
-                    If ed IsNot Nothing AndAlso Not Object.Equals(ed.EditValue, value) Then ed.EditValue = value
+                For Each ed In mEditors
+                    If Not Object.Equals(ed.EditValue, value) Then ed.EditValue = value
                 Next
                 RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             End Set
         End Property
 
-        Friend Overrides Function CreateToolStripItem(link As BarItemLink, images As ImageList, large As Boolean) As ToolStripItem
-            If Edit Is Nothing Then Return Track(New ToolStripLabel(Caption))
-            Dim ed = Edit.CreateEditor()
-            ed.Width = If(Width > 0, Width, 100)
-            ed.EditValue = mEditValue
-            AddHandler ed.EditValueChanged, Sub() If Not Object.Equals(mEditValue, ed.EditValue) Then EditValue = ed.EditValue
-            Return Track(New ToolStripControlHost(ed) With {.Text = Caption, .ToolTipText = Caption})
+        Friend Overrides Function CreateControl(link As BarItemLink, small As ImageList, large As ImageList) As Control
+            Dim panel As New Panel With {.Size = New Size(If(Width > 0, Width, 100) + 8, 64)}
+            panel.Controls.Add(New Label With {.Text = Caption, .AutoSize = True, .Location = New Point(4, 4)})
+            If Edit IsNot Nothing Then
+                Dim ed = Edit.CreateEditor()
+                ed.Location = New Point(4, 24)
+                ed.Width = If(Width > 0, Width, 100)
+                ed.EditValue = mEditValue
+                AddHandler ed.EditValueChanged, Sub() If Not Object.Equals(mEditValue, ed.EditValue) Then EditValue = ed.EditValue
+                AddHandler ed.Disposed, Sub() mEditors.Remove(ed)
+                mEditors.Add(ed)
+                panel.Controls.Add(ed)
+            End If
+            Return Track(panel)
         End Function
     End Class
 
@@ -690,24 +747,27 @@ Namespace DevExpress.XtraBars.Ribbon
                 Dim large = TryCast(LargeImages, ImageList)
                 For Each page In ShownPages()
                     Dim tp As New TabPage(page.Text) With {.Tag = page}
-                    Dim flow As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .AutoScroll = True}
+                    Dim content As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+                    Dim x = 2
+                    Dim groupHeight = Math.Max(70, Height - 34)
                     For Each g In page.Groups
                         If Not g.Visible Then Continue For
-                        Dim box As New GroupBox With {.Text = g.Text, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink,
-                                                      .Height = Math.Max(60, Height - 40), .Padding = New Padding(2)}
-                        Dim strip As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Fill, .AutoSize = True,
-                                                         .LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow, .BackColor = SystemColors.Control}
-                        If large IsNot Nothing Then strip.ImageScalingSize = large.ImageSize
+                        Dim box As New GroupBox With {.Text = g.Text, .Location = New Point(x, 0), .Height = groupHeight}
+                        Dim ix = 6
                         For Each l In g.ItemLinks
-                            If l.Item Is Nothing Then Continue For
+                            If l.Item Is Nothing OrElse Not l.Item.IsShown Then Continue For
                             l.Item.Owner = Me
-                            If l.BeginGroup AndAlso strip.Items.Count > 0 Then strip.Items.Add(New ToolStripSeparator())
-                            strip.Items.Add(l.Item.CreateToolStripItem(l, If(large, small), large IsNot Nothing))
+                            Dim c = l.Item.CreateControl(l, small, large)
+                            c.Location = New Point(ix, 16)
+                            If c.Height > groupHeight - 20 Then c.Height = groupHeight - 20
+                            box.Controls.Add(c)
+                            ix += c.Width + 2
                         Next
-                        box.Controls.Add(strip)
-                        flow.Controls.Add(box)
+                        box.Width = Math.Max(ix + 4, TextRenderer.MeasureText(g.Text, box.Font).Width + 20)
+                        content.Controls.Add(box)
+                        x += box.Width + 4
                     Next
-                    tp.Controls.Add(flow)
+                    tp.Controls.Add(content)
                     mTabs.TabPages.Add(tp)
                 Next
                 Dim pages = ShownPages()

@@ -204,6 +204,13 @@ Namespace DevExpress.XtraEditors
             Return True
         End Function
 
+        ''' <summary>Sets the value and shows it without raising the change events (a grid
+        ''' loading a cell into its editor).</summary>
+        Friend Sub LoadEditValue(value As Object)
+            mEditValue = ConvertEditValue(value)
+            UpdateDisplay()
+        End Sub
+
         Private Shared Function ValuesSame(a As Object, b As Object) As Boolean
             If a Is Nothing Then Return b Is Nothing
             If b Is Nothing Then Return False
@@ -549,6 +556,7 @@ Namespace DevExpress.XtraEditors
         ''' <summary>The text for value: the edit format while the user edits, else the display format.</summary>
         Protected Overridable Function FormatValue(value As Object, forEditing As Boolean) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return If(forEditing, "", Properties.NullText)
+            If forEditing AndAlso TypeOf value Is String Then Return DirectCast(value, String)
             Dim f = If(forEditing, Properties.EditFormat, Properties.DisplayFormat)
             If f.FormatType <> FormatType.None AndAlso f.FormatString <> "" Then Return f.GetDisplayText(value)
             If IsNumericMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable Then
@@ -573,7 +581,6 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub UpdateDisplay()
             If mBox Is Nothing Then Return
             Dim t = FormatValue(EditValue, mShowingEditText)
-            If mShowingEditText AndAlso TypeOf EditValue Is String Then t = DirectCast(EditValue, String)
             If mBox.Text <> t Then ShowText(t)
         End Sub
 
@@ -583,6 +590,7 @@ Namespace DevExpress.XtraEditors
             mBox.MaxLength = If(p.MaxLength > 0, p.MaxLength, 32767)
             mBox.CharacterCasing = p.CharacterCasing
             mBox.ReadOnly = p.ReadOnly OrElse IsTextReadOnly()
+            mBox.BackColor = If(p.ReadOnly OrElse Not Enabled, SystemColors.Control, SystemColors.Window)
             mBox.Visible = Not IsTextHidden()
             mBox.BorderStyle = If(p.BorderStyle = BorderStyles.NoBorder, BorderStyle.None, BorderStyle.FixedSingle)
             Select Case p.Appearance.TextOptions.HAlignment
@@ -622,6 +630,7 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnInnerGotFocus()
             mShowingEditText = True
             UpdateDisplay()
+            mBox.SelectAll()
         End Sub
 
         Protected Overrides Sub OnInnerLostFocus()
@@ -710,7 +719,7 @@ Namespace DevExpress.XtraEditors
         ''' <summary>One WinForms button for each visible EditorButton, laid out beside the box.</summary>
         Private Sub RebuildButtons()
             If Box Is Nothing OrElse mButtonControls Is Nothing Then Return
-            Dim buttons = Properties.Buttons
+            Dim buttons = ButtonsToShow()
             SuspendLayout()
             For Each b In mButtonControls
                 Controls.Remove(b)
@@ -743,6 +752,11 @@ Namespace DevExpress.XtraEditors
             Box.BringToFront()
             ResumeLayout()
         End Sub
+
+        ''' <summary>The buttons drawn beside the box (Properties.Buttons).</summary>
+        Protected Overridable Function ButtonsToShow() As IList(Of EditorButton)
+            Return Properties.Buttons
+        End Function
 
         Private Sub Button_MouseDown(sender As Object, e As MouseEventArgs)
             If e.Button <> MouseButtons.Left Then Return
@@ -805,7 +819,7 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property IsPopupOpen As Boolean
             Get
-                Return mPopup IsNot Nothing AndAlso mPopup.Visible
+                Return mPopup IsNot Nothing AndAlso Not mPopup.IsDisposed
             End Get
         End Property
 
@@ -1167,7 +1181,7 @@ Namespace DevExpress.XtraEditors
 
         Friend Sub New(item As RepositoryItem)
             MyBase.New(item)
-            EditValue = 0D
+            LoadEditValue(0D)
         End Sub
 
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
@@ -1258,8 +1272,25 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
+        Private ReadOnly mSpinButtons As EditorButton() = {New EditorButton(ButtonPredefines.SpinUp), New EditorButton(ButtonPredefines.SpinDown)}
+
+        ''' <summary>The first button is the spin button: it shows as an up and a down button.</summary>
+        Protected Overrides Function ButtonsToShow() As IList(Of EditorButton)
+            If Properties.Buttons.Count = 0 OrElse mSpinButtons Is Nothing Then Return Properties.Buttons
+            Dim l As New List(Of EditorButton)(mSpinButtons)
+            l.AddRange(Properties.Buttons.Skip(1))
+            Return l
+        End Function
+
         Protected Overrides Sub OnClickButton(button As EditorButton)
-            MyBase.OnClickButton(button)
+            If Properties.ReadOnly Then Return
+            If button.Kind = ButtonPredefines.SpinUp Then
+                Value += Properties.Increment
+            ElseIf button.Kind = ButtonPredefines.SpinDown Then
+                Value -= Properties.Increment
+            Else
+                MyBase.OnClickButton(button)
+            End If
         End Sub
     End Class
 
@@ -1454,7 +1485,6 @@ Namespace DevExpress.XtraEditors
         Private Sub FillRows()
             mGrid.Rows.Clear()
             Dim find = mFind.Text.Trim()
-            Dim current = mEdit.GetSelectedDataRow()
             For Each row In mRows
                 Dim values(mColumns.Count - 1) As Object
                 Dim match = (find = "")
@@ -1465,15 +1495,29 @@ Namespace DevExpress.XtraEditors
                 If Not match Then Continue For
                 Dim n = mGrid.Rows.Add(values)
                 mGrid.Rows(n).Tag = row
-                If row Is current Then
-                    mGrid.Rows(n).Selected = True
-                    mGrid.CurrentCell = mGrid.Rows(n).Cells(0)
-                End If
             Next
-            If mGrid.Rows.Count > 0 AndAlso (mGrid.CurrentRow Is Nothing OrElse find <> "") Then mGrid.CurrentCell = mGrid.Rows(0).Cells(0)
+            If find <> "" Then SelectRow(0) Else SelectCurrent()
+        End Sub
+
+        ''' <summary>Puts the list's cursor on the editor's current row (else the first).</summary>
+        Private Sub SelectCurrent()
+            Dim current = mEdit.GetSelectedDataRow()
+            Dim index = 0
+            For i = 0 To mGrid.Rows.Count - 1
+                If mGrid.Rows(i).Tag Is current OrElse (current IsNot Nothing AndAlso Object.Equals(mGrid.Rows(i).Tag, current)) Then index = i
+            Next
+            SelectRow(index)
+        End Sub
+
+        Private Sub SelectRow(index As Integer)
+            If index < 0 OrElse index >= mGrid.Rows.Count OrElse mGrid.Columns.Count = 0 Then Return
+            mGrid.CurrentCell = mGrid.Rows(index).Cells(0)
+            mGrid.ClearSelection()
+            mGrid.Rows(index).Selected = True
         End Sub
 
         Public Sub FocusList()
+            SelectCurrent()
             If mFind.Text <> "" Then
                 mFind.Focus()
                 mFind.SelectionStart = mFind.Text.Length
@@ -1526,7 +1570,7 @@ Namespace DevExpress.XtraEditors
             AddHandler mCheck.CheckStateChanged, AddressOf Check_CheckStateChanged
             InnerControl = mCheck
             Size = New Size(75, 19)
-            SetEditValue(Properties.ValueUnchecked, False)
+            LoadEditValue(Properties.ValueUnchecked)
             OnPropertiesChanged()
         End Sub
 
@@ -1855,7 +1899,7 @@ Namespace DevExpress.XtraEditors
             InnerControl = mBar
             Size = New Size(100, 45)
             OnPropertiesChanged()
-            SetEditValue(0, True)
+            LoadEditValue(0)
         End Sub
 
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
