@@ -1160,11 +1160,11 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overrides Function CreatePopupContent() As Control
-            Dim cal As New MonthCalendar With {.MaxSelectionCount = 1}
+            Dim cal As New DateControl
             If TypeOf EditValue Is Date Then cal.SetDate(DirectCast(EditValue, Date))
             AddHandler cal.DateSelected, Sub(s, ev)
                                              ClosePopup()
-                                             EditValue = ev.Start.Date
+                                             EditValue = cal.DateTime
                                          End Sub
             Return cal
         End Function
@@ -2230,17 +2230,35 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    ''' <summary>A month calendar; DateTime is the selected day.</summary>
+    ''' <summary>A month calendar drawn by the stand-in (Mono's MonthCalendar draws no days): a
+    ''' header with the month and arrows, the week days, and six weeks of days (with week numbers
+    ''' when ShowWeekNumbers). Clicking a day selects it; DateTime is the selected day.</summary>
     Public Class DateControl
-        Inherits MonthCalendar
+        Inherits Control
+
+        Private mDate As Date = Date.Today
+        Private mMonth As Date = New Date(Date.Today.Year, Date.Today.Month, 1)
+        Private Const HeaderHeight As Integer = 24
 
         Public Sub New()
-            MaxSelectionCount = 1
+            SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
+            BackColor = SystemColors.Window
+            Size = New Size(180, 170)
         End Sub
+
+        Public Property HotDate As Date?
+        Public Shadows Property BorderStyle As BorderStyles
+        Public Property WeekNumberRule As WeekNumberRule
+        Public Property ShowWeekNumbers As Boolean
+
+        Public Event EditValueChanged As EventHandler
+        Public Event DateTimeChanged As EventHandler
+        ''' <summary>The user picked a day.</summary>
+        Public Event DateSelected As EventHandler
 
         Public Property DateTime As Date
             Get
-                Return SelectionStart
+                Return mDate
             End Get
             Set(value As Date)
                 SetDate(value)
@@ -2249,24 +2267,152 @@ Namespace DevExpress.XtraEditors
 
         Public Property EditValue As Object
             Get
-                Return SelectionStart
+                Return mDate
             End Get
             Set(value As Object)
                 If TypeOf value Is Date Then SetDate(DirectCast(value, Date))
             End Set
         End Property
 
-        Public Property HotDate As Date?
-        Public Shadows Property BorderStyle As BorderStyles
-        Public Property WeekNumberRule As WeekNumberRule
+        Public ReadOnly Property SelectionStart As Date
+            Get
+                Return mDate
+            End Get
+        End Property
 
-        Public Event EditValueChanged As EventHandler
-        Public Event DateTimeChanged As EventHandler
+        Public ReadOnly Property SelectionEnd As Date
+            Get
+                Return mDate
+            End Get
+        End Property
 
-        Protected Overrides Sub OnDateChanged(drevent As DateRangeEventArgs)
-            MyBase.OnDateChanged(drevent)
+        Public Sub SetDate(value As Date)
+            value = value.Date
+            mMonth = New Date(value.Year, value.Month, 1)
+            Invalidate()
+            If value = mDate Then Return
+            mDate = value
+            OnDateChanged()
+        End Sub
+
+        Protected Overridable Sub OnDateChanged()
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             RaiseEvent DateTimeChanged(Me, EventArgs.Empty)
+        End Sub
+
+        Private ReadOnly Property FirstShown As Date
+            Get
+                Dim first = CInt(Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek)
+                Return mMonth.AddDays(-((CInt(mMonth.DayOfWeek) - first + 7) Mod 7))
+            End Get
+        End Property
+
+        Private ReadOnly Property WeekColumnWidth As Integer
+            Get
+                Return If(ShowWeekNumbers, Math.Max(18, ClientSize.Width \ 9), 0)
+            End Get
+        End Property
+
+        Private Function CellSize() As Size
+            Return New Size(Math.Max(14, (ClientSize.Width - WeekColumnWidth) \ 7), Math.Max(12, Math.Min(22, (ClientSize.Height - HeaderHeight - 18) \ 6)))
+        End Function
+
+        ''' <summary>What lies at a point: a day, a week number or the header.</summary>
+        Friend Function HitAt(x As Integer, y As Integer, ByRef day As Date) As Calendar.CalendarHitInfoType
+            Dim cs = CellSize()
+            Dim top = HeaderHeight + 18
+            If y < HeaderHeight Then Return Calendar.CalendarHitInfoType.Header
+            If y < top Then Return Calendar.CalendarHitInfoType.Unknown
+            Dim row = (y - top) \ cs.Height
+            If row > 5 Then Return Calendar.CalendarHitInfoType.Unknown
+            If x < WeekColumnWidth Then
+                day = FirstShown.AddDays(row * 7)
+                Return Calendar.CalendarHitInfoType.WeekNumber
+            End If
+            Dim col = (x - WeekColumnWidth) \ cs.Width
+            If col > 6 Then Return Calendar.CalendarHitInfoType.Unknown
+            day = FirstShown.AddDays(row * 7 + col)
+            Return Calendar.CalendarHitInfoType.Item
+        End Function
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            MyBase.OnMouseDown(e)
+            Focus()
+            If e.Button <> MouseButtons.Left Then Return
+            If e.Y < HeaderHeight Then
+                If e.X < 24 Then
+                    mMonth = mMonth.AddMonths(-1)
+                    Invalidate()
+                ElseIf e.X > ClientSize.Width - 24 Then
+                    mMonth = mMonth.AddMonths(1)
+                    Invalidate()
+                End If
+                Return
+            End If
+            Dim d As Date
+            If HitAt(e.X, e.Y, d) = Calendar.CalendarHitInfoType.Item Then
+                SetDate(d)
+                RaiseEvent DateSelected(Me, EventArgs.Empty)
+            End If
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            Dim delta = 0
+            Select Case e.KeyCode
+                Case Keys.Left : delta = -1
+                Case Keys.Right : delta = 1
+                Case Keys.Up : delta = -7
+                Case Keys.Down : delta = 7
+                Case Keys.Enter
+                    RaiseEvent DateSelected(Me, EventArgs.Empty)
+                    e.Handled = True
+            End Select
+            If delta <> 0 Then
+                SetDate(mDate.AddDays(delta))
+                e.Handled = True
+            End If
+        End Sub
+
+        Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+            Select Case keyData And Keys.KeyCode
+                Case Keys.Left, Keys.Right, Keys.Up, Keys.Down : Return True
+            End Select
+            Return MyBase.IsInputKey(keyData)
+        End Function
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim g = e.Graphics
+            Dim w = ClientSize.Width
+            g.FillRectangle(SystemBrushes.ActiveCaption, 0, 0, w, HeaderHeight)
+            Dim flags = TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter
+            TextRenderer.DrawText(g, mMonth.ToString("MMMM yyyy"), Font, New Rectangle(0, 0, w, HeaderHeight), SystemColors.ActiveCaptionText, flags)
+            TextRenderer.DrawText(g, "<", Font, New Rectangle(0, 0, 24, HeaderHeight), SystemColors.ActiveCaptionText, flags)
+            TextRenderer.DrawText(g, ">", Font, New Rectangle(w - 24, 0, 24, HeaderHeight), SystemColors.ActiveCaptionText, flags)
+            Dim cs = CellSize()
+            Dim wc = WeekColumnWidth
+            Dim names = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortestDayNames
+            Dim first = FirstShown
+            For c = 0 To 6
+                TextRenderer.DrawText(g, names(CInt(first.AddDays(c).DayOfWeek)), Font, New Rectangle(wc + c * cs.Width, HeaderHeight, cs.Width, 18), SystemColors.GrayText, flags)
+            Next
+            Dim top = HeaderHeight + 18
+            Dim cal = Globalization.CultureInfo.CurrentCulture.Calendar
+            For r = 0 To 5
+                If wc > 0 Then
+                    Dim wk = cal.GetWeekOfYear(first.AddDays(r * 7), Globalization.CalendarWeekRule.FirstFourDayWeek, Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek)
+                    TextRenderer.DrawText(g, wk.ToString(), Font, New Rectangle(0, top + r * cs.Height, wc, cs.Height), SystemColors.GrayText, flags)
+                End If
+                For c = 0 To 6
+                    Dim d = first.AddDays(r * 7 + c)
+                    Dim rect As New Rectangle(wc + c * cs.Width, top + r * cs.Height, cs.Width, cs.Height)
+                    If d = mDate Then g.FillRectangle(SystemBrushes.Highlight, rect)
+                    If d = Date.Today Then g.DrawRectangle(Pens.Red, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
+                    Dim color = If(d = mDate, SystemColors.HighlightText, If(d.Month = mMonth.Month, ForeColor, SystemColors.GrayText))
+                    TextRenderer.DrawText(g, d.Day.ToString(), Font, rect, color, flags)
+                Next
+            Next
         End Sub
     End Class
 End Namespace

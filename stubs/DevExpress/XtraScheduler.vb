@@ -262,8 +262,11 @@ Namespace DevExpress.XtraScheduler
         Friend Function GetField(key As String) As Object
             Dim col = ColumnOf(key)
             If col IsNot Nothing AndAlso Row.RowState <> DataRowState.Deleted AndAlso Row.RowState <> DataRowState.Detached Then
+                ' An empty column reads as DBNull for a custom field (its text is ""), as
+                ' Nothing for the appointment's own properties.
                 Dim v = Row(col)
-                Return If(IsDBNull(v), Nothing, v)
+                If IsDBNull(v) AndAlso Not key.StartsWith("#") Then Return Nothing
+                Return v
             End If
             Dim o As Object = Nothing
             mValues.TryGetValue(key, o)
@@ -275,11 +278,31 @@ Namespace DevExpress.XtraScheduler
             If col IsNot Nothing Then
                 Dim v = ListHelper.ConvertTo(value, Row.Table.Columns(col).DataType)
                 If Object.Equals(Row(col), v) Then Return
-                Row(col) = v
+                Dim r = Row
+                Storage.WithWriting(Sub() r(col) = v)
             Else
                 mValues(key) = value
             End If
-            If Storage IsNot Nothing Then Storage.OnAppointmentChanged(Me)
+            If mUpdateLevel > 0 Then
+                mChangedInUpdate = True
+            ElseIf Storage IsNot Nothing Then
+                Storage.OnAppointmentChanged(Me)
+            End If
+        End Sub
+
+        ''' <summary>Keeps the row's values in the appointment and lets go of the row (before
+        ''' the row is deleted).</summary>
+        Friend Sub Detach()
+            If Row Is Nothing Then Return
+            For Each key In {"Subject", "Description", "Location", "Start", "End", "AllDay", "LabelId", "StatusId", "ResourceId", "Type"}
+                mValues(key) = GetField(key)
+            Next
+            If Storage IsNot Nothing Then
+                For Each m In Storage.CustomFieldMappings
+                    mValues("#" & m.Name) = GetField("#" & m.Name)
+                Next
+            End If
+            Row = Nothing
         End Sub
 
         ''' <summary>Writes every value held so far into the bound row (when it is added).</summary>
@@ -411,10 +434,20 @@ Namespace DevExpress.XtraScheduler
             Return New AppointmentBaseCollection
         End Function
 
+        Private mUpdateLevel As Integer
+        Private mChangedInUpdate As Boolean
+
+        ''' <summary>Changes until EndUpdate raise one AppointmentsChanged.</summary>
         Public Sub BeginUpdate()
+            mUpdateLevel += 1
         End Sub
 
         Public Sub EndUpdate()
+            mUpdateLevel = Math.Max(0, mUpdateLevel - 1)
+            If mUpdateLevel = 0 AndAlso mChangedInUpdate Then
+                mChangedInUpdate = False
+                If Storage IsNot Nothing Then Storage.OnAppointmentChanged(Me)
+            End If
         End Sub
 
         Public Sub Delete()
@@ -582,9 +615,11 @@ Namespace DevExpress.XtraScheduler
             If Not Items.Contains(apt) Then Return
             Items.Remove(apt)
             If apt.Row IsNot Nothing AndAlso apt.Row.RowState <> DataRowState.Deleted AndAlso apt.Row.RowState <> DataRowState.Detached Then
+                Dim r = apt.Row
+                apt.Detach()
                 mWriting = True
                 Try
-                    apt.Row.Delete()
+                    r.Delete()
                 Finally
                     mWriting = False
                 End Try
@@ -1016,7 +1051,7 @@ Namespace DevExpress.XtraScheduler
 
         Private ReadOnly Property FirstMinute As Integer
             Get
-                Return CInt(ActiveView.VisibleTime.Start.TotalMinutes) \ SlotMinutes * SlotMinutes
+                Return (CInt(ActiveView.VisibleTime.Start.TotalMinutes) \ SlotMinutes) * SlotMinutes
             End Get
         End Property
 
@@ -1198,8 +1233,10 @@ Namespace DevExpress.XtraScheduler
                 Return
             End If
             If Not CheckConflicts(apt, interval) Then Return
+            apt.BeginUpdate()
             apt.Start = newStart
             apt.End = newStart + duration
+            apt.EndUpdate()
             RaiseEvent AppointmentDrop(Me, de)
             Invalidate()
         End Sub
@@ -1375,10 +1412,12 @@ Namespace DevExpress.XtraScheduler
             AcceptButton = ok
             CancelButton = cancel
             AddHandler ok.Click, Sub()
+                                     apt.BeginUpdate()
                                      If apt.Subject <> subject.Text Then apt.Subject = subject.Text
                                      If apt.Location <> location.Text Then apt.Location = location.Text
                                      If apt.Start <> start.Value Then apt.Start = start.Value
                                      If apt.End <> [end].Value Then apt.End = [end].Value
+                                     apt.EndUpdate()
                                  End Sub
         End Sub
     End Class
@@ -1418,17 +1457,20 @@ Namespace DevExpress.XtraScheduler
             If SelectionStart.Date <> mScheduler.Start Then SetDate(mScheduler.Start)
         End Sub
 
-        Protected Overrides Sub OnDateChanged(drevent As DateRangeEventArgs)
-            MyBase.OnDateChanged(drevent)
-            If mScheduler IsNot Nothing Then mScheduler.Start = drevent.Start.Date
+        Public Sub New()
+            ShowWeekNumbers = True
+        End Sub
+
+        Protected Overrides Sub OnDateChanged()
+            MyBase.OnDateChanged()
+            If mScheduler IsNot Nothing Then mScheduler.Start = DateTime
         End Sub
 
         ''' <summary>What lies under the mouse: a week number or a day.</summary>
         Public Function GetHitInfo(e As MouseEventArgs) As DevExpress.XtraEditors.Calendar.CalendarHitInfo
-            Dim ht = HitTest(e.X, e.Y)
-            Dim kind = If(ht.HitArea = MonthCalendar.HitArea.WeekNumbers, DevExpress.XtraEditors.Calendar.CalendarHitInfoType.WeekNumber,
-                          If(ht.HitArea = MonthCalendar.HitArea.Date, DevExpress.XtraEditors.Calendar.CalendarHitInfoType.Item, DevExpress.XtraEditors.Calendar.CalendarHitInfoType.Unknown))
-            Return New DevExpress.XtraEditors.Calendar.CalendarHitInfo(ht.Time, kind)
+            Dim d As Date = DateTime
+            Dim kind = HitAt(e.X, e.Y, d)
+            Return New DevExpress.XtraEditors.Calendar.CalendarHitInfo(d, kind)
         End Function
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
