@@ -613,6 +613,73 @@ Namespace DevExpress.XtraEditors
             Return False
         End Function
 
+        ' Keys the mask does not let through are dropped: a numeric mask takes digits, signs
+        ' and separators, a date mask digits and date separators, a regular expression only the
+        ' characters its parts can match.
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            MyBase.OnKeyPress(e)
+            If e.Handled OrElse Char.IsControl(e.KeyChar) Then Return
+            If Not MaskAllows(e.KeyChar) Then e.Handled = True
+        End Sub
+
+        Private Function MaskAllows(c As Char) As Boolean
+            Dim m = Properties.Mask
+            Select Case m.MaskType
+                Case MaskType.Numeric
+                    Dim nf = Globalization.CultureInfo.CurrentCulture.NumberFormat
+                    Return Char.IsDigit(c) OrElse c = "-"c OrElse nf.NumberDecimalSeparator.Contains(c) OrElse nf.NumberGroupSeparator.Contains(c) OrElse (c = "."c OrElse c = ","c)
+                Case MaskType.DateTime, MaskType.DateTimeAdvancingCaret
+                    Return Char.IsDigit(c) OrElse "/-.: ".Contains(c)
+                Case MaskType.RegEx, MaskType.Regular
+                    If m.EditMask = "" Then Return True
+                    If mMaskChars Is Nothing OrElse mMaskCharsOf <> m.EditMask Then
+                        mMaskCharsOf = m.EditMask
+                        mMaskChars = MaskCharRegex(m.EditMask)
+                    End If
+                    Return mMaskChars Is Nothing OrElse mMaskChars.IsMatch(c.ToString())
+                Case Else
+                    Return True
+            End Select
+        End Function
+
+        Private mMaskChars As System.Text.RegularExpressions.Regex
+        Private mMaskCharsOf As String
+
+        ''' <summary>A pattern matching any single character that some part (class, escape or
+        ''' literal) of a regular expression mask matches.</summary>
+        Private Shared Function MaskCharRegex(mask As String) As System.Text.RegularExpressions.Regex
+            Dim atoms As New List(Of String)
+            Dim i = 0
+            While i < mask.Length
+                Dim c = mask(i)
+                If c = "\"c AndAlso i + 1 < mask.Length Then
+                    atoms.Add(mask.Substring(i, 2))
+                    i += 2
+                ElseIf c = "["c Then
+                    Dim j = mask.IndexOf("]"c, i + 1)
+                    If j < 0 Then Return Nothing
+                    atoms.Add(mask.Substring(i, j - i + 1))
+                    i = j + 1
+                ElseIf c = "{"c Then
+                    Dim j = mask.IndexOf("}"c, i + 1)
+                    i = If(j < 0, mask.Length, j + 1)
+                ElseIf "()|?*+^$".Contains(c) Then
+                    i += 1
+                ElseIf c = "."c Then
+                    Return Nothing
+                Else
+                    atoms.Add(System.Text.RegularExpressions.Regex.Escape(c.ToString()))
+                    i += 1
+                End If
+            End While
+            If atoms.Count = 0 Then Return Nothing
+            Try
+                Return New System.Text.RegularExpressions.Regex("^(?:" & String.Join("|", atoms) & ")$", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            Catch ex As ArgumentException
+                Return Nothing
+            End Try
+        End Function
+
         Private Sub Box_TextChanged(sender As Object, e As EventArgs)
             If Updating Then Return
             IsModified = True
@@ -775,7 +842,6 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overridable Sub OnClickButton(button As EditorButton)
-            If Properties.ReadOnly Then Return
             OnButtonClick(New ButtonPressedEventArgs(button))
         End Sub
 
