@@ -52,11 +52,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event CustomDrawGroupRow As RowObjectCustomDrawEventHandler
         Public Event CustomColumnGroup As CustomColumnSortEventHandler
 
+        Private mGroupCount As Integer
+
         ''' <summary>Number of grouped columns (rows are shown ungrouped).</summary>
-        Public ReadOnly Property GroupCount As Integer
+        Public Property GroupCount As Integer
             Get
-                Return Columns.Cast(Of GridColumn)().Count(Function(c) c.GroupIndex >= 0)
+                Return Math.Max(mGroupCount, Columns.Cast(Of GridColumn)().Count(Function(c) c.GroupIndex >= 0))
             End Get
+            Set(value As Integer)
+                mGroupCount = value
+            End Set
         End Property
 
         Public ReadOnly Property VisibleColumns As GridColumnReadOnlyCollection
@@ -404,7 +409,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If col Is Nothing Then Return
             Dim item = GetRow(h)
             If item Is Nothing Then
-                e.Value = Nothing
+                e.Value = If(IsCheckColumn(col), CObj(CheckState.Unchecked), Nothing)
                 Return
             End If
             If IsCheckColumn(col) Then
@@ -495,7 +500,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             editor.Visible = True
             editor.BringToFront()
             editor.Focus()
-            If OptionsBehavior.AutoSelectAllInEditor Then editor.SelectAll()
+            If OptionsBehavior.AutoSelectAllInEditor AndAlso editor.IsHandleCreated Then editor.BeginInvoke(New MethodInvoker(AddressOf editor.SelectAll))
         End Sub
 
         Protected Overrides Sub RemoveEditor(editor As BaseEdit)
@@ -587,6 +592,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Friend Sub OnGridCellClick(rowIndex As Integer, columnIndex As Integer, wasCurrent As Boolean)
             If rowIndex < 0 OrElse columnIndex < 0 Then Return
+            ApplyGridCurrentCell()
             Dim col = ColumnOfGridColumn(columnIndex)
             If col Is Nothing OrElse HandleOfGridRow(rowIndex) <> FocusedRowHandle OrElse col IsNot FocusedColumn Then Return
             If IsCheckColumn(col) Then
