@@ -89,6 +89,8 @@ if running && [ "$exe" -nt "$pidfile" ]; then
 fi
 if ! running; then
     if answers; then
+        # Another checkout's stand-in serves the same MariaDB: use it.
+        pgrep -f "SqlServer.exe --port $port" >/dev/null && { echo "start.sh: using the stand-in already on 127.0.0.1:$port" >&2; exit 0; }
         echo "start.sh: 127.0.0.1:$port is taken by another program" >&2
         exit 1
     fi
