@@ -35,7 +35,7 @@ Partial Public Class ComprobantesItem
                         ' The due date must be at least 30 days after the document date. For
                         ' example, the 1st to the 31st is 30 days and passes, while the 1st to the
                         ' 30th is 29 and is rejected.
-                        If DateDiff(DateInterval.Day, txtFechaComprobante.Text, txtFechaVencimiento.Text) < 30 Then
+                        If DateDiff(DateInterval.Day, CDate(txtFechaComprobante.Text), CDate(txtFechaVencimiento.Text)) < 30 Then
                             XtraMessageBox.Show("La cantidad de días de la fecha de vencimiento no puede ser menor de 30 con respecto a la fecha de la factura según LEY 27440, controle la fecha de vencimiento para seguir facturando.", "Emisión factura", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             Return False
                         End If

@@ -10,6 +10,14 @@ Module KRN_Mail
         Return ENVIAR_MAIL(Email, MostrarComo, Asunto, Mensaje, {Para1, Para2, Para3, Para4}, PathAdjunto)
     End Function
 
+    ''' <summary>
+    ''' The system's own notices (to support), with SendMail's arguments.
+    ''' </summary>
+    Public Function SendMailSM(ByVal Email As String, ByVal MostrarComo As String, ByVal Asunto As String, ByVal Mensaje As String, _
+                               ByVal Para1 As String, ByVal Para2 As String, ByVal Para3 As String, ByVal Para4 As String, ByVal PathAdjunto As String) As Boolean
+        Return ENVIAR_MAIL(Email, MostrarComo, Asunto, Mensaje, {Para1, Para2, Para3, Para4}, PathAdjunto)
+    End Function
+
     Public Function SendMailPresupuesto(ByVal Email As String, ByVal MostrarComo As String, ByVal Asunto As String, ByVal Mensaje As String, _
                                         ByVal Para1 As String, ByVal Para2 As String, ByVal Para3 As String, ByVal Para4 As String, _
                                         ByVal Para5 As String, ByVal Para6 As String, ByVal PathAdjunto As String) As Boolean

@@ -63,6 +63,7 @@ Partial Public NotInheritable Class LoginAccess
             '---------------------------------------------------------------
             Application.DoEvents()
             LISTA_ESTADO.Text = " > Seteando Directorio Sistema..."
+            LEER_CONFIGURACION()
             Application.DoEvents()
 
             'INICIALIZA RUTA PARA LA AYUDA...
@@ -183,6 +184,44 @@ Partial Public NotInheritable Class LoginAccess
             MsgBox(ex.Message)
             Stop
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The connection settings of config.ini [CONFIG], as VELNEVEX reads them: IP SERVER and
+    ''' INSTANCIA (SQLEXPRESS when missing, NONE for the default instance) give the SQL Server; a
+    ''' server in a private network is LAN, any other WAN. UID (made once and kept) identifies this
+    ''' workstation, BKP is the server's backup folder, IP MYSQL and PORT MYSQL the licence server.
+    ''' </summary>
+    Private Sub LEER_CONFIGURACION()
+        msServidorIP = ArchivoINI.GetString("CONFIG", "IP SERVER", "192.168.0.0")
+        Dim Instancia As String = "\" & ArchivoINI.GetString("CONFIG", "INSTANCIA", "SQLEXPRESS")
+        If Instancia = "\NONE" Then Instancia = ""
+        msNombreServidorSQL = msServidorIP & Instancia
+        CadenaConexionSQLWindows = "Database=" & NombreBaseNucleoSQL & ";Uid=" & UserSQL & ";Pwd=" & PasswordSQL & ";Data Source=" & msNombreServidorSQL & ";Persist Security Info=TRUE;"
+        mbIntranet = System.Text.RegularExpressions.Regex.IsMatch(msServidorIP, "^(10|127)\.|^192\.168\.|^172\.(1[6-9]|2[0-9]|3[01])\.")
+
+        UID = ArchivoINI.GetString("CONFIG", "UID", "?")
+        If UID = "?" Then
+            UID = Guid.NewGuid.ToString.ToUpper
+            ArchivoINI.WriteString("CONFIG", "UID", UID)
+        End If
+        IDPC = UID
+        PathBKP = ArchivoINI.GetString("CONFIG", "BKP", PathPRG & "BKP\")
+
+        CadenaConexionMySQL = "Server=" & ArchivoINI.GetString("CONFIG", "IP MYSQL", SitioMySQL) & ";Port=" & ArchivoINI.GetString("CONFIG", "PORT MYSQL", "3306") & _
+            ";Database=" & BaseMySQL & ";Uid=" & UserMySQL & ";Pwd=" & PassMySQL & ";Connect Timeout=" & TimeOutMySQL & ";"
+        CadenaConexionMySQLLanraTro = CadenaConexionMySQL
+    End Sub
+
+    Private Sub btnCONFIGURACION_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCONFIGURACION.Click
+        XtraMessageBox.Show("Archivo: " & PathPRG & "config.ini" & vbNewLine & _
+            "Servidor SQL: " & msNombreServidorSQL & vbNewLine & _
+            "Base de datos: " & NombreBaseNucleoSQL & vbNewLine & _
+            "Puesto: " & msPuestoActual & " (" & PIDC & "-" & PIDS & ")", "Configuración", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub btnSALIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSALIR.Click
+        End
     End Sub
 
     ''' <summary>

@@ -229,21 +229,21 @@ Public Class MovIngresoChequeTercero
                 End If
             End If
             If CheckEditDIFERIDO.Checked Then
-                If DateAdd(DateInterval.Day, 30, txtFechaVencimiento.Text) < oFuncionesGenerales.DEVOLVER_FECHA_SERVER(False) Then
+                If DateAdd(DateInterval.Day, 30, CDate(txtFechaVencimiento.Text)) < oFuncionesGenerales.DEVOLVER_FECHA_SERVER(False) Then
                     If XtraMessageBox.Show("El plazo de la presentación del cheque se encuentra vencido, verifique la información.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
                         txtFechaVencimiento.Select()
                         Return False
                     End If
                 End If
             End If
-            If (oFuncionesGenerales.DEVOLVER_FECHA_SERVER(False) > DateAdd(DateInterval.Day, 30, txtFechaEmision.Text)) And CheckEditDIFERIDO.Checked = False Then
+            If (oFuncionesGenerales.DEVOLVER_FECHA_SERVER(False) > DateAdd(DateInterval.Day, 30, CDate(txtFechaEmision.Text))) And CheckEditDIFERIDO.Checked = False Then
                 If XtraMessageBox.Show("El cheque se encuentra vencido, verifique la información.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
                     txtFechaVencimiento.Select()
                     Return False
                 End If
             End If
             If CheckEditDIFERIDO.Checked Then
-                If txtFechaVencimiento.Text > DateAdd(DateInterval.Day, 360, txtFechaEmision.Text) Then
+                If txtFechaVencimiento.Text > DateAdd(DateInterval.Day, 360, CDate(txtFechaEmision.Text)) Then
                     If XtraMessageBox.Show("La fecha de vencimiento del cheque no puede mayor que la fecha de emisión + 360, verifique la información.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
                         txtFechaVencimiento.Select()
                         Return False

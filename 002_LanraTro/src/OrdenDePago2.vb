@@ -178,9 +178,9 @@ Partial Public Class OrdenDePago
                     FECHA = FORMATO_FECHA( _
                             USR_SQL.DEVOLUCION_PRIMARIA_SQL( _
                                 "Select ID_ENTIDAD, FECHA, REFERENCIA FROM [CP] where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA='" & TextoSQL(Lista(Contador)) & "'", "FECHA"))
-                    GRAVADO = FORMATO_IMPORTE(Math.Abs( _
+                    GRAVADO = FORMATO_IMPORTE(Math.Abs(CDbl( _
                             USR_SQL.DEVOLUCION_PRIMARIA_SQL( _
-                                "Select ID_ENTIDAD, GRAVADO, REFERENCIA FROM [CP] where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA='" & TextoSQL(Lista(Contador)) & "'", "GRAVADO")))
+                                "Select ID_ENTIDAD, GRAVADO, REFERENCIA FROM [CP] where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA='" & TextoSQL(Lista(Contador)) & "'", "GRAVADO"))))
                 End If
                 Qry = "insert into [OPRGITEM] (NRO,ID_USUARIO,REFERENCIA,FECHA,GRAVADO) values (" & CInt(txtNroOP.Text) & "," & _
                                                 IDUSUARIO & ",'" & _

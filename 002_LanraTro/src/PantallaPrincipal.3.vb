@@ -217,7 +217,8 @@ Partial Public Class PantallaPrincipal
     End Sub
 
     Private Sub RegistroLicencia_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles RegistroLicencia.ItemClick
-
+        RegistroLicencias.ShowDialog()
+        RegistroLicencias.Dispose()
     End Sub
 
     Private Sub BarButtonItem3_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem3.ItemClick

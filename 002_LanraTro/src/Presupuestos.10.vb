@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports DevExpress.XtraEditors.Controls
-Imports System.IO.File
 Imports System.IO
 
 

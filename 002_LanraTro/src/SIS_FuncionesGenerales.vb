@@ -117,6 +117,28 @@ Module SIS_FuncionesGenerales
     ''' True while the form is shown, docked or as a dialog; a form never shown or already closed is
     ''' not open.
     ''' </summary>
+    ''' <summary>
+    ''' Centres the form on the screen's working area.
+    ''' </summary>
+    Public Sub Centrar(ByVal Formulario As Form)
+        Dim Area As Rectangle = Screen.PrimaryScreen.WorkingArea
+        Formulario.Left = Area.Left + (Area.Width - Formulario.Width) \ 2
+        Formulario.Top = Area.Top + (Area.Height - Formulario.Height) \ 2
+    End Sub
+
+    ''' <summary>
+    ''' Starts CloudConnect, the program that synchronises with the web service, where it is
+    ''' installed (PathPRG CloudConnect); without it nothing is synchronised.
+    ''' </summary>
+    Public Sub LLAMAR_CLOUDCONNECT()
+        Dim Programa As String = PathPRG & "CloudConnect\CloudConnect.exe"
+        If Not IO.File.Exists(Programa) Then Exit Sub
+        Dim startInfo As New ProcessStartInfo()
+        startInfo.UseShellExecute = True
+        startInfo.FileName = Programa
+        Process.Start(startInfo)
+    End Sub
+
     Public Function EstaAbierto(ByVal Formulario As Form) As Boolean
         Return Formulario IsNot Nothing AndAlso Not Formulario.IsDisposed AndAlso Formulario.Visible
     End Function

@@ -145,6 +145,7 @@ Namespace DevExpress.XtraEditors.Repository
 
         Private mMaxLength As Integer
         Private mCharacterCasing As CharacterCasing
+        Private mPasswordChar As Char
 
         Public ReadOnly Property Mask As New MaskProperties
 
@@ -164,6 +165,16 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
             Set(value As CharacterCasing)
                 mCharacterCasing = value
+                OnPropertiesChanged()
+            End Set
+        End Property
+
+        Public Property PasswordChar As Char
+            Get
+                Return mPasswordChar
+            End Get
+            Set(value As Char)
+                mPasswordChar = value
                 OnPropertiesChanged()
             End Set
         End Property

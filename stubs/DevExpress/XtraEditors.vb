@@ -582,6 +582,7 @@ Namespace DevExpress.XtraEditors
             Dim p = Properties
             mBox.MaxLength = If(p.MaxLength > 0, p.MaxLength, 32767)
             mBox.CharacterCasing = p.CharacterCasing
+            mBox.PasswordChar = p.PasswordChar
             mBox.ReadOnly = p.ReadOnly OrElse IsTextReadOnly()
             mBox.Visible = Not IsTextHidden()
             mBox.BorderStyle = If(p.BorderStyle = BorderStyles.NoBorder, BorderStyle.None, BorderStyle.FixedSingle)
