@@ -279,6 +279,40 @@ Public Class GestorFotos
         ClearImages()
     End Sub
 
+    ''' <summary>
+    ''' Fetches from the web service's FTP folder dir the photos named for this record (NroPropiedad)
+    ''' that are not here yet, and adds each one like "Agregar" does, numbered after the last one.
+    ''' Servidor (1 or 2) tells the two servers' copies apart.
+    ''' </summary>
+    Private Sub listarFTP_FOTOS(ByVal dir As String, ByVal Servidor As Integer)
+        Try
+            Dim request As System.Net.FtpWebRequest = Net.WebRequest.Create(dir)
+            request.Method = System.Net.WebRequestMethods.Ftp.ListDirectory
+            Dim lst As String
+            Using response As System.Net.FtpWebResponse = request.GetResponse()
+                Using sr As New StreamReader(response.GetResponseStream())
+                    lst = sr.ReadToEnd()
+                End Using
+            End Using
+            Dim foto As Integer = 0
+            For Each Archivo As String In Split(Replace(lst, vbCrLf, vbLf), vbLf)
+                Archivo = Path.GetFileName(Archivo.Trim)
+                If Archivo.StartsWith(NroPropiedad & "_") Then
+                    Dim Local As String = Path.Combine(Path.GetTempPath(), Servidor & "_" & Archivo)
+                    If Not File.Exists(Local) Then
+                        My.Computer.Network.DownloadFile(dir & Archivo, Local)
+                        While File.Exists(PathIMGFOTOS & NroPropiedad & "\" & NroPropiedad & "-" & USR_SQL.MASCARA_CEROS(foto.ToString, 2) & ".jpg")
+                            foto += 1
+                        End While
+                        INGRESAR_FOTO_PROPIEDAD(NroPropiedad, Local, Archivo, foto, "")
+                    End If
+                End If
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
     Private Sub GestorFotos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim Ancho, Alto As Integer

@@ -43,7 +43,7 @@ Public Class LoginForm
     ''' (the alias), msUsuarioCompleto (the name), msPerfilUsuario (the profile) and
     ''' msSucursalUsuario (the branch) are set for the session; otherwise they are left as they were.
     ''' </summary>
-    Friend Function VALIDAR_USUARIO(ByVal Usuario As String, ByVal Clave As String) As Boolean
+    Friend Shared Function VALIDAR_USUARIO(ByVal Usuario As String, ByVal Clave As String) As Boolean
         Try
             Using Conectar As New SqlConnection(CadenaConexionSQLWindows)
                 Dim Comando As New SqlCommand("Select ALIAS,USUARIO,CLAVE,PERFIL,SUCURSAL from [VISTA USUARIOS] where ALIAS=@ALIAS", Conectar)
