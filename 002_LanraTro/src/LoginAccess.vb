@@ -187,6 +187,15 @@ Partial Public NotInheritable Class LoginAccess
     End Sub
 
     ''' <summary>
+    ''' Shown comes once the form is drawn, after the activation that only let it draw: the checks
+    ''' run now, also where no activation comes (a screen with no window manager).
+    ''' </summary>
+    Private Sub LoginAccess_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        mbActivate = True
+        LoginAccess_Activated(sender, e)
+    End Sub
+
+    ''' <summary>
     ''' The connection settings of config.ini [CONFIG], as VELNEVEX reads them: IP SERVER and
     ''' INSTANCIA (SQLEXPRESS when missing, NONE for the default instance) give the SQL Server; a
     ''' server in a private network is LAN, any other WAN. UID (made once and kept) identifies this
