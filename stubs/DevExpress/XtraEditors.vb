@@ -589,6 +589,7 @@ Namespace DevExpress.XtraEditors
             Dim p = Properties
             mBox.MaxLength = If(p.MaxLength > 0, p.MaxLength, 32767)
             mBox.CharacterCasing = p.CharacterCasing
+            mBox.PasswordChar = p.PasswordChar
             mBox.ReadOnly = p.ReadOnly OrElse IsTextReadOnly()
             mBox.BackColor = If(p.ReadOnly OrElse Not Enabled, SystemColors.Control, SystemColors.Window)
             mBox.Visible = Not IsTextHidden()
