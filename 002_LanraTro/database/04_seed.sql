@@ -155,7 +155,7 @@ INSERT INTO [ARBOL PERMISOS] (ID_PERFIL, TAG, CHECK_B) VALUES
 (1, 'CP_ADD_PROV', 1), (1, 'CP_AJU_AUTO', 1), (1, 'CP_ANUL_COMP', 1), (1, 'CP_CAI', 1), (1, 'CP_COMP_SALDOS', 1),
 (1, 'CP_CTACTE', 1), (1, 'CP_GET_CB', 1), (1, 'CP_MOD_PROV', 1), (1, 'CP_REIM_COMP', 1), (1, 'DEL_SUC_PRE', 1),
 (1, 'MOD_PREPA', 1), (1, 'MOD_SUC_OT', 1), (1, 'MOD_SUC_PRE', 1), (1, 'SIS_CATUSU', 1), (1, 'SIS_GESTUS', 1),
-(1, 'SIS_PERUSU', 1), (1, 'TABLEROADM', 1), (1, 'TABLEROTALLER', 1), (1, 'TBL_ADD', 1), (1, 'TBL_DEL', 1), (1, 'TBL_MOD', 1), (1, 'SIS_GESPER', 1),
+(1, 'SIS_PERUSU', 1), (1, 'TABLEROADM', 1), (1, 'TABLEROTALLER', 1), (1, 'TBL_ADD', 1), (1, 'TBL_DEL', 1), (1, 'TBL_MOD', 1), (1, 'SIS_GESPER', 1), (1, 'CP_IVA_COMPRAS', 1),
 (1, 'VER_SUC_OT', 1),
 (1, 'VER_SUC_PRE', 1), (1, 'VE_ADD_CLIE', 1), (1, 'VE_ADD_FAC', 1), (1, 'VE_ADD_OT', 1), (1, 'VE_ADD_PRE', 1),
 (1, 'VE_ANUL_COMP', 1), (1, 'VE_ANUL_OT', 1), (1, 'VE_ANUL_PRE', 1), (1, 'VE_CAI', 1), (1, 'VE_CERR_PRE', 1),
