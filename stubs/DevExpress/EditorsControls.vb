@@ -432,8 +432,5 @@ Namespace DevExpress.XtraEditors.Mask
         Public Property EditMask As String = ""
         Public Property MaskType As MaskType
         Public Property UseMaskAsDisplayFormat As Boolean
-        Public Property IgnoreMaskBlank As Boolean = True
-        Public Property SaveLiteral As Boolean = True
-        Public Property ShowPlaceHolders As Boolean = True
     End Class
 End Namespace

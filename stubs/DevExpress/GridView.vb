@@ -40,11 +40,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property GroupFooterShowMode As GroupFooterShowMode
         Public Property GroupFormat As String = "{0}: [#image]{1} {2}"
         Public Property HorzScrollVisibility As ScrollVisibility = ScrollVisibility.Auto
-        Public Property VertScrollVisibility As ScrollVisibility = ScrollVisibility.Auto
         Public Property ShowButtonMode As ShowButtonModeEnum
         Public Property CustomizationFormBounds As Rectangle
         Public Property RowHeight As Integer = -1
-        Public Property IndicatorWidth As Integer = -1
 
         Public Event RowCellStyle As RowCellStyleEventHandler
         Public Event RowStyle As RowStyleEventHandler
@@ -78,10 +76,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return InvalidHandle
         End Function
 
-        Public Function GetChildRowCount(rowHandle As Integer) As Integer
-            Return 0
-        End Function
-
         Public Function GetParentRowHandle(rowHandle As Integer) As Integer
             Return InvalidHandle
         End Function
@@ -89,22 +83,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub ExpandGroupRow(rowHandle As Integer)
         End Sub
 
-        Public Sub CollapseGroupRow(rowHandle As Integer)
-        End Sub
-
-        Public Sub ExpandAllGroups()
-        End Sub
-
         Public Sub CollapseAllGroups()
         End Sub
 
         Public Sub BestFitColumns()
-        End Sub
-
-        Public Sub ShowCustomization()
-        End Sub
-
-        Public Sub HideCustomization()
         End Sub
 
         ' ---------------- the DataGridView ----------------
@@ -326,7 +308,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If mGrid.IsHandleCreated Then mGrid.BeginInvoke(New MethodInvoker(AddressOf SyncRowCount))
                 Return
             End If
-            Dim n = Rows.Count + If(ShowsNewItemRow, 1, 0)
+            Dim n = If(mGrid.Columns.Count = 0, 0, Rows.Count + If(ShowsNewItemRow, 1, 0))
             mSyncing = True
             Try
                 If mGrid.RowCount <> n Then

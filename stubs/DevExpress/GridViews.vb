@@ -37,7 +37,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class ColumnViewOptionsView
         Public Property ShowFilterPanelMode As ShowFilterPanelMode
-        Public Property ShowViewCaption As Boolean
         Public Property AllowHtmlDrawHeaders As Boolean
         Public Property ShowButtonMode As ShowButtonModeEnum
     End Class
@@ -58,8 +57,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class ColumnViewOptionsFilter
         Public Property AllowFilterEditor As Boolean = True
-        Public Property AllowColumnMRUFilterList As Boolean = True
-        Public Property AllowMRUFilterList As Boolean = True
     End Class
 
     Public Class ColumnViewOptionsFind
@@ -68,8 +65,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property FindDelay As Integer = 1000
         Public Property FindMode As FindMode
         Public Property ShowCloseButton As Boolean = True
-        Public Property ShowFindButton As Boolean = True
-        Public Property ShowClearButton As Boolean = True
     End Class
 
     ''' <summary>Base of the views of a grid.</summary>
@@ -84,7 +79,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property ViewCaption As String = ""
         Public Property DetailHeight As Integer = 350
         Public Property ChildGridLevelName As String = ""
-        Public Property LevelName As String = ""
         Public Property BorderStyle As BorderStyles
         Public Property Tag As Object
         Public ReadOnly Property OptionsPrint As New ViewPrintOptions
@@ -212,9 +206,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class ViewPrintOptions
         Public Property PrintDetails As Boolean
-        Public Property AutoWidth As Boolean = True
-        Public Property PrintHeader As Boolean = True
-        Public Property PrintFooter As Boolean = True
     End Class
 
     ' -------- event arguments --------
@@ -458,7 +449,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Event ValidatingEditor As BaseContainerValidateEditorEventHandler
         Public Event CustomColumnDisplayText As CustomColumnDisplayTextEventHandler
         Public Event CustomRowFilter As RowFilterEventHandler
-        Public Event CustomColumnSort As CustomColumnSortEventHandler
         Public Event ColumnFilterChanged As EventHandler
         Public Event DataSourceChanged As EventHandler
 
@@ -665,28 +655,14 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return Nothing
         End Function
 
-        Public Function GetFocusedRow() As Object
-            Return GetRow(FocusedRowHandle)
-        End Function
-
         Public Function GetDataRow(rowHandle As Integer) As DataRow
             Dim r = GetRow(rowHandle)
             If TypeOf r Is DataRowView Then Return DirectCast(r, DataRowView).Row
             Return TryCast(r, DataRow)
         End Function
 
-        Public Function GetFocusedDataRow() As DataRow
-            Return GetDataRow(FocusedRowHandle)
-        End Function
-
         ''' <summary>Number of rows the view shows.</summary>
         Public ReadOnly Property RowCount As Integer
-            Get
-                Return Rows.Count
-            End Get
-        End Property
-
-        Public ReadOnly Property DataRowCount As Integer
             Get
                 Return Rows.Count
             End Get
@@ -698,19 +674,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return If(h < 0, InvalidHandle, h)
         End Function
 
-        Public Function GetDataSourceRowIndex(rowHandle As Integer) As Integer
-            Dim r = GetRow(rowHandle)
-            If r Is Nothing OrElse mList Is Nothing Then Return -1
-            Return mList.IndexOf(r)
-        End Function
-
         Public Function GetVisibleRowHandle(rowVisibleIndex As Integer) As Integer
             If rowVisibleIndex >= 0 AndAlso rowVisibleIndex < Rows.Count Then Return rowVisibleIndex
             Return InvalidHandle
-        End Function
-
-        Public Function GetVisibleIndex(rowHandle As Integer) As Integer
-            Return If(IsDataRow(rowHandle), rowHandle, -1)
         End Function
 
         Friend Function GetRowValue(item As Object, column As GridColumn) As Object
@@ -778,14 +744,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Function GetFocusedRowCellDisplayText(fieldName As String) As String
             Return GetRowCellDisplayText(FocusedRowHandle, fieldName)
-        End Function
-
-        Public Function GetFocusedDisplayText() As String
-            Return GetRowCellDisplayText(FocusedRowHandle, FocusedColumn)
-        End Function
-
-        Public Function GetFocusedValue() As Object
-            Return GetRowCellValue(FocusedRowHandle, FocusedColumn)
         End Function
 
         Friend Function GetDisplayText(item As Object, column As GridColumn, rowHandle As Integer) As String
@@ -869,10 +827,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             SetRowCellValue(FocusedRowHandle, fieldName, value)
         End Sub
 
-        Public Sub SetFocusedValue(value As Object)
-            SetRowCellValue(FocusedRowHandle, FocusedColumn, value)
-        End Sub
-
         Private Sub RaiseCellValueChanged(rowHandle As Integer, column As GridColumn, value As Object)
             RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, column, value))
         End Sub
@@ -947,10 +901,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return VisibleColumnsList()
         End Function
 
-        Public Sub MoveFirst()
-            FocusedRowHandle = 0
-        End Sub
-
         Public Sub MoveNext()
             If IsDataRow(FocusedRowHandle) Then FocusedRowHandle = FocusedRowHandle + 1 Else FocusedRowHandle = 0
         End Sub
@@ -967,21 +917,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             MoveLast()
         End Sub
 
-        Public Sub MoveBy(delta As Integer)
-            FocusedRowHandle = FocusedRowHandle + delta
-        End Sub
-
         ' ---------------- selection ----------------
 
         Protected ReadOnly SelectedRowsSet As New HashSet(Of Integer)
 
         Public Overridable Sub SelectRow(rowHandle As Integer)
             SelectedRowsSet.Add(rowHandle)
-            OnSelectionChanged()
-        End Sub
-
-        Public Overridable Sub UnselectRow(rowHandle As Integer)
-            SelectedRowsSet.Remove(rowHandle)
             OnSelectionChanged()
         End Sub
 
@@ -1003,16 +944,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return s.ToArray()
         End Function
 
-        Public Function IsRowSelected(rowHandle As Integer) As Boolean
-            Return SelectedRowsSet.Contains(rowHandle) OrElse (SelectedRowsSet.Count = 0 AndAlso rowHandle = FocusedRowHandle)
-        End Function
-
-        Public ReadOnly Property SelectedRowsCount As Integer
-            Get
-                Return GetSelectedRows().Length
-            End Get
-        End Property
-
         Protected Overridable Sub OnSelectionChanged()
         End Sub
 
@@ -1029,12 +960,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 RaiseEvent ColumnFilterChanged(Me, EventArgs.Empty)
             End Set
         End Property
-
-        Public Property ActiveFilterEnabled As Boolean = True
-
-        Public Sub ClearColumnsFilter()
-            ActiveFilterString = ""
-        End Sub
 
         ''' <summary>Text of the find panel: only rows whose shown text contains it stay.</summary>
         Public Property FindFilterText As String
@@ -1062,12 +987,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         ' ---------------- new rows, deleting, posting ----------------
-
-        Public ReadOnly Property IsEditing As Boolean
-            Get
-                Return ActiveEditor IsNot Nothing
-            End Get
-        End Property
 
         Public Property Editable As Boolean
             Get
@@ -1132,12 +1051,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If Rows.Count = 0 Then h = InvalidHandle
             OnRowsReloaded(False)
             If h <> mFocusedRowHandle Then SetFocusedRowCore(h) Else OnFocusedRowMoved()
-        End Sub
-
-        Public Sub DeleteSelectedRows()
-            For Each h In GetSelectedRows().OrderByDescending(Function(x) x)
-                DeleteRow(h)
-            Next
         End Sub
 
         ''' <summary>Validates the focused row if it changed (ValidateRow) and saves it to the data;
@@ -1261,12 +1174,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             mColumnErrors.Clear()
             OnRowChanged(mFocusedRowHandle)
         End Sub
-
-        Public ReadOnly Property HasColumnErrors As Boolean
-            Get
-                Return mColumnErrors.Count > 0
-            End Get
-        End Property
 
         ''' <summary>Focuses the first row whose column shows text, from startRowHandle; returns the
         ''' row handle or InvalidRowHandle.</summary>
@@ -1457,10 +1364,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             RaiseEvent HiddenEditor(Me, EventArgs.Empty)
         End Sub
 
-        Public Sub CancelEditor()
-            HideEditor()
-        End Sub
-
         ' ---------------- layout ----------------
 
         Public Overrides Sub SaveLayoutToRegistry(path As String)
@@ -1584,7 +1487,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public ReadOnly Property RowHandle As Integer
         Public ReadOnly Property Appearance As AppearanceObject
-        Public Property HighPriority As Boolean
     End Class
 
     Public Delegate Sub RowStyleEventHandler(sender As Object, e As RowStyleEventArgs)
@@ -1596,7 +1498,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ShowFooter As Boolean
         Public Property ShowIndicator As Boolean = True
         Public Property ShowColumnHeaders As Boolean = True
-        Public Property ShowAutoFilterRow As Boolean
         Public Property ColumnAutoWidth As Boolean = True
         Public Property NewItemRowPosition As NewItemRowPosition
         Public Property EnableAppearanceEvenRow As Boolean
@@ -1604,9 +1505,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property RowAutoHeight As Boolean
         Public Property ShowChildrenInGroupPanel As Boolean
         Public Property ShowGroupedColumns As Boolean
-        Public Property ShowHorizontalLines As DefaultBoolean = DefaultBoolean.Default
-        Public Property ShowVerticalLines As DefaultBoolean = DefaultBoolean.Default
-        Public Property ShowPreview As Boolean
     End Class
 
     Public Class GridOptionsCustomization
@@ -1650,14 +1548,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Class GridViewAppearances
         Public ReadOnly Property ColumnFilterButton As New AppearanceObject
         Public ReadOnly Property ColumnFilterButtonActive As New AppearanceObject
-        Public ReadOnly Property CustomizationFormHint As New AppearanceObject
-        Public ReadOnly Property DetailTip As New AppearanceObject
         Public ReadOnly Property Empty As New AppearanceObject
         Public ReadOnly Property EvenRow As New AppearanceObject
         Public ReadOnly Property FilterCloseButton As New AppearanceObject
         Public ReadOnly Property FilterPanel As New AppearanceObject
         Public ReadOnly Property FixedLine As New AppearanceObject
-        Public ReadOnly Property FocusedCell As New AppearanceObject
         Public ReadOnly Property FocusedRow As New AppearanceObject
         Public ReadOnly Property FooterPanel As New AppearanceObject
         Public ReadOnly Property GroupButton As New AppearanceObject
@@ -1672,7 +1567,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public ReadOnly Property Row As New AppearanceObject
         Public ReadOnly Property RowSeparator As New AppearanceObject
         Public ReadOnly Property SelectedRow As New AppearanceObject
-        Public ReadOnly Property TopNewRow As New AppearanceObject
         Public ReadOnly Property VertLine As New AppearanceObject
         Public ReadOnly Property ViewCaption As New AppearanceObject
     End Class
@@ -1715,22 +1609,5 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
             End Get
         End Property
 
-        Public ReadOnly Property InColumn As Boolean
-            Get
-                Return HitTest = GridHitTest.Column
-            End Get
-        End Property
-
-        Public ReadOnly Property InColumnPanel As Boolean
-            Get
-                Return HitTest = GridHitTest.Column
-            End Get
-        End Property
-
-        Public ReadOnly Property InGroupRow As Boolean
-            Get
-                Return False
-            End Get
-        End Property
     End Class
 End Namespace

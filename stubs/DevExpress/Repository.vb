@@ -28,8 +28,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property Tag As Object
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property AppearanceDisabled As New AppearanceObject
-        Public ReadOnly Property AppearanceFocused As New AppearanceObject
-        Public ReadOnly Property AppearanceReadOnly As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public ReadOnly Property EditFormat As New FormatInfo
@@ -72,13 +70,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event Enter As EventHandler
         Public Event Leave As EventHandler
         Public Event Click As EventHandler
-
-        ''' <summary>The kind of editor these settings make.</summary>
-        Public Overridable ReadOnly Property EditorTypeName As String
-            Get
-                Return "TextEdit"
-            End Get
-        End Property
 
         ''' <summary>A new editor that uses these settings (and raises its events through them).</summary>
         Public Overridable Function CreateEditor() As BaseEdit
@@ -209,7 +200,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemTextEdit
 
         Public Property LinesCount As Integer
-        Public Property WordWrap As Boolean = True
 
         Public Overrides Function CreateEditor() As BaseEdit
             Return New MemoEdit(Me)
@@ -445,14 +435,12 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property NullStyle As StyleIndeterminate
         Public Property ImageIndexChecked As Integer = -1
         Public Property ImageIndexUnchecked As Integer = -1
-        Public Property ImageIndexGrayed As Integer = -1
         Public Property Images As Object
         Public Property PictureChecked As Image
         Public Property PictureUnchecked As Image
         Public Property ValueChecked As Object = True
         Public Property ValueUnchecked As Object = False
         Public Property ValueGrayed As Object
-        Public Property AllowGrayed As Boolean
 
         Public Property Caption As String
             Get

@@ -250,12 +250,8 @@ Namespace DevExpress.LookAndFeel
     Public Class UserLookAndFeel
         Public Property SkinName As String = ""
         Public Property UseDefaultLookAndFeel As Boolean = True
-        Public Property UseWindowsXPTheme As Boolean
         Public Property Style As LookAndFeelStyle = LookAndFeelStyle.Skin
 
-        Public Sub SetSkinStyle(skinName As String)
-            Me.SkinName = skinName
-        End Sub
     End Class
 End Namespace
 

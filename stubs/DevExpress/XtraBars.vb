@@ -215,10 +215,6 @@ Namespace DevExpress.XtraBars
 
         Public ReadOnly Property ItemLinks As New BarItemLinkCollection
 
-        Public Sub AddItem(item As BarItem)
-            ItemLinks.Add(item)
-        End Sub
-
         Friend Overrides Function CreateControl(link As BarItemLink, small As ImageList, large As ImageList) As Control
             Dim b = NewButton(small, large)
             AddHandler b.Click, Sub()
@@ -245,7 +241,6 @@ Namespace DevExpress.XtraBars
         Inherits BarItem
 
         Public ReadOnly Property Strings As New BarListItemStrings
-        Public Property ShowChecks As Boolean
         Public Property ItemIndex As Integer = -1
 
         Public Event ListItemClick As ListItemClickEventHandler
@@ -299,7 +294,6 @@ Namespace DevExpress.XtraBars
         Private ReadOnly mEditors As New List(Of DevExpress.XtraEditors.BaseEdit)
 
         Public Property Edit As RepositoryItem
-        Public Property EditHeight As Integer = -1
 
         Public Event EditValueChanged As EventHandler
 
@@ -658,7 +652,6 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property ApplicationButtonDropDownControl As Object
         Public Property ApplicationButtonText As String = ""
         Public Property ApplicationCaption As String = ""
-        Public Property ApplicationIcon As Image
         Public Property AutoSizeItems As Boolean
         Public Property Images As Object
         Public Property LargeImages As Object
@@ -666,7 +659,6 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property RibbonStyle As RibbonControlStyle
         Public Property ShowApplicationButton As DefaultBoolean = DefaultBoolean.Default
         Public Property ShowExpandCollapseButton As DefaultBoolean = DefaultBoolean.Default
-        Public Property ShowPageHeadersMode As Integer
         Public Property ShowToolbarCustomizeItem As Boolean = True
         Public Property ToolbarLocation As RibbonQuickAccessToolbarLocation
         Public Property TransparentEditors As Boolean
@@ -947,8 +939,6 @@ Namespace DevExpress.XtraBars.Ribbon
 
     Public Class GalleryAppearances
         Public ReadOnly Property ItemCaption As New AppearanceObject
-        Public ReadOnly Property ItemDescription As New AppearanceObject
-        Public ReadOnly Property GroupCaption As New AppearanceObject
     End Class
 
     ''' <summary>The gallery of a GalleryControl: its groups of items and the click events.</summary>
@@ -980,10 +970,6 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Public Function GetAllItems() As List(Of GalleryItem)
             Return Groups.SelectMany(Function(g) g.Items).ToList()
-        End Function
-
-        Public Function GetCheckedItems() As List(Of GalleryItem)
-            Return GetAllItems().Where(Function(i) i.Checked).ToList()
         End Function
 
         Friend Sub RaiseItemClick(item As GalleryItem)

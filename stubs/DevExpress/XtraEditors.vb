@@ -258,25 +258,12 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public ReadOnly Property OldEditValue As Object
-            Get
-                Return mEditValue
-            End Get
-        End Property
-
         Public Overridable Sub SelectAll()
         End Sub
 
         Public Overridable Sub Reset()
             EditValue = Nothing
         End Sub
-
-        ''' <summary>Runs validation as when the editor loses focus.</summary>
-        Public Function DoValidate() As Boolean
-            Dim e As New CancelEventArgs
-            OnValidating(e)
-            Return Not e.Cancel
-        End Function
 
         Public Overrides ReadOnly Property Focused As Boolean
             Get
@@ -320,8 +307,9 @@ Namespace DevExpress.XtraEditors
             If Not e.Handled AndAlso EnterMoveNextControl AndAlso e.KeyCode = Keys.Enter AndAlso Not e.Control AndAlso Not e.Alt Then
                 e.Handled = True
                 e.SuppressKeyPress = True
-                Dim host As Control = Parent
-                If host IsNot Nothing Then host.SelectNextControl(Me, Not e.Shift, True, True, True)
+                ' Forward, the search starts after the inner control so it does not land back in it.
+                Dim host As Control = If(CType(FindForm(), Control), Parent)
+                If host IsNot Nothing Then host.SelectNextControl(If(e.Shift OrElse mInner Is Nothing, Me, mInner), Not e.Shift, True, True, True)
             End If
         End Sub
 
@@ -949,10 +937,6 @@ Namespace DevExpress.XtraEditors
                 mPopup = Nothing
                 p.Close()
             End If
-        End Sub
-
-        Public Sub CancelPopup()
-            ClosePopup()
         End Sub
 
         Private Sub Popup_Closed(sender As Object, e As FormClosedEventArgs)
@@ -2035,7 +2019,6 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
         Public Shadows Property BorderStyle As BorderStyles
-        Public Property ShowLineShadow As Boolean
 
         Public Shadows Property AutoSizeMode As LabelAutoSizeMode
             Get

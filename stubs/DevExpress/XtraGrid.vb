@@ -38,7 +38,6 @@ Namespace DevExpress.XtraGrid
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
         Public Property ShowOnlyPredefinedDetails As Boolean
         Public Property UseDisabledStatePainter As Boolean = True
-        Public Property UseEmbeddedNavigator As Boolean
 
         ''' <summary>A key pressed in the grid's cell editor.</summary>
         Public Event EditorKeyDown As KeyEventHandler
@@ -193,10 +192,6 @@ Namespace DevExpress.XtraGrid
             Next
             sb.AppendLine("</table></body></html>")
             File.WriteAllText(filePath, sb.ToString(), Encoding.UTF8)
-        End Sub
-
-        Public Sub ExportToXlsx(filePath As String)
-            ExportToXls(filePath)
         End Sub
 
         ''' <summary>Writes the main view's rows as a plain PDF table (one text line a row).</summary>
@@ -449,9 +444,7 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property ImageIndex As Integer = -1
         Public Property ImageAlignment As StringAlignment
         Public Property UnboundType As UnboundColumnType
-        Public Property UnboundExpression As String = ""
         Public Property SortOrder As ColumnSortOrder
-        Public Property SortIndex As Integer = -1
         Public Property ToolTip As String = ""
         Public Property Fixed As Integer
         Public ReadOnly Property OptionsColumn As New OptionsColumn
@@ -548,13 +541,6 @@ Namespace DevExpress.XtraGrid.Columns
             Return FieldName
         End Function
 
-        Public Function GetTextCaption() As String
-            Return GetCaption()
-        End Function
-
-        Public Sub BestFit()
-        End Sub
-
         Public Overrides Function ToString() As String
             Return GetCaption()
         End Function
@@ -589,13 +575,6 @@ Namespace DevExpress.XtraGrid.Columns
         Public Function ColumnByFieldName(fieldName As String) As GridColumn
             For Each c In Me
                 If String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase) Then Return c
-            Next
-            Return Nothing
-        End Function
-
-        Public Function ColumnByName(name As String) As GridColumn
-            For Each c In Me
-                If String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase) Then Return c
             Next
             Return Nothing
         End Function

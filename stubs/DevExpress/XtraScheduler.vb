@@ -797,11 +797,6 @@ Namespace DevExpress.XtraScheduler
 
         Public ReadOnly Property Interval As TimeInterval
         Public ReadOnly Property Conflicts As AppointmentBaseCollection
-        Public ReadOnly Property AppointmentClone As Appointment
-            Get
-                Return Appointment
-            End Get
-        End Property
     End Class
 
     Public Delegate Sub AppointmentConflictEventHandler(sender As Object, e As AppointmentConflictEventArgs)
