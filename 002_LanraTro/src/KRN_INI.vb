@@ -1,33 +1,132 @@
-Imports System.Runtime.InteropServices
+Imports System.IO
 Imports System.Text
+Imports System.Text.RegularExpressions
 Imports Microsoft.VisualBasic
 
 Module KRN_INI
 
     ''' <summary>
-    ''' Reads and writes one INI file through the Win32 profile API.
+    ''' Reads and writes one INI file in the format of the Win32 profile API.
     ''' </summary>
     Public Class ArchivosIni
-        Private Declare Ansi Function GetPrivateProfileString Lib "kernel32.dll" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, _
+        ' The kernel32 profile calls are not there under Mono. These read and write the same INI
+        ' format in managed code, with what the Win32 calls give back: [Section] and key=value
+        ' lines, ";" lines as comments, names matched without regard to case, values trimmed and
+        ' one pair of surrounding quotes dropped, and the default for a missing file, section or
+        ' key. Every call reads or rewrites the whole file, so another reader, in this process or
+        ' another, sees a write at once.
+        Private Shared Function GetPrivateProfileString(ByVal lpApplicationName As String, _
           ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As _
           StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
-        Private Declare Ansi Function WritePrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As _
+            Dim sValor As String = LeerValor(lpApplicationName, lpKeyName, lpFileName)
+            If sValor Is Nothing Then sValor = If(lpDefault, "").TrimEnd()
+            If sValor.Length > nSize - 1 Then sValor = sValor.Substring(0, nSize - 1)
+            lpReturnedString.Length = 0
+            lpReturnedString.Append(sValor)
+            Return sValor.Length
+        End Function
+
+        Private Shared Function WritePrivateProfileString(ByVal lpApplicationName As _
           String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName _
           As String) As Integer
 
-        Private Declare Ansi Function GetPrivateProfileInt Lib "kernel32.dll" Alias "GetPrivateProfileIntA" (ByVal lpApplicationName As String, _
+            Try
+                Dim lineas As New List(Of String)
+                If File.Exists(lpFileName) Then lineas.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
+                Dim iSeccion As Integer = lineas.FindIndex(Function(l) String.Equals(NombreSeccion(l), _
+                  lpApplicationName.Trim, StringComparison.OrdinalIgnoreCase))
+                If iSeccion < 0 Then
+                    lineas.Add("[" & lpApplicationName & "]")
+                    iSeccion = lineas.Count - 1
+                End If
+                ' The section runs to the next header; a new key goes after its last non-blank line.
+                Dim iFin As Integer = iSeccion + 1
+                Dim iUltima As Integer = iSeccion
+                Dim iClave As Integer = -1
+                Do While iFin < lineas.Count AndAlso NombreSeccion(lineas(iFin)) Is Nothing
+                    If lineas(iFin).Trim <> "" Then iUltima = iFin
+                    If iClave < 0 AndAlso String.Equals(NombreClave(lineas(iFin)), lpKeyName.Trim, StringComparison.OrdinalIgnoreCase) Then iClave = iFin
+                    iFin += 1
+                Loop
+                If iClave >= 0 Then
+                    lineas(iClave) = lpKeyName & "=" & lpString
+                Else
+                    lineas.Insert(iUltima + 1, lpKeyName & "=" & lpString)
+                End If
+                File.WriteAllText(lpFileName, String.Join(vbCrLf, lineas) & vbCrLf, Encoding.Default)
+                Return 1
+            Catch ex As IOException
+                Return 0
+            Catch ex As UnauthorizedAccessException
+                Return 0
+            End Try
+        End Function
+
+        Private Shared Function GetPrivateProfileInt(ByVal lpApplicationName As String, _
           ByVal lpKeyName As String, ByVal nDefault As Integer, ByVal lpFileName As String) _
           As Integer
 
+            ' As in Win32: a missing or empty value gives the default; otherwise an optional sign
+            ' and the leading decimal digits count, so "12abc" is 12 and "True" is 0.
+            Dim sValor As String = LeerValor(lpApplicationName, lpKeyName, lpFileName)
+            If String.IsNullOrEmpty(sValor) Then Return nDefault
+            Dim m As Match = Regex.Match(sValor, "^([+-]?)(\d*)")
+            Dim n As Long = 0
+            For Each c As Char In m.Groups(2).Value
+                n = (n * 10 + AscW(c) - 48) And &HFFFFFFFFL
+            Next
+            If m.Groups(1).Value = "-" Then n = -n
+            Return BitConverter.ToInt32(BitConverter.GetBytes(n), 0)
+        End Function
+
         ''' <summary>
-        ''' This is the same export as WritePrivateProfileStringA, but with Integer parameters, so
-        ''' passing 0 sends null pointers. With null section, key and string, Windows flushes the
-        ''' cached file to disk.
+        ''' The trimmed value of the first matching key, without one pair of surrounding quotes, or
+        ''' Nothing when the file, the section or the key is missing.
         ''' </summary>
-        Private Declare Ansi Function FlushPrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As _
-          Integer, ByVal lpKeyName As Integer, ByVal lpString As Integer, ByVal lpFileName _
-          As String) As Integer
+        Private Shared Function LeerValor(ByVal Seccion As String, ByVal Clave As String, ByVal Archivo As String) As String
+            Dim lineas() As String
+            Try
+                Using fs As New FileStream(Archivo, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete), _
+                  sr As New StreamReader(fs, Encoding.Default)
+                    lineas = sr.ReadToEnd.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
+                End Using
+            Catch ex As IOException
+                Return Nothing
+            Catch ex As UnauthorizedAccessException
+                Return Nothing
+            End Try
+            Dim bEnSeccion As Boolean = False
+            For Each linea As String In lineas
+                If NombreSeccion(linea) IsNot Nothing Then
+                    bEnSeccion = String.Equals(NombreSeccion(linea), Seccion.Trim, StringComparison.OrdinalIgnoreCase)
+                ElseIf bEnSeccion AndAlso String.Equals(NombreClave(linea), Clave.Trim, StringComparison.OrdinalIgnoreCase) Then
+                    Dim i As Integer = linea.IndexOf("="c)
+                    Dim sValor As String = If(i < 0, "", linea.Substring(i + 1).Trim)
+                    If sValor.Length > 1 AndAlso (sValor(0) = """"c OrElse sValor(0) = "'"c) AndAlso sValor(sValor.Length - 1) = sValor(0) Then
+                        sValor = sValor.Substring(1, sValor.Length - 2)
+                    End If
+                    Return sValor
+                End If
+            Next
+            Return Nothing
+        End Function
+
+        ''' <summary>The name inside "[...]", or Nothing when the line is no section header.</summary>
+        Private Shared Function NombreSeccion(ByVal Linea As String) As String
+            Dim s As String = Linea.Trim
+            If Not s.StartsWith("[") Then Return Nothing
+            Dim i As Integer = s.IndexOf("]"c)
+            Return If(i < 0, s.Substring(1), s.Substring(1, i - 1)).Trim
+        End Function
+
+        ''' <summary>The trimmed name before "=", or Nothing for a comment line.</summary>
+        Private Shared Function NombreClave(ByVal Linea As String) As String
+            Dim s As String = Linea.Trim
+            If s.StartsWith(";") Then Return Nothing
+            Dim i As Integer = s.IndexOf("="c)
+            Return If(i < 0, s, s.Substring(0, i)).Trim
+        End Function
 
         Private strFilename As String
 
@@ -79,7 +178,6 @@ Module KRN_INI
 
             WritePrivateProfileString(Section, Key, Value, Me.strFilename)
 
-            ' Flushing after each write lets other readers see the change right away.
             Flush()
 
         End Sub
@@ -103,7 +201,7 @@ Module KRN_INI
         End Sub
 
         Private Sub Flush()
-            FlushPrivateProfileString(0, 0, 0, Me.strFilename)
+            ' WritePrivateProfileString rewrites the whole file at once, so nothing is left to flush.
         End Sub
 
     End Class
