@@ -32,7 +32,7 @@ Module KRN_PDF
             ContenidoPDF = WriterPDF.DirectContent
             ' CP1252 covers the accented letters and "º" in the notice.
             FuenteTabla = BaseFont.CreateFont(BaseFont.HELVETICA_BOLD, BaseFont.CP1252, BaseFont.NOT_EMBEDDED)
-            ContenidoPDF.SetColorFill(BaseColor.DARK_GRAY)
+            ContenidoPDF.SetColorFill(BaseColor.DarkGray)
             ContenidoPDF.SetFontAndSize(FuenteTabla, 8)
             ContenidoPDF.BeginText()
             Texto1 = "El crédito fiscal discriminado en el presente comprobante,"

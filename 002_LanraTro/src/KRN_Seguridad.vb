@@ -31,6 +31,12 @@ Module KRN_Seguridad
         Public Function ObtenerSerie() As String
 
             'Esta función obtiene el numero serie del disco duro. Si se cambia el disco duro la función devolverá un número diferente.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                ' Mono has no WMI. The id of the root file system stands for the serial of C:,
+                ' eight hex digits like VolumeSerialNumber; it changes with the disk as well.
+                Dim stat As New ProcessStartInfo("stat", "-f -c %i /") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                Return Right(Process.Start(stat).StandardOutput.ReadToEnd.Trim.PadLeft(8, "0"c), 8).ToUpper
+            End If
             Dim disk As New ManagementObject("Win32_LogicalDisk.DeviceId=""C:""")
             Return disk.Properties("VolumeSerialNumber").Value
 

@@ -1,6 +1,6 @@
 Imports System.IO
 ''' <summary>
-''' Sends one ZPL label to the printer on LPT1 through a raw port handle.
+''' Sends one ZPL label to the printer on the port that config.ini names (LPT1 by default).
 ''' </summary>
 Module KRN_ZebraGK420tZPL
 
@@ -38,13 +38,21 @@ Module KRN_ZebraGK420tZPL
         Dim ZPL As StreamWriter
         Dim sec As SECURITY_ATTRIBUTES
 
-        LPTPORT = "LPT1"
+        ' config.ini [ZEBRA] PUERTO names the port: LPT1 on Windows, a device such as
+        ' /dev/usb/lp0 or an existing file under Mono, which has no CreateFile.
+        LPTPORT = New KRN_INI.ArchivosIni(PathPRG & "config.ini").GetString("ZEBRA", "PUERTO", "LPT1")
 
-        ' Se abre el puerto
-        hPort = CreateFile(LPTPORT, GENERIC_WRITE, FILE_SHARE_WRITE, sec, OPEN_EXISTING, 0, 0)
+        Dim fs As FileStream
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            fs = New FileStream(LPTPORT, FileMode.Open, FileAccess.Write, FileShare.Write)
+            If fs.CanSeek Then fs.Seek(0, SeekOrigin.End)
+        Else
+            ' Se abre el puerto
+            hPort = CreateFile(LPTPORT, GENERIC_WRITE, FILE_SHARE_WRITE, sec, OPEN_EXISTING, 0, 0)
 
-        Dim myHandle As New IntPtr(hPort)
-        Dim fs As New FileStream(myHandle, FileAccess.Write)
+            Dim myHandle As New IntPtr(hPort)
+            fs = New FileStream(myHandle, FileAccess.Write)
+        End If
         ZPL = New StreamWriter(fs)
 
 
@@ -77,7 +85,7 @@ Module KRN_ZebraGK420tZPL
         fs.Close()
 
         ' Cierra el indicado.
-        retval = CloseHandle(hPort)
+        If hPort <> 0 Then retval = CloseHandle(hPort)
 
     End Sub
 

@@ -197,14 +197,14 @@ Partial Public Class MovCajas
 
     Private Sub btnAgregar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
 
-        If txtFechaADD.EditValue = Nothing Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtFechaADD.Select() : Exit Sub
-        If GridLookUpEditCC_ADD.EditValue = Nothing Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then GridLookUpEditCC_ADD.Select() : Exit Sub
-        If txtConceptoADD.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtConceptoADD.Select() : Exit Sub
+        If txtFechaADD.EditValue = Nothing Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtFechaADD.Select() : Exit Sub
+        If GridLookUpEditCC_ADD.EditValue = Nothing Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then GridLookUpEditCC_ADD.Select() : Exit Sub
+        If txtConceptoADD.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtConceptoADD.Select() : Exit Sub
         ' An entry must carry exactly one amount above zero, either income or expense, never both
         ' and never neither.
-        If txtIngresoADD.Text = 0 And txtEgresoADD.Text = 0 Then If XtraMessageBox.Show("Debe ingresar al menos un valor de ingreso o egreso.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtIngresoADD.Select() : Exit Sub
+        If txtIngresoADD.Text = 0 And txtEgresoADD.Text = 0 Then If XtraMessageBox.Show("Debe ingresar al menos un valor de ingreso o egreso.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtIngresoADD.Select() : Exit Sub
 
-        If txtEgresoADD.Text > 0 And txtIngresoADD.Text > 0 Then If XtraMessageBox.Show("No se puede ingresar un egreso y un ingreso al mismo tiempo.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtIngresoADD.Select() : Exit Sub
+        If txtEgresoADD.Text > 0 And txtIngresoADD.Text > 0 Then If XtraMessageBox.Show("No se puede ingresar un egreso y un ingreso al mismo tiempo.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtIngresoADD.Select() : Exit Sub
 
         Dim Ingreso As Boolean
         Dim ValorMovimiento As Double
@@ -228,7 +228,7 @@ Partial Public Class MovCajas
         If KRN_Cajas.MOVIMIENTO_CAJA(GridLookUpEditCC_ADD.EditValue, IdSucursalActiva, IdUsuarioActivo, Replace(txtConceptoADD.Text, "'", ""), Ingreso, ValorMovimiento, USR_SQL.DEVOLUCION_PRIMARIA("MONEDAS", "NOMBRE", "ID_MONEDA", ComboBoxEditMONEDA_ADD.Text, True), 1, TP, "Ajuste Manual", txtFechaADD.Text, GridLookUpEditCC.EditValue) = False Then
             ' On failure the form is left as it was so the user can correct it. Only a successful
             ' entry clears the inputs and reruns the query.
-            If XtraMessageBox.Show("Hubo al menos un error al realizar el movimiento en caja, contactese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtFechaADD.Select() : Exit Sub
+            If XtraMessageBox.Show("Hubo al menos un error al realizar el movimiento en caja, contactese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtFechaADD.Select() : Exit Sub
         Else
             XtraMessageBox.Show("Registro en caja " & TP & " generado correctamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Information)
             btnBorrar_Click(Nothing, Nothing)
@@ -338,18 +338,18 @@ Partial Public Class MovCajas
 
     Private Sub btnConsultar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnConsultar.Click
 
-        If txtDesde.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtDesde.Select() : Exit Sub
-        If txtHasta.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtHasta.Select() : Exit Sub
+        If txtDesde.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtDesde.Select() : Exit Sub
+        If txtHasta.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtHasta.Select() : Exit Sub
 
-        If txtHoraDesde.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtHoraDesde.Select() : Exit Sub
-        If txtHoraHasta.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtHoraHasta.Select() : Exit Sub
+        If txtHoraDesde.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtHoraDesde.Select() : Exit Sub
+        If txtHoraHasta.Text = "" Then If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtHoraHasta.Select() : Exit Sub
 
-        If CDate(txtDesde.Text) > CDate(txtHasta.Text) Then If XtraMessageBox.Show("La fecha inicial no puede ser mayor a la fecha final.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtDesde.Select() : Exit Sub
+        If CDate(txtDesde.Text) > CDate(txtHasta.Text) Then If XtraMessageBox.Show("La fecha inicial no puede ser mayor a la fecha final.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtDesde.Select() : Exit Sub
 
         ' Times are compared as numbers after removing the colons, so "08:30:00" becomes 83000
         ' against 235959. This only holds when both fields use the same HH:mm:ss layout, and the
         ' check runs apart from the dates.
-        If CInt(Replace(txtHoraDesde.Text, ":", "")) > CInt(Replace(txtHoraHasta.Text, ":", "")) Then If XtraMessageBox.Show("La fecha inicial no puede ser mayor a la fecha final.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then txtHoraDesde.Select() : Exit Sub
+        If CInt(Replace(txtHoraDesde.Text, ":", "")) > CInt(Replace(txtHoraHasta.Text, ":", "")) Then If XtraMessageBox.Show("La fecha inicial no puede ser mayor a la fecha final.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then txtHoraDesde.Select() : Exit Sub
 
         INICIALIZAR_SALDOS()
 

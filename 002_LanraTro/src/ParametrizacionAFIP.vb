@@ -172,6 +172,9 @@ Public Class ParametrizacionAFIP
 
         ' 3. Configurar e iniciar el proceso
         Dim startInfo As New System.Diagnostics.ProcessStartInfo("cmd.exe", "/c " & sComando)
+        ' Without cmd.exe (Mono on Linux) sh runs the same line: there "set ..." only sets its
+        ' arguments, and Debian's openssl uses its own configuration.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then startInfo = New System.Diagnostics.ProcessStartInfo("sh", "-c '" & sComando & "'")
         startInfo.WorkingDirectory = sPathDeOpenSSL ' Importante: Establecer el directorio de trabajo
         startInfo.RedirectStandardOutput = True
         startInfo.RedirectStandardError = True

@@ -2,7 +2,6 @@ Imports System.Threading
 
 Public Class ProcessHelper
     Private Declare Function SetForegroundWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
-    Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
     Private Declare Function ShowWindow Lib "user32" (ByVal hWnd As IntPtr, ByVal nCmdShow As Integer) As Boolean
 
     Private Const SW_MINIMIZE As Integer = 6
@@ -44,9 +43,10 @@ Public Class ProcessHelper
             Thread.Sleep(1000)
 
 
-            ' Matches the exact title "VELNEVEX" in any window class. If the window is not up after
-            ' the 1 s wait, it is not minimised.
-            Dim hWnd As IntPtr = FindWindow(vbNullString, "VELNEVEX")
+            ' The main window of the process just started. If it is not up after the 1 s wait it
+            ' is not minimised; under Mono, which shows no other process's window and has no
+            ' user32, it never is (VELNEVEX opens minimised anyway).
+            Dim hWnd As IntPtr = invoicePro.MainWindowHandle
 
             ' If found, activate the window
             If hWnd <> IntPtr.Zero Then

@@ -163,7 +163,7 @@ Public Class Reportes : Inherits DevExpress.XtraEditors.XtraForm
                         Try
                             mReporte.ExportToDisk(ExportFormatType.PortableDocFormat, RPT_PathPDF)
                         Catch ex As Exception
-                            DevExpress.XtraEditors.XtraMessageBox.Show("Error al generar comprobante PDF, verifique la configuración y reimprima el comprobante.", "Emisión factura electrónica", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Asterisk)
+                            DevExpress.XtraEditors.XtraMessageBox.Show("Error al generar comprobante PDF, verifique la configuración y reimprima el comprobante.", "Emisión factura electrónica", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Asterisk)
                         End Try
                         ' With a PDF, "Ninguna" skips paper printing; without a PDF the report
                         ' prints even when "Ninguna" is configured.
@@ -183,7 +183,7 @@ Public Class Reportes : Inherits DevExpress.XtraEditors.XtraForm
                         Try
                             mReporte.ExportToDisk(ExportFormatType.PortableDocFormat, RPT_PathPDF)
                         Catch ex As Exception
-                            DevExpress.XtraEditors.XtraMessageBox.Show("Error al generar comprobante PDF, " & ex.Message, "Emisión PDF 0", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Asterisk)
+                            DevExpress.XtraEditors.XtraMessageBox.Show("Error al generar comprobante PDF, " & ex.Message, "Emisión PDF 0", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Asterisk)
                         End Try
                         ' InsertarLeyendaMonotributo and EjecutoPDF read the RPT_PathPDF field,
                         ' not the ViewReport parameter of the same name, so both must hold the
@@ -314,7 +314,7 @@ Public Class Reportes : Inherits DevExpress.XtraEditors.XtraForm
             processInfo = Nothing
 
         Catch exError As Exception
-            DevExpress.XtraEditors.XtraMessageBox.Show("Error al visualizar el comprobante PDF, verifique la configuración y reimprima el comprobante.", "Reemisión factura electrónica", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Asterisk)
+            DevExpress.XtraEditors.XtraMessageBox.Show("Error al visualizar el comprobante PDF, verifique la configuración y reimprima el comprobante.", "Reemisión factura electrónica", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Asterisk)
         End Try
 
     End Sub
