@@ -56,7 +56,7 @@ Public Class KRN_FacturacionElectronica
         ' Production mode is always the inverse of modoPruebas.
         wsfev1.ModoProduccion = IIf(modoPruebas, False, True)
         ' Dashes are stripped so a formatted CUIT parameter converts to a number.
-        wsfev1.CUIT = CDbl(Replace(KRN_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""))
+        wsfev1.CUIT = CDbl(Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""))
         StatusFE = ""
         ErrorFE = ""
     End Sub
@@ -239,7 +239,7 @@ Public Class KRN_FacturacionElectronica
             Dim mDtDetalleCP As DataTable = EnDetalleCP.Tables(0)
             ' Zero rows leave mCpFE unchanged and the method still returns True.
             If mDtDetalleCP.Rows.Count = 1 Then
-                mCpFE.Talonario = KRN_FuncionesGenerales.MASCARA_CEROS(mDtDetalleCP.Rows(0)("TALONARIO").ToString, 4)
+                mCpFE.Talonario = USR_SQL.MASCARA_CEROS(mDtDetalleCP.Rows(0)("TALONARIO").ToString, 4)
                 With mCpFE
                     .Tc = mDtDetalleCP.Rows(0)("TC").ToString
                     .Fecha = mDtDetalleCP.Rows(0)("FECHA")
@@ -443,7 +443,7 @@ Public Class KRN_FacturacionElectronica
                     ' feCAE and feVencimientoCAE are set just above because CONSULTAR_CAE3
                     ' compares the service's stored record against them. On a mismatch it clears
                     ' both. The empty Then branch means success falls through to Return True.
-                    If CONSULTAR_CAE3(TipoComp, feNro, Replace(KRN_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""), PtoVta) Then
+                    If CONSULTAR_CAE3(TipoComp, feNro, Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""), PtoVta) Then
                     Else
                         ErrorFE = "Error"
                         StatusFE = "El CAE sugerido por el sistema no corresponde al otorgado por ARCA."
@@ -498,7 +498,7 @@ Public Class KRN_FacturacionElectronica
     Public Function DEVOLVER_CONDICION_IVA(Entidad As String) As Integer
         ' The entity name is upper-cased and trimmed, and quotes are doubled before it goes into
         ' the query. Unknown or missing conditions return -1.
-        Select Case KRN_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,COND_IVA from [VISTA ENTIDADES] where ENTIDAD='" & Replace(Entidad.ToUpper.Trim, "'", "''") & "' AND TIPO_ENTIDAD='Cliente'", "COND_IVA")
+        Select Case USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,COND_IVA from [VISTA ENTIDADES] where ENTIDAD='" & Replace(Entidad.ToUpper.Trim, "'", "''") & "' AND TIPO_ENTIDAD='Cliente'", "COND_IVA")
             Case "Responsable Inscripto"
                 Return 1
             Case "Responsable No Inscripto"
@@ -548,8 +548,8 @@ Public Class KRN_FacturacionElectronica
 
         ' Both values are read from the current voucher's CP row, so they belong to the voucher a
         ' note refers to. They are used only by the linked-voucher steps below.
-        Dim Talonario As String = KRN_FuncionesGenerales.MASCARA_CEROS(KRN_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "TAL_REFNC", USR_VariablesGlobalesProyecto.IdComprobante, False), 4)
-        Dim mNC_Ref As String = KRN_FuncionesGenerales.MASCARA_CEROS(KRN_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "NRO_REFNC", USR_VariablesGlobalesProyecto.IdComprobante, False), 8)
+        Dim Talonario As String = USR_SQL.MASCARA_CEROS(USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "TAL_REFNC", USR_VariablesGlobalesProyecto.IdComprobante, False), 4)
+        Dim mNC_Ref As String = USR_SQL.MASCARA_CEROS(USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "NRO_REFNC", USR_VariablesGlobalesProyecto.IdComprobante, False), 8)
         '-----------------------------------------------------
         'HAGO ESTO EN CASO DE NO PUDIERA INSTRUMENTAR ARCA
         '-----------------------------------------------------
@@ -563,9 +563,9 @@ Public Class KRN_FacturacionElectronica
         '-----------------------------------------------------------------
         'Datos para el Comprobante de Crédito Electrónico MiPyME (FCE)
         '-----------------------------------------------------------------
-        USR_VariablesGlobalesProyecto.SituacionFCE = KRN_SQL.PARAMETRO_SISTEMA("FCE_SITUACION")
-        USR_VariablesGlobalesProyecto.CbuFCE = KRN_SQL.PARAMETRO_SISTEMA("FCE_CBU")
-        USR_VariablesGlobalesProyecto.MontoFCE = KRN_SQL.PARAMETRO_SISTEMA("FCE_MONTO")
+        USR_VariablesGlobalesProyecto.SituacionFCE = USR_SQL.PARAMETRO_SISTEMA("FCE_SITUACION")
+        USR_VariablesGlobalesProyecto.CbuFCE = USR_SQL.PARAMETRO_SISTEMA("FCE_CBU")
+        USR_VariablesGlobalesProyecto.MontoFCE = USR_SQL.PARAMETRO_SISTEMA("FCE_MONTO")
         '--------------------------------------------------------------------------------------
         'Para obtener la situación vigente consultar la información del entorno de testing:
         '--------------------------------------------------------------------------------------
@@ -635,7 +635,7 @@ Public Class KRN_FacturacionElectronica
         INICIAR_FE()
         If wsfev1.login(DirectorioCertificado, ClavePFX, "wsfe") Then
             TipoComp = DEVOLVER_COD_COMPROBANTE(TipoComprobante)
-            EntidadReceptor = KRN_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,ENTIDAD from [VISTA CP] where ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante, "ENTIDAD")
+            EntidadReceptor = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,ENTIDAD from [VISTA CP] where ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante, "ENTIDAD")
             Dim UltimoNroFE As Double
             If Not wsfev1.recuperaLastCMP(PtoVta, TipoComp, UltimoNroFE) Then
                 MsgBox(wsfev1.ErrorDesc)
@@ -701,10 +701,10 @@ Public Class KRN_FacturacionElectronica
                     Case Else
                         Stop
                 End Select
-                mFecha = KRN_FuncionesGenerales.FORMATO_FECHA(KRN_SQL.DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,FECHA FROM [CP] where REFERENCIA='" & mReferencia & "'", "FECHA"))
+                mFecha = SIS_FuncionesGenerales.FORMATO_FECHA(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,FECHA FROM [CP] where REFERENCIA='" & mReferencia & "'", "FECHA"))
                 ' Here the linked voucher's point of sale is PtoVta. The FCE branch at 669 passes
                 ' Talonario instead. CInt requires mNC_Ref to be numeric.
-                wsfev1.agregaCbteAsoc(mTipoComp, PtoVta, CInt(mNC_Ref), CDbl(Replace(KRN_SQL.PARAMETRO_SISTEMA("CUIT"), "-", "")), CDate(mFecha))
+                wsfev1.agregaCbteAsoc(mTipoComp, PtoVta, CInt(mNC_Ref), CDbl(Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", "")), CDate(mFecha))
             End If
             '--------------------------------------------------------------------------
             'CARGA DE PARÁMETROS OPCIONALES PARA LA FC ELECTRÓNICA (CBU DE DEBITOS)
@@ -731,12 +731,12 @@ Public Class KRN_FacturacionElectronica
                         Case Else
                             Stop
                     End Select
-                    mFecha = KRN_FuncionesGenerales.FORMATO_FECHA(KRN_SQL.DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,FECHA FROM [CP] where REFERENCIA='" & mReferencia & "'", "FECHA"))
-                    wsfev1.agregaCbteAsoc(mTipoComp, Talonario, CInt(mNC_Ref), CDbl(Replace(KRN_SQL.PARAMETRO_SISTEMA("CUIT"), "-", "")), CDate(mFecha))
+                    mFecha = SIS_FuncionesGenerales.FORMATO_FECHA(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,FECHA FROM [CP] where REFERENCIA='" & mReferencia & "'", "FECHA"))
+                    wsfev1.agregaCbteAsoc(mTipoComp, Talonario, CInt(mNC_Ref), CDbl(Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", "")), CDate(mFecha))
                     ' Only the first three characters of OBSERVACIONES count. "MR1" and "MR2" are
                     ' the only accepted values. Anything else aborts before authorization and
                     ' closes the session.
-                    Dim mObservaciones As String = KRN_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "OBSERVACIONES", USR_VariablesGlobalesProyecto.IdComprobante, False)
+                    Dim mObservaciones As String = USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "OBSERVACIONES", USR_VariablesGlobalesProyecto.IdComprobante, False)
                     mObservaciones = Mid(mObservaciones, 1, 3).Trim
                     Select Case mObservaciones
                         Case "MR1"
@@ -754,14 +754,14 @@ Public Class KRN_FacturacionElectronica
             End If
             ' VAT totals are taken as absolute values, so notes stored with negative amounts still
             ' report positive rates and bases.
-            Dim Descuento As Double = KRN_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "DESCUENTO", USR_VariablesGlobalesProyecto.IdComprobante, False)
-            Dim Iva21 As Double = Math.Abs(CDbl(KRN_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "IVA21", USR_VariablesGlobalesProyecto.IdComprobante, False)))
-            Dim Iva105 As Double = Math.Abs(CDbl(KRN_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "IVA105", USR_VariablesGlobalesProyecto.IdComprobante, False)))
-            Dim Iva27 As Double = Math.Abs(CDbl(KRN_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "IVA27", USR_VariablesGlobalesProyecto.IdComprobante, False)))
+            Dim Descuento As Double = USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "DESCUENTO", USR_VariablesGlobalesProyecto.IdComprobante, False)
+            Dim Iva21 As Double = Math.Abs(CDbl(USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "IVA21", USR_VariablesGlobalesProyecto.IdComprobante, False)))
+            Dim Iva105 As Double = Math.Abs(CDbl(USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "IVA105", USR_VariablesGlobalesProyecto.IdComprobante, False)))
+            Dim Iva27 As Double = Math.Abs(CDbl(USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "IVA27", USR_VariablesGlobalesProyecto.IdComprobante, False)))
             ' Iva0 starts as the zero-rate item total, but the 10.5 and 21 blocks below reuse it
             ' to hold the VAT amount of each rate. Its value at any point depends on which block
             ' ran last.
-            Dim Iva0 As Double = Math.Abs(Math.Round(KRN_SQL.SUMAR_SQL("Select sum(IVA * CANTIDAD) from [CP ITEMS] where PORC_IVA=0 and ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante), 2))
+            Dim Iva0 As Double = Math.Abs(Math.Round(USR_SQL.SUMAR_SQL("Select sum(IVA * CANTIDAD) from [CP ITEMS] where PORC_IVA=0 and ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante), 2))
             Dim ImporteNetoIva As Double
             ' Code 3 is sent with zero base and zero VAT whenever zero-rate items sum above zero.
             If Iva0 > 0 Then
@@ -773,7 +773,7 @@ Public Class KRN_FacturacionElectronica
                     ' / 0.105 = 100.00. Without a discount, it is the sum of item totals at 10.5%.
                     ImporteNetoIva = Math.Round(Iva105 / 0.105, 2)
                 Else
-                    ImporteNetoIva = Math.Abs(Math.Round(KRN_SQL.SUMAR_SQL("Select sum(TOTAL) from [CP ITEMS] where PORC_IVA=10.5 and ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante), 2))
+                    ImporteNetoIva = Math.Abs(Math.Round(USR_SQL.SUMAR_SQL("Select sum(TOTAL) from [CP ITEMS] where PORC_IVA=10.5 and ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante), 2))
                     Iva0 = Iva105
                 End If
                 If Letra <> "B" Then
@@ -797,7 +797,7 @@ Public Class KRN_FacturacionElectronica
                     ' Same rebuild as the 10.5 block. For example, 21.00 / 0.21 = 100.00 base.
                     ImporteNetoIva = Math.Round(Iva21 / 0.21, 2)
                 Else
-                    ImporteNetoIva = Math.Abs(Math.Round(KRN_SQL.SUMAR_SQL("Select sum(TOTAL) from [CP ITEMS] where PORC_IVA=21 and ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante), 2))
+                    ImporteNetoIva = Math.Abs(Math.Round(USR_SQL.SUMAR_SQL("Select sum(TOTAL) from [CP ITEMS] where PORC_IVA=21 and ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante), 2))
                     Iva0 = Iva21
                 End If
                 If Letra <> "B" Then
@@ -823,7 +823,7 @@ Public Class KRN_FacturacionElectronica
                 ' Option 27 is added only for FCEA and FCEB. It depends on the client's ESQUEMAFCE
                 ' being "1" or "2", and any other value adds nothing.
                 Case "FCEA", "FCEB" 'CONLEVAN EL AGREGADO DE OPCIONALES PARA LA IDENTIFICACION DE COMPROBANTES ASOCIADOS
-                    Select Case KRN_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,ESQUEMAFCE,ENTIDAD,TIPO_ENTIDAD" &
+                    Select Case USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,ESQUEMAFCE,ENTIDAD,TIPO_ENTIDAD" &
                                                                 " from [ENTIDADES] where TIPO_ENTIDAD='Cliente' AND ENTIDAD='" & Replace(EntidadReceptor.ToUpper.Trim, "'", "''") & "'", "ESQUEMAFCE")
                         Case "1"
                             wsfev1.agregaOpcional("27", "ADC") 'Anular Debito Automático
@@ -855,24 +855,24 @@ Public Class KRN_FacturacionElectronica
                 ' Only the width given to the point of sale differs: 5 for this system name, 4
                 ' otherwise. The number always uses width 8.
                 If USR_VariablesGlobalesProyecto.msSistema.ToLower = "calbenix" Then
-                    NC_FC_REF_NEW = mRefer(0) & "-" & mRefer(1) & "-" & KRN_FuncionesGenerales.MASCARA_CEROS(PtoVta, 5) & "-" & KRN_FuncionesGenerales.MASCARA_CEROS(feNro, 8)
-                    NC_FC_REF_OLD = mRefer(0) & "-" & mRefer(1) & "-" & KRN_FuncionesGenerales.MASCARA_CEROS(PtoVta, 5) & "-" & KRN_FuncionesGenerales.MASCARA_CEROS(0, 8)
+                    NC_FC_REF_NEW = mRefer(0) & "-" & mRefer(1) & "-" & USR_SQL.MASCARA_CEROS(PtoVta, 5) & "-" & USR_SQL.MASCARA_CEROS(feNro, 8)
+                    NC_FC_REF_OLD = mRefer(0) & "-" & mRefer(1) & "-" & USR_SQL.MASCARA_CEROS(PtoVta, 5) & "-" & USR_SQL.MASCARA_CEROS(0, 8)
                 Else
-                    NC_FC_REF_NEW = mRefer(0) & "-" & mRefer(1) & "-" & KRN_FuncionesGenerales.MASCARA_CEROS(PtoVta, 4) & "-" & KRN_FuncionesGenerales.MASCARA_CEROS(feNro, 8)
-                    NC_FC_REF_OLD = mRefer(0) & "-" & mRefer(1) & "-" & KRN_FuncionesGenerales.MASCARA_CEROS(PtoVta, 4) & "-" & KRN_FuncionesGenerales.MASCARA_CEROS(0, 8)
+                    NC_FC_REF_NEW = mRefer(0) & "-" & mRefer(1) & "-" & USR_SQL.MASCARA_CEROS(PtoVta, 4) & "-" & USR_SQL.MASCARA_CEROS(feNro, 8)
+                    NC_FC_REF_OLD = mRefer(0) & "-" & mRefer(1) & "-" & USR_SQL.MASCARA_CEROS(PtoVta, 4) & "-" & USR_SQL.MASCARA_CEROS(0, 8)
                 End If
-                Dim IdEntReceptor As String = KRN_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,ENTIDAD from [VISTA ENTIDADES] where TIPO_ENTIDAD='Cliente' AND ENTIDAD='" & Replace(EntidadReceptor, "'", "''") & "'", "ID_ENTIDAD")
+                Dim IdEntReceptor As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,ENTIDAD from [VISTA ENTIDADES] where TIPO_ENTIDAD='Cliente' AND ENTIDAD='" & Replace(EntidadReceptor, "'", "''") & "'", "ID_ENTIDAD")
                 '--------------------------------------------------------------
                 ' ACTUALIZO EL COMPROBANTE CON EL NUMERO DE AFIP
                 '--------------------------------------------------------------
-                Dim IdCtaCte As String = KRN_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CTACTE,REF_CTACTE from [CTACTE] where REF_CTACTE='" & NC_FC_REF_OLD & "'", "ID_CTACTE")
-                Dim mConcepto As String = KRN_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CTACTE,CONCEPTO from [CTACTE] where ID_CTACTE=" & IdCtaCte, "CONCEPTO")
+                Dim IdCtaCte As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CTACTE,REF_CTACTE from [CTACTE] where REF_CTACTE='" & NC_FC_REF_OLD & "'", "ID_CTACTE")
+                Dim mConcepto As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CTACTE,CONCEPTO from [CTACTE] where ID_CTACTE=" & IdCtaCte, "CONCEPTO")
                 mConcepto = Replace(mConcepto, NC_FC_REF_OLD, NC_FC_REF_NEW)
                 ' CP is updated first, and CTACTE is only touched if that update succeeds. The 300
                 ' ms pause sits between the two writes.
-                If KRN_SQL.EJECUTAR_SQL("UPDATE [CP] Set NRO=" & feNro & ", Referencia ='" & NC_FC_REF_NEW & "', CONTROL='CPLCLI-" & NC_FC_REF_NEW & "' WHERE ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante.ToString) Then
+                If USR_SQL.EJECUTAR_SQL("UPDATE [CP] Set NRO=" & feNro & ", Referencia ='" & NC_FC_REF_NEW & "', CONTROL='CPLCLI-" & NC_FC_REF_NEW & "' WHERE ID_CP=" & USR_VariablesGlobalesProyecto.IdComprobante.ToString) Then
                     System.Threading.Thread.Sleep(300)
-                    If KRN_SQL.EJECUTAR_SQL("UPDATE [CTACTE] SET REFERENCIA='" & NC_FC_REF_NEW & "',CONTROL='" & NC_FC_REF_NEW & "',REF_CTACTE='" & NC_FC_REF_NEW & "', CONCEPTO='" & Replace(mConcepto, "'", "''") & "' WHERE ID_CTACTE=" & IdCtaCte & " AND ID_ENTIDAD=" & IdEntReceptor) Then Else Stop
+                    If USR_SQL.EJECUTAR_SQL("UPDATE [CTACTE] SET REFERENCIA='" & NC_FC_REF_NEW & "',CONTROL='" & NC_FC_REF_NEW & "',REF_CTACTE='" & NC_FC_REF_NEW & "', CONCEPTO='" & Replace(mConcepto, "'", "''") & "' WHERE ID_CTACTE=" & IdCtaCte & " AND ID_ENTIDAD=" & IdEntReceptor) Then Else Stop
                 Else
                     Stop
                 End If

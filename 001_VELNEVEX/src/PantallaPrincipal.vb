@@ -70,7 +70,7 @@ Public Class PantallaPrincipal
                 End If
                 ' SOLICITAR_CAE splits this reference on "-" and reads parts 0 to 3, so it must
                 ' have at least four parts.
-                USR_VariablesGlobalesProyecto.ReferenciaComprobante = KRN_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "REFERENCIA", USR_VariablesGlobalesProyecto.IdComprobante, False)
+                USR_VariablesGlobalesProyecto.ReferenciaComprobante = USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "REFERENCIA", USR_VariablesGlobalesProyecto.IdComprobante, False)
                 msMSG = SOLICITAR_CAE()
                 If msMSG = "" Then
                     ArchivoINI.WriteString("FE", "CAE", FE.feCAE)
@@ -112,7 +112,7 @@ Public Class PantallaPrincipal
                 PtoVta = REFe(0) & REFe(1)
 
                 'Verifico que la base de datos no posea el comprobante afip buscando primero la tecla REF en el INI
-                TEnt = KRN_SQL.DEVOLUCION_PRIMARIA_SQL("Select ENTIDAD,REFERENCIA,PROVEEDOR_B from [VISTA CP] WHERE PROVEEDOR_B=0 and REFERENCIA='" & Replace(REF, "'", "''") & "'", "ENTIDAD")
+                TEnt = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ENTIDAD,REFERENCIA,PROVEEDOR_B from [VISTA CP] WHERE PROVEEDOR_B=0 and REFERENCIA='" & Replace(REF, "'", "''") & "'", "ENTIDAD")
 
                 ' A "..." result ends the run with ?15 before the web service is called.
                 If TEnt = "..." Then
@@ -139,7 +139,7 @@ Public Class PantallaPrincipal
                     Else ' Imprimo
                         ArchivoINI.WriteString("FE", "CAE", "ok")
                         ' With REF "X-A-3-42" this line reads "X A 0003-00000042".
-                        ArchivoINI.WriteString("FE", "CMD1", "Comprobante: " & REFe(0) & " " & REFe(1) & " " & KRN_FuncionesGenerales.MASCARA_CEROS(REFe(2), 4) & "-" & KRN_FuncionesGenerales.MASCARA_CEROS(REFe(3), 8))
+                        ArchivoINI.WriteString("FE", "CMD1", "Comprobante: " & REFe(0) & " " & REFe(1) & " " & USR_SQL.MASCARA_CEROS(REFe(2), 4) & "-" & USR_SQL.MASCARA_CEROS(REFe(3), 8))
                         ArchivoINI.WriteString("FE", "CMD2", "Doc.: " & TPcmp)
                         ArchivoINI.WriteString("FE", "CMD3", "Entidad Sistema: " & TEnt)
                         ArchivoINI.WriteString("FE", "CMD4", "Fecha Comprobante: " & FFCp)
@@ -286,13 +286,13 @@ FIN_APLICACION:
 
             If USR_VariablesGlobalesProyecto.msInstanciaSQL = "\NONE" Then USR_VariablesGlobalesProyecto.msInstanciaSQL = ""
 
-            USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = "Database=" & USR_VariablesGlobalesProyecto.NombreBaseNucleoSQL & ";Uid=" & USR_VariablesGlobalesProyecto.UserSQL & ";Pwd=<PASSWORD>;Data Source=" & USR_VariablesGlobalesProyecto.msServidorIP & USR_VariablesGlobalesProyecto.msInstanciaSQL & ";Persist Security Info=TRUE;"
+            USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = "Database=" & USR_VariablesGlobalesProyecto.NombreBaseNucleoSQL & ";Uid=" & USR_VariablesGlobalesProyecto.UserSQL & ";Pwd=" & USR_VariablesGlobalesProyecto.PasswordSQL & ";Data Source=" & USR_VariablesGlobalesProyecto.msServidorIP & USR_VariablesGlobalesProyecto.msInstanciaSQL & ";Persist Security Info=TRUE;"
 
             Try
                 ' Reading CUIT also serves as the connection check. Any exception, from the
                 ' connection or from a non-numeric value, clears the system name and prompts
                 ' again. Dashes are removed so a formatted CUIT converts.
-                CuitEmisor = CDbl(Replace(KRN_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""))
+                CuitEmisor = CDbl(Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""))
                 Exit Do
             Catch ex As Exception
                 Err.Clear()
@@ -346,11 +346,11 @@ FIN_APLICACION:
         ' the limit, "99" is sent in its place. Everyone else is identified by CUIT without
         ' dashes.
         If FE.mCpFE.CondIva = "Consumidor Final" Then
-            If FE.mCpFE.Total > CDbl(KRN_SQL.PARAMETRO_SISTEMA("LIMITE_CF")) Then          'si la factura es B y supera el limite paso el DNI al WS, si no paso 9999999
+            If FE.mCpFE.Total > CDbl(USR_SQL.PARAMETRO_SISTEMA("LIMITE_CF")) Then          'si la factura es B y supera el limite paso el DNI al WS, si no paso 9999999
                 ciIvaar = "DNI"
                 If Len(FE.mCpFE.DNI) < 7 Then
                     ' This message box waits for a user before the run can go on.
-                    XtraMessageBox.Show("El cliente posee un número de DNI incorrecto y el monto de la operación excede los $ " & KRN_SQL.PARAMETRO_SISTEMA("LIMITE_CF") & " , ingrese un número de DNI correcto en el cliente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    XtraMessageBox.Show("El cliente posee un número de DNI incorrecto y el monto de la operación excede los $ " & USR_SQL.PARAMETRO_SISTEMA("LIMITE_CF") & " , ingrese un número de DNI correcto en el cliente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return "?3"
                 End If
             Else
@@ -399,7 +399,7 @@ FIN_APLICACION:
                 Try
                     ' Turns the yyyyMMdd expiry into dd/MM/yyyy before FORMATO_FECHA formats it.
                     Dim FCAE As String = FE.feVencimientoCAE.Substring(6, 2) & "/" & FE.feVencimientoCAE.Substring(4, 2) & "/" & FE.feVencimientoCAE.Substring(0, 4)
-                    If Not KRN_SQL.EJECUTAR_SQL("update [CP] set CAE=" & FE.feCAE & ",FECHA_CAE='" & KRN_FuncionesGenerales.FORMATO_FECHA(FCAE) & "',STATUS_FE='C.A.E. N° " & FE.feCAE & " - C.A.E. Vto. " & KRN_FuncionesGenerales.FORMATO_FECHA(FCAE) & "',ERROR_FE='Aprobado' WHERE ID_CP='" & Replace(USR_VariablesGlobalesProyecto.IdComprobante, "'", "''") & "'") Then
+                    If Not USR_SQL.EJECUTAR_SQL("update [CP] set CAE=" & FE.feCAE & ",FECHA_CAE='" & SIS_FuncionesGenerales.FORMATO_FECHA(FCAE) & "',STATUS_FE='C.A.E. N° " & FE.feCAE & " - C.A.E. Vto. " & SIS_FuncionesGenerales.FORMATO_FECHA(FCAE) & "',ERROR_FE='Aprobado' WHERE ID_CP='" & Replace(USR_VariablesGlobalesProyecto.IdComprobante, "'", "''") & "'") Then
                         Stop
                     End If
                     Flag1 = True
@@ -412,7 +412,7 @@ FIN_APLICACION:
             Else
                 Try
                     ' Apostrophes become spaces in STATUS_FE and are doubled in ERROR_FE.
-                    If Not KRN_SQL.EJECUTAR_SQL("update [CP] set STATUS_FE='" & Replace(FE.StatusFE, "'", " ") & "',ERROR_FE='" & Replace(FE.ErrorFE, "'", "''") & "' WHERE ID_CP='" & Replace(USR_VariablesGlobalesProyecto.IdComprobante, "'", "''") & "'") Then
+                    If Not USR_SQL.EJECUTAR_SQL("update [CP] set STATUS_FE='" & Replace(FE.StatusFE, "'", " ") & "',ERROR_FE='" & Replace(FE.ErrorFE, "'", "''") & "' WHERE ID_CP='" & Replace(USR_VariablesGlobalesProyecto.IdComprobante, "'", "''") & "'") Then
                         Stop
                     End If
                 Catch ExpUP2 As Exception

@@ -7,7 +7,7 @@ Module USR_VariablesGlobalesProyecto
     ''' </summary>
     Public PathPRG As String = "C:\SistemasObrinia\" & msSistema & "\"
     Public mbPiracy As Boolean = True
-    Public Const PasswordSQL As String = "<sql-password>"
+    Public Const PasswordSQL As String = "<SQL_PASSWORD>"
     ''' <summary>
     ''' Copies msSistema at module initialization; later changes to msSistema leave this and UserSQL
     ''' unchanged.
@@ -30,5 +30,8 @@ Module USR_VariablesGlobalesProyecto
     Public MontoFCE As Double
     Public EsEmisorFCE As Boolean
     Public SuperaMontoFCE As Boolean
+
+    ''' <summary>The error log that PROCESAR_ERROR writes (002's KRN_ManejoDeErrores, built here too).</summary>
+    Public LOG As New ArchivoLog
 
 End Module

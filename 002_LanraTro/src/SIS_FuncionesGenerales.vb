@@ -16,19 +16,6 @@ Module SIS_FuncionesGenerales
     End Function
 
     ''' <summary>
-    ''' Writes a date day first, "dd/MM/yyyy", with " HH:mm:ss" only when it carries a time. The
-    ''' server reads it day first in SQL text, and CDate reads it back the same in the program's
-    ''' es-AR culture. Text is read in the current culture, the way the screens write it.
-    ''' </summary>
-    Public Function FORMATO_FECHA(ByVal Fecha As Object) As String
-        Dim Valor As Date = CDate(Fecha)
-        If Valor.TimeOfDay = TimeSpan.Zero Then
-            Return Valor.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
-        End If
-        Return Valor.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture)
-    End Function
-
-    ''' <summary>
     ''' The amount in words after the currency, e.g. 1234.5 with "Pesos" gives "Pesos un mil
     ''' doscientos treinta y cuatro con 50/100".
     ''' </summary>

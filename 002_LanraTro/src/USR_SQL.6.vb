@@ -93,40 +93,6 @@ Partial Module USR_SQL
     End Function
 
     ''' <summary>
-    ''' Returns VALOR for the given code, or "?" when no row exists.
-    ''' </summary>
-    Function PARAMETRO_SISTEMA(ByVal CODIGO As String) As String
-        Dim oCnn As New SqlConnection(CadenaConexionSQLWindows)
-        Dim oDs As DataSet = New DataSet
-        Dim sSQL As String
-        Dim sParam As String
-        Dim sVal As String = "?"
-        Try
-            sSQL = "Select * from [PARAMETROS SISTEMA] where CODIGO=@CODIGO"
-            Dim oDA As SqlDataAdapter = New SqlDataAdapter(sSQL, oCnn)
-            ' A Nothing code is sent as an empty string instead of being left unset.
-            oDA.SelectCommand.Parameters.AddWithValue("@CODIGO", If(CODIGO, ""))
-            oDA.Fill(oDs)
-            Dim oDt As DataTable = oDs.Tables(0)
-            If oDt.Rows.Count > 0 Then
-                sVal = oDt.Rows(0)("VALOR")
-            End If
-            oDt = Nothing
-            oDs = Nothing
-            oDA = Nothing
-            oCnn.Close()
-            oCnn = Nothing
-            Return sVal
-        Catch
-            Call PROCESAR_ERROR("PARAMETRO_SISTEMA", CStr(Err.Number), Err.Description, True, False)
-            Err.Clear()
-            ' In a String function this returns the text "False", so callers cannot tell an error
-            ' from a stored value of False.
-            Return False
-        End Try
-    End Function
-
-    ''' <summary>
     ''' Projects stock after taking out Cantidad. Returns 1 at or below the reorder point, 2 at or
     ''' below the minimum stock, 0 above both, and -1 when the article does not exist.
     ''' </summary>

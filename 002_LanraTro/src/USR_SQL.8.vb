@@ -405,39 +405,6 @@ Partial Module USR_SQL
 
 
 
-   ''' <summary>
-   ''' Runs the given text as it is and returns the first column of the last row, rounded to 2
-   ''' decimals. No rows or a null gives 0, and an error gives -1.
-   ''' </summary>
-   Function SUMAR_SQL(ByVal mSQL As String) As Double
-      Try
-
-         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
-         Dim cmd As New SqlCommand
-         Dim Importe As Double
-         Dim dr As SqlDataReader
-
-         cn.Open()
-         cmd = New SqlCommand(mSQL, cn)
-         dr = cmd.ExecuteReader()
-         Do While dr.Read()
-            If IsDBNull(dr.Item(0)) Then
-               Importe = 0
-            Else
-               Importe = Math.Round(CDbl(dr.Item(0)), 2)
-            End If
-         Loop
-
-         cn.Close()
-
-         Return Importe
-      Catch
-         PROCESAR_ERROR("SUMAR_SQL", Err.Number, Err.Description, True, False)
-         Err.Clear()
-         Return -1
-      End Try
-   End Function
-
 
    ''' <summary>
    ''' Copies each service row of the work order into [PRE ITEMS] at a 21 percent VAT rate. Returns

@@ -226,97 +226,6 @@ Partial Module USR_SQL
 
 #Region " TIPOS DE DEVOLUCION "
 
-    Public Function DEVOLUCION_PRIMARIA(ByVal Tabla As String, ByVal CampoBusqueda As String, ByVal CampoDevuelto As String, _
-                                            ByVal Clave As String, Optional ByVal ClaveTexto As Boolean = False) As String
-        Dim Conectar As New SqlConnection(CadenaConexionSQLWindows)
-        Dim DataSet As New DataSet
-        Dim Comando As String
-        Dim Resultado As String = "..."
-
-        If Clave = "" Then Return Resultado
-
-        Try
-            Dim Adapter As SqlDataAdapter
-            Comando = "Select * from [" & Tabla.Replace("]", "]]") & "] where [" & CampoBusqueda.Replace("]", "]]") & "]=@CLAVE"
-
-            Adapter = New SqlDataAdapter(Comando, Conectar)
-            Adapter.SelectCommand.Parameters.AddWithValue("@CLAVE", Clave)
-            Adapter.Fill(DataSet)
-
-            Dim Tabla0 As DataTable
-            Tabla0 = DataSet.Tables(0)
-
-            If Tabla0.Rows.Count > 0 Then
-                If Tabla0.Rows(0).Item(CampoDevuelto).ToString = "" Then
-                    Resultado = "..."
-                Else
-                    Resultado = Tabla0.Rows(0).Item(CampoDevuelto).ToString
-                End If
-            End If
-
-            Tabla0 = Nothing
-            DataSet = Nothing
-            Adapter = Nothing
-            Conectar.Close()
-            Conectar = Nothing
-            DEVOLUCION_PRIMARIA = Resultado
-
-        Catch
-            PROCESAR_ERROR("DEVOLUCION_PRIMARIA", CStr(Err.Number), Err.Description, True, False)
-            Err.Clear()
-        End Try
-    End Function
-
-    Public Function DEVOLUCION_PRIMARIA_SQL(ByVal SQL As String, ByVal CampoDevuelto As String) As String
-        Dim Conectar As New SqlConnection(CadenaConexionSQLWindows)
-        Dim DataSet As New DataSet
-        Dim Resultado As String = "..."
-        Try
-            Dim Adapter As New SqlDataAdapter(SQL, Conectar)
-            Adapter.Fill(DataSet)
-
-            Dim Tabla0 As DataTable
-            Tabla0 = DataSet.Tables(0)
-
-            If Tabla0.Rows.Count > 0 Then
-                If Tabla0.Rows(0).Item(CampoDevuelto).ToString = "" Then
-                    Resultado = "..."
-                Else
-                    Resultado = Tabla0.Rows(0).Item(CampoDevuelto).ToString
-                End If
-            End If
-
-            Tabla0 = Nothing
-            DataSet = Nothing
-            Adapter = Nothing
-            Conectar.Close()
-            Conectar = Nothing
-            DEVOLUCION_PRIMARIA_SQL = Resultado
-        Catch
-            PROCESAR_ERROR("DEVOLUCION_PRIMARIA_SQL", CStr(Err.Number), Err.Description, True, False)
-            Err.Clear()
-        End Try
-    End Function
-
-    Public Function EJECUTAR_SQL(ByVal mSQL As String) As Boolean
-        Try
-            Dim Conexion As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
-            Dim Comando_Select As SqlCommand
-            Comando_Select = New SqlCommand
-            Conexion.Open()
-            Comando_Select = New SqlCommand(mSQL, Conexion)
-            Dim Dr_Select As SqlDataReader = Comando_Select.ExecuteReader()
-            Do While Dr_Select.Read
-            Loop
-            Conexion.Close()
-            Return True
-        Catch
-            PROCESAR_ERROR("EJECUTAR_SQL", CStr(Err.Number), Err.Description, True, False)
-            Err.Clear()
-            Return False
-        End Try
-    End Function
-
 #End Region
 
 #Region " DEVOLUCIONES DENTRO DEL PROYECTO "
@@ -372,14 +281,6 @@ Partial Module USR_SQL
             Err.Clear()
             CONTROL_CLAVE = "0"
         End Try
-    End Function
-
-    Public Function MASCARA_CEROS(ByVal txt As String, ByVal LONGITUD As Integer) As String
-        Dim maK As String = ""
-        For maJ As Integer = 1 To LONGITUD - Len(txt)
-            maK += "0"
-        Next
-        Return maK + txt
     End Function
 
 #End Region

@@ -1,0 +1,173 @@
+Imports System.Data.SqlClient
+
+' The SQL helpers that VELNEVEX (001) also calls: moved here from USR_SQL.vb, USR_SQL.6.vb and
+' USR_SQL.8.vb so that 001 can build this file as a linked item.
+Partial Module USR_SQL
+
+    Public Function DEVOLUCION_PRIMARIA(ByVal Tabla As String, ByVal CampoBusqueda As String, ByVal CampoDevuelto As String, _
+                                            ByVal Clave As String, Optional ByVal ClaveTexto As Boolean = False) As String
+        Dim Conectar As New SqlConnection(CadenaConexionSQLWindows)
+        Dim DataSet As New DataSet
+        Dim Comando As String
+        Dim Resultado As String = "..."
+
+        If Clave = "" Then Return Resultado
+
+        Try
+            Dim Adapter As SqlDataAdapter
+            Comando = "Select * from [" & Tabla.Replace("]", "]]") & "] where [" & CampoBusqueda.Replace("]", "]]") & "]=@CLAVE"
+
+            Adapter = New SqlDataAdapter(Comando, Conectar)
+            Adapter.SelectCommand.Parameters.AddWithValue("@CLAVE", Clave)
+            Adapter.Fill(DataSet)
+
+            Dim Tabla0 As DataTable
+            Tabla0 = DataSet.Tables(0)
+
+            If Tabla0.Rows.Count > 0 Then
+                If Tabla0.Rows(0).Item(CampoDevuelto).ToString = "" Then
+                    Resultado = "..."
+                Else
+                    Resultado = Tabla0.Rows(0).Item(CampoDevuelto).ToString
+                End If
+            End If
+
+            Tabla0 = Nothing
+            DataSet = Nothing
+            Adapter = Nothing
+            Conectar.Close()
+            Conectar = Nothing
+            DEVOLUCION_PRIMARIA = Resultado
+
+        Catch
+            PROCESAR_ERROR("DEVOLUCION_PRIMARIA", CStr(Err.Number), Err.Description, True, False)
+            Err.Clear()
+        End Try
+    End Function
+
+    Public Function DEVOLUCION_PRIMARIA_SQL(ByVal SQL As String, ByVal CampoDevuelto As String) As String
+        Dim Conectar As New SqlConnection(CadenaConexionSQLWindows)
+        Dim DataSet As New DataSet
+        Dim Resultado As String = "..."
+        Try
+            Dim Adapter As New SqlDataAdapter(SQL, Conectar)
+            Adapter.Fill(DataSet)
+
+            Dim Tabla0 As DataTable
+            Tabla0 = DataSet.Tables(0)
+
+            If Tabla0.Rows.Count > 0 Then
+                If Tabla0.Rows(0).Item(CampoDevuelto).ToString = "" Then
+                    Resultado = "..."
+                Else
+                    Resultado = Tabla0.Rows(0).Item(CampoDevuelto).ToString
+                End If
+            End If
+
+            Tabla0 = Nothing
+            DataSet = Nothing
+            Adapter = Nothing
+            Conectar.Close()
+            Conectar = Nothing
+            DEVOLUCION_PRIMARIA_SQL = Resultado
+        Catch
+            PROCESAR_ERROR("DEVOLUCION_PRIMARIA_SQL", CStr(Err.Number), Err.Description, True, False)
+            Err.Clear()
+        End Try
+    End Function
+
+    Public Function EJECUTAR_SQL(ByVal mSQL As String) As Boolean
+        Try
+            Dim Conexion As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+            Dim Comando_Select As SqlCommand
+            Comando_Select = New SqlCommand
+            Conexion.Open()
+            Comando_Select = New SqlCommand(mSQL, Conexion)
+            Dim Dr_Select As SqlDataReader = Comando_Select.ExecuteReader()
+            Do While Dr_Select.Read
+            Loop
+            Conexion.Close()
+            Return True
+        Catch
+            PROCESAR_ERROR("EJECUTAR_SQL", CStr(Err.Number), Err.Description, True, False)
+            Err.Clear()
+            Return False
+        End Try
+    End Function
+
+    Public Function MASCARA_CEROS(ByVal txt As String, ByVal LONGITUD As Integer) As String
+        Dim maK As String = ""
+        For maJ As Integer = 1 To LONGITUD - Len(txt)
+            maK += "0"
+        Next
+        Return maK + txt
+    End Function
+
+    ''' <summary>
+    ''' Returns VALOR for the given code, or "?" when no row exists.
+    ''' </summary>
+    Function PARAMETRO_SISTEMA(ByVal CODIGO As String) As String
+        Dim oCnn As New SqlConnection(CadenaConexionSQLWindows)
+        Dim oDs As DataSet = New DataSet
+        Dim sSQL As String
+        Dim sParam As String
+        Dim sVal As String = "?"
+        Try
+            sSQL = "Select * from [PARAMETROS SISTEMA] where CODIGO=@CODIGO"
+            Dim oDA As SqlDataAdapter = New SqlDataAdapter(sSQL, oCnn)
+            ' A Nothing code is sent as an empty string instead of being left unset.
+            oDA.SelectCommand.Parameters.AddWithValue("@CODIGO", If(CODIGO, ""))
+            oDA.Fill(oDs)
+            Dim oDt As DataTable = oDs.Tables(0)
+            If oDt.Rows.Count > 0 Then
+                sVal = oDt.Rows(0)("VALOR")
+            End If
+            oDt = Nothing
+            oDs = Nothing
+            oDA = Nothing
+            oCnn.Close()
+            oCnn = Nothing
+            Return sVal
+        Catch
+            Call PROCESAR_ERROR("PARAMETRO_SISTEMA", CStr(Err.Number), Err.Description, True, False)
+            Err.Clear()
+            ' In a String function this returns the text "False", so callers cannot tell an error
+            ' from a stored value of False.
+            Return False
+        End Try
+    End Function
+
+   ''' <summary>
+   ''' Runs the given text as it is and returns the first column of the last row, rounded to 2
+   ''' decimals. No rows or a null gives 0, and an error gives -1.
+   ''' </summary>
+   Function SUMAR_SQL(ByVal mSQL As String) As Double
+      Try
+
+         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         Dim cmd As New SqlCommand
+         Dim Importe As Double
+         Dim dr As SqlDataReader
+
+         cn.Open()
+         cmd = New SqlCommand(mSQL, cn)
+         dr = cmd.ExecuteReader()
+         Do While dr.Read()
+            If IsDBNull(dr.Item(0)) Then
+               Importe = 0
+            Else
+               Importe = Math.Round(CDbl(dr.Item(0)), 2)
+            End If
+         Loop
+
+         cn.Close()
+
+         Return Importe
+      Catch
+         PROCESAR_ERROR("SUMAR_SQL", Err.Number, Err.Description, True, False)
+         Err.Clear()
+         Return -1
+      End Try
+   End Function
+
+End Module
