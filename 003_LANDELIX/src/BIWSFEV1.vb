@@ -71,9 +71,9 @@ Public Class BIWSFEV1
     ''' same certificate, service and address is kept instead of asking again.
     ''' </summary>
     Public Function login(ByVal Certificado As String, ByVal Clave As String, Optional ByVal Servicio As String = "wsfe") As Boolean
-        Dim UrlWsaa As String = URLWSAA
-        If Servicio.StartsWith("http", StringComparison.OrdinalIgnoreCase) Then UrlWsaa = Servicio : Servicio = "wsfe"
-        Dim Ticket As String = Certificado & "|" & Servicio & "|" & UrlWsaa
+        Dim DireccionWsaa As String = Me.URLWSAA
+        If Servicio.StartsWith("http", StringComparison.OrdinalIgnoreCase) Then DireccionWsaa = Servicio : Servicio = "wsfe"
+        Dim Ticket As String = Certificado & "|" & Servicio & "|" & DireccionWsaa
         If Ticket = mTicketDe AndAlso Now < mVenceTicket Then Return True
         Try
             Dim Ahora As DateTimeOffset = DateTimeOffset.Now
@@ -83,7 +83,7 @@ Public Class BIWSFEV1
                 "<expirationTime>" & Ahora.AddMinutes(10).ToString("yyyy-MM-ddTHH:mm:sszzz", CultureInfo.InvariantCulture) & "</expirationTime>" &
                 "</header><service>" & Servicio & "</service></loginTicketRequest>"
             Dim Wsaa As New Wsaa.LoginCMSService
-            Wsaa.Url = UrlWsaa
+            Wsaa.Url = DireccionWsaa
             Dim Respuesta As New XmlDocument
             Respuesta.LoadXml(Wsaa.loginCms(Convert.ToBase64String(FirmarCMS(Text.Encoding.UTF8.GetBytes(Tra), Certificado, Clave))))
             mToken = Respuesta.SelectSingleNode("//credentials/token").InnerText
