@@ -1,0 +1,109 @@
+Imports System.Data.SqlClient
+Imports LANDELIX
+
+''' <summary>
+''' VELNEVEX (001) run as LanraTro runs it: a copy of its build with config.ini [FE], against the AFIP
+''' stand-in and the program's database behind the SQL Server stand-in (stubs/SqlServer/start.sh,
+''' database LanraTro, which VELNEVEX reaches as its system name SISDB).
+''' </summary>
+Public Class VelnevexTests
+    Implements IClassFixture(Of ServidorAfip)
+
+    Private Const Sistema As String = "LanraTro"
+    Private ReadOnly Afip As ServidorAfip
+    Private ReadOnly Programa As String
+    Private ReadOnly Cuit As String
+
+    Public Sub New(ByVal Afip As ServidorAfip)
+        Me.Afip = Afip
+        Programa = Path.Combine(Afip.Carpeta, "app")
+        If Not Directory.Exists(Programa) Then
+            ' The database LanraTro and its login (the stand-in itself is already up: test.sh starts it).
+            ServidorAfip.Ejecutar("bash", "stubs/SqlServer/start.sh", ServidorAfip.Raiz)
+            Dim Origen As String = Path.Combine(ServidorAfip.Raiz, "001_VELNEVEX", "src", "bin", "Debug", "net48")
+            Directory.CreateDirectory(Programa)
+            For Each Archivo As String In Directory.GetFiles(Origen)
+                File.Copy(Archivo, Path.Combine(Programa, Path.GetFileName(Archivo)))
+            Next
+            Dim Config As String = Path.Combine(Programa, "VELNEVEX.exe.config")
+            File.WriteAllText(Config, File.ReadAllText(Config).Replace("127.0.0.1:8089", "127.0.0.1:" & Afip.Puerto))
+        End If
+        Cuit = Replace(Consultar("Select VALOR from [PARAMETROS SISTEMA] where CODIGO=@p0", "CUIT").Rows(0)(0).ToString(), "-", "")
+        ' The system's own config.ini (PathPRG, C:\SistemasObrinia\<SISDB>\ read from the working folder).
+        Dim Sistemas As String = Path.Combine(Afip.Carpeta, "C:", "SistemasObrinia", Sistema)
+        If Not Directory.Exists(Sistemas) Then
+            Dim Pfx As String = Afip.Certificado("velnevex", Cuit, "CLAVE_PFX_PLACEHOLDER")
+            Directory.CreateDirectory(Sistemas)
+            File.WriteAllText(Path.Combine(Sistemas, "config.ini"), "[FE]" & vbLf & "PATHPFX=" & Pfx & vbLf & "EMITE=S" & vbLf)
+        End If
+    End Sub
+
+    Private Shared Function Consultar(ByVal Sql As String, ParamArray Valores() As Object) As DataTable
+        Using Conexion As New SqlConnection("Database=" & Sistema & ";Uid=" & LanraTro.USR_VariablesGlobalesProyecto.UserSQL & ";Pwd=" & LanraTro.USR_VariablesGlobalesProyecto.PasswordSQL & ";Data Source=127.0.0.1;")
+            Dim Adaptador As New SqlDataAdapter(Sql, Conexion)
+            For i As Integer = 0 To Valores.Length - 1
+                Adaptador.SelectCommand.Parameters.AddWithValue("@p" & i, Valores(i))
+            Next
+            Dim Tabla As New DataTable()
+            Adaptador.Fill(Tabla)
+            Return Tabla
+        End Using
+    End Function
+
+    ''' <summary>Runs VELNEVEX with these [FE] keys and gives its config.ini to read the answer.</summary>
+    Private Function Velnevex(ParamArray Claves() As String) As LanraTro.KRN_INI.ArchivosIni
+        Dim Ini As String = Path.Combine(Programa, "config.ini")
+        File.WriteAllText(Ini, "[CONFIG]" & vbLf & "IP SERVER=127.0.0.1" & vbLf & "INSTANCIA=NONE" & vbLf & "[FE]" & vbLf & "TEST=1" & vbLf & "SISDB=" & Sistema & vbLf & String.Join(vbLf, Claves) & vbLf)
+        Dim Pantalla As Boolean = Environment.GetEnvironmentVariable("DISPLAY") <> ""
+        ServidorAfip.Ejecutar(If(Pantalla, "mono", "xvfb-run"), If(Pantalla, "", "-a mono ") & """" & Path.Combine(Programa, "VELNEVEX.exe") & """", Afip.Carpeta,
+                              New Dictionary(Of String, String) From {{"LANG", "es_AR.UTF-8"}, {"MONO_IOMAP", "all"}})
+        Return New LanraTro.KRN_INI.ArchivosIni(Ini)
+    End Function
+
+    <Fact>
+    Public Sub Cmd1PideElCaeDelComprobanteYLoGuardaEnLaBase()
+        If Consultar("Select VALOR from [PARAMETROS SISTEMA] where CODIGO=@p0", "LIMITE_CF").Rows.Count = 0 Then
+            Consultar("insert into [PARAMETROS SISTEMA] (SISTEMA, CODIGO, PARAMETRO, TIPO, VALOR, LISTA) values ('FISC', @p0, 'Limite consumidor final', 'N', '50000', 'EDITABLE')", "LIMITE_CF")
+        End If
+        Dim Cliente As String = "CLIENTE VELNEVEX " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Consultar("insert into [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, CUIT, DNI, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) values (@p0, '99', 'Cliente', 'N/A', '20-12345678-6', '12345678', 1, 4, 1)", Cliente)
+        Dim IdEntidad As Integer = CInt(Consultar("Select ID_ENTIDAD from [ENTIDADES] where ENTIDAD=@p0", Cliente).Rows(0)(0))
+        Dim Referencia As String = "FCC-B-0007-00000000"
+        Consultar("insert into [CP] (ID_ENTIDAD, ID_TC, ID_TI, ID_MONEDA, LETRA, TALONARIO, NRO, REFERENCIA, FECHA, FECHA_VENC, TOTAL, SUBTOTAL, GRAVADO, IVA, IVA21, EXENTO, PER_IB_PCIA, DESCUENTO, OBSERVACIONES, PROVEEDOR_B) " &
+                  "values (@p0, 1, 1, 1, 'B', 7, 0, @p1, @p2, @p3, 121, 121, 100, 21, 21, 0, 0, 0, '', 0)", IdEntidad, Referencia, Date.Today, Date.Today.AddDays(30))
+        Dim IdCp As String = Consultar("Select max(ID_CP) from [CP] where ID_ENTIDAD=@p0", IdEntidad).Rows(0)(0).ToString()
+        Consultar("insert into [CP ITEMS] (ID_CP, CANTIDAD, DESCRIPCION, IVA, PORC_IVA, PUNIT, TOTAL) values (@p0, 1, 'ITEM', 21, 21, 121, 121)", IdCp)
+        Consultar("insert into [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE) values (@p0, @p1, @p2, @p2, @p2, 121)", IdEntidad, "Factura " & Referencia, Referencia)
+
+        Dim Respuesta As LanraTro.KRN_INI.ArchivosIni = Velnevex("CMD=1", "IDCP=" & IdCp)
+        Dim Cae As String = Respuesta.GetString("FE", "CAE", "")
+        Assert.Matches("^\d{14}$", Cae)
+        Assert.Equal(Date.Today.AddDays(10).ToString("dd/MM/yyyy"), Respuesta.GetString("FE", "FCAE", ""))
+        Assert.Equal(IdCp, Respuesta.GetString("CONFIG", "IDCP", ""))
+        Dim Cp As DataRow = Consultar("Select CAE, ERROR_FE, NRO, REFERENCIA from [CP] where ID_CP=@p0", IdCp).Rows(0)
+        Assert.Equal(Cae, Cp("CAE").ToString())
+        Assert.Equal("Aprobado", Cp("ERROR_FE").ToString())
+        Assert.Equal("FCC-B-0007-00000001", Cp("REFERENCIA").ToString())
+        Assert.Equal(1, Consultar("Select ID_CTACTE from [CTACTE] where ID_ENTIDAD=@p0 and REF_CTACTE=@p1", IdEntidad, "FCC-B-0007-00000001").Rows.Count)
+
+        ' Asked again, the voucher now carries an authorised number: its CAE is looked up, not a new one.
+        Respuesta = Velnevex("CMD=1", "IDCP=" & IdCp)
+        Assert.Equal(Cae, Respuesta.GetString("FE", "CAE", ""))
+        Assert.Equal(Date.Today.AddDays(10).ToString("dd/MM/yyyy"), Respuesta.GetString("FE", "FCAE", ""))
+    End Sub
+
+    <Fact>
+    Public Sub Cmd5DaElUltimoNumeroAutorizadoDelTalonario()
+        Dim ws As New BIWSFEV1 With {.CUIT = CDbl(Cuit), .URL = Afip.Url("/wsfev1/service.asmx")}
+        Assert.True(ws.login(Path.Combine(Afip.Carpeta, "velnevex.pfx"), "CLAVE_PFX_PLACEHOLDER", Afip.Url("/ws/services/LoginCms")), ws.ErrorDesc)
+        For Numero As Integer = 1 To 2
+            ws.reset()
+            ws.agregaFactura(1, 80, 30707219072, Numero, Numero, Date.Today, 121, 0, 100, 0)
+            ws.agregaIVA(5, 100, 21)
+            Assert.True(ws.autorizar(5, 1), ws.ErrorDesc)
+        Next
+
+        Assert.Equal("2", Velnevex("CMD=5", "CMD1=FCC-A-0005").GetString("FE", "CMD2", ""))
+        Assert.Equal("-1", Velnevex("CMD=5", "CMD1=FCC-a-0005").GetString("FE", "CMD2", ""))
+    End Sub
+End Class
