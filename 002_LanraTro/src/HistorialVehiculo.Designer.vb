@@ -91,6 +91,7 @@ Partial Class HistorialVehiculo
         Me.GridViewHISTORIAL.Name = "GridViewHISTORIAL"
         Me.GridViewHISTORIAL.OptionsBehavior.Editable = False
         Me.GridViewHISTORIAL.OptionsView.ShowGroupPanel = False
+        Me.GridViewHISTORIAL.SortInfo.AddRange(New DevExpress.XtraGrid.Columns.GridColumnSortInfo() {New DevExpress.XtraGrid.Columns.GridColumnSortInfo(Me.GridColumn3, DevExpress.Data.ColumnSortOrder.Descending)})
         '
         'GridColumn1
         '

@@ -36,8 +36,8 @@ Public Class HistorialVehiculo
     End Sub
 
     ''' <summary>
-    ''' Reads both lists into tbl. The vehicle is matched on the [PRE] and [OT] tables, the other
-    ''' columns come from their views.
+    ''' Reads both lists into tbl; the grid shows them newest first (its sort on FECHA). The vehicle
+    ''' is matched on the [PRE] and [OT] tables, the other columns come from their views.
     ''' </summary>
     Private Sub CARGAR_HISTORIAL()
         tbl.Rows.Clear()
@@ -51,8 +51,6 @@ Public Class HistorialVehiculo
         For Each dr As DataRow In tblOt.Rows
             tbl.Rows.Add(dr("ID_OT"), "Orden de Trabajo", dr("FECHA"), dr("REFERENCIA"), dr("ENTIDAD"), dr("SEGURO"), dr("NRO_SINIESTRO"), ESTADO(dr("ANULADA_B"), dr("CERRADA_B")), DBNull.Value)
         Next
-
-        tbl.DefaultView.Sort = "FECHA DESC"
     End Sub
 
     ''' <summary>

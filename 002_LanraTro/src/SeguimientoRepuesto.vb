@@ -35,9 +35,9 @@ Public Class SeguimientoRepuesto
         lblOT.Text = dr("REFERENCIA").ToString
         lblARTICULO.Text = dr("CODIGO").ToString & "  " & dr("DESCRIPCION").ToString
         lblPROVEEDOR.Text = dr("PROVEEDOR").ToString
-        lblCANTIDADES.Text = dr("CANT_PEDIDA").ToString & " el " & Format(dr("FECHA_PEDIDO"), "dd/MM/yyyy") & _
+        lblCANTIDADES.Text = Format(CDbl(dr("CANT_PEDIDA")), "0.##") & " el " & Format(dr("FECHA_PEDIDO"), "dd/MM/yyyy") & _
                              ", prometido para el " & Format(dr("FECHA_PROMESA"), "dd/MM/yyyy") & _
-                             ", recibido " & dr("CANT_RECIBIDA").ToString
+                             ", recibido " & Format(CDbl(dr("CANT_RECIBIDA")), "0.##")
 
         For Each Movimiento As DataRow In CONSULTA("Select ID_ORS,FECHA,DETALLE,CANTIDAD,FECHA_PROMESA,USUARIO from [OT-REPUESTOS-SEG] where ID_OR=@ID_OR order by FECHA", "@ID_OR", dr("ID_OR")).Rows
             tbl.Rows.Add(Movimiento("ID_ORS"), Movimiento("FECHA"), Movimiento("DETALLE"), Movimiento("CANTIDAD"), Movimiento("FECHA_PROMESA"), Movimiento("USUARIO"))

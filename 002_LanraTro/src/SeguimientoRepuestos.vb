@@ -183,7 +183,7 @@ Public Class SeguimientoRepuestos
         End If
 
         Dim Anterior As Date = CDate(VALOR("FECHA_PROMESA"))
-        Dim Texto As String = InputBox("Ingrese la nueva fecha prometida de llegada", "Seguimiento de Repuestos", Format(Anterior, "dd/MM/yyyy"))
+        Dim Texto As String = InputBox("Ingrese la nueva fecha prometida de llegada", "Seguimiento de Repuestos", Anterior.ToShortDateString)
         ' Cancel returns an empty string and ends without changes.
         If Texto = "" Then Exit Sub
         If Not IsDate(Texto) Then
