@@ -11,15 +11,15 @@ Partial Public Class ComprobantesItem
         End If
     End Sub
 
-    Private Sub txtIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIVA.GotFocus
         txtIVA.SelectAll()
         IvaViejo = txtIVA.Text
     End Sub
-    Private Sub txtIVA_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtIVA_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIVA.EditValueChanged
         If txtIVA.Text = "" Then Exit Sub
         IvaNuevo = txtIVA.Text
     End Sub
-    Private Sub txtIVA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtIVA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIVA.LostFocus
         If txtIVA.Text = "" Then Exit Sub
         If EsProveedor Then
             Call ACTUALIZAR_IVA()
@@ -94,7 +94,7 @@ Partial Public Class ComprobantesItem
                 GridLookUpEditIVA.Text = DEVOLUCION_PRIMARIA_SQL("select * from [TASAS IVA] WHERE TI='0'", "ID_TI")
         End Select
     End Sub
-    Private Sub GridLookUpEditIVA_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GridLookUpEditIVA_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditIVA.EditValueChanged
         If EsProveedor Then
             Dim TI As String = GridLookUpEditIVA.Text
             If TI.StartsWith("[") Then Exit Sub
@@ -121,7 +121,7 @@ Partial Public Class ComprobantesItem
             End If
         End If
     End Sub
-    Private Sub txtFechaVencimiento_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtFechaVencimiento_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFechaVencimiento.LostFocus
         If Not mbAddNewFlag Then Exit Sub
         If txtFechaComprobante.Text = "" Or txtFechaVencimiento.Text = "" Then Exit Sub
         ' Equal dates select index 0, any other due date selects index 1.

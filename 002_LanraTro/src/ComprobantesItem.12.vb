@@ -231,22 +231,22 @@ Partial Public Class ComprobantesItem
     End Function
 
     '05-06-2021: Uso este control para los sumandos, porque si uso el calculate, pais mal
-    Private Sub txtExento_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtExento_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExento.EditValueChanged
         If txtExento.Text = "" Then Exit Sub
         BALANCEAR_EXENTO()
     End Sub
 
-    Private Sub txtGravado_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtGravado_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGravado.EditValueChanged
         If txtGravado.Text = "" Then Exit Sub
         BALANCEAR_GRAVADO()
     End Sub
 
-    Private Sub txtGravado_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtGravado_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGravado.LostFocus
         If txtGravado.Text = "" Then Exit Sub
         ActualizarImportes = True
     End Sub
 
-    Private Sub txtExento_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtExento_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExento.LostFocus
         If txtExento.Text = "" Then Exit Sub
         ActualizarImportes = True
     End Sub

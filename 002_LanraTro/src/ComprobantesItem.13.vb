@@ -377,7 +377,7 @@ Partial Public Class ComprobantesItem
     ''' (mbAddNewFlag). The reload of types, letters, talonario, header, detail and credit data
     ''' below runs in edit mode too.
     ''' </summary>
-    Private Sub GridLookUpEditEntidades_EditValueChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub GridLookUpEditEntidades_EditValueChanged(sender As System.Object, e As System.EventArgs) Handles GridLookUpEditEntidades.EditValueChanged
 
         Try
 

@@ -396,7 +396,7 @@ Partial Public Class ComprobantesItem
         End With
     End Sub
 
-    Private Sub RadioGroupFormaImputacion_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RadioGroupFormaImputacion_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioGroupFormaImputacion.SelectedIndexChanged
         ' Index 0 is cash and 1 is current account; any other index leaves the label unchanged.
         Select Case RadioGroupFormaImputacion.SelectedIndex
             Case 0 : lblTipoOperacion.Text = "[ CONTADO ]"
@@ -405,7 +405,7 @@ Partial Public Class ComprobantesItem
     End Sub
 
 
-    Private Sub txtFechaComprobante_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtFechaComprobante_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFechaComprobante.LostFocus
         ' The due date is recomputed only while issuing a new document, so reprints keep their
         ' stored date.
         If mbAddNewFlag = False Then Exit Sub

@@ -66,4 +66,21 @@ Partial Public Class ComprobantesItem
         ' this form.
         PantallaPrincipal.Cursor = Cursors.Default
     End Sub
+
+    ''' <summary>
+    ''' The cash, the settlement and the payment order were done in FormClosing and no number is
+    ''' reserved here; what is left is the receipt FormClosing asked for on a cash sale (Recibos
+    ''' takes -6 as coming from this form) and the shared state.
+    ''' </summary>
+    Private Sub ComprobantesItem_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If EmitirRecibo = True And USR_VariablesGlobalesProyecto.EsProveedor = False Then
+            USR_VariablesGlobalesProyecto.ModoAddSimple = True
+            USR_VariablesGlobalesProyecto.IdRegistroActual = "-6"
+            Threading.Thread.Sleep(1500)
+            Recibos.ShowDialog()
+            Recibos.Dispose()
+        End If
+        FG = Nothing
+        USR_VariablesGlobalesProyecto.EnNegro = False
+    End Sub
 End Class

@@ -151,7 +151,7 @@ Partial Public Class ComprobantesItem
 
     End Sub
 
-    Private Sub txtFechaVencimiento_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtFechaVencimiento_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtFechaVencimiento.Validating
 
         If mbAddNewFlag Then
             If EsEmisorFCE Then

@@ -62,7 +62,7 @@ Partial Public Class ComprobantesItem
         End Select
 
     End Sub
-    Private Sub GridLookUpEditEntidades_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub GridLookUpEditEntidades_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles GridLookUpEditEntidades.ButtonClick
         ' Button indexes must match the order of the buttons defined on the editor: 1 add, 2
         ' search, 3 edit. Index 0 does nothing.
         Select Case e.Button.Index
@@ -137,7 +137,7 @@ Partial Public Class ComprobantesItem
         End If
     End Sub
 
-    Private Sub GridLookUpEditEntidades_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub GridLookUpEditEntidades_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridLookUpEditEntidades.KeyDown
         If e.KeyCode = Keys.Add Then ADD_ITEM("ENTIDADES") : Exit Sub
 
     End Sub
@@ -431,17 +431,17 @@ Partial Public Class ComprobantesItem
     ''' <summary>
     ''' The point of sale is masked to 4 positions here, while the barcode masks it to 5.
     ''' </summary>
-    Private Sub txtNroTalonario_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNroTalonario_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNroTalonario.LostFocus
         txtNroTalonario.Text = MASCARA_CEROS(txtNroTalonario.Text, 4)
         CONTROL_CAI()
     End Sub
 
-    Private Sub txtNroComprobante_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNroComprobante_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNroComprobante.LostFocus
         txtNroComprobante.Text = MASCARA_CEROS(txtNroComprobante.Text, 8)
         CONTROL_CAI()
     End Sub
 
-    Private Sub txtCotMoneda_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCotMoneda_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCotMoneda.GotFocus
 
         txtCotMoneda.SelectAll()
 
@@ -480,7 +480,7 @@ Partial Public Class ComprobantesItem
         End If
 
     End Sub
-    Private Sub GridLookUpEditMONEDAS_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GridLookUpEditMONEDAS_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridLookUpEditMONEDAS.EditValueChanged
 
         ' The match is on the displayed text, so renaming a currency changes which branch runs.
         Select Case GridLookUpEditMONEDAS.Text
@@ -502,11 +502,11 @@ Partial Public Class ComprobantesItem
         txtBonificacion.SelectAll()
     End Sub
 
-    Private Sub txtGravado_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtGravado_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGravado.GotFocus
         txtGravado.SelectAll()
     End Sub
 
-    Private Sub txtExento_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtExento_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExento.GotFocus
         txtExento.SelectAll()
     End Sub
 
@@ -552,7 +552,7 @@ Partial Public Class ComprobantesItem
     End Sub
 
 
-    Private Sub GridLookUpEditEntidades_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GridLookUpEditEntidades_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditEntidades.LostFocus
         ActualizarImportes = True
         ACTUALIZAR_IMPORTES()
         ' Text starting with "[" is the lookup's null text, so no entity is selected and no due

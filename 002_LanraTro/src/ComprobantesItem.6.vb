@@ -50,7 +50,7 @@ Partial Public Class ComprobantesItem
 
     End Sub
 
-    Private Sub txtTC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTC_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTC.GotFocus
 
         ' Defaults the type only for new sales vouchers. ComprobanteVenta stores just the family,
         ' so "FCE Nota de Débito" is stored as "FCE Factura".
@@ -74,14 +74,14 @@ Partial Public Class ComprobantesItem
 
     End Sub
 
-    Private Sub txtTC_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTC_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTC.LostFocus
 
         CONTROL_CAI()
 
     End Sub
 
 
-    Private Sub txtLETRA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtLETRA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLETRA.LostFocus
 
         If GridLookUpEditEntidades.Text = "" Then Exit Sub
         If txtTC.Text = "" Or txtLETRA.Text = "" Then Exit Sub
@@ -205,7 +205,7 @@ Partial Public Class ComprobantesItem
 
     End Sub
 
-    Private Sub CheckEditDESCUENTO_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CheckEditDESCUENTO_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckEditDESCUENTO.CheckedChanged
 
         ActualizarImportes = True
         ACTUALIZAR_IMPORTES()
@@ -248,7 +248,7 @@ Partial Public Class ComprobantesItem
 
     End Sub
 
-    Private Sub txtLETRA_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub txtLETRA_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtLETRA.MouseDown
 
     End Sub
 

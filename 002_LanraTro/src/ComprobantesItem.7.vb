@@ -191,7 +191,7 @@ Partial Public Class ComprobantesItem
 
 #Region " COMBOS DE TIPO Y LETRAS DE COMPROBANTES "
 
-    Private Sub txtTC_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTC_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTC.SelectedValueChanged
 
         USR_VariablesGlobalesProyecto.ComprobanteVenta = txtTC.Text
 

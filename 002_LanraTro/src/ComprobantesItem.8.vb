@@ -55,7 +55,7 @@ Partial Public Class ComprobantesItem
     ''' once both type and letter are filled. Numbering is assigned here only for new vouchers when
     ''' electronic invoicing is off.
     ''' </summary>
-    Private Sub txtLETRA_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtLETRA_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLETRA.SelectedValueChanged
         If Me.txtTC.Text <> "" And Me.txtLETRA.Text <> "" Then
             If Not USR_VariablesGlobalesProyecto.EsProveedor Then
                 CARGAR_TALONARIO()
@@ -70,7 +70,7 @@ Partial Public Class ComprobantesItem
         CONTROL_CAI()
     End Sub
 
-    Private Sub RadioGroupFormaImputacion_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioGroupFormaImputacion_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioGroupFormaImputacion.EditValueChanged
         ' Only new vouchers get a due date from here.
         If mbAddNewFlag = False Then Exit Sub
         ' Skips the "N/A" placeholder entity, texts starting with "[", and an empty selection.
@@ -380,7 +380,7 @@ Partial Public Class ComprobantesItem
         End If
     End Sub
 
-    Private Sub GridLookUpEditIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GridLookUpEditIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditIVA.GotFocus
         HABILITAR_IVA2()
     End Sub
 

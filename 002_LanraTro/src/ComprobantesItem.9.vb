@@ -496,7 +496,7 @@ Partial Public Class ComprobantesItem
     ''' <summary>
     ''' Recalculates totals when the VAT selector loses focus, using the rate just chosen.
     ''' </summary>
-    Private Sub GridLookUpEditIVA_LostFocus(sender As Object, e As EventArgs)
+    Private Sub GridLookUpEditIVA_LostFocus(sender As Object, e As EventArgs) Handles GridLookUpEditIVA.LostFocus
 
         ActualizarImportes = True
         ACTUALIZAR_IMPORTES()

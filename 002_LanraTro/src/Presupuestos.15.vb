@@ -5,13 +5,28 @@ Partial Public Class Presupuestos
 
 #Region "Metodos para modo NO Transaccional"
     ''' <summary>
-    ''' Adds an insurer, a vehicle or a cause from its lookup, as OrdenTrabajo does: the dialog
-    ''' hands the new value back in ValorNuevoSimple, the list is reloaded and the value selected.
+    ''' Adds a customer, an insurer, a vehicle or a cause from its lookup, as OrdenTrabajo does: the
+    ''' dialog hands the new value back in ValorNuevoSimple, the list is reloaded and the value
+    ''' selected.
     ''' </summary>
     Private Sub ADD_ITEM(ByVal TablaCombo As String)
         ValorNuevoSimple = ""
         ModoEdicionSimple = True
         Select Case UCase(TablaCombo)
+            Case "ENTIDADES"
+                If AUTORIZAR_PERMISO("VE_ADD_CLIE") = False Then
+                    XtraMessageBox.Show("No posee permisos para realizar esta acción.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Exit Sub
+                End If
+                ModoAddSimple = True
+                AbmEntidades.ShowDialog()
+                AbmEntidades.Dispose()
+                ModoAddSimple = False
+                If ValorNuevoSimple <> "" Then
+                    CreateDataTableENTIDADES(True, ValorNuevoSimple)
+                    GridLookUpEditEntidades.EditValue = ValorNuevoSimple
+                    ValorNuevoSimple = ""
+                End If
             Case "SEGUROS"
                 ModoAddSimple = True
                 EsProveedor = False
@@ -58,13 +73,20 @@ Partial Public Class Presupuestos
     End Sub
 
     ''' <summary>
-    ''' With SISBUS "S", opens the search for TablaBuscar ("Vehiculos") and selects the vehicle
-    ''' chosen, after reloading the list with it.
+    ''' With SISBUS "S", opens the search for TablaBuscar ("Clientes" or "Vehiculos") and selects
+    ''' the one chosen, after reloading the list with it.
     ''' </summary>
     Private Sub LLAMAR_BUSQUEDA()
         If PARAMETRO_SISTEMA("SISBUS") = "S" Then
             CadenaBuscar = "?"
             Select Case TablaBuscar
+                Case "Clientes"
+                    BuscarRegistro.ShowDialog()
+                    BuscarRegistro.Dispose()
+                    If IdBuscar <> -1 Then
+                        CreateDataTableENTIDADES(True, IdBuscar)
+                        GridLookUpEditEntidades.EditValue = IdBuscar
+                    End If
                 Case "Vehiculos"
                     BuscarRegistro.ShowDialog()
                     BuscarRegistro.Dispose()

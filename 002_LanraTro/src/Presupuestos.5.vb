@@ -162,6 +162,89 @@ Partial Public Class Presupuestos
         ACTUALIZAR_IMPORTES()
     End Sub
 
+    ''' <summary>
+    ''' As in the other vouchers, a change recalculates without setting ActualizarImportes, and
+    ''' entering a field selects its text.
+    ''' </summary>
+    Private Sub txtBonificacion_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBonificacion.EditValueChanged
+        If (txtBonificacion.Text = "") Then Exit Sub
+        ACTUALIZAR_IMPORTES()
+    End Sub
+
+    Private Sub txtExento_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExento.EditValueChanged
+        If (txtExento.Text = "") Then Exit Sub
+        ACTUALIZAR_IMPORTES()
+    End Sub
+
+    Private Sub txtGravado_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGravado.EditValueChanged
+        If (txtGravado.Text = "") Then Exit Sub
+        ACTUALIZAR_IMPORTES()
+    End Sub
+
+    Private Sub txtIVA_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIVA.EditValueChanged
+        If (txtIVA.Text = "") Then Exit Sub
+        ACTUALIZAR_IMPORTES()
+    End Sub
+
+    Private Sub txtPIB_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIB.EditValueChanged
+        If (txtPIB.Text = "") Then Exit Sub
+        ACTUALIZAR_IMPORTES()
+    End Sub
+
+    Private Sub txtPIVA_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIVA.EditValueChanged
+        If (txtPIVA.Text = "") Then Exit Sub
+        ACTUALIZAR_IMPORTES()
+    End Sub
+
+    Private Sub txtPIBPROV_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIBPROV.EnabledChanged
+        If (txtPIBPROV.Text = "") Then Exit Sub
+        ACTUALIZAR_IMPORTES()
+    End Sub
+
+    Private Sub txtBonificacion_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBonificacion.GotFocus
+        txtBonificacion.SelectAll()
+    End Sub
+
+    Private Sub txtExento_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExento.GotFocus
+        txtExento.SelectAll()
+    End Sub
+
+    Private Sub txtGravado_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGravado.GotFocus
+        txtGravado.SelectAll()
+    End Sub
+
+    Private Sub txtIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIVA.GotFocus
+        txtIVA.SelectAll()
+    End Sub
+
+    Private Sub txtPIB_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIB.GotFocus
+        txtPIB.SelectAll()
+    End Sub
+
+    Private Sub txtPIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIVA.GotFocus
+        txtPIVA.SelectAll()
+    End Sub
+
+    Private Sub txtPIBPROV_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIBPROV.GotFocus
+        txtPIBPROV.SelectAll()
+    End Sub
+
+    Private Sub txtII_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtII.GotFocus
+        txtII.SelectAll()
+    End Sub
+
+    Private Sub txtCotMoneda_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCotMoneda.GotFocus
+        txtCotMoneda.SelectAll()
+    End Sub
+
+    ''' <summary>
+    ''' The currency lookup and the rate stay hidden on a quote, so the only thing a currency sets
+    ''' here is the peso's rate of 1; a stored quote then loads its own rate after it.
+    ''' </summary>
+    Private Sub GridLookUpEditMONEDAS_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditMONEDAS.EditValueChanged
+        If GridLookUpEditMONEDAS.Text = "1-Pesos" Then txtCotMoneda.Text = "1,00"
+    End Sub
+
     'GRILLA DE ITEMS------
     Private Sub GridViewITEMS_InitNewRow(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.InitNewRowEventArgs) Handles GridViewITEMS.InitNewRow
         Dim view As GridView = CType(sender, GridView)

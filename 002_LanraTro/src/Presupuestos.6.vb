@@ -201,6 +201,14 @@ Partial Public Class Presupuestos
 
     End Sub
 
+    ''' <summary>
+    ''' While the item's editor is open the view gets no keys, so Delete there removes the line as
+    ''' it does in the grid.
+    ''' </summary>
+    Private Sub RepositoryItemGridLookUpEditARTICULOS_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RepositoryItemGridLookUpEditARTICULOS.KeyDown
+        GridViewITEMS_KeyDown(GridViewITEMS, e)
+    End Sub
+
 
     ''' <summary>
     ''' Reads actual stock, minimum stock and reorder point for the article on the given row, one

@@ -96,6 +96,50 @@ Partial Public Class Presupuestos
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The customer's buttons are laid out as the vehicle's: 1 adds, 2 searches, 3 edits the chosen
+    ''' one.
+    ''' </summary>
+    Private Sub GridLookUpEditEntidades_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles GridLookUpEditEntidades.ButtonClick
+        Dim k As Boolean
+        Dim id As Integer
+
+        Select Case e.Button.Index
+            Case 0
+            Case 1
+                ADD_ITEM("ENTIDADES")
+            Case 2
+                TablaBuscar = "Clientes"
+                LLAMAR_BUSQUEDA()
+            Case 3
+                If GridLookUpEditEntidades.Text.StartsWith("N/A") Or GridLookUpEditEntidades.Text = "" Then Exit Sub
+                k = ModoAddSimple
+                id = CInt(IdRegistroActual)
+
+                ModoAddSimple = False
+                IdRegistroActual = GridLookUpEditEntidades.EditValue
+
+                If REGISTRO_BLOQUEADO("Entidades", IdRegistroActual) Then
+                    XtraMessageBox.Show("El registro actual se encuentra bloqueado por otro usuario, inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Else
+                    INGRESAR_BLOQUEO("Entidades", IdRegistroActual)
+                    AbmEntidades.ShowDialog()
+                    AbmEntidades.Dispose()
+                    BORRAR_BLOQUEO("Entidades", IdRegistroActual)
+                    CreateDataTableENTIDADES(True, IdRegistroActual)
+
+                    ModoAddSimple = k
+                    IdRegistroActual = id
+
+                    GridLookUpEditEntidades_EditValueChanged(GridLookUpEditEntidades, Nothing)
+                End If
+        End Select
+    End Sub
+
+    Private Sub GridLookUpEditEntidades_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridLookUpEditEntidades.KeyDown
+        If e.KeyCode = Keys.Add Then ADD_ITEM("ENTIDADES")
+    End Sub
+
 
     ''' <summary>
     ''' EditValue is put straight into each query, so it must be the numeric ID_ENTIDAD.
