@@ -204,6 +204,13 @@ Namespace DevExpress.XtraEditors
             Return True
         End Function
 
+        ''' <summary>Sets the value and shows it without raising the change events (a grid
+        ''' loading a cell into its editor).</summary>
+        Friend Sub LoadEditValue(value As Object)
+            mEditValue = ConvertEditValue(value)
+            UpdateDisplay()
+        End Sub
+
         Private Shared Function ValuesSame(a As Object, b As Object) As Boolean
             If a Is Nothing Then Return b Is Nothing
             If b Is Nothing Then Return False
@@ -549,6 +556,7 @@ Namespace DevExpress.XtraEditors
         ''' <summary>The text for value: the edit format while the user edits, else the display format.</summary>
         Protected Overridable Function FormatValue(value As Object, forEditing As Boolean) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return If(forEditing, "", Properties.NullText)
+            If forEditing AndAlso TypeOf value Is String Then Return DirectCast(value, String)
             Dim f = If(forEditing, Properties.EditFormat, Properties.DisplayFormat)
             If f.FormatType <> FormatType.None AndAlso f.FormatString <> "" Then Return f.GetDisplayText(value)
             If IsNumericMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable Then
@@ -573,7 +581,6 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub UpdateDisplay()
             If mBox Is Nothing Then Return
             Dim t = FormatValue(EditValue, mShowingEditText)
-            If mShowingEditText AndAlso TypeOf EditValue Is String Then t = DirectCast(EditValue, String)
             If mBox.Text <> t Then ShowText(t)
         End Sub
 
@@ -583,6 +590,7 @@ Namespace DevExpress.XtraEditors
             mBox.MaxLength = If(p.MaxLength > 0, p.MaxLength, 32767)
             mBox.CharacterCasing = p.CharacterCasing
             mBox.ReadOnly = p.ReadOnly OrElse IsTextReadOnly()
+            mBox.BackColor = If(p.ReadOnly OrElse Not Enabled, SystemColors.Control, SystemColors.Window)
             mBox.Visible = Not IsTextHidden()
             mBox.BorderStyle = If(p.BorderStyle = BorderStyles.NoBorder, BorderStyle.None, BorderStyle.FixedSingle)
             Select Case p.Appearance.TextOptions.HAlignment
@@ -605,6 +613,73 @@ Namespace DevExpress.XtraEditors
             Return False
         End Function
 
+        ' Keys the mask does not let through are dropped: a numeric mask takes digits, signs
+        ' and separators, a date mask digits and date separators, a regular expression only the
+        ' characters its parts can match.
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            MyBase.OnKeyPress(e)
+            If e.Handled OrElse Char.IsControl(e.KeyChar) Then Return
+            If Not MaskAllows(e.KeyChar) Then e.Handled = True
+        End Sub
+
+        Private Function MaskAllows(c As Char) As Boolean
+            Dim m = Properties.Mask
+            Select Case m.MaskType
+                Case MaskType.Numeric
+                    Dim nf = Globalization.CultureInfo.CurrentCulture.NumberFormat
+                    Return Char.IsDigit(c) OrElse c = "-"c OrElse nf.NumberDecimalSeparator.Contains(c) OrElse nf.NumberGroupSeparator.Contains(c) OrElse (c = "."c OrElse c = ","c)
+                Case MaskType.DateTime, MaskType.DateTimeAdvancingCaret
+                    Return Char.IsDigit(c) OrElse "/-.: ".Contains(c)
+                Case MaskType.RegEx, MaskType.Regular
+                    If m.EditMask = "" Then Return True
+                    If mMaskChars Is Nothing OrElse mMaskCharsOf <> m.EditMask Then
+                        mMaskCharsOf = m.EditMask
+                        mMaskChars = MaskCharRegex(m.EditMask)
+                    End If
+                    Return mMaskChars Is Nothing OrElse mMaskChars.IsMatch(c.ToString())
+                Case Else
+                    Return True
+            End Select
+        End Function
+
+        Private mMaskChars As System.Text.RegularExpressions.Regex
+        Private mMaskCharsOf As String
+
+        ''' <summary>A pattern matching any single character that some part (class, escape or
+        ''' literal) of a regular expression mask matches.</summary>
+        Private Shared Function MaskCharRegex(mask As String) As System.Text.RegularExpressions.Regex
+            Dim atoms As New List(Of String)
+            Dim i = 0
+            While i < mask.Length
+                Dim c = mask(i)
+                If c = "\"c AndAlso i + 1 < mask.Length Then
+                    atoms.Add(mask.Substring(i, 2))
+                    i += 2
+                ElseIf c = "["c Then
+                    Dim j = mask.IndexOf("]"c, i + 1)
+                    If j < 0 Then Return Nothing
+                    atoms.Add(mask.Substring(i, j - i + 1))
+                    i = j + 1
+                ElseIf c = "{"c Then
+                    Dim j = mask.IndexOf("}"c, i + 1)
+                    i = If(j < 0, mask.Length, j + 1)
+                ElseIf "()|?*+^$".Contains(c) Then
+                    i += 1
+                ElseIf c = "."c Then
+                    Return Nothing
+                Else
+                    atoms.Add(System.Text.RegularExpressions.Regex.Escape(c.ToString()))
+                    i += 1
+                End If
+            End While
+            If atoms.Count = 0 Then Return Nothing
+            Try
+                Return New System.Text.RegularExpressions.Regex("^(?:" & String.Join("|", atoms) & ")$", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            Catch ex As ArgumentException
+                Return Nothing
+            End Try
+        End Function
+
         Private Sub Box_TextChanged(sender As Object, e As EventArgs)
             If Updating Then Return
             IsModified = True
@@ -622,6 +697,7 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub OnInnerGotFocus()
             mShowingEditText = True
             UpdateDisplay()
+            mBox.SelectAll()
         End Sub
 
         Protected Overrides Sub OnInnerLostFocus()
@@ -710,7 +786,7 @@ Namespace DevExpress.XtraEditors
         ''' <summary>One WinForms button for each visible EditorButton, laid out beside the box.</summary>
         Private Sub RebuildButtons()
             If Box Is Nothing OrElse mButtonControls Is Nothing Then Return
-            Dim buttons = Properties.Buttons
+            Dim buttons = ButtonsToShow()
             SuspendLayout()
             For Each b In mButtonControls
                 Controls.Remove(b)
@@ -744,6 +820,11 @@ Namespace DevExpress.XtraEditors
             ResumeLayout()
         End Sub
 
+        ''' <summary>The buttons drawn beside the box (Properties.Buttons).</summary>
+        Protected Overridable Function ButtonsToShow() As IList(Of EditorButton)
+            Return Properties.Buttons
+        End Function
+
         Private Sub Button_MouseDown(sender As Object, e As MouseEventArgs)
             If e.Button <> MouseButtons.Left Then Return
             Dim eb = DirectCast(DirectCast(sender, Button).Tag, EditorButton)
@@ -761,7 +842,6 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overridable Sub OnClickButton(button As EditorButton)
-            If Properties.ReadOnly Then Return
             OnButtonClick(New ButtonPressedEventArgs(button))
         End Sub
 
@@ -805,7 +885,7 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property IsPopupOpen As Boolean
             Get
-                Return mPopup IsNot Nothing AndAlso mPopup.Visible
+                Return mPopup IsNot Nothing AndAlso Not mPopup.IsDisposed
             End Get
         End Property
 
@@ -1146,11 +1226,11 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overrides Function CreatePopupContent() As Control
-            Dim cal As New MonthCalendar With {.MaxSelectionCount = 1}
+            Dim cal As New DateControl
             If TypeOf EditValue Is Date Then cal.SetDate(DirectCast(EditValue, Date))
             AddHandler cal.DateSelected, Sub(s, ev)
                                              ClosePopup()
-                                             EditValue = ev.Start.Date
+                                             EditValue = cal.DateTime
                                          End Sub
             Return cal
         End Function
@@ -1167,7 +1247,7 @@ Namespace DevExpress.XtraEditors
 
         Friend Sub New(item As RepositoryItem)
             MyBase.New(item)
-            EditValue = 0D
+            LoadEditValue(0D)
         End Sub
 
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
@@ -1258,8 +1338,25 @@ Namespace DevExpress.XtraEditors
             End If
         End Sub
 
+        Private ReadOnly mSpinButtons As EditorButton() = {New EditorButton(ButtonPredefines.SpinUp), New EditorButton(ButtonPredefines.SpinDown)}
+
+        ''' <summary>The first button is the spin button: it shows as an up and a down button.</summary>
+        Protected Overrides Function ButtonsToShow() As IList(Of EditorButton)
+            If Properties.Buttons.Count = 0 OrElse mSpinButtons Is Nothing Then Return Properties.Buttons
+            Dim l As New List(Of EditorButton)(mSpinButtons)
+            l.AddRange(Properties.Buttons.Skip(1))
+            Return l
+        End Function
+
         Protected Overrides Sub OnClickButton(button As EditorButton)
-            MyBase.OnClickButton(button)
+            If Properties.ReadOnly Then Return
+            If button.Kind = ButtonPredefines.SpinUp Then
+                Value += Properties.Increment
+            ElseIf button.Kind = ButtonPredefines.SpinDown Then
+                Value -= Properties.Increment
+            Else
+                MyBase.OnClickButton(button)
+            End If
         End Sub
     End Class
 
@@ -1454,7 +1551,6 @@ Namespace DevExpress.XtraEditors
         Private Sub FillRows()
             mGrid.Rows.Clear()
             Dim find = mFind.Text.Trim()
-            Dim current = mEdit.GetSelectedDataRow()
             For Each row In mRows
                 Dim values(mColumns.Count - 1) As Object
                 Dim match = (find = "")
@@ -1465,15 +1561,29 @@ Namespace DevExpress.XtraEditors
                 If Not match Then Continue For
                 Dim n = mGrid.Rows.Add(values)
                 mGrid.Rows(n).Tag = row
-                If row Is current Then
-                    mGrid.Rows(n).Selected = True
-                    mGrid.CurrentCell = mGrid.Rows(n).Cells(0)
-                End If
             Next
-            If mGrid.Rows.Count > 0 AndAlso (mGrid.CurrentRow Is Nothing OrElse find <> "") Then mGrid.CurrentCell = mGrid.Rows(0).Cells(0)
+            If find <> "" Then SelectRow(0) Else SelectCurrent()
+        End Sub
+
+        ''' <summary>Puts the list's cursor on the editor's current row (else the first).</summary>
+        Private Sub SelectCurrent()
+            Dim current = mEdit.GetSelectedDataRow()
+            Dim index = 0
+            For i = 0 To mGrid.Rows.Count - 1
+                If mGrid.Rows(i).Tag Is current OrElse (current IsNot Nothing AndAlso Object.Equals(mGrid.Rows(i).Tag, current)) Then index = i
+            Next
+            SelectRow(index)
+        End Sub
+
+        Private Sub SelectRow(index As Integer)
+            If index < 0 OrElse index >= mGrid.Rows.Count OrElse mGrid.Columns.Count = 0 Then Return
+            mGrid.CurrentCell = mGrid.Rows(index).Cells(0)
+            mGrid.ClearSelection()
+            mGrid.Rows(index).Selected = True
         End Sub
 
         Public Sub FocusList()
+            SelectCurrent()
             If mFind.Text <> "" Then
                 mFind.Focus()
                 mFind.SelectionStart = mFind.Text.Length
@@ -1526,7 +1636,7 @@ Namespace DevExpress.XtraEditors
             AddHandler mCheck.CheckStateChanged, AddressOf Check_CheckStateChanged
             InnerControl = mCheck
             Size = New Size(75, 19)
-            SetEditValue(Properties.ValueUnchecked, False)
+            LoadEditValue(Properties.ValueUnchecked)
             OnPropertiesChanged()
         End Sub
 
@@ -1855,7 +1965,7 @@ Namespace DevExpress.XtraEditors
             InnerControl = mBar
             Size = New Size(100, 45)
             OnPropertiesChanged()
-            SetEditValue(0, True)
+            LoadEditValue(0)
         End Sub
 
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
@@ -2186,17 +2296,35 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    ''' <summary>A month calendar; DateTime is the selected day.</summary>
+    ''' <summary>A month calendar drawn by the stand-in (Mono's MonthCalendar draws no days): a
+    ''' header with the month and arrows, the week days, and six weeks of days (with week numbers
+    ''' when ShowWeekNumbers). Clicking a day selects it; DateTime is the selected day.</summary>
     Public Class DateControl
-        Inherits MonthCalendar
+        Inherits Control
+
+        Private mDate As Date = Date.Today
+        Private mMonth As Date = New Date(Date.Today.Year, Date.Today.Month, 1)
+        Private Const HeaderHeight As Integer = 24
 
         Public Sub New()
-            MaxSelectionCount = 1
+            SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
+            BackColor = SystemColors.Window
+            Size = New Size(180, 170)
         End Sub
+
+        Public Property HotDate As Date?
+        Public Shadows Property BorderStyle As BorderStyles
+        Public Property WeekNumberRule As WeekNumberRule
+        Public Property ShowWeekNumbers As Boolean
+
+        Public Event EditValueChanged As EventHandler
+        Public Event DateTimeChanged As EventHandler
+        ''' <summary>The user picked a day.</summary>
+        Public Event DateSelected As EventHandler
 
         Public Property DateTime As Date
             Get
-                Return SelectionStart
+                Return mDate
             End Get
             Set(value As Date)
                 SetDate(value)
@@ -2205,24 +2333,152 @@ Namespace DevExpress.XtraEditors
 
         Public Property EditValue As Object
             Get
-                Return SelectionStart
+                Return mDate
             End Get
             Set(value As Object)
                 If TypeOf value Is Date Then SetDate(DirectCast(value, Date))
             End Set
         End Property
 
-        Public Property HotDate As Date?
-        Public Shadows Property BorderStyle As BorderStyles
-        Public Property WeekNumberRule As WeekNumberRule
+        Public ReadOnly Property SelectionStart As Date
+            Get
+                Return mDate
+            End Get
+        End Property
 
-        Public Event EditValueChanged As EventHandler
-        Public Event DateTimeChanged As EventHandler
+        Public ReadOnly Property SelectionEnd As Date
+            Get
+                Return mDate
+            End Get
+        End Property
 
-        Protected Overrides Sub OnDateChanged(drevent As DateRangeEventArgs)
-            MyBase.OnDateChanged(drevent)
+        Public Sub SetDate(value As Date)
+            value = value.Date
+            mMonth = New Date(value.Year, value.Month, 1)
+            Invalidate()
+            If value = mDate Then Return
+            mDate = value
+            OnDateChanged()
+        End Sub
+
+        Protected Overridable Sub OnDateChanged()
             RaiseEvent EditValueChanged(Me, EventArgs.Empty)
             RaiseEvent DateTimeChanged(Me, EventArgs.Empty)
+        End Sub
+
+        Private ReadOnly Property FirstShown As Date
+            Get
+                Dim first = CInt(Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek)
+                Return mMonth.AddDays(-((CInt(mMonth.DayOfWeek) - first + 7) Mod 7))
+            End Get
+        End Property
+
+        Private ReadOnly Property WeekColumnWidth As Integer
+            Get
+                Return If(ShowWeekNumbers, Math.Max(18, ClientSize.Width \ 9), 0)
+            End Get
+        End Property
+
+        Private Function CellSize() As Size
+            Return New Size(Math.Max(14, (ClientSize.Width - WeekColumnWidth) \ 7), Math.Max(12, Math.Min(22, (ClientSize.Height - HeaderHeight - 18) \ 6)))
+        End Function
+
+        ''' <summary>What lies at a point: a day, a week number or the header.</summary>
+        Friend Function HitAt(x As Integer, y As Integer, ByRef day As Date) As Calendar.CalendarHitInfoType
+            Dim cs = CellSize()
+            Dim top = HeaderHeight + 18
+            If y < HeaderHeight Then Return Calendar.CalendarHitInfoType.Header
+            If y < top Then Return Calendar.CalendarHitInfoType.Unknown
+            Dim row = (y - top) \ cs.Height
+            If row > 5 Then Return Calendar.CalendarHitInfoType.Unknown
+            If x < WeekColumnWidth Then
+                day = FirstShown.AddDays(row * 7)
+                Return Calendar.CalendarHitInfoType.WeekNumber
+            End If
+            Dim col = (x - WeekColumnWidth) \ cs.Width
+            If col > 6 Then Return Calendar.CalendarHitInfoType.Unknown
+            day = FirstShown.AddDays(row * 7 + col)
+            Return Calendar.CalendarHitInfoType.Item
+        End Function
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            MyBase.OnMouseDown(e)
+            Focus()
+            If e.Button <> MouseButtons.Left Then Return
+            If e.Y < HeaderHeight Then
+                If e.X < 24 Then
+                    mMonth = mMonth.AddMonths(-1)
+                    Invalidate()
+                ElseIf e.X > ClientSize.Width - 24 Then
+                    mMonth = mMonth.AddMonths(1)
+                    Invalidate()
+                End If
+                Return
+            End If
+            Dim d As Date
+            If HitAt(e.X, e.Y, d) = Calendar.CalendarHitInfoType.Item Then
+                SetDate(d)
+                RaiseEvent DateSelected(Me, EventArgs.Empty)
+            End If
+        End Sub
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            MyBase.OnKeyDown(e)
+            Dim delta = 0
+            Select Case e.KeyCode
+                Case Keys.Left : delta = -1
+                Case Keys.Right : delta = 1
+                Case Keys.Up : delta = -7
+                Case Keys.Down : delta = 7
+                Case Keys.Enter
+                    RaiseEvent DateSelected(Me, EventArgs.Empty)
+                    e.Handled = True
+            End Select
+            If delta <> 0 Then
+                SetDate(mDate.AddDays(delta))
+                e.Handled = True
+            End If
+        End Sub
+
+        Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+            Select Case keyData And Keys.KeyCode
+                Case Keys.Left, Keys.Right, Keys.Up, Keys.Down : Return True
+            End Select
+            Return MyBase.IsInputKey(keyData)
+        End Function
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim g = e.Graphics
+            Dim w = ClientSize.Width
+            g.FillRectangle(SystemBrushes.ActiveCaption, 0, 0, w, HeaderHeight)
+            Dim flags = TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter
+            TextRenderer.DrawText(g, mMonth.ToString("MMMM yyyy"), Font, New Rectangle(0, 0, w, HeaderHeight), SystemColors.ActiveCaptionText, flags)
+            TextRenderer.DrawText(g, "<", Font, New Rectangle(0, 0, 24, HeaderHeight), SystemColors.ActiveCaptionText, flags)
+            TextRenderer.DrawText(g, ">", Font, New Rectangle(w - 24, 0, 24, HeaderHeight), SystemColors.ActiveCaptionText, flags)
+            Dim cs = CellSize()
+            Dim wc = WeekColumnWidth
+            Dim names = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortestDayNames
+            Dim first = FirstShown
+            For c = 0 To 6
+                TextRenderer.DrawText(g, names(CInt(first.AddDays(c).DayOfWeek)), Font, New Rectangle(wc + c * cs.Width, HeaderHeight, cs.Width, 18), SystemColors.GrayText, flags)
+            Next
+            Dim top = HeaderHeight + 18
+            Dim cal = Globalization.CultureInfo.CurrentCulture.Calendar
+            For r = 0 To 5
+                If wc > 0 Then
+                    Dim wk = cal.GetWeekOfYear(first.AddDays(r * 7), Globalization.CalendarWeekRule.FirstFourDayWeek, Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek)
+                    TextRenderer.DrawText(g, wk.ToString(), Font, New Rectangle(0, top + r * cs.Height, wc, cs.Height), SystemColors.GrayText, flags)
+                End If
+                For c = 0 To 6
+                    Dim d = first.AddDays(r * 7 + c)
+                    Dim rect As New Rectangle(wc + c * cs.Width, top + r * cs.Height, cs.Width, cs.Height)
+                    If d = mDate Then g.FillRectangle(SystemBrushes.Highlight, rect)
+                    If d = Date.Today Then g.DrawRectangle(Pens.Red, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
+                    Dim color = If(d = mDate, SystemColors.HighlightText, If(d.Month = mMonth.Month, ForeColor, SystemColors.GrayText))
+                    TextRenderer.DrawText(g, d.Day.ToString(), Font, rect, color, flags)
+                Next
+            Next
         End Sub
     End Class
 End Namespace
