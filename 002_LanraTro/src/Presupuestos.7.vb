@@ -102,7 +102,7 @@ Partial Public Class Presupuestos
     ''' </summary>
     Private Sub GridLookUpEditEntidades_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles GridLookUpEditEntidades.ButtonClick
         Dim k As Boolean
-        Dim id As Integer
+        Dim id As String
 
         Select Case e.Button.Index
             Case 0
@@ -112,9 +112,9 @@ Partial Public Class Presupuestos
                 TablaBuscar = "Clientes"
                 LLAMAR_BUSQUEDA()
             Case 3
-                If GridLookUpEditEntidades.Text.StartsWith("N/A") Or GridLookUpEditEntidades.Text = "" Then Exit Sub
+                If GridLookUpEditEntidades.Text.StartsWith("N/A") Or GridLookUpEditEntidades.Text.StartsWith("[") Or GridLookUpEditEntidades.Text = "" Then Exit Sub
                 k = ModoAddSimple
-                id = CInt(IdRegistroActual)
+                id = IdRegistroActual
 
                 ModoAddSimple = False
                 IdRegistroActual = GridLookUpEditEntidades.EditValue
