@@ -176,6 +176,8 @@ INSERT INTO [CONDICIONES IB] (ID_IB, IB) VALUES (1, 'N/A'), (2, 'Convenio Multil
 INSERT INTO [TASAS IVA] (ID_TI, TI) VALUES (1, 21), (2, 10.5), (3, 27), (4, 0), (5, 99);
 INSERT INTO [MONEDAS] (ID_MONEDA, MONEDA, NOMBRE, CODIGO, SIMBOLO, COTIZACION) VALUES
 (1, 'PESOS', '1-Pesos', 'P', '$', 1), (2, 'DOLARES', '2-Dólares', 'D', 'U$S', 1);
+-- The dollar rate LEER_COT_DOLAR reads (Dolar enters new ones); vouchers take its date.
+INSERT INTO [DOLAR] (FECHA, HORA, VALOR) VALUES ('2024-01-02', '09:00 AM', 1000);
 
 INSERT INTO [TIPO COMPROBANTES] (ID_TC, TC, DESCRIPCION) VALUES
 (1, 'FC', 'Factura'), (2, 'NC', 'Nota de Crédito'), (3, 'ND', 'Nota de Débito'),

@@ -375,7 +375,21 @@ Partial Module USR_SQL
         Dim BCConectar As New SqlConnection(CadenaConexionSQLWindows)
         Dim BCDataSet As New DataSet
         Dim BCBanderaExisteCot As Boolean = False
-        Return False
+        ' The last rate entered (Dolar) gives cdValorDolar, cdFecha and cdHora.
+        Try
+            Dim BCAdapter As New SqlDataAdapter("select TOP 1 FECHA,HORA,VALOR from [DOLAR] order by FECHA desc", BCConectar)
+            BCAdapter.Fill(BCDataSet)
+            If BCDataSet.Tables(0).Rows.Count > 0 Then
+                cdFecha = SIS_FuncionesGenerales.FORMATO_FECHA(BCDataSet.Tables(0).Rows(0)("FECHA"))
+                cdHora = BCDataSet.Tables(0).Rows(0)("HORA").ToString
+                cdValorDolar = CDbl(BCDataSet.Tables(0).Rows(0)("VALOR"))
+                BCBanderaExisteCot = True
+            End If
+        Catch
+            PROCESAR_ERROR("LEER_COT_DOLAR", CStr(Err.Number), Err.Description, True, False)
+            Err.Clear()
+        End Try
+        Return BCBanderaExisteCot
     End Function
 
 #End Region
