@@ -38,7 +38,7 @@ Module KRN_FacturacionElectronica
     Public feNro As Double
     Public feCRT, feKEY As String
 
-    Public wsfev1 As wsfev1
+    Public wsfev1 As LANDELIX.BIWSFEV1
     Public wsPadron As wsPadron
 
     Public StatusFE As String
@@ -55,10 +55,10 @@ Module KRN_FacturacionElectronica
     ''' previous instance. Every CONSULTAR_CAE* routine and PROXIMA_NUMERACION_FE call this.
     ''' </summary>
     Public Sub INICIAR_FE()
-        If ModoPruebas Then : URLWSAA = "https://wsaahomo.afip.gov.ar/ws/services/LoginCms" : URLWSW = "https://wswhomo.afip.gov.ar/wsfev1/service.asmx"
-        Else : URLWSAA = "https://wsaa.afip.gov.ar/ws/services/LoginCms" : URLWSW = "https://servicios1.afip.gov.ar/wsfev1/service.asmx" : End If
-
-        wsfev1 = New wsfev1()
+        ' The addresses of the mode are LANDELIX's settings (the program's .config).
+        wsfev1 = New LANDELIX.BIWSFEV1()
+        wsfev1.ModoProduccion = Not ModoPruebas
+        URLWSAA = wsfev1.URLWSAA : URLWSW = wsfev1.URL
     End Sub
 
     ''' <summary>
@@ -91,7 +91,7 @@ Module KRN_FacturacionElectronica
 
         Cae = "" : VencimientoCae = "" : Observaciones = "" : UltNro = 0.0# : Nro = 10 : TipoCbte = 1 : Fecha = DateTime.Today.ToString("yyyyMMdd")
 
-        Dim wsfev1 As New wsfev1()
+        Dim wsfev1 As New LANDELIX.BIWSFEV1()
 
         wsfev1.CUIT = 20220494463 : wsfev1.URL = URLWSW ' Establecemos la URL del web service
 
@@ -131,7 +131,7 @@ Module KRN_FacturacionElectronica
 
     '=====================================================================================================================
     'MANEJO FE ======================================================================
-    Function LOGIN_CE(ByVal wsfev1 As wsfev1) As Boolean
+    Function LOGIN_CE(ByVal wsfev1 As LANDELIX.BIWSFEV1) As Boolean
 
 
         With New KRN_INI.ArchivosIni(PathPRG & "config.ini")
@@ -198,7 +198,7 @@ Module KRN_FacturacionElectronica
     ''' is already set. Returns True only when the result is "A" and a second query returns the same
     ''' CAE and due date.
     ''' </summary>
-    Function AUTORIZAR_FE(ByVal wsfev1 As wsfev1, ByVal PtoVta As String, ByVal TipoComprobante As String) As Boolean
+    Function AUTORIZAR_FE(ByVal wsfev1 As LANDELIX.BIWSFEV1, ByVal PtoVta As String, ByVal TipoComprobante As String) As Boolean
         Dim Resultado, Cae, VencimientoCae, Observaciones As String
 
         ' CAE fields are cleared first, so a failed call never leaves the previous voucher's CAE
@@ -375,7 +375,7 @@ Module KRN_FacturacionElectronica
                 ' Single quotes are doubled because the reference is placed inside an SQL string
                 ' literal. The stored date is sent as yyyyMMdd.
                 Dim fechaCbteAsociado As String = Format(Convert.ToDateTime(FORMATO_FECHA(DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,FECHA FROM [CP] where REFERENCIA='" & Replace(Referencia, "'", "''") & "'", "FECHA"))), "yyyyMMdd")
-                wsfev1.AgregaCompAsoc(TipoCompAsoc, CType(ComprobantesItem.txtNroTalonario.Text, Integer), CType(ComprobantesItem.txtNumeroRef.Text, Integer), Replace(PARAMETRO_SISTEMA("CUIT"), "-", ""), fechaCbteAsociado)
+                wsfev1.agregaCbteAsoc(TipoCompAsoc, CType(ComprobantesItem.txtNroTalonario.Text, Integer), CType(ComprobantesItem.txtNumeroRef.Text, Integer), Replace(PARAMETRO_SISTEMA("CUIT"), "-", ""), fechaCbteAsociado)
             End If
 
             'PARA FACTURAS DE CREDITO ELECTRONICA
@@ -406,7 +406,7 @@ Module KRN_FacturacionElectronica
                     Dim fechaCbteAsociado As String = Format(Convert.ToDateTime(FORMATO_FECHA(DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,FECHA FROM [CP] where REFERENCIA='" & Replace(ReferenciaElec, "'", "''") & "'", "FECHA"))), "yyyyMMdd")
                     ' After the link, optional field 22 is sent as "S" when the first motive
                     ' option is selected, and "N" otherwise.
-                    wsfev1.AgregaCompAsoc(TipoCompElec, CType(ComprobantesItem.txtNroTalonario.Text, Integer), CType(ComprobantesItem.txtNumeroRef.Text, Integer), Replace(PARAMETRO_SISTEMA("CUIT"), "-", ""), fechaCbteAsociado)
+                    wsfev1.agregaCbteAsoc(TipoCompElec, CType(ComprobantesItem.txtNroTalonario.Text, Integer), CType(ComprobantesItem.txtNumeroRef.Text, Integer), Replace(PARAMETRO_SISTEMA("CUIT"), "-", ""), fechaCbteAsociado)
 
                     'parametro obligatorio FCE
                     If ComprobantesItem.RadioGroupMotivoNC.SelectedIndex = 0 Then : wsfev1.AgregaOpcional("22", "S") : Else : wsfev1.AgregaOpcional("22", "N") : End If
@@ -549,7 +549,7 @@ Module KRN_FacturacionElectronica
         'en caea no se informa TipoCbte
 
         'hay q iniciar
-        wsfev1 = New wsfev1()
+        wsfev1 = New LANDELIX.BIWSFEV1()
 
         wsfev1.CUIT = 20220494463 : wsfev1.URL = URLWSW ' Establecemos la URL del web service
 
@@ -1185,7 +1185,7 @@ SortieProc:
         Dim CAES As Object
 
         ' Crear el objeto wsfev1 para utilizar el web service
-        Dim wsfev1 As New wsfev1()
+        Dim wsfev1 As New LANDELIX.BIWSFEV1()
 
         wsfev1.CUIT = 20205675451 : wsfev1.URL = "https://wswhomo.afip.gov.ar/wsfev1/service.asmx"
 
@@ -1386,7 +1386,7 @@ SortieProc:
         Dim Fecha2 As Date
         Fecha2 = Format(DateDiff(DateInterval.Day, 30, Now(), "yyyymmdd"), "")
 
-        wsfev1 = New wsfev1
+        wsfev1 = New LANDELIX.BIWSFEV1
 
         wsfev1.CUIT = 20220494463 : wsfev1.URL = URLWSW ' Establecemos la URL del web service
         wsfev1.Depurar = True ' para generar un archivo de depuración

@@ -46,14 +46,14 @@ Module KRN_PadronWeb
             ' Day 0 of the next month is the last day of this month, so February 2024 gives 29 and
             ' "20240229". The first two characters of the formatted date are taken as the day.
             FechaPadronHasta = iAñoActual & MASCARA_CEROS(iMesActual, 2) & Mid(MASCARA_CEROS(DateSerial(Year(pFecha), Month(pFecha) + 1, 0), 2), 1, 2)
-            Dim objAPIAFIP As New BIPadronARBA
+            Dim objAPIAFIP As New FEAFIPLib.wsPadronARBA
             objAPIAFIP.user = "<USER>"
             objAPIAFIP.password = "<PASSWORD>"
             objAPIAFIP.ModoProduccion = True
             ' CDbl throws on a CUIT with hyphens, which leads to the catch and -99.
             If objAPIAFIP.ConsultaAlicuota(FechaPadronDesde, FechaPadronHasta, CDbl(CUIT)) Then
-                CoefRetIB = objAPIAFIP.ConsultaRespuesta.AlicuotaRetencion.ToString
-                CoefPercIB = objAPIAFIP.ConsultaRespuesta.AlicuotaPercepcion.ToString
+                CoefRetIB = objAPIAFIP.ConsultaAlicuotaRespuesta.AlicuotaRetencion.ToString
+                CoefPercIB = objAPIAFIP.ConsultaAlicuotaRespuesta.AlicuotaPercepcion.ToString
             End If
 
             objAPIAFIP = Nothing

@@ -10,7 +10,6 @@ Imports DevExpress.XtraNavBar
 Imports DevExpress.XtraBars
 Imports FiscalPrinterLib
 Imports System.Data.SqlClient
-Imports Interop.FEAFIPLib
 Imports DevExpress.XtraGauges.Core.Base
 Imports DevExpress.XtraGauges.Win.Gauges.Digital
 Imports DevExpress.XtraGauges.Core.Model

@@ -53,7 +53,7 @@ Module Afip
         Dim Estado As Integer = 200
         Dim Tipo As String = "text/xml; charset=utf-8"
         Dim Respuesta() As Byte
-        If Padron.Atiende(Contexto.Request, Pedido, Respuesta, Tipo) Then
+        If Padron.Atiende(Contexto.Request, Pedido, Respuesta, Tipo, Estado) Then
         Else
             Dim Operacion As XElement = XDocument.Parse(Pedido).Root.Element(Soap + "Body").Elements().First()
             Dim Cuerpo As XElement

@@ -1,7 +1,8 @@
 ' STAND-IN for the tax registries that 002 queries (part of the Afip stand-in, see Afip.vb):
 '   POST /padron/arba        ARBA's rate query (form fields user, password, fechaDesde, fechaHasta, cuit):
 '                            answers the perception and retention rates of the contributor.
-'   GET  /padron/constancia  AFIP's registration record (?cuit=...): answers it as a one-page PDF.
+'   GET  /padron/constancia  AFIP's registration record (?cuit=...): answers it as a one-page PDF, or
+'                            404 when the CUIT is not registered.
 ' The registry is the XML file given at start (default padron.xml), one <contribuyente> element per
 ' CUIT with the attributes denominacion, condicionIva, domicilio, alicuotaPercepcion, alicuotaRetencion,
 ' grupoPercepcion and grupoRetencion. A CUIT that is not there is answered as not registered.
@@ -24,7 +25,7 @@ Module Padron
     End Function
 
     ''' <summary>True when the request is a registry query; Respuesta and Tipo then hold the answer.</summary>
-    Function Atiende(ByVal Pedido As HttpListenerRequest, ByVal Cuerpo As String, ByRef Respuesta() As Byte, ByRef Tipo As String) As Boolean
+    Function Atiende(ByVal Pedido As HttpListenerRequest, ByVal Cuerpo As String, ByRef Respuesta() As Byte, ByRef Tipo As String, ByRef Estado As Integer) As Boolean
         Select Case Pedido.Url.AbsolutePath.ToLowerInvariant()
             Case "/padron/arba"
                 Dim Campos As Specialized.NameValueCollection = Web.HttpUtility.ParseQueryString(Cuerpo)
@@ -50,16 +51,17 @@ Module Padron
             Case "/padron/constancia"
                 Dim Cuit As String = Pedido.QueryString("cuit") & ""
                 Dim Registro As XElement = Contribuyente(Cuit)
-                Dim Lineas As New List(Of String) From {"Constancia de inscripcion", "CUIT: " & Cuit}
                 If Registro Is Nothing Then
-                    Lineas.Add("La CUIT no se encuentra registrada.")
-                Else
-                    Lineas.Add("Denominacion: " & CStr(Registro.Attribute("denominacion")))
-                    Lineas.Add("Condicion frente al IVA: " & CStr(Registro.Attribute("condicionIva")))
-                    Lineas.Add("Domicilio fiscal: " & CStr(Registro.Attribute("domicilio")))
+                    Estado = 404
+                    Respuesta = Encoding.UTF8.GetBytes("La CUIT " & Cuit & " no se encuentra registrada.")
+                    Tipo = "text/plain; charset=utf-8"
+                    Return True
                 End If
-                Lineas.Add("Fecha de emision: " & Date.Today.ToString("dd/MM/yyyy"))
-                Respuesta = Pdf(Lineas)
+                Respuesta = Pdf(New List(Of String) From {"Constancia de inscripcion", "CUIT: " & Cuit,
+                    "Denominacion: " & CStr(Registro.Attribute("denominacion")),
+                    "Condicion frente al IVA: " & CStr(Registro.Attribute("condicionIva")),
+                    "Domicilio fiscal: " & CStr(Registro.Attribute("domicilio")),
+                    "Fecha de emision: " & Date.Today.ToString("dd/MM/yyyy")})
                 Tipo = "application/pdf"
                 Return True
         End Select
