@@ -1,0 +1,46 @@
+Imports System.Globalization
+Imports System.Threading
+Imports LanraTro
+
+' The tests share the program's module variables (the session, the connection), so they run one
+' at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The session the program opens at its start, on the test database that test.sh loads
+''' (LanraTroTest): es-AR as on the program's machines, the connection, the seeded user's login
+''' (LoginForm) and the ids PantallaPrincipal_Load derives from it.
+''' </summary>
+Friend Module SesionDePrueba
+
+    Friend ReadOnly Property CadenaDePrueba As String
+        Get
+            Return "Database=LanraTroTest;Uid=" & USR_VariablesGlobalesProyecto.UserSQL & ";Pwd=" &
+                USR_VariablesGlobalesProyecto.PasswordSQL & ";Data Source=127.0.0.1\SQLEXPRESS;Persist Security Info=TRUE;"
+        End Get
+    End Property
+
+    Friend Sub Iniciar()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-AR")
+        USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = CadenaDePrueba
+        Assert.True(LoginForm.VALIDAR_USUARIO("SUPERVISOR", "supervisor"))
+        USR_VariablesGlobalesProyecto.msEntidad = USR_SQL.DEVOLUCION_PRIMARIA("VISTA SUCURSALES", "SUCURSAL", "EMPRESA", USR_VariablesGlobalesProyecto.msSucursalUsuario, True)
+        USR_VariablesGlobalesProyecto.IdUsuarioActivo = USR_SQL.DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", USR_VariablesGlobalesProyecto.msUsuarioActivo, True)
+        USR_VariablesGlobalesProyecto.IdSucursalActiva = USR_SQL.DEVOLUCION_PRIMARIA("VISTA USUARIOS", "ALIAS", "ID_SUCURSAL", USR_VariablesGlobalesProyecto.msUsuarioActivo, True)
+        USR_VariablesGlobalesProyecto.IdPerfilUsuario = USR_SQL.DEVOLUCION_PRIMARIA("PERFILES USUARIOS", "PERFIL", "ID_PERFIL", USR_VariablesGlobalesProyecto.msPerfilUsuario, True)
+    End Sub
+
+    ''' <summary>The rows a query gives on the test database, with its values as parameters.</summary>
+    Friend Function Consultar(ByVal Sql As String, ParamArray Valores() As Object) As DataTable
+        Using Conexion As New SqlClient.SqlConnection(CadenaDePrueba), Comando As New SqlClient.SqlCommand(Sql, Conexion)
+            For i As Integer = 0 To Valores.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Valores(i))
+            Next
+            Dim Tabla As New DataTable()
+            Using Adaptador As New SqlClient.SqlDataAdapter(Comando)
+                Adaptador.Fill(Tabla)
+            End Using
+            Return Tabla
+        End Using
+    End Function
+End Module
