@@ -4,7 +4,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build LanraTro.slnx -nologo -v q -clp:NoSummary
 # MariaDB and the SQL Server stand-in, with a fresh test database (tests/SqlServerTests.vb).
-bash stubs/SqlServer/start.sh --database LanraTroTest --reload
+bash stubs/SqlServer/start.sh --database "${LANRATRO_TEST_DB:-LanraTroTest}" --reload
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
 # The tests that open the program's forms need a screen: a virtual one (Xvfb).

@@ -8,8 +8,7 @@ Imports LanraTro
 Public Class LoginTests
 
     Public Sub New()
-        USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = "Database=LanraTroTest;Uid=" & USR_VariablesGlobalesProyecto.UserSQL &
-            ";Pwd=" & USR_VariablesGlobalesProyecto.PasswordSQL & ";Data Source=127.0.0.1\SQLEXPRESS;Persist Security Info=TRUE;"
+        USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = SesionDePrueba.CadenaDePrueba
         USR_VariablesGlobalesProyecto.msUsuarioActivo = "?"
         USR_VariablesGlobalesProyecto.msPerfilUsuario = "?"
         USR_VariablesGlobalesProyecto.msSucursalUsuario = "?"

@@ -13,9 +13,16 @@ Imports LanraTro
 ''' </summary>
 Friend Module SesionDePrueba
 
+    ''' <summary>LanraTroTest, or the database test.sh names in LANRATRO_TEST_DB.</summary>
+    Friend ReadOnly Property BaseDePrueba As String
+        Get
+            Return If(Environment.GetEnvironmentVariable("LANRATRO_TEST_DB"), "LanraTroTest")
+        End Get
+    End Property
+
     Friend ReadOnly Property CadenaDePrueba As String
         Get
-            Return "Database=LanraTroTest;Uid=" & USR_VariablesGlobalesProyecto.UserSQL & ";Pwd=" &
+            Return "Database=" & BaseDePrueba & ";Uid=" & USR_VariablesGlobalesProyecto.UserSQL & ";Pwd=" &
                 USR_VariablesGlobalesProyecto.PasswordSQL & ";Data Source=127.0.0.1\SQLEXPRESS;Persist Security Info=TRUE;"
         End Get
     End Property

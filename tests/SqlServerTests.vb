@@ -9,14 +9,10 @@ Imports LanraTro
 ''' </summary>
 Public Class SqlServerTests
 
-    Private Const BaseDePrueba As String = "LanraTroTest"
-
     Public Sub New()
         ' As 001_VELNEVEX builds it (Database=..;Uid=..;Pwd=..;Data Source=<IP>\<INSTANCIA>;...).
         USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = "Database=" & BaseDePrueba & ";Uid=" & USR_VariablesGlobalesProyecto.UserSQL &
             ";Pwd=" & USR_VariablesGlobalesProyecto.PasswordSQL & ";Data Source=127.0.0.1\SQLEXPRESS;Persist Security Info=TRUE;"
-        ' Until 002_LanraTro/database/03_procedures.sql is there.
-        Ejecutar("CREATE PROCEDURE IF NOT EXISTS prTIME_SERVER(OUT Retorno DATETIME) SET Retorno = NOW()")
     End Sub
 
     Private Shared Function Ejecutar(sql As String, ParamArray valores As Object()) As DataTable
