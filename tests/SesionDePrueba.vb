@@ -51,3 +51,38 @@ Friend Module SesionDePrueba
         End Using
     End Function
 End Module
+
+''' <summary>
+''' Answers the message boxes (MsgBox, XtraMessageBox) that the program's code shows while a test
+''' runs, in order; with no answer left, a box is closed with OK. Mono's boxes are forms of the
+''' process, so a timer of the test's thread finds them in Application.OpenForms.
+''' </summary>
+Friend Class RespuestasDeMensajes
+    Implements IDisposable
+
+    Private ReadOnly Respuestas As New Queue(Of DialogResult)
+    Private WithEvents Reloj As New System.Windows.Forms.Timer With {.Interval = 50}
+    Friend ReadOnly Textos As New List(Of String)
+
+    Friend Sub New(ParamArray Respuestas() As DialogResult)
+        For Each r In Respuestas
+            Me.Respuestas.Enqueue(r)
+        Next
+        Reloj.Start()
+    End Sub
+
+    Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+        For Each f As Form In Application.OpenForms
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Dim Mensaje = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Textos.Add(If(Mensaje Is Nothing, f.Text, CStr(Mensaje.GetValue(f))))
+                f.DialogResult = If(Respuestas.Count > 0, Respuestas.Dequeue(), DialogResult.OK)
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Reloj.Dispose()
+    End Sub
+End Class
