@@ -33,7 +33,11 @@ Module KRN_INI
 
             Try
                 Dim lineas As New List(Of String)
-                If File.Exists(lpFileName) Then lineas.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
+                ' Mono's File.Exists does not map a Windows path (MONO_IOMAP): a missing file is a new one.
+                Try
+                    lineas.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
+                Catch ex As FileNotFoundException
+                End Try
                 Dim iSeccion As Integer = lineas.FindIndex(Function(l) String.Equals(NombreSeccion(l), _
                   lpApplicationName.Trim, StringComparison.OrdinalIgnoreCase))
                 If iSeccion < 0 Then
