@@ -207,7 +207,9 @@ INSERT INTO [CENTRO COSTO] (CC, GRUPO, GESTION) VALUES ('N/A', 'N/A', 'N/A');
 INSERT INTO [BANCOS] (BANCO, ID_LOCALIDAD) VALUES ('N/A', 1);
 INSERT INTO [TIPO CUENTAS BANCO] (TCB) VALUES ('Cuenta Corriente'), ('Caja de Ahorro');
 INSERT INTO [TIPO CUENTAS] (TIP_CTA) VALUES ('N/A');
-INSERT INTO [PLAN CUENTAS] (PLAN_NRO, PLAN_NOMBRE, PLAN_SUMA, RECIBE_B) VALUES ('999999999', 'ACTIVO', '0', 0);
+-- The entities' default account (AbmEntidades: customers by PLAN_NRO, suppliers by PLAN_NOMBRE);
+-- its combo lists the accounts that take entries.
+INSERT INTO [PLAN CUENTAS] (PLAN_NRO, PLAN_NOMBRE, PLAN_SUMA, RECIBE_B) VALUES ('999999999', 'ACTIVO', '0', 1);
 
 -- ---------------------------------------------------------------- entities
 -- The 'N/A' supplier the article screens fall back to ('N/A (00-00000000-0)').

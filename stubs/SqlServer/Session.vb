@@ -303,7 +303,7 @@ Friend Class Session
         End If
         Dim isQuery As Boolean = verb = "SELECT" OrElse verb = "(" OrElse verb = "WITH"
         If _fmtOnly AndAlso Not isQuery Then Return
-        Dim st As Statement = Translator.Translate(tokens, parameters)
+        Dim st As Statement = Translator.Translate(tokens, parameters, AddressOf TableName)
         If _settings.Verbose Then Console.WriteLine("  -> " & st.Sql)
         Using cmd As New MySqlCommand(st.Sql, _db)
             For Each v In st.Values
@@ -325,6 +325,27 @@ Friend Class Session
             End Using
         End Using
     End Sub
+
+    ' Each database's tables and views, their spelling by their name in any case (read again when a
+    ' name is missing, as after a reload).
+    Private Shared ReadOnly _tables As New Concurrent.ConcurrentDictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
+
+    Private Function TableName(name As String) As String
+        Dim names As Dictionary(Of String, String) = Nothing
+        Dim actual As String = Nothing
+        If _tables.TryGetValue(_database, names) AndAlso names.TryGetValue(name, actual) Then Return actual
+        names = New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        Using cmd As New MySqlCommand("SELECT TABLE_NAME FROM information_schema.TABLES WHERE TABLE_SCHEMA = DATABASE()", _db)
+            Using rdr As MySqlDataReader = cmd.ExecuteReader()
+                While rdr.Read()
+                    names(rdr.GetString(0)) = rdr.GetString(0)
+                End While
+            End Using
+        End Using
+        _tables(_database) = names
+        names.TryGetValue(name, actual)
+        Return actual
+    End Function
 
     ''' <summary>Ends a response: the last DONE loses its MORE bit, or a final DONE is written.</summary>
     Private Sub Finish(w As TdsWriter, doneToken As Integer, failed As Boolean)

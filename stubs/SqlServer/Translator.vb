@@ -183,13 +183,14 @@ Friend Module Translator
     ''' Rewrites one statement for MariaDB and binds its parameters: each @name found in
     ''' parameters becomes a positional ? whose value is added to Values, in text order.
     ''' </summary>
-    Public Function Translate(tokens As List(Of SqlToken), parameters As Dictionary(Of String, Object)) As Statement
+    Public Function Translate(tokens As List(Of SqlToken), parameters As Dictionary(Of String, Object), Optional tableNames As Func(Of String, String) = Nothing) As Statement
         Dim t As New List(Of SqlToken)(tokens)
         RewriteInformationSchema(t)
         RewriteFunctions(t)
         RewriteTop(t)
         RewriteConcatenation(t)
         RewriteDeleteWithoutFrom(t)
+        RewriteTableNames(t, tableNames)
         Dim st As New Statement()
         Dim sb As New StringBuilder()
         For Each tok In t
@@ -205,6 +206,25 @@ Friend Module Translator
         st.Sql = sb.ToString()
         Return st
     End Function
+
+    Private ReadOnly TableWords As String() = {"FROM", "JOIN", "INTO", "UPDATE", "TABLE"}
+
+    ''' <summary>
+    ''' SQL Server does not tell [Entidades] from [ENTIDADES]; MariaDB's table names are
+    ''' case-sensitive. A name after FROM, JOIN, INTO, UPDATE or TABLE is written as the database
+    ''' spells it: tableNames gives that spelling, or Nothing when there is no such table or view.
+    ''' </summary>
+    Private Sub RewriteTableNames(t As List(Of SqlToken), tableNames As Func(Of String, String))
+        If tableNames Is Nothing Then Return
+        For i As Integer = 0 To t.Count - 1
+            If t(i).Kind <> TokenKind.QuotedName AndAlso t(i).Kind <> TokenKind.Word Then Continue For
+            Dim before As SqlToken = PreviousSignificant(t, i)
+            If before Is Nothing OrElse Not Array.Exists(TableWords, Function(w) before.Is_(w)) Then Continue For
+            Dim name As String = If(t(i).Kind = TokenKind.Word, t(i).Value, t(i).Value.Substring(1, t(i).Value.Length - 2))
+            Dim actual As String = tableNames(name)
+            If actual IsNot Nothing AndAlso actual <> name Then t(i) = New SqlToken(TokenKind.QuotedName, "[" & actual & "]")
+        Next
+    End Sub
 
     Private Function Replace(t As List(Of SqlToken), first As Integer, last As Integer, sql As String) As Integer
         t.RemoveRange(first, last - first + 1)
