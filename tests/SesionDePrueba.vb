@@ -23,7 +23,7 @@ Friend Module SesionDePrueba
     Friend ReadOnly Property CadenaDePrueba As String
         Get
             Return "Database=" & BaseDePrueba & ";Uid=" & USR_VariablesGlobalesProyecto.UserSQL & ";Pwd=" &
-                USR_VariablesGlobalesProyecto.PasswordSQL & ";Data Source=127.0.0.1\SQLEXPRESS;Persist Security Info=TRUE;"
+                USR_VariablesGlobalesProyecto.PasswordSQL & ";Data Source=" & If(Environment.GetEnvironmentVariable("LANRATRO_TEST_SERVER"), "127.0.0.1") & "\SQLEXPRESS;Persist Security Info=TRUE;"
         End Get
     End Property
 
