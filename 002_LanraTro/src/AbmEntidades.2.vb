@@ -354,7 +354,7 @@ Partial Public Class AbmEntidades
     ''' An empty CUIT is accepted. Any other text must pass CONTROL_CUIT, or focus stays in the
     ''' field.
     ''' </summary>
-    Private Sub txtCUIT_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtCUIT_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtCUIT.Validating
         If txtCUIT.Text = "" Then
             e.Cancel = False
             Exit Sub

@@ -30,7 +30,7 @@ Partial Public Class AbmEntidades
         End If
     End Sub
 
-    Private Sub txtRazonSocial_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtRazonSocial_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtEntidad.Validating
         If mbAddNewFlag Then
             ' Only new records are checked. Single quotes are doubled so a name containing an
             ' apostrophe stays inside the SQL literal.

@@ -203,6 +203,59 @@ Partial Public Class PantallaPrincipal
             GrillaPanel.FOCALIZAR_FILA()
         End If
     End Sub
+
+    ''' <summary>
+    ''' "Nuevo" supplier, as "Nuevo" customer.
+    ''' </summary>
+    Public Sub BarButtonItem33_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem33.ItemClick
+        If AUTORIZAR_PERMISO("CP_ADD_PROV") = False Then
+            XtraMessageBox.Show("No posee permisos para realizar esta acción.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        ModoAddSimple = True
+        EsProveedor = True
+        AbmEntidades.ShowDialog()
+        AbmEntidades.Dispose()
+        ModoAddSimple = False
+
+        If NombreTablaGrillaPanel = "Entidades" And (ValorNuevoSimple <> "") Then
+            ARBOL_MENU_ACTUALIZA_NODO("Proveedores")
+            GrillaPanel.FOCALIZAR_FILA()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' "Eliminar" supplier or customer: the row focused in the grid, while the list is on screen.
+    ''' </summary>
+    Private Sub BarButtonItem34_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem34.ItemClick, BarButtonItem41.ItemClick
+        If NombreTablaGrillaPanel = "Entidades" Then
+            Call GrillaPanel.ELIMINAR_FILA_ACTIVA()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Contacts ("Agenda Telefónica"): the tree's Contactos, a new contact, the focused one deleted.
+    ''' </summary>
+    Private Sub BarButtonItem10_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem10.ItemClick
+        ARBOL_MENU_ACTUALIZA_NODO("Contactos")
+        POSICIONAR_NODO("Contactos")
+    End Sub
+
+    Private Sub BarButtonItem15_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem15.ItemClick
+        ModoAddSimple = True
+        IdRegistroActual = 0
+        AbmContactos.ShowDialog()
+        AbmContactos.Dispose()
+        ModoAddSimple = False
+
+        If NombreTablaGrillaPanel = "Contactos" Then ACTUALIZAR_GRILLA_PANEL(NombreTablaGrillaPanel)
+    End Sub
+
+    Private Sub BarButtonItem16_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem16.ItemClick
+        If NombreTablaGrillaPanel = "Contactos" Then
+            Call GrillaPanel.ELIMINAR_FILA_ACTIVA()
+        End If
+    End Sub
 #End Region
 
 #Region "Descargas y Mantenimiento"
