@@ -31,7 +31,7 @@ Namespace DevExpress.Data
             If row Is Nothing OrElse String.IsNullOrEmpty(member) Then Return row
             If TypeOf row Is DataRowView Then
                 Dim drv = DirectCast(row, DataRowView)
-                If drv.Row.Table.Columns.Contains(member) Then Return drv(member)
+                If drv.Row.Table.Columns.Contains(member) AndAlso (drv.IsNew OrElse drv.Row.RowState <> DataRowState.Detached) Then Return drv(member)
                 Return Nothing
             End If
             If TypeOf row Is DataRow Then

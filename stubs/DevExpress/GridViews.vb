@@ -537,6 +537,11 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Reads the rows again after the data changed, keeping the focused row.</summary>
         Friend Sub ReloadRows()
+            ' A new row that the data dropped (its table cleared) is no longer being added.
+            If TypeOf mNewRow Is DataRowView AndAlso Not DirectCast(mNewRow, DataRowView).IsNew AndAlso DirectCast(mNewRow, DataRowView).Row.RowState = DataRowState.Detached Then
+                mNewRow = Nothing
+                mRowModified = False
+            End If
             mReloading = True
             Try
                 ApplyFilterAndSort()
@@ -1324,14 +1329,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim ed = mActiveEditor
             If ed Is Nothing Then Return True
             If Not mEditorModified Then Return True
-            Dim ve As New BaseContainerValidateEditorEventArgs(ed.EditValue)
-            RaiseEvent ValidatingEditor(Me, ve)
-            If Not ve.Valid Then
-                ed.ErrorText = ve.ErrorText
-                If ve.ErrorText <> "" Then MessageBox.Show(ve.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Return False
-            End If
-            mEditorModified = False
+            ' The new item row becomes a row of the data as its first value is posted, before
+            ' ValidatingEditor: that handler may fill the row's other cells.
             Dim h = mEditorRowHandle
             If h = NewItemHandle AndAlso mNewRow Is Nothing Then
                 Dim editorRef = ed
@@ -1341,6 +1340,14 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mEditorRowHandle = h
                 mActiveEditor = editorRef
             End If
+            Dim ve As New BaseContainerValidateEditorEventArgs(ed.EditValue)
+            RaiseEvent ValidatingEditor(Me, ve)
+            If Not ve.Valid Then
+                ed.ErrorText = ve.ErrorText
+                If ve.ErrorText <> "" Then MessageBox.Show(ve.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            End If
+            mEditorModified = False
             SetRowCellValue(h, mEditorColumn, ve.Value)
             Return True
         End Function
