@@ -94,9 +94,10 @@ Partial Public Class ComprobantesConcepto
     End Sub
 
     Private Sub MOSTRAR_DOLARES(ByVal Mostrar As Boolean)
+        ' Both branches read cdValorDolar and cdFecha (the voucher keeps COT_FECHA in pesos too).
+        LEER_COT_DOLAR()
         If Mostrar Then
             LabelControl14.Visible = True
-            LEER_COT_DOLAR()
             ' "#.00" drops the leading zero, so 0.5 shows as ".50" and 1234.5 as "1234.50".
             txtCotMoneda.Text = Format(cdValorDolar, "#.00")
             txtCotMoneda.Visible = True

@@ -448,12 +448,13 @@ Partial Public Class ComprobantesItem
     End Sub
     Private Sub MOSTRAR_DOLARES(ByVal Mostrar As Boolean)
 
+        ' Both branches read cdValorDolar and cdFecha (the voucher keeps COT_FECHA in pesos too).
+        LEER_COT_DOLAR()
+
         If Mostrar Then
 
             ' mostrar las cotizaciones
             Me.LabelControl14.Visible = True
-            ' This must run before cdValorDolar and cdFecha are read below.
-            LEER_COT_DOLAR()
 
             ' "#.00" drops a leading zero: 0.5 shows as ".50" and 1234.5 as "1234.50".
             txtCotMoneda.Text = Format(cdValorDolar, "#.00")

@@ -191,11 +191,11 @@ Partial Public Class Remitos
     End Sub
 
     Private Sub MOSTRAR_DOLARES(ByVal Mostrar As Boolean)
+        ' Both branches read cdValorDolar and cdFecha. "#.00" gives 1234.5 -> "1234.50" and 0.5 -> ".50".
+        LEER_COT_DOLAR()
         If Mostrar Then
             LabelControl14.Visible = True
-            ' LEER_COT_DOLAR refreshes cdValorDolar and cdFecha only when showing dollars. Hiding
-            ' reuses the last values. "#.00" gives 1234.5 -> "1234.50" and 0.5 -> ".50".
-            LEER_COT_DOLAR() : txtCotMoneda.Text = Format(cdValorDolar, "#.00") : txtCotMoneda.Visible = True
+            txtCotMoneda.Text = Format(cdValorDolar, "#.00") : txtCotMoneda.Visible = True
             LabelControl21.Visible = True : txtFechaCot.Text = cdFecha : txtFechaCot.Visible = True
         Else
             LabelControl14.Visible = False
