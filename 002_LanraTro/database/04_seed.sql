@@ -45,7 +45,7 @@ INSERT INTO [PARAMETROS SISTEMA] (SISTEMA, CODIGO, PARAMETRO, TIPO, VALOR, LISTA
 ('EMP', 'LN3', 'Leyenda línea 3', 'C', 'IVA Responsable Inscripto', 'EDITABLE'),
 ('EMP', 'EMP_TIT', 'Titular de cuentas', 'C', 'EMPRESA DE PRUEBA S.A.', 'EDITABLE'),
 ('EMP', 'DOM_TIT', 'Domicilio del titular', 'C', 'Av. Siempre Viva 123', 'EDITABLE'),
-('FISC', 'FECHACIERREIVA', 'Fecha de cierre de IVA', 'C', '01/01/2020', 'EDITABLE'),
+('FISC', 'FECHACIERREIVA', 'Fecha de cierre de IVA', 'C', '10', 'EDITABLE'),
 ('FISC', 'LEYENDAFISC', 'Leyenda fiscal', 'C', '', 'EDITABLE'),
 ('FISC', 'AGPERIB', 'Agente de percepción IB', 'C', 'N', 'LISTA:S;N'),
 ('FISC', 'AGRETIB', 'Agente de retención IB', 'C', 'N', 'LISTA:S;N'),
