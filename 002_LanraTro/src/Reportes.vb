@@ -96,7 +96,7 @@ Public Class Reportes : Inherits DevExpress.XtraEditors.XtraForm
                 Next
             End If
             mLogon.ConnectionInfo.UserID = "LanraTro"
-            mLogon.ConnectionInfo.Password = "<DB_PASSWORD>"
+            mLogon.ConnectionInfo.Password = USR_VariablesGlobalesProyecto.PasswordSQL
             ' ServerName is the path of a DSN file, not a host name; PathPRG "C:\App\" gives
             ' "C:\App\config2K5.dsn", so PathPRG must end with a separator.
             mLogon.ConnectionInfo.ServerName = USR_VariablesGlobalesProyecto.PathPRG & "config2K5.dsn"

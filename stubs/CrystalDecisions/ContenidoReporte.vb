@@ -15,6 +15,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public ReadOnly Parametros As New List(Of KeyValuePair(Of String, String))
         Public ReadOnly Tablas As New List(Of DataTable)
 
+        ''' <summary>A table with more columns is printed a row at a time, as "COLUMN: value" pairs.</summary>
+        Public Const COLUMNAS_GRILLA As Integer = 10
+
         ''' <summary>The text of a cell as the report prints it; a picture is drawn instead.</summary>
         Public Shared Function Texto(ByVal valor As Object) As String
             If valor Is Nothing OrElse IsDBNull(valor) Then Return ""
@@ -28,7 +31,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Function
 
         Public Sub EscribirPdf(ByVal archivo As String)
-            Dim anchoMax As Integer = Tablas.Select(Function(t) t.Columns.Count).DefaultIfEmpty(0).Max()
+            Dim anchoMax As Integer = Tablas.Select(Function(t) t.Columns.Count).Where(Function(n) n <= COLUMNAS_GRILLA).DefaultIfEmpty(0).Max()
             Dim pagina As iTextSharp.text.Rectangle = If(anchoMax > 6, iTextSharp.text.PageSize.A4.Rotate(), iTextSharp.text.PageSize.A4)
             Dim fTitulo = iTextSharp.text.FontFactory.GetFont(iTextSharp.text.FontFactory.HELVETICA_BOLD, 14)
             Dim fNegrita = iTextSharp.text.FontFactory.GetFont(iTextSharp.text.FontFactory.HELVETICA_BOLD, 8)
@@ -47,6 +50,17 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 For Each tabla In Tablas
                     doc.Add(New iTextSharp.text.Paragraph(" ", fTexto))
                     If tabla.Columns.Count = 0 Then Continue For
+                    If tabla.Columns.Count > COLUMNAS_GRILLA Then
+                        For Each fila As DataRow In tabla.Rows
+                            Dim registro As New iTextSharp.text.Paragraph With {.SpacingAfter = 6}
+                            For Each col As DataColumn In tabla.Columns
+                                registro.Add(New iTextSharp.text.Chunk(col.ColumnName & ": ", fNegrita))
+                                registro.Add(New iTextSharp.text.Chunk(Texto(fila(col)) & "   ", fTexto))
+                            Next
+                            doc.Add(registro)
+                        Next
+                        Continue For
+                    End If
                     Dim grilla As New iTextSharp.text.pdf.PdfPTable(tabla.Columns.Count) With {.WidthPercentage = 100, .HeaderRows = 1}
                     grilla.SetWidths(Anchos(tabla).Select(Function(a) CSng(a)).ToArray())
                     For Each col As DataColumn In tabla.Columns
@@ -147,7 +161,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
     End Class
 
-    ''' <summary>The report laid out on pages of one size, drawn one page at a time.</summary>
+    ''' <summary>
+    ''' The report laid out on pages of one size, in hundredths of an inch, and drawn one page at a
+    ''' time on a bitmap, which the viewer shows and the printer prints (Mono's printer graphics
+    ''' draw text at other sizes than they measure it). Text is broken into lines and cut to its
+    ''' cell when it is laid out, and drawn at a point.
+    ''' </summary>
     Friend Class PaginasReporte
 
         Private Shared ReadOnly fTitulo As New Font("Arial", 14, FontStyle.Bold)
@@ -164,7 +183,30 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
-        Public Sub New(ByVal c As ContenidoReporte, ByVal g As Graphics, ByVal bounds As Rectangle)
+        ''' <summary>Lays the report out within bounds, measured at 100 dots an inch.</summary>
+        Public Shared Function Armar(ByVal c As ContenidoReporte, ByVal bounds As Rectangle) As PaginasReporte
+            Using medida As New Bitmap(1, 1)
+                medida.SetResolution(100, 100)
+                Using g As Graphics = Graphics.FromImage(medida)
+                    Return New PaginasReporte(c, g, bounds)
+                End Using
+            End Using
+        End Function
+
+        ''' <summary>One page of the given size (hundredths of an inch) drawn at dpi dots an inch.</summary>
+        Public Function Hoja(ByVal pagina As Integer, ByVal tamaño As Size, ByVal dpi As Integer) As Bitmap
+            Dim bmp As New Bitmap(tamaño.Width * dpi \ 100, tamaño.Height * dpi \ 100)
+            bmp.SetResolution(dpi, dpi)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                ' Laid out in pixels of a 100 dot an inch bitmap; scaled as a whole, text and all.
+                g.ScaleTransform(dpi / 100.0F, dpi / 100.0F)
+                Dibujar(g, pagina)
+            End Using
+            Return bmp
+        End Function
+
+        Private Sub New(ByVal c As ContenidoReporte, ByVal g As Graphics, ByVal bounds As Rectangle)
             limites = bounds
             Dim y As Single = bounds.Top
             paginas.Add(New List(Of KeyValuePair(Of Single, Action(Of Graphics, Single))))
@@ -180,18 +222,33 @@ Namespace CrystalDecisions.CrystalReports.Engine
                             paginas.Last.Add(New KeyValuePair(Of Single, Action(Of Graphics, Single))(y, dibujo))
                             y += alto
                         End Sub
-            Dim linea = Sub(texto As String, fuente As Font)
-                            Dim alto As Single = g.MeasureString(texto, fuente, bounds.Width).Height
-                            poner(alto + 2, Sub(gr, yy) gr.DrawString(texto, fuente, Brushes.Black, New RectangleF(bounds.Left, yy, bounds.Width, alto)), Nothing, 0)
-                        End Sub
-            linea(c.Titulo, fTitulo)
+            Dim parrafo = Sub(texto As String, fuente As Font, bSeparador As Boolean)
+                              Dim alto As Single = fuente.GetHeight(g)
+                              Dim renglones As List(Of String) = Partir(g, texto, fuente, bounds.Width)
+                              For i As Integer = 0 To renglones.Count - 1
+                                  Dim renglon As String = renglones(i)
+                                  Dim bUltimo As Boolean = bSeparador AndAlso i = renglones.Count - 1
+                                  poner(alto + If(bUltimo, 4, 0), Sub(gr, yy)
+                                                                      gr.DrawString(renglon, fuente, Brushes.Black, bounds.Left, yy)
+                                                                      If bUltimo Then gr.DrawLine(Pens.LightGray, bounds.Left, yy + alto + 2, bounds.Right, yy + alto + 2)
+                                                                  End Sub, Nothing, 0)
+                              Next
+                          End Sub
+            parrafo(c.Titulo, fTitulo, False)
             For Each p In c.Parametros
-                linea(p.Key & ": " & p.Value, fTexto)
+                parrafo(p.Key & ": " & p.Value, fTexto, False)
             Next
-            If c.Formula <> "" Then linea("Selección: " & c.Formula, fTexto)
+            If c.Formula <> "" Then parrafo("Selección: " & c.Formula, fTexto, False)
             For Each tabla In c.Tablas
-                linea(" ", fTexto)
+                parrafo(" ", fTexto, False)
                 If tabla.Columns.Count = 0 Then Continue For
+                If tabla.Columns.Count > ContenidoReporte.COLUMNAS_GRILLA Then
+                    For Each fila As DataRow In tabla.Rows
+                        Dim f As DataRow = fila
+                        parrafo(String.Join("   ", tabla.Columns.Cast(Of DataColumn).Select(Function(col) col.ColumnName & ": " & ContenidoReporte.Texto(f(col)))), fTexto, True)
+                    Next
+                    Continue For
+                End If
                 Dim anchos As List(Of Integer) = ContenidoReporte.Anchos(tabla)
                 Dim escala As Single = CSng(bounds.Width / anchos.Sum())
                 Dim xs As New List(Of Single) From {bounds.Left}
@@ -199,24 +256,25 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     xs.Add(xs.Last + a * escala)
                 Next
                 Dim altoTexto As Single = fTexto.GetHeight(g) + 2
-                Dim t As DataTable = tabla
+                Dim titulos As List(Of String) = Enumerable.Range(0, tabla.Columns.Count).Select(Function(i) Recortar(g, tabla.Columns(i).ColumnName, fNegrita, xs(i + 1) - xs(i) - 2)).ToList()
                 Dim encabezado As Action(Of Graphics, Single) =
                     Sub(gr, yy)
                         gr.FillRectangle(Brushes.LightGray, bounds.Left, yy, bounds.Width, altoTexto)
-                        For i As Integer = 0 To t.Columns.Count - 1
-                            Celda(gr, t.Columns(i).ColumnName, fNegrita, xs(i), yy, xs(i + 1) - xs(i), altoTexto)
+                        For i As Integer = 0 To titulos.Count - 1
+                            gr.DrawString(titulos(i), fNegrita, Brushes.Black, xs(i) + 1, yy + 1)
                         Next
                     End Sub
                 poner(altoTexto, encabezado, Nothing, 0)
                 For Each fila As DataRow In tabla.Rows
-                    Dim f As DataRow = fila
-                    Dim alto As Single = If(f.ItemArray.Any(Function(v) TypeOf v Is Byte()), 80, altoTexto)
+                    Dim valores() As Object = fila.ItemArray
+                    Dim textos As List(Of String) = Enumerable.Range(0, valores.Length).Select(Function(i) Recortar(g, ContenidoReporte.Texto(valores(i)), fTexto, xs(i + 1) - xs(i) - 2)).ToList()
+                    Dim alto As Single = If(valores.Any(Function(v) TypeOf v Is Byte()), 80, altoTexto)
                     poner(alto, Sub(gr, yy)
-                                    For i As Integer = 0 To t.Columns.Count - 1
-                                        If TypeOf f(i) Is Byte() Then
-                                            Imagen(gr, CType(f(i), Byte()), xs(i), yy, Math.Min(xs(i + 1) - xs(i), alto), alto)
+                                    For i As Integer = 0 To valores.Length - 1
+                                        If TypeOf valores(i) Is Byte() Then
+                                            Imagen(gr, CType(valores(i), Byte()), xs(i), yy, Math.Min(xs(i + 1) - xs(i), alto), alto)
                                         Else
-                                            Celda(gr, ContenidoReporte.Texto(f(i)), fTexto, xs(i), yy, xs(i + 1) - xs(i), alto)
+                                            gr.DrawString(textos(i), fTexto, Brushes.Black, xs(i) + 1, yy + 1)
                                         End If
                                     Next
                                     gr.DrawLine(Pens.LightGray, bounds.Left, yy + alto - 1, bounds.Right, yy + alto - 1)
@@ -225,18 +283,46 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Next
         End Sub
 
-        Public Sub Dibujar(ByVal g As Graphics, ByVal pagina As Integer)
+        Private Sub Dibujar(ByVal g As Graphics, ByVal pagina As Integer)
             For Each pieza In paginas(pagina)
                 pieza.Value.Invoke(g, pieza.Key)
             Next
             g.DrawString("Página " & (pagina + 1) & " de " & paginas.Count, fTexto, Brushes.Gray, limites.Left, limites.Bottom + 4)
         End Sub
 
-        Private Shared Sub Celda(ByVal g As Graphics, ByVal texto As String, ByVal fuente As Font, ByVal x As Single, ByVal y As Single, ByVal ancho As Single, ByVal alto As Single)
-            Using formato As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}
-                g.DrawString(texto, fuente, Brushes.Black, New RectangleF(x + 1, y + 1, ancho - 2, alto - 2), formato)
-            End Using
-        End Sub
+        ''' <summary>The text broken at spaces into lines no wider than ancho; a longer word is cut.</summary>
+        Private Shared Function Partir(ByVal g As Graphics, ByVal texto As String, ByVal fuente As Font, ByVal ancho As Single) As List(Of String)
+            Dim renglones As New List(Of String)
+            Dim actual As String = ""
+            For Each palabra As String In texto.Split(" "c)
+                Dim prueba As String = If(actual = "", palabra, actual & " " & palabra)
+                If actual <> "" AndAlso g.MeasureString(prueba, fuente).Width > ancho Then
+                    renglones.Add(actual)
+                    prueba = palabra
+                End If
+                actual = prueba
+                While actual.Length > 1 AndAlso g.MeasureString(actual, fuente).Width > ancho
+                    Dim largo As Integer = actual.Length - 1
+                    While largo > 1 AndAlso g.MeasureString(actual.Substring(0, largo), fuente).Width > ancho
+                        largo -= 1
+                    End While
+                    renglones.Add(actual.Substring(0, largo))
+                    actual = actual.Substring(largo)
+                End While
+            Next
+            renglones.Add(actual)
+            Return renglones
+        End Function
+
+        ''' <summary>The text cut, with an ellipsis, to fit ancho.</summary>
+        Private Shared Function Recortar(ByVal g As Graphics, ByVal texto As String, ByVal fuente As Font, ByVal ancho As Single) As String
+            If g.MeasureString(texto, fuente).Width <= ancho Then Return texto
+            Dim largo As Integer = texto.Length
+            While largo > 0 AndAlso g.MeasureString(texto.Substring(0, largo) & "…", fuente).Width > ancho
+                largo -= 1
+            End While
+            Return texto.Substring(0, largo) & "…"
+        End Function
 
         Private Shared Sub Imagen(ByVal g As Graphics, ByVal datos As Byte(), ByVal x As Single, ByVal y As Single, ByVal ancho As Single, ByVal alto As Single)
             Try
@@ -244,7 +330,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     g.DrawImage(img, x + 1, y + 1, ancho - 2, alto - 2)
                 End Using
             Catch ex As ArgumentException
-                Celda(g, "(imagen)", fTexto, x, y, ancho, alto)
+                g.DrawString("(imagen)", fTexto, Brushes.Black, x + 1, y + 1)
             End Try
         End Sub
 

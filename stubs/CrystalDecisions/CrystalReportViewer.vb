@@ -54,18 +54,9 @@ Namespace CrystalDecisions.Windows.Forms
                 c.Dispose()
             Next
             If contenido Is Nothing Then Return
-            Dim limites As New Rectangle(50, 50, 727, 1049)
-            Dim paginas As PaginasReporte
-            Using medida As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(medida)
-                paginas = New PaginasReporte(contenido, g, limites)
-            End Using
+            Dim paginas As PaginasReporte = PaginasReporte.Armar(contenido, New Rectangle(50, 50, 727, 1049))
             For i As Integer = 0 To paginas.Cantidad - 1
-                Dim hoja As New Bitmap(827, 1169)
-                Using g As Graphics = Graphics.FromImage(hoja)
-                    g.Clear(Color.White)
-                    paginas.Dibujar(g, i)
-                End Using
-                panel.Controls.Add(New PictureBox With {.Image = hoja, .SizeMode = PictureBoxSizeMode.AutoSize, .Margin = New Padding(12)})
+                panel.Controls.Add(New PictureBox With {.Image = paginas.Hoja(i, New Size(827, 1169), 100), .SizeMode = PictureBoxSizeMode.AutoSize, .Margin = New Padding(12)})
             Next
         End Sub
 

@@ -66,10 +66,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 AddHandler doc.PrintPage,
                     Sub(sender As Object, e As PrintPageEventArgs)
                         If paginas Is Nothing Then
-                            paginas = New PaginasReporte(c, e.Graphics, e.MarginBounds)
+                            paginas = PaginasReporte.Armar(c, e.MarginBounds)
                             iPagina = Math.Max(startPageN, 1) - 1
                         End If
-                        paginas.Dibujar(e.Graphics, iPagina)
+                        Using hoja As Bitmap = paginas.Hoja(iPagina, e.PageBounds.Size, 200)
+                            e.Graphics.DrawImage(hoja, e.PageBounds)
+                        End Using
                         iPagina += 1
                         e.HasMorePages = iPagina < paginas.Cantidad AndAlso (endPageN <= 0 OrElse iPagina < endPageN)
                     End Sub
