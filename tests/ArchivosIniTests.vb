@@ -2,7 +2,7 @@
 Public Class ArchivosIniTests
     Implements IDisposable
 
-    Private ReadOnly carpeta As String = Path.Combine(Path.GetTempPath(), "ini-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly carpeta As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ini-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly archivo As String
 
     Public Sub New()
@@ -14,11 +14,18 @@ Public Class ArchivosIniTests
         Directory.Delete(carpeta, True)
     End Sub
 
+    ''' <summary>The path of a file relative to the current folder, with "\" between its parts.</summary>
+    Private Shared Function RutaWindows(ByVal ruta As String) As String
+        Dim relativa As Uri = New Uri(Directory.GetCurrentDirectory() & "/").MakeRelativeUri(New Uri(ruta))
+        Return Uri.UnescapeDataString(relativa.ToString()).Replace("/"c, "\"c)
+    End Function
+
     <Fact>
     Public Sub ElValorQueEscribeUnoLoLeeElOtro()
         ' LanraTro asks for the next number (IngresoComprobanteManual) and polls CMD2 until
-        ' VELNEVEX, with its own reader of the same file, has answered.
-        Dim lanratro As New LanraTro.KRN_INI.ArchivosIni(archivo)
+        ' VELNEVEX, with its own reader of the same file, has answered. LanraTro names the file
+        ' as PathPRG does, relative and with "\", which Mono opens through MONO_IOMAP.
+        Dim lanratro As New LanraTro.KRN_INI.ArchivosIni(RutaWindows(archivo))
         Dim velnevex As New LanraTro.KRN_INI.ArchivosIni(archivo)
         lanratro.WriteString("FE", "CMD", "5")
         lanratro.WriteString("FE", "CMD1", "FCC-A-3-0")

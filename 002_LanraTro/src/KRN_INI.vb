@@ -32,8 +32,7 @@ Module KRN_INI
           As String) As Integer
 
             Try
-                Dim lineas As New List(Of String)
-                If File.Exists(lpFileName) Then lineas.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
+                Dim lineas As New List(Of String)(If(LeerLineas(lpFileName), New String() {}))
                 Dim iSeccion As Integer = lineas.FindIndex(Function(l) String.Equals(NombreSeccion(l), _
                   lpApplicationName.Trim, StringComparison.OrdinalIgnoreCase))
                 If iSeccion < 0 Then
@@ -87,17 +86,14 @@ Module KRN_INI
         Private Shared Function LeerValor(ByVal Seccion As String, ByVal Clave As String, ByVal Archivo As String) As String
             Dim lineas() As String
             Try
-                Using fs As New FileStream(Archivo, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete), _
-                  sr As New StreamReader(fs, Encoding.Default)
-                    lineas = sr.ReadToEnd.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
-                End Using
+                lineas = LeerLineas(Archivo)
             Catch ex As IOException
                 Return Nothing
             Catch ex As UnauthorizedAccessException
                 Return Nothing
             End Try
             Dim bEnSeccion As Boolean = False
-            For Each linea As String In lineas
+            For Each linea As String In If(lineas, New String() {})
                 If NombreSeccion(linea) IsNot Nothing Then
                     bEnSeccion = String.Equals(NombreSeccion(linea), Seccion.Trim, StringComparison.OrdinalIgnoreCase)
                 ElseIf bEnSeccion AndAlso String.Equals(NombreClave(linea), Clave.Trim, StringComparison.OrdinalIgnoreCase) Then
@@ -110,6 +106,27 @@ Module KRN_INI
                 End If
             Next
             Return Nothing
+        End Function
+
+        ''' <summary>
+        ''' The lines of the file, or Nothing when it is missing; a file that cannot be read throws.
+        ''' It is opened, not looked up with File.Exists, which under Mono does not find a "C:\..."
+        ''' path that MONO_IOMAP opens.
+        ''' </summary>
+        Private Shared Function LeerLineas(ByVal Archivo As String) As String()
+            Try
+                Using fs As New FileStream(Archivo, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete), _
+                  sr As New StreamReader(fs, Encoding.Default)
+                    Dim texto As String = sr.ReadToEnd
+                    If texto.EndsWith(vbLf) Then texto = texto.Substring(0, texto.Length - 1)
+                    If texto.EndsWith(vbCr) Then texto = texto.Substring(0, texto.Length - 1)
+                    Return If(texto = "", New String() {}, texto.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None))
+                End Using
+            Catch ex As FileNotFoundException
+                Return Nothing
+            Catch ex As DirectoryNotFoundException
+                Return Nothing
+            End Try
         End Function
 
         ''' <summary>The name inside "[...]", or Nothing when the line is no section header.</summary>

@@ -135,8 +135,15 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Dim servidor As String = ci.ServerName
             Dim base As String = ci.DatabaseName
             If servidor.EndsWith(".dsn", StringComparison.OrdinalIgnoreCase) Then
-                If Not File.Exists(servidor) Then Throw New InvalidOperationException("Error al iniciar la sesión en la base de datos: no se encuentra el DSN " & servidor & ".")
-                For Each linea As String In File.ReadAllLines(servidor)
+                ' Opened rather than looked up: under Mono, File.Exists does not find a "C:\..." path
+                ' that MONO_IOMAP opens.
+                Dim lineas() As String
+                Try
+                    lineas = File.ReadAllLines(servidor)
+                Catch ex As Exception When TypeOf ex Is FileNotFoundException OrElse TypeOf ex Is DirectoryNotFoundException
+                    Throw New InvalidOperationException("Error al iniciar la sesión en la base de datos: no se encuentra el DSN " & servidor & ".")
+                End Try
+                For Each linea As String In lineas
                     Dim i As Integer = linea.IndexOf("="c)
                     If i < 0 Then Continue For
                     Select Case linea.Substring(0, i).Trim.ToUpperInvariant
