@@ -14,10 +14,11 @@ Partial Public Class PantallaPrincipal
     Public Sub CONTROL_LICENCIA()
         Try
             RegistroLicencias.VENCE_LICENCIA_REGISTRO()
-            mbPiracy = False
-            RegistroLicencias.CONTROL_OFF_LINE()
-            If Not mbPiracy AndAlso CONECTAR_MYSQL(CadenaConexionMySQL) Then
+            ' Only the licence server clears the flag; the key kept here must then match as well.
+            mbPiracy = True
+            If CONECTAR_MYSQL(CadenaConexionMySQL) Then
                 mbPiracy = Not CONTROL_HARD_MYSQL()
+                If Not mbPiracy Then RegistroLicencias.CONTROL_OFF_LINE()
             End If
         Catch ex As Exception
             mbPiracy = True
