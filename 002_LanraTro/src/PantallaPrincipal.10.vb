@@ -6,10 +6,10 @@ Partial Public Class PantallaPrincipal
 
 #Region "Licencia"
     ''' <summary>
-    ''' mbPiracy stays True unless the key of config.ini [CONFIG] Key passes the local check of
-    ''' RegistroLicencias (this disk's serial, expiry not past) and, where the licence server answers,
-    ''' the LICENCIAS row of this machine. With no connection to that server the local check decides.
-    ''' Sets VenceLicencia, DiasVencimientoLicencia, the banner and the status bar.
+    ''' mbPiracy stays True unless the licence server answers with the LICENCIAS row of this machine
+    ''' and the key of config.ini [CONFIG] Key then passes the local check of RegistroLicencias
+    ''' (this disk's serial, expiry not past). Sets VenceLicencia, DiasVencimientoLicencia, the
+    ''' banner and the status bar.
     ''' </summary>
     Public Sub CONTROL_LICENCIA()
         Try
