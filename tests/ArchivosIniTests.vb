@@ -66,6 +66,24 @@ Public Class ArchivosIniTests
     End Sub
 
     <Fact>
+    Public Sub UnaEscrituraPorLaRutaDeWindowsConservaElArchivo()
+        ' PathPRG is C:\SistemasObrinia\<SISDB>\, found from the working folder: under Mono only
+        ' MONO_IOMAP (set by test.sh and run.sh) makes C: a folder there and the backslashes separators.
+        Dim unidad As String = Path.Combine(carpeta, "C:")
+        Directory.CreateDirectory(unidad)
+        File.WriteAllText(Path.Combine(unidad, "config.ini"), "[CONFIG]" & vbCrLf & "IP SERVER=127.0.0.1" & vbCrLf)
+        Dim actual As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = carpeta
+        Try
+            Call New LanraTro.KRN_INI.ArchivosIni("C:\config.ini").WriteString("IDE", "TUR_WP9", "S")
+        Finally
+            Environment.CurrentDirectory = actual
+        End Try
+
+        Assert.Equal(New String() {"[CONFIG]", "IP SERVER=127.0.0.1", "[IDE]", "TUR_WP9=S"}, File.ReadAllLines(Path.Combine(unidad, "config.ini")))
+    End Sub
+
+    <Fact>
     Public Sub EnterosYBooleanosComoLosDevolviaWin32()
         Dim ini As New LanraTro.KRN_INI.ArchivosIni(archivo)
         ini.WriteBoolean("IDE", "SI", True)

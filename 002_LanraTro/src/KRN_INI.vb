@@ -33,7 +33,12 @@ Module KRN_INI
 
             Try
                 Dim lineas As New List(Of String)
-                If File.Exists(lpFileName) Then lineas.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
+                ' Read without File.Exists, which under Mono does not see a path that only MONO_IOMAP
+                ' maps (PathPRG's C:\...\config.ini): it would take the file for missing and empty it.
+                Try
+                    lineas.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
+                Catch ex As FileNotFoundException
+                End Try
                 Dim iSeccion As Integer = lineas.FindIndex(Function(l) String.Equals(NombreSeccion(l), _
                   lpApplicationName.Trim, StringComparison.OrdinalIgnoreCase))
                 If iSeccion < 0 Then
