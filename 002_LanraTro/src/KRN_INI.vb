@@ -33,7 +33,12 @@ Module KRN_INI
 
             Try
                 Dim lineas As New List(Of String)
-                If File.Exists(lpFileName) Then lineas.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
+                ' Not File.Exists: under Mono it does not follow MONO_IOMAP, so it finds no
+                ' C:\...\config.ini, and the write would leave only the key written.
+                Try
+                    lineas.AddRange(File.ReadAllLines(lpFileName, Encoding.Default))
+                Catch ex As FileNotFoundException
+                End Try
                 Dim iSeccion As Integer = lineas.FindIndex(Function(l) String.Equals(NombreSeccion(l), _
                   lpApplicationName.Trim, StringComparison.OrdinalIgnoreCase))
                 If iSeccion < 0 Then

@@ -246,7 +246,10 @@ Partial Public Class PantallaPrincipal
         If e.CloseReason = CloseReason.UserClosing Then
             GUARDAR_IDE()
             CERRAR_FORM(USR_VariablesGlobalesProyecto.FormularioActual)
-            Application.Exit()
+            ' Not at once: Mono's Application.Exit closes the forms while it holds its list of them,
+            ' and End (Disposed) would wait there for the finalizers of forms left undisposed, which
+            ' need that list. This close, and End, come first.
+            BeginInvoke(New MethodInvoker(AddressOf Application.Exit))
         End If
         EJECUTAR_SQL("Delete from [CONTROL NUM] where ID_USUARIO=" & USR_VariablesGlobalesProyecto.IdUsuarioActivo)
     End Sub
