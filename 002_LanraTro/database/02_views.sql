@@ -248,7 +248,7 @@ SELECT v.*, es.MARCA, es.MODELO, es.VERSION, es.VEHICULO, c.COLOR, mp.MP,
 FROM [VEHICULOS] v
 LEFT JOIN [VISTA VEHICULOS-ESTRUCTURA] es ON es.ID_VE = v.ID_VE
 LEFT JOIN [COLORES] c ON c.ID_COLOR = v.ID_COLOR
-LEFT JOIN [MARCA PINTURAS] mp ON mp.ID_MP = v.ID_MP;
+LEFT JOIN [MARCAS PINTURA] mp ON mp.ID_MP = v.ID_MP;
 
 -- ---------------------------------------------------------------- vouchers (CP) and current accounts
 CREATE OR REPLACE VIEW [VISTA CP] AS

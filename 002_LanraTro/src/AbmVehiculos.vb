@@ -507,7 +507,7 @@ Public Class AbmVehiculos
             ' The paint brand is optional. With no selection, the ID looked up for "N/A" is stored
             ' instead.
             If GridLookUpEditMP.Text = "" Or GridLookUpEditMP.Text.StartsWith("[") Then
-                GridLookUpEditMP.EditValue = DEVOLUCION_PRIMARIA("MARCA PINTURAS", "MP", "ID_MP", "N/A", True)
+                GridLookUpEditMP.EditValue = DEVOLUCION_PRIMARIA("MARCAS PINTURA", "MP", "ID_MP", "N/A", True)
             End If
             If mbAddNewFlag Then
                 ' Doubling single quotes keeps the plate a valid SQL string literal.

@@ -45,13 +45,14 @@ Partial Public Class PantallaPrincipal
     End Sub
 
     ''' <summary>
-    ''' Selects the menu tree's node whose key is NombreNodo.
+    ''' Selects the menu tree's node whose key is NombreNodo; a list that has no node of its own
+    ''' ("Ot", "Paquetes", "Remitos"...) leaves none selected.
     ''' </summary>
     Public Sub POSICIONAR_NODO(ByVal NombreNodo As String)
         ARBOL_MENU.SelectedNode = Nothing
         Dim footerNodes() As TreeNode
         footerNodes = ARBOL_MENU.Nodes.Find(NombreNodo, True)
-        ARBOL_MENU.SelectedNode = footerNodes(0)
+        If footerNodes.Length > 0 Then ARBOL_MENU.SelectedNode = footerNodes(0)
         ARBOL_MENU.Focus()
     End Sub
 #End Region
