@@ -80,9 +80,11 @@ Module USR_VariablesGlobalesProyecto
     '28-01-013
     Public CierreOK As Boolean
     ''' <summary>
-    ''' Ends with a backslash; keep it if folder or file names are appended directly.
+    ''' Ends with a backslash; keep it if folder or file names are appended directly. Under Mono it
+    ''' is the program's own folder, where it is installed: Mono's File.Exists and Process.Start do
+    ''' not find a "C:\..." path (MONO_IOMAP maps it only when a file is opened).
     ''' </summary>
-    Public PathPRG As String = "C:\SistemasObrinia\LanraTro\"
+    Public PathPRG As String = If(Environment.OSVersion.Platform = PlatformID.Unix, AppDomain.CurrentDomain.BaseDirectory, "C:\SistemasObrinia\LanraTro\")
     Public PathHLP As String
     Public PathRPT As String
     Public PathIMG As String
