@@ -643,6 +643,14 @@ Namespace DevExpress.XtraBars.Ribbon
                                       End Sub
         End Sub
 
+        ''' <summary>Below the caption strip, where a RibbonForm shows its title (and PantallaPrincipal its
+        ''' licence banner): the page tabs.</summary>
+        Public Overrides ReadOnly Property DisplayRectangle As Rectangle
+            Get
+                Return New Rectangle(0, 24, ClientSize.Width, Math.Max(0, ClientSize.Height - 24))
+            End Get
+        End Property
+
         Public ReadOnly Property Pages As New RibbonPageCollection
         Public ReadOnly Property PageCategories As New RibbonPageCategoryCollection
         Public ReadOnly Property Items As New RibbonBarItems
@@ -741,7 +749,7 @@ Namespace DevExpress.XtraBars.Ribbon
                     Dim tp As New TabPage(page.Text) With {.Tag = page}
                     Dim content As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True}
                     Dim x = 2
-                    Dim groupHeight = Math.Max(70, Height - 34)
+                    Dim groupHeight = Math.Max(70, DisplayRectangle.Height - 34)
                     For Each g In page.Groups
                         If Not g.Visible Then Continue For
                         Dim box As New GroupBox With {.Text = g.Text, .Location = New Point(x, 0), .Height = groupHeight}
