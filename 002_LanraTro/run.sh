@@ -9,14 +9,25 @@
 # takes the backslashes as separators, and run/lanratro/C: is the drive, so that folder is the
 # one LanraTro.exe was built into. The licence server (KRN_MySQL, LICENCIAS) is a local port where
 # nothing listens, so every licence check takes the program's own "no connection" path.
+#
+# VELNEVEX, the AFIP helper, is placed beside LanraTro.exe in PathPRG, where ProcessHelper starts it
+# and where both read config.ini [FE]. AFIP's services are the stand-in stubs/Afip on
+# 127.0.0.1:8089 (started here unless one answers there; its data in run/afip). The company's AFIP
+# certificate is run/afip/LanraTro.{key,crt,pfx}, made once with openssl for the database's CUIT
+# (serialNumber "CUIT n"), and config.ini [FE] names it (PATHCRT, PATHKEY, PATHPFX) unless it
+# already names one; EMITE=S and PUNTOVENTA=1 turn electronic invoicing on.
 set -euo pipefail
 here="$(cd "$(dirname "$0")" && pwd)"
 root="$(cd "$here/.." && pwd)"
 bin="$here/src/bin/Debug/net48"
 run="$root/run/lanratro"
 licence_port=3309
+velnevex="$root/001_VELNEVEX/src/bin/Debug/net48"
+afip_exe="$root/stubs/Afip/bin/Debug/net48/Afip.exe"
+afip="$root/run/afip"
+afip_port=8089
 
-[ -f "$bin/LanraTro.exe" ] || dotnet build "$root/LanraTro.slnx" -nologo -v q -clp:NoSummary
+[ -f "$bin/LanraTro.exe" ] && [ -f "$velnevex/VELNEVEX.exe" ] && [ -f "$afip_exe" ] || dotnet build "$root/LanraTro.slnx" -nologo -v q -clp:NoSummary
 bash "$root/stubs/SqlServer/start.sh"
 
 mkdir -p "$run/C:/SistemasObrinia" "$root/run/bkp"
@@ -35,6 +46,43 @@ PORT MYSQL=$licence_port
 SISDB=LanraTro
 EOF
 fi
+# Sets [section] key=value in config.ini unless the key is there already.
+ini_default() {
+    grep -q "^$2=" <(sed -n "/^\[$1\]/,/^\[/p" "$bin/config.ini") && return
+    if grep -q "^\[$1\]" "$bin/config.ini"; then
+        sed -i "/^\[$1\]/a $2=$3" "$bin/config.ini"
+    else
+        printf '[%s]\n%s=%s\n' "$1" "$2" "$3" >>"$bin/config.ini"
+    fi
+}
+
+# VELNEVEX beside LanraTro.exe; the libraries both use stay LanraTro's.
+cp -f "$velnevex"/VELNEVEX.* "$bin/"
+for f in "$velnevex"/*.dll; do [ -e "$bin/${f##*/}" ] || cp "$f" "$bin/"; done
+
+# The AFIP stand-in and the company's certificate (its PFX password is VELNEVEX's, ClavePFX).
+mkdir -p "$afip"
+if [ ! -f "$afip/LanraTro.pfx" ]; then
+    vars="$here/src/USR_VariablesGlobalesProyecto.vb"
+    cuit="$(mariadb -N -u "$(sed -n 's/.*Const UserSQL As String = "\(.*\)".*/\1/p' "$vars")" \
+        -p"$(sed -n 's/.*Const PasswordSQL As String = "\(.*\)".*/\1/p' "$vars")" LanraTro \
+        -e "SELECT REPLACE(VALOR, '-', '') FROM \`PARAMETROS SISTEMA\` WHERE CODIGO = 'CUIT'")"
+    clave="$(sed -n 's/.*ClavePFX = "\(.*\)".*/\1/p' "$root/001_VELNEVEX/src/KRN_FacturacionElectronica.vb" | head -1)"
+    openssl req -x509 -newkey rsa:2048 -nodes -keyout "$afip/LanraTro.key" -out "$afip/LanraTro.crt" -days 730 \
+        -subj "/CN=LanraTro/serialNumber=CUIT $cuit" 2>/dev/null
+    openssl pkcs12 -export -in "$afip/LanraTro.crt" -inkey "$afip/LanraTro.key" -out "$afip/LanraTro.pfx" -passout "pass:$clave"
+fi
+ini_default FE PATHCRT "$afip/LanraTro.crt"
+ini_default FE PATHKEY "$afip/LanraTro.key"
+ini_default FE PATHPFX "$afip/LanraTro.pfx"
+ini_default FE PUNTOVENTA 1
+ini_default FE EMITE S
+afip_answers() { (exec 3<>"/dev/tcp/127.0.0.1/$afip_port") 2>/dev/null; }
+if ! afip_answers; then
+    (cd "$afip" && nohup mono "$afip_exe" "$afip_port" </dev/null >>afip.log 2>&1 &)
+    for _ in $(seq 50); do afip_answers && break; sleep 0.2; done
+fi
+
 if (exec 3<>"/dev/tcp/127.0.0.1/$licence_port") 2>/dev/null; then
     echo "run.sh: port $licence_port answers; the licence server must not" >&2; exit 1
 fi

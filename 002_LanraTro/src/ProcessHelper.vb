@@ -14,7 +14,9 @@ Public Class ProcessHelper
     Public Shared Sub ManejarProcesoVELNEVEX()
 
         Dim processName As String = "VELNEVEX"
-        Dim processPath As String = PathPRG & "VELNEVEX.exe"
+        ' A full path with the system's separators: Mono starts no program by a relative path,
+        ' which PathPRG (C:\...) is there, and finds VELNEVEX's libraries only by its own folder.
+        Dim processPath As String = System.IO.Path.GetFullPath(PathPRG.Replace("\"c, System.IO.Path.DirectorySeparatorChar) & "VELNEVEX.exe")
 
         Try
 
