@@ -63,6 +63,9 @@ Partial Public Class PantallaPrincipal
         End If
 
 
+        ' Electronic invoicing is on where config.ini [FE] EMITE is "S", as ComprobantesItem reads it;
+        ' Activated keeps the tree's "Facturación Electrónica" only then.
+        KRN_FacturacionElectronica.FacturacionElectronica = (New KRN_INI.ArchivosIni(PathPRG & "config.ini").GetString("FE", "EMITE", "?") = "S")
         If KRN_FacturacionElectronica.FacturacionElectronica = True Then
             btnIngresarVenta.Enabled = False
         End If
