@@ -6,18 +6,19 @@ Partial Public Class PantallaPrincipal
 
 #Region "Licencia"
     ''' <summary>
-    ''' mbPiracy stays True unless the key of config.ini [CONFIG] Key passes the local check of
-    ''' RegistroLicencias (this disk's serial, expiry not past) and, where the licence server answers,
-    ''' the LICENCIAS row of this machine. With no connection to that server the local check decides.
-    ''' Sets VenceLicencia, DiasVencimientoLicencia, the banner and the status bar.
+    ''' mbPiracy stays True unless the licence server answers with the LICENCIAS row of this machine
+    ''' and the key of config.ini [CONFIG] Key then passes the local check of RegistroLicencias
+    ''' (this disk's serial, expiry not past). Sets VenceLicencia, DiasVencimientoLicencia, the
+    ''' banner and the status bar.
     ''' </summary>
     Public Sub CONTROL_LICENCIA()
         Try
             RegistroLicencias.VENCE_LICENCIA_REGISTRO()
-            mbPiracy = False
-            RegistroLicencias.CONTROL_OFF_LINE()
-            If Not mbPiracy AndAlso CONECTAR_MYSQL(CadenaConexionMySQL) Then
+            ' Only the licence server clears the flag; the key kept here must then match as well.
+            mbPiracy = True
+            If CONECTAR_MYSQL(CadenaConexionMySQL) Then
                 mbPiracy = Not CONTROL_HARD_MYSQL()
+                If Not mbPiracy Then RegistroLicencias.CONTROL_OFF_LINE()
             End If
         Catch ex As Exception
             mbPiracy = True
@@ -45,13 +46,14 @@ Partial Public Class PantallaPrincipal
     End Sub
 
     ''' <summary>
-    ''' Selects the menu tree's node whose key is NombreNodo.
+    ''' Selects the menu tree's node whose key is NombreNodo; a list that has no node of its own
+    ''' ("Ot", "Paquetes", "Remitos"...) leaves none selected.
     ''' </summary>
     Public Sub POSICIONAR_NODO(ByVal NombreNodo As String)
         ARBOL_MENU.SelectedNode = Nothing
         Dim footerNodes() As TreeNode
         footerNodes = ARBOL_MENU.Nodes.Find(NombreNodo, True)
-        ARBOL_MENU.SelectedNode = footerNodes(0)
+        If footerNodes.Length > 0 Then ARBOL_MENU.SelectedNode = footerNodes(0)
         ARBOL_MENU.Focus()
     End Sub
 #End Region

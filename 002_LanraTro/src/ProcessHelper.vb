@@ -14,9 +14,10 @@ Public Class ProcessHelper
     Public Shared Sub ManejarProcesoVELNEVEX()
 
         Dim processName As String = "VELNEVEX"
-        ' A full path with the system's separators: Mono starts no program by a relative path,
-        ' which PathPRG (C:\...) is there, and finds VELNEVEX's libraries only by its own folder.
-        Dim processPath As String = System.IO.Path.GetFullPath(PathPRG.Replace("\"c, System.IO.Path.DirectorySeparatorChar) & "VELNEVEX.exe")
+        Dim processPath As String = PathPRG & "VELNEVEX.exe"
+        ' Mono starts no program by a Windows path: the file that MONO_IOMAP finds for it, with "/"
+        ' for "\" from the current folder, is started instead.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then processPath = System.IO.Path.GetFullPath(processPath.Replace("\"c, "/"c))
 
         Try
 
