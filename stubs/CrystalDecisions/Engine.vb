@@ -135,8 +135,14 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Dim servidor As String = ci.ServerName
             Dim base As String = ci.DatabaseName
             If servidor.EndsWith(".dsn", StringComparison.OrdinalIgnoreCase) Then
-                If Not File.Exists(servidor) Then Throw New InvalidOperationException("Error al iniciar la sesión en la base de datos: no se encuentra el DSN " & servidor & ".")
-                For Each linea As String In File.ReadAllLines(servidor)
+                ' Read without File.Exists: under Mono that misses a Windows path that MONO_IOMAP maps.
+                Dim lineas() As String
+                Try
+                    lineas = File.ReadAllLines(servidor)
+                Catch ex As IOException
+                    Throw New InvalidOperationException("Error al iniciar la sesión en la base de datos: no se encuentra el DSN " & servidor & ".")
+                End Try
+                For Each linea As String In lineas
                     Dim i As Integer = linea.IndexOf("="c)
                     If i < 0 Then Continue For
                     Select Case linea.Substring(0, i).Trim.ToUpperInvariant

@@ -1202,6 +1202,10 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private mEditorModified As Boolean
         Private mEditorRowHandle As Integer
         Private mEditorColumn As GridColumn
+        ' DevExpress gives an in-place editor a copy of its repository item's settings, so a lookup
+        ' list that ShownEditor narrows (edit.Properties.DataSource) lasts while that editor is open.
+        Private mEditorLookup As RepositoryItemGridLookUpEdit
+        Private mEditorLookupSource As Object
 
         ''' <summary>The editor open in the focused cell, or Nothing.</summary>
         Public ReadOnly Property ActiveEditor As BaseEdit
@@ -1276,6 +1280,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             mEditorModified = False
             mActiveEditor = ed
             PlaceEditor(ed)
+            mEditorLookup = TryCast(item, RepositoryItemGridLookUpEdit)
+            If mEditorLookup IsNot Nothing Then mEditorLookupSource = mEditorLookup.DataSource
             RaiseEvent ShownEditor(Me, EventArgs.Empty)
         End Sub
 
@@ -1362,6 +1368,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             If TypeOf ed Is PopupBaseEdit Then DirectCast(ed, PopupBaseEdit).ClosePopup()
             RemoveEditor(ed)
             RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+            If mEditorLookup IsNot Nothing AndAlso mEditorLookup.DataSource IsNot mEditorLookupSource Then mEditorLookup.DataSource = mEditorLookupSource
+            mEditorLookup = Nothing
+            mEditorLookupSource = Nothing
         End Sub
 
         ' ---------------- layout ----------------
