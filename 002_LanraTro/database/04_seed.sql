@@ -129,8 +129,10 @@ INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('NRO_ENTIDAD', '00000000'), ('NRO_MI', '00000000'), ('NRO_MN', '00000000'), ('NRO_MOV', '00000000'),
 ('NRO_NP', '00000000'), ('NRO_OP', '00000000'), ('NRO_OT', '00000000'), ('NRO_PAQ', '00000000'),
 ('NRO_PRE', '00000000'), ('NRO_REC', '00000000'), ('NRO_REM', '00000000'), ('NRO_RET', '00000000'),
-('NRO_SP', '00000000'), ('NRO_CIN', '00000000'), ('NRO_SAL', '00000000'), ('NRO_ENT', '00000000'),
-('NRO_TRA', '00000000'), ('NRO_AJU', '00000000');
+('NRO_SP', '00000000'),
+-- The stock vouchers' NRO_* is their first number (Sis_ControlNum.DEVOLUCION_PROXIMO_NRO_COMPROBANTE).
+('NRO_CIN', '00000001'), ('NRO_SAL', '00000001'), ('NRO_ENT', '00000001'),
+('NRO_TRA', '00000001'), ('NRO_AJU', '00000001');
 
 -- ---------------------------------------------------------------- company, branch, user, profile
 INSERT INTO [PAISES] (ID_PAIS, PAIS) VALUES (1, 'ARGENTINA');
@@ -230,6 +232,11 @@ INSERT INTO [UNIDADES TIEMPO] (UT) VALUES ('N/A');
 INSERT INTO [CCC] (CCC) VALUES ('N/A');
 INSERT INTO [ACCIONES] (ACCION) VALUES ('N/A'), ('SEGUN OT');
 INSERT INTO [DEPOSITOS] (CODIGO, DEPOSITO, ID_LOCALIDAD, ACTIVO_B) VALUES ('000', 'N/A', 1, 1);
+-- A stock voucher (ComprobantesStock) is saved ABIERTO and, where no customer is asked for, to
+-- the 'N/A' customer.
+INSERT INTO [ESTADOS COMPROBANTE] (EC) VALUES ('ABIERTO');
+INSERT INTO [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, TP, CUIT, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) VALUES
+('N/A', '00000000', 'Cliente', 'N/A', 'N/A', '00-00000000-0', 1, 4, 1);
 -- The fixed items the code looks up by CODIGO: adjustment lines, services and rentals.
 INSERT INTO [ARTICULOS] (CODIGO, ARTICULO, DESCRIPCION, ID_RUBRO, ID_SR, ID_MARCA, ID_MODELO, ID_MONEDA, ID_UM, ID_UT, ID_TI, ID_PROVEEDOR, ID_CCC, KARDEX_B, BAJA_B) VALUES
 ('N/A', 'N/A', 'N/A', 1, 5, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0),

@@ -34,7 +34,7 @@ Partial Public Class ComprobantesStock
     Private ComprobanteStock As String
     Private IdNexoItemLocal As Integer
     Private mbAddNewFlag As Boolean
-    Private FG As KRN_FuncionesGenerales.FuncionesGenerales
+    Private FG As New KRN_FuncionesGenerales.FuncionesGenerales
     Private CaptionBotonera As String
     ''' <summary>
     ''' Double holds binary approximations, so 0.1 + 0.2 gives 0.30000000000000004. Round before

@@ -151,6 +151,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
+        ''' <summary>The rows shown, plus one for the new item row at the bottom, or for a row being
+        ''' added when there is no new item row (as GridView counts them).</summary>
+        Public Overrides ReadOnly Property RowCount As Integer
+            Get
+                If OptionsView.NewItemRowPosition = NewItemRowPosition.Bottom OrElse (OptionsView.NewItemRowPosition = NewItemRowPosition.None AndAlso GetRow(NewItemHandle) IsNot Nothing) Then Return Rows.Count + 1
+                Return Rows.Count
+            End Get
+        End Property
+
         Private ReadOnly Property NewRowOnTop As Boolean
             Get
                 Return OptionsView.NewItemRowPosition = NewItemRowPosition.Top

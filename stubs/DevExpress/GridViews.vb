@@ -531,6 +531,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                     End If
                     ReloadRows()
                 Case Else
+                    ' Rows cleared under a new row being entered take it with them: the new item
+                    ' row starts over empty.
+                    If TypeOf mNewRow Is DataRowView AndAlso DirectCast(mNewRow, DataRowView).Row.RowState = DataRowState.Detached AndAlso Not DirectCast(mNewRow, DataRowView).IsNew Then
+                        mNewRow = Nothing
+                        mRowModified = False
+                    End If
                     ReloadRows()
             End Select
         End Sub
@@ -662,7 +668,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         ''' <summary>Number of rows the view shows.</summary>
-        Public ReadOnly Property RowCount As Integer
+        Public Overridable ReadOnly Property RowCount As Integer
             Get
                 Return Rows.Count
             End Get
@@ -1118,11 +1124,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mRowModified = False
                 Dim wasNew = (item Is mNewRow)
                 If wasNew Then mNewRow = Nothing
-                RaiseEvent RowUpdated(Me, New RowObjectEventArgs(h, item))
+                ' RowUpdated sees the saved row among the view's rows.
                 ApplyFilterAndSort()
+                Dim nh = Rows.IndexOf(item)
+                RaiseEvent RowUpdated(Me, New RowObjectEventArgs(If(wasNew AndAlso nh >= 0, nh, h), item))
                 If wasNew Then
                     ' The saved new row keeps the focus in its place among the rows.
-                    Dim nh = Rows.IndexOf(item)
                     SetFocusedRowCore(If(nh >= 0, nh, If(Rows.Count > 0, Rows.Count - 1, InvalidHandle)))
                 End If
                 OnRowsReloaded(False)
@@ -1324,14 +1331,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim ed = mActiveEditor
             If ed Is Nothing Then Return True
             If Not mEditorModified Then Return True
-            Dim ve As New BaseContainerValidateEditorEventArgs(ed.EditValue)
-            RaiseEvent ValidatingEditor(Me, ve)
-            If Not ve.Valid Then
-                ed.ErrorText = ve.ErrorText
-                If ve.ErrorText <> "" Then MessageBox.Show(ve.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Return False
-            End If
-            mEditorModified = False
+            ' A value typed in the new item row starts the new row (InitNewRow) before it is validated.
             Dim h = mEditorRowHandle
             If h = NewItemHandle AndAlso mNewRow Is Nothing Then
                 Dim editorRef = ed
@@ -1341,6 +1341,14 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mEditorRowHandle = h
                 mActiveEditor = editorRef
             End If
+            Dim ve As New BaseContainerValidateEditorEventArgs(ed.EditValue)
+            RaiseEvent ValidatingEditor(Me, ve)
+            If Not ve.Valid Then
+                ed.ErrorText = ve.ErrorText
+                If ve.ErrorText <> "" Then MessageBox.Show(ve.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            End If
+            mEditorModified = False
             SetRowCellValue(h, mEditorColumn, ve.Value)
             Return True
         End Function

@@ -184,6 +184,7 @@ Namespace DevExpress.XtraGrid
             Next
             sb.AppendLine("</tr>")
             For h = 0 To view.RowCount - 1
+                If Not view.IsDataRow(h) Then Continue For
                 sb.Append("<tr>")
                 For Each c In cols
                     sb.Append("<td>").Append(Net.WebUtility.HtmlEncode(view.GetRowCellDisplayText(h, c))).Append("</td>")
@@ -202,6 +203,7 @@ Namespace DevExpress.XtraGrid
             Dim lines As New List(Of String)
             lines.Add(String.Join(" | ", cols.Select(Function(c) c.GetCaption())))
             For h = 0 To view.RowCount - 1
+                If Not view.IsDataRow(h) Then Continue For
                 Dim row = h
                 lines.Add(String.Join(" | ", cols.Select(Function(c) view.GetRowCellDisplayText(row, c))))
             Next
