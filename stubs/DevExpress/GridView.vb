@@ -517,10 +517,20 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     e.SuppressKeyPress = True
                     If CloseEditor() Then MoveFocusedColumn(If(e.Shift, -1, 1))
                 Case Keys.Up, Keys.Down
-                    If TypeOf ActiveEditor Is PopupBaseEdit OrElse TypeOf ActiveEditor Is MemoEdit Then Return
+                    If (TypeOf ActiveEditor Is PopupBaseEdit AndAlso DirectCast(ActiveEditor, PopupBaseEdit).IsPopupOpen) OrElse TypeOf ActiveEditor Is MemoEdit Then Return
                     e.Handled = True
-                    If CloseEditor() Then FocusedRowHandle = If(FocusedRowHandle = NewItemHandle, If(e.KeyCode = Keys.Up, Rows.Count - 1, FocusedRowHandle), FocusedRowHandle + If(e.KeyCode = Keys.Up, -1, 1))
+                    If Not CloseEditor() Then Return
+                    If FocusedRowHandle = NewItemHandle AndAlso e.KeyCode = Keys.Down Then
+                        PostNewItemRow()
+                    Else
+                        FocusedRowHandle = If(FocusedRowHandle = NewItemHandle, Rows.Count - 1, FocusedRowHandle + If(e.KeyCode = Keys.Up, -1, 1))
+                    End If
             End Select
+        End Sub
+
+        ''' <summary>Down in the new item row saves the row being added and moves to a new one.</summary>
+        Private Sub PostNewItemRow()
+            If UpdateCurrentRow() AndAlso CanAddRows() Then FocusedRowHandle = NewItemHandle
         End Sub
 
         ''' <summary>Moves the focus to the next (or previous) shown column, wrapping to the next row.</summary>
@@ -553,6 +563,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     e.Handled = True
                     e.SuppressKeyPress = True
                 End If
+            ElseIf e.KeyCode = Keys.Down AndAlso FocusedRowHandle = NewItemHandle AndAlso RowModified Then
+                PostNewItemRow()
+                e.Handled = True
             ElseIf e.KeyCode = Keys.Space AndAlso FocusedColumn IsNot Nothing AndAlso IsCheckColumn(FocusedColumn) Then
                 ToggleCheck()
                 e.Handled = True
