@@ -63,6 +63,9 @@ Partial Public Class PantallaPrincipal
         End If
 
 
+        ' Electronic invoicing is on where config.ini [FE] EMITE is "S", as ComprobantesItem reads it;
+        ' Activated keeps the tree's "Facturación Electrónica" only then.
+        KRN_FacturacionElectronica.FacturacionElectronica = (New KRN_INI.ArchivosIni(PathPRG & "config.ini").GetString("FE", "EMITE", "?") = "S")
         If KRN_FacturacionElectronica.FacturacionElectronica = True Then
             btnIngresarVenta.Enabled = False
         End If
@@ -246,7 +249,10 @@ Partial Public Class PantallaPrincipal
         If e.CloseReason = CloseReason.UserClosing Then
             GUARDAR_IDE()
             CERRAR_FORM(USR_VariablesGlobalesProyecto.FormularioActual)
-            Application.Exit()
+            ' Not at once: Mono's Application.Exit closes the forms while it holds its list of them,
+            ' and End (Disposed) would wait there for the finalizers of forms left undisposed, which
+            ' need that list. This close, and End, come first.
+            BeginInvoke(New MethodInvoker(AddressOf Application.Exit))
         End If
         EJECUTAR_SQL("Delete from [CONTROL NUM] where ID_USUARIO=" & USR_VariablesGlobalesProyecto.IdUsuarioActivo)
     End Sub
