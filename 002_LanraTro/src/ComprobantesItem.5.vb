@@ -90,6 +90,12 @@ Partial Public Class ComprobantesItem
 
                                 Else
 
+                                    ' A cash sale is paid on FormaPagoContado, whose cash, cards and cheques are
+                                    ' booked below; leaving it with F12 sets mbCancelar and books nothing.
+                                    If USR_VariablesGlobalesProyecto.EsProveedor = False And RadioGroupFormaImputacion.SelectedIndex = 0 And USR_SQL.PARAMETRO_SISTEMA("EMITRECFAC") = "S" Then
+                                        FormaPagoContado.ShowDialog()
+                                    End If
+
                                     If USR_VariablesGlobalesProyecto.mbCancelar = False And RadioGroupFormaImputacion.SelectedIndex = 0 Then
                                         If USR_SQL.PARAMETRO_SISTEMA("EMITRECFAC") = "S" Then
                                             '''REALIZAR MOVIMIENTO DE CAJA###
