@@ -297,10 +297,10 @@ Partial Public Class ComprobantesItem
             Else
                 System.Threading.Thread.Sleep(1500)
                 With Reportes
-                    ' An empty or one-character CAE selects the CIF layout. An FCE issuer over the
-                    ' FCE amount gets CIEC, and everything else gets CIE. tbl must hold at least
-                    ' one row.
-                    If Len(tbl.Rows(0)("CAE").ToString) < 2 Then
+                    ' A new voucher (tbl holds no row: it was loaded before the voucher was saved)
+                    ' or an empty or one-character CAE selects the CIF layout. An FCE issuer over
+                    ' the FCE amount gets CIEC, and everything else gets CIE.
+                    If tbl.Rows.Count = 0 OrElse Len(tbl.Rows(0)("CAE").ToString) < 2 Then
                         .RPT_Name = PathRPT & "CIF" & txtLETRA.Text & ".rpt"
                     ElseIf EsEmisorFCE And SuperaMontoFCE Then
                         .RPT_Name = PathRPT & "CIEC" & txtLETRA.Text & ".rpt"
