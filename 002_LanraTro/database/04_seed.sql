@@ -112,7 +112,8 @@ INSERT INTO [VARIABLES] (ID_CLAVE, VALOR) VALUES ('VERSION', '1.0'), ('WS', '0')
 
 -- Voucher numbering (USR_SQL.CONTROL_CLAVE): TAL_* is the point of sale (talonario) of each
 -- voucher kind, NRO_* the last number used; work orders, budgets and packages (DEVOLUCION_PROXIMO_OT,
--- _PRESUPUESTO, _PAQ) take their NRO_* as the first number while their table has none.
+-- _PRESUPUESTO, _PAQ) and the sales vouchers of each letter (DEVOLUCION_PROX_NRO_COMPROBANTE: NRO_FC*,
+-- NC*, ND*, DI*, CI*, AT) take their NRO_* as the first number while their series has none.
 INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('TAL_FCA', '00000001'), ('TAL_FCB', '00000001'), ('TAL_NCA', '00000001'), ('TAL_NCB', '00000001'),
 ('TAL_NDA', '00000001'), ('TAL_NDB', '00000001'), ('TAL_FCEA', '00000001'), ('TAL_FCEB', '00000001'),
@@ -123,10 +124,10 @@ INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('TAL_PRE', '00000001'), ('TAL_PRO', '00000001'), ('TAL_REC', '00000001'), ('TAL_REM', '00000001'),
 ('TAL_RET', '00000001'), ('TAL_SP', '00000001'), ('TAL_CIN', '00000001'), ('TAL_SAL', '00000001'),
 ('TAL_ENT', '00000001'), ('TAL_TRA', '00000001'), ('TAL_AJU', '00000001'),
-('NRO_FCA', '00000000'), ('NRO_FCB', '00000000'), ('NRO_NCA', '00000000'), ('NRO_NCB', '00000000'),
-('NRO_NDA', '00000000'), ('NRO_NDB', '00000000'), ('NRO_CIA', '00000000'), ('NRO_CIB', '00000000'),
-('NRO_DIA', '00000000'), ('NRO_DIB', '00000000'), ('NRO_AC', '00000000'), ('NRO_AD', '00000000'),
-('NRO_AJUSTE_B', '00000000'), ('NRO_ANC', '00000000'), ('NRO_AT', '00000000'), ('NRO_CP', '00000000'),
+('NRO_FCA', '00000001'), ('NRO_FCB', '00000001'), ('NRO_NCA', '00000001'), ('NRO_NCB', '00000001'),
+('NRO_NDA', '00000001'), ('NRO_NDB', '00000001'), ('NRO_CIA', '00000001'), ('NRO_CIB', '00000001'),
+('NRO_DIA', '00000001'), ('NRO_DIB', '00000001'), ('NRO_AC', '00000000'), ('NRO_AD', '00000000'),
+('NRO_AJUSTE_B', '00000000'), ('NRO_ANC', '00000000'), ('NRO_AT', '00000001'), ('NRO_CP', '00000000'),
 ('NRO_ENTIDAD', '00000000'), ('NRO_MI', '00000000'), ('NRO_MN', '00000000'), ('NRO_MOV', '00000000'),
 ('NRO_NP', '00000000'), ('NRO_OP', '00000000'), ('NRO_OT', '00000001'), ('NRO_PAQ', '00000001'),
 ('NRO_PRE', '00000001'), ('NRO_REC', '00000000'), ('NRO_REM', '00000000'), ('NRO_RET', '00000000'),
