@@ -1437,6 +1437,17 @@ Namespace DevExpress.XtraEditors
             Return Properties.GetDisplayText(value)
         End Function
 
+        ''' <summary>The text shown for the value; set, it is the value (a key shows its row's
+        ''' text).</summary>
+        Public Overrides Property Text As String
+            Get
+                Return FormatValue(EditValue, False)
+            End Get
+            Set(value As String)
+                EditValue = value
+            End Set
+        End Property
+
         ''' <summary>The data row (DataRowView) of the current value, or Nothing.</summary>
         Public Function GetSelectedDataRow() As Object
             Return Properties.GetRowByKeyValue(EditValue)
