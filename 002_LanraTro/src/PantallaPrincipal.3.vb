@@ -70,6 +70,14 @@ Partial Public Class PantallaPrincipal
             btnIngresarVenta.Enabled = False
         End If
 
+        ' The fiscal printer (ComprobantesItem, ReportesFiscales) is the model config.ini [FISCAL]
+        ' MODELO names, "el archivo de configuración" their messages ask it from (none, no printer),
+        ' and PUNTOVENTA its point of sale.
+        Dim IniFiscal As New KRN_INI.ArchivosIni(PathPRG & "config.ini")
+        ModeloFiscal = IniFiscal.GetString("FISCAL", "MODELO", "")
+        PuntoVenta = IniFiscal.GetString("FISCAL", "PUNTOVENTA", "0")
+        mbFiscal = (ModeloFiscal <> "")
+
         Dim _RR As New KRN_Registro
         _RR.LEER_SETEOS_FORM("LanraTro", Name, Me)
         _RR = Nothing
