@@ -119,10 +119,22 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent Click(sender, e)
         End Sub
 
+        Private mInit As Integer
+
+        ''' <summary>True between BeginInit and EndInit (the designer's InitializeComponent): its
+        ''' editor raises no value change events then.</summary>
+        Public ReadOnly Property IsLoading As Boolean
+            Get
+                Return mInit > 0
+            End Get
+        End Property
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            mInit += 1
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            If mInit > 0 Then mInit -= 1
             OnPropertiesChanged()
         End Sub
     End Class

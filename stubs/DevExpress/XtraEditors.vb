@@ -233,11 +233,13 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overridable Sub OnEditValueChanging(e As ChangingEventArgs)
+            If mProperties.IsLoading Then Return
             RaiseEvent EditValueChanging(Me, e)
             mProperties.RaiseEditValueChanging(Me, e)
         End Sub
 
         Protected Overridable Sub OnEditValueChanged(e As EventArgs)
+            If mProperties.IsLoading Then Return
             RaiseEvent EditValueChanged(Me, e)
             mProperties.RaiseEditValueChanged(Me, e)
         End Sub
