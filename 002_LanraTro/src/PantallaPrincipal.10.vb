@@ -227,6 +227,32 @@ Partial Public Class PantallaPrincipal
     End Sub
 
     ''' <summary>
+    ''' "Comprobantes de Servicios": a supplier's voucher by concept, as btnCargaComprobantesItem opens
+    ''' one by item (the type is chosen on the voucher).
+    ''' </summary>
+    Private Sub btnCargaComprobantes_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnCargaComprobantes.ItemClick
+        If AUTORIZAR_PERMISO("CP_ADD_COMPR") = False Then
+            XtraMessageBox.Show("No posee permisos para realizar esta acción.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        If FG.DEVOLVER_FECHA_SERVER(False).Day >= msCierreIva Then
+            Dim ldHoy As Date = DateAdd(DateInterval.Month, -1, FG.DEVOLVER_FECHA_SERVER(False))
+            If PERIODO_IVA_CERRADO(ldHoy.Month, ldHoy.Year) = False Then
+                If XtraMessageBox.Show("El período de Iva Anterior al mes en curso se encuentra abierto aún, desea cerrarlo en este momento ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
+                    CierrePeriodoIva.ShowDialog()
+                    CierrePeriodoIva.Dispose()
+                End If
+            End If
+        End If
+        ModoAddSimple = True
+        EsProveedor = True
+        mbFacManual = False
+        TipoMovimiento = "?"
+        ComprobantesConcepto.ShowDialog()
+        ComprobantesConcepto.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' "Eliminar" supplier or customer: the row focused in the grid, while the list is on screen.
     ''' </summary>
     Private Sub BarButtonItem34_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem34.ItemClick, BarButtonItem41.ItemClick
