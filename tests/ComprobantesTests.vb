@@ -35,10 +35,10 @@ Public Class ComprobantesTests
         Return CInt(SesionDePrueba.Consultar("SELECT ID_ARTICULO FROM [ARTICULOS] WHERE CODIGO=@p0", Codigo).Rows(0)(0))
     End Function
 
-    Friend Shared Function NuevaEntidad(ByVal Nombre As String, ByVal Tipo As String, ByVal Cuit As String, ByVal Contado As Boolean, Optional ByVal IdCondIva As Integer = 1) As Integer
+    Friend Shared Function NuevaEntidad(ByVal Nombre As String, ByVal Tipo As String, ByVal Cuit As String, ByVal Contado As Boolean, Optional ByVal IdCondIva As Integer = 1, Optional ByVal Tp As String = "Articulos") As Integer
         Dim Nro As String = CStr(90000000 + CInt(SesionDePrueba.Consultar("SELECT COUNT(*) FROM [ENTIDADES]").Rows(0)(0)))
         SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, TP, CUIT, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B, PAGO_CONTADO_B, MODALIDAD_PAGO, ID_PLAN, ID_LP, REFERENCIA, LIMITE_CREDITO) " &
-                                 "VALUES (@p0, @p1, @p2, 'N/A', 'Articulos', @p3, 1, @p7, 1, @p4, @p5, 1, 1, @p6, 0)", Nombre, Nro, Tipo, Cuit, If(Contado, 1, 0), If(Contado, 0, 30), If(Tipo = "Proveedor", "PO ", "CL ") & Nro, IdCondIva)
+                                 "VALUES (@p0, @p1, @p2, 'N/A', @p8, @p3, 1, @p7, 1, @p4, @p5, 1, 1, @p6, 0)", Nombre, Nro, Tipo, Cuit, If(Contado, 1, 0), If(Contado, 0, 30), If(Tipo = "Proveedor", "PO ", "CL ") & Nro, IdCondIva, Tp)
         Return CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD=@p0", Nombre).Rows(0)(0))
     End Function
 
@@ -232,6 +232,44 @@ Public Class ComprobantesTests
         Assert.Equal("FCC-A-0003-" & USR_SQL.MASCARA_CEROS(CStr(Anterior + 1), 8), Cp("REFERENCIA").ToString)
         Assert.Equal("61234567890123", Cp("CAI").ToString)
         Assert.Equal(484D, CDec(Cp("TOTAL")))
+    End Sub
+    <Fact>
+    Public Sub CompraPorConceptoDeContadoAsientaLaCaja()
+        Dim Prov = NuevaEntidad("PROVEEDOR SERVICIOS", "Proveedor", "30-71234567-1", True, 1, "Servicios")
+        SesionDePrueba.Consultar("INSERT INTO [CONCEPTOS COMPRA] (CC) VALUES ('FLETES')")
+        Dim Concepto = CInt(SesionDePrueba.Consultar("SELECT ID_CC FROM [CONCEPTOS COMPRA] WHERE CC='FLETES'").Rows(0)(0))
+        ' As btnCargaComprobantes opens it; no payment order is asked for afterwards.
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = True
+        USR_VariablesGlobalesProyecto.TipoMovimiento = "?"
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.No)
+            Dim f = LanraTro.My.MyProject.Forms.ComprobantesConcepto
+            f.Show()
+            Esperar()
+            f.GridLookUpEditEntidades.EditValue = Prov
+            Esperar()
+            f.txtTC.Text = "Factura"
+            Esperar()
+            Assert.Equal("A", f.txtLETRA.Text)
+            Assert.Equal(0, f.RadioGroupFormaImputacion.SelectedIndex)
+            f.txtNroTalonario.Text = "5"
+            f.txtNroComprobante.Text = "77"
+            f.GridViewITEMS.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(f.GridViewITEMS, "ID_CC", Concepto)
+            Cargar(f.GridViewITEMS, "TOTAL", 1000)
+            Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+            Esperar()
+            Dialogos.Boton(f.BOTONERA, "(F11)")
+            Esperar(30)
+            Assert.False(f.Visible, String.Join(" | ", r.Textos))
+        End Using
+
+        Dim Cp = Fila("SELECT ID_CP, TOTAL, CONCEPTO_B FROM [CP] WHERE ID_ENTIDAD=@p0", Prov)
+        Assert.Equal(1210D, CDec(Cp("TOTAL")))
+        Assert.True(CBool(Cp("CONCEPTO_B")))
+        Assert.Equal(1000D, CDec(Fila("SELECT TOTAL FROM [CP ITEMS CONCEPTO] WHERE ID_CP=@p0", Cp("ID_CP"))("TOTAL")))
+        Assert.True(CBool(Fila("SELECT SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Prov)("SALDADO_B")))
+        Assert.Equal(1210D, CDec(Fila("SELECT EGRESO FROM [CAJA CHICA] WHERE CONCEPTO=@p0", "FCP-A-5-77")("EGRESO")))
     End Sub
 End Class
 
