@@ -1293,7 +1293,9 @@ Namespace DevExpress.XtraEditors
             If Not forEditing AndAlso Properties.DisplayFormat.FormatType <> FormatType.None AndAlso Properties.DisplayFormat.FormatString <> "" Then
                 Return Properties.DisplayFormat.GetDisplayText(value)
             End If
-            If Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable Then
+            ' A spin edit's mask is numeric unless it says otherwise (a regular expression is no
+            ' number format).
+            If Properties.Mask.EditMask <> "" AndAlso (Properties.Mask.MaskType = MaskType.None OrElse Properties.Mask.MaskType = MaskType.Numeric) AndAlso TypeOf value Is IFormattable Then
                 Try
                     Return DirectCast(value, IFormattable).ToString(Properties.Mask.EditMask, Nothing)
                 Catch ex As FormatException
