@@ -112,8 +112,9 @@ INSERT INTO [VARIABLES] (ID_CLAVE, VALOR) VALUES ('VERSION', '1.0'), ('WS', '0')
 
 -- Voucher numbering (USR_SQL.CONTROL_CLAVE): TAL_* is the point of sale (talonario) of each
 -- voucher kind, NRO_* the last number used; work orders, budgets and packages (DEVOLUCION_PROXIMO_OT,
--- _PRESUPUESTO, _PAQ) and the sales vouchers of each letter (DEVOLUCION_PROX_NRO_COMPROBANTE: NRO_FC*,
--- NC*, ND*, DI*, CI*, AT) take their NRO_* as the first number while their series has none.
+-- _PRESUPUESTO, _PAQ), delivery notes (DEVOLUCION_PROXIMO_REMITO) and the sales vouchers of each
+-- letter (DEVOLUCION_PROX_NRO_COMPROBANTE: NRO_FC*, NC*, ND*, DI*, CI*, AT) take their NRO_* as the
+-- first number while their series has none.
 INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('TAL_FCA', '00000001'), ('TAL_FCB', '00000001'), ('TAL_NCA', '00000001'), ('TAL_NCB', '00000001'),
 ('TAL_NDA', '00000001'), ('TAL_NDB', '00000001'), ('TAL_FCEA', '00000001'), ('TAL_FCEB', '00000001'),
@@ -130,7 +131,7 @@ INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('NRO_AJUSTE_B', '00000000'), ('NRO_ANC', '00000000'), ('NRO_AT', '00000001'), ('NRO_CP', '00000000'),
 ('NRO_ENTIDAD', '00000000'), ('NRO_MI', '00000000'), ('NRO_MN', '00000000'), ('NRO_MOV', '00000000'),
 ('NRO_NP', '00000000'), ('NRO_OP', '00000000'), ('NRO_OT', '00000001'), ('NRO_PAQ', '00000001'),
-('NRO_PRE', '00000001'), ('NRO_REC', '00000000'), ('NRO_REM', '00000000'), ('NRO_RET', '00000000'),
+('NRO_PRE', '00000001'), ('NRO_REC', '00000000'), ('NRO_REM', '00000001'), ('NRO_RET', '00000000'),
 ('NRO_SP', '00000000'),
 -- The stock vouchers' NRO_* is their first number (Sis_ControlNum.DEVOLUCION_PROXIMO_NRO_COMPROBANTE).
 ('NRO_CIN', '00000001'), ('NRO_SAL', '00000001'), ('NRO_ENT', '00000001'),
@@ -211,6 +212,8 @@ INSERT INTO [CENTRO COSTO] (CC, GRUPO, GESTION) VALUES ('N/A', 'N/A', 'N/A');
 INSERT INTO [BANCOS] (BANCO, ID_LOCALIDAD) VALUES ('N/A', 1);
 INSERT INTO [TIPO CUENTAS BANCO] (TCB) VALUES ('Cuenta Corriente'), ('Caja de Ahorro');
 INSERT INTO [TIPO CUENTAS] (TIP_CTA) VALUES ('N/A');
+-- The delivery note's default carrier (Remitos: its combo takes the 'N/A' row when new).
+INSERT INTO [TRANSPORTES] (TRANSPORTE) VALUES ('N/A');
 -- The entities' default account (AbmEntidades: customers by PLAN_NRO, suppliers by PLAN_NOMBRE);
 -- its combo lists the accounts that take entries.
 INSERT INTO [PLAN CUENTAS] (PLAN_NRO, PLAN_NOMBRE, PLAN_SUMA, RECIBE_B) VALUES ('999999999', 'ACTIVO', '0', 1);
