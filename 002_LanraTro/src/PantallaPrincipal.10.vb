@@ -269,7 +269,7 @@ Partial Public Class PantallaPrincipal
         POSICIONAR_NODO("Contactos")
     End Sub
 
-    Private Sub BarButtonItem15_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem15.ItemClick
+    Public Sub BarButtonItem15_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem15.ItemClick
         ModoAddSimple = True
         IdRegistroActual = 0
         AbmContactos.ShowDialog()
