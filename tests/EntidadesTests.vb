@@ -23,7 +23,7 @@ Public Class EntidadesTests
     <Fact>
     Public Sub NuevoProveedorDelMenuGuardaLaEntidadConSuCuentaBancaria()
         Using r As New RespuestasDeMensajes(), d As New Dialogos()
-            d.Al("AbmEntidades", Sub(f) CargarProveedor(f, "PROVEEDOR MENU", "30-71234567-1", ""))
+            d.Al("AbmEntidades", Sub(f) CargarProveedor(f, "PROVEEDOR MENU", "30-70707070-2", ""))
             LanraTro.My.MyProject.Forms.PantallaPrincipal.BarButtonItem33_ItemClick(Nothing, Nothing)
             Assert.Equal({"AbmEntidades"}, d.Vistos.ToArray())
             Assert.Empty(r.Textos)
@@ -42,7 +42,7 @@ Public Class EntidadesTests
 
     <Fact>
     Public Sub UnProveedorConsumidorFinalOConCuitInvalidoNoSeGuarda()
-        For Each Caso In {New String() {"PROVEEDOR CF", "30-71234567-1", "Consumidor Final", "Un proveedor NO puede ser Consumidor Final."},
+        For Each Caso In {New String() {"PROVEEDOR CF", "30-69696969-4", "Consumidor Final", "Un proveedor NO puede ser Consumidor Final."},
                           New String() {"PROVEEDOR CUIT MALO", "30-71234567-2", "", "El número de CUIT es incorrecto."}}
             Using r As New RespuestasDeMensajes(), d As New Dialogos()
                 d.Al("AbmEntidades", Sub(f)
