@@ -9,7 +9,7 @@ Partial Public Class PantallaPrincipal
     ''' mbPiracy stays True unless the key of config.ini [CONFIG] Key passes the local check of
     ''' RegistroLicencias (this disk's serial, expiry not past) and, where the licence server answers,
     ''' the LICENCIAS row of this machine. With no connection to that server the local check decides.
-    ''' Sets VenceLicencia, DiasVencimientoLicencia, the banner and the status bar.
+    ''' Sets VenceLicencia, DiasVencimientoLicencia, the banner, Ayuda's Licencia group and the status bar.
     ''' </summary>
     Public Sub CONTROL_LICENCIA()
         Try
@@ -25,6 +25,8 @@ Partial Public Class PantallaPrincipal
         DiasVencimientoLicencia = DateDiff(DateInterval.Day, FG.DEVOLVER_FECHA_SERVER(False), VenceLicencia)
 
         PanelControlLICENCIA.Visible = mbPiracy
+        ' The banner sends the user to Ayuda's "Activar/Renovar Licencia", whose group the designer hides.
+        RibbonPageGroup1.Visible = mbPiracy
         If mbPiracy Then
             ToolStripStatusLicencia.Text = "Licencia: sin activar"
         Else
@@ -100,6 +102,110 @@ Partial Public Class PantallaPrincipal
         Else
             XtraMessageBox.Show("El backup no se pudo realizar.", "Backup", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
+    End Sub
+#End Region
+
+#Region "Sesion y Licencia"
+    ''' <summary>
+    ''' Every R_TAS minutes (RefreshTAS) this workstation's connection gets a new time mark
+    ''' ([CONEXIONES].TAS), and the connections whose mark is more than M_TAS minutes old, left by
+    ''' sessions that ended without closing, are removed.
+    ''' </summary>
+    Private Sub TimerTAS_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerTAS.Tick
+        Static SegundosTAS As Integer
+        SegundosTAS += 1
+        If SegundosTAS < RefreshTAS * 60 Then Exit Sub
+        SegundosTAS = 0
+        X3.prSETEAR_TAS(IDPC, My.Application.Info.AssemblyName, NroGUID)
+        Dim TS As New KRN_TS.TerminalServer
+        TS.LIMPIAR_CONEXIONES_BASURA()
+        TS = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' The licence is checked again once an hour of the session (IntervaloSegundosLicencia counts
+    ''' the seconds), as at the start.
+    ''' </summary>
+    Private Sub TimerLICENCIA_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLICENCIA.Tick
+        IntervaloSegundosLicencia += 1
+        If IntervaloSegundosLicencia < 3600 Then Exit Sub
+        IntervaloSegundosLicencia = 0
+        CONTROL_LICENCIA()
+    End Sub
+#End Region
+
+#Region "Agenda, Bancos y Contabilidad"
+    ''' <summary>
+    ''' "Contactos": the tree's Contactos.
+    ''' </summary>
+    Private Sub BarButtonItem10_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem10.ItemClick
+        ARBOL_MENU_ACTUALIZA_NODO("Contactos")
+        POSICIONAR_NODO("Contactos")
+    End Sub
+
+    ''' <summary>
+    ''' "Nuevo" contact; the contacts list, when shown, is read again.
+    ''' </summary>
+    Private Sub BarButtonItem15_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem15.ItemClick
+        ModoAddSimple = True
+        AbmContactos.ShowDialog()
+        AbmContactos.Dispose()
+        ModoAddSimple = False
+        If NombreTablaGrillaPanel = "Contactos" Then ACTUALIZAR_GRILLA_PANEL(NombreTablaGrillaPanel)
+    End Sub
+
+    ''' <summary>
+    ''' "Cot.Dólar": the dollar's rate of today.
+    ''' </summary>
+    Private Sub BarButtonItem65_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem65.ItemClick
+        Dolar.ShowDialog()
+        Dolar.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' "Bancos": the tree's Bancos.
+    ''' </summary>
+    Private Sub btnBancos_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnBancos.ItemClick
+        ARBOL_MENU_ACTUALIZA_NODO("Bancos")
+        POSICIONAR_NODO("Bancos")
+    End Sub
+
+    Private Sub AccionesBancos_ListItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ListItemClickEventArgs) Handles AccionesBancos.ListItemClick
+        Dim lItem As DevExpress.XtraBars.BarListItem = TryCast(e.Item, DevExpress.XtraBars.BarListItem)
+        Dim lsOpcion As String = lItem.Strings(e.Index)
+
+        Select Case lsOpcion
+            Case "Ajustes Movimientos Bancarios"
+                AjusteBancos.ShowDialog()
+                AjusteBancos.Dispose()
+            Case "Depósitos a Bancos"
+                DepositoBancos.ShowDialog()
+                DepositoBancos.Dispose()
+            Case "Confirmación de Valores"
+                ConfirmacionValores.ShowDialog()
+                ConfirmacionValores.Dispose()
+            Case "Acreditación de Valores"
+                AcreditacionValores.ShowDialog()
+                AcreditacionValores.Dispose()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' "Plan de Cuentas", as the tree's node (which Activated removes from the tree).
+    ''' </summary>
+    Private Sub btnPlanDeCuentas_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPlanDeCuentas.ItemClick
+        ARBOL_MENU_ACTUALIZA_NODO("Plan de Cuentas")
+    End Sub
+
+    ''' <summary>
+    ''' "Planes de Alquiler": the rental plans ([VISTA PA]) in the grid.
+    ''' </summary>
+    Private Sub btnAlquileres_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnAlquileres.ItemClick
+        TituloVentana = "Planes de Alquiler - Todos"
+        VistaSQL = "SELECT * FROM [VISTA PA]"
+        ModoAddSimple = False
+        NombreTablaGrillaPanel = "Alquileres"
+        ACTUALIZAR_GRILLA_PANEL(NombreTablaGrillaPanel)
     End Sub
 #End Region
 

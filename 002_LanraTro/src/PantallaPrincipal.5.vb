@@ -93,7 +93,7 @@ Partial Public Class PantallaPrincipal
             ' All these names share the one GrillaPanel form; the name itself picks nothing here.
             Case "Usuarios", "Localidades", "Tarjetas de Crédito", "Monedas", _
             "Contactos", "Vehículos", "Presupuestos", "PROFORMAS", "INSPECCIONES", "Seguimientos", "Sucursales", "Ot", "Paquetes", "Movimientos", "Repuestos Pendientes", "Vencimientos OT", _
-            "Vehículos Estructura", "Proveedores", "Entidades", "Clientes", "Depósitos", "Bancos", "Recibos", "OP", "EP", "Operarios", "Articulos"
+            "Vehículos Estructura", "Proveedores", "Entidades", "Clientes", "Depósitos", "Bancos", "Recibos", "OP", "EP", "Operarios", "Articulos", "Alquileres"
 
                 With GrillaPanel
                     .TopLevel = False
@@ -207,7 +207,7 @@ Partial Public Class PantallaPrincipal
             "Contactos", "Vehículos", "Presupuestos", "PROFORMAS", "INSPECCIONES", "Ot", "Paquetes", "Movimientos", "Repuestos Pendientes", _
             "Vencimientos OT", "Vehículos Estructura", _
             "Proveedores", "Clientes", "Depósitos", "Entidades", _
-            "Bancos", "Recibos", "OP", "EP", "Operarios", "Articulos"
+            "Bancos", "Recibos", "OP", "EP", "Operarios", "Articulos", "Alquileres"
 
                 With GrillaPanel
                     FormularioActual = "?"
