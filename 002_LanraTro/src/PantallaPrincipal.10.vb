@@ -6,18 +6,19 @@ Partial Public Class PantallaPrincipal
 
 #Region "Licencia"
     ''' <summary>
-    ''' mbPiracy stays True unless the key of config.ini [CONFIG] Key passes the local check of
-    ''' RegistroLicencias (this disk's serial, expiry not past) and, where the licence server answers,
-    ''' the LICENCIAS row of this machine. With no connection to that server the local check decides.
-    ''' Sets VenceLicencia, DiasVencimientoLicencia, the banner, Ayuda's Licencia group and the status bar.
+    ''' mbPiracy stays True unless the licence server answers with the LICENCIAS row of this machine
+    ''' and the key of config.ini [CONFIG] Key then passes the local check of RegistroLicencias
+    ''' (this disk's serial, expiry not past). Sets VenceLicencia, DiasVencimientoLicencia, the
+    ''' banner, Ayuda's Licencia group and the status bar.
     ''' </summary>
     Public Sub CONTROL_LICENCIA()
         Try
             RegistroLicencias.VENCE_LICENCIA_REGISTRO()
-            mbPiracy = False
-            RegistroLicencias.CONTROL_OFF_LINE()
-            If Not mbPiracy AndAlso CONECTAR_MYSQL(CadenaConexionMySQL) Then
+            ' Only the licence server clears the flag; the key kept here must then match as well.
+            mbPiracy = True
+            If CONECTAR_MYSQL(CadenaConexionMySQL) Then
                 mbPiracy = Not CONTROL_HARD_MYSQL()
+                If Not mbPiracy Then RegistroLicencias.CONTROL_OFF_LINE()
             End If
         Catch ex As Exception
             mbPiracy = True
@@ -47,13 +48,14 @@ Partial Public Class PantallaPrincipal
     End Sub
 
     ''' <summary>
-    ''' Selects the menu tree's node whose key is NombreNodo.
+    ''' Selects the menu tree's node whose key is NombreNodo; a list that has no node of its own
+    ''' ("Ot", "Paquetes", "Remitos"...) leaves none selected.
     ''' </summary>
     Public Sub POSICIONAR_NODO(ByVal NombreNodo As String)
         ARBOL_MENU.SelectedNode = Nothing
         Dim footerNodes() As TreeNode
         footerNodes = ARBOL_MENU.Nodes.Find(NombreNodo, True)
-        ARBOL_MENU.SelectedNode = footerNodes(0)
+        If footerNodes.Length > 0 Then ARBOL_MENU.SelectedNode = footerNodes(0)
         ARBOL_MENU.Focus()
     End Sub
 #End Region
@@ -307,6 +309,59 @@ Partial Public Class PantallaPrincipal
         If NombreTablaGrillaPanel = "Entidades" And (ValorNuevoSimple <> "") Then
             ARBOL_MENU_ACTUALIZA_NODO("Clientes")
             GrillaPanel.FOCALIZAR_FILA()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' "Nuevo" supplier, as "Nuevo" customer.
+    ''' </summary>
+    Public Sub BarButtonItem33_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem33.ItemClick
+        If AUTORIZAR_PERMISO("CP_ADD_PROV") = False Then
+            XtraMessageBox.Show("No posee permisos para realizar esta acción.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        ModoAddSimple = True
+        EsProveedor = True
+        AbmEntidades.ShowDialog()
+        AbmEntidades.Dispose()
+        ModoAddSimple = False
+
+        If NombreTablaGrillaPanel = "Entidades" And (ValorNuevoSimple <> "") Then
+            ARBOL_MENU_ACTUALIZA_NODO("Proveedores")
+            GrillaPanel.FOCALIZAR_FILA()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' "Eliminar" supplier or customer: the row focused in the grid, while the list is on screen.
+    ''' </summary>
+    Private Sub BarButtonItem34_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem34.ItemClick, BarButtonItem41.ItemClick
+        If NombreTablaGrillaPanel = "Entidades" Then
+            Call GrillaPanel.ELIMINAR_FILA_ACTIVA()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Contacts ("Agenda Telefónica"): the tree's Contactos, a new contact, the focused one deleted.
+    ''' </summary>
+    Private Sub BarButtonItem10_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem10.ItemClick
+        ARBOL_MENU_ACTUALIZA_NODO("Contactos")
+        POSICIONAR_NODO("Contactos")
+    End Sub
+
+    Private Sub BarButtonItem15_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem15.ItemClick
+        ModoAddSimple = True
+        IdRegistroActual = 0
+        AbmContactos.ShowDialog()
+        AbmContactos.Dispose()
+        ModoAddSimple = False
+
+        If NombreTablaGrillaPanel = "Contactos" Then ACTUALIZAR_GRILLA_PANEL(NombreTablaGrillaPanel)
+    End Sub
+
+    Private Sub BarButtonItem16_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem16.ItemClick
+        If NombreTablaGrillaPanel = "Contactos" Then
+            Call GrillaPanel.ELIMINAR_FILA_ACTIVA()
         End If
     End Sub
 #End Region

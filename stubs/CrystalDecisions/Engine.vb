@@ -66,10 +66,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 AddHandler doc.PrintPage,
                     Sub(sender As Object, e As PrintPageEventArgs)
                         If paginas Is Nothing Then
-                            paginas = New PaginasReporte(c, e.Graphics, e.MarginBounds)
+                            paginas = PaginasReporte.Armar(c, e.MarginBounds)
                             iPagina = Math.Max(startPageN, 1) - 1
                         End If
-                        paginas.Dibujar(e.Graphics, iPagina)
+                        Using hoja As Bitmap = paginas.Hoja(iPagina, e.PageBounds.Size, 200)
+                            e.Graphics.DrawImage(hoja, e.PageBounds)
+                        End Using
                         iPagina += 1
                         e.HasMorePages = iPagina < paginas.Cantidad AndAlso (endPageN <= 0 OrElse iPagina < endPageN)
                     End Sub
@@ -133,8 +135,15 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Dim servidor As String = ci.ServerName
             Dim base As String = ci.DatabaseName
             If servidor.EndsWith(".dsn", StringComparison.OrdinalIgnoreCase) Then
-                If Not File.Exists(servidor) Then Throw New InvalidOperationException("Error al iniciar la sesión en la base de datos: no se encuentra el DSN " & servidor & ".")
-                For Each linea As String In File.ReadAllLines(servidor)
+                ' Opened rather than looked up: under Mono, File.Exists does not find a "C:\..." path
+                ' that MONO_IOMAP opens.
+                Dim lineas() As String
+                Try
+                    lineas = File.ReadAllLines(servidor)
+                Catch ex As Exception When TypeOf ex Is FileNotFoundException OrElse TypeOf ex Is DirectoryNotFoundException
+                    Throw New InvalidOperationException("Error al iniciar la sesión en la base de datos: no se encuentra el DSN " & servidor & ".")
+                End Try
+                For Each linea As String In lineas
                     Dim i As Integer = linea.IndexOf("="c)
                     If i < 0 Then Continue For
                     Select Case linea.Substring(0, i).Trim.ToUpperInvariant

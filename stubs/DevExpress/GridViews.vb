@@ -531,6 +531,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                     End If
                     ReloadRows()
                 Case Else
+                    ' Rows cleared under a new row being entered take it with them: the new item
+                    ' row starts over empty.
+                    If TypeOf mNewRow Is DataRowView AndAlso DirectCast(mNewRow, DataRowView).Row.RowState = DataRowState.Detached AndAlso Not DirectCast(mNewRow, DataRowView).IsNew Then
+                        mNewRow = Nothing
+                        mRowModified = False
+                    End If
                     ReloadRows()
             End Select
         End Sub
@@ -662,7 +668,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         ''' <summary>Number of rows the view shows.</summary>
-        Public ReadOnly Property RowCount As Integer
+        Public Overridable ReadOnly Property RowCount As Integer
             Get
                 Return Rows.Count
             End Get
@@ -1118,11 +1124,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mRowModified = False
                 Dim wasNew = (item Is mNewRow)
                 If wasNew Then mNewRow = Nothing
-                RaiseEvent RowUpdated(Me, New RowObjectEventArgs(h, item))
+                ' RowUpdated sees the saved row among the view's rows.
                 ApplyFilterAndSort()
+                Dim nh = Rows.IndexOf(item)
+                RaiseEvent RowUpdated(Me, New RowObjectEventArgs(If(wasNew AndAlso nh >= 0, nh, h), item))
                 If wasNew Then
                     ' The saved new row keeps the focus in its place among the rows.
-                    Dim nh = Rows.IndexOf(item)
                     SetFocusedRowCore(If(nh >= 0, nh, If(Rows.Count > 0, Rows.Count - 1, InvalidHandle)))
                 End If
                 OnRowsReloaded(False)
@@ -1202,6 +1209,10 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private mEditorModified As Boolean
         Private mEditorRowHandle As Integer
         Private mEditorColumn As GridColumn
+        ' DevExpress gives an in-place editor a copy of its repository item's settings, so a lookup
+        ' list that ShownEditor narrows (edit.Properties.DataSource) lasts while that editor is open.
+        Private mEditorLookup As RepositoryItemGridLookUpEdit
+        Private mEditorLookupSource As Object
 
         ''' <summary>The editor open in the focused cell, or Nothing.</summary>
         Public ReadOnly Property ActiveEditor As BaseEdit
@@ -1276,6 +1287,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             mEditorModified = False
             mActiveEditor = ed
             PlaceEditor(ed)
+            mEditorLookup = TryCast(item, RepositoryItemGridLookUpEdit)
+            If mEditorLookup IsNot Nothing Then mEditorLookupSource = mEditorLookup.DataSource
             RaiseEvent ShownEditor(Me, EventArgs.Empty)
         End Sub
 
@@ -1324,14 +1337,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim ed = mActiveEditor
             If ed Is Nothing Then Return True
             If Not mEditorModified Then Return True
-            Dim ve As New BaseContainerValidateEditorEventArgs(ed.EditValue)
-            RaiseEvent ValidatingEditor(Me, ve)
-            If Not ve.Valid Then
-                ed.ErrorText = ve.ErrorText
-                If ve.ErrorText <> "" Then MessageBox.Show(ve.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Return False
-            End If
-            mEditorModified = False
+            ' A value typed in the new item row starts the new row (InitNewRow) before it is validated.
             Dim h = mEditorRowHandle
             If h = NewItemHandle AndAlso mNewRow Is Nothing Then
                 Dim editorRef = ed
@@ -1341,6 +1347,14 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mEditorRowHandle = h
                 mActiveEditor = editorRef
             End If
+            Dim ve As New BaseContainerValidateEditorEventArgs(ed.EditValue)
+            RaiseEvent ValidatingEditor(Me, ve)
+            If Not ve.Valid Then
+                ed.ErrorText = ve.ErrorText
+                If ve.ErrorText <> "" Then MessageBox.Show(ve.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            End If
+            mEditorModified = False
             SetRowCellValue(h, mEditorColumn, ve.Value)
             Return True
         End Function
@@ -1362,6 +1376,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             If TypeOf ed Is PopupBaseEdit Then DirectCast(ed, PopupBaseEdit).ClosePopup()
             RemoveEditor(ed)
             RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+            If mEditorLookup IsNot Nothing AndAlso mEditorLookup.DataSource IsNot mEditorLookupSource Then mEditorLookup.DataSource = mEditorLookupSource
+            mEditorLookup = Nothing
+            mEditorLookupSource = Nothing
         End Sub
 
         ' ---------------- layout ----------------
