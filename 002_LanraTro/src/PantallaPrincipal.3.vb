@@ -272,7 +272,7 @@ Partial Public Class PantallaPrincipal
         End If
     End Sub
 
-    Private Sub BarButtonItem25_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem25.ItemClick, BarButtonItem16.ItemClick
+    Private Sub BarButtonItem25_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem25.ItemClick
         GrillaPanel.ELIMINAR_FILA_ACTIVA()
     End Sub
 End Class
