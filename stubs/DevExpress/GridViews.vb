@@ -422,6 +422,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private ReadOnly mColumnErrors As New Dictionary(Of GridColumn, String)
         Private mNewRow As Object
         Private mRowModified As Boolean
+        Private mValidatingRow As Boolean
 
         Public Sub New()
             Columns = New GridColumnCollection(Me)
@@ -1099,12 +1100,17 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mRowModified = False
                 Return True
             End If
+            ' A ValidateRow handler that saves the row itself (UpdateCurrentRow) is not validated again.
+            If mValidatingRow Then Return True
             Dim ve As New ValidateRowEventArgs(h, item)
             Try
+                mValidatingRow = True
                 RaiseEvent ValidateRow(Me, ve)
             Catch ex As Exception
                 ve.Valid = False
                 ve.ErrorText = ex.Message
+            Finally
+                mValidatingRow = False
             End Try
             If ve.Valid Then
                 Try
