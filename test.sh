@@ -4,6 +4,8 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build LanraTro.slnx -nologo -v q -clp:NoSummary
 # MariaDB and the SQL Server stand-in, with a fresh test database (tests/SqlServerTests.vb).
+# The program's own database LanraTro too (loaded when new): its backup names it (tests/SistemaTests.vb).
+bash stubs/SqlServer/start.sh
 bash stubs/SqlServer/start.sh --database "${LANRATRO_TEST_DB:-LanraTroTest}" --reload
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all

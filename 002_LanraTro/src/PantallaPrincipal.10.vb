@@ -113,7 +113,7 @@ Partial Public Class PantallaPrincipal
     ''' ([CONEXIONES].TAS), and the connections whose mark is more than M_TAS minutes old, left by
     ''' sessions that ended without closing, are removed.
     ''' </summary>
-    Private Sub TimerTAS_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerTAS.Tick
+    Friend Sub TimerTAS_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerTAS.Tick
         Static SegundosTAS As Integer
         SegundosTAS += 1
         If SegundosTAS < RefreshTAS * 60 Then Exit Sub
@@ -128,7 +128,7 @@ Partial Public Class PantallaPrincipal
     ''' The licence is checked again once an hour of the session (IntervaloSegundosLicencia counts
     ''' the seconds), as at the start.
     ''' </summary>
-    Private Sub TimerLICENCIA_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLICENCIA.Tick
+    Friend Sub TimerLICENCIA_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLICENCIA.Tick
         IntervaloSegundosLicencia += 1
         If IntervaloSegundosLicencia < 3600 Then Exit Sub
         IntervaloSegundosLicencia = 0
