@@ -79,6 +79,7 @@ Public Class SistemaTests
 
         ' The hourly re-check (TimerLICENCIA) runs CONTROL_LICENCIA on the 3600th second only.
         pp.ToolStripStatusLicencia.Text = "?"
+        USR_VariablesGlobalesProyecto.IntervaloSegundosLicencia = 0
         For i As Integer = 1 To 3599
             pp.TimerLICENCIA_Tick(Nothing, EventArgs.Empty)
         Next
@@ -114,5 +115,118 @@ Public Class SistemaTests
         Assert.True(CDate(Marca(USR_VariablesGlobalesProyecto.IDPC).Rows(0)(0)) > Now.AddMinutes(-1))
         Assert.Equal(0, Marca("OTRO-ABANDONADO").Rows.Count)
         Assert.Equal(1, Marca("OTRO-ACTIVO").Rows.Count)
+    End Sub
+    ''' <summary>Types a value into a cell of the focused row, as the user does: editor, then leave.</summary>
+    Private Shared Sub Cargar(ByVal Vista As GridView, ByVal Campo As String, ByVal Valor As Object)
+        Vista.FocusedColumn = Vista.Columns(Campo)
+        Vista.ShowEditor()
+        Vista.ActiveEditor.EditValue = Valor
+        Assert.True(Vista.CloseEditor())
+    End Sub
+
+    <Fact>
+    Public Sub UnParametroDelSistemaSeGuardaAlDejarSuFila()
+        SesionDePrueba.Iniciar()
+        Dim f = LanraTro.My.MyProject.Forms.ParametrosSistema
+        Using r As New RespuestasDeMensajes()
+            f.Show()
+            f.ComboBoxEditTP.SelectedIndex = f.ComboBoxEditTP.Properties.Items.IndexOf("EMPRESA")
+            Dim v = f.GridViewPARAMETROS
+            v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetRowCellValue(i, "CODIGO").ToString = "LN3")
+            Cargar(v, "VALOR", "Responsable Inscripto - IIBB exento")
+            Assert.True(v.UpdateCurrentRow())
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal("Responsable Inscripto - IIBB exento", USR_SQL.PARAMETRO_SISTEMA("LN3"))
+        f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F12) Salir"))
+    End Sub
+
+    <Fact>
+    Public Sub UnUsuarioNuevoEntraConSuClaveYSuAliasNoSeRepite()
+        SesionDePrueba.Iniciar()
+        Dim Alta = Function(Nombre As String, Alias_ As String)
+                       USR_VariablesGlobalesProyecto.ModoAddSimple = True
+                       USR_VariablesGlobalesProyecto.IdRegistroActual = 0
+                       Dim f = New AbmUsuarios()
+                       f.Show()
+                       f.txtUsuario.Text = Nombre
+                       f.txtAlias.Text = Alias_
+                       f.txtClave.Text = "mostrador"
+                       f.GridLookUpEditPERFILES.EditValue = 1
+                       f.GridLookUpEditSUCURSALES.EditValue = 1
+                       f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F11) Guardar y Cerrar"))
+                       Return f
+                   End Function
+        Using r As New RespuestasDeMensajes()
+            Assert.True(Alta("Mostrador", "MOSTRADOR").IsDisposed)
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.True(LoginForm.VALIDAR_USUARIO("MOSTRADOR", "mostrador"))
+        Assert.Equal("Mostrador", USR_VariablesGlobalesProyecto.msUsuarioCompleto)
+        Assert.Equal("SUPERVISOR", USR_VariablesGlobalesProyecto.msPerfilUsuario)
+        Assert.Equal("Casa Central", USR_VariablesGlobalesProyecto.msSucursalUsuario)
+
+        ' The alias is the login: a second user with it is refused and the form stays open.
+        Using r As New RespuestasDeMensajes()
+            Dim Otro = Alta("Otro Mostrador", "MOSTRADOR")
+            Assert.False(Otro.IsDisposed)
+            Assert.Equal({"El registro ya fué ingresado en el sistema ..."}, r.Textos)
+            Otro.BOTONERA.PerformClick(Otro.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F12) Salir"))
+        End Using
+        Assert.Equal(1, SesionDePrueba.Consultar("SELECT ID_USUARIO FROM [USUARIOS] WHERE ALIAS='MOSTRADOR'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub UnaTablaSimpleAgregaSinRepetirYBorraLaFila()
+        SesionDePrueba.Iniciar()
+        ' What the tree's "Provincias" sets before MOSTRAR_FORM docks the screen.
+        USR_VariablesGlobalesProyecto.ModoEdicionSimple = True
+        USR_VariablesGlobalesProyecto.TablaSimple = "[PROVINCIAS]"
+        USR_VariablesGlobalesProyecto.NombreColSimpleID = "ID_PROVINCIA"
+        USR_VariablesGlobalesProyecto.NombreColSimple = "PROVINCIA"
+        USR_VariablesGlobalesProyecto.DescripcionTablaSimple = "Provincias"
+        USR_VariablesGlobalesProyecto.TituloColSimple = "Provincias"
+        Dim f As New TablasSimples()
+        Dim v = f.GridViewTABLA
+        Dim Filas = Function() SesionDePrueba.Consultar("SELECT ID_PROVINCIA FROM [PROVINCIAS] WHERE PROVINCIA='TIERRA DEL FUEGO'").Rows.Count
+        Using r As New RespuestasDeMensajes()
+            f.Show()
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "PROVINCIA", "TIERRA DEL FUEGO")
+            Assert.True(v.UpdateCurrentRow())
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal(1, Filas())
+
+        Using r As New RespuestasDeMensajes()
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "PROVINCIA", "TIERRA DEL FUEGO")
+            Assert.False(v.UpdateCurrentRow())
+            Assert.Equal({"El registro ya se encuentra ingresado, debe verificar dicha información."}, r.Textos)
+            v.CancelUpdateCurrentRow()
+        End Using
+        Assert.Equal(1, Filas())
+
+        Using r As New RespuestasDeMensajes(DialogResult.OK)
+            v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetRowCellValue(i, "PROVINCIA").ToString = "TIERRA DEL FUEGO")
+            f.ELIMINAR_FILA_ACTUAL()
+            Assert.Equal({"Desea eliminar el registro [ TIERRA DEL FUEGO ] ?"}, r.Textos)
+        End Using
+        Assert.Equal(0, Filas())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SetearCostoOtSumaLosCostosDeCadaOrden()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [OT] (OBSERVACIONES, COSTOS) VALUES ('COSTOS G1', 0)")
+        Dim Ot As Integer = CInt(SesionDePrueba.Consultar("SELECT ID_OT FROM [OT] WHERE OBSERVACIONES='COSTOS G1'").Rows(0)(0))
+        SesionDePrueba.Consultar("INSERT INTO [OT-COSTOS] (ID_OT, DESCRIPCION, IMPORTE) VALUES (@p0, 'PINTURA', 1234.5), (@p0, 'MASILLA', 10.25)", Ot)
+
+        Using r As New RespuestasDeMensajes()
+            USR_SQL.SETEAR_COSTOS_OT()
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal(1244.75D, CDec(SesionDePrueba.Consultar("SELECT COSTOS FROM [OT] WHERE ID_OT=@p0", Ot).Rows(0)(0)))
     End Sub
 End Class
