@@ -543,6 +543,11 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Reads the rows again after the data changed, keeping the focused row.</summary>
         Friend Sub ReloadRows()
+            ' A new row that the data dropped (its table cleared) is no longer being added.
+            If TypeOf mNewRow Is DataRowView AndAlso Not DirectCast(mNewRow, DataRowView).IsNew AndAlso DirectCast(mNewRow, DataRowView).Row.RowState = DataRowState.Detached Then
+                mNewRow = Nothing
+                mRowModified = False
+            End If
             mReloading = True
             Try
                 ApplyFilterAndSort()
