@@ -94,6 +94,14 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
+        ''' <summary>Focus that leaves the grid posts the open editor and the changed focused row
+        ''' (ValidateRow); a row that stays invalid keeps the focus in the grid.</summary>
+        Protected Overrides Sub OnValidating(e As System.ComponentModel.CancelEventArgs)
+            MyBase.OnValidating(e)
+            Dim v = TryCast(mMainView, ColumnView)
+            If Not e.Cancel AndAlso v IsNot Nothing AndAlso Not v.UpdateCurrentRow() Then e.Cancel = True
+        End Sub
+
         ''' <summary>Shows the data source again from the start.</summary>
         Public Sub RefreshDataSource()
             If mMainView IsNot Nothing Then mMainView.OnDataSourceChanged()
