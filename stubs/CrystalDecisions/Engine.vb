@@ -135,11 +135,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Dim servidor As String = ci.ServerName
             Dim base As String = ci.DatabaseName
             If servidor.EndsWith(".dsn", StringComparison.OrdinalIgnoreCase) Then
-                ' Read without File.Exists: under Mono that misses a Windows path that MONO_IOMAP maps.
+                ' Opened rather than looked up: under Mono, File.Exists does not find a "C:\..." path
+                ' that MONO_IOMAP opens.
                 Dim lineas() As String
                 Try
                     lineas = File.ReadAllLines(servidor)
-                Catch ex As IOException
+                Catch ex As Exception When TypeOf ex Is FileNotFoundException OrElse TypeOf ex Is DirectoryNotFoundException
                     Throw New InvalidOperationException("Error al iniciar la sesión en la base de datos: no se encuentra el DSN " & servidor & ".")
                 End Try
                 For Each linea As String In lineas
