@@ -17,6 +17,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Inherits ColumnView
 
         Private mGrid As ViewGrid
+        Private mFocusOnShow As Boolean
+        Private mFocusOnShowFrom As Integer
         Private mFind As Controls.FindControl
         Private mFooter As FooterPanel
         Private mSyncing As Boolean
@@ -296,12 +298,30 @@ Namespace DevExpress.XtraGrid.Views.Grid
             SyncRowCount()
             If dataSourceChanged OrElse Not IsValidRowHandle(FocusedRowHandle) Then
                 Dim target = If(Rows.Count > 0, 0, If(CanAddRows(), NewItemHandle, InvalidHandle))
-                If dataSourceChanged OrElse target <> FocusedRowHandle Then SetFocusedRowCore(target)
+                ' A grid bound in its form's Load is initialized after Load, as DevExpress does: the
+                ' FocusedRowChanged of its first row waits till then.
+                Dim form = TryCast(mGrid.FindForm(), XtraForm)
+                If dataSourceChanged AndAlso form IsNot Nothing AndAlso form.Loading Then
+                    If Not mFocusOnShow Then
+                        mFocusOnShowFrom = FocusedRowHandle
+                        AddHandler form.Loaded, AddressOf Form_Loaded
+                    End If
+                    mFocusOnShow = True
+                    SetFocusedRowCore(target, False)
+                ElseIf dataSourceChanged OrElse target <> FocusedRowHandle Then
+                    SetFocusedRowCore(target)
+                End If
             Else
                 SyncCurrentCell()
             End If
             mGrid.Invalidate()
             mFooter.Recalculate()
+        End Sub
+
+        Private Sub Form_Loaded(sender As Object, e As EventArgs)
+            RemoveHandler DirectCast(sender, XtraForm).Loaded, AddressOf Form_Loaded
+            mFocusOnShow = False
+            RaiseFocusedRowChanged(mFocusOnShowFrom)
         End Sub
 
         Protected Overrides Sub OnRowChanged(rowHandle As Integer)

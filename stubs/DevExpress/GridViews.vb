@@ -864,12 +864,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         ''' <summary>Moves the focus without validation and raises FocusedRowChanged.</summary>
-        Friend Sub SetFocusedRowCore(value As Integer)
+        Friend Sub SetFocusedRowCore(value As Integer, Optional raiseChanged As Boolean = True)
             Dim prev = mFocusedRowHandle
             mFocusedRowHandle = value
             mColumnErrors.Clear()
             OnFocusedRowMoved()
-            If prev <> value Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+            If prev <> value AndAlso raiseChanged Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+        End Sub
+
+        ''' <summary>Raises FocusedRowChanged for the row focused since fromHandle.</summary>
+        Friend Sub RaiseFocusedRowChanged(fromHandle As Integer)
+            If fromHandle <> mFocusedRowHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(fromHandle, mFocusedRowHandle))
         End Sub
 
         ''' <summary>Shows the focus where FocusedRowHandle / FocusedColumn now point.</summary>

@@ -42,6 +42,20 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
+
+        ''' <summary>True while Load runs; Loaded follows it (the grids bound in Load initialize then).</summary>
+        Friend Property Loading As Boolean
+        Friend Event Loaded As EventHandler
+
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            Loading = True
+            Try
+                MyBase.OnLoad(e)
+            Finally
+                Loading = False
+            End Try
+            RaiseEvent Loaded(Me, EventArgs.Empty)
+        End Sub
     End Class
 
     ''' <summary>Shows a message box and returns the user's answer.</summary>
