@@ -111,7 +111,8 @@ INSERT INTO [PARAMETROS SISTEMA] (SISTEMA, CODIGO, PARAMETRO, TIPO, VALOR, LISTA
 INSERT INTO [VARIABLES] (ID_CLAVE, VALOR) VALUES ('VERSION', '1.0'), ('WS', '0');
 
 -- Voucher numbering (USR_SQL.CONTROL_CLAVE): TAL_* is the point of sale (talonario) of each
--- voucher kind, NRO_* the last number used.
+-- voucher kind, NRO_* the last number used; work orders, budgets and packages (DEVOLUCION_PROXIMO_OT,
+-- _PRESUPUESTO, _PAQ) take their NRO_* as the first number while their table has none.
 INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('TAL_FCA', '00000001'), ('TAL_FCB', '00000001'), ('TAL_NCA', '00000001'), ('TAL_NCB', '00000001'),
 ('TAL_NDA', '00000001'), ('TAL_NDB', '00000001'), ('TAL_FCEA', '00000001'), ('TAL_FCEB', '00000001'),
@@ -127,8 +128,8 @@ INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('NRO_DIA', '00000000'), ('NRO_DIB', '00000000'), ('NRO_AC', '00000000'), ('NRO_AD', '00000000'),
 ('NRO_AJUSTE_B', '00000000'), ('NRO_ANC', '00000000'), ('NRO_AT', '00000000'), ('NRO_CP', '00000000'),
 ('NRO_ENTIDAD', '00000000'), ('NRO_MI', '00000000'), ('NRO_MN', '00000000'), ('NRO_MOV', '00000000'),
-('NRO_NP', '00000000'), ('NRO_OP', '00000000'), ('NRO_OT', '00000000'), ('NRO_PAQ', '00000000'),
-('NRO_PRE', '00000000'), ('NRO_REC', '00000000'), ('NRO_REM', '00000000'), ('NRO_RET', '00000000'),
+('NRO_NP', '00000000'), ('NRO_OP', '00000000'), ('NRO_OT', '00000001'), ('NRO_PAQ', '00000001'),
+('NRO_PRE', '00000001'), ('NRO_REC', '00000000'), ('NRO_REM', '00000000'), ('NRO_RET', '00000000'),
 ('NRO_SP', '00000000'),
 -- The stock vouchers' NRO_* is their first number (Sis_ControlNum.DEVOLUCION_PROXIMO_NRO_COMPROBANTE).
 ('NRO_CIN', '00000001'), ('NRO_SAL', '00000001'), ('NRO_ENT', '00000001'),
@@ -209,7 +210,9 @@ INSERT INTO [CENTRO COSTO] (CC, GRUPO, GESTION) VALUES ('N/A', 'N/A', 'N/A');
 INSERT INTO [BANCOS] (BANCO, ID_LOCALIDAD) VALUES ('N/A', 1);
 INSERT INTO [TIPO CUENTAS BANCO] (TCB) VALUES ('Cuenta Corriente'), ('Caja de Ahorro');
 INSERT INTO [TIPO CUENTAS] (TIP_CTA) VALUES ('N/A');
-INSERT INTO [PLAN CUENTAS] (PLAN_NRO, PLAN_NOMBRE, PLAN_SUMA, RECIBE_B) VALUES ('999999999', 'ACTIVO', '0', 0);
+-- The entities' default account (AbmEntidades: customers by PLAN_NRO, suppliers by PLAN_NOMBRE);
+-- its combo lists the accounts that take entries.
+INSERT INTO [PLAN CUENTAS] (PLAN_NRO, PLAN_NOMBRE, PLAN_SUMA, RECIBE_B) VALUES ('999999999', 'ACTIVO', '0', 1);
 
 -- ---------------------------------------------------------------- entities
 -- The 'N/A' supplier the article screens fall back to ('N/A (00-00000000-0)').
