@@ -138,25 +138,6 @@ Partial Public Class PantallaPrincipal
 
 #Region "Agenda, Bancos y Contabilidad"
     ''' <summary>
-    ''' "Contactos": the tree's Contactos.
-    ''' </summary>
-    Private Sub BarButtonItem10_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem10.ItemClick
-        ARBOL_MENU_ACTUALIZA_NODO("Contactos")
-        POSICIONAR_NODO("Contactos")
-    End Sub
-
-    ''' <summary>
-    ''' "Nuevo" contact; the contacts list, when shown, is read again.
-    ''' </summary>
-    Private Sub BarButtonItem15_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem15.ItemClick
-        ModoAddSimple = True
-        AbmContactos.ShowDialog()
-        AbmContactos.Dispose()
-        ModoAddSimple = False
-        If NombreTablaGrillaPanel = "Contactos" Then ACTUALIZAR_GRILLA_PANEL(NombreTablaGrillaPanel)
-    End Sub
-
-    ''' <summary>
     ''' "Cot.Dólar": the dollar's rate of today.
     ''' </summary>
     Private Sub BarButtonItem65_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem65.ItemClick
