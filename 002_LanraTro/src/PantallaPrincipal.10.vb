@@ -136,7 +136,7 @@ Partial Public Class PantallaPrincipal
     End Sub
 #End Region
 
-#Region "Agenda, Bancos y Contabilidad"
+#Region "Bancos, Contabilidad y Alquileres"
     ''' <summary>
     ''' "Cot.Dólar": the dollar's rate of today.
     ''' </summary>
