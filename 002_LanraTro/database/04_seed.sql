@@ -111,8 +111,9 @@ INSERT INTO [PARAMETROS SISTEMA] (SISTEMA, CODIGO, PARAMETRO, TIPO, VALOR, LISTA
 INSERT INTO [VARIABLES] (ID_CLAVE, VALOR) VALUES ('VERSION', '1.0'), ('WS', '0');
 
 -- Voucher numbering (USR_SQL.CONTROL_CLAVE): TAL_* is the point of sale (talonario) of each
--- voucher kind, NRO_* the last number used; work orders, budgets and packages (DEVOLUCION_PROXIMO_OT,
--- _PRESUPUESTO, _PAQ) take their NRO_* as the first number while their table has none.
+-- voucher kind, NRO_* the last number used; work orders, budgets, packages, receipts, payment orders,
+-- advices and bank movements (DEVOLUCION_PROXIMO_OT, _PRESUPUESTO, _PAQ, _RECIBO, _SP, _OP, _AD, _AC,
+-- _MOV) take their NRO_* as the first number while their table has none.
 INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('TAL_FCA', '00000001'), ('TAL_FCB', '00000001'), ('TAL_NCA', '00000001'), ('TAL_NCB', '00000001'),
 ('TAL_NDA', '00000001'), ('TAL_NDB', '00000001'), ('TAL_FCEA', '00000001'), ('TAL_FCEB', '00000001'),
@@ -125,12 +126,12 @@ INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('TAL_ENT', '00000001'), ('TAL_TRA', '00000001'), ('TAL_AJU', '00000001'),
 ('NRO_FCA', '00000000'), ('NRO_FCB', '00000000'), ('NRO_NCA', '00000000'), ('NRO_NCB', '00000000'),
 ('NRO_NDA', '00000000'), ('NRO_NDB', '00000000'), ('NRO_CIA', '00000000'), ('NRO_CIB', '00000000'),
-('NRO_DIA', '00000000'), ('NRO_DIB', '00000000'), ('NRO_AC', '00000000'), ('NRO_AD', '00000000'),
+('NRO_DIA', '00000000'), ('NRO_DIB', '00000000'), ('NRO_AC', '00000001'), ('NRO_AD', '00000001'),
 ('NRO_AJUSTE_B', '00000000'), ('NRO_ANC', '00000000'), ('NRO_AT', '00000000'), ('NRO_CP', '00000000'),
-('NRO_ENTIDAD', '00000000'), ('NRO_MI', '00000000'), ('NRO_MN', '00000000'), ('NRO_MOV', '00000000'),
-('NRO_NP', '00000000'), ('NRO_OP', '00000000'), ('NRO_OT', '00000001'), ('NRO_PAQ', '00000001'),
-('NRO_PRE', '00000001'), ('NRO_REC', '00000000'), ('NRO_REM', '00000000'), ('NRO_RET', '00000000'),
-('NRO_SP', '00000000'),
+('NRO_ENTIDAD', '00000000'), ('NRO_MI', '00000000'), ('NRO_MN', '00000000'), ('NRO_MOV', '00000001'),
+('NRO_NP', '00000000'), ('NRO_OP', '00000001'), ('NRO_OT', '00000001'), ('NRO_PAQ', '00000001'),
+('NRO_PRE', '00000001'), ('NRO_REC', '00000001'), ('NRO_REM', '00000000'), ('NRO_RET', '00000000'),
+('NRO_SP', '00000001'),
 -- The stock vouchers' NRO_* is their first number (Sis_ControlNum.DEVOLUCION_PROXIMO_NRO_COMPROBANTE).
 ('NRO_CIN', '00000001'), ('NRO_SAL', '00000001'), ('NRO_ENT', '00000001'),
 ('NRO_TRA', '00000001'), ('NRO_AJU', '00000001');
@@ -167,9 +168,12 @@ INSERT INTO [ARBOL PERMISOS] (ID_PERFIL, TAG, CHECK_B) VALUES
 (1, 'VE_MOD_CLIE', 1), (1, 'VE_REA_OT', 1), (1, 'VE_REA_PRE', 1), (1, 'VE_REIM_COMP', 1), (1, 'VE_REIM_OT', 1),
 (1, 'VE_REIM_PRE', 1);
 
--- The printers screen lists one row per report (SINCRONIZAR_IMPRESORAS).
+-- The printers screen lists one row per report (SINCRONIZAR_IMPRESORAS); receipts and payment
+-- orders read theirs by these names (KRN_impresion.SETEA_IMPRESORA_SUCURSAL), here for branch 1.
 INSERT INTO [REPORTES] (REPORTE) VALUES ('Factura'), ('Nota de Crédito'), ('Nota de Débito'), ('Presupuesto'),
-('Orden de Trabajo'), ('Remito'), ('Recibo'), ('Orden de Pago');
+('Orden de Trabajo'), ('Remito'), ('Recibos'), ('Ordenes de Pago');
+INSERT INTO [IMPRESORAS] (REPORTE, IMPRESORA, COPIAS, VIA_IMPRESION, ID_SUCURSAL)
+SELECT REPORTE, '', 1, 'Impresión por Pantalla', 1 FROM [REPORTES];
 
 -- ---------------------------------------------------------------- tax, currency, voucher types
 INSERT INTO [CONDICIONES IVA] (ID_COND_IVA, COND_IVA) VALUES

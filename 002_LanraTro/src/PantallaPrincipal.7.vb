@@ -389,7 +389,7 @@ Partial Public Class PantallaPrincipal
         OrdenDePago.Dispose()
     End Sub
 
-    Public Sub btnRecibosVentas_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnRecibosVentas.ItemClick
+    Public Sub btnRecibosVentas_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnRecibosVentas.ItemClick, btnRecibo.ItemClick
 
         ModoAddSimple = True
         EsProveedor = False
