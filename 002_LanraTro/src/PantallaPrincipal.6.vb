@@ -285,32 +285,6 @@ Partial Public Class PantallaPrincipal
         Chequeras.Dispose()
     End Sub
 
-    ''' <summary>
-    ''' "Bancos": the tree's Bancos.
-    ''' </summary>
-    Private Sub btnBancos_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnBancos.ItemClick
-        ARBOL_MENU_ACTUALIZA_NODO("Bancos")
-        POSICIONAR_NODO("Bancos")
-    End Sub
-
-    Private Sub btnPlanDeCuentas_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnPlanDeCuentas.ItemClick
-        PlanDeCuentas.ShowDialog()
-        PlanDeCuentas.Dispose()
-    End Sub
-
-    ''' <summary>
-    ''' "Cot.Dólar": a new rate (Dolar), then the last one beside the button.
-    ''' </summary>
-    Private Sub BarButtonItem65_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem65.ItemClick
-        Dolar.ShowDialog()
-        Dolar.Dispose()
-        If LEER_COT_DOLAR() Then
-            txtFechaCot.Caption = cdFecha
-            txtHoraCot.Caption = cdHora
-            txtValorCot.Caption = "$ " & Format(cdValorDolar, "#,##0.00")
-        End If
-    End Sub
-
 
     Private Sub ReportesBancos_ListItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ListItemClickEventArgs) Handles ReportesBancos.ListItemClick
         Dim lItem As DevExpress.XtraBars.BarListItem = TryCast(e.Item, DevExpress.XtraBars.BarListItem)
