@@ -42,13 +42,9 @@ Partial Public Class GrillaPanel
                 ' starts.
                 ESCRIBIR_VARIABLE("WS_PRO", "1")
 
-                Dim i = New ProcessStartInfo
-                i.UseShellExecute = True
-                i.FileName = "C:\SistemasObrinia\LanraTro\CloudConnect\CloudConnect.exe"
-                ' Process.Start does not wait for the tool to finish, so the notice is closed as
-                ' soon as the tool is launched and the list is read immediately after.
-                Process.Start(i)
-                i = Nothing
+                ' The tool is not waited for, so the notice is closed as soon as it is launched (where
+                ' it is installed) and the list is read immediately after.
+                LLAMAR_CLOUDCONNECT()
 
                 With AvisoWebService
                     .Dispose()
@@ -68,11 +64,7 @@ Partial Public Class GrillaPanel
 
                 ESCRIBIR_VARIABLE("WS_INS", "1")
 
-                Dim i = New ProcessStartInfo
-                i.UseShellExecute = True
-                i.FileName = "C:\SistemasObrinia\LanraTro\CloudConnect\CloudConnect.exe"
-                Process.Start(i)
-                i = Nothing
+                LLAMAR_CLOUDCONNECT()
 
                 With AvisoWebService
                     .Dispose()

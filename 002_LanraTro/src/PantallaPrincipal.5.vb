@@ -92,7 +92,7 @@ Partial Public Class PantallaPrincipal
 
             ' All these names share the one GrillaPanel form; the name itself picks nothing here.
             Case "Usuarios", "Localidades", "Tarjetas de Crédito", "Monedas", _
-            "Contactos", "Vehículos", "Presupuestos", "PROFORMAS", "INSPECCIONES", "Seguimientos", "Sucursales", "Ot", "Paquetes", "Movimientos", "Repuestos Pendientes", "Vencimientos OT", _
+            "Contactos", "Vehículos", "Presupuestos", "PROFORMAS", "Inspecciones", "Seguimientos", "Sucursales", "Ot", "Paquetes", "Movimientos", "Repuestos Pendientes", "Vencimientos OT", _
             "Vehículos Estructura", "Proveedores", "Entidades", "Clientes", "Depósitos", "Bancos", "Recibos", "OP", "EP", "Operarios", "Articulos"
 
                 With GrillaPanel
@@ -204,7 +204,7 @@ Partial Public Class PantallaPrincipal
             ' This list also accepts "Organizaciones", which MOSTRAR_FORM never shows.
             Case "Usuarios", "Organizaciones", "Localidades", "Sucursales", _
             "Tarjetas de Crédito", "Monedas", "Seguimientos", _
-            "Contactos", "Vehículos", "Presupuestos", "PROFORMAS", "INSPECCIONES", "Ot", "Paquetes", "Movimientos", "Repuestos Pendientes", _
+            "Contactos", "Vehículos", "Presupuestos", "PROFORMAS", "Inspecciones", "Ot", "Paquetes", "Movimientos", "Repuestos Pendientes", _
             "Vencimientos OT", "Vehículos Estructura", _
             "Proveedores", "Clientes", "Depósitos", "Entidades", _
             "Bancos", "Recibos", "OP", "EP", "Operarios", "Articulos"

@@ -419,14 +419,9 @@ Partial Public Class PantallaPrincipal
         ' The variable is written before CloudConnect starts, so the process finds it already set.
         ESCRIBIR_VARIABLE("WS_PRO", "1")
 
-        Dim startInfo As New System.Diagnostics.ProcessStartInfo
-
-        startInfo.UseShellExecute = True
-        startInfo.FileName = "C:\JalvaBex\LanraTro\CloudConnect\CloudConnect.exe"
-        ' Process.Start does not wait for CloudConnect to finish, so the grid below can load
-        ' before any sync has written data.
-        Process.Start(startInfo)
-        startInfo = Nothing
+        ' CloudConnect is not waited for, so the grid below can load before any sync has written
+        ' data; where it is not installed nothing is synchronised.
+        LLAMAR_CLOUDCONNECT()
 
         TituloVentana = "Proformas - Todas"
         VistaSQL = "SELECT * FROM [PROFORMAS]"

@@ -318,15 +318,11 @@ Partial Public Class PantallaPrincipal
         AvisoWebService.Show()
         Application.DoEvents()
 
-        ' Process.Start does not wait for the connector to exit. The grid refresh below can run
-        ' before the sync has finished.
+        ' The connector is not waited for. The grid refresh below can run before the sync has
+        ' finished; where it is not installed nothing is synchronised.
         Call ESCRIBIR_VARIABLE("WS_SIN", "1")
 
-        Dim startInfo As New ProcessStartInfo()
-        startInfo.UseShellExecute = True
-        startInfo.FileName = "C:\SistemasObrinia\LanraTro\CloudConnect\CloudConnect.exe"
-        Process.Start(startInfo)
-        startInfo = Nothing
+        LLAMAR_CLOUDCONNECT()
 
         TituloVentana = "Inspecciones - Todas"
         VistaSQL = "SELECT * FROM [INSPECCIONES]"

@@ -115,15 +115,17 @@ Module SIS_FuncionesGenerales
 
     ''' <summary>
     ''' Starts CloudConnect, the program that synchronises with the web service, where it is
-    ''' installed (PathPRG CloudConnect); without it nothing is synchronised.
+    ''' installed (PathPRG CloudConnect); without it nothing is synchronised. (Started without
+    ''' File.Exists, which misses under Mono a Windows path that MONO_IOMAP maps.)
     ''' </summary>
     Public Sub LLAMAR_CLOUDCONNECT()
-        Dim Programa As String = PathPRG & "CloudConnect\CloudConnect.exe"
-        If Not IO.File.Exists(Programa) Then Exit Sub
         Dim startInfo As New ProcessStartInfo()
         startInfo.UseShellExecute = True
-        startInfo.FileName = Programa
-        Process.Start(startInfo)
+        startInfo.FileName = PathPRG & "CloudConnect\CloudConnect.exe"
+        Try
+            Process.Start(startInfo)
+        Catch ex As System.ComponentModel.Win32Exception
+        End Try
     End Sub
 
     Public Function EstaAbierto(ByVal Formulario As Form) As Boolean
