@@ -219,6 +219,7 @@ Partial Public Class GrillaPanel
                             If NombreTablaGrillaPanel = "Tarjetas de Crédito" Then NombreTablaGrillaPanel = "TARJETAS CREDITO"
                             If NombreTablaGrillaPanel = "Paquetes" Then NombreTablaGrillaPanel = "PAQ"
                             If NombreTablaGrillaPanel = "EP" Then NombreTablaGrillaPanel = "ESTADOS PRE"
+                            If NombreTablaGrillaPanel = "Depósitos" Then NombreTablaGrillaPanel = "DEPOSITOS"
 
                             ' NombreTablaGrillaPanel now holds the physical table name, so this
                             ' DELETE targets it. The name is global, so the renames are mapped
@@ -255,6 +256,7 @@ Partial Public Class GrillaPanel
                             If NombreTablaGrillaPanel = "TARJETAS CREDITO" Then NombreTablaGrillaPanel = "Tarjetas de Crédito"
                             If NombreTablaGrillaPanel = "PAQ" Then NombreTablaGrillaPanel = "Paquetes"
                             If NombreTablaGrillaPanel = "ESTADOS PRE" Then NombreTablaGrillaPanel = "EP"
+                            If NombreTablaGrillaPanel = "DEPOSITOS" Then NombreTablaGrillaPanel = "Depósitos"
 
                         End If
 

@@ -532,6 +532,13 @@ Partial Public Class PantallaPrincipal
 #End Region
 
 #Region "repuestos items"
+    ''' <summary>
+    ''' "Gestión Items (Todos)": the tree's Articulos.
+    ''' </summary>
+    Private Sub BarButtonItem49_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem49.ItemClick
+        ARBOL_MENU_ACTUALIZA_NODO("Articulos")
+    End Sub
+
     Private Sub btnItemNoInventario_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnItemNoInventario.ItemClick
         TituloVentana = "Items No de Inventario - Todos"
 

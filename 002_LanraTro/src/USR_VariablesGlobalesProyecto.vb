@@ -562,6 +562,10 @@ Module USR_VariablesGlobalesProyecto
     Public mbFormClientes As Boolean
 
 
-    Public mbBuscaGrillaRepuestos As Boolean = False
+    ''' <summary>
+    ''' False only while the item menu entries set several filter options in a row ("esto evita que
+    ''' se ejecute el click"); otherwise a filter option the user picks searches at once.
+    ''' </summary>
+    Public mbBuscaGrillaRepuestos As Boolean = True
 
 End Module
