@@ -4,7 +4,9 @@ Imports DevExpress.XtraGrid.Views.Grid
 ''' <summary>Items, warehouses, stock vouchers and their processes (the Stock branch of the menu).</summary>
 Public Class StockTests
 
-    ''' <summary>A warehouse and an inventory part of the test database, entered as the screens store them.</summary>
+    Private Shared ReadOnly Formularios As LanraTro.My.MyProject.MyForms = LanraTro.My.MyProject.Forms
+
+    ''' <summary>A warehouse and an inventory part of the test database, stored as the screens store them.</summary>
     Private Shared Function NuevoDeposito(ByVal Codigo As String) As Integer
         SesionDePrueba.Consultar("INSERT INTO [DEPOSITOS] (CODIGO, DEPOSITO, ID_LOCALIDAD, ACTIVO_B) VALUES (@p0, @p1, 1, 1)", Codigo, "DEPOSITO " & Codigo)
         Return CInt(SesionDePrueba.Consultar("SELECT ID_DEPOSITO FROM [DEPOSITOS] WHERE CODIGO=@p0", Codigo).Rows(0)(0))
@@ -16,6 +18,10 @@ Public Class StockTests
         Return CInt(SesionDePrueba.Consultar("SELECT ID_ARTICULO FROM [ARTICULOS] WHERE CODIGO=@p0", Codigo).Rows(0)(0))
     End Function
 
+    Private Shared Function Existencia(ByVal IdArticulo As Integer) As Decimal
+        Return CDec(SesionDePrueba.Consultar("SELECT EXISTENCIA_REAL FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", IdArticulo).Rows(0)(0))
+    End Function
+
     ''' <summary>Types a value into a cell of the focused row, as the user does: editor, then leave.</summary>
     Private Shared Sub Cargar(ByVal Vista As GridView, ByVal Campo As String, ByVal Valor As Object)
         Vista.FocusedColumn = Vista.Columns(Campo)
@@ -24,28 +30,125 @@ Public Class StockTests
         Assert.True(Vista.CloseEditor())
     End Sub
 
+    ''' <summary>
+    ''' A stock voucher as the menu entry opens it (TipoMovimiento, ModoAddSimple): the warehouse,
+    ''' one line per item (article, quantity and, for an adjustment, its movement), then
+    ''' "(F11) Guardar y Cerrar". Returns the texts of the boxes it showed; the first tells the
+    ''' voucher's reference.
+    ''' </summary>
+    Private Shared Function Emitir(ByVal Tipo As String, ByVal Deposito As Integer, ByVal Lineas As Object()(), Optional ByVal Destino As Integer = 0, Optional ByVal Valorizado As Boolean = False) As List(Of String)
+        USR_VariablesGlobalesProyecto.TipoMovimiento = Tipo
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.ComprobantesStock
+            Try
+            f.Show()
+            f.GridLookUpEditDEP_ORIG.EditValue = Deposito
+            If Destino <> 0 Then f.GridLookUpEditDEP_DEST.EditValue = Destino
+            f.CheckBoxVALORIZADO.Checked = Valorizado
+            For Each l In Lineas
+                f.GridViewITEMS.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                Cargar(f.GridViewITEMS, "ID_ARTICULO", l(0))
+                Cargar(f.GridViewITEMS, "CANTIDAD", l(1))
+                If l.Length > 2 AndAlso l(2) IsNot Nothing Then Cargar(f.GridViewITEMS, "TM_ITEM", l(2))
+                If l.Length > 3 Then Cargar(f.GridViewITEMS, "PUNIT", l(3))
+                Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+            Next
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            If Not f.IsDisposed Then f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(1))
+            Finally
+                f.Dispose()
+            End Try
+            Return r.Textos
+        End Using
+    End Function
+
     <Fact>
-    Public Sub IngresoDeStockSumaLaExistenciaYAsientaElKardex()
+    Public Sub IngresoYEgresoDeStockMuevenLaExistenciaYElKardexDelDeposito()
         SesionDePrueba.Iniciar()
         Dim Dep = NuevoDeposito("D01")
         Dim Art = NuevoRepuesto("TOR1", 10D)
 
-        USR_VariablesGlobalesProyecto.TipoMovimiento = "E"
-        USR_VariablesGlobalesProyecto.ModoAddSimple = True
-        Using r As New RespuestasDeMensajes()
-            Dim f = LanraTro.My.MyProject.Forms.ComprobantesStock
-            f.Show()
-            f.GridLookUpEditDEP_ORIG.EditValue = Dep
-            Cargar(f.GridViewITEMS, "ID_ARTICULO", Art)
-            Cargar(f.GridViewITEMS, "CANTIDAD", 5)
-            Assert.True(f.GridViewITEMS.UpdateCurrentRow())
-            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
-            Assert.Equal({"COMPROBANTE ENT-X-0001-00000001 GENERADO"}, r.Textos)
-        End Using
-        Assert.Equal(5D, CDec(SesionDePrueba.Consultar("SELECT EXISTENCIA_REAL FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Art).Rows(0)(0)))
-        Dim k = SesionDePrueba.Consultar("SELECT TIPO, CANTIDAD, ID_DEPOSITO, REFERENCIA FROM [KARDEX] WHERE ID_ARTICULO=@p0", Art)
-        Assert.Equal(1, k.Rows.Count)
-        Assert.Equal("I", k.Rows(0)("TIPO"))
-        Assert.Equal(Dep, CInt(k.Rows(0)("ID_DEPOSITO")))
+        Dim Ingreso = Emitir("E", Dep, {New Object() {Art, 5}})
+        Dim Egreso = Emitir("S", Dep, {New Object() {Art, 2}})
+        Assert.Matches("^COMPROBANTE ENT-X-0001-\d{8} GENERADO$", Assert.Single(Ingreso))
+        Assert.Matches("^COMPROBANTE SAL-X-0001-\d{8} GENERADO$", Assert.Single(Egreso))
+        Dim RefEgreso = Egreso(0).Split(" "c)(1)
+
+        Assert.Equal(3D, Existencia(Art))
+        Dim k = SesionDePrueba.Consultar("SELECT TIPO, CANTIDAD, EXISTENCIA, ID_DEPOSITO, REFERENCIA FROM [KARDEX] WHERE ID_ARTICULO=@p0 ORDER BY ID_KARDEX", Art)
+        Assert.Equal({"I", "E"}, k.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("TIPO"))).ToArray())
+        Assert.Equal({5D, 3D}, k.Rows.Cast(Of DataRow).Select(Function(x) CDec(x("EXISTENCIA"))).ToArray())
+        Assert.All(k.Rows.Cast(Of DataRow), Sub(x) Assert.Equal(Dep, CInt(x("ID_DEPOSITO"))))
+        Assert.Equal(RefEgreso, k.Rows(1)("REFERENCIA"))
+        ' The voucher keeps its item's movement, which the balance recomposition adds up.
+        Assert.Equal("S", SesionDePrueba.Consultar("SELECT TM_ITEM FROM [VISTA CS ITEMS] WHERE REFERENCIA=@p0", RefEgreso).Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub TransferenciaPasaDeUnDepositoAOtroYNoAlMismo()
+        SesionDePrueba.Iniciar()
+        Dim Origen = NuevoDeposito("D11")
+        Dim Destino = NuevoDeposito("D12")
+        Dim Art = NuevoRepuesto("TOR11", 10D)
+        Emitir("E", Origen, {New Object() {Art, 4}})
+
+        Dim Mismo = Emitir("T", Origen, {New Object() {Art, 1}}, Origen)
+        Assert.Contains("El depósito de origen debe ser distinto al depósito destino.", Mismo)
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CS] WHERE TM='T'").Rows.Count)
+
+        Emitir("T", Origen, {New Object() {Art, 3}}, Destino)
+        Assert.Equal(4D, Existencia(Art))
+        Dim k = SesionDePrueba.Consultar("SELECT TIPO, ID_DEPOSITO FROM [KARDEX] WHERE ID_ARTICULO=@p0 AND REFERENCIA LIKE 'TRA%' ORDER BY ID_KARDEX", Art)
+        Assert.Equal({"E:" & Origen, "I:" & Destino}, k.Rows.Cast(Of DataRow).Select(Function(x) x("TIPO") & ":" & x("ID_DEPOSITO")).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub AjusteMueveCadaItemSegunSuMovimientoYLaCargaInicialValorizadaFijaElCosto()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D21")
+        Dim Falta = NuevoRepuesto("TOR21", 10D)
+        Dim Sobra = NuevoRepuesto("TOR22", 10D)
+
+        Emitir("C", Dep, {New Object() {Falta, 10, Nothing, 7.5}, New Object() {Sobra, 1, Nothing, 4}}, Valorizado:=True)
+        Assert.Equal(7.5D, CDec(SesionDePrueba.Consultar("SELECT PRECIO_COSTO FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Falta).Rows(0)(0)))
+
+        Emitir("J", Dep, {New Object() {Falta, 2, "S"}, New Object() {Sobra, 3, "E"}})
+        Assert.Equal(8D, Existencia(Falta))
+        Assert.Equal(4D, Existencia(Sobra))
+    End Sub
+
+    <Fact>
+    Public Sub AnularUnIngresoDevuelveLaExistenciaYNoSeAnulaDosVeces()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D31")
+        Dim Art = NuevoRepuesto("TOR31", 10D)
+        Dim Ref = Emitir("E", Dep, {New Object() {Art, 6}})(0).Split(" "c)(1)
+        Dim Partes = Ref.Split("-"c)
+
+        For Each Vez In {1, 2}
+            Using r As New RespuestasDeMensajes(DialogResult.Yes)
+                Dim f = Formularios.AnularComprobanteStock
+                f.Show()
+                f.ComboBoxEditTC.Text = "ENT"
+                f.txtNroTalonario.Text = "0001"
+                f.txtNroComprobante.Text = Partes(3)
+                f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+                If Not f.IsDisposed Then f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(1))
+                f.Dispose()
+                If Vez = 1 Then
+                    Assert.Equal({"Confirma la anulación del comprobante " & Ref & " ?", "El comprobante " & Ref & " se anuló correctamente."}, r.Textos)
+                Else
+                    Assert.Equal({"El comprobante que desea anular ya se encuentra anulado."}, r.Textos)
+                End If
+            End Using
+        Next
+
+        Assert.Equal(0D, Existencia(Art))
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT ANULADO_B FROM [CS] WHERE REFERENCIA=@p0", Ref).Rows(0)(0)))
+        Dim k = SesionDePrueba.Consultar("SELECT TIPO, COMENTARIO FROM [KARDEX] WHERE ID_ARTICULO=@p0 ORDER BY ID_KARDEX", Art)
+        Assert.Equal(2, k.Rows.Count)
+        Assert.Equal("E", k.Rows(1)("TIPO"))
+        Assert.Equal("Anulación " & Ref, k.Rows(1)("COMENTARIO"))
     End Sub
 End Class
