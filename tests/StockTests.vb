@@ -63,6 +63,16 @@ Public Class StockTests
         End Using
     End Function
 
+    ''' <summary>Presses the button of a form's button bar that has this caption.</summary>
+    Private Shared Sub Pulsar(ByVal Botonera As DevExpress.XtraEditors.ButtonEdit, ByVal Caption As String)
+        Botonera.PerformClick(Botonera.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = Caption))
+    End Sub
+
+    ''' <summary>Runs a private handler of a form as its event would (the keys its KeyPreview takes).</summary>
+    Private Shared Sub Tecla(ByVal Formulario As Form, ByVal Handler As String, ByVal Key As Keys)
+        Formulario.GetType().GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Formulario, {Formulario, New KeyEventArgs(Key)})
+    End Sub
+
     <Fact>
     Public Sub IngresoYEgresoDeStockMuevenLaExistenciaYElKardexDelDeposito()
         SesionDePrueba.Iniciar()
@@ -150,5 +160,129 @@ Public Class StockTests
         Assert.Equal(2, k.Rows.Count)
         Assert.Equal("E", k.Rows(1)("TIPO"))
         Assert.Equal("Anulación " & Ref, k.Rows(1)("COMENTARIO"))
+    End Sub
+    <Fact>
+    Public Sub RecomposicionDeSaldosDevuelveAlArticuloElSaldoDelKardex()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D41")
+        Dim Art = NuevoRepuesto("TOR41", 10D)
+        Emitir("E", Dep, {New Object() {Art, 5}})
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET EXISTENCIA_REAL=9 WHERE ID_ARTICULO=@p0", Art)
+
+        Using r As New RespuestasDeMensajes(DialogResult.Yes)
+            Dim f = Formularios.RecomponerSaldosStock
+            f.Show()
+            Pulsar(f.BOTONERA, "(F11) Aceptar y Cerrar")
+            f.Dispose()
+            Assert.Equal("Confirma recomposición de saldos de stock ?", r.Textos.First())
+            Assert.Contains("Id Articulo " & Art & " > 5 C-TOR41", r.Textos)
+            Assert.Equal("Recomposición procesada correctamente.", r.Textos.Last())
+        End Using
+        Assert.Equal(5D, Existencia(Art))
+    End Sub
+
+    <Fact>
+    Public Sub CargaDeMercaderiaImprimeUnaEtiquetaPorUnidadEnElPuertoDeLaZebraYSumaStock()
+        SesionDePrueba.Iniciar()
+        Dim Art = NuevoRepuesto("TOR51", 10D)
+        SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='S' WHERE CODIGO='ETQ_BARR'")
+        Dim Carpeta = Path.Combine(Path.GetTempPath(), "zebra" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Carpeta)
+        Dim Puerto = Path.Combine(Carpeta, "lp0")
+        File.WriteAllText(Puerto, "")
+        File.WriteAllText(Path.Combine(Carpeta, "config.ini"), "[ZEBRA]" & vbLf & "PUERTO=" & Puerto & vbLf)
+        Dim Programa = USR_VariablesGlobalesProyecto.PathPRG
+        USR_VariablesGlobalesProyecto.PathPRG = Carpeta & Path.DirectorySeparatorChar
+        Try
+            USR_VariablesGlobalesProyecto.TextoNexo = "TOR51"
+            Using r As New RespuestasDeMensajes()
+                Dim f = Formularios.CargaDeMercaderia
+                f.Show()
+                f.txtCodArticulo.Focus()
+                f.txtCantidad.Focus()
+                f.txtCantidad.Text = "2"
+                f.txtReferencia.Text = "REMITO 77"
+                f.CheckEditTocaStock.Checked = True
+                Tecla(f, "CargaDeMercaderia_KeyDown", Keys.F10)
+                f.Dispose()
+                Assert.Empty(r.Textos)
+            End Using
+        Finally
+            USR_VariablesGlobalesProyecto.PathPRG = Programa
+        End Try
+
+        Dim Zpl = File.ReadAllText(Puerto)
+        Assert.Equal(2, Zpl.Split({"^XA"}, StringSplitOptions.None).Length - 1)
+        Assert.Contains("^FDREMITO 77^FS", Zpl)
+        Assert.Contains("^BCN, 40, Y, N, N^FDTOR51^FS", Zpl)
+        Assert.Equal(2D, Existencia(Art))
+        Assert.Equal("Carga de Mercadería", SesionDePrueba.Consultar("SELECT COMENTARIO FROM [KARDEX] WHERE ID_ARTICULO=@p0", Art).Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub AjusteDeArticulosEnListaGuardaLaFilaEditada()
+        SesionDePrueba.Iniciar()
+        Dim Art = NuevoRepuesto("TOR61", 10D)
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET ULT_FECHA_COSTO='2024-01-02', MARGEN_UTILIDAD=0 WHERE ID_ARTICULO=@p0", Art)
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.AjusteStockLista
+            f.Show()
+            Dim v = f.GridViewPARAMETROS
+            v.FocusedRowHandle = v.LocateByValue("ID_ARTICULO", Art)
+            Cargar(v, "EXISTENCIA_REAL", 7)
+            Cargar(v, "PRECIO_VENTA", 12.5)
+            Assert.True(v.UpdateCurrentRow())
+            f.Dispose()
+            Assert.Empty(r.Textos)
+        End Using
+        Dim a = SesionDePrueba.Consultar("SELECT EXISTENCIA_REAL, PRECIO_VENTA, MARGEN_UTILIDAD FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Art).Rows(0)
+        Assert.Equal(7D, CDec(a(0)))
+        Assert.Equal(12.5D, CDec(a(1)))
+        Assert.Equal(25D, CDec(a(2)))
+    End Sub
+
+    <Fact>
+    Public Sub AjusteDePreciosAumentaElCostoDeLosArticulosACambiarYRehaceLaVentaConSuMargen()
+        SesionDePrueba.Iniciar()
+        Dim Cambiar = NuevoRepuesto("TOR71", 100D)
+        Dim Otro = NuevoRepuesto("TOR72", 100D)
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET MARGEN_UTILIDAD=30, ID_SR=(SELECT ID_SR FROM [SUBRUBROS] WHERE SR='CAMBIAR') WHERE ID_ARTICULO=@p0", Cambiar)
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET ID_SR=(SELECT ID_SR FROM [SUBRUBROS] WHERE SR='REPARAR') WHERE ID_ARTICULO=@p0", Otro)
+
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.AjusteListaPrecios
+            f.Show()
+            Pulsar(f.BOTONERA, "(F11) Aplicar Ajuste")
+            Assert.Equal({"Debe ingresar al menos un valor."}, r.Textos)
+            f.RadioGroup1.SelectedIndex = 0
+            f.txtPorcentaje.EditValue = 10
+            Pulsar(f.BOTONERA, "(F11) Aplicar Ajuste")
+            Assert.True(f.IsDisposed)
+        End Using
+        Dim a = SesionDePrueba.Consultar("SELECT PRECIO_COSTO, PRECIO_VENTA FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Cambiar).Rows(0)
+        Assert.Equal({110D, 143D}, {CDec(a(0)), CDec(a(1))})
+        Assert.Equal(100D, CDec(SesionDePrueba.Consultar("SELECT PRECIO_COSTO FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Otro).Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub ListaDePreciosGuardaNombreYDescuentoYRechazaUnDescuentoNegativo()
+        SesionDePrueba.Iniciar()
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.ListaDePrecios
+            f.Show()
+            Dim v = f.GridViewLISTAS
+            v.FocusedRowHandle = v.LocateByValue("NRO", "2")
+            Cargar(v, "DESCUENTO", -1)
+            Assert.False(v.UpdateCurrentRow())
+            Assert.Equal("Debe ingresar al menos un valor positivo.", v.GetColumnError(v.Columns("DESCUENTO")))
+            Cargar(v, "LP", "Mayorista")
+            Cargar(v, "DESCUENTO", 15)
+            Assert.True(v.UpdateCurrentRow())
+            Pulsar(f.BOTONERA, "(F12) Salir")
+            Assert.Empty(r.Textos)
+        End Using
+        Dim l = SesionDePrueba.Consultar("SELECT LP, DESCUENTO FROM [LISTA PRECIOS] WHERE NRO='2'").Rows(0)
+        Assert.Equal("Mayorista", l(0))
+        Assert.Equal(15D, CDec(l(1)))
     End Sub
 End Class

@@ -131,7 +131,7 @@ Public Class ListaDePrecios
             If .RowHandle > -1 Then
                 Try
                     ' The row is matched by ID_LP; NRO is never written back.
-                    If Not USR_SQL.EJECUTAR_SQL("update [LISTA PRECIOS] set LP='" & Replace(SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("LP").ToString), "'", "''") & "',DESCUENTO=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("DESCUENTO").ToString) & " WHERE ID_LP=" & e.Row.Item("ID_LP").ToString) Then
+                    If Not USR_SQL.EJECUTAR_SQL("update [LISTA PRECIOS] set LP='" & Replace(e.Row.Item("LP").ToString, "'", "''") & "',DESCUENTO=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("DESCUENTO").ToString) & " WHERE ID_LP=" & e.Row.Item("ID_LP").ToString) Then
                         Debugger.Break()
                     End If
 
