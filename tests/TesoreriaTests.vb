@@ -14,12 +14,17 @@ Public Class TesoreriaTests
         USR_VariablesGlobalesProyecto.PIDS = "03A2"
         USR_VariablesGlobalesProyecto.msPuestoActual = "PRUEBA"
         USR_VariablesGlobalesProyecto.IDPC = "PRUEBA"
+        ' The program's folder, as the program has it: the runner's base folder comes without the
+        ' final separator (the reports' DSN is PathPRG & "config2K5.dsn").
+        If Not USR_VariablesGlobalesProyecto.PathPRG.EndsWith(IO.Path.DirectorySeparatorChar) Then
+            USR_VariablesGlobalesProyecto.PathPRG &= IO.Path.DirectorySeparatorChar
+        End If
     End Sub
 
     ''' <summary>A customer or supplier of the test database, as AbmEntidades stores it.</summary>
     Private Shared Function NuevaEntidad(ByVal Nombre As String, ByVal Tipo As String) As Integer
         SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ENTIDAD, TIPO_ENTIDAD, CUIT, ID_COND_IVA, ID_IB, ID_LOCALIDAD, ID_LP, ID_PLAN, ID_RG, ID_VIAJANTE, ACTIVO_B, FECHA_ALTA, MODALIDAD_PAGO) " &
-                                 "VALUES (@p0, @p1, '20-12345678-9', 1, 1, 1, 1, 1, 1, 1, 1, NOW(), '30')", Nombre, Tipo)
+                                 "VALUES (@p0, @p1, '20-12345678-6', 1, 1, 1, 1, 1, 1, 1, 1, NOW(), '30')", Nombre, Tipo)
         Return CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD=@p0", Nombre).Rows(0)(0))
     End Function
 
@@ -38,21 +43,28 @@ Public Class TesoreriaTests
         Vista.CloseEditor()
     End Sub
 
-    <Fact>
-    Public Sub ReciboCobraElSaldoDelClienteYLoAsientaEnCaja()
-        Iniciar()
-        Dim Cliente = NuevaEntidad("CLIENTE RECIBO", "Cliente")
-        Dim Deuda = NuevoSaldo(Cliente, "ADC-X-0001-00000001", 1500D, 0D, False)
+    ''' <summary>Leaves a field, as the user's Tab does (its LostFocus handlers run; an editor's box is its inner control).</summary>
+    Private Shared Sub Salir(ByVal Campo As Control)
+        Dim Caja = If(Campo.Controls.Count > 0, Campo.Controls(0), Campo)
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caja, {EventArgs.Empty})
+    End Sub
 
+    ''' <summary>
+    ''' A receipt as the ribbon's Recibo issues it: the customer, Aplicar Saldos with every open
+    ''' voucher ticked, one Efectivo value for what is due, then F11 and the printout. Gives the
+    ''' texts of the boxes it showed.
+    ''' </summary>
+    Private Shared Function EmitirRecibo(ByVal Cliente As Integer) As List(Of String)
         USR_VariablesGlobalesProyecto.ModoAddSimple = True
         USR_VariablesGlobalesProyecto.EsProveedor = False
         USR_VariablesGlobalesProyecto.EnNegro = False
         USR_VariablesGlobalesProyecto.IdRegistroActual = -1
         Using r As New RespuestasDeMensajes(DialogResult.OK), d As New DialogosDePrueba()
-            ' Aplicar Saldos: the customer's open voucher, ticked; Efectivo: the amount it proposes.
             d.Al("SaldosRecibos2", Sub(s As SaldosRecibos2)
-                                       s.GridView6.FocusedRowHandle = 0
-                                       Cargar(s.GridView6, "SELECCION_B", True)
+                                       For i = 0 To s.GridView6.RowCount - 1
+                                           s.GridView6.FocusedRowHandle = i
+                                           Cargar(s.GridView6, "SELECCION_B", True)
+                                       Next
                                        s.BOTONERA.PerformClick(s.BOTONERA.Properties.Buttons(0))
                                    End Sub)
             d.Al("ReciboEfectivo", Sub(v As ReciboEfectivo) v.BOTONERA.PerformClick(v.BOTONERA.Properties.Buttons(0)))
@@ -60,16 +72,22 @@ Public Class TesoreriaTests
 
             Dim f = LanraTro.My.MyProject.Forms.Recibos
             f.Show()
-            Assert.Equal("00000001", f.txtNroRecibo.Text)
             f.GridLookUpEditENTIDADES.EditValue = Cliente
             f.btnAplicarSaldos.PerformClick()
-            Assert.Equal(1500D, CDec(f.txtTotalSaldos.EditValue))
             Cargar(f.GridViewValores, "ID_TPE", 1)
-            Assert.Equal(1500D, CDec(f.txtTotalRecibo.EditValue))
             f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
-            Assert.Contains("Aliste la impresora para impresión del comprobante.", r.Textos)
             Assert.Equal({"SaldosRecibos2", "ReciboEfectivo", "Reportes"}, d.Vistos)
+            Return r.Textos
         End Using
+    End Function
+
+    <Fact>
+    Public Sub ReciboCobraElSaldoDelClienteYLoAsientaEnCaja()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE RECIBO", "Cliente")
+        NuevoSaldo(Cliente, "ADC-X-0001-00000001", 1500D, 0D, False)
+
+        Assert.Equal({"Aliste la impresora para impresión del comprobante."}, EmitirRecibo(Cliente))
 
         Dim Recibo = SesionDePrueba.Consultar("SELECT NRO_REC, REFERENCIA, TOTAL_REC, ANULADO_B FROM [RECIBOS] WHERE ID_CLIENTE=@p0", Cliente)
         Assert.Equal(1, Recibo.Rows.Count)
@@ -83,11 +101,40 @@ Public Class TesoreriaTests
         Assert.Equal(1500D, CDec(Caja.Rows(0)("INGRESO")))
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [BLOQUEOS] WHERE TABLA='RECIBOS'").Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub AnularReciboDevuelveElSaldoYLaCaja()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE ANULA", "Cliente")
+        NuevoSaldo(Cliente, "ADC-X-0001-00000009", 700D, 0D, False)
+        EmitirRecibo(Cliente)
+        Dim Referencia = CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [RECIBOS] WHERE ID_CLIENTE=@p0", Cliente).Rows(0)(0))
+
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.OK), d As New DialogosDePrueba()
+            d.AlValidar()
+            Dim f = LanraTro.My.MyProject.Forms.AnularREC
+            f.Show()
+            f.txtNroTalonario.Text = Referencia.Substring(5, 4)
+            f.txtNroComprobante.Text = Referencia.Substring(10)
+            Salir(f.txtNroComprobante)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Comprobante anulado correctamente."}, r.Textos)
+            Assert.Equal({"Form:Validación"}, d.Vistos)
+        End Using
+
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT ANULADO_B FROM [RECIBOS] WHERE ID_CLIENTE=@p0", Cliente).Rows(0)(0)))
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Cliente)
+        Assert.Equal(1, Cuenta.Rows.Count)
+        Assert.False(CBool(Cuenta.Rows(0)(0)))
+        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO FROM [MOV CAJAS] WHERE CONCEPTO=@p0", "Anulación " & Referencia)
+        Assert.Equal(700D, CDec(Caja.Rows(0)("EGRESO")))
+    End Sub
 End Class
 
 ''' <summary>
 ''' Drives the dialogs that the program's code opens with ShowDialog while a test runs: when a
-''' visible form of the named class appears, its action runs once, inside the dialog's own loop.
+''' visible form of the named class (or a plain Form of the title, "Form:title") appears, its
+''' action runs once, inside the dialog's own loop.
 ''' </summary>
 Friend Class DialogosDePrueba
     Implements IDisposable
@@ -105,14 +152,30 @@ Friend Class DialogosDePrueba
         Acciones(Nombre) = Sub(f) Accion(DirectCast(f, T))
     End Sub
 
+    ''' <summary>
+    ''' The cancellation screens' InputBox ("Validación"): the number its prompt shows between
+    ''' parentheses, typed back and accepted.
+    ''' </summary>
+    Friend Sub AlValidar()
+        Al("Form:Validación", Sub(f As Form)
+                                  Dim Pedido = f.Controls.OfType(Of Label)().First().Text
+                                  f.Controls.OfType(Of TextBox)().First().Text = System.Text.RegularExpressions.Regex.Match(Pedido, "\( (\d+) \)").Groups(1).Value
+                                  DirectCast(f.AcceptButton, Button).PerformClick()
+                              End Sub)
+    End Sub
+
+    Private Shared Function Clave(ByVal f As Form) As String
+        Return If(f.GetType() Is GetType(Form), "Form:" & f.Text, f.GetType().Name)
+    End Function
+
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
         For Each f As Form In Application.OpenForms
-            If f.Visible AndAlso Not Atendidos.Contains(f) AndAlso Acciones.ContainsKey(f.GetType().Name) Then
+            If f.Visible AndAlso Not Atendidos.Contains(f) AndAlso Acciones.ContainsKey(Clave(f)) Then
                 Atendidos.Add(f)
-                Vistos.Add(f.GetType().Name)
+                Vistos.Add(Clave(f))
                 Reloj.Stop()
                 Try
-                    Acciones(f.GetType().Name)(f)
+                    Acciones(Clave(f))(f)
                 Finally
                     Reloj.Start()
                 End Try

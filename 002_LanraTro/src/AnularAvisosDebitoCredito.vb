@@ -256,7 +256,7 @@ Public Class AnularAvisosDebitoCredito
         If XtraMessageBox.Show("Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", _
                    "Anulación Comprobante", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
             Dim numrandom As String = SIS_FuncionesGenerales.GetRandom(1000, 9999)
-            Dim nrotiene As String = InputBox("Ingrese el Número que figura entre paréntesis          ( " & numrandom.ToString & " ):", "Validación", "0", -1, -1)
+            Dim nrotiene As String = InputBox("Ingrese el Número que figura entre paréntesis" & vbCrLf & "( " & numrandom.ToString & " ):", "Validación", "0", -1, -1)
             If Not IsNumeric(nrotiene) Then Exit Function
             If nrotiene = 0 Then Exit Function
             If numrandom <> nrotiene Then Exit Function

@@ -128,7 +128,7 @@ Public Class AnularComprobante
             'bloqueos ok
             If XtraMessageBox.Show("Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Anulación Comprobante", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 Dim nro As String = GetRandom(1000, 9999)
-                Dim validar As String = InputBox("Ingrese el Número que figura entre paréntesis          ( " & nro.ToString & " ):", "Validación", "0")
+                Dim validar As String = InputBox("Ingrese el Número que figura entre paréntesis" & vbCrLf & "( " & nro.ToString & " ):", "Validación", "0")
                 If IsNumeric(validar) = False Then Exit Function
                 If validar = 0 Then Exit Function
                 If nro <> validar Then Exit Function

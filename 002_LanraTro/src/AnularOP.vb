@@ -94,7 +94,7 @@ Public Class AnularOP
             If XtraMessageBox.Show("Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Anulación Comprobante", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
                 Dim IntGener As String = SIS_FuncionesGenerales.GetRandom(1000, 9999)
-                Dim IntValidacion As String = InputBox("Ingrese el Número que figura entre paréntesis          ( " & IntGener.ToString & " ):", "Validación", "0")
+                Dim IntValidacion As String = InputBox("Ingrese el Número que figura entre paréntesis" & vbCrLf & "( " & IntGener.ToString & " ):", "Validación", "0")
                 If IsNumeric(IntValidacion) = False Then
                     Return False
                 End If

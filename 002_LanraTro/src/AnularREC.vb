@@ -122,7 +122,7 @@ Public Class AnularREC
             ' Code from GetRandom(1000, 9999). The user must type it back exactly before anything
             ' is changed.
             Dim MU_STR As String = CStr(GetRandom(1000, 9999))
-            Dim VERIFICACION As String = InputBox("Ingrese el Número que figura entre paréntesis          ( " & MU_STR.ToString & " ):", "Validación", "0")
+            Dim VERIFICACION As String = InputBox("Ingrese el Número que figura entre paréntesis" & vbCrLf & "( " & MU_STR.ToString & " ):", "Validación", "0")
             ' Cancel gives "" and is rejected here. Accepting the default "0" is rejected below.
             If IsNumeric(VERIFICACION) = False Then Return False
             If CDbl(VERIFICACION) = 0 Then
