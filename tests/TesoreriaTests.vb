@@ -129,6 +129,84 @@ Public Class TesoreriaTests
         Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO FROM [MOV CAJAS] WHERE CONCEPTO=@p0", "Anulación " & Referencia)
         Assert.Equal(700D, CDec(Caja.Rows(0)("EGRESO")))
     End Sub
+
+    ''' <summary>
+    ''' A payment order as the ribbon's Orden de Pago issues it: the supplier, Aplicar Saldos with
+    ''' every open voucher ticked, one Efectivo value for what is due, then F11 and the printout.
+    ''' </summary>
+    Private Shared Function EmitirOrdenDePago(ByVal Proveedor As Integer) As List(Of String)
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = True
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        USR_VariablesGlobalesProyecto.IdRegistroActual = -1
+        Using r As New RespuestasDeMensajes(DialogResult.OK), d As New DialogosDePrueba()
+            d.Al("SaldosOP2", Sub(s As SaldosOP2)
+                                  For i = 0 To s.GridView6.RowCount - 1
+                                      s.GridView6.FocusedRowHandle = i
+                                      Cargar(s.GridView6, "SELECCION_B", True)
+                                  Next
+                                  s.BOTONERA.PerformClick(s.BOTONERA.Properties.Buttons(0))
+                              End Sub)
+            d.Al("OrdenPagoEfectivo", Sub(v As OrdenPagoEfectivo) v.BOTONERA.PerformClick(v.BOTONERA.Properties.Buttons(0)))
+            d.Al("Reportes", Sub(p As Form) p.Close())
+
+            Dim f = LanraTro.My.MyProject.Forms.OrdenDePago
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Proveedor
+            f.btnAplicarSaldos.PerformClick()
+            Cargar(f.GridViewValores, "ID_TPE", CInt(SesionDePrueba.Consultar("SELECT ID_TPE FROM [TIPOS PAGO ENTIDAD] WHERE TPE='Efectivo' AND RECIBO_B=0").Rows(0)(0)))
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"SaldosOP2", "OrdenPagoEfectivo", "Reportes"}, d.Vistos)
+            Return r.Textos
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub OrdenDePagoCancelaLaDeudaConElProveedorYLaPagaDeCaja()
+        Iniciar()
+        Dim Proveedor = NuevaEntidad("PROVEEDOR PAGO", "Proveedor")
+        NuevoSaldo(Proveedor, "ADP-X-0001-00000001", 0D, 2000D, True)
+
+        Assert.Equal({"Aliste la impresora para impresión del comprobante."}, EmitirOrdenDePago(Proveedor))
+
+        Dim Orden = SesionDePrueba.Consultar("SELECT REFERENCIA, TOTAL_OP FROM [OP] WHERE ID_PROVEEDOR=@p0", Proveedor)
+        Assert.Equal(1, Orden.Rows.Count)
+        Assert.Equal(2000D, CDec(Orden.Rows(0)("TOTAL_OP")))
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT DEBE, SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0 ORDER BY ID_CTACTE", Proveedor)
+        Assert.Equal(2, Cuenta.Rows.Count)
+        Assert.Equal(2000D, CDec(Cuenta.Rows(1)("DEBE")))
+        Assert.True(CBool(Cuenta.Rows(0)("SALDADO_B")))
+        Dim Caja = SesionDePrueba.Consultar("SELECT EGRESO FROM [MOV CAJAS] WHERE CONCEPTO LIKE @p0", "Pago Orden " & CStr(Orden.Rows(0)("REFERENCIA")) & "%")
+        Assert.Equal(2000D, CDec(Caja.Rows(0)("EGRESO")))
+    End Sub
+
+    <Fact>
+    Public Sub AnularOrdenDePagoDevuelveLaDeudaYLaCaja()
+        Iniciar()
+        Dim Proveedor = NuevaEntidad("PROVEEDOR ANULA", "Proveedor")
+        NuevoSaldo(Proveedor, "ADP-X-0001-00000009", 0D, 900D, True)
+        EmitirOrdenDePago(Proveedor)
+        Dim Referencia = CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [OP] WHERE ID_PROVEEDOR=@p0", Proveedor).Rows(0)(0))
+
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.OK), d As New DialogosDePrueba()
+            d.AlValidar()
+            Dim f = LanraTro.My.MyProject.Forms.AnularOP
+            f.Show()
+            f.txtNroTalonario.Text = Referencia.Substring(5, 4)
+            f.txtNroComprobante.Text = Referencia.Substring(10)
+            Salir(f.txtNroComprobante)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Comprobante anulado correctamente."}, r.Textos)
+            Assert.Equal({"Form:Validación"}, d.Vistos)
+        End Using
+
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT ANULADO_B FROM [OP] WHERE ID_PROVEEDOR=@p0", Proveedor).Rows(0)(0)))
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Proveedor)
+        Assert.Equal(1, Cuenta.Rows.Count)
+        Assert.False(CBool(Cuenta.Rows(0)(0)))
+        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO FROM [MOV CAJAS] WHERE CONCEPTO=@p0", "Anulación " & Referencia)
+        Assert.Equal(900D, CDec(Caja.Rows(0)("INGRESO")))
+    End Sub
 End Class
 
 ''' <summary>
