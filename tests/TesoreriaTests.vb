@@ -207,6 +207,71 @@ Public Class TesoreriaTests
         Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO FROM [MOV CAJAS] WHERE CONCEPTO=@p0", "Anulación " & Referencia)
         Assert.Equal(900D, CDec(Caja.Rows(0)("INGRESO")))
     End Sub
+
+    ''' <summary>An advice as the ribbon's Aviso de Débito / de Crédito (Ventas or Compras) enters it. Gives its reference.</summary>
+    Private Shared Function EmitirAviso(ByVal Entidad As Integer, ByVal Debito As Boolean, ByVal Proveedor As Boolean, ByVal Importe As Decimal) As String
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.mbAvisoDebito = Debito
+        USR_VariablesGlobalesProyecto.EsProveedor = Proveedor
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.AvisoDebitoCredito
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Entidad
+            f.txtImporte.EditValue = Importe
+            f.txtObservaciones.Text = "AVISO DE PRUEBA"
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Empty(r.Textos)
+            Assert.True(f.IsDisposed OrElse Not f.Visible)
+        End Using
+        Return CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [AVISOS DC] WHERE ID_ENTIDAD=@p0 ORDER BY ID_DC DESC", Entidad).Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub AvisosDeDebitoYCreditoAsientanLaCuentaCorriente()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE AVISO", "Cliente")
+        Dim Proveedor = NuevaEntidad("PROVEEDOR AVISO", "Proveedor")
+
+        Dim Debito = EmitirAviso(Cliente, True, False, 1200D)
+        Dim Credito = EmitirAviso(Cliente, False, False, 200D)
+        Dim Compra = EmitirAviso(Proveedor, True, True, 300D)
+        Assert.StartsWith("ADC-X-0001-", Debito)
+        Assert.StartsWith("ACC-X-0001-", Credito)
+        Assert.StartsWith("ADP-X-0001-", Compra)
+
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT REFERENCIA, DEBE, HABER, PROVEEDOR_B FROM [CTACTE] WHERE ID_ENTIDAD IN (@p0, @p1) ORDER BY ID_CTACTE", Cliente, Proveedor)
+        Assert.Equal({Debito, Credito, Compra}, Cuenta.Rows.Cast(Of DataRow).Select(Function(c) CStr(c("REFERENCIA"))))
+        Assert.Equal({1200D, 0D, 0D}, Cuenta.Rows.Cast(Of DataRow).Select(Function(c) CDec(c("DEBE"))))
+        Assert.Equal({0D, 200D, 300D}, Cuenta.Rows.Cast(Of DataRow).Select(Function(c) CDec(c("HABER"))))
+        Assert.True(CBool(Cuenta.Rows(2)("PROVEEDOR_B")))
+    End Sub
+
+    <Fact>
+    Public Sub AnularAvisoBorraElAvisoYSuDeuda()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE AVISO ANULADO", "Cliente")
+        Dim Referencia = EmitirAviso(Cliente, True, False, 450D)
+
+        USR_VariablesGlobalesProyecto.ValorNuevoSimple = "Ventas"
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.OK), d As New DialogosDePrueba()
+            d.AlValidar()
+            Dim f = LanraTro.My.MyProject.Forms.AnularAvisosDebitoCredito
+            f.Show()
+            f.txtTC.Text = "Aviso de Débito"
+            f.txtNroTalonario.Text = Referencia.Substring(6, 4)
+            f.txtNroComprobante.Text = Referencia.Substring(11)
+            Salir(f.txtNroComprobante)
+            Assert.StartsWith("CLIENTE AVISO ANULADO", f.lblDetalleEntidad.Text)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Anulación realizada correctamente."}, r.Textos)
+            Assert.Equal({"Form:Validación"}, d.Vistos)
+        End Using
+        USR_VariablesGlobalesProyecto.ValorNuevoSimple = ""
+
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [AVISOS DC] WHERE REFERENCIA=@p0", Referencia).Rows.Count)
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Cliente).Rows.Count)
+    End Sub
 End Class
 
 ''' <summary>
