@@ -272,6 +272,43 @@ Public Class TesoreriaTests
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [AVISOS DC] WHERE REFERENCIA=@p0", Referencia).Rows.Count)
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Cliente).Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub CompensacionSaldaElDebitoConElCreditoDelCliente()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE COMPENSA", "Cliente")
+        Dim Debito = EmitirAviso(Cliente, True, False, 500D)
+        Dim Credito = EmitirAviso(Cliente, False, False, 500D)
+
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = False
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        USR_VariablesGlobalesProyecto.IdRegistroActual = -1
+        Using r As New RespuestasDeMensajes(), d As New DialogosDePrueba()
+            d.Al("SaldosCompensacion", Sub(s As SaldosCompensacion)
+                                           For i = 0 To s.GridView6.RowCount - 1
+                                               s.GridView6.FocusedRowHandle = i
+                                               Cargar(s.GridView6, "SELECCION_B", True)
+                                           Next
+                                           s.BOTONERA.PerformClick(s.BOTONERA.Properties.Buttons(0))
+                                       End Sub)
+            Dim f = LanraTro.My.MyProject.Forms.CompensacionComprobantes
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Cliente
+            f.btnAplicarSaldos.PerformClick()
+            Assert.Equal(0D, CDec(f.txtTotalSaldos.EditValue))
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Empty(r.Textos)
+            Assert.Equal({"SaldosCompensacion"}, d.Vistos)
+        End Using
+
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT REFERENCIA, SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0 AND (REFERENCIA=@p1 OR REFERENCIA=@p2)", Cliente, Debito, Credito)
+        Assert.Equal(2, Cuenta.Rows.Count)
+        Assert.All(Cuenta.Rows.Cast(Of DataRow), Sub(c) Assert.True(CBool(c("SALDADO_B"))))
+        Dim Minuta = SesionDePrueba.Consultar("SELECT REFERENCIA FROM [MI] WHERE ID_ENTIDAD=@p0", Cliente)
+        Assert.Equal(1, Minuta.Rows.Count)
+        Assert.Equal("MIC-X-0001-00000001", Minuta.Rows(0)(0))
+    End Sub
 End Class
 
 ''' <summary>

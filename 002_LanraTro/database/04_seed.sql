@@ -112,8 +112,9 @@ INSERT INTO [VARIABLES] (ID_CLAVE, VALOR) VALUES ('VERSION', '1.0'), ('WS', '0')
 
 -- Voucher numbering (USR_SQL.CONTROL_CLAVE): TAL_* is the point of sale (talonario) of each
 -- voucher kind, NRO_* the last number used; work orders, budgets, packages, receipts, payment orders,
--- advices and bank movements (DEVOLUCION_PROXIMO_OT, _PRESUPUESTO, _PAQ, _RECIBO, _SP, _OP, _AD, _AC,
--- _MOV) take their NRO_* as the first number while their table has none.
+-- advices, compensations, withholding certificates and bank movements (DEVOLUCION_PROXIMO_OT,
+-- _PRESUPUESTO, _PAQ, _RECIBO, _SP, _OP, _NP, _AD, _AC, _MI, _MN, _RET, _MOV) take their NRO_* as the
+-- first number while their table has none.
 INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('TAL_FCA', '00000001'), ('TAL_FCB', '00000001'), ('TAL_NCA', '00000001'), ('TAL_NCB', '00000001'),
 ('TAL_NDA', '00000001'), ('TAL_NDB', '00000001'), ('TAL_FCEA', '00000001'), ('TAL_FCEB', '00000001'),
@@ -128,9 +129,9 @@ INSERT INTO [CONTROL CLAVE] (ID_CLAVE_T, NRO_N) VALUES
 ('NRO_NDA', '00000000'), ('NRO_NDB', '00000000'), ('NRO_CIA', '00000000'), ('NRO_CIB', '00000000'),
 ('NRO_DIA', '00000000'), ('NRO_DIB', '00000000'), ('NRO_AC', '00000001'), ('NRO_AD', '00000001'),
 ('NRO_AJUSTE_B', '00000000'), ('NRO_ANC', '00000000'), ('NRO_AT', '00000000'), ('NRO_CP', '00000000'),
-('NRO_ENTIDAD', '00000000'), ('NRO_MI', '00000000'), ('NRO_MN', '00000000'), ('NRO_MOV', '00000001'),
-('NRO_NP', '00000000'), ('NRO_OP', '00000001'), ('NRO_OT', '00000001'), ('NRO_PAQ', '00000001'),
-('NRO_PRE', '00000001'), ('NRO_REC', '00000001'), ('NRO_REM', '00000000'), ('NRO_RET', '00000000'),
+('NRO_ENTIDAD', '00000000'), ('NRO_MI', '00000001'), ('NRO_MN', '00000001'), ('NRO_MOV', '00000001'),
+('NRO_NP', '00000001'), ('NRO_OP', '00000001'), ('NRO_OT', '00000001'), ('NRO_PAQ', '00000001'),
+('NRO_PRE', '00000001'), ('NRO_REC', '00000001'), ('NRO_REM', '00000000'), ('NRO_RET', '00000001'),
 ('NRO_SP', '00000001'),
 -- The stock vouchers' NRO_* is their first number (Sis_ControlNum.DEVOLUCION_PROXIMO_NRO_COMPROBANTE).
 ('NRO_CIN', '00000001'), ('NRO_SAL', '00000001'), ('NRO_ENT', '00000001'),
