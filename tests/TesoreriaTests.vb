@@ -309,6 +309,47 @@ Public Class TesoreriaTests
         Assert.Equal(1, Minuta.Rows.Count)
         Assert.Equal("MIC-X-0001-00000001", Minuta.Rows(0)(0))
     End Sub
+
+    ''' <summary>A supplier's invoice by concept, as ComprobantesConcepto stores it (voucher, concept line, account entry), dated today.</summary>
+    Private Shared Function NuevaFacturaCompra(ByVal Proveedor As Integer, ByVal Referencia As String, ByVal Total As Decimal) As Integer
+        SesionDePrueba.Consultar("INSERT INTO [CP] (ID_CC, ID_ENTIDAD, ID_MONEDA, ID_TC, ID_USUARIO, AÑO_FISCAL, MES_FISCAL, CONCEPTO_B, CONTROL, REFERENCIA, FECHA, FECHA_VENC, GRAVADO, TOTAL, LETRA, NRO, TALONARIO, PROVEEDOR_B, ANULADA_B) " &
+                                 "VALUES (1, @p0, 1, 1, 1, YEAR(NOW()), MONTH(NOW()), 1, @p1, @p1, NOW(), NOW(), @p2, @p2, 'A', 1, 1, 1, 0)", Proveedor, Referencia, Total)
+        Dim Id = CInt(SesionDePrueba.Consultar("SELECT ID_CP FROM [CP] WHERE REFERENCIA=@p0", Referencia).Rows(0)(0))
+        SesionDePrueba.Consultar("INSERT INTO [CP ITEMS CONCEPTO] (ID_CP) VALUES (@p0)", Id)
+        SesionDePrueba.Consultar("INSERT INTO [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, HABER, FECHA_COMPROBANTE, FECHA_VENCIMIENTO, PROVEEDOR_B) " &
+                                 "VALUES (@p0, @p1, @p1, @p1, @p1, @p2, NOW(), NOW(), 1)", Proveedor, Referencia, Total)
+        Return Id
+    End Function
+
+    <Fact>
+    Public Sub AnularComprobanteDeCompraLoBorraConSuCuentaCorriente()
+        Iniciar()
+        Dim Proveedor = NuevaEntidad("PROVEEDOR FACTURA ANULADA", "Proveedor")
+        NuevaFacturaCompra(Proveedor, "FCP-A-0001-00000001", 1210D)
+
+        USR_VariablesGlobalesProyecto.ValorNuevoSimple = "Compras"
+        USR_VariablesGlobalesProyecto.EsProveedor = True
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.OK), d As New DialogosDePrueba()
+            d.AlValidar()
+            Dim f = LanraTro.My.MyProject.Forms.AnularComprobante
+            f.Show()
+            Assert.Equal("Compras", f.txtCircuito.Text)
+            f.GridLookUpEditENTIDADES.EditValue = CStr(Proveedor)
+            f.txtTC.Text = "Factura"
+            f.txtLETRA.Text = "A"
+            f.txtNroTalonario.Text = "1"
+            Salir(f.txtNroTalonario)
+            f.txtNroComprobante.Text = "1"
+            Salir(f.txtNroComprobante)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Anulación realizada correctamente."}, r.Textos)
+            Assert.Equal({"Form:Validación"}, d.Vistos)
+        End Using
+        USR_VariablesGlobalesProyecto.ValorNuevoSimple = ""
+
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CP] WHERE ID_ENTIDAD=@p0", Proveedor).Rows.Count)
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Proveedor).Rows.Count)
+    End Sub
 End Class
 
 ''' <summary>
