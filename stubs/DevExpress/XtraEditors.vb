@@ -1831,6 +1831,9 @@ Namespace DevExpress.XtraEditors
                     mPanel.Controls.Add(rb, If(horizontal, i, 0), If(horizontal, 0, i))
                 Next
                 mPanel.ResumeLayout()
+                ' The item whose value is the editor's is the selected one: with no value set, the
+                ' first item that has none (the designer's items have none).
+                If mSelectedIndex < 0 Then mSelectedIndex = Enumerable.Range(0, items.Count).Where(Function(i) Object.Equals(items(i).Value, EditValue)).DefaultIfEmpty(-1).First()
                 UpdateDisplay()
             End If
             ApplyAppearance(mPanel)
@@ -1948,8 +1951,15 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A track bar editor; the value is the bar's position.</summary>
     Public Class TrackBarControl
         Inherits BaseEdit
+        Implements System.ComponentModel.ISupportInitialize
 
         Private ReadOnly mBar As TrackBar
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Public Sub New()
             Me.New(Nothing)
