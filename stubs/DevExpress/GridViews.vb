@@ -422,6 +422,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private ReadOnly mColumnErrors As New Dictionary(Of GridColumn, String)
         Private mNewRow As Object
         Private mRowModified As Boolean
+        Private mValidatingRow As Boolean
 
         Public Sub New()
             Columns = New GridColumnCollection(Me)
@@ -543,6 +544,11 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Reads the rows again after the data changed, keeping the focused row.</summary>
         Friend Sub ReloadRows()
+            ' A new row that the data dropped (its table cleared) is no longer being added.
+            If TypeOf mNewRow Is DataRowView AndAlso Not DirectCast(mNewRow, DataRowView).IsNew AndAlso DirectCast(mNewRow, DataRowView).Row.RowState = DataRowState.Detached Then
+                mNewRow = Nothing
+                mRowModified = False
+            End If
             mReloading = True
             Try
                 ApplyFilterAndSort()
@@ -1104,12 +1110,17 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mRowModified = False
                 Return True
             End If
+            ' A ValidateRow handler that saves the row itself (UpdateCurrentRow) is not validated again.
+            If mValidatingRow Then Return True
             Dim ve As New ValidateRowEventArgs(h, item)
             Try
+                mValidatingRow = True
                 RaiseEvent ValidateRow(Me, ve)
             Catch ex As Exception
                 ve.Valid = False
                 ve.ErrorText = ex.Message
+            Finally
+                mValidatingRow = False
             End Try
             If ve.Valid Then
                 Try
