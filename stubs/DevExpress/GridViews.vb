@@ -544,6 +544,11 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Reads the rows again after the data changed, keeping the focused row.</summary>
         Friend Sub ReloadRows()
+            ' A new row that the data dropped (its table cleared) is no longer being added.
+            If TypeOf mNewRow Is DataRowView AndAlso Not DirectCast(mNewRow, DataRowView).IsNew AndAlso DirectCast(mNewRow, DataRowView).Row.RowState = DataRowState.Detached Then
+                mNewRow = Nothing
+                mRowModified = False
+            End If
             mReloading = True
             Try
                 ApplyFilterAndSort()
@@ -865,12 +870,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         ''' <summary>Moves the focus without validation and raises FocusedRowChanged.</summary>
-        Friend Sub SetFocusedRowCore(value As Integer)
+        Friend Sub SetFocusedRowCore(value As Integer, Optional raiseChanged As Boolean = True)
             Dim prev = mFocusedRowHandle
             mFocusedRowHandle = value
             mColumnErrors.Clear()
             OnFocusedRowMoved()
-            If prev <> value Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+            If prev <> value AndAlso raiseChanged Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+        End Sub
+
+        ''' <summary>Raises FocusedRowChanged for the row focused since fromHandle.</summary>
+        Friend Sub RaiseFocusedRowChanged(fromHandle As Integer)
+            If fromHandle <> mFocusedRowHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(fromHandle, mFocusedRowHandle))
         End Sub
 
         ''' <summary>Shows the focus where FocusedRowHandle / FocusedColumn now point.</summary>
