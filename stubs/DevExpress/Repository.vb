@@ -119,10 +119,16 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent Click(sender, e)
         End Sub
 
+        ''' <summary>Between BeginInit and EndInit (the designer's InitializeComponent) an editor
+        ''' takes its EditValue without raising its change events.</summary>
+        Friend Initializing As Boolean
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            Initializing = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Initializing = False
             OnPropertiesChanged()
         End Sub
     End Class

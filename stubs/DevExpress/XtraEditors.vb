@@ -206,6 +206,10 @@ Namespace DevExpress.XtraEditors
                 If show Then UpdateDisplay()
                 Return True
             End If
+            If mProperties.Initializing Then
+                LoadEditValue(value)
+                Return True
+            End If
             Dim e As New ChangingEventArgs(mEditValue, value)
             OnEditValueChanging(e)
             If e.Cancel Then
