@@ -229,4 +229,35 @@ Public Class SistemaTests
         End Using
         Assert.Equal(1244.75D, CDec(SesionDePrueba.Consultar("SELECT COSTOS FROM [OT] WHERE ID_OT=@p0", Ot).Rows(0)(0)))
     End Sub
+    <Fact>
+    Public Sub UnCAIDeLaEmpresaSeGuardaSoloConUnRangoValido()
+        SesionDePrueba.Iniciar()
+        ' PantallaPrincipal_Load reads the company's CUIT; the CAIs are kept under it.
+        USR_VariablesGlobalesProyecto.msCuitEmpresa = USR_SQL.PARAMETRO_SISTEMA("CUIT")
+        Dim f As New EmpresasCAI()
+        Dim v = f.GridViewCAI
+        Using r As New RespuestasDeMensajes()
+            f.Show()
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "CAI", "61234567890123")
+            Cargar(v, "TIPO", "FC")
+            Cargar(v, "LETRA", "A")
+            Cargar(v, "TALONARIO", "0002")
+            Cargar(v, "DESDE", "00000100")
+            Cargar(v, "HASTA", "00000050")
+            Cargar(v, "VENCIMIENTO", Today.AddMonths(6))
+            Assert.False(v.UpdateCurrentRow())
+            Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_PC FROM [EMPRESAS-CAI] WHERE CAI='61234567890123'").Rows.Count)
+
+            Cargar(v, "HASTA", "00000500")
+            Assert.True(v.UpdateCurrentRow())
+        End Using
+        Dim Cai = SesionDePrueba.Consultar("SELECT DESDE, HASTA, TALONARIO, REFERENCIA FROM [EMPRESAS-CAI] WHERE CAI='61234567890123'")
+        Assert.Equal(1, Cai.Rows.Count)
+        Assert.Equal(100, CInt(Cai.Rows(0)("DESDE")))
+        Assert.Equal(500, CInt(Cai.Rows(0)("HASTA")))
+        Assert.Equal(2, CInt(Cai.Rows(0)("TALONARIO")))
+        Assert.Equal(USR_VariablesGlobalesProyecto.msCuitEmpresa, Cai.Rows(0)("REFERENCIA").ToString)
+        f.Close()
+    End Sub
 End Class
