@@ -350,6 +350,33 @@ Public Class TesoreriaTests
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CP] WHERE ID_ENTIDAD=@p0", Proveedor).Rows.Count)
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Proveedor).Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub ConsultaComprobantesListaLosDelClienteYFiltraPorNumero()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE CONSULTA", "Cliente")
+        Dim Debito = EmitirAviso(Cliente, True, False, 100D)
+        Dim Credito = EmitirAviso(Cliente, False, False, 40D)
+        Dim Otro = EmitirAviso(Cliente, True, False, 60D)
+
+        USR_VariablesGlobalesProyecto.EsProveedor = False
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.ConsultaComprobantes2
+            f.Show()
+            f.CheckBoxENTIDADES.Checked = False
+            f.GridLookUpEditENTIDADES.EditValue = Cliente
+            f.btnConsultar.PerformClick()
+            Dim Lista = Function() Enumerable.Range(0, f.GridViewCOMPROBANTES.RowCount).Select(Function(i) CStr(f.GridViewCOMPROBANTES.GetRowCellValue(i, "REFERENCIA"))).OrderBy(Function(c) c).ToArray()
+            Assert.Equal({Credito, Debito, Otro}, Lista())
+
+            f.txtNroComprobante.Text = Otro.Substring(11)
+            f.btnConsultar.PerformClick()
+            Assert.Equal({Otro}, Lista())
+            Assert.Empty(r.Textos)
+            f.Close()
+            f.Dispose()
+        End Using
+    End Sub
 End Class
 
 ''' <summary>

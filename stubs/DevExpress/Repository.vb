@@ -384,6 +384,12 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property ValueMember As String = ""
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
 
+        ''' <summary>A lookup editor's null value shows "[EditValue is null]" until NullText is set
+        ''' (the program takes a text starting with "[" for no choice).</summary>
+        Public Sub New()
+            NullText = "[EditValue is null]"
+        End Sub
+
         Public Property DataSource As Object
             Get
                 Return mDataSource
