@@ -377,6 +377,36 @@ Public Class TesoreriaTests
             f.Dispose()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub MovimientoDeCajaManualSeAsientaYSumaEnElPeriodo()
+        Iniciar()
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.MovCajas
+            f.Show()
+            Dim Cuenta = CInt(SesionDePrueba.Consultar("SELECT ID_CC FROM [CUENTAS CAJA] WHERE CC='Recibo'").Rows(0)(0))
+            f.GridLookUpEditCC_ADD.EditValue = Cuenta
+            f.txtConceptoADD.Text = "CAJA G3 APORTE"
+            f.txtIngresoADD.EditValue = 800D
+            f.btnAgregar.PerformClick()
+            f.GridLookUpEditCC_ADD.EditValue = Cuenta
+            f.txtConceptoADD.Text = "CAJA G3 LUZ"
+            f.txtEgresoADD.EditValue = 300D
+            f.btnAgregar.PerformClick()
+            Assert.Equal({"Registro en caja EFECTIVO generado correctamente.", "Registro en caja EFECTIVO generado correctamente."}, r.Textos)
+
+            f.txtFiltroConcepto.Text = "CAJA G3"
+            f.btnConsultar.PerformClick()
+            Assert.Equal({"CAJA G3 APORTE", "CAJA G3 LUZ"}, Enumerable.Range(0, f.GridViewITEMS.RowCount).Select(Function(i) CStr(f.GridViewITEMS.GetRowCellValue(i, "CONCEPTO"))))
+            Assert.Equal("800,00", f.txtFinalIngresos.Text)
+            Assert.Equal("300,00", f.txtFinalEgresos.Text)
+            Assert.Equal("500,00", f.txtSaldoFinal.Text)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(1))
+        End Using
+        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO, TP, OBSERVACIONES FROM [MOV CAJAS] WHERE CONCEPTO='CAJA G3 LUZ'")
+        Assert.Equal(300D, CDec(Caja.Rows(0)("EGRESO")))
+        Assert.Equal("Ajuste Manual", Caja.Rows(0)("OBSERVACIONES"))
+    End Sub
 End Class
 
 ''' <summary>
