@@ -547,7 +547,9 @@ Namespace DevExpress.XtraEditors
             If forEditing AndAlso TypeOf value Is String Then Return DirectCast(value, String)
             Dim f = If(forEditing, Properties.EditFormat, Properties.DisplayFormat)
             If f.FormatType <> FormatType.None AndAlso f.FormatString <> "" Then Return f.GetDisplayText(value)
-            If IsNumericMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable Then
+            ' Unfocused, the mask formats the text only when UseMaskAsDisplayFormat says so (a year
+            ' under "n0" reads 2026, not 2.026).
+            If IsNumericMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable AndAlso (forEditing OrElse Properties.Mask.UseMaskAsDisplayFormat) Then
                 Return New FormatInfo With {.FormatType = FormatType.Numeric, .FormatString = Properties.Mask.EditMask}.GetDisplayText(value)
             End If
             If IsDateMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is Date Then
