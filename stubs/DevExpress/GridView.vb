@@ -17,6 +17,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Inherits ColumnView
 
         Private mGrid As ViewGrid
+        Private mFocusOnShow As Boolean
+        Private mFocusOnShowFrom As Integer
         Private mFind As Controls.FindControl
         Private mFooter As FooterPanel
         Private mSyncing As Boolean
@@ -148,6 +150,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private ReadOnly Property ShowsNewItemRow As Boolean
             Get
                 Return CanAddRows() OrElse GetRow(NewItemHandle) IsNot Nothing
+            End Get
+        End Property
+
+        ''' <summary>The rows shown, plus one for the new item row at the bottom, or for a row being
+        ''' added when there is no new item row (as GridView counts them).</summary>
+        Public Overrides ReadOnly Property RowCount As Integer
+            Get
+                If OptionsView.NewItemRowPosition = NewItemRowPosition.Bottom OrElse (OptionsView.NewItemRowPosition = NewItemRowPosition.None AndAlso GetRow(NewItemHandle) IsNot Nothing) Then Return Rows.Count + 1
+                Return Rows.Count
             End Get
         End Property
 
@@ -287,12 +298,30 @@ Namespace DevExpress.XtraGrid.Views.Grid
             SyncRowCount()
             If dataSourceChanged OrElse Not IsValidRowHandle(FocusedRowHandle) Then
                 Dim target = If(Rows.Count > 0, 0, If(CanAddRows(), NewItemHandle, InvalidHandle))
-                If dataSourceChanged OrElse target <> FocusedRowHandle Then SetFocusedRowCore(target)
+                ' A grid bound in its form's Load is initialized after Load, as DevExpress does: the
+                ' FocusedRowChanged of its first row waits till then.
+                Dim form = TryCast(mGrid.FindForm(), XtraForm)
+                If dataSourceChanged AndAlso form IsNot Nothing AndAlso form.Loading Then
+                    If Not mFocusOnShow Then
+                        mFocusOnShowFrom = FocusedRowHandle
+                        AddHandler form.Loaded, AddressOf Form_Loaded
+                    End If
+                    mFocusOnShow = True
+                    SetFocusedRowCore(target, False)
+                ElseIf dataSourceChanged OrElse target <> FocusedRowHandle Then
+                    SetFocusedRowCore(target)
+                End If
             Else
                 SyncCurrentCell()
             End If
             mGrid.Invalidate()
             mFooter.Recalculate()
+        End Sub
+
+        Private Sub Form_Loaded(sender As Object, e As EventArgs)
+            RemoveHandler DirectCast(sender, XtraForm).Loaded, AddressOf Form_Loaded
+            mFocusOnShow = False
+            RaiseFocusedRowChanged(mFocusOnShowFrom)
         End Sub
 
         Protected Overrides Sub OnRowChanged(rowHandle As Integer)
@@ -508,10 +537,20 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     e.SuppressKeyPress = True
                     If CloseEditor() Then MoveFocusedColumn(If(e.Shift, -1, 1))
                 Case Keys.Up, Keys.Down
-                    If TypeOf ActiveEditor Is PopupBaseEdit OrElse TypeOf ActiveEditor Is MemoEdit Then Return
+                    If (TypeOf ActiveEditor Is PopupBaseEdit AndAlso DirectCast(ActiveEditor, PopupBaseEdit).IsPopupOpen) OrElse TypeOf ActiveEditor Is MemoEdit Then Return
                     e.Handled = True
-                    If CloseEditor() Then FocusedRowHandle = If(FocusedRowHandle = NewItemHandle, If(e.KeyCode = Keys.Up, Rows.Count - 1, FocusedRowHandle), FocusedRowHandle + If(e.KeyCode = Keys.Up, -1, 1))
+                    If Not CloseEditor() Then Return
+                    If FocusedRowHandle = NewItemHandle AndAlso e.KeyCode = Keys.Down Then
+                        PostNewItemRow()
+                    Else
+                        FocusedRowHandle = If(FocusedRowHandle = NewItemHandle, Rows.Count - 1, FocusedRowHandle + If(e.KeyCode = Keys.Up, -1, 1))
+                    End If
             End Select
+        End Sub
+
+        ''' <summary>Down in the new item row saves the row being added and moves to a new one.</summary>
+        Private Sub PostNewItemRow()
+            If UpdateCurrentRow() AndAlso CanAddRows() Then FocusedRowHandle = NewItemHandle
         End Sub
 
         ''' <summary>Moves the focus to the next (or previous) shown column, wrapping to the next row.</summary>
@@ -544,6 +583,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     e.Handled = True
                     e.SuppressKeyPress = True
                 End If
+            ElseIf e.KeyCode = Keys.Down AndAlso FocusedRowHandle = NewItemHandle AndAlso RowModified Then
+                PostNewItemRow()
+                e.Handled = True
             ElseIf e.KeyCode = Keys.Space AndAlso FocusedColumn IsNot Nothing AndAlso IsCheckColumn(FocusedColumn) Then
                 ToggleCheck()
                 e.Handled = True

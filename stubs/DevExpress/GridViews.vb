@@ -422,6 +422,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private ReadOnly mColumnErrors As New Dictionary(Of GridColumn, String)
         Private mNewRow As Object
         Private mRowModified As Boolean
+        Private mValidatingRow As Boolean
 
         Public Sub New()
             Columns = New GridColumnCollection(Me)
@@ -531,12 +532,23 @@ Namespace DevExpress.XtraGrid.Views.Base
                     End If
                     ReloadRows()
                 Case Else
+                    ' Rows cleared under a new row being entered take it with them: the new item
+                    ' row starts over empty.
+                    If TypeOf mNewRow Is DataRowView AndAlso DirectCast(mNewRow, DataRowView).Row.RowState = DataRowState.Detached AndAlso Not DirectCast(mNewRow, DataRowView).IsNew Then
+                        mNewRow = Nothing
+                        mRowModified = False
+                    End If
                     ReloadRows()
             End Select
         End Sub
 
         ''' <summary>Reads the rows again after the data changed, keeping the focused row.</summary>
         Friend Sub ReloadRows()
+            ' A new row that the data dropped (its table cleared) is no longer being added.
+            If TypeOf mNewRow Is DataRowView AndAlso Not DirectCast(mNewRow, DataRowView).IsNew AndAlso DirectCast(mNewRow, DataRowView).Row.RowState = DataRowState.Detached Then
+                mNewRow = Nothing
+                mRowModified = False
+            End If
             mReloading = True
             Try
                 ApplyFilterAndSort()
@@ -662,7 +674,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         ''' <summary>Number of rows the view shows.</summary>
-        Public ReadOnly Property RowCount As Integer
+        Public Overridable ReadOnly Property RowCount As Integer
             Get
                 Return Rows.Count
             End Get
@@ -858,12 +870,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         ''' <summary>Moves the focus without validation and raises FocusedRowChanged.</summary>
-        Friend Sub SetFocusedRowCore(value As Integer)
+        Friend Sub SetFocusedRowCore(value As Integer, Optional raiseChanged As Boolean = True)
             Dim prev = mFocusedRowHandle
             mFocusedRowHandle = value
             mColumnErrors.Clear()
             OnFocusedRowMoved()
-            If prev <> value Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+            If prev <> value AndAlso raiseChanged Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+        End Sub
+
+        ''' <summary>Raises FocusedRowChanged for the row focused since fromHandle.</summary>
+        Friend Sub RaiseFocusedRowChanged(fromHandle As Integer)
+            If fromHandle <> mFocusedRowHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(fromHandle, mFocusedRowHandle))
         End Sub
 
         ''' <summary>Shows the focus where FocusedRowHandle / FocusedColumn now point.</summary>
@@ -1093,12 +1110,17 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mRowModified = False
                 Return True
             End If
+            ' A ValidateRow handler that saves the row itself (UpdateCurrentRow) is not validated again.
+            If mValidatingRow Then Return True
             Dim ve As New ValidateRowEventArgs(h, item)
             Try
+                mValidatingRow = True
                 RaiseEvent ValidateRow(Me, ve)
             Catch ex As Exception
                 ve.Valid = False
                 ve.ErrorText = ex.Message
+            Finally
+                mValidatingRow = False
             End Try
             If ve.Valid Then
                 Try
@@ -1118,11 +1140,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mRowModified = False
                 Dim wasNew = (item Is mNewRow)
                 If wasNew Then mNewRow = Nothing
-                RaiseEvent RowUpdated(Me, New RowObjectEventArgs(h, item))
+                ' RowUpdated sees the saved row among the view's rows.
                 ApplyFilterAndSort()
+                Dim nh = Rows.IndexOf(item)
+                RaiseEvent RowUpdated(Me, New RowObjectEventArgs(If(wasNew AndAlso nh >= 0, nh, h), item))
                 If wasNew Then
                     ' The saved new row keeps the focus in its place among the rows.
-                    Dim nh = Rows.IndexOf(item)
                     SetFocusedRowCore(If(nh >= 0, nh, If(Rows.Count > 0, Rows.Count - 1, InvalidHandle)))
                 End If
                 OnRowsReloaded(False)
@@ -1202,6 +1225,10 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private mEditorModified As Boolean
         Private mEditorRowHandle As Integer
         Private mEditorColumn As GridColumn
+        ' DevExpress gives an in-place editor a copy of its repository item's settings, so a lookup
+        ' list that ShownEditor narrows (edit.Properties.DataSource) lasts while that editor is open.
+        Private mEditorLookup As RepositoryItemGridLookUpEdit
+        Private mEditorLookupSource As Object
 
         ''' <summary>The editor open in the focused cell, or Nothing.</summary>
         Public ReadOnly Property ActiveEditor As BaseEdit
@@ -1276,6 +1303,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             mEditorModified = False
             mActiveEditor = ed
             PlaceEditor(ed)
+            mEditorLookup = TryCast(item, RepositoryItemGridLookUpEdit)
+            If mEditorLookup IsNot Nothing Then mEditorLookupSource = mEditorLookup.DataSource
             RaiseEvent ShownEditor(Me, EventArgs.Empty)
         End Sub
 
@@ -1324,14 +1353,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim ed = mActiveEditor
             If ed Is Nothing Then Return True
             If Not mEditorModified Then Return True
-            Dim ve As New BaseContainerValidateEditorEventArgs(ed.EditValue)
-            RaiseEvent ValidatingEditor(Me, ve)
-            If Not ve.Valid Then
-                ed.ErrorText = ve.ErrorText
-                If ve.ErrorText <> "" Then MessageBox.Show(ve.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                Return False
-            End If
-            mEditorModified = False
+            ' A value typed in the new item row starts the new row (InitNewRow) before it is validated.
             Dim h = mEditorRowHandle
             If h = NewItemHandle AndAlso mNewRow Is Nothing Then
                 Dim editorRef = ed
@@ -1341,6 +1363,14 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mEditorRowHandle = h
                 mActiveEditor = editorRef
             End If
+            Dim ve As New BaseContainerValidateEditorEventArgs(ed.EditValue)
+            RaiseEvent ValidatingEditor(Me, ve)
+            If Not ve.Valid Then
+                ed.ErrorText = ve.ErrorText
+                If ve.ErrorText <> "" Then MessageBox.Show(ve.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return False
+            End If
+            mEditorModified = False
             SetRowCellValue(h, mEditorColumn, ve.Value)
             Return True
         End Function
@@ -1362,6 +1392,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             If TypeOf ed Is PopupBaseEdit Then DirectCast(ed, PopupBaseEdit).ClosePopup()
             RemoveEditor(ed)
             RaiseEvent HiddenEditor(Me, EventArgs.Empty)
+            If mEditorLookup IsNot Nothing AndAlso mEditorLookup.DataSource IsNot mEditorLookupSource Then mEditorLookup.DataSource = mEditorLookupSource
+            mEditorLookup = Nothing
+            mEditorLookupSource = Nothing
         End Sub
 
         ' ---------------- layout ----------------

@@ -94,6 +94,14 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
+        ''' <summary>Focus that leaves the grid posts the open editor and the changed focused row
+        ''' (ValidateRow); a row that stays invalid keeps the focus in the grid.</summary>
+        Protected Overrides Sub OnValidating(e As System.ComponentModel.CancelEventArgs)
+            MyBase.OnValidating(e)
+            Dim v = TryCast(mMainView, ColumnView)
+            If Not e.Cancel AndAlso v IsNot Nothing AndAlso Not v.UpdateCurrentRow() Then e.Cancel = True
+        End Sub
+
         ''' <summary>Shows the data source again from the start.</summary>
         Public Sub RefreshDataSource()
             If mMainView IsNot Nothing Then mMainView.OnDataSourceChanged()
@@ -184,6 +192,7 @@ Namespace DevExpress.XtraGrid
             Next
             sb.AppendLine("</tr>")
             For h = 0 To view.RowCount - 1
+                If Not view.IsDataRow(h) Then Continue For
                 sb.Append("<tr>")
                 For Each c In cols
                     sb.Append("<td>").Append(Net.WebUtility.HtmlEncode(view.GetRowCellDisplayText(h, c))).Append("</td>")
@@ -202,6 +211,7 @@ Namespace DevExpress.XtraGrid
             Dim lines As New List(Of String)
             lines.Add(String.Join(" | ", cols.Select(Function(c) c.GetCaption())))
             For h = 0 To view.RowCount - 1
+                If Not view.IsDataRow(h) Then Continue For
                 Dim row = h
                 lines.Add(String.Join(" | ", cols.Select(Function(c) view.GetRowCellDisplayText(row, c))))
             Next

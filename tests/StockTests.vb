@@ -1,0 +1,288 @@
+Imports LanraTro
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>Items, warehouses, stock vouchers and their processes (the Stock branch of the menu).</summary>
+Public Class StockTests
+
+    Private Shared ReadOnly Formularios As LanraTro.My.MyProject.MyForms = LanraTro.My.MyProject.Forms
+
+    ''' <summary>A warehouse and an inventory part of the test database, stored as the screens store them.</summary>
+    Private Shared Function NuevoDeposito(ByVal Codigo As String) As Integer
+        SesionDePrueba.Consultar("INSERT INTO [DEPOSITOS] (CODIGO, DEPOSITO, ID_LOCALIDAD, ACTIVO_B) VALUES (@p0, @p1, 1, 1)", Codigo, "DEPOSITO " & Codigo)
+        Return CInt(SesionDePrueba.Consultar("SELECT ID_DEPOSITO FROM [DEPOSITOS] WHERE CODIGO=@p0", Codigo).Rows(0)(0))
+    End Function
+
+    Private Shared Function NuevoRepuesto(ByVal Codigo As String, ByVal Costo As Decimal) As Integer
+        SesionDePrueba.Consultar("INSERT INTO [ARTICULOS] (CODIGO, ARTICULO, DESCRIPCION, ID_RUBRO, ID_SR, ID_MARCA, ID_MODELO, ID_MONEDA, ID_UM, ID_UT, ID_TI, ID_PROVEEDOR, ID_CCC, KARDEX_B, BAJA_B, PRECIO_COSTO, PRECIO_VENTA) " &
+                                 "VALUES (@p0, @p1, @p1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, @p2, @p2)", Codigo, "C-" & Codigo, Costo)
+        Return CInt(SesionDePrueba.Consultar("SELECT ID_ARTICULO FROM [ARTICULOS] WHERE CODIGO=@p0", Codigo).Rows(0)(0))
+    End Function
+
+    Private Shared Function Existencia(ByVal IdArticulo As Integer) As Decimal
+        Return CDec(SesionDePrueba.Consultar("SELECT EXISTENCIA_REAL FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", IdArticulo).Rows(0)(0))
+    End Function
+
+    ''' <summary>Types a value into a cell of the focused row, as the user does: editor, then leave.</summary>
+    Private Shared Sub Cargar(ByVal Vista As GridView, ByVal Campo As String, ByVal Valor As Object)
+        Vista.FocusedColumn = Vista.Columns(Campo)
+        Vista.ShowEditor()
+        Vista.ActiveEditor.EditValue = Valor
+        Assert.True(Vista.CloseEditor())
+    End Sub
+
+    ''' <summary>
+    ''' A stock voucher as the menu entry opens it (TipoMovimiento, ModoAddSimple): the warehouse,
+    ''' one line per item (article, quantity and, for an adjustment, its movement), then
+    ''' "(F11) Guardar y Cerrar". Returns the texts of the boxes it showed; the first tells the
+    ''' voucher's reference.
+    ''' </summary>
+    Private Shared Function Emitir(ByVal Tipo As String, ByVal Deposito As Integer, ByVal Lineas As Object()(), Optional ByVal Destino As Integer = 0, Optional ByVal Valorizado As Boolean = False) As List(Of String)
+        USR_VariablesGlobalesProyecto.TipoMovimiento = Tipo
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.ComprobantesStock
+            Try
+            f.Show()
+            f.GridLookUpEditDEP_ORIG.EditValue = Deposito
+            If Destino <> 0 Then f.GridLookUpEditDEP_DEST.EditValue = Destino
+            f.CheckBoxVALORIZADO.Checked = Valorizado
+            For Each l In Lineas
+                f.GridViewITEMS.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                Cargar(f.GridViewITEMS, "ID_ARTICULO", l(0))
+                Cargar(f.GridViewITEMS, "CANTIDAD", l(1))
+                If l.Length > 2 AndAlso l(2) IsNot Nothing Then Cargar(f.GridViewITEMS, "TM_ITEM", l(2))
+                If l.Length > 3 Then Cargar(f.GridViewITEMS, "PUNIT", l(3))
+                Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+            Next
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            If Not f.IsDisposed Then f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(1))
+            Finally
+                f.Dispose()
+            End Try
+            Return r.Textos
+        End Using
+    End Function
+
+    ''' <summary>Presses the button of a form's button bar that has this caption.</summary>
+    Private Shared Sub Pulsar(ByVal Botonera As DevExpress.XtraEditors.ButtonEdit, ByVal Caption As String)
+        Botonera.PerformClick(Botonera.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = Caption))
+    End Sub
+
+    ''' <summary>Runs a private handler of a form as its event would (the keys its KeyPreview takes).</summary>
+    Private Shared Sub Tecla(ByVal Formulario As Form, ByVal Handler As String, ByVal Key As Keys)
+        Formulario.GetType().GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Formulario, {Formulario, New KeyEventArgs(Key)})
+    End Sub
+
+    <Fact>
+    Public Sub IngresoYEgresoDeStockMuevenLaExistenciaYElKardexDelDeposito()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D01")
+        Dim Art = NuevoRepuesto("TOR1", 10D)
+
+        Dim Ingreso = Emitir("E", Dep, {New Object() {Art, 5}})
+        Dim Egreso = Emitir("S", Dep, {New Object() {Art, 2}})
+        Assert.Matches("^COMPROBANTE ENT-X-0001-\d{8} GENERADO$", Assert.Single(Ingreso))
+        Assert.Matches("^COMPROBANTE SAL-X-0001-\d{8} GENERADO$", Assert.Single(Egreso))
+        Dim RefEgreso = Egreso(0).Split(" "c)(1)
+
+        Assert.Equal(3D, Existencia(Art))
+        Dim k = SesionDePrueba.Consultar("SELECT TIPO, CANTIDAD, EXISTENCIA, ID_DEPOSITO, REFERENCIA FROM [KARDEX] WHERE ID_ARTICULO=@p0 ORDER BY ID_KARDEX", Art)
+        Assert.Equal({"I", "E"}, k.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("TIPO"))).ToArray())
+        Assert.Equal({5D, 3D}, k.Rows.Cast(Of DataRow).Select(Function(x) CDec(x("EXISTENCIA"))).ToArray())
+        Assert.All(k.Rows.Cast(Of DataRow), Sub(x) Assert.Equal(Dep, CInt(x("ID_DEPOSITO"))))
+        Assert.Equal(RefEgreso, k.Rows(1)("REFERENCIA"))
+        ' The voucher keeps its item's movement, which the balance recomposition adds up.
+        Assert.Equal("S", SesionDePrueba.Consultar("SELECT TM_ITEM FROM [VISTA CS ITEMS] WHERE REFERENCIA=@p0", RefEgreso).Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub TransferenciaPasaDeUnDepositoAOtroYNoAlMismo()
+        SesionDePrueba.Iniciar()
+        Dim Origen = NuevoDeposito("D11")
+        Dim Destino = NuevoDeposito("D12")
+        Dim Art = NuevoRepuesto("TOR11", 10D)
+        Emitir("E", Origen, {New Object() {Art, 4}})
+
+        Dim Mismo = Emitir("T", Origen, {New Object() {Art, 1}}, Origen)
+        Assert.Contains("El depósito de origen debe ser distinto al depósito destino.", Mismo)
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CS] WHERE TM='T'").Rows.Count)
+
+        Emitir("T", Origen, {New Object() {Art, 3}}, Destino)
+        Assert.Equal(4D, Existencia(Art))
+        Dim k = SesionDePrueba.Consultar("SELECT TIPO, ID_DEPOSITO FROM [KARDEX] WHERE ID_ARTICULO=@p0 AND REFERENCIA LIKE 'TRA%' ORDER BY ID_KARDEX", Art)
+        Assert.Equal({"E:" & Origen, "I:" & Destino}, k.Rows.Cast(Of DataRow).Select(Function(x) x("TIPO") & ":" & x("ID_DEPOSITO")).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub AjusteMueveCadaItemSegunSuMovimientoYLaCargaInicialValorizadaFijaElCosto()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D21")
+        Dim Falta = NuevoRepuesto("TOR21", 10D)
+        Dim Sobra = NuevoRepuesto("TOR22", 10D)
+
+        Emitir("C", Dep, {New Object() {Falta, 10, Nothing, 7.5}, New Object() {Sobra, 1, Nothing, 4}}, Valorizado:=True)
+        Assert.Equal(7.5D, CDec(SesionDePrueba.Consultar("SELECT PRECIO_COSTO FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Falta).Rows(0)(0)))
+
+        Emitir("J", Dep, {New Object() {Falta, 2, "S"}, New Object() {Sobra, 3, "E"}})
+        Assert.Equal(8D, Existencia(Falta))
+        Assert.Equal(4D, Existencia(Sobra))
+    End Sub
+
+    <Fact>
+    Public Sub AnularUnIngresoDevuelveLaExistenciaYNoSeAnulaDosVeces()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D31")
+        Dim Art = NuevoRepuesto("TOR31", 10D)
+        Dim Ref = Emitir("E", Dep, {New Object() {Art, 6}})(0).Split(" "c)(1)
+        Dim Partes = Ref.Split("-"c)
+
+        For Each Vez In {1, 2}
+            Using r As New RespuestasDeMensajes(DialogResult.Yes)
+                Dim f = Formularios.AnularComprobanteStock
+                f.Show()
+                f.ComboBoxEditTC.Text = "ENT"
+                f.txtNroTalonario.Text = "0001"
+                f.txtNroComprobante.Text = Partes(3)
+                f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+                If Not f.IsDisposed Then f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(1))
+                f.Dispose()
+                If Vez = 1 Then
+                    Assert.Equal({"Confirma la anulación del comprobante " & Ref & " ?", "El comprobante " & Ref & " se anuló correctamente."}, r.Textos)
+                Else
+                    Assert.Equal({"El comprobante que desea anular ya se encuentra anulado."}, r.Textos)
+                End If
+            End Using
+        Next
+
+        Assert.Equal(0D, Existencia(Art))
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT ANULADO_B FROM [CS] WHERE REFERENCIA=@p0", Ref).Rows(0)(0)))
+        Dim k = SesionDePrueba.Consultar("SELECT TIPO, COMENTARIO FROM [KARDEX] WHERE ID_ARTICULO=@p0 ORDER BY ID_KARDEX", Art)
+        Assert.Equal(2, k.Rows.Count)
+        Assert.Equal("E", k.Rows(1)("TIPO"))
+        Assert.Equal("Anulación " & Ref, k.Rows(1)("COMENTARIO"))
+    End Sub
+    <Fact>
+    Public Sub RecomposicionDeSaldosDevuelveAlArticuloElSaldoDelKardex()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D41")
+        Dim Art = NuevoRepuesto("TOR41", 10D)
+        Emitir("E", Dep, {New Object() {Art, 5}})
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET EXISTENCIA_REAL=9 WHERE ID_ARTICULO=@p0", Art)
+
+        Using r As New RespuestasDeMensajes(DialogResult.Yes)
+            Dim f = Formularios.RecomponerSaldosStock
+            f.Show()
+            Pulsar(f.BOTONERA, "(F11) Aceptar y Cerrar")
+            f.Dispose()
+            Assert.Equal("Confirma recomposición de saldos de stock ?", r.Textos.First())
+            Assert.Contains("Id Articulo " & Art & " > 5 C-TOR41", r.Textos)
+            Assert.Equal("Recomposición procesada correctamente.", r.Textos.Last())
+        End Using
+        Assert.Equal(5D, Existencia(Art))
+    End Sub
+
+    <Fact>
+    Public Sub CargaDeMercaderiaImprimeUnaEtiquetaPorUnidadEnElPuertoDeLaZebraYSumaStock()
+        SesionDePrueba.Iniciar()
+        Dim Art = NuevoRepuesto("TOR51", 10D)
+        SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='S' WHERE CODIGO='ETQ_BARR'")
+        Dim Carpeta = Path.Combine(Path.GetTempPath(), "zebra" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Carpeta)
+        Dim Puerto = Path.Combine(Carpeta, "lp0")
+        File.WriteAllText(Puerto, "")
+        File.WriteAllText(Path.Combine(Carpeta, "config.ini"), "[ZEBRA]" & vbLf & "PUERTO=" & Puerto & vbLf)
+        Dim Programa = USR_VariablesGlobalesProyecto.PathPRG
+        USR_VariablesGlobalesProyecto.PathPRG = Carpeta & Path.DirectorySeparatorChar
+        Try
+            USR_VariablesGlobalesProyecto.TextoNexo = "TOR51"
+            Using r As New RespuestasDeMensajes()
+                Dim f = Formularios.CargaDeMercaderia
+                f.Show()
+                f.txtCodArticulo.Focus()
+                f.txtCantidad.Focus()
+                f.txtCantidad.Text = "2"
+                f.txtReferencia.Text = "REMITO 77"
+                f.CheckEditTocaStock.Checked = True
+                Tecla(f, "CargaDeMercaderia_KeyDown", Keys.F10)
+                f.Dispose()
+                Assert.Empty(r.Textos)
+            End Using
+        Finally
+            USR_VariablesGlobalesProyecto.PathPRG = Programa
+        End Try
+
+        Dim Zpl = File.ReadAllText(Puerto)
+        Assert.Equal(2, Zpl.Split({"^XA"}, StringSplitOptions.None).Length - 1)
+        Assert.Contains("^FDREMITO 77^FS", Zpl)
+        Assert.Contains("^BCN, 40, Y, N, N^FDTOR51^FS", Zpl)
+        Assert.Equal(2D, Existencia(Art))
+        Assert.Equal("Carga de Mercadería", SesionDePrueba.Consultar("SELECT COMENTARIO FROM [KARDEX] WHERE ID_ARTICULO=@p0", Art).Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub AjusteDeArticulosEnListaGuardaLaFilaEditada()
+        SesionDePrueba.Iniciar()
+        Dim Art = NuevoRepuesto("TOR61", 10D)
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET ULT_FECHA_COSTO='2024-01-02', MARGEN_UTILIDAD=0 WHERE ID_ARTICULO=@p0", Art)
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.AjusteStockLista
+            f.Show()
+            Dim v = f.GridViewPARAMETROS
+            v.FocusedRowHandle = v.LocateByValue("ID_ARTICULO", Art)
+            Cargar(v, "EXISTENCIA_REAL", 7)
+            Cargar(v, "PRECIO_VENTA", 12.5)
+            Assert.True(v.UpdateCurrentRow())
+            f.Dispose()
+            Assert.Empty(r.Textos)
+        End Using
+        Dim a = SesionDePrueba.Consultar("SELECT EXISTENCIA_REAL, PRECIO_VENTA, MARGEN_UTILIDAD FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Art).Rows(0)
+        Assert.Equal(7D, CDec(a(0)))
+        Assert.Equal(12.5D, CDec(a(1)))
+        Assert.Equal(25D, CDec(a(2)))
+    End Sub
+
+    <Fact>
+    Public Sub AjusteDePreciosAumentaElCostoDeLosArticulosACambiarYRehaceLaVentaConSuMargen()
+        SesionDePrueba.Iniciar()
+        Dim Cambiar = NuevoRepuesto("TOR71", 100D)
+        Dim Otro = NuevoRepuesto("TOR72", 100D)
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET MARGEN_UTILIDAD=30, ID_SR=(SELECT ID_SR FROM [SUBRUBROS] WHERE SR='CAMBIAR') WHERE ID_ARTICULO=@p0", Cambiar)
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET ID_SR=(SELECT ID_SR FROM [SUBRUBROS] WHERE SR='REPARAR') WHERE ID_ARTICULO=@p0", Otro)
+
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.AjusteListaPrecios
+            f.Show()
+            Pulsar(f.BOTONERA, "(F11) Aplicar Ajuste")
+            Assert.Equal({"Debe ingresar al menos un valor."}, r.Textos)
+            f.RadioGroup1.SelectedIndex = 0
+            f.txtPorcentaje.EditValue = 10
+            Pulsar(f.BOTONERA, "(F11) Aplicar Ajuste")
+            Assert.True(f.IsDisposed)
+        End Using
+        Dim a = SesionDePrueba.Consultar("SELECT PRECIO_COSTO, PRECIO_VENTA FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Cambiar).Rows(0)
+        Assert.Equal({110D, 143D}, {CDec(a(0)), CDec(a(1))})
+        Assert.Equal(100D, CDec(SesionDePrueba.Consultar("SELECT PRECIO_COSTO FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Otro).Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub ListaDePreciosGuardaNombreYDescuentoYRechazaUnDescuentoNegativo()
+        SesionDePrueba.Iniciar()
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.ListaDePrecios
+            f.Show()
+            Dim v = f.GridViewLISTAS
+            v.FocusedRowHandle = v.LocateByValue("NRO", "2")
+            Cargar(v, "DESCUENTO", -1)
+            Assert.False(v.UpdateCurrentRow())
+            Assert.Equal("Debe ingresar al menos un valor positivo.", v.GetColumnError(v.Columns("DESCUENTO")))
+            Cargar(v, "LP", "Mayorista")
+            Cargar(v, "DESCUENTO", 15)
+            Assert.True(v.UpdateCurrentRow())
+            Pulsar(f.BOTONERA, "(F12) Salir")
+            Assert.Empty(r.Textos)
+        End Using
+        Dim l = SesionDePrueba.Consultar("SELECT LP, DESCUENTO FROM [LISTA PRECIOS] WHERE NRO='2'").Rows(0)
+        Assert.Equal("Mayorista", l(0))
+        Assert.Equal(15D, CDec(l(1)))
+    End Sub
+End Class
