@@ -51,6 +51,19 @@ Public Class TallerTests
         Return f
     End Function
 
+    ''' <summary>Clicks the button of a form's BOTONERA that has this caption.</summary>
+    Private Shared Sub Pulsar(ByVal Botonera As DevExpress.XtraEditors.ButtonEdit, ByVal Texto As String)
+        Botonera.PerformClick(Botonera.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton)().First(Function(b) b.Caption = Texto))
+    End Sub
+
+    ''' <summary>Types a value into a cell of the focused row, as the user does: editor, then leave.</summary>
+    Private Shared Sub Cargar(ByVal Vista As GridView, ByVal Campo As String, ByVal Valor As Object)
+        Vista.FocusedColumn = Vista.Columns(Campo)
+        Vista.ShowEditor()
+        Vista.ActiveEditor.EditValue = Valor
+        Assert.True(Vista.CloseEditor())
+    End Sub
+
     ''' <summary>A key typed into the grid cell's open editor.</summary>
     Private Shared Sub TeclaEnEditor(ByVal Vista As GridView, ByVal Tecla As Keys)
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Vista.ActiveEditor, {New KeyEventArgs(Tecla)})
@@ -86,5 +99,214 @@ Public Class TallerTests
         Dim Pre = SesionDePrueba.Consultar("SELECT TOTAL, COT_MONEDA FROM [PRE] WHERE ID_PRE=@p0", Id).Rows(0)
         Assert.Equal(1210D, CDec(Pre("TOTAL")))
         Assert.Equal(350D, CDec(Pre("COT_MONEDA")))
+    End Sub
+    ''' <summary>
+    ''' Vehicles' "Nuevo": plate, model and colour are stored with the paint brand left as N/A, and
+    ''' the list opens the stored vehicle again with its paint brand lookup loaded.
+    ''' </summary>
+    <Fact>
+    Public Sub UnVehiculoNuevoSeGuardaYSeVuelveAAbrir()
+        SesionDePrueba.Iniciar()
+        NuevoVehiculo("OTR000")
+        Dim Ve = CInt(SesionDePrueba.Consultar("SELECT MAX(ID_VE) FROM [VEHICULOS-ESTRUCTURA]").Rows(0)(0))
+        Dim Color = CInt(SesionDePrueba.Consultar("SELECT MAX(ID_COLOR) FROM [COLORES]").Rows(0)(0))
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.ModoAddSimple = True
+            Dim f = LanraTro.My.MyProject.Forms.AbmVehiculos
+            f.Show()
+            f.txtPatente.EditValue = "ABC123"
+            f.GridLookUpEditVEHICULOS.EditValue = Ve.ToString()
+            f.GridLookUpEditCOLORES.EditValue = Color.ToString()
+            Pulsar(f.BOTONERA, "(F11) Guardar y Cerrar")
+            Assert.Empty(r.Textos)
+        End Using
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        Dim v = SesionDePrueba.Consultar("SELECT v.ID_VEHICULO, v.ID_VE, mp.MP FROM [VEHICULOS] v JOIN [MARCAS PINTURA] mp ON mp.ID_MP = v.ID_MP WHERE v.PATENTE='ABC123'").Rows(0)
+        Assert.Equal(Ve, CInt(v("ID_VE")))
+        Assert.Equal("N/A", v("MP"))
+
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.IdRegistroActual = v("ID_VEHICULO").ToString()
+            Dim f = LanraTro.My.MyProject.Forms.AbmVehiculos
+            f.Show()
+            Assert.Empty(r.Textos)
+            Assert.Equal("N/A", f.GridLookUpEditMP.Text)
+            f.Dispose()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Work orders' "Nuevo": customer, insurer, vehicle and a line; F11 stores the order under the
+    ''' first number of its series (CONTROL CLAVE NRO_OT) with its line, and the next one follows it.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaOrdenNuevaSeGuardaConSuNumeroYSusLineas()
+        SesionDePrueba.Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE OT", "Particular")
+        Dim Seguro = NuevaEntidad("SEGURO OT", "Seguro")
+        Dim Vehiculo = NuevoVehiculo("OTA111")
+        For Orden As Integer = 1 To 2
+            Using r As New RespuestasDeMensajes(DialogResult.No)
+                USR_VariablesGlobalesProyecto.ModoAddSimple = True
+                USR_VariablesGlobalesProyecto.EsProveedor = False
+                Dim f = LanraTro.My.MyProject.Forms.OrdenTrabajo
+                f.Show()
+                f.GridLookUpEditEntidades.EditValue = Cliente.ToString()
+                f.GridLookUpEditSEGUROS.EditValue = Seguro.ToString()
+                f.GridLookUpEditVEHICULOS.EditValue = Vehiculo.ToString()
+                Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+                Cargar(f.GridViewITEMS, "DESCRIPCION", "PARAGOLPES " & Orden)
+                Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+                Pulsar(f.BOTONERA, "(F11) Confirmar y Cerrar")
+                Assert.Equal({"Desea imprimir la orden solicitada ?"}, r.Textos)
+                f.Dispose()
+            End Using
+        Next
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        Dim ot = SesionDePrueba.Consultar("SELECT o.NRO, o.REFERENCIA, i.DESCRIPCION FROM [OT] o JOIN [OT ITEMS] i ON i.ID_OT = o.ID_OT WHERE o.ID_ENTIDAD=@p0 ORDER BY o.NRO", Cliente)
+        Assert.Equal(2, ot.Rows.Count)
+        Assert.Equal("OTC-X-0001-00000001", ot.Rows(0)("REFERENCIA"))
+        Assert.Equal("PARAGOLPES 1", ot.Rows(0)("DESCRIPCION"))
+        Assert.Equal(2, CInt(ot.Rows(1)("NRO")))
+    End Sub
+
+    ''' <summary>Repair packages' "Nuevo": the name and a line are stored; the package is in force.</summary>
+    <Fact>
+    Public Sub UnPaqueteNuevoGuardaSusLineas()
+        SesionDePrueba.Iniciar()
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.ModoAddSimple = True
+            Dim f = LanraTro.My.MyProject.Forms.AbmPaquetes
+            f.Show()
+            f.txtPaquete.Text = "PUERTA DELANTERA"
+            Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+            Cargar(f.GridViewITEMS, "DESCRIPCION", "CHAPA PUERTA")
+            Cargar(f.GridViewITEMS, "PUNIT", 5000D)
+            Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+            Pulsar(f.BOTONERA, "(F11) Guardar y Salir")
+            Assert.Empty(r.Textos)
+            f.Dispose()
+        End Using
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        Dim p = SesionDePrueba.Consultar("SELECT q.VIGENTE_B, i.DESCRIPCION, i.PUNIT FROM [PAQ] q JOIN [PAQ ITEMS] i ON i.ID_PAQ = q.ID_PAQ WHERE q.PAQ='PUERTA DELANTERA'")
+        Assert.Equal(1, p.Rows.Count)
+        Assert.Equal("CHAPA PUERTA", p.Rows(0)("DESCRIPCION"))
+        Assert.Equal(5000D, CDec(p.Rows(0)("PUNIT")))
+    End Sub
+
+    ''' <summary>Runs once, on the test's thread, what a modal dialog of type T asks when it shows.</summary>
+    Private Class EnDialogo(Of T As Form)
+        Implements IDisposable
+        Private WithEvents Reloj As New System.Windows.Forms.Timer With {.Interval = 50}
+        Private ReadOnly Accion As Action(Of T)
+        Friend Sub New(ByVal Accion As Action(Of T))
+            Me.Accion = Accion
+            Reloj.Start()
+        End Sub
+        Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+            Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+            If f Is Nothing Then Return
+            Reloj.Stop()
+            Accion(f)
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Reloj.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' The work-order panel: a right click on a tile other than the first customises that tile (its
+    ''' state is stored in [ESTADOS OT PANEL] under the tile's number) and the tile takes its name.
+    ''' </summary>
+    <Fact>
+    Public Sub ElClicDerechoEnUnaCasillaDelPanelLeAsignaUnEstado()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [ESTADOS OT] (EO) VALUES ('EN CHAPA')")
+        Dim Estado = CInt(SesionDePrueba.Consultar("SELECT ID_EO FROM [ESTADOS OT] WHERE EO='EN CHAPA'").Rows(0)(0))
+        Dim f = LanraTro.My.MyProject.Forms.PanelOT
+        f.Show()
+        Using d As New EnDialogo(Of CustomizarItemPanelOt)(Sub(c)
+                                                               c.GridLookUpEditEO.EditValue = Estado.ToString()
+                                                               Pulsar(c.BOTONERA, "(F11) Guardar y Cerrar")
+                                                           End Sub)
+            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.btn05, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        End Using
+        Assert.Equal(Estado, CInt(SesionDePrueba.Consultar("SELECT ID_EO FROM [ESTADOS OT PANEL] WHERE INDICE=5").Rows(0)(0)))
+        Assert.Equal(1, CInt(SesionDePrueba.Consultar("SELECT ID_EO FROM [ESTADOS OT PANEL] WHERE INDICE=1").Rows(0)(0)))
+        Assert.Equal("EN CHAPA", f.tit05.Text)
+        f.Dispose()
+    End Sub
+
+    ''' <summary>Workshop staff: the list opens a stored worker and F11 stores the new rate.</summary>
+    <Fact>
+    Public Sub UnOperarioGuardadoCambiaSuValorHora()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [ESPECIALIDADES] (ES) VALUES ('CHAPISTA'); INSERT INTO [OPERARIOS] (ID_ES, ID_UT, OPERARIO, VALOR_UNIDAD, VIGENTE_B) SELECT MAX(ID_ES), 1, 'PEREZ JUAN', 1500, 1 FROM [ESPECIALIDADES]")
+        Dim Id = CInt(SesionDePrueba.Consultar("SELECT ID_OPERARIO FROM [OPERARIOS] WHERE OPERARIO='PEREZ JUAN'").Rows(0)(0))
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.ModoAddSimple = False
+            USR_VariablesGlobalesProyecto.IdRegistroActual = Id.ToString()
+            Dim f = LanraTro.My.MyProject.Forms.AbmOperarios
+            f.Show()
+            f.txtValorUnidad.EditValue = 1800D
+            Pulsar(f.BOTONERA, "(F11) Guardar y Cerrar")
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal(1800D, CDec(SesionDePrueba.Consultar("SELECT VALOR_UNIDAD FROM [OPERARIOS] WHERE ID_OPERARIO=@p0", Id).Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Online proformas: a downloaded request opened from its list is marked as quoted.</summary>
+    <Fact>
+    Public Sub UnaProformaDescargadaSeMarcaPresupuestada()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [PROFORMAS] (ID_PRO, FECHA_PRO, FECHA_RECEP, REFERENCIA, PATENTE, INTERESADO, SEGURO, PRESUPUESTADA) VALUES (77, NOW(), NOW(), 'PRO-X-0001-00000077', 'AAA111', 'GOMEZ ANA', 'SEGURO PRE', 0)")
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.IdRegistroActual = "77"
+            Dim f = LanraTro.My.MyProject.Forms.Proformas
+            f.Show()
+            Assert.Equal("GOMEZ ANA", f.txtInteresado.Text)
+            f.CheckEditPRESUPUESTADA.Checked = True
+            Pulsar(f.BOTONERA, "(F11) Guardar y Cerrar")
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal(1, CInt(SesionDePrueba.Consultar("SELECT PRESUPUESTADA FROM [PROFORMAS] WHERE ID_PRO=77").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Parts follow-up: merchandise in transit opens on the pending parts (its first option).</summary>
+    <Fact>
+    Public Sub LaMercaderiaEnTransitoMuestraLosRepuestosPendientes()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [MET] (ID_ARTICULO, CANT_PEDIDA, CANT_RECIBIDA, CUMPLIDO_B, FECHA_PED, PLAZO_ENTREGA, REFERENCIA) VALUES " &
+                                 "(2, 4, 0, 0, CURDATE(), CURDATE(), 'OTC-X-0001-00000009'), (4, 1, 1, 1, CURDATE(), CURDATE(), 'OTC-X-0001-00000009')")
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.MercaderiaEnTransito
+            f.Show()
+            Assert.Empty(r.Textos)
+            Assert.Equal(0, f.RadioGroupMET.SelectedIndex)
+            Assert.Equal(4D, CDec(f.GridViewITEMS.GetRowCellValue(0, "CANT_PEDIDA")))
+            Assert.False(f.GridViewITEMS.IsValidRowHandle(1))
+            f.Dispose()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Appointments: the panel loads the branch's appointments and one deleted there leaves the
+    ''' table through the adapter's SqlCommandBuilder commands.
+    ''' </summary>
+    <Fact>
+    Public Sub UnTurnoBorradoEnElPanelSaleDeLaTabla()
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.msCalendarioUsuario = 0
+        SesionDePrueba.Consultar("INSERT INTO [Appointments] (Type, StartDate, EndDate, AllDay, Subject, Location, Status, Label, USUARIO, ID_VEHICULO, ID_PRE, PAÑOS, PATENTE) VALUES " &
+                                 "(0, DATE_ADD(CURDATE(), INTERVAL 1 DAY), DATE_ADD(CURDATE(), INTERVAL 1 DAY), 0, 'AAA111 - Paño/s: 2', 'Turno Taller Directo', 0, 0, 'SUPERVISOR', 0, 0, 2, 'AAA111')")
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.PanelTurnos
+            f.Show()
+            Assert.Equal(1, f.SchedulerStorage1.Appointments.Count)
+            f.SchedulerStorage1.Appointments.Items(0).Delete()
+            Assert.Empty(r.Textos)
+            f.Dispose()
+        End Using
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT UniqueID FROM [Appointments]").Rows.Count)
     End Sub
 End Class

@@ -107,6 +107,7 @@ Partial Public Class PantallaPrincipal
         LEER_IDE()
         IdUsuarioActivo = DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", msUsuarioActivo, True)
         IdSucursalActiva = DEVOLUCION_PRIMARIA("VISTA USUARIOS", "ALIAS", "ID_SUCURSAL", msUsuarioActivo, True)
+        msCalendarioUsuario = DEVOLUCION_PRIMARIA("USUARIOS", "ID_USUARIO", "CALENDARIO", IdUsuarioActivo, False)
 
         'SINCRONIZACION
         Dim Perfil As String = DEVOLUCION_PRIMARIA("USUARIOS", "ID_USUARIO", "ID_PERFIL", IdUsuarioActivo, False)
