@@ -100,6 +100,55 @@ Public Class TallerTests
         Assert.Equal(1210D, CDec(Pre("TOTAL")))
         Assert.Equal(350D, CDec(Pre("COT_MONEDA")))
     End Sub
+
+    ''' <summary>
+    ''' "Generar OT" of a stored budget: the order takes the next work-order number, points at the
+    ''' budget (CONTROL is the budget's reference) and copies its lines; the budget is marked.
+    ''' </summary>
+    <Fact>
+    Public Sub UnPresupuestoGeneraSuOrdenConSusLineas()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(1D)
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.No)
+            Dim f = AbrirPresupuesto(Id)
+            f.btnGenerarOT.PerformClick()
+            Assert.Equal({"Desea generar la orden asociada a este presupuesto ?", "Orden generada correctamente. Desea ir a dicha orden ahora ?"}, r.Textos)
+            Assert.Equal("Ver OT Asociada", f.btnGenerarOT.Text)
+            f.Dispose()
+        End Using
+        Dim ot = SesionDePrueba.Consultar("SELECT o.ID_PRE, o.REFERENCIA, o.CONTROL, i.DESCRIPCION FROM [OT] o JOIN [OT ITEMS] i ON i.ID_OT = o.ID_OT ORDER BY i.ID_IC")
+        Assert.Equal(2, ot.Rows.Count)
+        Assert.Equal(Id, CInt(ot.Rows(0)("ID_PRE")))
+        Assert.Equal("OTC-X-0001-00000001", ot.Rows(0)("REFERENCIA"))
+        Assert.Equal("PRC-X-0001-00000001", ot.Rows(0)("CONTROL"))
+        Assert.Equal("ALINEACION", ot.Rows(1)("DESCRIPCION"))
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT OT_B FROM [PRE] WHERE ID_PRE=@p0", Id).Rows(0)(0)))
+    End Sub
+
+    ''' <summary>
+    ''' Workshop reports, "Paños por Pintor": the filter hands the report the closed orders of the
+    ''' painter chosen, delivered within the dates (both included), and names him in the subtitle.
+    ''' </summary>
+    <Fact>
+    Public Sub ElFiltroDePanosPorPintorSeleccionaSusOrdenesCerradasDelPeriodo()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [PINTORES] (PINTOR) VALUES ('GARCIA')")
+        Dim Pintor = CInt(SesionDePrueba.Consultar("SELECT ID_PINTOR FROM [PINTORES] WHERE PINTOR='GARCIA'").Rows(0)(0))
+        USR_VariablesGlobalesProyecto.NombreReporte = "Paños Pintor"
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.RPT_FiltroOT
+            f.Show()
+            f.GridLookUpEditPINTORES.EditValue = Pintor.ToString()
+            f.txtDesde.EditValue = #3/1/2026#
+            f.txtHasta.EditValue = #3/31/2026#
+            Pulsar(f.BOTONERA, "(F11) Guardar y Cerrar")
+            Assert.Empty(r.Textos)
+            Assert.False(USR_VariablesGlobalesProyecto.mbCancelar)
+            Assert.Equal("{VISTA_OT.ID_OT} > 0 and {VISTA_OT.CERRADA_B}=TRUE AND {VISTA_OT.ID_PINTOR} = " & Pintor & " AND {VISTA_OT.FECHA_ENTREGA} in Date(2026,3,1 ) to Date(2026,3,31) ", f.txtFiltro.Text)
+            Assert.Equal("(Pintor: GARCIA;)", f.txtSubtitulo.Text)
+            f.Dispose()
+        End Using
+    End Sub
     ''' <summary>
     ''' Vehicles' "Nuevo": plate, model and colour are stored with the paint brand left as N/A, and
     ''' the list opens the stored vehicle again with its paint brand lookup loaded.
