@@ -74,6 +74,117 @@ Public Class StockTests
     End Sub
 
     <Fact>
+    Public Sub UnRepuestoNuevoSeDaDeAltaDesdeElComprobanteDeStock()
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.TipoMovimiento = "E"
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        Dim Nuevo As Object = Nothing
+        Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of AbmItemsInventario)(
+                Sub(a)
+                    a.txtCodArticulo.Text = "BUJ1"
+                    a.txtArticulo.Text = "BUJIA"
+                    a.txtPrecioCosto.EditValue = 20
+                    Pulsar(a.BOTONERA, "(F11) Guardar y Cerrar")
+                End Sub)
+            Dim f = Formularios.ComprobantesStock
+            Try
+                f.Show()
+                Dim v = f.GridViewITEMS
+                v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                v.FocusedColumn = v.Columns.Cast(Of DevExpress.XtraGrid.Columns.GridColumn).First(Function(c) c.ColumnEdit Is f.RepositoryItemGridLookUpEditARTICULOS)
+                v.ShowEditor()
+                Dim Editor = CType(v.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                Editor.PerformClick(Editor.Properties.Buttons(1))
+                Assert.Equal(1, d.Veces)
+                Assert.False(d.Quedo, String.Join(" | ", r.Textos))
+                Nuevo = v.ActiveEditor.EditValue
+                Pulsar(f.BOTONERA, "(F12) Salir")
+            Finally
+                f.Dispose()
+            End Try
+        End Using
+        Dim Fila = SesionDePrueba.Consultar("SELECT ID_ARTICULO, ARTICULO, KARDEX_B, PRECIO_COSTO FROM [ARTICULOS] WHERE CODIGO='BUJ1'").Rows(0)
+        Assert.Equal(CStr(Fila("ID_ARTICULO")), CStr(Nuevo))
+        Assert.Equal("C-BUJIA", Fila("ARTICULO"))
+        Assert.True(CBool(Fila("KARDEX_B")))
+        Assert.Equal(20D, CDec(Fila("PRECIO_COSTO")))
+    End Sub
+
+    <Fact>
+    Public Sub UnCodigoDeBarrasDesconocidoDaDeAltaElArticuloConElProveedorNA()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='S' WHERE CODIGO='CODBARRAS'")
+        USR_VariablesGlobalesProyecto.TipoMovimiento = "E"
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        Try
+            Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of AbmArticulos)(
+                    Sub(a)
+                        Assert.Equal("779123", a.txtCodArticulo.Text)
+                        a.txtArticulo.Text = "LAMPARA H4"
+                        Pulsar(a.BOTONERA, "(F11) Guardar y Cerrar")
+                    End Sub)
+                Dim f = Formularios.ComprobantesStock
+                Try
+                    f.Show()
+                    For Each k In {Keys.D7, Keys.D7, Keys.D9, Keys.D1, Keys.D2, Keys.D3, Keys.Enter}
+                        Tecla(f, "RepositoryItemGridLookUpEditCODIGOS_KeyDown", k)
+                    Next
+                    Assert.Equal(1, d.Veces)
+                    Assert.False(d.Quedo, String.Join(" | ", r.Textos))
+                    Pulsar(f.BOTONERA, "(F12) Salir")
+                Finally
+                    f.Dispose()
+                End Try
+            End Using
+        Finally
+            SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='N' WHERE CODIGO='CODBARRAS'")
+        End Try
+        Dim Fila = SesionDePrueba.Consultar("SELECT a.ARTICULO, e.ENTIDAD FROM [ARTICULOS] a JOIN [ENTIDADES] e ON e.ID_ENTIDAD = a.ID_PROVEEDOR WHERE a.CODIGO='779123'").Rows(0)
+        Assert.Equal("C-LAMPARA H4", Fila(0))
+        Assert.Equal("N/A", Fila(1))
+    End Sub
+
+    <Fact>
+    Public Sub LaListaDeArticulosFiltraPorTipoYAbreCadaItemEnLaPantallaDeSuTipo()
+        SesionDePrueba.Iniciar()
+        NuevoRepuesto("FIL1", 5D)
+        SesionDePrueba.Consultar("INSERT INTO [ARTICULOS] (CODIGO, ARTICULO, DESCRIPCION, ID_RUBRO, ID_SR, ID_MARCA, ID_MODELO, ID_MONEDA, ID_UM, ID_UT, ID_TI, ID_PROVEEDOR, ID_CCC, KARDEX_B, BAJA_B) " &
+                                 "VALUES ('MO1', 'R-CAMBIO DE ACEITE', 'CAMBIO DE ACEITE', 1, 2, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0)")
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET ID_CC=1 WHERE CODIGO='MO1'")
+        ' The workstation's ids, which LoginAccess reads from config.ini; the grid's edit locks the row with them.
+        USR_VariablesGlobalesProyecto.PIDC = "527A3B02"
+        USR_VariablesGlobalesProyecto.PIDS = "03A2"
+        ' The tree's "Articulos" (PantallaPrincipal.ARBOL_MENU_ACTUALIZA_NODO).
+        USR_VariablesGlobalesProyecto.VistaSQL = "SELECT * FROM [VISTA ARTICULOS]"
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        USR_VariablesGlobalesProyecto.FiltrosGrilla = True
+        USR_VariablesGlobalesProyecto.NombreTablaGrillaPanel = "Articulos"
+        Dim g = Formularios.GrillaPanel
+        Try
+            Using r As New RespuestasDeMensajes()
+                g.Show()
+                Formularios.FiltroGrillaArticulos.RadioGroupTIPO_ITEM.SelectedIndex = 1
+                Dim Filas = Enumerable.Range(0, g.GridView1.RowCount).Select(Function(h) g.GridView1.GetRowCellValue(h, "ARTICULO")).Where(Function(x) x IsNot Nothing).ToArray()
+                Assert.Equal({"R-CAMBIO DE ACEITE"}, Filas)
+                g.GridView1.FocusedRowHandle = 0
+                Using d As New AlAbrirse(Of AbmItemsManoDeObra)(
+                        Sub(a)
+                            a.txtArticulo.Text = "CAMBIO DE FILTRO"
+                            Pulsar(a.BOTONERA, "(F11) Guardar y Cerrar")
+                        End Sub)
+                    GetType(GrillaPanel).GetMethod("GESTIONAR_REGISTRO", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, Nothing)
+                    Assert.Equal(1, d.Veces)
+                    Assert.False(d.Quedo, String.Join(" | ", r.Textos))
+                End Using
+                Assert.Empty(r.Textos)
+            End Using
+        Finally
+            g.Dispose()
+        End Try
+        Assert.Equal(1, SesionDePrueba.Consultar("SELECT * FROM [ARTICULOS] WHERE CODIGO='MO1' AND ARTICULO='R-CAMBIO DE FILTRO'").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub IngresoYEgresoDeStockMuevenLaExistenciaYElKardexDelDeposito()
         SesionDePrueba.Iniciar()
         Dim Dep = NuevoDeposito("D01")
@@ -284,5 +395,46 @@ Public Class StockTests
         Dim l = SesionDePrueba.Consultar("SELECT LP, DESCUENTO FROM [LISTA PRECIOS] WHERE NRO='2'").Rows(0)
         Assert.Equal("Mayorista", l(0))
         Assert.Equal(15D, CDec(l(1)))
+    End Sub
+End Class
+
+''' <summary>
+''' Acts on the dialog of type T that the program's code opens with ShowDialog while the test runs,
+''' as the user would (fills it and presses its buttons); counts the times it opened.
+''' </summary>
+Friend Class AlAbrirse(Of T As Form)
+    Implements IDisposable
+
+    Private WithEvents Reloj As New System.Windows.Forms.Timer With {.Interval = 50}
+    Private ReadOnly Accion As Action(Of T)
+    Private ReadOnly Vistos As New List(Of Form)
+    Friend Veces As Integer
+    Friend Quedo As Boolean
+
+    Friend Sub New(ByVal Accion As Action(Of T))
+        Me.Accion = Accion
+        Reloj.Start()
+    End Sub
+
+    Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is T AndAlso f.Visible AndAlso f.Modal AndAlso Not Vistos.Contains(f) Then
+                Vistos.Add(f)
+                Veces += 1
+                Reloj.Stop()
+                Accion(CType(f, T))
+                ' A dialog that stays open after its part is done would wait for a user forever.
+                If Not f.IsDisposed AndAlso f.Visible Then
+                    Quedo = True
+                    f.Dispose()
+                End If
+                Reloj.Start()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Reloj.Dispose()
     End Sub
 End Class

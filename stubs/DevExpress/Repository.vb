@@ -380,9 +380,30 @@ Namespace DevExpress.XtraEditors.Repository
         Private mDataSource As Object
         Private mView As GridView
 
-        Public Property DisplayMember As String = ""
-        Public Property ValueMember As String = ""
+        Private mDisplayMember As String = ""
+        Private mValueMember As String = ""
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
+
+        ''' <summary>The editor shows its value anew when the members change, as with DataSource.</summary>
+        Public Property DisplayMember As String
+            Get
+                Return mDisplayMember
+            End Get
+            Set(value As String)
+                mDisplayMember = If(value, "")
+                OnPropertiesChanged()
+            End Set
+        End Property
+
+        Public Property ValueMember As String
+            Get
+                Return mValueMember
+            End Get
+            Set(value As String)
+                mValueMember = If(value, "")
+                OnPropertiesChanged()
+            End Set
+        End Property
 
         Public Property DataSource As Object
             Get
@@ -420,8 +441,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return Nothing
         End Function
 
-        ''' <summary>The DisplayMember text of the row whose ValueMember equals value; a value with
-        ''' no row shows NullText when it is empty, else itself.</summary>
+        ''' <summary>The DisplayMember text of the row whose ValueMember equals value, or Nothing.</summary>
         Public Function GetDisplayValueByKeyValue(value As Object) As Object
             Dim row = GetRowByKeyValue(value)
             If row Is Nothing Then Return Nothing
@@ -432,7 +452,8 @@ Namespace DevExpress.XtraEditors.Repository
             If value Is Nothing OrElse IsDBNull(value) Then Return NullText
             Dim shown = GetDisplayValueByKeyValue(value)
             If shown IsNot Nothing Then Return shown.ToString()
-            If mDataSource IsNot Nothing AndAlso ValueMember <> "" Then Return NullText
+            ' A value that is not in the list shows no text (an empty value shows NullText).
+            If mDataSource IsNot Nothing AndAlso ValueMember <> "" Then Return ""
             Return value.ToString()
         End Function
     End Class
