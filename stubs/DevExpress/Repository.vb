@@ -119,10 +119,22 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent Click(sender, e)
         End Sub
 
+        Private mLoading As Integer
+
+        ''' <summary>True between BeginInit and EndInit (the designer's setup): the editor raises
+        ''' no change events for the values set then.</summary>
+        Public ReadOnly Property IsLoading As Boolean
+            Get
+                Return mLoading > 0
+            End Get
+        End Property
+
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            mLoading += 1
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            If mLoading > 0 Then mLoading -= 1
             OnPropertiesChanged()
         End Sub
     End Class

@@ -206,6 +206,11 @@ Namespace DevExpress.XtraEditors
                 If show Then UpdateDisplay()
                 Return True
             End If
+            If mProperties.IsLoading Then
+                mEditValue = value
+                If show Then UpdateDisplay()
+                Return True
+            End If
             Dim e As New ChangingEventArgs(mEditValue, value)
             OnEditValueChanging(e)
             If e.Cancel Then
