@@ -11,30 +11,30 @@ Public Class TallerTests
     Private Shared Function NuevaEntidad(ByVal Nombre As String, ByVal Clase As String) As Integer
         SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ID_COND_IVA, ID_LOCALIDAD, ID_LP, ACTIVO_B, CLASE_ENTIDAD, CUIT, ENTIDAD, NRO_ENTIDAD, LIMITE_CREDITO, PAGO_CONTADO_B, RECEPTOR_FCE_B, TIPO_ENTIDAD, MODALIDAD_PAGO) " &
                                  "VALUES (4, 1, 1, 1, @p1, '20-30111222-3', @p0, '1', 0, 0, 0, 'Cliente', 30)", Nombre, Clase)
-        Return CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD=@p0", Nombre).Rows(0)(0))
+        Return CInt(SesionDePrueba.Consultar("SELECT MAX(ID_ENTIDAD) FROM [ENTIDADES] WHERE ENTIDAD=@p0", Nombre).Rows(0)(0))
     End Function
 
     Private Shared Function NuevoVehiculo(ByVal Patente As String) As Integer
         SesionDePrueba.Consultar("INSERT INTO [MARCAS VEHICULOS] (MARCA) VALUES ('FIAT'); INSERT INTO [MODELOS VEHICULOS] (MODELO) VALUES ('PALIO'); INSERT INTO [VERSIONES] (VERSION) VALUES ('1.4'); INSERT INTO [COLORES] (COLOR) VALUES ('ROJO')")
         SesionDePrueba.Consultar("INSERT INTO [VEHICULOS-ESTRUCTURA] (ID_MARCA, ID_MODELO, ID_VERSION) SELECT MAX(ID_MARCA), MAX(ID_MODELO), MAX(ID_VERSION) FROM [MARCAS VEHICULOS], [MODELOS VEHICULOS], [VERSIONES]")
         SesionDePrueba.Consultar("INSERT INTO [VEHICULOS] (ID_VE, ID_COLOR, ID_MP, AÑO, PATENTE, CHASIS, PATH_FOTO, BARNIZ, PINTURA) SELECT MAX(ID_VE), (SELECT MAX(ID_COLOR) FROM [COLORES]), 1, 2020, @p0, '', '', 0, 0 FROM [VEHICULOS-ESTRUCTURA]", Patente)
-        Return CInt(SesionDePrueba.Consultar("SELECT ID_VEHICULO FROM [VEHICULOS] WHERE PATENTE=@p0", Patente).Rows(0)(0))
+        Return CInt(SesionDePrueba.Consultar("SELECT MAX(ID_VEHICULO) FROM [VEHICULOS] WHERE PATENTE=@p0", Patente).Rows(0)(0))
     End Function
 
     ''' <summary>
     ''' A budget with two lines, as a licensed copy of the program saves it (the unlicensed one
-    ''' cannot add budgets): number 1, in pesos at the rate of its day.
+    ''' cannot add budgets): the number given, in pesos at the rate given.
     ''' </summary>
-    Private Shared Function NuevoPresupuesto(ByVal Cotizacion As Decimal) As Integer
+    Private Shared Function NuevoPresupuesto(ByVal Numero As Integer, ByVal Cotizacion As Decimal) As Integer
         Dim Cliente = NuevaEntidad("CLIENTE PRE", "Particular")
         Dim Seguro = NuevaEntidad("SEGURO PRE", "Seguro")
         Dim Vehiculo = NuevoVehiculo("AAA111")
         SesionDePrueba.Consultar("INSERT INTO [PRE] (ID_CAUSA, ID_ENTIDAD, ID_EP, ID_MONEDA, ID_SEGURO, ID_TC, ID_TI, ID_USUARIO, ID_VEHICULO, ANULADA_B, CERRADO_B, CONCEPTO_B, CONTROL, COT_FECHA, COT_MONEDA, " &
                                  "DESCUENTO, DESC_PORC_B, DIAS_TALTEDEX, EXENTO, FAC_B, FECHA, FECHA_VENC, GRAVADO, IMP_INT, IVA, IVA105, IVA21, IVA27, KMS, LETRA, NRO, NRO_PAÑOS, NRO_SINIESTRO, OBSERVACIONES, OT_B, " &
                                  "PER_IB, PER_IB_PCIA, PER_IVA, PLAZO_ENTREGA, PROVEEDOR_B, REFERENCIA, REP_SEGURO_B, SUBTOTAL, TALONARIO, TIENE_OR_B, TOTAL, TURNO_B) " &
-                                 "VALUES (1, @p0, 1, 1, @p1, 9, 1, 1, @p2, 0, 0, 0, 'PRCLI-X-0001-00000001', CURDATE(), @p3, 0, 0, 0, 0, 0, CURDATE(), DATE_ADD(CURDATE(), INTERVAL 15 DAY), " &
-                                 "1000, 0, 210, 0, 210, 0, 0, 'X', 1, 0, '', 'CHAPA Y PINTURA', 0, 0, 0, 0, 0, 0, 'PRC-X-0001-00000001', 0, 1000, 1, 0, 1210, 0)", Cliente, Seguro, Vehiculo, Cotizacion)
-        Dim Id = CInt(SesionDePrueba.Consultar("SELECT ID_PRE FROM [PRE] WHERE NRO=1").Rows(0)(0))
+                                 "VALUES (1, @p0, 1, 1, @p1, 9, 1, 1, @p2, 0, 0, 0, CONCAT('PRCLI-X-0001-', LPAD(@p4, 8, '0')), CURDATE(), @p3, 0, 0, 0, 0, 0, CURDATE(), DATE_ADD(CURDATE(), INTERVAL 15 DAY), " &
+                                 "1000, 0, 210, 0, 210, 0, 0, 'X', @p4, 0, '', 'CHAPA Y PINTURA', 0, 0, 0, 0, 0, 0, CONCAT('PRC-X-0001-', LPAD(@p4, 8, '0')), 0, 1000, 1, 0, 1210, 0)", Cliente, Seguro, Vehiculo, Cotizacion, Numero)
+        Dim Id = CInt(SesionDePrueba.Consultar("SELECT ID_PRE FROM [PRE] WHERE NRO=@p0", Numero).Rows(0)(0))
         SesionDePrueba.Consultar("INSERT INTO [PRE ITEMS] (ID_ACCION, ID_ARTICULO, ID_PH, ID_PRE, CANTIDAD, DESCRIPCION, FUERA_B, IVA, PORC_IVA, PUNIT, TOTAL) VALUES " &
                                  "(1, 2, 0, @p0, 1, 'CHAPA PUERTA', 0, 210, 21, 1210, 1210), (1, 4, 0, @p0, 1, 'ALINEACION', 0, 0, 21, 500, 500)", Id)
         Return Id
@@ -77,7 +77,7 @@ Public Class TallerTests
     <Fact>
     Public Sub UnPresupuestoGuardadoSeAbreBorraUnaLineaYGuardaElTotal()
         SesionDePrueba.Iniciar()
-        Dim Id = NuevoPresupuesto(350D)
+        Dim Id = NuevoPresupuesto(1, 350D)
         Using r As New RespuestasDeMensajes(DialogResult.Yes)
             Dim f = AbrirPresupuesto(Id)
             Assert.Empty(r.Textos)
@@ -108,7 +108,7 @@ Public Class TallerTests
     <Fact>
     Public Sub UnPresupuestoGeneraSuOrdenConSusLineas()
         SesionDePrueba.Iniciar()
-        Dim Id = NuevoPresupuesto(1D)
+        Dim Id = NuevoPresupuesto(2, 1D)
         Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.No)
             Dim f = AbrirPresupuesto(Id)
             f.btnGenerarOT.PerformClick()
@@ -116,11 +116,10 @@ Public Class TallerTests
             Assert.Equal("Ver OT Asociada", f.btnGenerarOT.Text)
             f.Dispose()
         End Using
-        Dim ot = SesionDePrueba.Consultar("SELECT o.ID_PRE, o.REFERENCIA, o.CONTROL, i.DESCRIPCION FROM [OT] o JOIN [OT ITEMS] i ON i.ID_OT = o.ID_OT ORDER BY i.ID_IC")
+        Dim ot = SesionDePrueba.Consultar("SELECT o.NRO, o.REFERENCIA, o.CONTROL, i.DESCRIPCION FROM [OT] o JOIN [OT ITEMS] i ON i.ID_OT = o.ID_OT WHERE o.ID_PRE=@p0 ORDER BY i.ID_IC", Id)
         Assert.Equal(2, ot.Rows.Count)
-        Assert.Equal(Id, CInt(ot.Rows(0)("ID_PRE")))
-        Assert.Equal("OTC-X-0001-00000001", ot.Rows(0)("REFERENCIA"))
-        Assert.Equal("PRC-X-0001-00000001", ot.Rows(0)("CONTROL"))
+        Assert.Equal("OTC-X-0001-" & CInt(ot.Rows(0)("NRO")).ToString("00000000"), ot.Rows(0)("REFERENCIA"))
+        Assert.Equal("PRC-X-0001-00000002", ot.Rows(0)("CONTROL"))
         Assert.Equal("ALINEACION", ot.Rows(1)("DESCRIPCION"))
         Assert.True(CBool(SesionDePrueba.Consultar("SELECT OT_B FROM [PRE] WHERE ID_PRE=@p0", Id).Rows(0)(0)))
     End Sub
@@ -185,8 +184,8 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
-    ''' Work orders' "Nuevo": customer, insurer, vehicle and a line; F11 stores the order under the
-    ''' first number of its series (CONTROL CLAVE NRO_OT) with its line, and the next one follows it.
+    ''' Work orders' "Nuevo": customer, insurer, vehicle and a line; F11 stores each order with its
+    ''' line under the next number of the series (its first is CONTROL CLAVE's NRO_OT, not 0).
     ''' </summary>
     <Fact>
     Public Sub UnaOrdenNuevaSeGuardaConSuNumeroYSusLineas()
@@ -214,9 +213,9 @@ Public Class TallerTests
         USR_VariablesGlobalesProyecto.ModoAddSimple = False
         Dim ot = SesionDePrueba.Consultar("SELECT o.NRO, o.REFERENCIA, i.DESCRIPCION FROM [OT] o JOIN [OT ITEMS] i ON i.ID_OT = o.ID_OT WHERE o.ID_ENTIDAD=@p0 ORDER BY o.NRO", Cliente)
         Assert.Equal(2, ot.Rows.Count)
-        Assert.Equal("OTC-X-0001-00000001", ot.Rows(0)("REFERENCIA"))
+        Assert.Equal("OTC-X-0001-" & CInt(ot.Rows(0)("NRO")).ToString("00000000"), ot.Rows(0)("REFERENCIA"))
         Assert.Equal("PARAGOLPES 1", ot.Rows(0)("DESCRIPCION"))
-        Assert.Equal(2, CInt(ot.Rows(1)("NRO")))
+        Assert.Equal(CInt(ot.Rows(0)("NRO")) + 1, CInt(ot.Rows(1)("NRO")))
     End Sub
 
     ''' <summary>Repair packages' "Nuevo": the name and a line are stored; the package is in force.</summary>

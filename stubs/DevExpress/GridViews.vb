@@ -1391,10 +1391,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             mEditorModified = False
             If TypeOf ed Is PopupBaseEdit Then DirectCast(ed, PopupBaseEdit).ClosePopup()
             RemoveEditor(ed)
-            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
             If mEditorLookup IsNot Nothing AndAlso mEditorLookup.DataSource IsNot mEditorLookupSource Then mEditorLookup.DataSource = mEditorLookupSource
             mEditorLookup = Nothing
             mEditorLookupSource = Nothing
+            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
         End Sub
 
         ' ---------------- layout ----------------
