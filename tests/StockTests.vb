@@ -424,7 +424,7 @@ Friend Class AlAbrirse(Of T As Form)
                 Reloj.Stop()
                 Accion(CType(f, T))
                 ' A dialog that stays open after its part is done would wait for a user forever.
-                If Not f.IsDisposed AndAlso f.Visible Then
+                If Not f.IsDisposed AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
                     Quedo = True
                     f.Dispose()
                 End If

@@ -53,7 +53,7 @@ Module KRN_INI
                 Else
                     lineas.Insert(iUltima + 1, lpKeyName & "=" & lpString)
                 End If
-                File.WriteAllText(lpFileName, String.Join(vbCrLf, lineas) & vbCrLf, Encoding.Default)
+                File.WriteAllText(lpFileName, String.Join(vbCrLf, lineas) & vbCrLf, Ansi)
                 Return 1
             Catch ex As IOException
                 Return 0
@@ -109,6 +109,12 @@ Module KRN_INI
         End Function
 
         ''' <summary>
+        ''' The code page of the profile files, as Windows' profile calls read them (ANSI, 1252 for
+        ''' Spanish); under Mono Encoding.Default follows the C locale and loses the accents.
+        ''' </summary>
+        Private Shared ReadOnly Ansi As Encoding = Encoding.GetEncoding(1252)
+
+        ''' <summary>
         ''' The lines of the file, or Nothing when it is missing; a file that cannot be read throws.
         ''' It is opened, not looked up with File.Exists, which under Mono does not find a "C:\..."
         ''' path that MONO_IOMAP opens.
@@ -116,7 +122,7 @@ Module KRN_INI
         Private Shared Function LeerLineas(ByVal Archivo As String) As String()
             Try
                 Using fs As New FileStream(Archivo, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete), _
-                  sr As New StreamReader(fs, Encoding.Default)
+                  sr As New StreamReader(fs, Ansi)
                     Dim texto As String = sr.ReadToEnd
                     If texto.EndsWith(vbLf) Then texto = texto.Substring(0, texto.Length - 1)
                     If texto.EndsWith(vbCr) Then texto = texto.Substring(0, texto.Length - 1)

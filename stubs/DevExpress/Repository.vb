@@ -119,7 +119,7 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent Click(sender, e)
         End Sub
 
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        Public Overridable Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
@@ -162,6 +162,16 @@ Namespace DevExpress.XtraEditors.Repository
         Private mPasswordChar As Char
 
         Public ReadOnly Property Mask As New MaskProperties
+
+        ''' <summary>Mask.EditMask under its short name.</summary>
+        Public Property EditMask As String
+            Get
+                Return Mask.EditMask
+            End Get
+            Set(value As String)
+                Mask.EditMask = value
+            End Set
+        End Property
 
         Public Property MaxLength As Integer
             Get
@@ -347,6 +357,18 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property MinValue As Decimal
         Public Property IsFloatValue As Boolean = True
         Public Property Increment As Decimal = 1D
+
+        Private ReadOnly mBotonSpin As New EditorButton()
+
+        ''' <summary>A spin editor made in code has its spin button; a designer's initialisation
+        ''' (BeginInit) sets its own buttons instead.</summary>
+        Public Sub New()
+            Buttons.Add(mBotonSpin)
+        End Sub
+
+        Public Overrides Sub BeginInit()
+            If Buttons.Count = 1 AndAlso Buttons(0) Is mBotonSpin Then Buttons.Clear()
+        End Sub
 
         Public Overrides Function CreateEditor() As BaseEdit
             Return New SpinEdit(Me)
