@@ -119,10 +119,16 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent Click(sender, e)
         End Sub
 
+        ''' <summary>Between BeginInit and EndInit (the designer's InitializeComponent) an editor
+        ''' takes its EditValue without raising its change events.</summary>
+        Friend Initializing As Boolean
+
         Public Overridable Sub BeginInit() Implements ISupportInitialize.BeginInit
+            Initializing = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Initializing = False
             OnPropertiesChanged()
         End Sub
     End Class
@@ -367,6 +373,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public Overrides Sub BeginInit()
+            MyBase.BeginInit()
             If Buttons.Count = 1 AndAlso Buttons(0) Is mBotonSpin Then Buttons.Clear()
         End Sub
 
@@ -405,6 +412,12 @@ Namespace DevExpress.XtraEditors.Repository
         Private mDisplayMember As String = ""
         Private mValueMember As String = ""
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
+
+        ''' <summary>A lookup editor's null value shows "[EditValue is null]" until NullText is set
+        ''' (the program takes a text starting with "[" for no choice).</summary>
+        Public Sub New()
+            NullText = "[EditValue is null]"
+        End Sub
 
         ''' <summary>The editor shows its value anew when the members change, as with DataSource.</summary>
         Public Property DisplayMember As String
