@@ -487,8 +487,7 @@ Namespace DevExpress.XtraEditors.Repository
             If value Is Nothing OrElse IsDBNull(value) Then Return NullText
             Dim shown = GetDisplayValueByKeyValue(value)
             If shown IsNot Nothing Then Return shown.ToString()
-            ' A value that is not in the list shows no text (an empty value shows NullText).
-            If mDataSource IsNot Nothing AndAlso ValueMember <> "" Then Return ""
+            If mDataSource IsNot Nothing AndAlso ValueMember <> "" Then Return NullText
             Return value.ToString()
         End Function
     End Class

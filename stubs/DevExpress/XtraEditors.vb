@@ -1453,7 +1453,10 @@ Namespace DevExpress.XtraEditors
             Return True
         End Function
 
+        ''' <summary>The editor's text: a value that is not in its list gives no text (a grid cell
+        ''' shows NullText for it).</summary>
         Protected Overrides Function FormatValue(value As Object, forEditing As Boolean) As String
+            If value IsNot Nothing AndAlso Not IsDBNull(value) AndAlso Properties.DataSource IsNot Nothing AndAlso Properties.ValueMember <> "" AndAlso Properties.GetRowByKeyValue(value) Is Nothing Then Return ""
             Return Properties.GetDisplayText(value)
         End Function
 
