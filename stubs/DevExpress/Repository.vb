@@ -123,7 +123,7 @@ Namespace DevExpress.XtraEditors.Repository
         ''' takes its EditValue without raising its change events.</summary>
         Friend Initializing As Boolean
 
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        Public Overridable Sub BeginInit() Implements ISupportInitialize.BeginInit
             Initializing = True
         End Sub
 
@@ -168,6 +168,16 @@ Namespace DevExpress.XtraEditors.Repository
         Private mPasswordChar As Char
 
         Public ReadOnly Property Mask As New MaskProperties
+
+        ''' <summary>Mask.EditMask under its short name.</summary>
+        Public Property EditMask As String
+            Get
+                Return Mask.EditMask
+            End Get
+            Set(value As String)
+                Mask.EditMask = value
+            End Set
+        End Property
 
         Public Property MaxLength As Integer
             Get
@@ -354,6 +364,19 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property IsFloatValue As Boolean = True
         Public Property Increment As Decimal = 1D
 
+        Private ReadOnly mBotonSpin As New EditorButton()
+
+        ''' <summary>A spin editor made in code has its spin button; a designer's initialisation
+        ''' (BeginInit) sets its own buttons instead.</summary>
+        Public Sub New()
+            Buttons.Add(mBotonSpin)
+        End Sub
+
+        Public Overrides Sub BeginInit()
+            MyBase.BeginInit()
+            If Buttons.Count = 1 AndAlso Buttons(0) Is mBotonSpin Then Buttons.Clear()
+        End Sub
+
         Public Overrides Function CreateEditor() As BaseEdit
             Return New SpinEdit(Me)
         End Function
@@ -464,8 +487,7 @@ Namespace DevExpress.XtraEditors.Repository
             If value Is Nothing OrElse IsDBNull(value) Then Return NullText
             Dim shown = GetDisplayValueByKeyValue(value)
             If shown IsNot Nothing Then Return shown.ToString()
-            ' A value that is not in the list shows no text (an empty value shows NullText).
-            If mDataSource IsNot Nothing AndAlso ValueMember <> "" Then Return ""
+            If mDataSource IsNot Nothing AndAlso ValueMember <> "" Then Return NullText
             Return value.ToString()
         End Function
     End Class
