@@ -43,6 +43,11 @@ Public Class TesoreriaTests
         Vista.CloseEditor()
     End Sub
 
+    ''' <summary>Clicks the button of a button bar (BOTONERA) that has this caption.</summary>
+    Private Shared Sub Pulsar(ByVal Botonera As DevExpress.XtraEditors.ButtonEdit, ByVal Texto As String)
+        Botonera.PerformClick(Botonera.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton)().First(Function(b) b.Caption = Texto))
+    End Sub
+
     ''' <summary>Leaves a field, as the user's Tab does (its LostFocus handlers run; an editor's box is its inner control).</summary>
     Private Shared Sub Salir(ByVal Campo As Control)
         Dim Caja = If(Campo.Controls.Count > 0, Campo.Controls(0), Campo)
@@ -407,6 +412,51 @@ Public Class TesoreriaTests
         Assert.Equal(300D, CDec(Caja.Rows(0)("EGRESO")))
         Assert.Equal("Ajuste Manual", Caja.Rows(0)("OBSERVACIONES"))
     End Sub
+
+    ''' <summary>
+    ''' Titular Banco Propio, F11 Cuentas Bancarias: a new account of the company, in a bank added
+    ''' by the Banco column's "+" (AbmBancos). Gives the account's ID_BC.
+    ''' </summary>
+    Private Shared Function NuevaCuentaPropia(ByVal Banco As String, ByVal Cbu As String) As Integer
+        Using r As New RespuestasDeMensajes(), d As New DialogosDePrueba()
+            d.Al("BancosCuentas", Sub(c As BancosCuentas)
+                                      Dim v = c.GridViewBC
+                                      v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                                      Cargar(v, "TITULAR", "EMPRESA DE PRUEBA S.A.")
+                                      v.FocusedColumn = v.Columns("ID_BANCO")
+                                      v.ShowEditor()
+                                      Dim Lookup = DirectCast(v.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                                      Lookup.PerformClick(Lookup.Properties.Buttons(1))
+                                      v.CloseEditor()
+                                      Cargar(v, "NRO_CUENTA", "123/4")
+                                      Cargar(v, "NRO_CBU", Cbu)
+                                      Cargar(v, "ID_TCB", 1)
+                                      Assert.True(v.UpdateCurrentRow())
+                                      Pulsar(c.BOTONERA, "(F12) Salir")
+                                  End Sub)
+            d.Al("AbmBancos", Sub(a As AbmBancos)
+                                  a.txtBanco.Text = Banco
+                                  Pulsar(a.BOTONERA, "(F11) Guardar y Cerrar")
+                              End Sub)
+            Dim f = LanraTro.My.MyProject.Forms.TitularesBancoPropio
+            f.Show()
+            Pulsar(f.BOTONERA, "(F11) Cuentas Bancarias")
+            Assert.Equal({"BancosCuentas", "AbmBancos"}, d.Vistos)
+            Assert.Empty(r.Textos)
+            Pulsar(f.BOTONERA, "(F12) Salir")
+        End Using
+        Return CInt(SesionDePrueba.Consultar("SELECT ID_BC FROM [VISTA BANCO-CUENTA-PROPIAS] WHERE NRO_CBU=@p0", Cbu).Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub CuentaPropiaEnUnBancoNuevo()
+        Iniciar()
+        Dim Cuenta = NuevaCuentaPropia("BANCO DE PRUEBA", "0110000000000000000001")
+        Dim Fila = SesionDePrueba.Consultar("SELECT v.BANCO, b.TITULAR, b.TIPO, b.ID_ENTIDAD FROM [VISTA BANCO-CUENTA-PROPIAS] v JOIN [BANCO-CUENTA] b ON b.ID_BC=v.ID_BC WHERE v.ID_BC=@p0", Cuenta).Rows(0)
+        Assert.Equal("BANCO DE PRUEBA", Fila("BANCO"))
+        Assert.Equal("U", Fila("TIPO"))
+        Assert.Equal(1, CInt(Fila("ID_ENTIDAD")))
+    End Sub
 End Class
 
 ''' <summary>
@@ -451,12 +501,10 @@ Friend Class DialogosDePrueba
             If f.Visible AndAlso Not Atendidos.Contains(f) AndAlso Acciones.ContainsKey(Clave(f)) Then
                 Atendidos.Add(f)
                 Vistos.Add(Clave(f))
-                Reloj.Stop()
-                Try
-                    Acciones(Clave(f))(f)
-                Finally
-                    Reloj.Start()
-                End Try
+                ' Run from the dialog's own loop, after this tick: a dialog that the action opens
+                ' is then driven by a later tick.
+                Dim Accion = Acciones(Clave(f))
+                f.BeginInvoke(New MethodInvoker(Sub() Accion(f)))
                 Exit For
             End If
         Next
