@@ -206,6 +206,10 @@ Namespace DevExpress.XtraEditors
                 If show Then UpdateDisplay()
                 Return True
             End If
+            If mProperties.Initializing Then
+                LoadEditValue(value)
+                Return True
+            End If
             Dim e As New ChangingEventArgs(mEditValue, value)
             OnEditValueChanging(e)
             If e.Cancel Then
@@ -561,7 +565,9 @@ Namespace DevExpress.XtraEditors
             If forEditing AndAlso TypeOf value Is String Then Return DirectCast(value, String)
             Dim f = If(forEditing, Properties.EditFormat, Properties.DisplayFormat)
             If f.FormatType <> FormatType.None AndAlso f.FormatString <> "" Then Return f.GetDisplayText(value)
-            If IsNumericMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable Then
+            ' Unfocused, the mask formats the text only when UseMaskAsDisplayFormat says so (a year
+            ' under "n0" reads 2026, not 2.026).
+            If IsNumericMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable AndAlso (forEditing OrElse Properties.Mask.UseMaskAsDisplayFormat) Then
                 Return New FormatInfo With {.FormatType = FormatType.Numeric, .FormatString = Properties.Mask.EditMask}.GetDisplayText(value)
             End If
             If IsDateMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is Date Then
@@ -1447,9 +1453,23 @@ Namespace DevExpress.XtraEditors
             Return True
         End Function
 
+        ''' <summary>The editor's text: a value that is not in its list gives no text (a grid cell
+        ''' shows NullText for it).</summary>
         Protected Overrides Function FormatValue(value As Object, forEditing As Boolean) As String
+            If value IsNot Nothing AndAlso Not IsDBNull(value) AndAlso Properties.DataSource IsNot Nothing AndAlso Properties.ValueMember <> "" AndAlso Properties.GetRowByKeyValue(value) Is Nothing Then Return ""
             Return Properties.GetDisplayText(value)
         End Function
+
+        ''' <summary>The text shown for the value; set, it is the value (a key shows its row's
+        ''' text).</summary>
+        Public Overrides Property Text As String
+            Get
+                Return FormatValue(EditValue, False)
+            End Get
+            Set(value As String)
+                EditValue = value
+            End Set
+        End Property
 
         ''' <summary>The data row (DataRowView) of the current value, or Nothing.</summary>
         Public Function GetSelectedDataRow() As Object
