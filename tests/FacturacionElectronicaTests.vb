@@ -1,0 +1,179 @@
+Imports LanraTro
+
+''' <summary>
+''' Electronic invoicing from LanraTro's own screens (the tree's Facturación Electrónica, PanelCentral's
+''' server test, the manual invoice's next number): each writes its command to config.ini [FE] and
+''' starts VELNEVEX through ProcessHelper, as run.sh places them: VELNEVEX beside the program in
+''' PathPRG (C:\SistemasObrinia\LanraTro\ from the working folder), the AFIP stand-in, and a certificate
+''' for the company's CUIT. VELNEVEX works on the database its SISDB names, LanraTro (the program's
+''' own, where these tests enter their own rows), so the session here works there too.
+''' </summary>
+Public Class FacturacionElectronicaTests
+    Implements IClassFixture(Of ServidorAfip), IDisposable
+
+    Private Const Sistema As String = "LanraTro"
+    Private ReadOnly Afip As ServidorAfip
+    Private ReadOnly Carpeta As String
+    Private ReadOnly Programa As String
+    Private ReadOnly CarpetaAnterior As String = Environment.CurrentDirectory
+    Private ReadOnly PathAnterior As String = USR_VariablesGlobalesProyecto.PathPRG
+
+    Public Sub New(ByVal Afip As ServidorAfip)
+        Me.Afip = Afip
+        Carpeta = Path.Combine(Afip.Carpeta, "fe")
+        Programa = Path.Combine(Carpeta, "C:", "SistemasObrinia", Sistema)
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = SesionDePrueba.CadenaDePrueba.Replace("Database=" & SesionDePrueba.BaseDePrueba & ";", "Database=" & Sistema & ";")
+        If Not Directory.Exists(Programa) Then
+            ' The database LanraTro and its login (the stand-in itself is already up: test.sh starts it).
+            ServidorAfip.Ejecutar("bash", "stubs/SqlServer/start.sh", ServidorAfip.Raiz)
+            Directory.CreateDirectory(Programa)
+            For Each Archivo As String In Directory.GetFiles(Path.Combine(ServidorAfip.Raiz, "001_VELNEVEX", "src", "bin", "Debug", "net48"))
+                File.Copy(Archivo, Path.Combine(Programa, Path.GetFileName(Archivo)))
+            Next
+            Dim Config As String = Path.Combine(Programa, "VELNEVEX.exe.config")
+            File.WriteAllText(Config, File.ReadAllText(Config).Replace("127.0.0.1:8089", "127.0.0.1:" & Afip.Puerto))
+            Dim Cuit As String = Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", "")
+            File.WriteAllText(Path.Combine(Programa, "config.ini"), "[CONFIG]" & vbLf & "IP SERVER=127.0.0.1" & vbLf & "INSTANCIA=SQLEXPRESS" & vbLf &
+                              "[FE]" & vbLf & "SISDB=" & Sistema & vbLf & "PUNTOVENTA=1" & vbLf & "EMITE=S" & vbLf &
+                              "PATHPFX=" & Afip.Certificado("empresa", Cuit, "CLAVE_PFX_PLACEHOLDER") & vbLf)
+        End If
+        ' As PantallaPrincipal_Load leaves them.
+        USR_SQL.EXISTE_PARAMETRO_CREAR("LIMITE_CF", "FISC", "Facturas -> Límite Cons. Final Resol 2019-4444", "N", "10000000", "EDITABLE")
+        USR_SQL.EXISTE_PARAMETRO_CREAR("FAC_MODO", "FISC", "FE Modo Facturación Externo", "C", "P", "LISTA:S;N;P")
+        Environment.CurrentDirectory = Carpeta
+        USR_VariablesGlobalesProyecto.PathPRG = Programa & Path.DirectorySeparatorChar
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.CurrentDirectory = CarpetaAnterior
+        USR_VariablesGlobalesProyecto.PathPRG = PathAnterior
+    End Sub
+
+    Private Function Consultar(ByVal Sql As String, ParamArray Valores() As Object) As DataTable
+        Using Conexion As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), Comando As New SqlClient.SqlCommand(Sql, Conexion)
+            For i As Integer = 0 To Valores.Length - 1
+                Comando.Parameters.AddWithValue("@p" & i, Valores(i))
+            Next
+            Dim Tabla As New DataTable()
+            Using Adaptador As New SqlClient.SqlDataAdapter(Comando)
+                Adaptador.Fill(Tabla)
+            End Using
+            Return Tabla
+        End Using
+    End Function
+
+    ''' <summary>A sales invoice A of a registered customer, as ComprobantesItem leaves one that AFIP
+    ''' has not approved yet (number 0 until its CAE gives it one); returns its ID_CP.</summary>
+    Private Function FacturaPendiente() As String
+        Dim Cliente As String = "CLIENTE FE " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Consultar("insert into [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, CUIT, DNI, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) values (@p0, '98', 'Cliente', 'N/A', '20-12345678-6', '12345678', 1, 1, 1)", Cliente)
+        Dim IdEntidad As Integer = CInt(Consultar("Select ID_ENTIDAD from [ENTIDADES] where ENTIDAD=@p0", Cliente).Rows(0)(0))
+        Consultar("insert into [CP] (ID_ENTIDAD, ID_TC, ID_TI, ID_MONEDA, LETRA, TALONARIO, NRO, REFERENCIA, FECHA, FECHA_VENC, TOTAL, SUBTOTAL, GRAVADO, IVA, IVA21, EXENTO, PER_IB_PCIA, DESCUENTO, OBSERVACIONES, PROVEEDOR_B, STATUS_FE, ERROR_FE) " &
+                  "values (@p0, 1, 1, 1, 'A', 1, 0, 'FCC-A-0001-00000000', @p1, @p2, 1210, 1210, 1000, 210, 210, 0, 0, 0, '', 0, 'R', 'Sin conexión')", IdEntidad, Date.Today, Date.Today.AddDays(30))
+        Dim IdCp As String = Consultar("Select max(ID_CP) from [CP] where ID_ENTIDAD=@p0", IdEntidad).Rows(0)(0).ToString()
+        Consultar("insert into [CP ITEMS] (ID_CP, CANTIDAD, DESCRIPCION, IVA, PORC_IVA, PUNIT, TOTAL) values (@p0, 1, 'SERVICIO', 21, 21, 1210, 1210)", IdCp)
+        Consultar("insert into [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE) values (@p0, 'Factura', 'FCC-A-0001-00000000', 'FCC-A-0001-00000000', 'FCC-A-0001-00000000', 1210)", IdEntidad)
+        Return IdCp
+    End Function
+
+    Private Shared Sub Pulsar(ByVal Botonera As DevExpress.XtraEditors.ButtonEdit, ByVal Caption As String)
+        Botonera.PerformClick(Botonera.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = Caption))
+    End Sub
+
+    <Fact>
+    Public Sub SolicitarPideElCaeDelComprobantePendienteYLoApruebaEnLaBase()
+        Dim IdCp As String = FacturaPendiente()
+        Dim f As New SolicitarCAE()
+        Using r As New RespuestasDeMensajes(DialogResult.Yes)
+            f.Show()
+            Dim Fila As Integer = Enumerable.Range(0, f.GridViewCP.RowCount).First(Function(i) f.GridViewCP.GetRowCellValue(i, "ID_CP").ToString() = IdCp)
+            f.GridViewCP.FocusedRowHandle = Fila
+            Pulsar(f.BOTONERA, "(F11) Solicitar CAE")
+
+            Dim Cp As DataRow = Consultar("Select CAE, ERROR_FE, REFERENCIA from [CP] where ID_CP=@p0", IdCp).Rows(0)
+            Assert.Equal("Aprobado", Cp("ERROR_FE").ToString())
+            Assert.Matches("^\d{14}$", Cp("CAE").ToString())
+            Assert.Matches("^FCC-A-0001-0000\d{4}$", Cp("REFERENCIA").ToString())
+            Assert.Equal("Comprobante FCC-A-0001-00000000" & vbCrLf & "C.A.E. N° " & Cp("CAE").ToString() & " - C.A.E. Vto. " & Date.Today.AddDays(10).ToString("dd/MM/yyyy"), r.Textos.Last())
+            ' Approved, it leaves the list of the vouchers that block invoicing.
+            Assert.DoesNotContain(Enumerable.Range(0, f.GridViewCP.RowCount), Function(i) f.GridViewCP.GetRowCellValue(i, "ID_CP").ToString() = IdCp)
+        End Using
+        Pulsar(f.BOTONERA, "(F12) Salir")
+    End Sub
+
+    <Fact>
+    Public Sub ConsultarCaeMuestraElComprobanteQueAfipAutorizoYAvisaDelQueNoTiene()
+        Dim IdCp As String = FacturaPendiente()
+        Dim Solicitud As New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")
+        Solicitud.WriteString("FE", "IDCP", IdCp)
+        Solicitud.WriteString("FE", "CAE", "")
+        Solicitud.WriteString("FE", "CMD", "1")
+        ProcessHelper.ManejarProcesoVELNEVEX()
+        Do While Solicitud.GetString("FE", "CAE", "") = "" : Threading.Thread.Sleep(50) : Loop
+        Dim Cp As DataRow = Consultar("Select CAE, NRO from [CP] where ID_CP=@p0", IdCp).Rows(0)
+
+        Dim f As New ConsultarCAE()
+        Using r As New RespuestasDeMensajes()
+            f.Show()
+            f.txtTC.EditValue = "Factura A"
+            f.txtNroComprobante.Text = Cp("NRO").ToString()
+            Pulsar(f.BOTONERA, "Consultar Comprobante en ARCA")
+            Assert.Contains("Comprobante: FCC A 0001-" & CInt(Cp("NRO")).ToString("00000000"), r.Textos.Last())
+            Assert.Contains("CAE: " & Cp("CAE").ToString(), r.Textos.Last())
+            Assert.Contains("TOTAL $ : 1210", r.Textos.Last())
+
+            ' A number AFIP never authorised, of a voucher the database holds.
+            Consultar("update [CP] set REFERENCIA='FCC-A-0001-00009999', ERROR_FE='Aprobado' where ID_CP=@p0", FacturaPendiente())
+            f.txtNroComprobante.Text = "9999"
+            Pulsar(f.BOTONERA, "Consultar Comprobante en ARCA")
+            Assert.Equal("El comprobante no existe en los registros de ARCA, por favor verifique la información.", r.Textos.Last())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LasPruebasDelServidorYDelCertificadoResponden()
+        Using r As New RespuestasDeMensajes()
+            KRN_FacturacionElectronica.TEST_ARCA()
+            Assert.Equal("Srv.App: OK // Srv.DB: OK // Srv.Aut: OK", r.Textos.Last())
+
+            Dim Ini As New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")
+            KRN_FacturacionElectronica.TEST_FE(1, Ini.GetString("FE", "PATHPFX", ""))
+            Assert.Matches("^Punto venta 1 modo Producci.n ok$", r.Textos.Last())
+
+            ' A certificate that names another CUIT is refused.
+            KRN_FacturacionElectronica.TEST_FE(1, Afip.Certificado("otra", "20111111112", "CLAVE_PFX_PLACEHOLDER"))
+            Assert.StartsWith("err: ", r.Textos.Last())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LaFacturaManualNoPasaDelUltimoNumeroQueAfipAutorizo()
+        ' Two invoices A authorised at point of sale 9.
+        Dim Ini As New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")
+        Dim ws As New LANDELIX.BIWSFEV1 With {.CUIT = CDbl(Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", "")), .URL = Afip.Url("/wsfev1/service.asmx")}
+        Assert.True(ws.login(Ini.GetString("FE", "PATHPFX", ""), "CLAVE_PFX_PLACEHOLDER", Afip.Url("/ws/services/LoginCms")), ws.ErrorDesc)
+        For Numero As Integer = 1 To 2
+            ws.reset()
+            ws.agregaFactura(1, 80, 20123456786, Numero, Numero, Date.Today, 121, 0, 100, 0)
+            ws.agregaIVA(5, 100, 21)
+            Assert.True(ws.autorizar(9, 1), ws.ErrorDesc)
+        Next
+
+        USR_VariablesGlobalesProyecto.EsProveedor = False
+        Dim f As New IngresoComprobanteManual()
+        Using r As New RespuestasDeMensajes()
+            f.Show()
+            f.txtTC.EditValue = "Factura"
+            f.txtLETRA.EditValue = "A"
+            f.txtNroTalonario.Text = "0009"
+            f.txtNroComprobante.Text = "00000003"
+            f.txtFechaComprobante.EditValue = Date.Today
+            f.txtFechaVencimiento.EditValue = Date.Today
+            Pulsar(f.BOTONERA, "(F11) Ingresar Comprobante")
+            Assert.Equal("2", Ini.GetString("FE", "CMD2", ""))
+            Assert.Equal("El número de comprobante sugerido es mayor al último emitido ( 2 ) en el sistema de ARCA.", r.Textos.Last())
+        End Using
+        Pulsar(f.BOTONERA, "(F12) Salir")
+    End Sub
+End Class
