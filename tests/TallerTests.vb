@@ -11,30 +11,30 @@ Public Class TallerTests
     Private Shared Function NuevaEntidad(ByVal Nombre As String, ByVal Clase As String) As Integer
         SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ID_COND_IVA, ID_LOCALIDAD, ID_LP, ACTIVO_B, CLASE_ENTIDAD, CUIT, ENTIDAD, NRO_ENTIDAD, LIMITE_CREDITO, PAGO_CONTADO_B, RECEPTOR_FCE_B, TIPO_ENTIDAD, MODALIDAD_PAGO) " &
                                  "VALUES (4, 1, 1, 1, @p1, '20-30111222-3', @p0, '1', 0, 0, 0, 'Cliente', 30)", Nombre, Clase)
-        Return CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD=@p0", Nombre).Rows(0)(0))
+        Return CInt(SesionDePrueba.Consultar("SELECT MAX(ID_ENTIDAD) FROM [ENTIDADES] WHERE ENTIDAD=@p0", Nombre).Rows(0)(0))
     End Function
 
     Private Shared Function NuevoVehiculo(ByVal Patente As String) As Integer
         SesionDePrueba.Consultar("INSERT INTO [MARCAS VEHICULOS] (MARCA) VALUES ('FIAT'); INSERT INTO [MODELOS VEHICULOS] (MODELO) VALUES ('PALIO'); INSERT INTO [VERSIONES] (VERSION) VALUES ('1.4'); INSERT INTO [COLORES] (COLOR) VALUES ('ROJO')")
         SesionDePrueba.Consultar("INSERT INTO [VEHICULOS-ESTRUCTURA] (ID_MARCA, ID_MODELO, ID_VERSION) SELECT MAX(ID_MARCA), MAX(ID_MODELO), MAX(ID_VERSION) FROM [MARCAS VEHICULOS], [MODELOS VEHICULOS], [VERSIONES]")
         SesionDePrueba.Consultar("INSERT INTO [VEHICULOS] (ID_VE, ID_COLOR, ID_MP, AÑO, PATENTE, CHASIS, PATH_FOTO, BARNIZ, PINTURA) SELECT MAX(ID_VE), (SELECT MAX(ID_COLOR) FROM [COLORES]), 1, 2020, @p0, '', '', 0, 0 FROM [VEHICULOS-ESTRUCTURA]", Patente)
-        Return CInt(SesionDePrueba.Consultar("SELECT ID_VEHICULO FROM [VEHICULOS] WHERE PATENTE=@p0", Patente).Rows(0)(0))
+        Return CInt(SesionDePrueba.Consultar("SELECT MAX(ID_VEHICULO) FROM [VEHICULOS] WHERE PATENTE=@p0", Patente).Rows(0)(0))
     End Function
 
     ''' <summary>
     ''' A budget with two lines, as a licensed copy of the program saves it (the unlicensed one
-    ''' cannot add budgets): number 1, in pesos at the rate of its day.
+    ''' cannot add budgets): the number given, in pesos at the rate given.
     ''' </summary>
-    Private Shared Function NuevoPresupuesto(ByVal Cotizacion As Decimal) As Integer
+    Private Shared Function NuevoPresupuesto(ByVal Numero As Integer, ByVal Cotizacion As Decimal) As Integer
         Dim Cliente = NuevaEntidad("CLIENTE PRE", "Particular")
         Dim Seguro = NuevaEntidad("SEGURO PRE", "Seguro")
         Dim Vehiculo = NuevoVehiculo("AAA111")
         SesionDePrueba.Consultar("INSERT INTO [PRE] (ID_CAUSA, ID_ENTIDAD, ID_EP, ID_MONEDA, ID_SEGURO, ID_TC, ID_TI, ID_USUARIO, ID_VEHICULO, ANULADA_B, CERRADO_B, CONCEPTO_B, CONTROL, COT_FECHA, COT_MONEDA, " &
                                  "DESCUENTO, DESC_PORC_B, DIAS_TALTEDEX, EXENTO, FAC_B, FECHA, FECHA_VENC, GRAVADO, IMP_INT, IVA, IVA105, IVA21, IVA27, KMS, LETRA, NRO, NRO_PAÑOS, NRO_SINIESTRO, OBSERVACIONES, OT_B, " &
                                  "PER_IB, PER_IB_PCIA, PER_IVA, PLAZO_ENTREGA, PROVEEDOR_B, REFERENCIA, REP_SEGURO_B, SUBTOTAL, TALONARIO, TIENE_OR_B, TOTAL, TURNO_B) " &
-                                 "VALUES (1, @p0, 1, 1, @p1, 9, 1, 1, @p2, 0, 0, 0, 'PRCLI-X-0001-00000001', CURDATE(), @p3, 0, 0, 0, 0, 0, CURDATE(), DATE_ADD(CURDATE(), INTERVAL 15 DAY), " &
-                                 "1000, 0, 210, 0, 210, 0, 0, 'X', 1, 0, '', 'CHAPA Y PINTURA', 0, 0, 0, 0, 0, 0, 'PRC-X-0001-00000001', 0, 1000, 1, 0, 1210, 0)", Cliente, Seguro, Vehiculo, Cotizacion)
-        Dim Id = CInt(SesionDePrueba.Consultar("SELECT ID_PRE FROM [PRE] WHERE NRO=1").Rows(0)(0))
+                                 "VALUES (1, @p0, 1, 1, @p1, 9, 1, 1, @p2, 0, 0, 0, CONCAT('PRCLI-X-0001-', LPAD(@p4, 8, '0')), CURDATE(), @p3, 0, 0, 0, 0, 0, CURDATE(), DATE_ADD(CURDATE(), INTERVAL 15 DAY), " &
+                                 "1000, 0, 210, 0, 210, 0, 0, 'X', @p4, 0, '', 'CHAPA Y PINTURA', 0, 0, 0, 0, 0, 0, CONCAT('PRC-X-0001-', LPAD(@p4, 8, '0')), 0, 1000, 1, 0, 1210, 0)", Cliente, Seguro, Vehiculo, Cotizacion, Numero)
+        Dim Id = CInt(SesionDePrueba.Consultar("SELECT ID_PRE FROM [PRE] WHERE NRO=@p0", Numero).Rows(0)(0))
         SesionDePrueba.Consultar("INSERT INTO [PRE ITEMS] (ID_ACCION, ID_ARTICULO, ID_PH, ID_PRE, CANTIDAD, DESCRIPCION, FUERA_B, IVA, PORC_IVA, PUNIT, TOTAL) VALUES " &
                                  "(1, 2, 0, @p0, 1, 'CHAPA PUERTA', 0, 210, 21, 1210, 1210), (1, 4, 0, @p0, 1, 'ALINEACION', 0, 0, 21, 500, 500)", Id)
         Return Id
@@ -51,6 +51,19 @@ Public Class TallerTests
         Return f
     End Function
 
+    ''' <summary>Clicks the button of a form's BOTONERA that has this caption.</summary>
+    Private Shared Sub Pulsar(ByVal Botonera As DevExpress.XtraEditors.ButtonEdit, ByVal Texto As String)
+        Botonera.PerformClick(Botonera.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton)().First(Function(b) b.Caption = Texto))
+    End Sub
+
+    ''' <summary>Types a value into a cell of the focused row, as the user does: editor, then leave.</summary>
+    Private Shared Sub Cargar(ByVal Vista As GridView, ByVal Campo As String, ByVal Valor As Object)
+        Vista.FocusedColumn = Vista.Columns(Campo)
+        Vista.ShowEditor()
+        Vista.ActiveEditor.EditValue = Valor
+        Assert.True(Vista.CloseEditor())
+    End Sub
+
     ''' <summary>A key typed into the grid cell's open editor.</summary>
     Private Shared Sub TeclaEnEditor(ByVal Vista As GridView, ByVal Tecla As Keys)
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Vista.ActiveEditor, {New KeyEventArgs(Tecla)})
@@ -64,7 +77,7 @@ Public Class TallerTests
     <Fact>
     Public Sub UnPresupuestoGuardadoSeAbreBorraUnaLineaYGuardaElTotal()
         SesionDePrueba.Iniciar()
-        Dim Id = NuevoPresupuesto(350D)
+        Dim Id = NuevoPresupuesto(1, 350D)
         Using r As New RespuestasDeMensajes(DialogResult.Yes)
             Dim f = AbrirPresupuesto(Id)
             Assert.Empty(r.Textos)
@@ -86,5 +99,262 @@ Public Class TallerTests
         Dim Pre = SesionDePrueba.Consultar("SELECT TOTAL, COT_MONEDA FROM [PRE] WHERE ID_PRE=@p0", Id).Rows(0)
         Assert.Equal(1210D, CDec(Pre("TOTAL")))
         Assert.Equal(350D, CDec(Pre("COT_MONEDA")))
+    End Sub
+
+    ''' <summary>
+    ''' "Generar OT" of a stored budget: the order takes the next work-order number, points at the
+    ''' budget (CONTROL is the budget's reference) and copies its lines; the budget is marked.
+    ''' </summary>
+    <Fact>
+    Public Sub UnPresupuestoGeneraSuOrdenConSusLineas()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(2, 1D)
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.No)
+            Dim f = AbrirPresupuesto(Id)
+            f.btnGenerarOT.PerformClick()
+            Assert.Equal({"Desea generar la orden asociada a este presupuesto ?", "Orden generada correctamente. Desea ir a dicha orden ahora ?"}, r.Textos)
+            Assert.Equal("Ver OT Asociada", f.btnGenerarOT.Text)
+            f.Dispose()
+        End Using
+        Dim ot = SesionDePrueba.Consultar("SELECT o.NRO, o.REFERENCIA, o.CONTROL, i.DESCRIPCION FROM [OT] o JOIN [OT ITEMS] i ON i.ID_OT = o.ID_OT WHERE o.ID_PRE=@p0 ORDER BY i.ID_IC", Id)
+        Assert.Equal(2, ot.Rows.Count)
+        Assert.Equal("OTC-X-0001-" & CInt(ot.Rows(0)("NRO")).ToString("00000000"), ot.Rows(0)("REFERENCIA"))
+        Assert.Equal("PRC-X-0001-00000002", ot.Rows(0)("CONTROL"))
+        Assert.Equal("ALINEACION", ot.Rows(1)("DESCRIPCION"))
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT OT_B FROM [PRE] WHERE ID_PRE=@p0", Id).Rows(0)(0)))
+    End Sub
+
+    ''' <summary>
+    ''' Workshop reports, "Paños por Pintor": the filter hands the report the closed orders of the
+    ''' painter chosen, delivered within the dates (both included), and names him in the subtitle.
+    ''' </summary>
+    <Fact>
+    Public Sub ElFiltroDePanosPorPintorSeleccionaSusOrdenesCerradasDelPeriodo()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [PINTORES] (PINTOR) VALUES ('GARCIA')")
+        Dim Pintor = CInt(SesionDePrueba.Consultar("SELECT ID_PINTOR FROM [PINTORES] WHERE PINTOR='GARCIA'").Rows(0)(0))
+        USR_VariablesGlobalesProyecto.NombreReporte = "Paños Pintor"
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.RPT_FiltroOT
+            f.Show()
+            f.GridLookUpEditPINTORES.EditValue = Pintor.ToString()
+            f.txtDesde.EditValue = #3/1/2026#
+            f.txtHasta.EditValue = #3/31/2026#
+            Pulsar(f.BOTONERA, "(F11) Guardar y Cerrar")
+            Assert.Empty(r.Textos)
+            Assert.False(USR_VariablesGlobalesProyecto.mbCancelar)
+            Assert.Equal("{VISTA_OT.ID_OT} > 0 and {VISTA_OT.CERRADA_B}=TRUE AND {VISTA_OT.ID_PINTOR} = " & Pintor & " AND {VISTA_OT.FECHA_ENTREGA} in Date(2026,3,1 ) to Date(2026,3,31) ", f.txtFiltro.Text)
+            Assert.Equal("(Pintor: GARCIA;)", f.txtSubtitulo.Text)
+            f.Dispose()
+        End Using
+    End Sub
+    ''' <summary>
+    ''' Vehicles' "Nuevo": plate, model and colour are stored with the paint brand left as N/A, and
+    ''' the list opens the stored vehicle again with its paint brand lookup loaded.
+    ''' </summary>
+    <Fact>
+    Public Sub UnVehiculoNuevoSeGuardaYSeVuelveAAbrir()
+        SesionDePrueba.Iniciar()
+        NuevoVehiculo("OTR000")
+        Dim Ve = CInt(SesionDePrueba.Consultar("SELECT MAX(ID_VE) FROM [VEHICULOS-ESTRUCTURA]").Rows(0)(0))
+        Dim Color = CInt(SesionDePrueba.Consultar("SELECT MAX(ID_COLOR) FROM [COLORES]").Rows(0)(0))
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.ModoAddSimple = True
+            Dim f = LanraTro.My.MyProject.Forms.AbmVehiculos
+            f.Show()
+            f.txtPatente.EditValue = "ABC123"
+            f.GridLookUpEditVEHICULOS.EditValue = Ve.ToString()
+            f.GridLookUpEditCOLORES.EditValue = Color.ToString()
+            Pulsar(f.BOTONERA, "(F11) Guardar y Cerrar")
+            Assert.Empty(r.Textos)
+        End Using
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        Dim v = SesionDePrueba.Consultar("SELECT v.ID_VEHICULO, v.ID_VE, mp.MP FROM [VEHICULOS] v JOIN [MARCAS PINTURA] mp ON mp.ID_MP = v.ID_MP WHERE v.PATENTE='ABC123'").Rows(0)
+        Assert.Equal(Ve, CInt(v("ID_VE")))
+        Assert.Equal("N/A", v("MP"))
+
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.IdRegistroActual = v("ID_VEHICULO").ToString()
+            Dim f = LanraTro.My.MyProject.Forms.AbmVehiculos
+            f.Show()
+            Assert.Empty(r.Textos)
+            Assert.Equal("N/A", f.GridLookUpEditMP.Text)
+            f.Dispose()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Work orders' "Nuevo": customer, insurer, vehicle and a line; F11 stores each order with its
+    ''' line under the next number of the series (its first is CONTROL CLAVE's NRO_OT, not 0).
+    ''' </summary>
+    <Fact>
+    Public Sub UnaOrdenNuevaSeGuardaConSuNumeroYSusLineas()
+        SesionDePrueba.Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE OT", "Particular")
+        Dim Seguro = NuevaEntidad("SEGURO OT", "Seguro")
+        Dim Vehiculo = NuevoVehiculo("OTA111")
+        For Orden As Integer = 1 To 2
+            Using r As New RespuestasDeMensajes(DialogResult.No)
+                USR_VariablesGlobalesProyecto.ModoAddSimple = True
+                USR_VariablesGlobalesProyecto.EsProveedor = False
+                Dim f = LanraTro.My.MyProject.Forms.OrdenTrabajo
+                f.Show()
+                f.GridLookUpEditEntidades.EditValue = Cliente.ToString()
+                f.GridLookUpEditSEGUROS.EditValue = Seguro.ToString()
+                f.GridLookUpEditVEHICULOS.EditValue = Vehiculo.ToString()
+                Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+                Cargar(f.GridViewITEMS, "DESCRIPCION", "PARAGOLPES " & Orden)
+                Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+                Pulsar(f.BOTONERA, "(F11) Confirmar y Cerrar")
+                Assert.Equal({"Desea imprimir la orden solicitada ?"}, r.Textos)
+                f.Dispose()
+            End Using
+        Next
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        Dim ot = SesionDePrueba.Consultar("SELECT o.NRO, o.REFERENCIA, i.DESCRIPCION FROM [OT] o JOIN [OT ITEMS] i ON i.ID_OT = o.ID_OT WHERE o.ID_ENTIDAD=@p0 ORDER BY o.NRO", Cliente)
+        Assert.Equal(2, ot.Rows.Count)
+        Assert.Equal("OTC-X-0001-" & CInt(ot.Rows(0)("NRO")).ToString("00000000"), ot.Rows(0)("REFERENCIA"))
+        Assert.Equal("PARAGOLPES 1", ot.Rows(0)("DESCRIPCION"))
+        Assert.Equal(CInt(ot.Rows(0)("NRO")) + 1, CInt(ot.Rows(1)("NRO")))
+    End Sub
+
+    ''' <summary>Repair packages' "Nuevo": the name and a line are stored; the package is in force.</summary>
+    <Fact>
+    Public Sub UnPaqueteNuevoGuardaSusLineas()
+        SesionDePrueba.Iniciar()
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.ModoAddSimple = True
+            Dim f = LanraTro.My.MyProject.Forms.AbmPaquetes
+            f.Show()
+            f.txtPaquete.Text = "PUERTA DELANTERA"
+            Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+            Cargar(f.GridViewITEMS, "DESCRIPCION", "CHAPA PUERTA")
+            Cargar(f.GridViewITEMS, "PUNIT", 5000D)
+            Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+            Pulsar(f.BOTONERA, "(F11) Guardar y Salir")
+            Assert.Empty(r.Textos)
+            f.Dispose()
+        End Using
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        Dim p = SesionDePrueba.Consultar("SELECT q.VIGENTE_B, i.DESCRIPCION, i.PUNIT FROM [PAQ] q JOIN [PAQ ITEMS] i ON i.ID_PAQ = q.ID_PAQ WHERE q.PAQ='PUERTA DELANTERA'")
+        Assert.Equal(1, p.Rows.Count)
+        Assert.Equal("CHAPA PUERTA", p.Rows(0)("DESCRIPCION"))
+        Assert.Equal(5000D, CDec(p.Rows(0)("PUNIT")))
+    End Sub
+
+    ''' <summary>Runs once, on the test's thread, what a modal dialog of type T asks when it shows.</summary>
+    Private Class EnDialogo(Of T As Form)
+        Implements IDisposable
+        Private WithEvents Reloj As New System.Windows.Forms.Timer With {.Interval = 50}
+        Private ReadOnly Accion As Action(Of T)
+        Friend Sub New(ByVal Accion As Action(Of T))
+            Me.Accion = Accion
+            Reloj.Start()
+        End Sub
+        Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+            Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+            If f Is Nothing Then Return
+            Reloj.Stop()
+            Accion(f)
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Reloj.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' The work-order panel: a right click on a tile other than the first customises that tile (its
+    ''' state is stored in [ESTADOS OT PANEL] under the tile's number) and the tile takes its name.
+    ''' </summary>
+    <Fact>
+    Public Sub ElClicDerechoEnUnaCasillaDelPanelLeAsignaUnEstado()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [ESTADOS OT] (EO) VALUES ('EN CHAPA')")
+        Dim Estado = CInt(SesionDePrueba.Consultar("SELECT ID_EO FROM [ESTADOS OT] WHERE EO='EN CHAPA'").Rows(0)(0))
+        Dim f = LanraTro.My.MyProject.Forms.PanelOT
+        f.Show()
+        Using d As New EnDialogo(Of CustomizarItemPanelOt)(Sub(c)
+                                                               c.GridLookUpEditEO.EditValue = Estado.ToString()
+                                                               Pulsar(c.BOTONERA, "(F11) Guardar y Cerrar")
+                                                           End Sub)
+            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.btn05, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        End Using
+        Assert.Equal(Estado, CInt(SesionDePrueba.Consultar("SELECT ID_EO FROM [ESTADOS OT PANEL] WHERE INDICE=5").Rows(0)(0)))
+        Assert.Equal(1, CInt(SesionDePrueba.Consultar("SELECT ID_EO FROM [ESTADOS OT PANEL] WHERE INDICE=1").Rows(0)(0)))
+        Assert.Equal("EN CHAPA", f.tit05.Text)
+        f.Dispose()
+    End Sub
+
+    ''' <summary>Workshop staff: the list opens a stored worker and F11 stores the new rate.</summary>
+    <Fact>
+    Public Sub UnOperarioGuardadoCambiaSuValorHora()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [ESPECIALIDADES] (ES) VALUES ('CHAPISTA'); INSERT INTO [OPERARIOS] (ID_ES, ID_UT, OPERARIO, VALOR_UNIDAD, VIGENTE_B) SELECT MAX(ID_ES), 1, 'PEREZ JUAN', 1500, 1 FROM [ESPECIALIDADES]")
+        Dim Id = CInt(SesionDePrueba.Consultar("SELECT ID_OPERARIO FROM [OPERARIOS] WHERE OPERARIO='PEREZ JUAN'").Rows(0)(0))
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.ModoAddSimple = False
+            USR_VariablesGlobalesProyecto.IdRegistroActual = Id.ToString()
+            Dim f = LanraTro.My.MyProject.Forms.AbmOperarios
+            f.Show()
+            f.txtValorUnidad.EditValue = 1800D
+            Pulsar(f.BOTONERA, "(F11) Guardar y Cerrar")
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal(1800D, CDec(SesionDePrueba.Consultar("SELECT VALOR_UNIDAD FROM [OPERARIOS] WHERE ID_OPERARIO=@p0", Id).Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Online proformas: a downloaded request opened from its list is marked as quoted.</summary>
+    <Fact>
+    Public Sub UnaProformaDescargadaSeMarcaPresupuestada()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [PROFORMAS] (ID_PRO, FECHA_PRO, FECHA_RECEP, REFERENCIA, PATENTE, INTERESADO, SEGURO, PRESUPUESTADA) VALUES (77, NOW(), NOW(), 'PRO-X-0001-00000077', 'AAA111', 'GOMEZ ANA', 'SEGURO PRE', 0)")
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.IdRegistroActual = "77"
+            Dim f = LanraTro.My.MyProject.Forms.Proformas
+            f.Show()
+            Assert.Equal("GOMEZ ANA", f.txtInteresado.Text)
+            f.CheckEditPRESUPUESTADA.Checked = True
+            Pulsar(f.BOTONERA, "(F11) Guardar y Cerrar")
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal(1, CInt(SesionDePrueba.Consultar("SELECT PRESUPUESTADA FROM [PROFORMAS] WHERE ID_PRO=77").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>Parts follow-up: merchandise in transit opens on the pending parts (its first option).</summary>
+    <Fact>
+    Public Sub LaMercaderiaEnTransitoMuestraLosRepuestosPendientes()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [MET] (ID_ARTICULO, CANT_PEDIDA, CANT_RECIBIDA, CUMPLIDO_B, FECHA_PED, PLAZO_ENTREGA, REFERENCIA) VALUES " &
+                                 "(2, 4, 0, 0, CURDATE(), CURDATE(), 'OTC-X-0001-00000009'), (4, 1, 1, 1, CURDATE(), CURDATE(), 'OTC-X-0001-00000009')")
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.MercaderiaEnTransito
+            f.Show()
+            Assert.Empty(r.Textos)
+            Assert.Equal(0, f.RadioGroupMET.SelectedIndex)
+            Assert.Equal(4D, CDec(f.GridViewITEMS.GetRowCellValue(0, "CANT_PEDIDA")))
+            Assert.False(f.GridViewITEMS.IsValidRowHandle(1))
+            f.Dispose()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Appointments: the panel loads the branch's appointments and one deleted there leaves the
+    ''' table through the adapter's SqlCommandBuilder commands.
+    ''' </summary>
+    <Fact>
+    Public Sub UnTurnoBorradoEnElPanelSaleDeLaTabla()
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.msCalendarioUsuario = 0
+        SesionDePrueba.Consultar("INSERT INTO [Appointments] (Type, StartDate, EndDate, AllDay, Subject, Location, Status, Label, USUARIO, ID_VEHICULO, ID_PRE, PAÑOS, PATENTE) VALUES " &
+                                 "(0, DATE_ADD(CURDATE(), INTERVAL 1 DAY), DATE_ADD(CURDATE(), INTERVAL 1 DAY), 0, 'AAA111 - Paño/s: 2', 'Turno Taller Directo', 0, 0, 'SUPERVISOR', 0, 0, 2, 'AAA111')")
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.PanelTurnos
+            f.Show()
+            Assert.Equal(1, f.SchedulerStorage1.Appointments.Count)
+            f.SchedulerStorage1.Appointments.Items(0).Delete()
+            Assert.Empty(r.Textos)
+            f.Dispose()
+        End Using
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT UniqueID FROM [Appointments]").Rows.Count)
     End Sub
 End Class

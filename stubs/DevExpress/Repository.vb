@@ -119,22 +119,16 @@ Namespace DevExpress.XtraEditors.Repository
             RaiseEvent Click(sender, e)
         End Sub
 
-        Private mLoading As Integer
+        ''' <summary>Between BeginInit and EndInit (the designer's InitializeComponent) an editor
+        ''' takes its EditValue without raising its change events.</summary>
+        Friend Initializing As Boolean
 
-        ''' <summary>True between BeginInit and EndInit (the designer's setup): the editor raises
-        ''' no change events for the values set then.</summary>
-        Public ReadOnly Property IsLoading As Boolean
-            Get
-                Return mLoading > 0
-            End Get
-        End Property
-
-        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-            mLoading += 1
+        Public Overridable Sub BeginInit() Implements ISupportInitialize.BeginInit
+            Initializing = True
         End Sub
 
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            If mLoading > 0 Then mLoading -= 1
+            Initializing = False
             OnPropertiesChanged()
         End Sub
     End Class
@@ -174,6 +168,16 @@ Namespace DevExpress.XtraEditors.Repository
         Private mPasswordChar As Char
 
         Public ReadOnly Property Mask As New MaskProperties
+
+        ''' <summary>Mask.EditMask under its short name.</summary>
+        Public Property EditMask As String
+            Get
+                Return Mask.EditMask
+            End Get
+            Set(value As String)
+                Mask.EditMask = value
+            End Set
+        End Property
 
         Public Property MaxLength As Integer
             Get
@@ -360,6 +364,19 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property IsFloatValue As Boolean = True
         Public Property Increment As Decimal = 1D
 
+        Private ReadOnly mBotonSpin As New EditorButton()
+
+        ''' <summary>A spin editor made in code has its spin button; a designer's initialisation
+        ''' (BeginInit) sets its own buttons instead.</summary>
+        Public Sub New()
+            Buttons.Add(mBotonSpin)
+        End Sub
+
+        Public Overrides Sub BeginInit()
+            MyBase.BeginInit()
+            If Buttons.Count = 1 AndAlso Buttons(0) Is mBotonSpin Then Buttons.Clear()
+        End Sub
+
         Public Overrides Function CreateEditor() As BaseEdit
             Return New SpinEdit(Me)
         End Function
@@ -392,9 +409,36 @@ Namespace DevExpress.XtraEditors.Repository
         Private mDataSource As Object
         Private mView As GridView
 
-        Public Property DisplayMember As String = ""
-        Public Property ValueMember As String = ""
+        Private mDisplayMember As String = ""
+        Private mValueMember As String = ""
         Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
+
+        ''' <summary>A lookup editor's null value shows "[EditValue is null]" until NullText is set
+        ''' (the program takes a text starting with "[" for no choice).</summary>
+        Public Sub New()
+            NullText = "[EditValue is null]"
+        End Sub
+
+        ''' <summary>The editor shows its value anew when the members change, as with DataSource.</summary>
+        Public Property DisplayMember As String
+            Get
+                Return mDisplayMember
+            End Get
+            Set(value As String)
+                mDisplayMember = If(value, "")
+                OnPropertiesChanged()
+            End Set
+        End Property
+
+        Public Property ValueMember As String
+            Get
+                Return mValueMember
+            End Get
+            Set(value As String)
+                mValueMember = If(value, "")
+                OnPropertiesChanged()
+            End Set
+        End Property
 
         Public Property DataSource As Object
             Get
@@ -432,8 +476,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return Nothing
         End Function
 
-        ''' <summary>The DisplayMember text of the row whose ValueMember equals value; a value with
-        ''' no row shows NullText when it is empty, else itself.</summary>
+        ''' <summary>The DisplayMember text of the row whose ValueMember equals value, or Nothing.</summary>
         Public Function GetDisplayValueByKeyValue(value As Object) As Object
             Dim row = GetRowByKeyValue(value)
             If row Is Nothing Then Return Nothing

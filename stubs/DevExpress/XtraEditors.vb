@@ -206,9 +206,8 @@ Namespace DevExpress.XtraEditors
                 If show Then UpdateDisplay()
                 Return True
             End If
-            If mProperties.IsLoading Then
-                mEditValue = value
-                If show Then UpdateDisplay()
+            If mProperties.Initializing Then
+                LoadEditValue(value)
                 Return True
             End If
             Dim e As New ChangingEventArgs(mEditValue, value)
@@ -1454,9 +1453,23 @@ Namespace DevExpress.XtraEditors
             Return True
         End Function
 
+        ''' <summary>The editor's text: a value that is not in its list gives no text (a grid cell
+        ''' shows NullText for it).</summary>
         Protected Overrides Function FormatValue(value As Object, forEditing As Boolean) As String
+            If value IsNot Nothing AndAlso Not IsDBNull(value) AndAlso Properties.DataSource IsNot Nothing AndAlso Properties.ValueMember <> "" AndAlso Properties.GetRowByKeyValue(value) Is Nothing Then Return ""
             Return Properties.GetDisplayText(value)
         End Function
+
+        ''' <summary>The text shown for the value; set, it is the value (a key shows its row's
+        ''' text).</summary>
+        Public Overrides Property Text As String
+            Get
+                Return FormatValue(EditValue, False)
+            End Get
+            Set(value As String)
+                EditValue = value
+            End Set
+        End Property
 
         ''' <summary>The data row (DataRowView) of the current value, or Nothing.</summary>
         Public Function GetSelectedDataRow() As Object
