@@ -185,6 +185,77 @@ Public Class StockTests
     End Sub
 
     <Fact>
+    Public Sub LosTablerosAbrenLaPantallaDeCadaBotonYUnComprobanteAbandonadoNoQueda()
+        SesionDePrueba.Iniciar()
+        Dim Antes = SesionDePrueba.Consultar("SELECT * FROM [CS]").Rows.Count
+        Dim Titulos As New List(Of String)
+        Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of ComprobantesStock)(
+                Sub(c)
+                    Titulos.Add(c.Text)
+                    Pulsar(c.BOTONERA, "(F12) Salir")
+                End Sub)
+            Dim p = Formularios.PanelStock
+            p.Show()
+            p.SimpleButton1.PerformClick()
+            p.SimpleButton13.PerformClick()
+            p.Dispose()
+            Assert.False(d.Quedo)
+        End Using
+        Assert.Equal({"Ingreso de Stock - NUEVO", "Egreso de Stock - NUEVO"}, Titulos)
+        Assert.Equal(Antes, SesionDePrueba.Consultar("SELECT * FROM [CS]").Rows.Count)
+
+        ' Compras' "Consulta Comprobantes" is the ribbon's, for purchases.
+        Dim Proveedor As Boolean
+        Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of ConsultaComprobantes2)(Sub(c) Proveedor = USR_VariablesGlobalesProyecto.EsProveedor)
+            Dim p = Formularios.PanelCompras
+            p.Show()
+            p.btnPresupuestos.PerformClick()
+            p.Dispose()
+            Assert.Equal(1, d.Veces)
+        End Using
+        Assert.True(Proveedor)
+    End Sub
+
+    <Fact>
+    Public Sub UnDepositoSeModificaYSeEliminaDesdeSuListaYSigueHabilitado()
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.PIDC = "527A3B02"
+        USR_VariablesGlobalesProyecto.PIDS = "03A2"
+        Dim Modificado = NuevoDeposito("D91")
+        Dim Borrado = NuevoDeposito("D92")
+        ' The tree's "Depósitos".
+        USR_VariablesGlobalesProyecto.VistaSQL = "SELECT * FROM [VISTA DEPOSITOS] ORDER BY CODIGO"
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        USR_VariablesGlobalesProyecto.FiltrosGrilla = False
+        USR_VariablesGlobalesProyecto.NombreTablaGrillaPanel = "Depósitos"
+        Dim g = Formularios.GrillaPanel
+        Try
+            Using r As New RespuestasDeMensajes(DialogResult.OK)
+                g.Show()
+                g.GridView1.FocusedRowHandle = g.GridView1.LocateByValue("CODIGO", "D91")
+                Using d As New AlAbrirse(Of AbmDepositos)(
+                        Sub(a)
+                            a.txtNombre.Text = "DEPOSITO SUR"
+                            a.BOTONERA.PerformClick(a.BOTONERA.Properties.Buttons(0))
+                        End Sub)
+                    GetType(GrillaPanel).GetMethod("GESTIONAR_REGISTRO", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, Nothing)
+                    Assert.Equal(1, d.Veces)
+                    Assert.False(d.Quedo)
+                End Using
+                g.GridView1.FocusedRowHandle = g.GridView1.LocateByValue("CODIGO", "D92")
+                g.ELIMINAR_FILA_ACTIVA()
+                ' The program has no integrity check of its own for warehouses and says so.
+                Assert.Equal({"Desea eliminar el registro D92 ?", "Falta control de integridad...."}, r.Textos)
+            End Using
+        Finally
+            g.Dispose()
+        End Try
+        ' AbmDepositos saves its check box as CInt(Checked), -1; the warehouse stays in the lists of enabled ones.
+        Assert.Equal("DEPOSITO SUR", SesionDePrueba.Consultar("SELECT DEPOSITO FROM [VISTA DEPOSITOS HABILITADOS] WHERE ID_DEPOSITO=@p0", Modificado).Rows(0)(0))
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [DEPOSITOS] WHERE ID_DEPOSITO=@p0", Borrado).Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub IngresoYEgresoDeStockMuevenLaExistenciaYElKardexDelDeposito()
         SesionDePrueba.Iniciar()
         Dim Dep = NuevoDeposito("D01")
