@@ -422,6 +422,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private ReadOnly mColumnErrors As New Dictionary(Of GridColumn, String)
         Private mNewRow As Object
         Private mRowModified As Boolean
+        Private mValidatingRow As Boolean
 
         Public Sub New()
             Columns = New GridColumnCollection(Me)
@@ -869,12 +870,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         ''' <summary>Moves the focus without validation and raises FocusedRowChanged.</summary>
-        Friend Sub SetFocusedRowCore(value As Integer)
+        Friend Sub SetFocusedRowCore(value As Integer, Optional raiseChanged As Boolean = True)
             Dim prev = mFocusedRowHandle
             mFocusedRowHandle = value
             mColumnErrors.Clear()
             OnFocusedRowMoved()
-            If prev <> value Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+            If prev <> value AndAlso raiseChanged Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+        End Sub
+
+        ''' <summary>Raises FocusedRowChanged for the row focused since fromHandle.</summary>
+        Friend Sub RaiseFocusedRowChanged(fromHandle As Integer)
+            If fromHandle <> mFocusedRowHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(fromHandle, mFocusedRowHandle))
         End Sub
 
         ''' <summary>Shows the focus where FocusedRowHandle / FocusedColumn now point.</summary>
@@ -1104,12 +1110,17 @@ Namespace DevExpress.XtraGrid.Views.Base
                 mRowModified = False
                 Return True
             End If
+            ' A ValidateRow handler that saves the row itself (UpdateCurrentRow) is not validated again.
+            If mValidatingRow Then Return True
             Dim ve As New ValidateRowEventArgs(h, item)
             Try
+                mValidatingRow = True
                 RaiseEvent ValidateRow(Me, ve)
             Catch ex As Exception
                 ve.Valid = False
                 ve.ErrorText = ex.Message
+            Finally
+                mValidatingRow = False
             End Try
             If ve.Valid Then
                 Try
@@ -1380,10 +1391,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             mEditorModified = False
             If TypeOf ed Is PopupBaseEdit Then DirectCast(ed, PopupBaseEdit).ClosePopup()
             RemoveEditor(ed)
-            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
             If mEditorLookup IsNot Nothing AndAlso mEditorLookup.DataSource IsNot mEditorLookupSource Then mEditorLookup.DataSource = mEditorLookupSource
             mEditorLookup = Nothing
             mEditorLookupSource = Nothing
+            RaiseEvent HiddenEditor(Me, EventArgs.Empty)
         End Sub
 
         ' ---------------- layout ----------------

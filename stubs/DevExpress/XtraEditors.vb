@@ -42,6 +42,20 @@ Namespace DevExpress.XtraEditors
 
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
+
+        ''' <summary>True while Load runs; Loaded follows it (the grids bound in Load initialize then).</summary>
+        Friend Property Loading As Boolean
+        Friend Event Loaded As EventHandler
+
+        Protected Overrides Sub OnLoad(e As EventArgs)
+            Loading = True
+            Try
+                MyBase.OnLoad(e)
+            Finally
+                Loading = False
+            End Try
+            RaiseEvent Loaded(Me, EventArgs.Empty)
+        End Sub
     End Class
 
     ''' <summary>Shows a message box and returns the user's answer.</summary>
@@ -192,6 +206,10 @@ Namespace DevExpress.XtraEditors
                 If show Then UpdateDisplay()
                 Return True
             End If
+            If mProperties.Initializing Then
+                LoadEditValue(value)
+                Return True
+            End If
             Dim e As New ChangingEventArgs(mEditValue, value)
             OnEditValueChanging(e)
             If e.Cancel Then
@@ -233,13 +251,11 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Protected Overridable Sub OnEditValueChanging(e As ChangingEventArgs)
-            If mProperties.IsLoading Then Return
             RaiseEvent EditValueChanging(Me, e)
             mProperties.RaiseEditValueChanging(Me, e)
         End Sub
 
         Protected Overridable Sub OnEditValueChanged(e As EventArgs)
-            If mProperties.IsLoading Then Return
             RaiseEvent EditValueChanged(Me, e)
             mProperties.RaiseEditValueChanged(Me, e)
         End Sub
@@ -549,7 +565,9 @@ Namespace DevExpress.XtraEditors
             If forEditing AndAlso TypeOf value Is String Then Return DirectCast(value, String)
             Dim f = If(forEditing, Properties.EditFormat, Properties.DisplayFormat)
             If f.FormatType <> FormatType.None AndAlso f.FormatString <> "" Then Return f.GetDisplayText(value)
-            If IsNumericMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable Then
+            ' Unfocused, the mask formats the text only when UseMaskAsDisplayFormat says so (a year
+            ' under "n0" reads 2026, not 2.026).
+            If IsNumericMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable AndAlso (forEditing OrElse Properties.Mask.UseMaskAsDisplayFormat) Then
                 Return New FormatInfo With {.FormatType = FormatType.Numeric, .FormatString = Properties.Mask.EditMask}.GetDisplayText(value)
             End If
             If IsDateMask AndAlso Properties.Mask.EditMask <> "" AndAlso TypeOf value Is Date Then
@@ -1437,7 +1455,10 @@ Namespace DevExpress.XtraEditors
             Return True
         End Function
 
+        ''' <summary>The editor's text: a value that is not in its list gives no text (a grid cell
+        ''' shows NullText for it).</summary>
         Protected Overrides Function FormatValue(value As Object, forEditing As Boolean) As String
+            If value IsNot Nothing AndAlso Not IsDBNull(value) AndAlso Properties.DataSource IsNot Nothing AndAlso Properties.ValueMember <> "" AndAlso Properties.GetRowByKeyValue(value) Is Nothing Then Return ""
             Return Properties.GetDisplayText(value)
         End Function
 
@@ -1832,6 +1853,9 @@ Namespace DevExpress.XtraEditors
                     mPanel.Controls.Add(rb, If(horizontal, i, 0), If(horizontal, 0, i))
                 Next
                 mPanel.ResumeLayout()
+                ' The item whose value is the editor's is the selected one: with no value set, the
+                ' first item that has none (the designer's items have none).
+                If mSelectedIndex < 0 Then mSelectedIndex = Enumerable.Range(0, items.Count).Where(Function(i) Object.Equals(items(i).Value, EditValue)).DefaultIfEmpty(-1).First()
                 UpdateDisplay()
             End If
             ApplyAppearance(mPanel)
@@ -1949,8 +1973,15 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A track bar editor; the value is the bar's position.</summary>
     Public Class TrackBarControl
         Inherits BaseEdit
+        Implements System.ComponentModel.ISupportInitialize
 
         Private ReadOnly mBar As TrackBar
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Public Sub New()
             Me.New(Nothing)

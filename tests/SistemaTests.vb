@@ -1,0 +1,263 @@
+Imports LanraTro
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' The administration of the system (the start's config.ini, the backup, the licence, the session
+''' time mark, system parameters, users, branches and simple tables), through PantallaPrincipal and
+''' the screens its menu opens.
+''' </summary>
+Public Class SistemaTests
+    Implements IDisposable
+
+    Private ReadOnly carpeta As String = Path.Combine(Path.GetTempPath(), "sistema-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(carpeta)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(carpeta, True)
+    End Sub
+
+    <Fact>
+    Public Sub ElBackupDejaElVolcadoEnPathBKPYAnotaElHistorico()
+        SesionDePrueba.Iniciar()
+        Dim Antes As Integer = SesionDePrueba.Consultar("SELECT ID_HA FROM [HISTORICO BKP]").Rows.Count
+        Dim pp As New PantallaPrincipal()
+
+        USR_VariablesGlobalesProyecto.PathBKP = carpeta & "/"
+        Using r As New RespuestasDeMensajes()
+            pp.btnBACKUP.PerformClick()
+            Assert.Equal({"El backup se realizó correctamente."}, r.Textos)
+        End Using
+        Dim Volcados = Directory.GetFiles(carpeta, "LANRATRO_*.bak")
+        Assert.Single(Volcados)
+        Assert.Contains("CREATE TABLE", File.ReadAllText(Volcados(0)))
+        Assert.Equal(Antes + 1, SesionDePrueba.Consultar("SELECT ID_HA FROM [HISTORICO BKP]").Rows.Count)
+
+        ' A folder the server cannot write to: the error is shown and no backup is recorded.
+        USR_VariablesGlobalesProyecto.PathBKP = Path.Combine(carpeta, "no-existe") & "/"
+        Using r As New RespuestasDeMensajes()
+            pp.btnBACKUP.PerformClick()
+            Assert.Equal(2, r.Textos.Count)
+            Assert.StartsWith("BACKUP_RESTORE_SQL", r.Textos(0))
+            Assert.Equal("El backup no se pudo realizar.", r.Textos(1))
+        End Using
+        Assert.Equal(Antes + 1, SesionDePrueba.Consultar("SELECT ID_HA FROM [HISTORICO BKP]").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LaActivacionSinServidorDeLicenciasSeRechazaYElProgramaSigueSinLicencia()
+        SesionDePrueba.Iniciar()
+        ' A local port where no licence server listens, as run.sh's config.ini names it.
+        KRN_MySQL.CadenaConexionMySQL = "Server=127.0.0.1;Port=3309;Database=" & KRN_MySQL.BaseMySQL & ";Uid=" & KRN_MySQL.UserMySQL &
+            ";Pwd=" & KRN_MySQL.PassMySQL & ";Connect Timeout=" & KRN_MySQL.TimeOutMySQL & ";"
+        Dim Ini As New LanraTro.KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")
+        Dim Clave As String = Ini.GetString("CONFIG", "Key", "?")
+        Dim pp As New PantallaPrincipal()
+
+        ' The ribbon item shows the dialog modally: a timer of this thread fills it in and
+        ' activates, as the user does, once it is on screen.
+        Dim Activado As Boolean = False
+        Using r As New RespuestasDeMensajes(), Reloj As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler Reloj.Tick, Sub(s, e)
+                                       Dim f = Application.OpenForms.OfType(Of RegistroLicencias)().FirstOrDefault(Function(x) x.Visible)
+                                       If Activado OrElse f Is Nothing Then Exit Sub
+                                       Activado = True
+                                       f.txtEMAIL.Text = "taller@example.com"
+                                       f.txtCodRegistro.Text = "123456"
+                                       f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F11) Activar y Cerrar"))
+                                   End Sub
+            Reloj.Start()
+            pp.RegistroLicencia.PerformClick()
+            Assert.True(Activado)
+            Assert.Equal({"Hay problemas de conexión con internet, verifique dicha conexión e inténtelo nuevamente.",
+                          "Hay problemas de conexión con internet, verifique dicha conexión e inténtelo nuevamente."}, r.Textos)
+        End Using
+        Assert.Equal(Clave, Ini.GetString("CONFIG", "Key", "?"))
+        Assert.True(USR_VariablesGlobalesProyecto.mbPiracy)
+
+        ' The hourly re-check (TimerLICENCIA) runs CONTROL_LICENCIA on the 3600th second only.
+        pp.ToolStripStatusLicencia.Text = "?"
+        USR_VariablesGlobalesProyecto.IntervaloSegundosLicencia = 0
+        For i As Integer = 1 To 3599
+            pp.TimerLICENCIA_Tick(Nothing, EventArgs.Empty)
+        Next
+        Assert.Equal("?", pp.ToolStripStatusLicencia.Text)
+        pp.TimerLICENCIA_Tick(Nothing, EventArgs.Empty)
+        Assert.Equal("Licencia: sin activar", pp.ToolStripStatusLicencia.Text)
+        Assert.True(USR_VariablesGlobalesProyecto.mbPiracy)
+        Assert.True(pp.RibbonPageGroup1.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub LaMarcaDeSesionSeRenuevaCadaRTASYLasConexionesAbandonadasSeBorran()
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.IDPC = "PUESTO-" & Guid.NewGuid().ToString("N")
+        USR_VariablesGlobalesProyecto.NroGUID = USR_VariablesGlobalesProyecto.IDPC
+        USR_VariablesGlobalesProyecto.RefreshTAS = 1
+        USR_VariablesGlobalesProyecto.MinutosTAS = 2
+        Dim Viejo As Date = Now.AddMinutes(-10)
+        Dim Alta As String = "INSERT INTO [CONEXIONES] (USUARIO, UID, APPN, FECHA_INGRESO, TAS) VALUES ('SUPERVISOR', @p0, 'LanraTro', @p1, @p1)"
+        SesionDePrueba.Consultar(Alta, USR_VariablesGlobalesProyecto.IDPC, Viejo)
+        SesionDePrueba.Consultar(Alta, "OTRO-ABANDONADO", Viejo)
+        SesionDePrueba.Consultar(Alta, "OTRO-ACTIVO", Now)
+        Dim pp As New PantallaPrincipal()
+        Dim Marca = Function(Uid As String) SesionDePrueba.Consultar("SELECT TAS FROM [CONEXIONES] WHERE UID=@p0", Uid)
+
+        For i As Integer = 1 To 59
+            pp.TimerTAS_Tick(Nothing, EventArgs.Empty)
+        Next
+        Assert.Equal(2, Marca("OTRO-ABANDONADO").Rows.Count + Marca("OTRO-ACTIVO").Rows.Count)
+        Assert.True(CDate(Marca(USR_VariablesGlobalesProyecto.IDPC).Rows(0)(0)) < Now.AddMinutes(-5))
+
+        pp.TimerTAS_Tick(Nothing, EventArgs.Empty)
+        Assert.True(CDate(Marca(USR_VariablesGlobalesProyecto.IDPC).Rows(0)(0)) > Now.AddMinutes(-1))
+        Assert.Equal(0, Marca("OTRO-ABANDONADO").Rows.Count)
+        Assert.Equal(1, Marca("OTRO-ACTIVO").Rows.Count)
+    End Sub
+    ''' <summary>Types a value into a cell of the focused row, as the user does: editor, then leave.</summary>
+    Private Shared Sub Cargar(ByVal Vista As GridView, ByVal Campo As String, ByVal Valor As Object)
+        Vista.FocusedColumn = Vista.Columns(Campo)
+        Vista.ShowEditor()
+        Vista.ActiveEditor.EditValue = Valor
+        Assert.True(Vista.CloseEditor())
+    End Sub
+
+    <Fact>
+    Public Sub UnParametroDelSistemaSeGuardaAlDejarSuFila()
+        SesionDePrueba.Iniciar()
+        Dim f = LanraTro.My.MyProject.Forms.ParametrosSistema
+        Using r As New RespuestasDeMensajes()
+            f.Show()
+            f.ComboBoxEditTP.SelectedIndex = f.ComboBoxEditTP.Properties.Items.IndexOf("EMPRESA")
+            Dim v = f.GridViewPARAMETROS
+            v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetRowCellValue(i, "CODIGO").ToString = "LN3")
+            Cargar(v, "VALOR", "Responsable Inscripto - IIBB exento")
+            Assert.True(v.UpdateCurrentRow())
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal("Responsable Inscripto - IIBB exento", USR_SQL.PARAMETRO_SISTEMA("LN3"))
+        f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F12) Salir"))
+    End Sub
+
+    <Fact>
+    Public Sub UnUsuarioNuevoEntraConSuClaveYSuAliasNoSeRepite()
+        SesionDePrueba.Iniciar()
+        Dim Alta = Function(Nombre As String, Alias_ As String)
+                       USR_VariablesGlobalesProyecto.ModoAddSimple = True
+                       USR_VariablesGlobalesProyecto.IdRegistroActual = 0
+                       Dim f = New AbmUsuarios()
+                       f.Show()
+                       f.txtUsuario.Text = Nombre
+                       f.txtAlias.Text = Alias_
+                       f.txtClave.Text = "mostrador"
+                       f.GridLookUpEditPERFILES.EditValue = 1
+                       f.GridLookUpEditSUCURSALES.EditValue = 1
+                       f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F11) Guardar y Cerrar"))
+                       Return f
+                   End Function
+        Using r As New RespuestasDeMensajes()
+            Assert.True(Alta("Mostrador", "MOSTRADOR").IsDisposed)
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.True(LoginForm.VALIDAR_USUARIO("MOSTRADOR", "mostrador"))
+        Assert.Equal("Mostrador", USR_VariablesGlobalesProyecto.msUsuarioCompleto)
+        Assert.Equal("SUPERVISOR", USR_VariablesGlobalesProyecto.msPerfilUsuario)
+        Assert.Equal("Casa Central", USR_VariablesGlobalesProyecto.msSucursalUsuario)
+
+        ' The alias is the login: a second user with it is refused and the form stays open.
+        Using r As New RespuestasDeMensajes()
+            Dim Otro = Alta("Otro Mostrador", "MOSTRADOR")
+            Assert.False(Otro.IsDisposed)
+            Assert.Equal({"El registro ya fué ingresado en el sistema ..."}, r.Textos)
+            Otro.BOTONERA.PerformClick(Otro.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F12) Salir"))
+        End Using
+        Assert.Equal(1, SesionDePrueba.Consultar("SELECT ID_USUARIO FROM [USUARIOS] WHERE ALIAS='MOSTRADOR'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub UnaTablaSimpleAgregaSinRepetirYBorraLaFila()
+        SesionDePrueba.Iniciar()
+        ' What the tree's "Provincias" sets before MOSTRAR_FORM docks the screen.
+        USR_VariablesGlobalesProyecto.ModoEdicionSimple = True
+        USR_VariablesGlobalesProyecto.TablaSimple = "[PROVINCIAS]"
+        USR_VariablesGlobalesProyecto.NombreColSimpleID = "ID_PROVINCIA"
+        USR_VariablesGlobalesProyecto.NombreColSimple = "PROVINCIA"
+        USR_VariablesGlobalesProyecto.DescripcionTablaSimple = "Provincias"
+        USR_VariablesGlobalesProyecto.TituloColSimple = "Provincias"
+        Dim f As New TablasSimples()
+        Dim v = f.GridViewTABLA
+        Dim Filas = Function() SesionDePrueba.Consultar("SELECT ID_PROVINCIA FROM [PROVINCIAS] WHERE PROVINCIA='TIERRA DEL FUEGO'").Rows.Count
+        Using r As New RespuestasDeMensajes()
+            f.Show()
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "PROVINCIA", "TIERRA DEL FUEGO")
+            Assert.True(v.UpdateCurrentRow())
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal(1, Filas())
+
+        Using r As New RespuestasDeMensajes()
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "PROVINCIA", "TIERRA DEL FUEGO")
+            Assert.False(v.UpdateCurrentRow())
+            Assert.Equal({"El registro ya se encuentra ingresado, debe verificar dicha información."}, r.Textos)
+            v.CancelUpdateCurrentRow()
+        End Using
+        Assert.Equal(1, Filas())
+
+        Using r As New RespuestasDeMensajes(DialogResult.OK)
+            v.FocusedRowHandle = Enumerable.Range(0, v.RowCount).First(Function(i) v.GetRowCellValue(i, "PROVINCIA").ToString = "TIERRA DEL FUEGO")
+            f.ELIMINAR_FILA_ACTUAL()
+            Assert.Equal({"Desea eliminar el registro [ TIERRA DEL FUEGO ] ?"}, r.Textos)
+        End Using
+        Assert.Equal(0, Filas())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SetearCostoOtSumaLosCostosDeCadaOrden()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [OT] (OBSERVACIONES, COSTOS) VALUES ('COSTOS G1', 0)")
+        Dim Ot As Integer = CInt(SesionDePrueba.Consultar("SELECT ID_OT FROM [OT] WHERE OBSERVACIONES='COSTOS G1'").Rows(0)(0))
+        SesionDePrueba.Consultar("INSERT INTO [OT-COSTOS] (ID_OT, DESCRIPCION, IMPORTE) VALUES (@p0, 'PINTURA', 1234.5), (@p0, 'MASILLA', 10.25)", Ot)
+
+        Using r As New RespuestasDeMensajes()
+            USR_SQL.SETEAR_COSTOS_OT()
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal(1244.75D, CDec(SesionDePrueba.Consultar("SELECT COSTOS FROM [OT] WHERE ID_OT=@p0", Ot).Rows(0)(0)))
+    End Sub
+    <Fact>
+    Public Sub UnCAIDeLaEmpresaSeGuardaSoloConUnRangoValido()
+        SesionDePrueba.Iniciar()
+        ' PantallaPrincipal_Load reads the company's CUIT; the CAIs are kept under it.
+        USR_VariablesGlobalesProyecto.msCuitEmpresa = USR_SQL.PARAMETRO_SISTEMA("CUIT")
+        Dim f As New EmpresasCAI()
+        Dim v = f.GridViewCAI
+        Using r As New RespuestasDeMensajes()
+            f.Show()
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "CAI", "61234567890123")
+            Cargar(v, "TIPO", "FC")
+            Cargar(v, "LETRA", "A")
+            Cargar(v, "TALONARIO", "0002")
+            Cargar(v, "DESDE", "00000100")
+            Cargar(v, "HASTA", "00000050")
+            Cargar(v, "VENCIMIENTO", Today.AddMonths(6))
+            Assert.False(v.UpdateCurrentRow())
+            Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_PC FROM [EMPRESAS-CAI] WHERE CAI='61234567890123'").Rows.Count)
+
+            Cargar(v, "HASTA", "00000500")
+            Assert.True(v.UpdateCurrentRow())
+        End Using
+        Dim Cai = SesionDePrueba.Consultar("SELECT DESDE, HASTA, TALONARIO, REFERENCIA FROM [EMPRESAS-CAI] WHERE CAI='61234567890123'")
+        Assert.Equal(1, Cai.Rows.Count)
+        Assert.Equal(100, CInt(Cai.Rows(0)("DESDE")))
+        Assert.Equal(500, CInt(Cai.Rows(0)("HASTA")))
+        Assert.Equal(2, CInt(Cai.Rows(0)("TALONARIO")))
+        Assert.Equal(USR_VariablesGlobalesProyecto.msCuitEmpresa, Cai.Rows(0)("REFERENCIA").ToString)
+        f.Close()
+    End Sub
+End Class

@@ -1,0 +1,516 @@
+Imports LanraTro
+Imports DevExpress.XtraGrid.Views.Grid
+
+''' <summary>
+''' Receipts, payment orders, debit and credit advices, compensation, voucher cancellation and
+''' query, balances, cash, banks, cheques, accounts and the dollar rate (the treasury jobs).
+''' </summary>
+Public Class TesoreriaTests
+
+    ''' <summary>The session, with the workstation values LoginAccess reads from config.ini (the locks carry them).</summary>
+    Private Shared Sub Iniciar()
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.PIDC = "527A3B02"
+        USR_VariablesGlobalesProyecto.PIDS = "03A2"
+        USR_VariablesGlobalesProyecto.msPuestoActual = "PRUEBA"
+        USR_VariablesGlobalesProyecto.IDPC = "PRUEBA"
+        ' The program's folder, as the program has it: the runner's base folder comes without the
+        ' final separator (the reports' DSN is PathPRG & "config2K5.dsn").
+        If Not USR_VariablesGlobalesProyecto.PathPRG.EndsWith(IO.Path.DirectorySeparatorChar) Then
+            USR_VariablesGlobalesProyecto.PathPRG &= IO.Path.DirectorySeparatorChar
+        End If
+    End Sub
+
+    ''' <summary>A customer or supplier of the test database, as AbmEntidades stores it.</summary>
+    Private Shared Function NuevaEntidad(ByVal Nombre As String, ByVal Tipo As String) As Integer
+        SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ENTIDAD, TIPO_ENTIDAD, CUIT, ID_COND_IVA, ID_IB, ID_LOCALIDAD, ID_LP, ID_PLAN, ID_RG, ID_VIAJANTE, ACTIVO_B, FECHA_ALTA, MODALIDAD_PAGO) " &
+                                 "VALUES (@p0, @p1, '20-12345678-6', 1, 1, 1, 1, 1, 1, 1, 1, NOW(), '30')", Nombre, Tipo)
+        Return CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD=@p0", Nombre).Rows(0)(0))
+    End Function
+
+    ''' <summary>An open voucher of the entity's current account (DEBE for a customer's debt, HABER for a supplier's).</summary>
+    Private Shared Function NuevoSaldo(ByVal Entidad As Integer, ByVal Referencia As String, ByVal Debe As Decimal, ByVal Haber As Decimal, ByVal Proveedor As Boolean) As Integer
+        SesionDePrueba.Consultar("INSERT INTO [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE, HABER, FECHA_COMPROBANTE, FECHA_VENCIMIENTO, FECHA_PAGO, PROVEEDOR_B, SALDADO_B) " &
+                                 "VALUES (@p0, @p1, @p1, @p1, @p1, @p2, @p3, NOW(), NOW(), NOW(), @p4, 0)", Entidad, Referencia, Debe, Haber, Proveedor)
+        Return CInt(SesionDePrueba.Consultar("SELECT ID_CTACTE FROM [CTACTE] WHERE REFERENCIA=@p0", Referencia).Rows(0)(0))
+    End Function
+
+    ''' <summary>Types a value into a cell of the focused row, as the user does: editor, then leave.</summary>
+    Private Shared Sub Cargar(ByVal Vista As GridView, ByVal Campo As String, ByVal Valor As Object)
+        Vista.FocusedColumn = Vista.Columns(Campo)
+        Vista.ShowEditor()
+        Vista.ActiveEditor.EditValue = Valor
+        Vista.CloseEditor()
+    End Sub
+
+    ''' <summary>Clicks the button of a button bar (BOTONERA) that has this caption.</summary>
+    Private Shared Sub Pulsar(ByVal Botonera As DevExpress.XtraEditors.ButtonEdit, ByVal Texto As String)
+        Botonera.PerformClick(Botonera.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton)().First(Function(b) b.Caption = Texto))
+    End Sub
+
+    ''' <summary>Leaves a field, as the user's Tab does (its LostFocus handlers run; an editor's box is its inner control).</summary>
+    Private Shared Sub Salir(ByVal Campo As Control)
+        Dim Caja = If(Campo.Controls.Count > 0, Campo.Controls(0), Campo)
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Caja, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' A receipt as the ribbon's Recibo issues it: the customer, Aplicar Saldos with every open
+    ''' voucher ticked, one Efectivo value for what is due, then F11 and the printout. Gives the
+    ''' texts of the boxes it showed.
+    ''' </summary>
+    Private Shared Function EmitirRecibo(ByVal Cliente As Integer) As List(Of String)
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = False
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        USR_VariablesGlobalesProyecto.IdRegistroActual = -1
+        Using r As New RespuestasDeMensajes(DialogResult.OK), d As New DialogosDePrueba()
+            d.Al("SaldosRecibos2", Sub(s As SaldosRecibos2)
+                                       For i = 0 To s.GridView6.RowCount - 1
+                                           s.GridView6.FocusedRowHandle = i
+                                           Cargar(s.GridView6, "SELECCION_B", True)
+                                       Next
+                                       s.BOTONERA.PerformClick(s.BOTONERA.Properties.Buttons(0))
+                                   End Sub)
+            d.Al("ReciboEfectivo", Sub(v As ReciboEfectivo) v.BOTONERA.PerformClick(v.BOTONERA.Properties.Buttons(0)))
+            d.Al("Reportes", Sub(p As Form) p.Close())
+
+            Dim f = LanraTro.My.MyProject.Forms.Recibos
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Cliente
+            f.btnAplicarSaldos.PerformClick()
+            Cargar(f.GridViewValores, "ID_TPE", 1)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"SaldosRecibos2", "ReciboEfectivo", "Reportes"}, d.Vistos)
+            Return r.Textos
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ReciboCobraElSaldoDelClienteYLoAsientaEnCaja()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE RECIBO", "Cliente")
+        NuevoSaldo(Cliente, "ADC-X-0001-00000001", 1500D, 0D, False)
+
+        Assert.Equal({"Aliste la impresora para impresión del comprobante."}, EmitirRecibo(Cliente))
+
+        Dim Recibo = SesionDePrueba.Consultar("SELECT NRO_REC, REFERENCIA, TOTAL_REC, ANULADO_B FROM [RECIBOS] WHERE ID_CLIENTE=@p0", Cliente)
+        Assert.Equal(1, Recibo.Rows.Count)
+        Assert.Equal("RC-X-0001-00000001", Recibo.Rows(0)("REFERENCIA"))
+        Assert.Equal(1500D, CDec(Recibo.Rows(0)("TOTAL_REC")))
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT DEBE, HABER, SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0 ORDER BY ID_CTACTE", Cliente)
+        Assert.Equal(2, Cuenta.Rows.Count)
+        Assert.Equal(1500D, CDec(Cuenta.Rows(1)("HABER")))
+        Assert.True(CBool(Cuenta.Rows(0)("SALDADO_B")))
+        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO FROM [MOV CAJAS] WHERE CONCEPTO LIKE 'Cobro Recibo RC-X-0001-00000001%'")
+        Assert.Equal(1500D, CDec(Caja.Rows(0)("INGRESO")))
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [BLOQUEOS] WHERE TABLA='RECIBOS'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AnularReciboDevuelveElSaldoYLaCaja()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE ANULA", "Cliente")
+        NuevoSaldo(Cliente, "ADC-X-0001-00000009", 700D, 0D, False)
+        EmitirRecibo(Cliente)
+        Dim Referencia = CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [RECIBOS] WHERE ID_CLIENTE=@p0", Cliente).Rows(0)(0))
+
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.OK), d As New DialogosDePrueba()
+            d.AlValidar()
+            Dim f = LanraTro.My.MyProject.Forms.AnularREC
+            f.Show()
+            f.txtNroTalonario.Text = Referencia.Substring(5, 4)
+            f.txtNroComprobante.Text = Referencia.Substring(10)
+            Salir(f.txtNroComprobante)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Comprobante anulado correctamente."}, r.Textos)
+            Assert.Equal({"Form:Validación"}, d.Vistos)
+        End Using
+
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT ANULADO_B FROM [RECIBOS] WHERE ID_CLIENTE=@p0", Cliente).Rows(0)(0)))
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Cliente)
+        Assert.Equal(1, Cuenta.Rows.Count)
+        Assert.False(CBool(Cuenta.Rows(0)(0)))
+        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO FROM [MOV CAJAS] WHERE CONCEPTO=@p0", "Anulación " & Referencia)
+        Assert.Equal(700D, CDec(Caja.Rows(0)("EGRESO")))
+    End Sub
+
+    ''' <summary>
+    ''' A payment order as the ribbon's Orden de Pago issues it: the supplier, Aplicar Saldos with
+    ''' every open voucher ticked, one Efectivo value for what is due, then F11 and the printout.
+    ''' </summary>
+    Private Shared Function EmitirOrdenDePago(ByVal Proveedor As Integer) As List(Of String)
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = True
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        USR_VariablesGlobalesProyecto.IdRegistroActual = -1
+        Using r As New RespuestasDeMensajes(DialogResult.OK), d As New DialogosDePrueba()
+            d.Al("SaldosOP2", Sub(s As SaldosOP2)
+                                  For i = 0 To s.GridView6.RowCount - 1
+                                      s.GridView6.FocusedRowHandle = i
+                                      Cargar(s.GridView6, "SELECCION_B", True)
+                                  Next
+                                  s.BOTONERA.PerformClick(s.BOTONERA.Properties.Buttons(0))
+                              End Sub)
+            d.Al("OrdenPagoEfectivo", Sub(v As OrdenPagoEfectivo) v.BOTONERA.PerformClick(v.BOTONERA.Properties.Buttons(0)))
+            d.Al("Reportes", Sub(p As Form) p.Close())
+
+            Dim f = LanraTro.My.MyProject.Forms.OrdenDePago
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Proveedor
+            f.btnAplicarSaldos.PerformClick()
+            Cargar(f.GridViewValores, "ID_TPE", CInt(SesionDePrueba.Consultar("SELECT ID_TPE FROM [TIPOS PAGO ENTIDAD] WHERE TPE='Efectivo' AND RECIBO_B=0").Rows(0)(0)))
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"SaldosOP2", "OrdenPagoEfectivo", "Reportes"}, d.Vistos)
+            Return r.Textos
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub OrdenDePagoCancelaLaDeudaConElProveedorYLaPagaDeCaja()
+        Iniciar()
+        Dim Proveedor = NuevaEntidad("PROVEEDOR PAGO", "Proveedor")
+        NuevoSaldo(Proveedor, "ADP-X-0001-00000001", 0D, 2000D, True)
+
+        Assert.Equal({"Aliste la impresora para impresión del comprobante."}, EmitirOrdenDePago(Proveedor))
+
+        Dim Orden = SesionDePrueba.Consultar("SELECT REFERENCIA, TOTAL_OP FROM [OP] WHERE ID_PROVEEDOR=@p0", Proveedor)
+        Assert.Equal(1, Orden.Rows.Count)
+        Assert.Equal(2000D, CDec(Orden.Rows(0)("TOTAL_OP")))
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT DEBE, SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0 ORDER BY ID_CTACTE", Proveedor)
+        Assert.Equal(2, Cuenta.Rows.Count)
+        Assert.Equal(2000D, CDec(Cuenta.Rows(1)("DEBE")))
+        Assert.True(CBool(Cuenta.Rows(0)("SALDADO_B")))
+        Dim Caja = SesionDePrueba.Consultar("SELECT EGRESO FROM [MOV CAJAS] WHERE CONCEPTO LIKE @p0", "Pago Orden " & CStr(Orden.Rows(0)("REFERENCIA")) & "%")
+        Assert.Equal(2000D, CDec(Caja.Rows(0)("EGRESO")))
+    End Sub
+
+    <Fact>
+    Public Sub AnularOrdenDePagoDevuelveLaDeudaYLaCaja()
+        Iniciar()
+        Dim Proveedor = NuevaEntidad("PROVEEDOR ANULA", "Proveedor")
+        NuevoSaldo(Proveedor, "ADP-X-0001-00000009", 0D, 900D, True)
+        EmitirOrdenDePago(Proveedor)
+        Dim Referencia = CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [OP] WHERE ID_PROVEEDOR=@p0", Proveedor).Rows(0)(0))
+
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.OK), d As New DialogosDePrueba()
+            d.AlValidar()
+            Dim f = LanraTro.My.MyProject.Forms.AnularOP
+            f.Show()
+            f.txtNroTalonario.Text = Referencia.Substring(5, 4)
+            f.txtNroComprobante.Text = Referencia.Substring(10)
+            Salir(f.txtNroComprobante)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Comprobante anulado correctamente."}, r.Textos)
+            Assert.Equal({"Form:Validación"}, d.Vistos)
+        End Using
+
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT ANULADO_B FROM [OP] WHERE ID_PROVEEDOR=@p0", Proveedor).Rows(0)(0)))
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Proveedor)
+        Assert.Equal(1, Cuenta.Rows.Count)
+        Assert.False(CBool(Cuenta.Rows(0)(0)))
+        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO FROM [MOV CAJAS] WHERE CONCEPTO=@p0", "Anulación " & Referencia)
+        Assert.Equal(900D, CDec(Caja.Rows(0)("INGRESO")))
+    End Sub
+
+    ''' <summary>An advice as the ribbon's Aviso de Débito / de Crédito (Ventas or Compras) enters it. Gives its reference.</summary>
+    Private Shared Function EmitirAviso(ByVal Entidad As Integer, ByVal Debito As Boolean, ByVal Proveedor As Boolean, ByVal Importe As Decimal) As String
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.mbAvisoDebito = Debito
+        USR_VariablesGlobalesProyecto.EsProveedor = Proveedor
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.AvisoDebitoCredito
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Entidad
+            f.txtImporte.EditValue = Importe
+            f.txtObservaciones.Text = "AVISO DE PRUEBA"
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Empty(r.Textos)
+            Assert.True(f.IsDisposed OrElse Not f.Visible)
+        End Using
+        Return CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [AVISOS DC] WHERE ID_ENTIDAD=@p0 ORDER BY ID_DC DESC", Entidad).Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub AvisosDeDebitoYCreditoAsientanLaCuentaCorriente()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE AVISO", "Cliente")
+        Dim Proveedor = NuevaEntidad("PROVEEDOR AVISO", "Proveedor")
+
+        Dim Debito = EmitirAviso(Cliente, True, False, 1200D)
+        Dim Credito = EmitirAviso(Cliente, False, False, 200D)
+        Dim Compra = EmitirAviso(Proveedor, True, True, 300D)
+        Assert.StartsWith("ADC-X-0001-", Debito)
+        Assert.StartsWith("ACC-X-0001-", Credito)
+        Assert.StartsWith("ADP-X-0001-", Compra)
+
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT REFERENCIA, DEBE, HABER, PROVEEDOR_B FROM [CTACTE] WHERE ID_ENTIDAD IN (@p0, @p1) ORDER BY ID_CTACTE", Cliente, Proveedor)
+        Assert.Equal({Debito, Credito, Compra}, Cuenta.Rows.Cast(Of DataRow).Select(Function(c) CStr(c("REFERENCIA"))))
+        Assert.Equal({1200D, 0D, 0D}, Cuenta.Rows.Cast(Of DataRow).Select(Function(c) CDec(c("DEBE"))))
+        Assert.Equal({0D, 200D, 300D}, Cuenta.Rows.Cast(Of DataRow).Select(Function(c) CDec(c("HABER"))))
+        Assert.True(CBool(Cuenta.Rows(2)("PROVEEDOR_B")))
+    End Sub
+
+    <Fact>
+    Public Sub AnularAvisoBorraElAvisoYSuDeuda()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE AVISO ANULADO", "Cliente")
+        Dim Referencia = EmitirAviso(Cliente, True, False, 450D)
+
+        USR_VariablesGlobalesProyecto.ValorNuevoSimple = "Ventas"
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.OK), d As New DialogosDePrueba()
+            d.AlValidar()
+            Dim f = LanraTro.My.MyProject.Forms.AnularAvisosDebitoCredito
+            f.Show()
+            f.txtTC.Text = "Aviso de Débito"
+            f.txtNroTalonario.Text = Referencia.Substring(6, 4)
+            f.txtNroComprobante.Text = Referencia.Substring(11)
+            Salir(f.txtNroComprobante)
+            Assert.StartsWith("CLIENTE AVISO ANULADO", f.lblDetalleEntidad.Text)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Anulación realizada correctamente."}, r.Textos)
+            Assert.Equal({"Form:Validación"}, d.Vistos)
+        End Using
+        USR_VariablesGlobalesProyecto.ValorNuevoSimple = ""
+
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [AVISOS DC] WHERE REFERENCIA=@p0", Referencia).Rows.Count)
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Cliente).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub CompensacionSaldaElDebitoConElCreditoDelCliente()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE COMPENSA", "Cliente")
+        Dim Debito = EmitirAviso(Cliente, True, False, 500D)
+        Dim Credito = EmitirAviso(Cliente, False, False, 500D)
+
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = False
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        USR_VariablesGlobalesProyecto.IdRegistroActual = -1
+        Using r As New RespuestasDeMensajes(), d As New DialogosDePrueba()
+            d.Al("SaldosCompensacion", Sub(s As SaldosCompensacion)
+                                           For i = 0 To s.GridView6.RowCount - 1
+                                               s.GridView6.FocusedRowHandle = i
+                                               Cargar(s.GridView6, "SELECCION_B", True)
+                                           Next
+                                           s.BOTONERA.PerformClick(s.BOTONERA.Properties.Buttons(0))
+                                       End Sub)
+            Dim f = LanraTro.My.MyProject.Forms.CompensacionComprobantes
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Cliente
+            f.btnAplicarSaldos.PerformClick()
+            Assert.Equal(0D, CDec(f.txtTotalSaldos.EditValue))
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Empty(r.Textos)
+            Assert.Equal({"SaldosCompensacion"}, d.Vistos)
+        End Using
+
+        Dim Cuenta = SesionDePrueba.Consultar("SELECT REFERENCIA, SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0 AND (REFERENCIA=@p1 OR REFERENCIA=@p2)", Cliente, Debito, Credito)
+        Assert.Equal(2, Cuenta.Rows.Count)
+        Assert.All(Cuenta.Rows.Cast(Of DataRow), Sub(c) Assert.True(CBool(c("SALDADO_B"))))
+        Dim Minuta = SesionDePrueba.Consultar("SELECT REFERENCIA FROM [MI] WHERE ID_ENTIDAD=@p0", Cliente)
+        Assert.Equal(1, Minuta.Rows.Count)
+        Assert.Equal("MIC-X-0001-00000001", Minuta.Rows(0)(0))
+    End Sub
+
+    ''' <summary>A supplier's invoice by concept, as ComprobantesConcepto stores it (voucher, concept line, account entry), dated today.</summary>
+    Private Shared Function NuevaFacturaCompra(ByVal Proveedor As Integer, ByVal Referencia As String, ByVal Total As Decimal) As Integer
+        SesionDePrueba.Consultar("INSERT INTO [CP] (ID_CC, ID_ENTIDAD, ID_MONEDA, ID_TC, ID_USUARIO, AÑO_FISCAL, MES_FISCAL, CONCEPTO_B, CONTROL, REFERENCIA, FECHA, FECHA_VENC, GRAVADO, TOTAL, LETRA, NRO, TALONARIO, PROVEEDOR_B, ANULADA_B) " &
+                                 "VALUES (1, @p0, 1, 1, 1, YEAR(NOW()), MONTH(NOW()), 1, @p1, @p1, NOW(), NOW(), @p2, @p2, 'A', 1, 1, 1, 0)", Proveedor, Referencia, Total)
+        Dim Id = CInt(SesionDePrueba.Consultar("SELECT ID_CP FROM [CP] WHERE REFERENCIA=@p0", Referencia).Rows(0)(0))
+        SesionDePrueba.Consultar("INSERT INTO [CP ITEMS CONCEPTO] (ID_CP) VALUES (@p0)", Id)
+        SesionDePrueba.Consultar("INSERT INTO [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, HABER, FECHA_COMPROBANTE, FECHA_VENCIMIENTO, PROVEEDOR_B) " &
+                                 "VALUES (@p0, @p1, @p1, @p1, @p1, @p2, NOW(), NOW(), 1)", Proveedor, Referencia, Total)
+        Return Id
+    End Function
+
+    <Fact>
+    Public Sub AnularComprobanteDeCompraLoBorraConSuCuentaCorriente()
+        Iniciar()
+        Dim Proveedor = NuevaEntidad("PROVEEDOR FACTURA ANULADA", "Proveedor")
+        NuevaFacturaCompra(Proveedor, "FCP-A-0001-00000001", 1210D)
+
+        USR_VariablesGlobalesProyecto.ValorNuevoSimple = "Compras"
+        USR_VariablesGlobalesProyecto.EsProveedor = True
+        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.OK), d As New DialogosDePrueba()
+            d.AlValidar()
+            Dim f = LanraTro.My.MyProject.Forms.AnularComprobante
+            f.Show()
+            Assert.Equal("Compras", f.txtCircuito.Text)
+            f.GridLookUpEditENTIDADES.EditValue = CStr(Proveedor)
+            f.txtTC.Text = "Factura"
+            f.txtLETRA.Text = "A"
+            f.txtNroTalonario.Text = "1"
+            Salir(f.txtNroTalonario)
+            f.txtNroComprobante.Text = "1"
+            Salir(f.txtNroComprobante)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Anulación realizada correctamente."}, r.Textos)
+            Assert.Equal({"Form:Validación"}, d.Vistos)
+        End Using
+        USR_VariablesGlobalesProyecto.ValorNuevoSimple = ""
+
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CP] WHERE ID_ENTIDAD=@p0", Proveedor).Rows.Count)
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Proveedor).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ConsultaComprobantesListaLosDelClienteYFiltraPorNumero()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE CONSULTA", "Cliente")
+        Dim Debito = EmitirAviso(Cliente, True, False, 100D)
+        Dim Credito = EmitirAviso(Cliente, False, False, 40D)
+        Dim Otro = EmitirAviso(Cliente, True, False, 60D)
+
+        USR_VariablesGlobalesProyecto.EsProveedor = False
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.ConsultaComprobantes2
+            f.Show()
+            f.CheckBoxENTIDADES.Checked = False
+            f.GridLookUpEditENTIDADES.EditValue = Cliente
+            f.btnConsultar.PerformClick()
+            Dim Lista = Function() Enumerable.Range(0, f.GridViewCOMPROBANTES.RowCount).Select(Function(i) CStr(f.GridViewCOMPROBANTES.GetRowCellValue(i, "REFERENCIA"))).OrderBy(Function(c) c).ToArray()
+            Assert.Equal({Credito, Debito, Otro}, Lista())
+
+            f.txtNroComprobante.Text = Otro.Substring(11)
+            f.btnConsultar.PerformClick()
+            Assert.Equal({Otro}, Lista())
+            Assert.Empty(r.Textos)
+            f.Close()
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MovimientoDeCajaManualSeAsientaYSumaEnElPeriodo()
+        Iniciar()
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.MovCajas
+            f.Show()
+            Dim Cuenta = CInt(SesionDePrueba.Consultar("SELECT ID_CC FROM [CUENTAS CAJA] WHERE CC='Recibo'").Rows(0)(0))
+            f.GridLookUpEditCC_ADD.EditValue = Cuenta
+            f.txtConceptoADD.Text = "CAJA G3 APORTE"
+            f.txtIngresoADD.EditValue = 800D
+            f.btnAgregar.PerformClick()
+            f.GridLookUpEditCC_ADD.EditValue = Cuenta
+            f.txtConceptoADD.Text = "CAJA G3 LUZ"
+            f.txtEgresoADD.EditValue = 300D
+            f.btnAgregar.PerformClick()
+            Assert.Equal({"Registro en caja EFECTIVO generado correctamente.", "Registro en caja EFECTIVO generado correctamente."}, r.Textos)
+
+            f.txtFiltroConcepto.Text = "CAJA G3"
+            f.btnConsultar.PerformClick()
+            Assert.Equal({"CAJA G3 APORTE", "CAJA G3 LUZ"}, Enumerable.Range(0, f.GridViewITEMS.RowCount).Select(Function(i) CStr(f.GridViewITEMS.GetRowCellValue(i, "CONCEPTO"))))
+            Assert.Equal("800,00", f.txtFinalIngresos.Text)
+            Assert.Equal("300,00", f.txtFinalEgresos.Text)
+            Assert.Equal("500,00", f.txtSaldoFinal.Text)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(1))
+        End Using
+        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO, TP, OBSERVACIONES FROM [MOV CAJAS] WHERE CONCEPTO='CAJA G3 LUZ'")
+        Assert.Equal(300D, CDec(Caja.Rows(0)("EGRESO")))
+        Assert.Equal("Ajuste Manual", Caja.Rows(0)("OBSERVACIONES"))
+    End Sub
+
+    ''' <summary>
+    ''' Titular Banco Propio, F11 Cuentas Bancarias: a new account of the company, in a bank added
+    ''' by the Banco column's "+" (AbmBancos). Gives the account's ID_BC.
+    ''' </summary>
+    Private Shared Function NuevaCuentaPropia(ByVal Banco As String, ByVal Cbu As String) As Integer
+        Using r As New RespuestasDeMensajes(), d As New DialogosDePrueba()
+            d.Al("BancosCuentas", Sub(c As BancosCuentas)
+                                      Dim v = c.GridViewBC
+                                      v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                                      Cargar(v, "TITULAR", "EMPRESA DE PRUEBA S.A.")
+                                      v.FocusedColumn = v.Columns("ID_BANCO")
+                                      v.ShowEditor()
+                                      Dim Lookup = DirectCast(v.ActiveEditor, DevExpress.XtraEditors.ButtonEdit)
+                                      Lookup.PerformClick(Lookup.Properties.Buttons(1))
+                                      v.CloseEditor()
+                                      Cargar(v, "NRO_CUENTA", "123/4")
+                                      Cargar(v, "NRO_CBU", Cbu)
+                                      Cargar(v, "ID_TCB", 1)
+                                      Assert.True(v.UpdateCurrentRow())
+                                      Pulsar(c.BOTONERA, "(F12) Salir")
+                                  End Sub)
+            d.Al("AbmBancos", Sub(a As AbmBancos)
+                                  a.txtBanco.Text = Banco
+                                  Pulsar(a.BOTONERA, "(F11) Guardar y Cerrar")
+                              End Sub)
+            Dim f = LanraTro.My.MyProject.Forms.TitularesBancoPropio
+            f.Show()
+            Pulsar(f.BOTONERA, "(F11) Cuentas Bancarias")
+            Assert.Equal({"BancosCuentas", "AbmBancos"}, d.Vistos)
+            Assert.Empty(r.Textos)
+            Pulsar(f.BOTONERA, "(F12) Salir")
+        End Using
+        Return CInt(SesionDePrueba.Consultar("SELECT ID_BC FROM [VISTA BANCO-CUENTA-PROPIAS] WHERE NRO_CBU=@p0", Cbu).Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub CuentaPropiaEnUnBancoNuevo()
+        Iniciar()
+        Dim Cuenta = NuevaCuentaPropia("BANCO DE PRUEBA", "0110000000000000000001")
+        Dim Fila = SesionDePrueba.Consultar("SELECT v.BANCO, b.TITULAR, b.TIPO, b.ID_ENTIDAD FROM [VISTA BANCO-CUENTA-PROPIAS] v JOIN [BANCO-CUENTA] b ON b.ID_BC=v.ID_BC WHERE v.ID_BC=@p0", Cuenta).Rows(0)
+        Assert.Equal("BANCO DE PRUEBA", Fila("BANCO"))
+        Assert.Equal("U", Fila("TIPO"))
+        Assert.Equal(1, CInt(Fila("ID_ENTIDAD")))
+    End Sub
+End Class
+
+''' <summary>
+''' Drives the dialogs that the program's code opens with ShowDialog while a test runs: when a
+''' visible form of the named class (or a plain Form of the title, "Form:title") appears, its
+''' action runs once, inside the dialog's own loop.
+''' </summary>
+Friend Class DialogosDePrueba
+    Implements IDisposable
+
+    Private ReadOnly Acciones As New Dictionary(Of String, Action(Of Form))
+    Private ReadOnly Atendidos As New HashSet(Of Form)
+    Private WithEvents Reloj As New System.Windows.Forms.Timer With {.Interval = 50}
+    Friend ReadOnly Vistos As New List(Of String)
+
+    Friend Sub New()
+        Reloj.Start()
+    End Sub
+
+    Friend Sub Al(Of T As Form)(ByVal Nombre As String, ByVal Accion As Action(Of T))
+        Acciones(Nombre) = Sub(f) Accion(DirectCast(f, T))
+    End Sub
+
+    ''' <summary>
+    ''' The cancellation screens' InputBox ("Validación"): the number its prompt shows between
+    ''' parentheses, typed back and accepted.
+    ''' </summary>
+    Friend Sub AlValidar()
+        Al("Form:Validación", Sub(f As Form)
+                                  Dim Pedido = f.Controls.OfType(Of Label)().First().Text
+                                  f.Controls.OfType(Of TextBox)().First().Text = System.Text.RegularExpressions.Regex.Match(Pedido, "\( (\d+) \)").Groups(1).Value
+                                  DirectCast(f.AcceptButton, Button).PerformClick()
+                              End Sub)
+    End Sub
+
+    Private Shared Function Clave(ByVal f As Form) As String
+        Return If(f.GetType() Is GetType(Form), "Form:" & f.Text, f.GetType().Name)
+    End Function
+
+    Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso Not Atendidos.Contains(f) AndAlso Acciones.ContainsKey(Clave(f)) Then
+                Atendidos.Add(f)
+                Vistos.Add(Clave(f))
+                ' Run from the dialog's own loop, after this tick: a dialog that the action opens
+                ' is then driven by a later tick.
+                Dim Accion = Acciones(Clave(f))
+                f.BeginInvoke(New MethodInvoker(Sub() Accion(f)))
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Reloj.Dispose()
+    End Sub
+End Class
