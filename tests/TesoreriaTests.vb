@@ -457,6 +457,75 @@ Public Class TesoreriaTests
         Assert.Equal("U", Fila("TIPO"))
         Assert.Equal(1, CInt(Fila("ID_ENTIDAD")))
     End Sub
+
+    ''' <summary>A bank of the test database, as AbmBancos stores it.</summary>
+    Private Shared Function NuevoBanco(ByVal Banco As String) As Integer
+        SesionDePrueba.Consultar("INSERT INTO [BANCOS] (BANCO, ID_LOCALIDAD) VALUES (@p0, 1)", Banco)
+        Return CInt(SesionDePrueba.Consultar("SELECT ID_BANCO FROM [BANCOS] WHERE BANCO=@p0", Banco).Rows(0)(0))
+    End Function
+
+    ''' <summary>
+    ''' A receipt of the customer's open vouchers paid with one deferred cheque of another bank
+    ''' (ReciboCheque), due in ten days. Gives the cheque's number.
+    ''' </summary>
+    Private Shared Function CobrarConCheque(ByVal Cliente As Integer, ByVal Banco As Integer, ByVal Numero As String) As String
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = False
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        USR_VariablesGlobalesProyecto.IdRegistroActual = -1
+        Using r As New RespuestasDeMensajes(DialogResult.OK), d As New DialogosDePrueba()
+            d.Al("SaldosRecibos2", Sub(s As SaldosRecibos2)
+                                       For i = 0 To s.GridView6.RowCount - 1
+                                           s.GridView6.FocusedRowHandle = i
+                                           Cargar(s.GridView6, "SELECCION_B", True)
+                                       Next
+                                       Pulsar(s.BOTONERA, "(F11) Guardar y Cerrar")
+                                   End Sub)
+            d.Al("ReciboCheque", Sub(c As ReciboCheque)
+                                     c.GridLookUpEditBANCOS.EditValue = Banco
+                                     c.txtNroCheque.Text = Numero
+                                     c.txtNroCta.Text = "9999"
+                                     c.txtFechaVencimiento.EditValue = Date.Today.AddDays(10)
+                                     Pulsar(c.BOTONERA, "(F11) Ingresar y Cerrar")
+                                 End Sub)
+            d.Al("Reportes", Sub(p As Form) p.Close())
+            Dim f = LanraTro.My.MyProject.Forms.Recibos
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Cliente
+            f.btnAplicarSaldos.PerformClick()
+            Cargar(f.GridViewValores, "ID_TPE", 2)
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"SaldosRecibos2", "ReciboCheque", "Reportes"}, d.Vistos)
+            Assert.Equal({"Aliste la impresora para impresión del comprobante."}, r.Textos)
+        End Using
+        Return Numero
+    End Function
+
+    <Fact>
+    Public Sub ChequeCobradoQuedaEnCarteraDeValoresDeTerceros()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE CHEQUE", "Cliente")
+        NuevoSaldo(Cliente, "ADC-X-0001-00000021", 950D, 0D, False)
+        Dim Banco = NuevoBanco("BANCO DEL CHEQUE")
+        CobrarConCheque(Cliente, Banco, "00012345")
+
+        Dim Cheque = SesionDePrueba.Consultar("SELECT TIPO, BANCO, IMPORTE, LIBRADOR, FECHA_DEPOSITO FROM [VDT] WHERE NRO_COMPROBANTE='00012345'")
+        Assert.Equal(1, Cheque.Rows.Count)
+        Assert.Equal("BANCO DEL CHEQUE", Cheque.Rows(0)("BANCO"))
+        Assert.Equal(950D, CDec(Cheque.Rows(0)("IMPORTE")))
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT SALDADO_B FROM [CTACTE] WHERE REFERENCIA='ADC-X-0001-00000021'").Rows(0)(0)))
+
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.ValoresDeTerceros
+            f.Show()
+            Assert.Equal(0, f.RadioGroupESTADO.SelectedIndex)
+            Dim Nros = Enumerable.Range(0, f.GridViewCHEQUES.RowCount).Select(Function(i) CStr(f.GridViewCHEQUES.GetRowCellValue(i, "NRO_COMPROBANTE"))).ToArray()
+            Assert.Contains("00012345", Nros)
+            Assert.Empty(r.Textos)
+            f.Close()
+            f.Dispose()
+        End Using
+    End Sub
 End Class
 
 ''' <summary>
