@@ -28,13 +28,6 @@ Public Class TesoreriaTests
         Return CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD=@p0", Nombre).Rows(0)(0))
     End Function
 
-    ''' <summary>An open voucher of the entity's current account (DEBE for a customer's debt, HABER for a supplier's).</summary>
-    Private Shared Function NuevoSaldo(ByVal Entidad As Integer, ByVal Referencia As String, ByVal Debe As Decimal, ByVal Haber As Decimal, ByVal Proveedor As Boolean) As Integer
-        SesionDePrueba.Consultar("INSERT INTO [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE, HABER, FECHA_COMPROBANTE, FECHA_VENCIMIENTO, FECHA_PAGO, PROVEEDOR_B, SALDADO_B) " &
-                                 "VALUES (@p0, @p1, @p1, @p1, @p1, @p2, @p3, NOW(), NOW(), NOW(), @p4, 0)", Entidad, Referencia, Debe, Haber, Proveedor)
-        Return CInt(SesionDePrueba.Consultar("SELECT ID_CTACTE FROM [CTACTE] WHERE REFERENCIA=@p0", Referencia).Rows(0)(0))
-    End Function
-
     ''' <summary>Types a value into a cell of the focused row, as the user does: editor, then leave.</summary>
     Private Shared Sub Cargar(ByVal Vista As GridView, ByVal Campo As String, ByVal Valor As Object)
         Vista.FocusedColumn = Vista.Columns(Campo)
@@ -90,19 +83,19 @@ Public Class TesoreriaTests
     Public Sub ReciboCobraElSaldoDelClienteYLoAsientaEnCaja()
         Iniciar()
         Dim Cliente = NuevaEntidad("CLIENTE RECIBO", "Cliente")
-        NuevoSaldo(Cliente, "ADC-X-0001-00000001", 1500D, 0D, False)
+        EmitirAviso(Cliente, True, False, 1500D)
 
         Assert.Equal({"Aliste la impresora para impresión del comprobante."}, EmitirRecibo(Cliente))
 
         Dim Recibo = SesionDePrueba.Consultar("SELECT NRO_REC, REFERENCIA, TOTAL_REC, ANULADO_B FROM [RECIBOS] WHERE ID_CLIENTE=@p0", Cliente)
         Assert.Equal(1, Recibo.Rows.Count)
-        Assert.Equal("RC-X-0001-00000001", Recibo.Rows(0)("REFERENCIA"))
+        Assert.Equal("RC-X-0001-" & CInt(Recibo.Rows(0)("NRO_REC")).ToString("00000000"), Recibo.Rows(0)("REFERENCIA"))
         Assert.Equal(1500D, CDec(Recibo.Rows(0)("TOTAL_REC")))
         Dim Cuenta = SesionDePrueba.Consultar("SELECT DEBE, HABER, SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0 ORDER BY ID_CTACTE", Cliente)
         Assert.Equal(2, Cuenta.Rows.Count)
         Assert.Equal(1500D, CDec(Cuenta.Rows(1)("HABER")))
         Assert.True(CBool(Cuenta.Rows(0)("SALDADO_B")))
-        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO FROM [MOV CAJAS] WHERE CONCEPTO LIKE 'Cobro Recibo RC-X-0001-00000001%'")
+        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO FROM [MOV CAJAS] WHERE CONCEPTO LIKE @p0", "Cobro Recibo " & CStr(Recibo.Rows(0)("REFERENCIA")) & "%")
         Assert.Equal(1500D, CDec(Caja.Rows(0)("INGRESO")))
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [BLOQUEOS] WHERE TABLA='RECIBOS'").Rows.Count)
     End Sub
@@ -111,7 +104,7 @@ Public Class TesoreriaTests
     Public Sub AnularReciboDevuelveElSaldoYLaCaja()
         Iniciar()
         Dim Cliente = NuevaEntidad("CLIENTE ANULA", "Cliente")
-        NuevoSaldo(Cliente, "ADC-X-0001-00000009", 700D, 0D, False)
+        EmitirAviso(Cliente, True, False, 700D)
         EmitirRecibo(Cliente)
         Dim Referencia = CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [RECIBOS] WHERE ID_CLIENTE=@p0", Cliente).Rows(0)(0))
 
@@ -170,7 +163,7 @@ Public Class TesoreriaTests
     Public Sub OrdenDePagoCancelaLaDeudaConElProveedorYLaPagaDeCaja()
         Iniciar()
         Dim Proveedor = NuevaEntidad("PROVEEDOR PAGO", "Proveedor")
-        NuevoSaldo(Proveedor, "ADP-X-0001-00000001", 0D, 2000D, True)
+        EmitirAviso(Proveedor, True, True, 2000D)
 
         Assert.Equal({"Aliste la impresora para impresión del comprobante."}, EmitirOrdenDePago(Proveedor))
 
@@ -189,7 +182,7 @@ Public Class TesoreriaTests
     Public Sub AnularOrdenDePagoDevuelveLaDeudaYLaCaja()
         Iniciar()
         Dim Proveedor = NuevaEntidad("PROVEEDOR ANULA", "Proveedor")
-        NuevoSaldo(Proveedor, "ADP-X-0001-00000009", 0D, 900D, True)
+        EmitirAviso(Proveedor, True, True, 900D)
         EmitirOrdenDePago(Proveedor)
         Dim Referencia = CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [OP] WHERE ID_PROVEEDOR=@p0", Proveedor).Rows(0)(0))
 
@@ -466,9 +459,9 @@ Public Class TesoreriaTests
 
     ''' <summary>
     ''' A receipt of the customer's open vouchers paid with one deferred cheque of another bank
-    ''' (ReciboCheque), due in ten days. Gives the cheque's number.
+    ''' (ReciboCheque). Gives the cheque's number.
     ''' </summary>
-    Private Shared Function CobrarConCheque(ByVal Cliente As Integer, ByVal Banco As Integer, ByVal Numero As String) As String
+    Private Shared Function CobrarConCheque(ByVal Cliente As Integer, ByVal Banco As Integer, ByVal Numero As String, ByVal Emision As Date, ByVal Vencimiento As Date) As String
         USR_VariablesGlobalesProyecto.ModoAddSimple = True
         USR_VariablesGlobalesProyecto.EsProveedor = False
         USR_VariablesGlobalesProyecto.EnNegro = False
@@ -485,7 +478,8 @@ Public Class TesoreriaTests
                                      c.GridLookUpEditBANCOS.EditValue = Banco
                                      c.txtNroCheque.Text = Numero
                                      c.txtNroCta.Text = "9999"
-                                     c.txtFechaVencimiento.EditValue = Date.Today.AddDays(10)
+                                     c.txtFechaEmision.EditValue = Emision
+                                     c.txtFechaVencimiento.EditValue = Vencimiento
                                      Pulsar(c.BOTONERA, "(F11) Ingresar y Cerrar")
                                  End Sub)
             d.Al("Reportes", Sub(p As Form) p.Close())
@@ -505,15 +499,15 @@ Public Class TesoreriaTests
     Public Sub ChequeCobradoQuedaEnCarteraDeValoresDeTerceros()
         Iniciar()
         Dim Cliente = NuevaEntidad("CLIENTE CHEQUE", "Cliente")
-        NuevoSaldo(Cliente, "ADC-X-0001-00000021", 950D, 0D, False)
+        Dim Deuda = EmitirAviso(Cliente, True, False, 950D)
         Dim Banco = NuevoBanco("BANCO DEL CHEQUE")
-        CobrarConCheque(Cliente, Banco, "00012345")
+        CobrarConCheque(Cliente, Banco, "00012345", Date.Today, Date.Today.AddDays(10))
 
         Dim Cheque = SesionDePrueba.Consultar("SELECT TIPO, BANCO, IMPORTE, LIBRADOR, FECHA_DEPOSITO FROM [VDT] WHERE NRO_COMPROBANTE='00012345'")
         Assert.Equal(1, Cheque.Rows.Count)
         Assert.Equal("BANCO DEL CHEQUE", Cheque.Rows(0)("BANCO"))
         Assert.Equal(950D, CDec(Cheque.Rows(0)("IMPORTE")))
-        Assert.True(CBool(SesionDePrueba.Consultar("SELECT SALDADO_B FROM [CTACTE] WHERE REFERENCIA='ADC-X-0001-00000021'").Rows(0)(0)))
+        Assert.True(CBool(SesionDePrueba.Consultar("SELECT SALDADO_B FROM [CTACTE] WHERE REFERENCIA=@p0", Deuda).Rows(0)(0)))
 
         Using r As New RespuestasDeMensajes()
             Dim f = LanraTro.My.MyProject.Forms.ValoresDeTerceros
@@ -525,6 +519,40 @@ Public Class TesoreriaTests
             f.Close()
             f.Dispose()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub DepositoDeUnChequeDeTercerosEnLaCuentaPropia()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE DEPOSITO", "Cliente")
+        EmitirAviso(Cliente, True, False, 700D)
+        CobrarConCheque(Cliente, NuevoBanco("BANCO LIBRADO"), "00054321", Date.Today.AddDays(-5), Date.Today)
+        Dim Cuenta = NuevaCuentaPropia("BANCO DEPOSITARIO", "0110000000000000000031")
+        Dim Cheque = CInt(SesionDePrueba.Consultar("SELECT ID FROM [VDT] WHERE NRO_COMPROBANTE='00054321'").Rows(0)(0))
+
+        Using r As New RespuestasDeMensajes(), d As New DialogosDePrueba()
+            d.Al("ConsultaChequesTerceros", Sub(c As ConsultaChequesTerceros)
+                                                For i = 0 To c.GridViewCHEQUES.RowCount - 1
+                                                    If CInt(c.GridViewCHEQUES.GetRowCellValue(i, "ID")) = Cheque Then c.GridViewCHEQUES.SetRowCellValue(i, "SELECCION_B", True)
+                                                Next
+                                                Pulsar(c.BOTONERA, "(F11) Ingresar y Cerrar")
+                                            End Sub)
+            Dim f = LanraTro.My.MyProject.Forms.DepositoBancos
+            f.Show()
+            f.GridLookUpEditBP.EditValue = Cuenta
+            f.txtComprobante.Text = "BOLETA 77"
+            f.txtImporte.EditValue = 700D
+            Cargar(f.GridViewValores, "ID_TD", CInt(SesionDePrueba.Consultar("SELECT ID_TD FROM [TIPOS VALORES DEPOSITO] WHERE TD='Cheque Tercero'").Rows(0)(0)))
+            Assert.Equal({"ConsultaChequesTerceros"}, d.Vistos)
+            Pulsar(f.BOTONERA, "(F11) Ingresar y Cerrar")
+            Assert.Equal({"Depósito realizado correctamente."}, r.Textos)
+        End Using
+
+        Dim Depositado = SesionDePrueba.Consultar("SELECT ID_BC, FECHA_DEPOSITO FROM [VDT] WHERE ID=@p0", Cheque).Rows(0)
+        Assert.Equal(Cuenta, CInt(Depositado("ID_BC")))
+        Assert.Equal(Date.Today, CDate(Depositado("FECHA_DEPOSITO")).Date)
+        Dim Boleta = SesionDePrueba.Consultar("SELECT ID_BP, IMPORTE FROM [MOV] WHERE COMPROBANTE='BOLETA 77'").Rows(0)
+        Assert.Equal(700D, CDec(Boleta("IMPORTE")))
     End Sub
 End Class
 

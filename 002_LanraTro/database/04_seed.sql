@@ -204,7 +204,8 @@ INSERT INTO [TIPOS PAGO ENTIDAD] (TPE, RECIBO_B) VALUES
 ('Retención IVA', 0), ('Retención Ganancias', 0), ('Documento', 0), ('Préstamo', 0), ('Financiación', 0);
 INSERT INTO [TIPOS CANJE] (TC, INGRESO_B) VALUES
 ('Efectivo', 1), ('Cheque', 1), ('Transferencia', 1), ('Efectivo', 0), ('Cheque', 0), ('Transferencia', 0);
-INSERT INTO [TIPOS VALORES DEPOSITO] (TD) VALUES ('Efectivo'), ('Cheque');
+-- The kinds of value a bank deposit takes, by the names DepositoBancos acts on.
+INSERT INTO [TIPOS VALORES DEPOSITO] (TD) VALUES ('Efectivo Caja Diaria'), ('Efectivo Caja'), ('Cheque Tercero'), ('Cheque Propio');
 INSERT INTO [TIPO DOCUMENTOS] (TD) VALUES ('CUIT'), ('DNI');
 
 -- ---------------------------------------------------------------- cash and banks
