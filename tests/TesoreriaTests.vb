@@ -554,6 +554,52 @@ Public Class TesoreriaTests
         Dim Boleta = SesionDePrueba.Consultar("SELECT ID_BP, IMPORTE FROM [MOV] WHERE COMPROBANTE='BOLETA 77'").Rows(0)
         Assert.Equal(700D, CDec(Boleta("IMPORTE")))
     End Sub
+
+    <Fact>
+    Public Sub OrdenDePagoEntregaUnChequeDeTercerosAlProveedor()
+        Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE ENDOSA", "Cliente")
+        EmitirAviso(Cliente, True, False, 400D)
+        CobrarConCheque(Cliente, NuevoBanco("BANCO ENDOSADO"), "00077777", Date.Today, Date.Today.AddDays(20))
+        Dim Cheque = CInt(SesionDePrueba.Consultar("SELECT ID FROM [VDT] WHERE NRO_COMPROBANTE='00077777'").Rows(0)(0))
+        Dim Proveedor = NuevaEntidad("PROVEEDOR ENDOSO", "Proveedor")
+        EmitirAviso(Proveedor, True, True, 400D)
+
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = True
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        USR_VariablesGlobalesProyecto.IdRegistroActual = -1
+        Using r As New RespuestasDeMensajes(DialogResult.OK), d As New DialogosDePrueba()
+            d.Al("SaldosOP2", Sub(s As SaldosOP2)
+                                  For i = 0 To s.GridView6.RowCount - 1
+                                      s.GridView6.FocusedRowHandle = i
+                                      Cargar(s.GridView6, "SELECCION_B", True)
+                                  Next
+                                  Pulsar(s.BOTONERA, "(F11) Guardar y Cerrar")
+                              End Sub)
+            d.Al("ChequesDisponiblesOP", Sub(c As ChequesDisponiblesOP)
+                                             For i = 0 To c.GridViewCHEQUES.RowCount - 1
+                                                 If CInt(c.GridViewCHEQUES.GetRowCellValue(i, "ID")) = Cheque Then c.GridViewCHEQUES.SetRowCellValue(i, "SELECCION_B", True)
+                                             Next
+                                             Pulsar(c.BOTONERA, "(F11) Ingresar y Cerrar")
+                                         End Sub)
+            d.Al("Reportes", Sub(p As Form) p.Close())
+            Dim f = LanraTro.My.MyProject.Forms.OrdenDePago
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Proveedor
+            f.btnAplicarSaldos.PerformClick()
+            Cargar(f.GridViewValores, "ID_TPE", CInt(SesionDePrueba.Consultar("SELECT ID_TPE FROM [TIPOS PAGO ENTIDAD] WHERE TPE='Cheque' AND RECIBO_B=0").Rows(0)(0)))
+            Assert.Equal(400D, CDec(f.txtTotalOP.EditValue))
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"SaldosOP2", "ChequesDisponiblesOP", "Reportes"}, d.Vistos)
+            Assert.Equal({"Aliste la impresora para impresión del comprobante."}, r.Textos)
+        End Using
+
+        Dim Orden = CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [OP] WHERE ID_PROVEEDOR=@p0", Proveedor).Rows(0)(0))
+        Dim Entregado = SesionDePrueba.Consultar("SELECT ENTREGADOA, NRO_OP FROM [VDT] WHERE ID=@p0", Cheque).Rows(0)
+        Assert.Equal("PROVEEDOR ENDOSO", Entregado("ENTREGADOA"))
+        Assert.Equal(Orden, Entregado("NRO_OP"))
+    End Sub
 End Class
 
 ''' <summary>

@@ -196,14 +196,16 @@ INSERT INTO [TIPO COMPROBANTES] (ID_TC, TC, DESCRIPCION) VALUES
 -- stock vouchers: ComprobantesStock uses these IDs as constants
 (20, 'CIN', 'Carga Inicial'), (21, 'SAL', 'Egreso'), (22, 'ENT', 'Ingreso'), (23, 'TRA', 'Transferencia'), (24, 'AJU', 'Ajuste');
 
+-- Receipts (RECIBO_B 1) and payment orders (0) act on these names; an order's third-party cheque is 'Cheque'.
 INSERT INTO [TIPOS PAGO ENTIDAD] (TPE, RECIBO_B) VALUES
 ('Efectivo', 1), ('Cheque', 1), ('Cheque Tercero', 1), ('Transferencia', 1), ('Tarjeta Crédito', 1),
 ('Retención', 1), ('Retención IVA', 1), ('Retención Ganancias', 1), ('Retención SUSS', 1), ('Documento', 1),
 ('Acred. Banc.', 1), ('Recaudadora', 1),
-('Efectivo', 0), ('Cheque Propio', 0), ('Cheque Tercero', 0), ('Transferencia', 0), ('Debito Automático', 0),
+('Efectivo', 0), ('Cheque Propio', 0), ('Cheque', 0), ('Transferencia', 0), ('Debito Automático', 0),
 ('Retención IVA', 0), ('Retención Ganancias', 0), ('Documento', 0), ('Préstamo', 0), ('Financiación', 0);
+-- CanjeValores takes in Efectivo and Cheque and gives out Efectivo and Cheque Tercero (by these names).
 INSERT INTO [TIPOS CANJE] (TC, INGRESO_B) VALUES
-('Efectivo', 1), ('Cheque', 1), ('Transferencia', 1), ('Efectivo', 0), ('Cheque', 0), ('Transferencia', 0);
+('Efectivo', 1), ('Cheque', 1), ('Transferencia', 1), ('Efectivo', 0), ('Cheque Tercero', 0), ('Transferencia', 0);
 -- The kinds of value a bank deposit takes, by the names DepositoBancos acts on.
 INSERT INTO [TIPOS VALORES DEPOSITO] (TD) VALUES ('Efectivo Caja Diaria'), ('Efectivo Caja'), ('Cheque Tercero'), ('Cheque Propio');
 INSERT INTO [TIPO DOCUMENTOS] (TD) VALUES ('CUIT'), ('DNI');
