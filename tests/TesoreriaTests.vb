@@ -600,6 +600,73 @@ Public Class TesoreriaTests
         Assert.Equal("PROVEEDOR ENDOSO", Entregado("ENTREGADOA"))
         Assert.Equal(Orden, Entregado("NRO_OP"))
     End Sub
+
+    <Fact>
+    Public Sub ChequeraYPagoConChequePropioPendienteDeDebito()
+        Iniciar()
+        Dim Cuenta = NuevaCuentaPropia("BANCO CHEQUERA", "0110000000000000000041")
+        Using r As New RespuestasDeMensajes()
+            Dim c = LanraTro.My.MyProject.Forms.Chequeras
+            c.Show()
+            Dim v = c.GridViewCHEQUERAS
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "ID_BC", Cuenta)
+            Cargar(v, "DESCRIPCION", "CHEQUERA 100-150")
+            Cargar(v, "DESDE", 100)
+            Cargar(v, "HASTA", 150)
+            Cargar(v, "TIPO", "Común")
+            Cargar(v, "PROXIMO", 100)
+            Assert.True(v.UpdateCurrentRow())
+            Pulsar(c.BOTONERA, "(F12) Salir")
+            Assert.Empty(r.Textos)
+        End Using
+        Dim Chequera = CInt(SesionDePrueba.Consultar("SELECT ID_CH FROM [CHEQUERAS] WHERE ID_BC=@p0", Cuenta).Rows(0)(0))
+
+        Dim Proveedor = NuevaEntidad("PROVEEDOR CHEQUE PROPIO", "Proveedor")
+        EmitirAviso(Proveedor, True, True, 1800D)
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = True
+        USR_VariablesGlobalesProyecto.EnNegro = False
+        USR_VariablesGlobalesProyecto.IdRegistroActual = -1
+        Using r As New RespuestasDeMensajes(DialogResult.OK), d As New DialogosDePrueba()
+            d.Al("SaldosOP2", Sub(s As SaldosOP2)
+                                  For i = 0 To s.GridView6.RowCount - 1
+                                      s.GridView6.FocusedRowHandle = i
+                                      Cargar(s.GridView6, "SELECCION_B", True)
+                                  Next
+                                  Pulsar(s.BOTONERA, "(F11) Guardar y Cerrar")
+                              End Sub)
+            d.Al("OrdenPagoChequePropio", Sub(p As OrdenPagoChequePropio)
+                                              p.GridLookUpEditBP.EditValue = Cuenta
+                                              p.GridLookUpEditChequeras.EditValue = CStr(Chequera)
+                                              p.txtNumero.EditValue = 100
+                                              Pulsar(p.BOTONERA, "(F11) Confirmar y Cerrar")
+                                          End Sub)
+            d.Al("Reportes", Sub(p As Form) p.Close())
+            Dim f = LanraTro.My.MyProject.Forms.OrdenDePago
+            f.Show()
+            f.GridLookUpEditENTIDADES.EditValue = Proveedor
+            f.btnAplicarSaldos.PerformClick()
+            Cargar(f.GridViewValores, "ID_TPE", CInt(SesionDePrueba.Consultar("SELECT ID_TPE FROM [TIPOS PAGO ENTIDAD] WHERE TPE='Cheque Propio'").Rows(0)(0)))
+            Assert.Equal(1800D, CDec(f.txtTotalOP.EditValue))
+            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+            Assert.Equal({"SaldosOP2", "OrdenPagoChequePropio", "Reportes"}, d.Vistos)
+            Assert.Equal({"Aliste la impresora para impresión del comprobante."}, r.Textos)
+        End Using
+
+        Dim Cheque = SesionDePrueba.Consultar("SELECT NRO_COMPROBANTE, IMPORTE, ID_BP, DEPOSITADO_B FROM [VP] WHERE ID_CH=@p0", Chequera).Rows(0)
+        Assert.Equal("100", CStr(Cheque("NRO_COMPROBANTE")))
+        Assert.Equal(1800D, CDec(Cheque("IMPORTE")))
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.ValoresPropios
+            f.Show()
+            f.GridLookUpEditBP.EditValue = Cuenta
+            Assert.Equal({"100"}, Enumerable.Range(0, f.GridViewCHEQUES.RowCount).Select(Function(i) CStr(f.GridViewCHEQUES.GetRowCellValue(i, "NRO_COMPROBANTE"))))
+            Assert.Empty(r.Textos)
+            f.Close()
+            f.Dispose()
+        End Using
+    End Sub
 End Class
 
 ''' <summary>

@@ -1311,7 +1311,8 @@ Namespace DevExpress.XtraEditors
             If Not forEditing AndAlso Properties.DisplayFormat.FormatType <> FormatType.None AndAlso Properties.DisplayFormat.FormatString <> "" Then
                 Return Properties.DisplayFormat.GetDisplayText(value)
             End If
-            If Properties.Mask.EditMask <> "" AndAlso TypeOf value Is IFormattable Then
+            ' A numeric mask is a number format; a regular expression (as "\d+") is not.
+            If Properties.Mask.EditMask <> "" AndAlso (Properties.Mask.MaskType = MaskType.None OrElse Properties.Mask.MaskType = MaskType.Numeric) AndAlso TypeOf value Is IFormattable Then
                 Try
                     Return DirectCast(value, IFormattable).ToString(Properties.Mask.EditMask, Nothing)
                 Catch ex As FormatException
