@@ -205,13 +205,19 @@ Public Class StockTests
         Assert.Equal(Antes, SesionDePrueba.Consultar("SELECT * FROM [CS]").Rows.Count)
 
         ' Compras' "Consulta Comprobantes" is the ribbon's, for purchases.
+        LanraTro.My.MyProject.Forms.ConsultaComprobantes2 = Nothing
         Dim Proveedor As Boolean
-        Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of ConsultaComprobantes2)(Sub(c) Proveedor = USR_VariablesGlobalesProyecto.EsProveedor)
+        Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of ConsultaComprobantes2)(
+                Sub(c)
+                    Proveedor = USR_VariablesGlobalesProyecto.EsProveedor
+                    c.BeginInvoke(New MethodInvoker(Sub() Pulsar(c.BOTONERA, "(F12) Salir")))
+                End Sub)
             Dim p = Formularios.PanelCompras
             p.Show()
             p.btnPresupuestos.PerformClick()
             p.Dispose()
             Assert.Equal(1, d.Veces)
+            Assert.False(d.Quedo)
         End Using
         Assert.True(Proveedor)
     End Sub
@@ -487,18 +493,30 @@ Friend Class AlAbrirse(Of T As Form)
         Reloj.Start()
     End Sub
 
+    Private Pendiente As Form
+    Private Espera As Integer
+
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
+        ' A dialog that stays open after its part is done would wait for a user forever.
+        If Pendiente IsNot Nothing Then
+            Espera += 1
+            If Pendiente.IsDisposed OrElse Not Pendiente.Visible Then
+                Pendiente = Nothing
+            ElseIf Espera > 20 Then
+                Quedo = True
+                Pendiente.Dispose()
+                Pendiente = Nothing
+            End If
+            Return
+        End If
         For Each f As Form In Application.OpenForms
             If TypeOf f Is T AndAlso f.Visible AndAlso f.Modal AndAlso Not Vistos.Contains(f) Then
                 Vistos.Add(f)
                 Veces += 1
                 Reloj.Stop()
                 Accion(CType(f, T))
-                ' A dialog that stays open after its part is done would wait for a user forever.
-                If Not f.IsDisposed AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
-                    Quedo = True
-                    f.Dispose()
-                End If
+                Pendiente = f
+                Espera = 0
                 Reloj.Start()
                 Exit For
             End If
