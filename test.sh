@@ -12,4 +12,4 @@ export MONO_IOMAP=all
 # The tests that open the program's forms need a screen: a virtual one (Xvfb).
 export LANG=es_AR.UTF-8
 xvfb-run -a -s "-screen 0 1280x1024x24" \
-    mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/LanraTro.Tests.dll
+    mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/LanraTro.Tests.dll "$@"

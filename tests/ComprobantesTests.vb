@@ -242,7 +242,7 @@ Public Class ComprobantesTests
         USR_VariablesGlobalesProyecto.ModoAddSimple = True
         USR_VariablesGlobalesProyecto.EsProveedor = True
         USR_VariablesGlobalesProyecto.TipoMovimiento = "?"
-        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.No)
+        Using r As New RespuestasDeMensajes(DialogResult.No)
             Dim f = LanraTro.My.MyProject.Forms.ComprobantesConcepto
             f.Show()
             Esperar()
@@ -262,6 +262,7 @@ Public Class ComprobantesTests
             Dialogos.Boton(f.BOTONERA, "(F11)")
             Esperar(30)
             Assert.False(f.Visible, String.Join(" | ", r.Textos))
+            Assert.Equal({"Desea emitir ORDEN DE PAGO asociado a este comprobante ?"}, r.Textos)
         End Using
 
         Dim Cp = Fila("SELECT ID_CP, TOTAL, CONCEPTO_B FROM [CP] WHERE ID_ENTIDAD=@p0", Prov)

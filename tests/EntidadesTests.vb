@@ -65,7 +65,7 @@ Public Class EntidadesTests
                                      CType(f, AbmContactos).txtEmail.Text = "agenda@example.com"
                                      Dialogos.Boton(CType(f, AbmContactos).BOTONERA, "(F11)")
                                  End Sub)
-            LanraTro.My.MyProject.Forms.PantallaPrincipal.BarButtonItem15_ItemClick(Nothing, Nothing)
+            LanraTro.My.MyProject.Forms.PantallaPrincipal.BarButtonItem15.PerformClick()
             Assert.Equal({"AbmContactos"}, d.Vistos.ToArray())
             Assert.Empty(r.Textos)
         End Using

@@ -132,6 +132,43 @@ Public Class FacturacionElectronicaTests
     End Sub
 
     <Fact>
+    Public Sub AsignarCaeTraeElCaeQueAfipDioAlComprobanteQueQuedoPendiente()
+        ' AFIP authorised invoice A 1 of point of sale 8 (with the dates VELNEVEX always sends), but the
+        ' program kept it pending.
+        Dim Ini As New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")
+        Dim ws As New LANDELIX.BIWSFEV1 With {.CUIT = CDbl(Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", "")), .URL = Afip.Url("/wsfev1/service.asmx")}
+        Assert.True(ws.login(Ini.GetString("FE", "PATHPFX", ""), "CLAVE_PFX_PLACEHOLDER", Afip.Url("/ws/services/LoginCms")), ws.ErrorDesc)
+        ws.reset()
+        ws.agregaFactura(1, 80, 20123456786, 1, 1, Date.Today, 1210, 0, 1000, 0, Date.Today, Date.Today, Date.Today.AddDays(30))
+        ws.agregaIVA(5, 1000, 210)
+        Assert.True(ws.autorizar(8, 1), ws.ErrorDesc)
+        Dim Cae As String = "", Vence As Date, Resultado As String = ""
+        ws.autorizarRespuesta(0, Cae, Vence, Resultado)
+        Dim IdCp As String = FacturaPendiente()
+        Dim Referencia As String = "FCC-A-0008-00000001"
+        Consultar("delete from [CP] where REFERENCIA=@p0", Referencia)
+        Consultar("update [CP] set REFERENCIA=@p0, TALONARIO=8, NRO=1 where ID_CP=@p1", Referencia, IdCp)
+
+        Dim f As New ConsultarCAE()
+        Using r As New RespuestasDeMensajes(DialogResult.Yes)
+            f.Show()
+            f.txtTC.EditValue = "Factura A"
+            f.txtNroTalonario.Text = "0008"
+            f.txtNroComprobante.Text = "1"
+            Pulsar(f.BOTONERA, "Asignar CAE")
+            Assert.Equal("El proceso se realizó correctamente.", r.Textos.Last())
+
+            Dim Cp As DataRow = Consultar("Select CAE, ERROR_FE from [CP] where ID_CP=@p0", IdCp).Rows(0)
+            Assert.Equal(Cae, Cp("CAE").ToString())
+            Assert.Equal("Aprobado", Cp("ERROR_FE").ToString())
+
+            ' Asked again, the voucher is already approved.
+            Pulsar(f.BOTONERA, "Asignar CAE")
+            Assert.Equal("El comprobante ya se encuentra aprobado en el sistema actual, por favor verifique la información.", r.Textos.Last())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LasPruebasDelServidorYDelCertificadoResponden()
         Using r As New RespuestasDeMensajes()
             KRN_FacturacionElectronica.TEST_ARCA()

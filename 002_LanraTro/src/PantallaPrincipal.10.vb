@@ -356,7 +356,7 @@ Partial Public Class PantallaPrincipal
         POSICIONAR_NODO("Contactos")
     End Sub
 
-    Public Sub BarButtonItem15_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem15.ItemClick
+    Private Sub BarButtonItem15_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem15.ItemClick
         ModoAddSimple = True
         IdRegistroActual = 0
         AbmContactos.ShowDialog()
