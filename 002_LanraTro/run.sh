@@ -32,6 +32,8 @@ bash "$root/stubs/SqlServer/start.sh"
 
 mkdir -p "$run/C:/SistemasObrinia" "$root/run/bkp"
 ln -sfn "$bin" "$run/C:/SistemasObrinia/LanraTro"
+# The seed's P_RPT, P_IMG and P_HLP folders in PathPRG (a report's PDF is written to P_RPT).
+mkdir -p "$bin/Reportes" "$bin/Imagenes" "$bin/Ayuda"
 if [ ! -f "$bin/config.ini" ]; then
     cat > "$bin/config.ini" <<EOF
 [CONFIG]
