@@ -166,75 +166,15 @@ Partial Public Class Presupuestos
     ''' As in the other vouchers, a change recalculates without setting ActualizarImportes, and
     ''' entering a field selects its text.
     ''' </summary>
-    Private Sub txtBonificacion_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBonificacion.EditValueChanged
-        If (txtBonificacion.Text = "") Then Exit Sub
+    Private Sub txtBonificacion_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBonificacion.EditValueChanged, txtExento.EditValueChanged,
+            txtGravado.EditValueChanged, txtIVA.EditValueChanged, txtPIB.EditValueChanged, txtPIVA.EditValueChanged, txtPIBPROV.EnabledChanged
+        If (CType(sender, SpinEdit).Text = "") Then Exit Sub
         ACTUALIZAR_IMPORTES()
     End Sub
 
-    Private Sub txtExento_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExento.EditValueChanged
-        If (txtExento.Text = "") Then Exit Sub
-        ACTUALIZAR_IMPORTES()
-    End Sub
-
-    Private Sub txtGravado_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGravado.EditValueChanged
-        If (txtGravado.Text = "") Then Exit Sub
-        ACTUALIZAR_IMPORTES()
-    End Sub
-
-    Private Sub txtIVA_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIVA.EditValueChanged
-        If (txtIVA.Text = "") Then Exit Sub
-        ACTUALIZAR_IMPORTES()
-    End Sub
-
-    Private Sub txtPIB_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIB.EditValueChanged
-        If (txtPIB.Text = "") Then Exit Sub
-        ACTUALIZAR_IMPORTES()
-    End Sub
-
-    Private Sub txtPIVA_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIVA.EditValueChanged
-        If (txtPIVA.Text = "") Then Exit Sub
-        ACTUALIZAR_IMPORTES()
-    End Sub
-
-    Private Sub txtPIBPROV_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIBPROV.EnabledChanged
-        If (txtPIBPROV.Text = "") Then Exit Sub
-        ACTUALIZAR_IMPORTES()
-    End Sub
-
-    Private Sub txtBonificacion_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBonificacion.GotFocus
-        txtBonificacion.SelectAll()
-    End Sub
-
-    Private Sub txtExento_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExento.GotFocus
-        txtExento.SelectAll()
-    End Sub
-
-    Private Sub txtGravado_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGravado.GotFocus
-        txtGravado.SelectAll()
-    End Sub
-
-    Private Sub txtIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIVA.GotFocus
-        txtIVA.SelectAll()
-    End Sub
-
-    Private Sub txtPIB_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIB.GotFocus
-        txtPIB.SelectAll()
-    End Sub
-
-    Private Sub txtPIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIVA.GotFocus
-        txtPIVA.SelectAll()
-    End Sub
-
-    Private Sub txtPIBPROV_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPIBPROV.GotFocus
-        txtPIBPROV.SelectAll()
-    End Sub
-
-    Private Sub txtII_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtII.GotFocus
-        txtII.SelectAll()
-    End Sub
-
-    Private Sub txtCotMoneda_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCotMoneda.GotFocus
-        txtCotMoneda.SelectAll()
+    Private Sub txtBonificacion_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBonificacion.GotFocus, txtExento.GotFocus, txtGravado.GotFocus,
+            txtIVA.GotFocus, txtPIB.GotFocus, txtPIVA.GotFocus, txtPIBPROV.GotFocus, txtII.GotFocus, txtCotMoneda.GotFocus
+        CType(sender, SpinEdit).SelectAll()
     End Sub
 
     ''' <summary>
