@@ -191,6 +191,28 @@ Public Class FacturacionElectronicaTests
     End Sub
 
     <Fact>
+    Public Sub ElPfxQueGeneraLaParametrizacionEntraEnAfipConLaClaveDeVelnevex()
+        ' The company's key and certificate, and the folder openssl runs in, as run.sh leaves them.
+        Afip.Certificado("generado", Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""), "otra")
+        Directory.CreateDirectory(Path.Combine(Carpeta, "C:", "OpenSSL-Win32", "bin"))
+        Dim f As New ParametrizacionAFIP()
+        Using r As New RespuestasDeMensajes(DialogResult.Yes)
+            f.Show()
+            f.txtCRT.Text = Path.Combine(Afip.Carpeta, "generado.crt")
+            f.txtKEY.Text = Path.Combine(Afip.Carpeta, "generado.key")
+            Pulsar(f.BOTONERA, "Generar PFX")
+            Assert.Equal("Archivo PFX generado correctamente.", r.Textos.Last())
+            Assert.StartsWith(USR_VariablesGlobalesProyecto.PathPRG & "Certificados", f.txtPFX.Text)
+
+            Pulsar(f.BOTONERA, "Probar Conexión")
+            Assert.Matches("^Punto venta 1 modo Producci.n ok$", r.Textos.Last())
+            KRN_FacturacionElectronica.TEST_ARCA()
+            Assert.Equal("Srv.App: OK // Srv.DB: OK // Srv.Aut: OK", r.Textos.Last())
+        End Using
+        Pulsar(f.BOTONERA, "(F12) Salir")
+    End Sub
+
+    <Fact>
     Public Sub LaFacturaManualNoPasaDelUltimoNumeroQueAfipAutorizo()
         ' Two invoices A authorised at point of sale 9.
         Dim Ini As New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")

@@ -146,7 +146,7 @@ Public Class ParametrizacionAFIP
         ' Only bare file names are passed, because the inputs are copied into the OpenSSL bin
         ' folder and the process runs there. The "set ... &&" applies OPENSSL_CONF to this child
         ' shell only.
-        sComando = "set OPENSSL_CONF=C:\OpenSSL-Win32\bin\openssl.cfg && openssl pkcs12 -export -out """ & sFecha & ".pfx"" -inkey """ & keyFileName & """ -in """ & crtFileName & """ -passout pass:PFX_PASSWORD_PLACEHOLDER"
+        sComando = "set OPENSSL_CONF=C:\OpenSSL-Win32\bin\openssl.cfg && openssl pkcs12 -export -out """ & sFecha & ".pfx"" -inkey """ & keyFileName & """ -in """ & crtFileName & """ -passout pass:CLAVE_PFX_PLACEHOLDER"
 
         Dim carpetaBase As String
         Dim subCarpeta As String
