@@ -66,7 +66,12 @@ Public Class TallerTests
 
     ''' <summary>A key typed into the grid cell's open editor.</summary>
     Private Shared Sub TeclaEnEditor(ByVal Vista As GridView, ByVal Tecla As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Vista.ActiveEditor, {New KeyEventArgs(Tecla)})
+        PulsarTecla(Vista.ActiveEditor, Tecla)
+    End Sub
+
+    ''' <summary>A key that reaches a control (a form with KeyPreview takes it before its controls).</summary>
+    Private Shared Sub PulsarTecla(ByVal Destino As Control, ByVal Tecla As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Destino, {New KeyEventArgs(Tecla)})
     End Sub
 
     ''' <summary>
@@ -216,6 +221,40 @@ Public Class TallerTests
         Assert.Equal("OTC-X-0001-" & CInt(ot.Rows(0)("NRO")).ToString("00000000"), ot.Rows(0)("REFERENCIA"))
         Assert.Equal("PARAGOLPES 1", ot.Rows(0)("DESCRIPCION"))
         Assert.Equal(CInt(ot.Rows(0)("NRO")) + 1, CInt(ot.Rows(1)("NRO")))
+    End Sub
+
+    ''' <summary>
+    ''' Work orders' "Nuevo": the F11 key does what the "(F11) Confirmar y Cerrar" button does: the
+    ''' row the form numbered on opening stores the order and its line.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaOrdenNuevaSeGuardaConLaTeclaF11()
+        SesionDePrueba.Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE F11", "Particular")
+        Dim Seguro = NuevaEntidad("SEGURO F11", "Seguro")
+        Dim Vehiculo = NuevoVehiculo("OTF111")
+        Dim Nro As Integer
+        Using r As New RespuestasDeMensajes(DialogResult.No)
+            USR_VariablesGlobalesProyecto.ModoAddSimple = True
+            USR_VariablesGlobalesProyecto.EsProveedor = False
+            Dim f = LanraTro.My.MyProject.Forms.OrdenTrabajo
+            f.Show()
+            Nro = CInt(f.txtNroComprobante.Text)
+            f.GridLookUpEditEntidades.EditValue = Cliente.ToString()
+            f.GridLookUpEditSEGUROS.EditValue = Seguro.ToString()
+            f.GridLookUpEditVEHICULOS.EditValue = Vehiculo.ToString()
+            Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+            Cargar(f.GridViewITEMS, "DESCRIPCION", "PARAGOLPES F11")
+            Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+            PulsarTecla(f, Keys.F11)
+            Assert.Equal({"Desea imprimir la orden solicitada ?"}, r.Textos)
+            f.Dispose()
+        End Using
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        Dim ot = SesionDePrueba.Consultar("SELECT o.ID_ENTIDAD, i.DESCRIPCION FROM [OT] o LEFT JOIN [OT ITEMS] i ON i.ID_OT = o.ID_OT WHERE o.NRO=@p0", Nro)
+        Assert.Equal(1, ot.Rows.Count)
+        Assert.Equal(Cliente, CInt(ot.Rows(0)("ID_ENTIDAD")))
+        Assert.Equal("PARAGOLPES F11", ot.Rows(0)("DESCRIPCION"))
     End Sub
 
     ''' <summary>A work order made with "Nuevo" (no budget) is deleted from the orders' list.</summary>
@@ -416,5 +455,26 @@ Public Class TallerTests
         Assert.Equal(Vehiculo, CInt(t.Rows(0)("ID_VEHICULO")))
         Assert.Equal(2D, CDec(t.Rows(0)("PAÑOS")))
         SesionDePrueba.Consultar("DELETE FROM [Appointments]")
+    End Sub
+
+    ''' <summary>Appointments: AsignarTurno confirmed with no vehicle makes no appointment and shows no error.</summary>
+    <Fact>
+    Public Sub UnTurnoSinVehiculoNoSeAsigna()
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.msCalendarioUsuario = 0
+        USR_VariablesGlobalesProyecto.TurnosViaPre = False
+        Dim Horario = Date.Today.AddDays(1).AddHours(15)
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.PanelTurnos
+            f.Show()
+            f.SchedulerControl1.SelectedInterval = New DevExpress.XtraScheduler.TimeInterval(Horario, Horario.AddMinutes(30))
+            Using d As New EnDialogo(Of AsignarTurno)(Sub(a) Pulsar(a.BOTONERA, "(F11) Guardar y Cerrar"))
+                f.SchedulerControl1.CreateAppointment()
+            End Using
+            Assert.Empty(r.Textos)
+            Assert.Equal(0, f.SchedulerStorage1.Appointments.Count)
+            f.Dispose()
+        End Using
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT UniqueID FROM [Appointments]").Rows.Count)
     End Sub
 End Class

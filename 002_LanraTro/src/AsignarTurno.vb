@@ -311,6 +311,9 @@ Public Class AsignarTurno
         Dim fechaA As Date
         If GridLookUpEditVEHICULOS.Text = "" Then
             CancelaCambiosTurno = True
+            ' With no vehicle no appointment is made: the form closes as cancelled.
+            CERRAR()
+            Exit Sub
         Else
             Dim miPañosPermitidos As Double = PañosPermitidos
             fechaA = Agenda.Start

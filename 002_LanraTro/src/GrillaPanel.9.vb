@@ -45,9 +45,7 @@ Partial Public Class GrillaPanel
                 Dim i = New ProcessStartInfo
                 i.UseShellExecute = True
                 i.FileName = "C:\SistemasObrinia\LanraTro\CloudConnect\CloudConnect.exe"
-                ' Mono starts no program by a Windows path: the file that MONO_IOMAP finds for it, with
-                ' "/" for "\" from the current folder, is started instead.
-                If Environment.OSVersion.Platform = PlatformID.Unix Then i.FileName = IO.Path.GetFullPath(i.FileName.Replace("\"c, "/"c))
+                i.FileName = RUTA_LOCAL(i.FileName)
                 ' Process.Start does not wait for the tool to finish, so the notice is closed as
                 ' soon as the tool is launched and the list is read immediately after.
                 Process.Start(i)
@@ -74,7 +72,7 @@ Partial Public Class GrillaPanel
                 Dim i = New ProcessStartInfo
                 i.UseShellExecute = True
                 i.FileName = "C:\SistemasObrinia\LanraTro\CloudConnect\CloudConnect.exe"
-                If Environment.OSVersion.Platform = PlatformID.Unix Then i.FileName = IO.Path.GetFullPath(i.FileName.Replace("\"c, "/"c))
+                i.FileName = RUTA_LOCAL(i.FileName)
                 Process.Start(i)
                 i = Nothing
 

@@ -80,9 +80,9 @@ Partial Public Class OrdenTrabajo
                 CERRAR()
 
             Case Keys.F11
-                ' Stores the first button's caption so F11 leaves CaptionBotonera as a click on
-                ' that button would.
-                CaptionBotonera = BOTONERA.Properties.Buttons(0).Caption
+                ' Stores the caption of the F11 button shown (1 in a new order, 0 in consult mode) so
+                ' F11 leaves CaptionBotonera as a click on that button would.
+                CaptionBotonera = BOTONERA.Properties.Buttons(If(BOTONERA.Properties.Buttons(1).Visible, 1, 0)).Caption
                 GUARDAR()
 
         End Select

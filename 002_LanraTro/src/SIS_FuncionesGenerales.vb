@@ -132,9 +132,18 @@ Module SIS_FuncionesGenerales
     Public Sub LLAMAR_CLOUDCONNECT()
         Dim startInfo As New ProcessStartInfo()
         startInfo.UseShellExecute = True
-        startInfo.FileName = PathPRG & "CloudConnect\CloudConnect.exe"
+        startInfo.FileName = RUTA_LOCAL(PathPRG & "CloudConnect\CloudConnect.exe")
         Process.Start(startInfo)
     End Sub
+
+    ''' <summary>
+    ''' The path a program is started by. Mono starts no program by a Windows path: the file that
+    ''' MONO_IOMAP finds for it, with "/" for "\" from the current folder, is started instead.
+    ''' </summary>
+    Public Function RUTA_LOCAL(ByVal Ruta As String) As String
+        If Environment.OSVersion.Platform = PlatformID.Unix Then Return IO.Path.GetFullPath(Ruta.Replace("\"c, "/"c))
+        Return Ruta
+    End Function
 
     Public Function EstaAbierto(ByVal Formulario As Form) As Boolean
         Return Formulario IsNot Nothing AndAlso Not Formulario.IsDisposed AndAlso Formulario.Visible
