@@ -28,6 +28,7 @@ Partial Public Class PantallaPrincipal
 
         'habilita o deshabilita los menús asociados a la facturación electrónica
         RibbonPageGroup11.Visible = USR_VariablesGlobalesProyecto.mbFiscal
+        ARBOL_MENU.BeginUpdate()
         'habilita o deshabilita los menús asociados al padrón de agentes de recaudación de ingresos brutos
         If USR_SQL.PARAMETRO_SISTEMA("AGPERIB") = "N" Then
             ' Hidden only when AGPERIB is exactly "N"; any other value leaves the group as it
@@ -79,6 +80,7 @@ Partial Public Class PantallaPrincipal
         Dim nodos3() As TreeNode = ARBOL_MENU.Nodes.Find("Subrubros", True)
         On Error Resume Next
         nodos3(0).Remove()
+        ARBOL_MENU.EndUpdate()
 
         'quito manejo de alarmas si no está habilitado
         If Not USR_SQL.EXISTE_TABLA_SQL("ALARMAS") Then
