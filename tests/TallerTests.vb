@@ -189,6 +189,32 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' A vehicle's colour "+" opens the simple record (RegistroSimple): F11 with no name saves
+    ''' nothing and leaves it open, so F12 leaves it and the vehicle screen answers again.
+    ''' </summary>
+    <Fact>
+    Public Sub UnColorSinNombreNoSeGuardaYLaPantallaSigueUsable()
+        SesionDePrueba.Iniciar()
+        Dim Colores = CInt(SesionDePrueba.Consultar("SELECT COUNT(*) FROM [COLORES]").Rows(0)(0))
+        Using r As New RespuestasDeMensajes(), d As New DialogosDePrueba()
+            d.Al(Of RegistroSimple)("RegistroSimple", Sub(s)
+                                                          Pulsar(s.BOTONERA, "(F11) Guardar y Cerrar")
+                                                          If s.Visible Then Pulsar(s.BOTONERA, "(F12) Salir")
+                                                      End Sub)
+            USR_VariablesGlobalesProyecto.ModoAddSimple = True
+            Dim f = LanraTro.My.MyProject.Forms.AbmVehiculos
+            f.Show()
+            f.GridLookUpEditCOLORES.PerformClick(f.GridLookUpEditCOLORES.Properties.Buttons(1))
+            Assert.Equal({"RegistroSimple"}, d.Vistos)
+            Assert.True(f.Enabled)
+            Assert.Empty(r.Textos)
+            f.Dispose()
+        End Using
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        Assert.Equal(Colores, CInt(SesionDePrueba.Consultar("SELECT COUNT(*) FROM [COLORES]").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>
     ''' Work orders' "Nuevo": customer, insurer, vehicle and a line; F11 stores each order with its
     ''' line under the next number of the series (its first is CONTROL CLAVE's NRO_OT, not 0).
     ''' </summary>

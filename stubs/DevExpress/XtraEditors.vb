@@ -60,7 +60,11 @@ Namespace DevExpress.XtraEditors
         ''' <summary>True while the form handles WM_CLOSE.</summary>
         Private mCerrando As Boolean
 
+        ''' <summary>A dialog's Close() inside its own FormClosing leaves the outer close to decide, as
+        ''' on Windows; Mono hid the dialog there and, when the outer close was cancelled, never
+        ''' enabled again the windows under it.</summary>
         Protected Overrides Sub WndProc(ByRef m As Message)
+            If m.Msg = &H10 AndAlso mCerrando AndAlso Modal Then Return
             Dim cerrando = mCerrando
             mCerrando = (m.Msg = &H10)
             MyBase.WndProc(m)
