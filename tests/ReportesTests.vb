@@ -115,4 +115,36 @@ Public Class ReportesTests
         Dim Filas = SesionDePrueba.Consultar("SELECT REFERENCIA, DEBE FROM [RPT CTACTE] WHERE ENTIDAD='CLIENTE REPORTE'")
         Assert.Equal("FCC-A-0001-00000001", Assert.Single(Filas.Rows.Cast(Of DataRow))("REFERENCIA"))
     End Sub
+
+    <Fact>
+    Public Sub ResultadosListaLosMovimientosDeCajaDeOtrasCuentasQueReciboYOrdenDePago()
+        SesionDePrueba.Iniciar()
+        ' A cash exchange taken in and a cash deposit, booked as CanjeValores and DepositoBancos book them.
+        Assert.True(KRN_Cajas.MOVIMIENTO_CAJA(USR_SQL.DEVOLUCION_PRIMARIA("CUENTAS CAJA", "CC", "ID_CC", "Canje Valores", True), USR_VariablesGlobalesProyecto.IdSucursalActiva, USR_VariablesGlobalesProyecto.IdUsuarioActivo, "RESULTADOS CANJE", True, 500, 1, 1, "EFECTIVO", "", "10/03/2026", "1"))
+        Assert.True(KRN_Cajas.MOVIMIENTO_CAJA(USR_SQL.DEVOLUCION_PRIMARIA("CUENTAS CAJA", "CC", "ID_CC", "Deposito Efectivo", True), USR_VariablesGlobalesProyecto.IdSucursalActiva, USR_VariablesGlobalesProyecto.IdUsuarioActivo, "RESULTADOS DEPOSITO", False, 200, 1, 1, "EFECTIVO", "", "11/03/2026", "1"))
+        If Not USR_VariablesGlobalesProyecto.PathPRG.EndsWith(Path.DirectorySeparatorChar) Then USR_VariablesGlobalesProyecto.PathPRG &= Path.DirectorySeparatorChar
+        Dim Reportes = USR_VariablesGlobalesProyecto.PathRPT
+        USR_VariablesGlobalesProyecto.PathRPT = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reportes") & Path.DirectorySeparatorChar
+        Dim Pedidos As New List(Of Pedido)
+        Try
+            Using r As New RespuestasDeMensajes(), Reporte = Capturar(Pedidos)
+                Dim f = Formularios.ReportesInformes
+                f.Show()
+                f.ComboBoxEditTP.SelectedIndex = f.ComboBoxEditTP.Properties.Items.IndexOf("Administracion")
+                f.Lista.SelectedIndex = f.Lista.Items.IndexOf("Administracion - Resultados")
+                GetType(ReportesInformes).GetMethod("Lista_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.Lista, EventArgs.Empty})
+                ' Centro de costo N/A: every cost centre.
+                f.GroupControlFILTROS.Controls.OfType(Of DevExpress.XtraEditors.GridLookUpEdit).Single().EditValue = 1
+                f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "Previsualizar"))
+                f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F12) Salir"))
+                Assert.Equal(New String() {}, r.Textos.ToArray())
+            End Using
+        Finally
+            USR_VariablesGlobalesProyecto.PathRPT = Reportes
+        End Try
+        Assert.Equal("Administracion - Resultados.rpt", Assert.Single(Pedidos).Archivo)
+        Dim Filas = SesionDePrueba.Consultar("SELECT TIPO, CCC, IMPORTE FROM [RPT_RESULTADOS] WHERE DESCRIPCION LIKE 'RESULTADOS %' ORDER BY FECHA")
+        Assert.Equal({"01 - Ingresos|Caja -> Canje Valores|500", "02 - Egresos|Caja -> Deposito Efectivo|200"},
+                     Filas.Rows.Cast(Of DataRow).Select(Function(x) x("TIPO") & "|" & x("CCC") & "|" & CDec(x("IMPORTE")).ToString("0")).ToArray())
+    End Sub
 End Class

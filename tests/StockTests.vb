@@ -432,6 +432,27 @@ Public Class StockTests
     End Sub
 
     <Fact>
+    Public Sub UnAjusteNuevoQueSeAbandonaDevuelveSuNumeroAlSiguiente()
+        SesionDePrueba.Iniciar()
+        Dim Numeros As New List(Of String)
+        For Each Vez In {1, 2}
+            USR_VariablesGlobalesProyecto.TipoMovimiento = "J"
+            USR_VariablesGlobalesProyecto.ModoAddSimple = True
+            Using r As New RespuestasDeMensajes()
+                Dim f = Formularios.ComprobantesStock
+                Try
+                    f.Show()
+                    Numeros.Add(f.txtNroComprobante.Text)
+                    Pulsar(f.BOTONERA, "(F12) Salir")
+                Finally
+                    f.Dispose()
+                End Try
+            End Using
+        Next
+        Assert.Equal(Numeros(0), Numeros(1))
+    End Sub
+
+    <Fact>
     Public Sub CargaDeMercaderiaEsUnaEntradaDelKardexQueLaRecomposicionConserva()
         SesionDePrueba.Iniciar()
         Dim Art = NuevoRepuesto("TOR52", 10D)

@@ -85,7 +85,7 @@ Public Class CargaDeMercaderia
             If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & FORMATO_IMPORTE(CStr(lExis+CDbl(txtCantidad.Text))) & " WHERE ID_ARTICULO=" & mArticulo.IdArticulo) = False then Stop
             MOVIMIENTO_KARDEX(mArticulo.IdArticulo,CDbl(txtCantidad.Text), "", False, "Carga de Mercadería", False, 0, 1, "N/A", 0, "0", False)
             ' Mirrors the new stock on the AbmArticulos form.
-            AbmArticulos.txtExistenciaReal.Text = FORMATO_IMPORTE(CStr(lExis+CDbl(txtCantidad.Text)))
+            AbmArticulos.txtExistenciaReal.Text = CStr(lExis+CDbl(txtCantidad.Text))
         End If
         ' Clears code and sets quantity to 1 so the next scan starts fresh.
         REINICIAR()
@@ -112,7 +112,7 @@ Public Class CargaDeMercaderia
             Dim lExis As Double = CDbl(DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,EXISTENCIA_REAL from [ARTICULOS] where ID_ARTICULO="& mArticulo.IdArticulo,"EXISTENCIA_REAL"))
             If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & FORMATO_IMPORTE(CStr(lExis+CDbl(txtCantidad.Text))) & " WHERE ID_ARTICULO=" & mArticulo.IdArticulo) = False then Stop
             MOVIMIENTO_KARDEX(mArticulo.IdArticulo,CDbl(txtCantidad.Text), "", False, "Carga de Mercadería", False, 0, 1, "N/A", 0, "0", False)
-            AbmArticulos.txtExistenciaReal.Text = FORMATO_IMPORTE(CStr(lExis+CDbl(txtCantidad.Text)))
+            AbmArticulos.txtExistenciaReal.Text = CStr(lExis+CDbl(txtCantidad.Text))
         End If
         REINICIAR()
     End Sub

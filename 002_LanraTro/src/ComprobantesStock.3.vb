@@ -156,7 +156,7 @@ Partial Public Class ComprobantesStock
     Private Sub ComprobantesStock_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         FG = Nothing
 
-        LIBERAR_NUM("CS", txtCONTROL.Text)
+        LIBERAR_NUM(ComprobanteStock, txtCONTROL.Text)
     End Sub
 
     Private Sub ComprobantesStock_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -308,8 +308,8 @@ Public Class VistaMovimientos
             ' closes.
             INGRESAR_BLOQUEO("Movimientos", IdRegistroActual)
             mbModoConsulta = True
-            ' This takes the first letter of the reference, so "SAL..." gives "S".
-            TipoMovimiento = Mid(mvarReferencia, 1, 1)
+            ' The first letter of the reference gives the kind, so "SAL..." gives "S"; an adjustment, "AJU...", is "J".
+            TipoMovimiento = If(mvarReferencia.StartsWith("AJU"), "J", Mid(mvarReferencia, 1, 1))
             ModoAddSimple = False
             ComprobantesStock.ShowDialog()
             ComprobantesStock.Dispose()
