@@ -84,31 +84,12 @@ Public Class ReportesTests
                                  "VALUES (@p0, 1, 'FCC-A-0001-00000001', 'FCC-A-0001-00000001', @p1, 1210, 'A', 1, 1, 0)", Cliente, New Date(2026, 3, 2))
         SesionDePrueba.Consultar("INSERT INTO [CTACTE] (NRO_CUIT, FECHA_PAGO, FECHA_COMPROBANTE, CONCEPTO, DEBE, HABER, REFERENCIA, CONTROL, PROVEEDOR_B, ID_ENTIDAD, SALDADO_B, FECHA_VENCIMIENTO, REF_CTACTE) " &
                                  "VALUES ('', @p1, @p1, 'FCC-A-0001-00000001 Factura', 1210, 0, 'FCC-A-0001-00000001', 'FCC-A-0001-00000001', 0, @p0, 0, @p1, 'FCC-A-0001-00000001')", Cliente, New Date(2026, 3, 2))
-        ' The definitions the build puts in the program's Reportes folder (P_RPT); the report's DSN is PathPRG & "config2K5.dsn".
-        If Not USR_VariablesGlobalesProyecto.PathPRG.EndsWith(Path.DirectorySeparatorChar) Then USR_VariablesGlobalesProyecto.PathPRG &= Path.DirectorySeparatorChar
-        Dim Reportes = USR_VariablesGlobalesProyecto.PathRPT
-        USR_VariablesGlobalesProyecto.PathRPT = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reportes") & Path.DirectorySeparatorChar
-        Dim Pedidos As New List(Of Pedido)
-        Try
-            Using r As New RespuestasDeMensajes(), Reporte = Capturar(Pedidos)
-                Dim f = Formularios.ReportesInformes
-                f.Show()
-                f.ComboBoxEditTP.SelectedIndex = f.ComboBoxEditTP.Properties.Items.IndexOf("Administracion")
-                Assert.Equal(5, f.Lista.Items.Count)
-                f.Lista.SelectedIndex = f.Lista.Items.IndexOf("Administracion - CtaCte Cliente")
-                GetType(ReportesInformes).GetMethod("Lista_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.Lista, EventArgs.Empty})
+        Dim p = Administracion("Administracion - CtaCte Cliente",
+            Sub(f)
                 Assert.Equal({"Desde", "Hasta", "Cliente", "Todos o sólo la entidad (T/E)"}, {f.Etiqueta0.Text, f.Etiqueta1.Text, f.Etiqueta2.Text, f.Etiqueta3.Text})
                 f.GroupControlFILTROS.Controls.OfType(Of DevExpress.XtraEditors.GridLookUpEdit).Single().EditValue = Cliente
                 f.GroupControlFILTROS.Controls.OfType(Of DevExpress.XtraEditors.TextEdit).Last(Function(c) c.GetType() Is GetType(DevExpress.XtraEditors.TextEdit)).Text = "E"
-                f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "Previsualizar"))
-                f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F12) Salir"))
-                Assert.Equal(New String() {}, r.Textos.ToArray())
-            End Using
-        Finally
-            USR_VariablesGlobalesProyecto.PathRPT = Reportes
-        End Try
-        Dim p = Assert.Single(Pedidos)
-        Assert.Equal("Administracion - CtaCte Cliente.rpt", p.Archivo)
+            End Sub)
         Assert.Equal("{RPT_CTACTE.ID_USUARIO}=" & USR_VariablesGlobalesProyecto.IdUsuarioActivo & " and {RPT_CTACTE.ENTIDAD}='CLIENTE REPORTE'", p.Formula)
         Assert.Equal("Período desde 1/1/2026 hasta 31/12/2026 Sólo Cliente CLIENTE REPORTE", p.Parametros("SUBTITULO"))
         ' The rows the report's formula selects.
@@ -122,19 +103,33 @@ Public Class ReportesTests
         ' A cash exchange taken in and a cash deposit, booked as CanjeValores and DepositoBancos book them.
         Assert.True(KRN_Cajas.MOVIMIENTO_CAJA(USR_SQL.DEVOLUCION_PRIMARIA("CUENTAS CAJA", "CC", "ID_CC", "Canje Valores", True), USR_VariablesGlobalesProyecto.IdSucursalActiva, USR_VariablesGlobalesProyecto.IdUsuarioActivo, "RESULTADOS CANJE", True, 500, 1, 1, "EFECTIVO", "", "10/03/2026", "1"))
         Assert.True(KRN_Cajas.MOVIMIENTO_CAJA(USR_SQL.DEVOLUCION_PRIMARIA("CUENTAS CAJA", "CC", "ID_CC", "Deposito Efectivo", True), USR_VariablesGlobalesProyecto.IdSucursalActiva, USR_VariablesGlobalesProyecto.IdUsuarioActivo, "RESULTADOS DEPOSITO", False, 200, 1, 1, "EFECTIVO", "", "11/03/2026", "1"))
+        ' Centro de costo N/A: every cost centre.
+        Administracion("Administracion - Resultados", Sub(f) f.GroupControlFILTROS.Controls.OfType(Of DevExpress.XtraEditors.GridLookUpEdit).Single().EditValue = 1)
+        Dim Filas = SesionDePrueba.Consultar("SELECT TIPO, CCC, IMPORTE FROM [RPT_RESULTADOS] WHERE DESCRIPCION LIKE 'RESULTADOS %' ORDER BY FECHA")
+        Assert.Equal({"01 - Ingresos|Caja -> Canje Valores|500", "02 - Egresos|Caja -> Deposito Efectivo|200"},
+                     Filas.Rows.Cast(Of DataRow).Select(Function(x) x("TIPO") & "|" & x("CCC") & "|" & CDec(x("IMPORTE")).ToString("0")).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' Runs one of the report centre's (ReportesInformes) five "Administracion" reports from the
+    ''' definitions the build puts in the program's Reportes folder (P_RPT; the report's DSN is
+    ''' PathPRG &amp; "config2K5.dsn"), with the filters Filtrar sets, and returns what it hands to
+    ''' the viewer. No message box is shown.
+    ''' </summary>
+    Private Shared Function Administracion(ByVal Reporte As String, ByVal Filtrar As Action(Of ReportesInformes)) As Pedido
         If Not USR_VariablesGlobalesProyecto.PathPRG.EndsWith(Path.DirectorySeparatorChar) Then USR_VariablesGlobalesProyecto.PathPRG &= Path.DirectorySeparatorChar
         Dim Reportes = USR_VariablesGlobalesProyecto.PathRPT
         USR_VariablesGlobalesProyecto.PathRPT = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reportes") & Path.DirectorySeparatorChar
         Dim Pedidos As New List(Of Pedido)
         Try
-            Using r As New RespuestasDeMensajes(), Reporte = Capturar(Pedidos)
+            Using r As New RespuestasDeMensajes(), Visor = Capturar(Pedidos)
                 Dim f = Formularios.ReportesInformes
                 f.Show()
                 f.ComboBoxEditTP.SelectedIndex = f.ComboBoxEditTP.Properties.Items.IndexOf("Administracion")
-                f.Lista.SelectedIndex = f.Lista.Items.IndexOf("Administracion - Resultados")
+                Assert.Equal(5, f.Lista.Items.Count)
+                f.Lista.SelectedIndex = f.Lista.Items.IndexOf(Reporte)
                 GetType(ReportesInformes).GetMethod("Lista_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.Lista, EventArgs.Empty})
-                ' Centro de costo N/A: every cost centre.
-                f.GroupControlFILTROS.Controls.OfType(Of DevExpress.XtraEditors.GridLookUpEdit).Single().EditValue = 1
+                Filtrar(f)
                 f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "Previsualizar"))
                 f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F12) Salir"))
                 Assert.Equal(New String() {}, r.Textos.ToArray())
@@ -142,9 +137,8 @@ Public Class ReportesTests
         Finally
             USR_VariablesGlobalesProyecto.PathRPT = Reportes
         End Try
-        Assert.Equal("Administracion - Resultados.rpt", Assert.Single(Pedidos).Archivo)
-        Dim Filas = SesionDePrueba.Consultar("SELECT TIPO, CCC, IMPORTE FROM [RPT_RESULTADOS] WHERE DESCRIPCION LIKE 'RESULTADOS %' ORDER BY FECHA")
-        Assert.Equal({"01 - Ingresos|Caja -> Canje Valores|500", "02 - Egresos|Caja -> Deposito Efectivo|200"},
-                     Filas.Rows.Cast(Of DataRow).Select(Function(x) x("TIPO") & "|" & x("CCC") & "|" & CDec(x("IMPORTE")).ToString("0")).ToArray())
-    End Sub
+        Dim p = Assert.Single(Pedidos)
+        Assert.Equal(Reporte & ".rpt", p.Archivo)
+        Return p
+    End Function
 End Class

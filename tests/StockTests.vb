@@ -63,6 +63,22 @@ Public Class StockTests
         End Using
     End Function
 
+    ''' <summary>A new stock voucher of this kind opened and left with F12 unsaved; the number it showed.</summary>
+    Private Shared Function Abandonar(ByVal Tipo As String) As String
+        USR_VariablesGlobalesProyecto.TipoMovimiento = Tipo
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.ComprobantesStock
+            Try
+                f.Show()
+                Abandonar = f.txtNroComprobante.Text
+                Pulsar(f.BOTONERA, "(F12) Salir")
+            Finally
+                f.Dispose()
+            End Try
+        End Using
+    End Function
+
     ''' <summary>Presses the button of a form's button bar that has this caption.</summary>
     Private Shared Sub Pulsar(ByVal Botonera As DevExpress.XtraEditors.ButtonEdit, ByVal Caption As String)
         Botonera.PerformClick(Botonera.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = Caption))
@@ -415,17 +431,7 @@ Public Class StockTests
         Dim Ajuste = Emitir("J", Dep, {New Object() {Art, 4, "E"}})(0).Split(" "c)(1)
         Dim IdAjuste = CInt(SesionDePrueba.Consultar("SELECT ID_CS FROM [CS] WHERE REFERENCIA=@p0", Ajuste).Rows(0)(0))
         ' A new Ingreso (its number may be the saved AJU's) opened with its default depot and left unsaved.
-        USR_VariablesGlobalesProyecto.TipoMovimiento = "E"
-        USR_VariablesGlobalesProyecto.ModoAddSimple = True
-        Using r As New RespuestasDeMensajes()
-            Dim f = Formularios.ComprobantesStock
-            Try
-                f.Show()
-                Pulsar(f.BOTONERA, "(F12) Salir")
-            Finally
-                f.Dispose()
-            End Try
-        End Using
+        Abandonar("E")
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CS] WHERE ID_CS > @p0", IdAjuste).Rows.Count)
         Assert.Equal(24, CInt(SesionDePrueba.Consultar("SELECT ID_TC FROM [CS] WHERE REFERENCIA=@p0", Ajuste).Rows(0)(0)))
         Assert.Equal(4D, CDec(SesionDePrueba.Consultar("SELECT CANTIDAD FROM [VISTA CS ITEMS] WHERE REFERENCIA=@p0", Ajuste).Rows(0)(0)))
@@ -434,22 +440,7 @@ Public Class StockTests
     <Fact>
     Public Sub UnAjusteNuevoQueSeAbandonaDevuelveSuNumeroAlSiguiente()
         SesionDePrueba.Iniciar()
-        Dim Numeros As New List(Of String)
-        For Each Vez In {1, 2}
-            USR_VariablesGlobalesProyecto.TipoMovimiento = "J"
-            USR_VariablesGlobalesProyecto.ModoAddSimple = True
-            Using r As New RespuestasDeMensajes()
-                Dim f = Formularios.ComprobantesStock
-                Try
-                    f.Show()
-                    Numeros.Add(f.txtNroComprobante.Text)
-                    Pulsar(f.BOTONERA, "(F12) Salir")
-                Finally
-                    f.Dispose()
-                End Try
-            End Using
-        Next
-        Assert.Equal(Numeros(0), Numeros(1))
+        Assert.Equal(Abandonar("J"), Abandonar("J"))
     End Sub
 
     <Fact>

@@ -215,8 +215,9 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
-    ''' Work orders' "Nuevo": customer, insurer, vehicle and a line; F11 stores each order with its
-    ''' line under the next number of the series (its first is CONTROL CLAVE's NRO_OT, not 0).
+    ''' Work orders' "Nuevo": customer, insurer, vehicle and a line; F11 (the button, then the key)
+    ''' stores each order with its line under the next number of the series (its first is CONTROL
+    ''' CLAVE's NRO_OT, not 0).
     ''' </summary>
     <Fact>
     Public Sub UnaOrdenNuevaSeGuardaConSuNumeroYSusLineas()
@@ -236,7 +237,7 @@ Public Class TallerTests
                 Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
                 Cargar(f.GridViewITEMS, "DESCRIPCION", "PARAGOLPES " & Orden)
                 Assert.True(f.GridViewITEMS.UpdateCurrentRow())
-                Pulsar(f.BOTONERA, "(F11) Confirmar y Cerrar")
+                If Orden = 1 Then Pulsar(f.BOTONERA, "(F11) Confirmar y Cerrar") Else PulsarTecla(f, Keys.F11)
                 Assert.Equal({"Desea imprimir la orden solicitada ?"}, r.Textos)
                 f.Dispose()
             End Using
@@ -247,40 +248,6 @@ Public Class TallerTests
         Assert.Equal("OTC-X-0001-" & CInt(ot.Rows(0)("NRO")).ToString("00000000"), ot.Rows(0)("REFERENCIA"))
         Assert.Equal("PARAGOLPES 1", ot.Rows(0)("DESCRIPCION"))
         Assert.Equal(CInt(ot.Rows(0)("NRO")) + 1, CInt(ot.Rows(1)("NRO")))
-    End Sub
-
-    ''' <summary>
-    ''' Work orders' "Nuevo": the F11 key does what the "(F11) Confirmar y Cerrar" button does: the
-    ''' row the form numbered on opening stores the order and its line.
-    ''' </summary>
-    <Fact>
-    Public Sub UnaOrdenNuevaSeGuardaConLaTeclaF11()
-        SesionDePrueba.Iniciar()
-        Dim Cliente = NuevaEntidad("CLIENTE F11", "Particular")
-        Dim Seguro = NuevaEntidad("SEGURO F11", "Seguro")
-        Dim Vehiculo = NuevoVehiculo("OTF111")
-        Dim Nro As Integer
-        Using r As New RespuestasDeMensajes(DialogResult.No)
-            USR_VariablesGlobalesProyecto.ModoAddSimple = True
-            USR_VariablesGlobalesProyecto.EsProveedor = False
-            Dim f = LanraTro.My.MyProject.Forms.OrdenTrabajo
-            f.Show()
-            Nro = CInt(f.txtNroComprobante.Text)
-            f.GridLookUpEditEntidades.EditValue = Cliente.ToString()
-            f.GridLookUpEditSEGUROS.EditValue = Seguro.ToString()
-            f.GridLookUpEditVEHICULOS.EditValue = Vehiculo.ToString()
-            Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
-            Cargar(f.GridViewITEMS, "DESCRIPCION", "PARAGOLPES F11")
-            Assert.True(f.GridViewITEMS.UpdateCurrentRow())
-            PulsarTecla(f, Keys.F11)
-            Assert.Equal({"Desea imprimir la orden solicitada ?"}, r.Textos)
-            f.Dispose()
-        End Using
-        USR_VariablesGlobalesProyecto.ModoAddSimple = False
-        Dim ot = SesionDePrueba.Consultar("SELECT o.ID_ENTIDAD, i.DESCRIPCION FROM [OT] o LEFT JOIN [OT ITEMS] i ON i.ID_OT = o.ID_OT WHERE o.NRO=@p0", Nro)
-        Assert.Equal(1, ot.Rows.Count)
-        Assert.Equal(Cliente, CInt(ot.Rows(0)("ID_ENTIDAD")))
-        Assert.Equal("PARAGOLPES F11", ot.Rows(0)("DESCRIPCION"))
     End Sub
 
     ''' <summary>A work order made with "Nuevo" (no budget) is deleted from the orders' list.</summary>
