@@ -418,7 +418,8 @@ Public Class TallerTests
 
     ''' <summary>
     ''' Appointments: a new one on a slot of the panel opens AsignarTurno, and F11 there stores one
-    ''' appointment at that slot with the vehicle and paños chosen.
+    ''' appointment at that slot with the vehicle and paños chosen; with no vehicle chosen it makes
+    ''' none and shows no error.
     ''' </summary>
     <Fact>
     Public Sub UnTurnoAsignadoEnElPanelSeGuardaEnSuHorario()
@@ -431,6 +432,10 @@ Public Class TallerTests
             Dim f = LanraTro.My.MyProject.Forms.PanelTurnos
             f.Show()
             f.SchedulerControl1.SelectedInterval = New DevExpress.XtraScheduler.TimeInterval(Horario, Horario.AddMinutes(30))
+            Using d As New EnDialogo(Of AsignarTurno)(Sub(a) Pulsar(a.BOTONERA, "(F11) Guardar y Cerrar"))
+                f.SchedulerControl1.CreateAppointment()
+            End Using
+            Assert.Equal(0, f.SchedulerStorage1.Appointments.Count)
             Using d As New EnDialogo(Of AsignarTurno)(Sub(a)
                                                           a.GridLookUpEditVEHICULOS.EditValue = Vehiculo.ToString()
                                                           a.txtNroPaños.EditValue = 2D
@@ -448,26 +453,5 @@ Public Class TallerTests
         Assert.Equal(Vehiculo, CInt(t.Rows(0)("ID_VEHICULO")))
         Assert.Equal(2D, CDec(t.Rows(0)("PAÑOS")))
         SesionDePrueba.Consultar("DELETE FROM [Appointments]")
-    End Sub
-
-    ''' <summary>Appointments: AsignarTurno confirmed with no vehicle makes no appointment and shows no error.</summary>
-    <Fact>
-    Public Sub UnTurnoSinVehiculoNoSeAsigna()
-        SesionDePrueba.Iniciar()
-        USR_VariablesGlobalesProyecto.msCalendarioUsuario = 0
-        USR_VariablesGlobalesProyecto.TurnosViaPre = False
-        Dim Horario = Date.Today.AddDays(1).AddHours(15)
-        Using r As New RespuestasDeMensajes()
-            Dim f = LanraTro.My.MyProject.Forms.PanelTurnos
-            f.Show()
-            f.SchedulerControl1.SelectedInterval = New DevExpress.XtraScheduler.TimeInterval(Horario, Horario.AddMinutes(30))
-            Using d As New EnDialogo(Of AsignarTurno)(Sub(a) Pulsar(a.BOTONERA, "(F11) Guardar y Cerrar"))
-                f.SchedulerControl1.CreateAppointment()
-            End Using
-            Assert.Empty(r.Textos)
-            Assert.Equal(0, f.SchedulerStorage1.Appointments.Count)
-            f.Dispose()
-        End Using
-        Assert.Equal(0, SesionDePrueba.Consultar("SELECT UniqueID FROM [Appointments]").Rows.Count)
     End Sub
 End Class
