@@ -9,7 +9,9 @@ bash stubs/SqlServer/start.sh
 bash stubs/SqlServer/start.sh --database "${LANRATRO_TEST_DB:-LanraTroTest}" --reload
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
-# The tests that open the program's forms need a screen: a virtual one (Xvfb).
+# The tests that open the program's forms need a screen: a virtual one (Xvfb). -noreset: by default
+# Xvfb resets when its last client leaves (a VELNEVEX or openbox the tests start), and a connection
+# made during the reset fails, which would leave the tests' own first one without a display.
 export LANG=es_AR.UTF-8
-xvfb-run -a -s "-screen 0 1280x1024x24" \
+xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" \
     mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" tests/bin/Debug/net48/LanraTro.Tests.dll "$@"
