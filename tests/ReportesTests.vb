@@ -106,6 +106,8 @@ Public Class ReportesTests
         ' Centro de costo N/A: every cost centre.
         Administracion("Administracion - Resultados", Sub(f) f.GroupControlFILTROS.Controls.OfType(Of DevExpress.XtraEditors.GridLookUpEdit).Single().EditValue = 1)
         Dim Filas = SesionDePrueba.Consultar("SELECT TIPO, CCC, IMPORTE FROM [RPT_RESULTADOS] WHERE DESCRIPCION LIKE 'RESULTADOS %' ORDER BY FECHA")
+        ' Out of the cash balances of the tests that follow.
+        SesionDePrueba.Consultar("DELETE FROM [MOV CAJAS] WHERE CONCEPTO LIKE 'RESULTADOS %'")
         Assert.Equal({"01 - Ingresos|Caja -> Canje Valores|500", "02 - Egresos|Caja -> Deposito Efectivo|200"},
                      Filas.Rows.Cast(Of DataRow).Select(Function(x) x("TIPO") & "|" & x("CCC") & "|" & CDec(x("IMPORTE")).ToString("0")).ToArray())
     End Sub
