@@ -1600,9 +1600,7 @@ SortieProc:
             If System.IO.File.Exists(PathPRG & "qr.jpg") Then System.IO.File.Delete(PathPRG & "qr.jpg")
             System.Threading.Thread.Sleep(1000)
             doGenerarQR.FileName = "C:\SistemasObrinia\LanraTro\qr2.exe"
-            ' Mono starts no program by a Windows path: the file that MONO_IOMAP finds for it, with
-            ' "/" for "\" from the current folder, is started instead.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then doGenerarQR.FileName = Path.GetFullPath(doGenerarQR.FileName.Replace("\"c, "/"c))
+            doGenerarQR.FileName = RUTA_LOCAL(doGenerarQR.FileName)
             Process.Start(doGenerarQR)
             doGenerarQR = Nothing
 

@@ -140,9 +140,8 @@ Public Class ParametrizacionAFIP
         Dim keyFileName As String = System.IO.Path.GetFileName(txtKEY.Text)
 
         sPathDeOpenSSL = "C:\OpenSSL-Win32\bin"
-        ' Under Mono it is the folder MONO_IOMAP finds for it, with "/" for "\" from the current
-        ' folder (run.sh makes it): Directory.Exists misses the relative Windows path.
-        If Environment.OSVersion.Platform = PlatformID.Unix Then sPathDeOpenSSL = System.IO.Path.GetFullPath(sPathDeOpenSSL.Replace("\"c, "/"c))
+        ' Under Mono, Directory.Exists misses the relative Windows path (run.sh makes the folder).
+        sPathDeOpenSSL = RUTA_LOCAL(sPathDeOpenSSL)
         ' Only bare file names are passed, because the inputs are copied into the OpenSSL bin
         ' folder and the process runs there. The "set ... &&" applies OPENSSL_CONF to this child
         ' shell only.

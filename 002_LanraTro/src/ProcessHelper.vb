@@ -15,9 +15,7 @@ Public Class ProcessHelper
 
         Dim processName As String = "VELNEVEX"
         Dim processPath As String = PathPRG & "VELNEVEX.exe"
-        ' Mono starts no program by a Windows path: the file that MONO_IOMAP finds for it, with "/"
-        ' for "\" from the current folder, is started instead.
-        If Environment.OSVersion.Platform = PlatformID.Unix Then processPath = System.IO.Path.GetFullPath(processPath.Replace("\"c, "/"c))
+        processPath = RUTA_LOCAL(processPath)
 
         Try
 

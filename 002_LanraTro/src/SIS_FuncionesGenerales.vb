@@ -137,8 +137,8 @@ Module SIS_FuncionesGenerales
     End Sub
 
     ''' <summary>
-    ''' The path a program is started by. Mono starts no program by a Windows path: the file that
-    ''' MONO_IOMAP finds for it, with "/" for "\" from the current folder, is started instead.
+    ''' A Windows path as this machine takes it. Mono starts no program and finds no folder by a
+    ''' Windows path: under it, the one that MONO_IOMAP finds, with "/" for "\" from the current folder.
     ''' </summary>
     Public Function RUTA_LOCAL(ByVal Ruta As String) As String
         If Environment.OSVersion.Platform = PlatformID.Unix Then Return IO.Path.GetFullPath(Ruta.Replace("\"c, "/"c))
