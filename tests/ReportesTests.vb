@@ -74,6 +74,34 @@ Public Class ReportesTests
         Assert.Equal("{VISTA_CP.PROVEEDOR_B} = TRUE AND {VISTA_CP.TC} <> 'CI' AND {VISTA_CP.TC} <> 'DI' AND {VISTA_CP.MES_FISCAL} = 12 AND {VISTA_CP.ANO_FISCAL} = 2026", p.Formula)
         Assert.Equal("(Sin Filtrar Entidad ;Período 12 / 2026)", p.Parametros("SUBTITULO"))
     End Sub
+
+    ''' <summary>A key the user presses: it goes to the window that has the focus (with none it is
+    ''' lost), and the form's KeyPreview sees it first.</summary>
+    Private Shared Sub Tecla(ByVal Destino As Control, ByVal Pulsada As Keys)
+        If Not Destino.ContainsFocus Then Return
+        Dim Hijo = Destino.Controls.Cast(Of Control).FirstOrDefault(Function(c) c.ContainsFocus)
+        If Hijo IsNot Nothing Then Tecla(Hijo, Pulsada) : Return
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Destino, {Message.Create(Destino.Handle, &H100, New IntPtr(Pulsada), IntPtr.Zero)})
+    End Sub
+
+    ''' <summary>The VAT-book and balances filters take F12 and F11 as soon as they open (their
+    ''' entity lookup, disabled or hidden there, is selected in Load); the VAT book's title-bar
+    ''' close leaves it too.</summary>
+    <Fact>
+    Public Sub LosFiltrosDeIvaYDeSaldosTomanF12YF11AlAbrirse()
+        SesionDePrueba.Iniciar()
+        Dim Pedidos As New List(Of Pedido)
+        Dim Vez = 0
+        Using r As New RespuestasDeMensajes(), Iva As New AlAbrirse(Of RPT_FiltroIva)(Sub(f) If Vez = 0 Then Vez = 1 : Tecla(f, Keys.F12) Else f.Close()),
+                Saldos As New AlAbrirse(Of FiltroComposicionSaldos)(Sub(f) Tecla(f, Keys.F11)), Reporte = Capturar(Pedidos)
+            Formularios.PantallaPrincipal.btnLibroIvaCompras_ItemClick(Nothing, Nothing)
+            Formularios.PantallaPrincipal.btnIVAVENTAS_ItemClick(Nothing, Nothing)
+            Formularios.PantallaPrincipal.btnComposicionSaldos_ItemClick(Nothing, Nothing)
+            Assert.Equal({2, 1}, {Iva.Veces, Saldos.Veces})
+            Assert.False(Iva.Quedo Or Saldos.Quedo)
+        End Using
+        Assert.Equal("ComposicionSaldosResumido.rpt", Assert.Single(Pedidos).Archivo)
+    End Sub
     <Fact>
     Public Sub ElCentroDeReportesListaLosSuyosYEmiteLaCuentaCorrienteDeUnCliente()
         SesionDePrueba.Iniciar()

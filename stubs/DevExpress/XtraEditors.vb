@@ -325,6 +325,12 @@ Namespace DevExpress.XtraEditors
             MyBase.OnLostFocus(e)
         End Sub
 
+        ' Selecting a hidden or disabled editor does nothing, as on Windows; Mono made it the form's
+        ' active control, which can't take the focus, so no key reached the form's KeyPreview.
+        Protected Overrides Sub [Select](directed As Boolean, forward As Boolean)
+            If CanSelect Then MyBase.Select(directed, forward)
+        End Sub
+
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
             MyBase.OnValidating(e)
             mProperties.RaiseValidating(Me, e)
