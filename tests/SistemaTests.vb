@@ -217,6 +217,56 @@ Public Class SistemaTests
         f.Close()
     End Sub
 
+    ''' <summary>
+    ''' A repeated name in a simple table of the main window is told once: the box's close activates
+    ''' the main window again, which gives the focus back to the grid without validating the row
+    ''' again; the row stays with its error until Escape drops it.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaTablaSimpleDelPrincipalAvisaUnaVezLaFilaRepetidaYEscapeLaDescarta()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.ServidorDeLicencias()
+        SesionDePrueba.Consultar("INSERT INTO [COLORES] (COLOR) VALUES ('VERDE G1')")
+        USR_VariablesGlobalesProyecto.PathBKP = carpeta & "/"
+        ' As on a desktop, a window manager (run.sh's openbox) activates the main window when a box closes.
+        Dim Gestor = Process.Start(New ProcessStartInfo("openbox") With {.UseShellExecute = False})
+        Threading.Thread.Sleep(1000)
+        Dim pp As New PantallaPrincipal()
+        Dim Esperar = Sub()
+                          Dim Hasta = Now.AddSeconds(3)
+                          Do Until Now > Hasta
+                              Application.DoEvents()
+                              Threading.Thread.Sleep(50)
+                          Loop
+                      End Sub
+        Try
+            Using r As New RespuestasDeMensajes()
+                pp.Show()
+                Esperar()
+            End Using
+            GetType(PantallaPrincipal).GetMethod("ARBOL_MENU_ACTUALIZA_NODO", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pp, {"Colores Vehículos"})
+            Dim v = LanraTro.My.MyProject.Forms.TablasSimples.GridViewTABLA
+            v.GridControl.Focus()
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "COLOR", "VERDE G1")
+            Using r As New RespuestasDeMensajes()
+                Assert.False(v.UpdateCurrentRow())
+                Esperar()
+                Assert.Equal({"El registro ya se encuentra ingresado, debe verificar dicha información."}, r.Textos)
+                Assert.Equal("El registro ya fué ingresado en el sistema ...", v.GetColumnError(v.Columns("COLOR")))
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.GridControl.Controls.OfType(Of DataGridView)().Single(), {New KeyEventArgs(Keys.Escape)})
+                Assert.Null(v.GetRowCellValue(DevExpress.XtraGrid.GridControl.NewItemRowHandle, "COLOR"))
+            End Using
+        Finally
+            ' A repeated row left there would be validated, and told, again in the tests after this one.
+            LanraTro.My.MyProject.Forms.TablasSimples.GridViewTABLA.CancelUpdateCurrentRow()
+            pp.Hide()
+            Process.Start("openbox", "--exit").WaitForExit()
+            Gestor.WaitForExit(5000)
+            SesionDePrueba.Consultar("DELETE FROM [COLORES] WHERE COLOR='VERDE G1'")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SetearCostoOtSumaLosCostosDeCadaOrden()
         SesionDePrueba.Iniciar()

@@ -572,7 +572,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         ''' <summary>A key pressed in the grid (no editor open): raised as the view's and grid's
-        ''' KeyDown, then F2/Enter open the editor.</summary>
+        ''' KeyDown, then F2/Enter open the editor and Escape drops the focused row's changes.</summary>
         Friend Sub OnGridKeyDown(e As KeyEventArgs)
             RaiseKeyDown(e)
             If Not e.Handled AndAlso GridControl IsNot Nothing Then GridControl.RaiseKeyDown(e)
@@ -585,6 +585,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End If
             ElseIf e.KeyCode = Keys.Down AndAlso FocusedRowHandle = NewItemHandle AndAlso RowModified Then
                 PostNewItemRow()
+                e.Handled = True
+            ElseIf e.KeyCode = Keys.Escape AndAlso RowModified Then
+                CancelUpdateCurrentRow()
                 e.Handled = True
             ElseIf e.KeyCode = Keys.Space AndAlso FocusedColumn IsNot Nothing AndAlso IsCheckColumn(FocusedColumn) Then
                 ToggleCheck()

@@ -95,11 +95,28 @@ Namespace DevExpress.XtraGrid
         End Property
 
         ''' <summary>Focus that leaves the grid posts the open editor and the changed focused row
-        ''' (ValidateRow); a row that stays invalid keeps the focus in the grid.</summary>
+        ''' (ValidateRow); a row that stays invalid keeps the focus in the grid. The focus given back
+        ''' to the grid posts nothing, as on Windows (see OnLeave).</summary>
         Protected Overrides Sub OnValidating(e As System.ComponentModel.CancelEventArgs)
             MyBase.OnValidating(e)
+            If mFocusGivenBack Then mFocusGivenBack = False : Return
             Dim v = TryCast(mMainView, ColumnView)
             If Not e.Cancel AndAlso v IsNot Nothing AndAlso Not v.UpdateCurrentRow() Then e.Cancel = True
+        End Sub
+
+        Private mFocusGivenBack As Boolean
+
+        ''' <summary>Mono's window, activated again (after a message box), hands the focus back down
+        ''' its active controls, from a form docked in it to the grid, and makes the grid leave and
+        ''' validate on the way: a leave where the window's deepest active control is still in the
+        ''' grid gives the focus back.</summary>
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            MyBase.OnLeave(e)
+            Dim c As Control = TopLevelControl
+            Do While TypeOf c Is ContainerControl
+                c = DirectCast(c, ContainerControl).ActiveControl
+            Loop
+            mFocusGivenBack = Contains(c)
         End Sub
 
         ''' <summary>Shows the data source again from the start.</summary>
