@@ -232,17 +232,10 @@ Public Class SistemaTests
         Dim Gestor = Process.Start(New ProcessStartInfo("openbox") With {.UseShellExecute = False})
         Threading.Thread.Sleep(1000)
         Dim pp As New PantallaPrincipal()
-        Dim Esperar = Sub()
-                          Dim Hasta = Now.AddSeconds(3)
-                          Do Until Now > Hasta
-                              Application.DoEvents()
-                              Threading.Thread.Sleep(50)
-                          Loop
-                      End Sub
         Try
             Using r As New RespuestasDeMensajes()
                 pp.Show()
-                Esperar()
+                ComprobantesTests.Esperar(300)
             End Using
             GetType(PantallaPrincipal).GetMethod("ARBOL_MENU_ACTUALIZA_NODO", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pp, {"Colores Vehículos"})
             Dim v = LanraTro.My.MyProject.Forms.TablasSimples.GridViewTABLA
@@ -251,7 +244,7 @@ Public Class SistemaTests
             Cargar(v, "COLOR", "VERDE G1")
             Using r As New RespuestasDeMensajes()
                 Assert.False(v.UpdateCurrentRow())
-                Esperar()
+                ComprobantesTests.Esperar(300)
                 Assert.Equal({"El registro ya se encuentra ingresado, debe verificar dicha información."}, r.Textos)
                 Assert.Equal("El registro ya fué ingresado en el sistema ...", v.GetColumnError(v.Columns("COLOR")))
                 GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v.GridControl.Controls.OfType(Of DataGridView)().Single(), {New KeyEventArgs(Keys.Escape)})
