@@ -612,8 +612,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim te = DirectCast(ed, TextEdit)
                 If TypeOf ed Is ButtonEdit AndAlso DirectCast(ed, ButtonEdit).Properties.TextEditStyle <> TextEditStyles.Standard Then Return
                 te.Text = e.KeyChar.ToString()
-                te.SelectionStart = te.Text.Length
-                te.SelectionLength = 0
+                Dim caretToEnd As MethodInvoker = Sub()
+                                                   te.SelectionStart = te.Text.Length
+                                                   te.SelectionLength = 0
+                                               End Sub
+                caretToEnd()
+                ' Again after the SelectAll that PlaceEditor has posted, or the next key would replace this one.
+                If te.IsHandleCreated Then te.BeginInvoke(caretToEnd)
             End If
         End Sub
 
