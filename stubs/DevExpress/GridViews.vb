@@ -781,7 +781,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return If(e.DisplayText, "")
         End Function
 
-        ''' <summary>Writes a cell; CellValueChanged follows.</summary>
+        ''' <summary>Writes a cell; CellValueChanged follows. The focused row is written inside its
+        ''' edit (BeginEdit), which UpdateCurrentRow ends and CancelUpdateCurrentRow cancels.</summary>
         Public Sub SetRowCellValue(rowHandle As Integer, column As GridColumn, value As Object)
             If column Is Nothing Then Return
             Dim item = GetRow(rowHandle)
@@ -798,6 +799,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                     End If
                     mReloading = True
                     Try
+                        If rowHandle = FocusedRowHandle Then drv.BeginEdit()
                         drv(field) = v
                     Finally
                         mReloading = False
@@ -823,6 +825,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If col Is Nothing Then
                 Dim item = GetRow(rowHandle)
                 If item Is Nothing Then Return
+                If rowHandle = FocusedRowHandle AndAlso TypeOf item Is DataRowView Then DirectCast(item, DataRowView).BeginEdit()
                 ListHelper.SetValue(item, fieldName, value)
                 If rowHandle = FocusedRowHandle Then mRowModified = True
                 OnRowChanged(rowHandle)
