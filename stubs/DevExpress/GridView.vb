@@ -543,7 +543,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If FocusedRowHandle = NewItemHandle AndAlso e.KeyCode = Keys.Down Then
                         PostNewItemRow()
                     Else
-                        FocusedRowHandle = If(FocusedRowHandle = NewItemHandle, Rows.Count - 1, FocusedRowHandle + If(e.KeyCode = Keys.Up, -1, 1))
+                        Dim h = HandleOfGridRow(GridRowOfHandle(FocusedRowHandle) + If(e.KeyCode = Keys.Up, -1, 1))
+                        If h <> InvalidHandle Then FocusedRowHandle = h
                     End If
             End Select
         End Sub
@@ -848,6 +849,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
             mView.OnGridKeyDown(e)
             If Not e.Handled Then MyBase.OnKeyDown(e)
         End Sub
+
+        ' Tab and Enter in the open editor are its keys (OnEditorKeyDown), as in DevExpress's
+        ' in-place editors; as the dialog keys of its box they went past it, Tab to the form's next
+        ' control and Enter to the grid, which left the editor open.
+        Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
+            Select Case keyData
+                Case Keys.Tab, Keys.Tab Or Keys.Shift, Keys.Enter
+                    If mView.ActiveEditor IsNot Nothing AndAlso mView.ActiveEditor.ContainsFocus Then Return False
+            End Select
+            Return MyBase.ProcessDialogKey(keyData)
+        End Function
 
         Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
             If e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.F2 Then

@@ -1291,10 +1291,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim item = GetColumnItem(col)
             Dim ed As BaseEdit = Nothing
             If Not mEditors.TryGetValue(item, ed) OrElse ed.IsDisposed Then
+                ' The view takes a key after the repository item's KeyDown handlers, which see it
+                ' with the editor still open (an Enter that ends a scanned code).
+                If ed Is Nothing Then AddHandler item.KeyDown, AddressOf Editor_KeyDown
                 ed = item.CreateEditor()
                 mEditors(item) = ed
                 AddHandler ed.EditValueChanged, AddressOf Editor_EditValueChanged
-                AddHandler ed.KeyDown, AddressOf Editor_KeyDown
                 AddHandler ed.KeyPress, AddressOf Editor_KeyPress
                 AddHandler ed.Leave, AddressOf Editor_Leave
             End If
