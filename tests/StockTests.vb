@@ -299,6 +299,45 @@ Public Class StockTests
         Assert.Equal("S", SesionDePrueba.Consultar("SELECT TM_ITEM FROM [VISTA CS ITEMS] WHERE REFERENCIA=@p0", RefEgreso).Rows(0)(0))
     End Sub
 
+    ''' <summary>
+    ''' Panel Stock's "Entrada Stock" with two lines, saved by its button while the second line's
+    ''' quantity is still in its editor: the click takes the focus from the grid, which posts that
+    ''' line, so both are stored.
+    ''' </summary>
+    <Fact>
+    Public Sub UnIngresoGuardadoConLaUltimaLineaEnSuEditorGuardaTodasLasLineas()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D43")
+        Dim Primero = NuevoRepuesto("TOR43", 10D)
+        Dim Segundo = NuevoRepuesto("TOR44", 10D)
+        Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of ComprobantesStock)(
+                Sub(c)
+                    c.GridLookUpEditDEP_ORIG.EditValue = Dep
+                    Dim v = c.GridViewITEMS
+                    v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                    Cargar(v, "ID_ARTICULO", Primero)
+                    Cargar(v, "CANTIDAD", 2)
+                    Assert.True(v.UpdateCurrentRow())
+                    v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                    Cargar(v, "ID_ARTICULO", Segundo)
+                    v.FocusedColumn = v.Columns("CANTIDAD")
+                    v.ShowEditor()
+                    v.ActiveEditor.EditValue = 3
+                    ' The click's mouse-down gives the button the focus, then the click saves.
+                    c.BOTONERA.Controls.OfType(Of Button)().First(Function(b) b.Text = "(F11) Guardar y Cerrar").Select()
+                    Pulsar(c.BOTONERA, "(F11) Guardar y Cerrar")
+                End Sub)
+            Dim p = Formularios.PanelStock
+            p.Show()
+            p.SimpleButton1.PerformClick()
+            p.Dispose()
+            Assert.False(d.Quedo, String.Join(" | ", r.Textos))
+        End Using
+        Dim Lineas = SesionDePrueba.Consultar("SELECT CANTIDAD FROM [CS ITEMS] WHERE ID_ARTICULO IN (@p0, @p1) ORDER BY ID_ARTICULO", Primero, Segundo)
+        Assert.Equal({2D, 3D}, Lineas.Rows.Cast(Of DataRow).Select(Function(x) CDec(x("CANTIDAD"))).ToArray())
+        Assert.Equal(3D, Existencia(Segundo))
+    End Sub
+
     <Fact>
     Public Sub TransferenciaPasaDeUnDepositoAOtroYNoAlMismo()
         SesionDePrueba.Iniciar()

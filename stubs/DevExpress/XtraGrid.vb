@@ -109,14 +109,16 @@ Namespace DevExpress.XtraGrid
         ''' <summary>Mono's window, activated again (after a message box), hands the focus back down
         ''' its active controls, from a form docked in it to the grid, and makes the grid leave and
         ''' validate on the way: a leave where the window's deepest active control is still in the
-        ''' grid gives the focus back.</summary>
+        ''' grid and the grid has not the focus (the box took it) gives the focus back. A real leave
+        ''' starts with the focus in the grid, also when the open editor's leave has just focused the
+        ''' grid again, so it posts the row.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
             MyBase.OnLeave(e)
             Dim c As Control = TopLevelControl
             Do While TypeOf c Is ContainerControl
                 c = DirectCast(c, ContainerControl).ActiveControl
             Loop
-            mFocusGivenBack = Contains(c)
+            mFocusGivenBack = Contains(c) AndAlso Not ContainsFocus
         End Sub
 
         ''' <summary>Shows the data source again from the start.</summary>
