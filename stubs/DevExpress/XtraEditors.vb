@@ -71,11 +71,21 @@ Namespace DevExpress.XtraEditors
             mCerrando = cerrando
         End Sub
 
-        ''' <summary>Mono validates every child before it closes a form; Windows validates none
-        ''' when it closes a dialog (ShowDialog), so an unfinished grid row does not keep it open.</summary>
+        ''' <summary>Mono validates every child before it closes a form; closing a dialog (ShowDialog)
+        ''' validates only the focused control: a grid with the focus posts its open editor and changed
+        ''' row before FormClosing saves (the F11 key leaves them there), and an untouched row, or a
+        ''' grid without the focus, does not keep the dialog open.</summary>
         Public Overrides Function ValidateChildren() As Boolean
-            If mCerrando AndAlso Modal Then Return True
-            Return MyBase.ValidateChildren()
+            If Not (mCerrando AndAlso Modal) Then Return MyBase.ValidateChildren()
+            Dim c As Control = ActiveControl
+            Do While TypeOf c Is ContainerControl AndAlso DirectCast(c, ContainerControl).ActiveControl IsNot Nothing
+                c = DirectCast(c, ContainerControl).ActiveControl
+            Loop
+            Do While c IsNot Nothing AndAlso Not TypeOf c Is DevExpress.XtraGrid.GridControl
+                c = c.Parent
+            Loop
+            Dim v = If(c Is Nothing, Nothing, TryCast(DirectCast(c, DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Base.ColumnView))
+            Return v Is Nothing OrElse v.UpdateCurrentRow()
         End Function
     End Class
 
