@@ -12,7 +12,8 @@ Public Class FiltroComposicionSaldos
     End Sub
 
     Private Sub FiltroComposicionSaldos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Only GUARDAR clears it: the title bar's close (a window manager shows one though ControlBox is False) leaves as "(F12) Salir" does.
+        ' Only GUARDAR clears it, so the title bar's close (a window manager shows one though
+        ' ControlBox is False) leaves as "(F12) Salir" does.
         mbCancelar = True
         CreateDataTableENTIDADES(False)
         Cursor.Current = Cursors.WaitCursor
