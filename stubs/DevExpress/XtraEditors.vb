@@ -1027,6 +1027,18 @@ Namespace DevExpress.XtraEditors
             If Not IsDisposed Then BeginInvoke(New MethodInvoker(AddressOf Close))
         End Sub
 
+        ''' <summary>Mono's Close() does nothing to a form while another, modal form is the active
+        ''' one (Form.WmClose), as a dialog is when its editor's drop-down is driven by keys (Enter on
+        ''' the chosen row, Escape) and never activated: the drop-down is then closed here.</summary>
+        Public Shadows Sub Close()
+            If IsDisposed Then Return
+            MyBase.Close()
+            If Not IsDisposed AndAlso Visible Then
+                OnFormClosed(New FormClosedEventArgs(CloseReason.UserClosing))
+                Dispose()
+            End If
+        End Sub
+
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             MyBase.OnKeyDown(e)
             If e.KeyCode = Keys.Escape Then
