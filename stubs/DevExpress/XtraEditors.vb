@@ -71,10 +71,11 @@ Namespace DevExpress.XtraEditors
             mCerrando = cerrando
         End Sub
 
-        ''' <summary>Mono validates every child before it closes a form; closing a dialog (ShowDialog)
-        ''' validates only the focused control: a grid with the focus posts its open editor and changed
-        ''' row before FormClosing saves (the F11 key leaves them there), and an untouched row, or a
-        ''' grid without the focus, does not keep the dialog open.</summary>
+        ''' <summary>Mono validates every child before it closes a form, and a failed validation
+        ''' reaches FormClosing as Cancel, which the forms' handlers do not read. Closing a dialog
+        ''' (ShowDialog) only has the grid with the focus post its open editor and changed row before
+        ''' FormClosing saves (the F11 key leaves them there); a line that is not valid stays unposted
+        ''' and keeps nothing open.</summary>
         Public Overrides Function ValidateChildren() As Boolean
             If Not (mCerrando AndAlso Modal) Then Return MyBase.ValidateChildren()
             Dim c As Control = ActiveControl
@@ -85,7 +86,8 @@ Namespace DevExpress.XtraEditors
                 c = c.Parent
             Loop
             Dim v = If(c Is Nothing, Nothing, TryCast(DirectCast(c, DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.Base.ColumnView))
-            Return v Is Nothing OrElse v.UpdateCurrentRow()
+            If v IsNot Nothing Then v.UpdateCurrentRow()
+            Return True
         End Function
     End Class
 
