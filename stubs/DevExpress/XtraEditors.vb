@@ -78,10 +78,7 @@ Namespace DevExpress.XtraEditors
         ''' and keeps nothing open.</summary>
         Public Overrides Function ValidateChildren() As Boolean
             If Not (mCerrando AndAlso Modal) Then Return MyBase.ValidateChildren()
-            Dim c As Control = ActiveControl
-            Do While TypeOf c Is ContainerControl AndAlso DirectCast(c, ContainerControl).ActiveControl IsNot Nothing
-                c = DirectCast(c, ContainerControl).ActiveControl
-            Loop
+            Dim c = DevExpress.XtraGrid.GridControl.DeepestActiveControl(Me)
             Do While c IsNot Nothing AndAlso Not TypeOf c Is DevExpress.XtraGrid.GridControl
                 c = c.Parent
             Loop

@@ -114,12 +114,17 @@ Namespace DevExpress.XtraGrid
         ''' grid again, so it posts the row.</summary>
         Protected Overrides Sub OnLeave(e As EventArgs)
             MyBase.OnLeave(e)
-            Dim c As Control = TopLevelControl
-            Do While TypeOf c Is ContainerControl
+            mFocusGivenBack = Contains(DeepestActiveControl(TopLevelControl)) AndAlso Not ContainsFocus
+        End Sub
+
+        ''' <summary>A window's deepest active control, down its containers' active controls.</summary>
+        Friend Shared Function DeepestActiveControl(window As Control) As Control
+            Dim c As Control = window
+            Do While TypeOf c Is ContainerControl AndAlso DirectCast(c, ContainerControl).ActiveControl IsNot Nothing
                 c = DirectCast(c, ContainerControl).ActiveControl
             Loop
-            mFocusGivenBack = Contains(c) AndAlso Not ContainsFocus
-        End Sub
+            Return c
+        End Function
 
         ''' <summary>Shows the data source again from the start.</summary>
         Public Sub RefreshDataSource()
