@@ -338,6 +338,47 @@ Public Class StockTests
         Assert.Equal(3D, Existencia(Segundo))
     End Sub
 
+    ''' <summary>
+    ''' A quantity typed key by key into Entrada Stock's selected Cantidad cell, with no editor open:
+    ''' the first key opens the editor with just that key, so every digit is kept.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaCantidadTecleadaEnSuCeldaGuardaTodosSusDigitos()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D45")
+        Dim Art = NuevoRepuesto("TOR45", 10D)
+        ' The keys go to the active window, which a window manager (run.sh's openbox) activates.
+        Dim Gestor = Process.Start(New ProcessStartInfo("openbox") With {.UseShellExecute = False})
+        Threading.Thread.Sleep(1000)
+        Try
+            Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of ComprobantesStock)(
+                    Sub(c)
+                        c.GridLookUpEditDEP_ORIG.EditValue = Dep
+                        Dim v = c.GridViewITEMS
+                        v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                        Cargar(v, "ID_ARTICULO", Art)
+                        v.FocusedColumn = v.Columns("CANTIDAD")
+                        ' Its activation first, which gives the focus to the grid again.
+                        ComprobantesTests.Esperar(50)
+                        v.GridControl.Focus()
+                        For Each Digito In "12"
+                            SendKeys.SendWait(Digito)
+                        Next
+                        Pulsar(c.BOTONERA, "(F11) Guardar y Cerrar")
+                    End Sub)
+                Dim p = Formularios.PanelStock
+                p.Show()
+                p.SimpleButton1.PerformClick()
+                p.Dispose()
+                Assert.False(d.Quedo, String.Join(" | ", r.Textos))
+            End Using
+        Finally
+            Process.Start("openbox", "--exit").WaitForExit()
+            Gestor.WaitForExit(5000)
+        End Try
+        Assert.Equal(12D, CDec(SesionDePrueba.Consultar("SELECT CANTIDAD FROM [CS ITEMS] WHERE ID_ARTICULO=@p0", Art).Rows(0)(0)))
+    End Sub
+
     <Fact>
     Public Sub TransferenciaPasaDeUnDepositoAOtroYNoAlMismo()
         SesionDePrueba.Iniciar()

@@ -560,8 +560,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If cols.Count = 0 Then Return
             Dim i = cols.IndexOf(FocusedColumn) + delta
             If i >= cols.Count Then
-                If OptionsNavigation.AutoMoveRowFocus AndAlso IsDataRow(FocusedRowHandle) AndAlso FocusedRowHandle < Rows.Count - 1 Then
-                    FocusedRowHandle += 1
+                ' The next row shown: the next line, or the new item row below the last one.
+                Dim h = HandleOfGridRow(GridRowOfHandle(FocusedRowHandle) + 1)
+                If OptionsNavigation.AutoMoveRowFocus AndAlso IsDataRow(FocusedRowHandle) AndAlso h <> InvalidHandle Then
+                    FocusedRowHandle = h
                     i = 0
                 Else
                     i = cols.Count - 1
@@ -573,7 +575,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         ''' <summary>A key pressed in the grid (no editor open): raised as the view's and grid's
-        ''' KeyDown, then F2/Enter open the editor and Escape drops the focused row's changes.</summary>
+        ''' KeyDown, then F2/Enter open the editor, Tab moves to the next cell and Escape drops the
+        ''' focused row's changes.</summary>
         Friend Sub OnGridKeyDown(e As KeyEventArgs)
             RaiseKeyDown(e)
             If Not e.Handled AndAlso GridControl IsNot Nothing Then GridControl.RaiseKeyDown(e)
@@ -584,6 +587,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     e.Handled = True
                     e.SuppressKeyPress = True
                 End If
+            ElseIf e.KeyCode = Keys.Tab AndAlso Editable Then
+                MoveFocusedColumn(If(e.Shift, -1, 1))
+                e.Handled = True
             ElseIf e.KeyCode = Keys.Down AndAlso FocusedRowHandle = NewItemHandle AndAlso RowModified Then
                 PostNewItemRow()
                 e.Handled = True
@@ -612,7 +618,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ElseIf TypeOf ed Is TextEdit AndAlso Not DirectCast(ed, TextEdit).Properties.ReadOnly Then
                 Dim te = DirectCast(ed, TextEdit)
                 If TypeOf ed Is ButtonEdit AndAlso DirectCast(ed, ButtonEdit).Properties.TextEditStyle <> TextEditStyles.Standard Then Return
-                te.Text = e.KeyChar.ToString()
+                ' The key replaces the text as typed: a numeric editor does not format it yet.
+                te.SelectAll()
+                te.SelectedText = e.KeyChar.ToString()
                 Dim caretToEnd As MethodInvoker = Sub()
                                                    te.SelectionStart = te.Text.Length
                                                    te.SelectionLength = 0
@@ -852,11 +860,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ' Tab and Enter in the open editor are its keys (OnEditorKeyDown), as in DevExpress's
         ' in-place editors; as the dialog keys of its box they went past it, Tab to the form's next
-        ' control and Enter to the grid, which left the editor open.
+        ' control and Enter to the grid, which left the editor open. With no editor open, Tab is the
+        ' grid's key (OnGridKeyDown) before it is the form's.
         Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
             Select Case keyData
                 Case Keys.Tab, Keys.Tab Or Keys.Shift, Keys.Enter
                     If mView.ActiveEditor IsNot Nothing AndAlso mView.ActiveEditor.ContainsFocus Then Return False
+                    If keyData <> Keys.Enter Then
+                        Dim e As New KeyEventArgs(keyData)
+                        mView.OnGridKeyDown(e)
+                        If e.Handled Then Return True
+                    End If
             End Select
             Return MyBase.ProcessDialogKey(keyData)
         End Function
