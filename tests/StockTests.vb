@@ -89,6 +89,23 @@ Public Class StockTests
         Formulario.GetType().GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Formulario, {Formulario, New KeyEventArgs(Key)})
     End Sub
 
+    ''' <summary>Panel Stock's "Entrada Stock" (a dialog) with its warehouse, filled and saved by
+    ''' Accion as it opens; it must not stay open.</summary>
+    Private Shared Sub EntradaStock(ByVal Deposito As Integer, ByVal Accion As Action(Of ComprobantesStock))
+        Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of ComprobantesStock)(
+                Sub(c)
+                    c.GridLookUpEditDEP_ORIG.EditValue = Deposito
+                    c.GridViewITEMS.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                    Accion(c)
+                End Sub)
+            Dim p = Formularios.PanelStock
+            p.Show()
+            p.SimpleButton1.PerformClick()
+            p.Dispose()
+            Assert.False(d.Quedo, String.Join(" | ", r.Textos))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub UnRepuestoNuevoSeDaDeAltaDesdeElComprobanteDeStock()
         SesionDePrueba.Iniciar()
@@ -310,29 +327,20 @@ Public Class StockTests
         Dim Dep = NuevoDeposito("D43")
         Dim Primero = NuevoRepuesto("TOR43", 10D)
         Dim Segundo = NuevoRepuesto("TOR44", 10D)
-        Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of ComprobantesStock)(
-                Sub(c)
-                    c.GridLookUpEditDEP_ORIG.EditValue = Dep
-                    Dim v = c.GridViewITEMS
-                    v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
-                    Cargar(v, "ID_ARTICULO", Primero)
-                    Cargar(v, "CANTIDAD", 2)
-                    Assert.True(v.UpdateCurrentRow())
-                    v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
-                    Cargar(v, "ID_ARTICULO", Segundo)
-                    v.FocusedColumn = v.Columns("CANTIDAD")
-                    v.ShowEditor()
-                    v.ActiveEditor.EditValue = 3
-                    ' The click's mouse-down gives the button the focus, then the click saves.
-                    c.BOTONERA.Controls.OfType(Of Button)().First(Function(b) b.Text = "(F11) Guardar y Cerrar").Select()
-                    Pulsar(c.BOTONERA, "(F11) Guardar y Cerrar")
-                End Sub)
-            Dim p = Formularios.PanelStock
-            p.Show()
-            p.SimpleButton1.PerformClick()
-            p.Dispose()
-            Assert.False(d.Quedo, String.Join(" | ", r.Textos))
-        End Using
+        EntradaStock(Dep, Sub(c)
+                              Dim v = c.GridViewITEMS
+                              Cargar(v, "ID_ARTICULO", Primero)
+                              Cargar(v, "CANTIDAD", 2)
+                              Assert.True(v.UpdateCurrentRow())
+                              v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+                              Cargar(v, "ID_ARTICULO", Segundo)
+                              v.FocusedColumn = v.Columns("CANTIDAD")
+                              v.ShowEditor()
+                              v.ActiveEditor.EditValue = 3
+                              ' The click's mouse-down gives the button the focus, then the click saves.
+                              c.BOTONERA.Controls.OfType(Of Button)().First(Function(b) b.Text = "(F11) Guardar y Cerrar").Select()
+                              Pulsar(c.BOTONERA, "(F11) Guardar y Cerrar")
+                          End Sub)
         Dim Lineas = SesionDePrueba.Consultar("SELECT CANTIDAD FROM [CS ITEMS] WHERE ID_ARTICULO IN (@p0, @p1) ORDER BY ID_ARTICULO", Primero, Segundo)
         Assert.Equal({2D, 3D}, Lineas.Rows.Cast(Of DataRow).Select(Function(x) CDec(x("CANTIDAD"))).ToArray())
         Assert.Equal(3D, Existencia(Segundo))
@@ -351,27 +359,18 @@ Public Class StockTests
         Dim Gestor = Process.Start(New ProcessStartInfo("openbox") With {.UseShellExecute = False})
         Threading.Thread.Sleep(1000)
         Try
-            Using r As New RespuestasDeMensajes(), d As New AlAbrirse(Of ComprobantesStock)(
-                    Sub(c)
-                        c.GridLookUpEditDEP_ORIG.EditValue = Dep
-                        Dim v = c.GridViewITEMS
-                        v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
-                        Cargar(v, "ID_ARTICULO", Art)
-                        v.FocusedColumn = v.Columns("CANTIDAD")
-                        ' Its activation first, which gives the focus to the grid again.
-                        ComprobantesTests.Esperar(50)
-                        v.GridControl.Focus()
-                        For Each Digito In "12"
-                            SendKeys.SendWait(Digito)
-                        Next
-                        Pulsar(c.BOTONERA, "(F11) Guardar y Cerrar")
-                    End Sub)
-                Dim p = Formularios.PanelStock
-                p.Show()
-                p.SimpleButton1.PerformClick()
-                p.Dispose()
-                Assert.False(d.Quedo, String.Join(" | ", r.Textos))
-            End Using
+            EntradaStock(Dep, Sub(c)
+                                  Dim v = c.GridViewITEMS
+                                  Cargar(v, "ID_ARTICULO", Art)
+                                  v.FocusedColumn = v.Columns("CANTIDAD")
+                                  ' Its activation first, which gives the focus to the grid again.
+                                  ComprobantesTests.Esperar(50)
+                                  v.GridControl.Focus()
+                                  For Each Digito In "12"
+                                      SendKeys.SendWait(Digito)
+                                  Next
+                                  Pulsar(c.BOTONERA, "(F11) Guardar y Cerrar")
+                              End Sub)
         Finally
             Process.Start("openbox", "--exit").WaitForExit()
             Gestor.WaitForExit(5000)
