@@ -560,9 +560,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If cols.Count = 0 Then Return
             Dim i = cols.IndexOf(FocusedColumn) + delta
             If i >= cols.Count Then
-                ' The next row shown: the next line, or the new item row below the last one.
+                ' The next row shown: the next line, or the new item row below the last one; the new
+                ' item row's own line is posted and a new one begins, as Down does.
                 Dim h = HandleOfGridRow(GridRowOfHandle(FocusedRowHandle) + 1)
-                If OptionsNavigation.AutoMoveRowFocus AndAlso IsDataRow(FocusedRowHandle) AndAlso h <> InvalidHandle Then
+                If OptionsNavigation.AutoMoveRowFocus AndAlso FocusedRowHandle = NewItemHandle AndAlso RowModified Then
+                    PostNewItemRow()
+                    i = 0
+                ElseIf OptionsNavigation.AutoMoveRowFocus AndAlso IsDataRow(FocusedRowHandle) AndAlso h <> InvalidHandle Then
                     FocusedRowHandle = h
                     i = 0
                 Else
