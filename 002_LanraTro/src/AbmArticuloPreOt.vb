@@ -223,6 +223,7 @@ Public Class AbmArticuloPreOt
             ' once the statement is complete.
             FRM = Nothing
 
+            Try
             With CadenaConexion
 
                 .Open()
@@ -236,12 +237,20 @@ Public Class AbmArticuloPreOt
                 Dr = Instruccion.ExecuteReader
 
             End With
+            Finally
+                CadenaConexion.Close()
+            End Try
 
-            CadenaConexion.Close()
-
-            ' This publishes the new row's ID to the caller. It is looked up by CODIGO after the
-            ' insert.
-            USR_VariablesGlobalesProyecto.ValorNuevoSimple = USR_SQL.DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", txtCodArticulo.Text, True)
+            ' This publishes the new row's ID to the caller. It is looked up by CODIGO and ID_SR
+            ' after the insert.
+            Using ConexionId As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+                Using ConsultaId As New SqlClient.SqlCommand("Select ID_ARTICULO from [ARTICULOS] where CODIGO=@CODIGO AND ID_SR=@ID_SR", ConexionId)
+                    ConsultaId.Parameters.AddWithValue("@CODIGO", txtCodArticulo.Text)
+                    ConsultaId.Parameters.AddWithValue("@ID_SR", SubRubro)
+                    ConexionId.Open()
+                    USR_VariablesGlobalesProyecto.ValorNuevoSimple = Convert.ToString(ConsultaId.ExecuteScalar())
+                End Using
+            End Using
 
             Return True
 
