@@ -181,12 +181,12 @@ Partial Public Class AbmArticulos
 
         Try
             Try
-                ' A failed open is only written to the console. The state check below then skips
+                ' A failed open is reported through PROCESAR_ERROR. The state check below then skips
                 ' the read and all bindings, and the function returns tbl with its columns and no
                 ' rows.
                 dbCon.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If dbCon.State = ConnectionState.Open Then
@@ -229,9 +229,9 @@ Partial Public Class AbmArticulos
                     Else
 
                         'SI LA PRIMERA LETRA ES UNA  C , R, M u O no solo no debe poder cambiar la letra sino que debe ser oculta.
-                        Dim primerasletras As String = tbl.Rows(0).Item("ARTICULO").ToString.Substring(0, 2)
-                        ' ARTICULO must be at least two characters long. A shorter value makes
-                        ' Substring throw, and the catch below then skips every later binding.
+                        Dim primerasletras As String = tbl.Rows(0).Item("ARTICULO").ToString.PadRight(2).Substring(0, 2)
+                        ' A value shorter than two characters is padded before the prefix is taken,
+                        ' so it falls into Case Else and is bound as is.
                         Select Case primerasletras
                             Case "C-", "R-", "M-", "O-", "S-"
                                 ' For these five prefixes the box shows the name without its first
@@ -409,7 +409,7 @@ Partial Public Class AbmArticulos
             Try
                 dbCon.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTablePROVEEDORES", Err.Number, ex.Message, True, False)
             End Try
 
             If dbCon.State = ConnectionState.Open Then
