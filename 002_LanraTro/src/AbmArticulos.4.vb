@@ -358,7 +358,8 @@ Partial Public Class AbmArticulos
             If Me.txtCodArticulo.Text = "" Then Me.txtCodArticulo.Text = "?"
             ' For a new article, any row with this CODIGO and the selected ID_SR is a duplicate.
             ' Single quotes are doubled so the code stays a valid SQL string literal.
-            If USR_SQL.CANTIDAD_REGISTROS("Select CODIGO,ID_SR from [" & "ARTICULOS" & "] where CODIGO='" & _
+            If Convert.ToString(GridLookUpEditSR.EditValue) <> "" AndAlso _
+            USR_SQL.CANTIDAD_REGISTROS("Select CODIGO,ID_SR from [" & "ARTICULOS" & "] where CODIGO='" & _
             Replace(Me.txtCodArticulo.Text, "'", "''") & "' AND ID_SR=" & GridLookUpEditSR.EditValue) > 0 Then
                 If DevExpress.XtraEditors.XtraMessageBox.Show("El registro ya fué ingresado en el sistema ...", _
                 "Validación", _
