@@ -394,6 +394,7 @@ Partial Public Class AbmArticulos
 
             'EJECUTA EN SQL SERVER
             cnActualizar.Open()
+            Try
             cmActualizar = New SqlClient.SqlCommand(SQL, cnActualizar)
             cmActualizar.Parameters.AddWithValue("@CodArticulo", txtCodArticulo.Text)
             cmActualizar.Parameters.AddWithValue("@Articulo", prefijo & txtArticulo.Text)
@@ -420,7 +421,10 @@ Partial Public Class AbmArticulos
                 cmActualizar.Parameters.AddWithValue("@ValorWeb", ImporteParametro(txtValorWeb.Text))
             End If
             sqlResultado = cmActualizar.ExecuteReader
-            cnActualizar.Close()
+            Finally
+                If sqlResultado IsNot Nothing Then sqlResultado.Close()
+                cnActualizar.Close()
+            End Try
 
             If mbAddNewFlag Then
                 ValorNuevoSimple = DEVOLUCION_PRIMARIA(NombreTabla, _
