@@ -127,9 +127,11 @@ Partial Public Class AbmArticulos
     Private Sub CALCULAR_PRECIO_SUGERIDO()
         Dim mCosto, mPrecio, mMargen As Double
 
-        ' CDbl throws on an empty or non-numeric Text, so all three fields must hold a number.
+        ' CDbl throws on an empty or non-numeric Text, so nothing is calculated until cost and
+        ' margin hold a number.
+        If Not IsNumeric(txtPrecioCosto.Text) OrElse Not IsNumeric(txtMargenUtilidad.Text) Then Exit Sub
         mCosto = CDbl(txtPrecioCosto.Text)
-        mPrecio = CDbl(txtPrecioVenta.Text)
+        If IsNumeric(txtPrecioVenta.Text) Then mPrecio = CDbl(txtPrecioVenta.Text)
         mMargen = CDbl(txtMargenUtilidad.Text)
 
         Cambios = False
@@ -148,9 +150,11 @@ Partial Public Class AbmArticulos
         mPrecio = CDbl(txtPrecioVenta.Text)
         mMargen = CDbl(txtMargenUtilidad.Text)
 
+        ' A cost of 0 has no margin, so the margin field keeps its previous value.
+        If mCosto = 0 Then Exit Sub
+
         Cambios = False
-        ' Example: cost 120 and price 150 give ((150 - 120) / 120) * 100 = 25. A cost of 0 gives
-        ' Double Infinity or NaN, not an exception.
+        ' Example: cost 120 and price 150 give ((150 - 120) / 120) * 100 = 25.
         mMargen = ((mPrecio - mCosto) / mCosto) * 100
         ModificaImportes = False
         ' txtMargenUtilidad_EditValueChanged does not check ModificaImportes or Cambios.
@@ -270,6 +274,7 @@ Partial Public Class AbmArticulos
         m_cambios = False
         m_confirmar = False
         m_guardar = False
+        m_cancelar = True
 
         Me.Close()
     End Sub
