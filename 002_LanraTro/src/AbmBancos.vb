@@ -83,7 +83,7 @@ Public Class AbmBancos
             contador = contador + 1
             tbl.Columns.Add(Campos(contador), GetType(String))
             contador = contador + 1
-            tbl.Columns.Add(Campos(contador), GetType(Integer))
+            tbl.Columns.Add(Campos(contador), GetType(String))
 
         Catch
             Err.Clear()
@@ -114,10 +114,11 @@ Public Class AbmBancos
             Try
                 conSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
+                If Not mbAddNewFlag Then Me.BeginInvoke(New MethodInvoker(AddressOf CERRAR))
             End Try
-            ' If Open failed, the message only goes to the console, nothing is filled or bound,
-            ' and no dialog is shown.
+            ' If Open failed, the error is shown, nothing is filled or bound, and an edit form
+            ' closes once it has loaded.
             If conSQL.State = ConnectionState.Open Then
                 Try
                     dtAdapter.Fill(dSet, "consulta")
@@ -364,12 +365,15 @@ Public Class AbmBancos
                 strSQL = strSQL + " WHERE " & Campos(0) & "=@id"
             End If
             conSQL.Open()
-            comandoSQL = New SqlCommand(strSQL, conSQL)
-            comandoSQL.Parameters.AddWithValue("@banco", txtBanco.Text)
-            comandoSQL.Parameters.AddWithValue("@localidad", GridLookUpEditLocalidades.EditValue)
-            If Not mbAddNewFlag Then comandoSQL.Parameters.AddWithValue("@id", IdRegistroActual)
-            drSQL = comandoSQL.ExecuteReader
-            conSQL.Close()
+            Try
+                comandoSQL = New SqlCommand(strSQL, conSQL)
+                comandoSQL.Parameters.AddWithValue("@banco", txtBanco.Text)
+                comandoSQL.Parameters.AddWithValue("@localidad", GridLookUpEditLocalidades.EditValue)
+                If Not mbAddNewFlag Then comandoSQL.Parameters.AddWithValue("@id", IdRegistroActual)
+                drSQL = comandoSQL.ExecuteReader
+            Finally
+                conSQL.Close()
+            End Try
 
             'Devuelve Id del registro Ingresado para posicionar el puntero en la grilla luego del mismo:
             If mbAddNewFlag Then
