@@ -108,7 +108,7 @@ Public Class AbmContactos
             n = n + 1
             tbl.Columns.Add(Campos(n), GetType(String))
             n = n + 1
-            tbl.Columns.Add(Campos(n), GetType(Integer))
+            tbl.Columns.Add(Campos(n), GetType(String))
             n = n + 1
             tbl.Columns.Add(Campos(n), GetType(String))
             n = n + 1
@@ -138,12 +138,12 @@ Public Class AbmContactos
             Try
                 cnConsulta.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
 
-            ' An Open failure is only written to the console. Nothing is filled or bound, and the
-            ' empty table is returned without a message.
+            ' An Open failure is reported to the user. Nothing is filled or bound, and the
+            ' empty table is returned.
             If cnConsulta.State = ConnectionState.Open Then
                 Try
                     daConsulta.Fill(dsConsulta, "consulta")
@@ -320,7 +320,6 @@ Public Class AbmContactos
                     Me.GridLookUpEditCategorias.EditValue = DEVOLUCION_PRIMARIA("CATEGORIAS CNT", "CAT_CNT", "ID_CAT_CNT", ValorNuevoSimple, True)
                 End If
 
-                Me.Text = ValorNuevoSimple
                 ValorNuevoSimple = ""
 
             Case "LOCALIDADES"
@@ -377,6 +376,10 @@ Public Class AbmContactos
             ' always gets a category id.
             If Me.GridLookUpEditCategorias.Text = "" Then
                 Me.GridLookUpEditCategorias.EditValue = DEVOLUCION_PRIMARIA("CATEGORIAS CNT", "CAT_CNT", "ID_CAT_CNT", "N/A", True)
+            End If
+
+            If Convert.ToString(Me.GridLookUpEditLocalidades.EditValue) = "" Then
+                Me.GridLookUpEditLocalidades.EditValue = DEVOLUCION_PRIMARIA("LOCALIDADES", "LOCALIDAD", "ID_LOCALIDAD", "N/A", True)
             End If
 
             If mbAddNewFlag Then
@@ -471,6 +474,10 @@ Public Class AbmContactos
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            If rd IsNot Nothing Then rd.Close()
+            If cm IsNot Nothing Then cm.Dispose()
+            If cn IsNot Nothing Then cn.Dispose()
         End Try
 
     End Function
@@ -553,9 +560,10 @@ Public Class AbmContactos
                 If m_guardar Then
                     ' A failed validation or save cancels the close, so the user stays on the form
                     ' with the entered data. ACTUALIZAR_REGISTRO has already reset m_guardar,
-                    ' while m_cambios stays true.
+                    ' and m_cambios is cleared so a later title-bar close is cancelled.
                     If ACTUALIZAR_REGISTRO() = False Then
                         e.Cancel = True
+                        m_cambios = False
                     End If
                 End If
 
