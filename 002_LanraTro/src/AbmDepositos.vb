@@ -109,11 +109,11 @@ Public Class AbmDepositos
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If the connection failed, the error only goes to the console, nothing is bound, and
-            ' the form shows blank fields.
+            ' If the connection failed, the error is reported, nothing is bound, and the form
+            ' shows blank fields.
             If cn.State = ConnectionState.Open Then
                 Try
                     da.Fill(dsData, "consulta")
@@ -150,7 +150,7 @@ Public Class AbmDepositos
     Public Function CreateDataTableLOCALIDADES(ByVal Refrescar As Boolean) As DataTable
 
         If Refrescar = False Then
-            tblLocalidades.Columns.Add("ID_LOCALIDAD", GetType(System.String))
+            tblLocalidades.Columns.Add("ID_LOCALIDAD", GetType(System.Int32))
             tblLocalidades.Columns("ID_LOCALIDAD").Caption = "?"
             tblLocalidades.Columns.Add("LOCALIDAD", GetType(System.String))
             tblLocalidades.Columns("LOCALIDAD").Caption = "Localidad"
@@ -247,7 +247,7 @@ Public Class AbmDepositos
                 ' The list is reloaded before EditValue is set, so the new key has a matching row
                 ' to display.
                 CreateDataTableLOCALIDADES(True)
-                If USR_VariablesGlobalesProyecto.ValorNuevoSimple IsNot Nothing Then Me.GridLookUpEditLocalidades.EditValue = USR_VariablesGlobalesProyecto.ValorNuevoSimple
+                If USR_VariablesGlobalesProyecto.ValorNuevoSimple IsNot Nothing Then Me.GridLookUpEditLocalidades.EditValue = CInt(USR_VariablesGlobalesProyecto.ValorNuevoSimple)
                 ' Cleared so a later dialog does not see a stale value.
                 USR_VariablesGlobalesProyecto.ValorNuevoSimple = ""
         End Select
@@ -395,6 +395,7 @@ Public Class AbmDepositos
                 strSQL += " WHERE " & Campos(0) & "=@id"
             End If
 
+            Try
             cn.Open()
             cmd = New SqlClient.SqlCommand(strSQL, cn)
             cmd.Parameters.AddWithValue("@codigo", txtCodigo.Text)
@@ -406,6 +407,10 @@ Public Class AbmDepositos
             If Not mbAddNewFlag Then cmd.Parameters.AddWithValue("@id", USR_VariablesGlobalesProyecto.IdRegistroActual)
             Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader
             cn.Close()
+            Finally
+                cmd.Dispose()
+                cn.Dispose()
+            End Try
 
             If mbAddNewFlag Then
                 ' After an insert the new record's ID is looked up by its code, which the
