@@ -342,7 +342,6 @@ Partial Public Class AbmEntidades
                         ' For salespeople the returned name is looked up to get its ID_VIAJANTE.
                         GridLookUpEditVIAJANTES.EditValue = DEVOLUCION_PRIMARIA("VIAJANTES", "VIAJANTE", "ID_VIAJANTE", ValorNuevoSimple, True)
                     End If
-                    Me.Text = ValorNuevoSimple
                     ValorNuevoSimple = ""
                 End If
 
