@@ -75,7 +75,7 @@ Partial Public Class AbmEntidades
             i = i + 1 '4
             tbl.Columns.Add(Campos(i), GetType(String))
             i = i + 1 '5
-            tbl.Columns.Add(Campos(i), GetType(Integer))
+            tbl.Columns.Add(Campos(i), GetType(String))
             i = i + 1 '6
             tbl.Columns.Add(Campos(i), GetType(String))
             i = i + 1 '7
@@ -144,11 +144,11 @@ Partial Public Class AbmEntidades
 
         Try
             Try
-                ' A failed open is only written to the console. The state check below then skips
+                ' A failed open is reported to the user. The state check below then skips
                 ' loading and binding, and the caller gets tbl with columns but no rows.
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
             If cn.State = ConnectionState.Open Then
                 Try
