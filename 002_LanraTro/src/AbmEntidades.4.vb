@@ -571,15 +571,18 @@ grabar:
             'EJECUCION DEL Query
             '------------------------------------------------------------------------
 
-            cn.Open()
-            cmd.CommandText = SQL
-            cmd.Connection = cn
+            Dim dr As SqlDataReader = Nothing
+            Try
+                cn.Open()
+                cmd.CommandText = SQL
+                cmd.Connection = cn
 
-            Dim dr As SqlDataReader
-
-            dr = cmd.ExecuteReader
-
-            cn.Close()
+                dr = cmd.ExecuteReader
+            Finally
+                If dr IsNot Nothing Then dr.Close()
+                cn.Close()
+                cmd.Dispose()
+            End Try
 
             If mbAddNewFlag = True Then
                 ' The new ID is found again by the entity name just saved. It is then used as
@@ -593,7 +596,7 @@ grabar:
                     ' The default account uses the trimmed name as holder, account and CBU "0",
                     ' and TIPO "P" for supplier or "C" for customer.
                     If Not EJECUTAR_SQL("insert into [BANCO-CUENTA] (TITULAR,ID_BANCO,NRO_CUENTA,NRO_CBU,ID_TCB,PROPIA_B,ID_ENTIDAD,OBSERVACIONES,TIPO) values ( '" & Replace(txtEntidad.Text.Trim, "'", "''") & "',1,'0','0',1,0," & USR_VariablesGlobalesProyecto.ValorNuevoSimple & ",'Cuenta generada por sistema','" & fldTIPO & "')") Then
-                        Stop
+                        Throw New Exception("No se pudo generar la cuenta bancaria por defecto.")
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show("Hubo un error al generar cuenta bancaria N/A, comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Error)
