@@ -231,6 +231,8 @@ Partial Public Class AbmItemsInventario
         m_confirmar = False
         m_guardar = True
         Close()
+        m_confirmar = True
+        m_guardar = False
     End Sub
 
     Public Function CreateDataTableTasasIva(ByVal Refrescar As Boolean) As DataTable
