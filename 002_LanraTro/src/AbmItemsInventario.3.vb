@@ -38,14 +38,14 @@ Partial Public Class AbmItemsInventario
                 End If
             End If
 
-            If txtArticulo.Text = "" Then
+            If Trim(txtArticulo.Text) = "" Then
                 If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                     txtArticulo.Focus()
                     m_guardar = False
                     Exit Function
                 End If
             End If
-            ' Trimming happens after the emptiness check, so the check sees the untrimmed text.
+            ' Trimming happens after the emptiness check, which compares the trimmed text.
             txtArticulo.Text = Trim(txtArticulo.Text)
 
             txtDescripcion.Text = Trim(txtDescripcion.Text)
@@ -77,6 +77,12 @@ Partial Public Class AbmItemsInventario
 
             If GridLookUpEditPROVEEDORES.Text = "" Then
                 GridLookUpEditPROVEEDORES.EditValue = USR_SQL.DEVOLUCION_PRIMARIA("VISTA ENTIDADES PROVEEDOR", "ENTIDAD_COMPLETA", "ID_ENTIDAD", "N/A (00-00000000-0)", True)
+            End If
+
+            If GridLookUpEditTASAS_IVA.Text = "" Or GridLookUpEditCC.Text = "" Or GridLookUpEditCCC.Text = "" Then
+                XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                m_guardar = False
+                Exit Function
             End If
 
             ' Defaults are text with a comma as the decimal separator, the same form as the "0,00"
@@ -197,7 +203,7 @@ Partial Public Class AbmItemsInventario
                 sql = sql & "" & FORMATO_IMPORTE(txtPrecioCosto.Text) & ","
                 sql = sql & "" & FORMATO_IMPORTE(txtPVenta.Text) & ","
                 sql = sql & "" & FORMATO_IMPORTE(txtMargenUtilidad.Text) & ","
-                sql = sql & "" & FORMATO_IMPORTE("0,00") & ","
+                sql = sql & "" & FORMATO_IMPORTE(txtPuntoPedido.Text) & ","
                 sql = sql & "" & FORMATO_IMPORTE("0,00") & ","
                 sql = sql & "@ULT_FECHA_COSTO,"
                 sql = sql & "@ULT_FECHA_VENTA,"
@@ -291,6 +297,7 @@ Partial Public Class AbmItemsInventario
             fg = Nothing
 
             connection.Open()
+            Try
 
             command.CommandText = sql
             command.Connection = connection
@@ -300,7 +307,9 @@ Partial Public Class AbmItemsInventario
             ' the connection is closed.
             adaptador = command.ExecuteReader()
 
-            connection.Close()
+            Finally
+                connection.Close()
+            End Try
 
             ' This finds the saved row by code plus "C-" and the trimmed, upper-cased name, the
             ' same values bound to @CODIGO and @ARTICULO. Quotes are doubled because these values
