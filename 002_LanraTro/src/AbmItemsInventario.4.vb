@@ -238,6 +238,7 @@ Partial Public Class AbmItemsInventario
 #Region "Precios"
     Private Sub CALCULAR_PRECIO_SUGERIDO()
         Dim SinIva, PrecioFinal, PorcentajeIva, PorcentajeUtilidad As Double
+        If Trim(txtMargenUtilidad.Text) = "" Then Exit Sub
         SinIva = txtPrecioCosto.Text : PrecioFinal = txtPVenta.Text : PorcentajeUtilidad = txtMargenUtilidad.Text
 
         ' The price is only recalculated when cost is above zero. Otherwise the price already
@@ -261,6 +262,7 @@ Partial Public Class AbmItemsInventario
 
         ' This is the inverse of the price formula, so the margin is measured against cost, not
         ' against price. For example, cost 200 and price 250 give (250 - 200) / 200 * 100 = 25.
+        If SinIva = 0 Then Exit Sub
         PorcentajeUtilidad = ((PrecioFinal - SinIva) / SinIva) * 100
 
         ' The same flag guard as in CALCULAR_PRECIO_SUGERIDO brackets this write.
