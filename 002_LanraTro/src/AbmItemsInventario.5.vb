@@ -122,7 +122,7 @@ Partial Public Class AbmItemsInventario
                         ' two-character prefix, so "R-Filtro" displays as "Filtro". In that case
                         ' the editor gets plain text rather than a binding, so edits to it do not
                         ' flow back into tbl.
-                        strArticulo = tbl.Rows(0).Item("ARTICULO").ToString.Substring(0, 2)
+                        strArticulo = Strings.Left(tbl.Rows(0).Item("ARTICULO").ToString, 2)
                         Select Case strArticulo
                             Case "C-", "R-", "M-", "O-", "S-"
                                 txtArticulo.Text = tbl.Rows(0).Item("ARTICULO").ToString.Substring(2, Len(tbl.Rows(0).Item("ARTICULO").ToString) - 2)
