@@ -66,7 +66,7 @@ Public Class AbmItemsManoDeObra
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then m_guardar = True
+                    m_guardar = True
                 End If
 
                 ' If the save fails, the close is cancelled so the entered data stays on screen.
@@ -459,6 +459,7 @@ Public Class AbmItemsManoDeObra
             f = Nothing
 
             cn.Open()
+            Try
 
             cm = New SqlCommand(cadenaSQL, cn)
             cm.Parameters.AddWithValue("@CODIGO", txtCodArticulo.Text)
@@ -472,7 +473,9 @@ Public Class AbmItemsManoDeObra
             ' connection is closed straight after.
             Dim dr As SqlDataReader = cm.ExecuteReader
 
-            cn.Close()
+            Finally
+                cn.Close()
+            End Try
 
             ' Reads back the ID of the row just written, matched by code and prefixed name, and
             ' leaves it in ValorNuevoSimple.
