@@ -105,7 +105,7 @@ Public Class AbmItemsMecanica
   Public Function CONTROL_DUPLICADO() As Boolean
 
     ' Codes are compared only within the subrubro returned by this lookup.
-    Dim _SubRubro As String = DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "OTROS", True)
+    Dim _SubRubro As String = DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "MECANICA", True)
 
     If mbAddNewFlag Then
 
@@ -365,9 +365,12 @@ Public Class AbmItemsMecanica
 
       'Ejecuto el SQL
       conn.Open()
-      cmd = New SqlClient.SqlCommand(SQL, conn)
-      dr = cmd.ExecuteReader()
-      conn.Close()
+      Try
+        cmd = New SqlClient.SqlCommand(SQL, conn)
+        dr = cmd.ExecuteReader()
+      Finally
+        conn.Close()
+      End Try
 
       'ID Registro que se agrega o actualiza
       ValorNuevoSimple = DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,CODIGO, ARTICULO from [ARTICULOS] where CODIGO='" & TEXTO_SQL(txtCodArticulo.Text) & "' and ARTICULO='M-" & TEXTO_SQL(txtArticulo.Text) & "'", "ID_ARTICULO")
@@ -682,7 +685,7 @@ Public Class AbmItemsMecanica
       Try
         cn.Open()
       Catch ex As Exception
-        Console.WriteLine(ex.Message)
+        PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
       End Try
 
       If cn.State = ConnectionState.Open Then
