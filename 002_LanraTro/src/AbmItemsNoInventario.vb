@@ -38,9 +38,7 @@ Public Class AbmItemsNoInventario
                         Case Windows.Forms.DialogResult.Abort, Windows.Forms.DialogResult.Ignore, Windows.Forms.DialogResult.Retry
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
 
                 If m_guardar Then
@@ -368,15 +366,19 @@ Public Class AbmItemsNoInventario
 
             funciones_generales = Nothing
 
-            sqlConn.Open()
-            sqlCmd = New SqlClient.SqlCommand(Qy, sqlConn)
-            sqlCmd.Parameters.AddWithValue("@CODIGO", txtCodArticulo.Text)
-            ' The name is stored with a "C-" prefix that CreateDataTable strips on load, so the
-            ' text box never shows it.
-            sqlCmd.Parameters.AddWithValue("@ARTICULO", "C-" & txtArticulo.Text)
-            sqlCmd.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text)
-            sqlRd = sqlCmd.ExecuteReader()
-            sqlConn.Close()
+            Try
+                sqlConn.Open()
+                sqlCmd = New SqlClient.SqlCommand(Qy, sqlConn)
+                sqlCmd.Parameters.AddWithValue("@CODIGO", txtCodArticulo.Text)
+                ' The name is stored with a "C-" prefix that CreateDataTable strips on load, so the
+                ' text box never shows it.
+                sqlCmd.Parameters.AddWithValue("@ARTICULO", "C-" & txtArticulo.Text)
+                sqlCmd.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text)
+                sqlRd = sqlCmd.ExecuteReader()
+                sqlConn.Close()
+            Finally
+                sqlConn.Dispose()
+            End Try
 
             ' The statement returns no ID, so the saved row's ID is read back by code and prefixed
             ' name and published in ValorNuevoSimple.
@@ -512,7 +514,8 @@ Public Class AbmItemsNoInventario
         Dim i_MARGEN_UTILIDAD As Double
 
         ' CDbl reads the formatted text with the current culture and throws on text it cannot
-        ' parse, such as an empty box.
+        ' parse, such as an empty box, so such text leaves the price as is.
+        If Not IsNumeric(txtPrecioCosto.Text) OrElse Not IsNumeric(txtPVenta.Text) OrElse Not IsNumeric(txtMargenUtilidad.Text) Then Exit Sub
         i_PRECIO_COSTO = CDbl(txtPrecioCosto.Text)
         i_PRECIO_VENTA = CDbl(txtPVenta.Text)
         i_MARGEN_UTILIDAD = CDbl(txtMargenUtilidad.Text)
