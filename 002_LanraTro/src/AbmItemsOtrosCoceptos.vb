@@ -345,6 +345,7 @@ Public Class AbmItemsOtrosCoceptos
             End If
             FuncionesGenerales = Nothing
             cn.Open()
+            Try
 
             cm = New SqlCommand(qry, cn)
             cm.Parameters.AddWithValue("@CODIGO", txtCodArticulo.Text)
@@ -356,7 +357,9 @@ Public Class AbmItemsOtrosCoceptos
 
             Dim dr As SqlDataReader
             dr = cm.ExecuteReader
-            cn.Close()
+            Finally
+                cn.Close()
+            End Try
             ' This publishes the saved row's ID through ValorNuevoSimple. The row is found by the
             ' code plus the name as stored, with its O- prefix.
             ValorNuevoSimple = DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,CODIGO, ARTICULO from [" & "ARTICULOS" & "] where CODIGO='" & Replace(txtCodArticulo.Text, "'", "''") & "' and ARTICULO='" & "O-" & Replace(txtArticulo.Text, "'", "''") & "'", "ID_ARTICULO")
@@ -484,9 +487,10 @@ Public Class AbmItemsOtrosCoceptos
     ''' 30 give 100 + 100 * 0.30 = 130. When cost is 0 or less, the price box is left as typed.
     ''' </summary>
     Private Sub CALCULAR_PRECIO_SUGERIDO()
-        Dim Costo As Double = CType(txtPrecioCosto.Text, Double)
-        Dim precio As Double = CType(txtPVenta.Text, Double)
-        Dim Utilidad As Double = CType(txtMargenUtilidad.Text, Double)
+        Dim Costo As Double
+        Dim precio As Double
+        Dim Utilidad As Double
+        If Not Double.TryParse(txtPrecioCosto.Text, Costo) OrElse Not Double.TryParse(txtMargenUtilidad.Text, Utilidad) Then Exit Sub
 
         If CType(txtPrecioCosto.Text, Double) > 0 Then precio = Costo + (Costo * (Utilidad / 100))
 
@@ -502,14 +506,14 @@ Public Class AbmItemsOtrosCoceptos
 
     ''' <summary>
     ''' The margin is worked out over cost. For example, cost 100 and price 125 give (125 - 100) /
-    ''' 100 * 100 = 25. With cost 0, Double division gives Infinity, or NaN when price is also 0,
-    ''' instead of raising an error.
+    ''' 100 * 100 = 25. With cost 0 the margin is left as it is.
     ''' </summary>
     Private Sub CALCULAR_MARGEN()
         Dim Costo As Double = CType(txtPrecioCosto.Text, Double)
         Dim Precio As Double = CType(txtPVenta.Text, Double)
         Dim Utilidad As Double = CType(txtMargenUtilidad.Text, Double)
 
+        If Costo = 0 Then Exit Sub
         Utilidad = (Precio - Costo) / (Costo) * 100
 
         ModificaImportes = False
