@@ -73,7 +73,7 @@ Public Class AbmItemsServicios
 
     Function CONTROL_DUPLICADO() As Boolean
         Dim ID_SR_ArchivosDTE As String
-        ID_SR_ArchivosDTE = USR_SQL.DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "OTROS", True)
+        ID_SR_ArchivosDTE = USR_SQL.DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "SERVICIOS", True)
 
         If mbAddNewFlag Then
             If txtCodArticulo.Text = "" Then txtCodArticulo.Text = "?"
@@ -275,10 +275,15 @@ Public Class AbmItemsServicios
 
             FN = Nothing
 
-            cnn.Open()
-            cmd = New SqlClient.SqlCommand(sCommand, cnn)
-            Dim oReader As SqlClient.SqlDataReader = cmd.ExecuteReader
-            cnn.Close()
+            Try
+                cnn.Open()
+                cmd = New SqlClient.SqlCommand(sCommand, cnn)
+                Dim oReader As SqlClient.SqlDataReader = cmd.ExecuteReader
+                oReader.Close()
+            Finally
+                cnn.Close()
+                cnn.Dispose()
+            End Try
 
             ValorNuevoSimple = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,CODIGO, ARTICULO from [" & NombreTabla & "] where CODIGO='" & TEXTO_SQL(txtCodArticulo.Text) & "' and ARTICULO='S-" & TEXTO_SQL(txtArticulo.Text) & "'", "ID_ARTICULO")
 
@@ -375,15 +380,15 @@ Public Class AbmItemsServicios
         Dim PrecioV As Double
         Dim Margen As Double
 
-        PrecioC = txtPrecioCosto.Text
-        PrecioV = txtPVenta.Text
-        Margen = txtMargenUtilidad.Text
+        If txtPrecioCosto.Text <> "" Then PrecioC = txtPrecioCosto.Text
+        If txtPVenta.Text <> "" Then PrecioV = txtPVenta.Text
+        If txtMargenUtilidad.Text <> "" Then Margen = txtMargenUtilidad.Text
 
-        If txtPrecioCosto.Text > 0 Then
+        If PrecioC > 0 Then
             PrecioV = PrecioC + (PrecioC * (Margen / 100))
         End If
         ModificaImportes = False
-        If txtPrecioCosto.Text > 0 Then
+        If PrecioC > 0 Then
             txtPVenta.Text = PrecioV.ToString
         End If
         ModificaImportes = True
@@ -399,6 +404,7 @@ Public Class AbmItemsServicios
         PrecioV = txtPVenta.Text
         Margen = txtMargenUtilidad.Text
 
+        If PrecioC = 0 Then Exit Sub
         Margen = ((PrecioV - PrecioC) / PrecioC) * 100
         ModificaImportes = False
         txtMargenUtilidad.Text = Margen.ToString
@@ -565,7 +571,7 @@ Public Class AbmItemsServicios
             Try
                 cnn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
             If cnn.State = ConnectionState.Open Then
