@@ -84,7 +84,7 @@ Public Class AbmLocalidades
             m_guardar = True
 
             'validacion
-            If Me.txtLocalidad.Text = "" Then
+            If Me.txtLocalidad.Text = "" Or Convert.ToString(Me.GridLookUpEditProvincias.EditValue) = "" Or Convert.ToString(Me.GridLookUpEditPaises.EditValue) = "" Then
                 If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then
                     Me.txtLocalidad.Focus()
                     m_guardar = False
@@ -112,7 +112,16 @@ Public Class AbmLocalidades
 
             Else
                 'MODO EDICION
-                If CANTIDAD_REGISTROS("Select LOCALIDAD,ID_PROVINCIA from [VISTA LOCALIDADES] where LOCALIDAD='" & Replace(Me.txtLocalidad.Text, "'", "''") & "' and ID_PROVINCIA=" & Me.GridLookUpEditProvincias.EditValue) > 0 And DEVOLUCION_PRIMARIA(NombreTabla, "LOCALIDAD", "ID_LOCALIDAD", Me.txtLocalidad.Text, True) <> IdRegistroActual.ToString Then
+                Dim duplicados As Integer
+                Using cnDup As New SqlConnection(CadenaConexionSQLWindows)
+                    Dim cmDup As New SqlCommand("Select count(*) from [" & NombreTabla & "] where " & Campos(1) & "=@LOCALIDAD and " & Campos(2) & "=@ID_PROVINCIA and " & Campos(0) & "<>@ID", cnDup)
+                    cmDup.Parameters.AddWithValue("@LOCALIDAD", Me.txtLocalidad.Text)
+                    cmDup.Parameters.AddWithValue("@ID_PROVINCIA", Me.GridLookUpEditProvincias.EditValue)
+                    cmDup.Parameters.AddWithValue("@ID", IdRegistroActual)
+                    cnDup.Open()
+                    duplicados = CInt(cmDup.ExecuteScalar())
+                End Using
+                If duplicados > 0 Then
                     If XtraMessageBox.Show("El registro ya fue ingresado en el sistema ...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then
                         Me.txtLocalidad.Focus()
                         m_guardar = False
@@ -165,21 +174,28 @@ Public Class AbmLocalidades
             End If
 
             'Dar Funcionamiento del Procedimiento
-            nCon.Open()
-            cm = New SqlCommand(consulta, nCon)
-            cm.Parameters.AddWithValue("@LOCALIDAD", Me.txtLocalidad.Text)
-            cm.Parameters.AddWithValue("@COD_POSTAL", Me.txtCodPostal.Text)
-            If Not mbAddNewFlag Then cm.Parameters.AddWithValue("@ID", IdRegistroActual)
-            Dim dr0 As SqlDataReader = cm.ExecuteReader
-            nCon.Close()
+            Try
+                nCon.Open()
+                cm = New SqlCommand(consulta, nCon)
+                cm.Parameters.AddWithValue("@LOCALIDAD", Me.txtLocalidad.Text)
+                cm.Parameters.AddWithValue("@COD_POSTAL", Me.txtCodPostal.Text)
+                If Not mbAddNewFlag Then cm.Parameters.AddWithValue("@ID", IdRegistroActual)
+                Dim dr0 As SqlDataReader = cm.ExecuteReader
+                dr0.Close()
 
-            If mbAddNewFlag Then
+                If mbAddNewFlag Then
 
-                ' The new record's id is found again by looking up the name just saved, and is
-                ' left in ValorNuevoSimple.
-                ValorNuevoSimple = DEVOLUCION_PRIMARIA(NombreTabla, "LOCALIDAD", "ID_LOCALIDAD", Me.txtLocalidad.Text, True)
+                    ' The new record's id is found again by looking up the name and province just
+                    ' saved, and is left in ValorNuevoSimple.
+                    cm.CommandText = "Select " & Campos(0) & " from [" & NombreTabla & "] where " & Campos(1) & "=@LOCALIDAD and " & Campos(2) & "=@ID_PROVINCIA"
+                    cm.Parameters.AddWithValue("@ID_PROVINCIA", Me.GridLookUpEditProvincias.EditValue)
+                    ValorNuevoSimple = Convert.ToString(cm.ExecuteScalar())
 
-            End If
+                End If
+            Finally
+                cm.Dispose()
+                nCon.Dispose()
+            End Try
 
             ' </GUARDAR>
             '-------------------------------------------------------------------------------
