@@ -144,7 +144,7 @@ Public Class AbmOperarios
                 cnn.Open()
 
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If cnn.State = ConnectionState.Open Then
@@ -395,13 +395,15 @@ Public Class AbmOperarios
             End If
 
             cnn.Open()
-
-            cmd = New SqlCommand(strCmd, cnn)
-            dr = cmd.ExecuteReader         'Ejecuta el comando
-            'inmportante: leer la clave primaria que asigna SQL al nuevo
-            'registro para que la planilla sepa cuál valor deberá utilizar
-            '(solo si el DataAdapter hace el INSERT- por transacciones-)
-            cnn.Close()
+            Try
+                cmd = New SqlCommand(strCmd, cnn)
+                dr = cmd.ExecuteReader         'Ejecuta el comando
+                'inmportante: leer la clave primaria que asigna SQL al nuevo
+                'registro para que la planilla sepa cuál valor deberá utilizar
+                '(solo si el DataAdapter hace el INSERT- por transacciones-)
+            Finally
+                cnn.Close()
+            End Try
 
             If mbAddNewFlag = True Then
                 'Buscar clave autoincremental
