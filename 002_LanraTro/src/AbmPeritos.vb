@@ -6,6 +6,7 @@ Public Class AbmPeritos
     Dim m_confirmar As Boolean = True
     Dim m_cambios As Boolean = False
     Dim m_guardar As Boolean = False
+    Dim m_cargaFallida As Boolean = False
 
     Dim tbl As New DataTable(NombreTabla)
     Dim Campos As String() = New String() {"ID_PERITO", "PERITO", "EMAIL", "TELEFONOS"}
@@ -92,11 +93,13 @@ Public Class AbmPeritos
         Dim ds As New DataSet("consulta")
         Try
             Try
-                ' A failed open is only logged; the check below then skips loading and binding,
-                ' leaving the editors empty and unbound.
+                ' A failed open is reported; the check below then skips loading and binding,
+                ' leaving the editors empty and unbound, and in edit mode saving is refused.
                 con.Open()
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
+                If Not mbAddNewFlag Then m_cargaFallida = True
             End Try
 
             If con.State = ConnectionState.Open Then
@@ -128,10 +131,15 @@ Public Class AbmPeritos
     End Function
 
     Private Function ACTUALIZAR_REGISTRO() As Boolean
+        Dim con As SqlConnection = Nothing
         Try
             ' Set here, and reset to False on each validation failure, so a rejected save leaves
             ' no pending save.
             m_guardar = True
+            If m_cargaFallida Then
+                m_guardar = False
+                Return False
+            End If
 
             ' Returning False makes FormClosing cancel the close, so the user can correct the name
             ' in place.
@@ -165,7 +173,7 @@ Public Class AbmPeritos
                 End If
             End If
 
-            Dim con As New SqlConnection(CadenaConexionSQLWindows)
+            con = New SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlCommand
             Dim consulta As String
             If (mbAddNewFlag) Then
@@ -210,6 +218,7 @@ Public Class AbmPeritos
             Return True
 
         Catch ex As Exception
+            If con IsNot Nothing Then con.Dispose()
             MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
