@@ -153,11 +153,11 @@ Public Class AbmTarjetasCredito
                 conection.Open()
 
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
 
-            ' If Open failed, the error only reaches the console and the controls below are never
+            ' If Open failed, the error is reported and the controls below are never
             ' bound.
             If conection.State = ConnectionState.Open Then
                 Try
@@ -335,6 +335,7 @@ Public Class AbmTarjetasCredito
                 If m_guardar = True Then
                     If Not ACTUALIZAR_REGISTRO() Then
                         e.Cancel = True
+                        m_confirmar = True
                     End If
 
                 End If
@@ -485,14 +486,17 @@ Public Class AbmTarjetasCredito
             End If
 
 
-            db.Open()
-            cm = New SqlCommand(strSQL, db)
-            cm.Parameters.AddWithValue("@TARJETA", txtTarjeta.Text)
-            cm.Parameters.AddWithValue("@NRO_COMERCIO", txtNroComercio.Text)
-            cm.Parameters.AddWithValue("@DIRECCION", txtDireccion.Text)
-            cm.Parameters.AddWithValue("@TELEFONOS", txtTelefonos.Text)
-            Dim dr As SqlDataReader = cm.ExecuteReader()
-            db.Close()
+            Try
+                db.Open()
+                cm = New SqlCommand(strSQL, db)
+                cm.Parameters.AddWithValue("@TARJETA", txtTarjeta.Text)
+                cm.Parameters.AddWithValue("@NRO_COMERCIO", txtNroComercio.Text)
+                cm.Parameters.AddWithValue("@DIRECCION", txtDireccion.Text)
+                cm.Parameters.AddWithValue("@TELEFONOS", txtTelefonos.Text)
+                Dim dr As SqlDataReader = cm.ExecuteReader()
+            Finally
+                db.Dispose()
+            End Try
 
             If mbAddNewFlag Then
                 ' The new ID is found again by card name and bank, a pair the duplicate check
