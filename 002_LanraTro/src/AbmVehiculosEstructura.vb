@@ -160,9 +160,10 @@ Public Class AbmVehiculosEstructura
                 mConnection.Open()
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
+                XtraMessageBox.Show(ex.Message, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            ' If Open failed, the error is only written to the console. The table stays empty and
+            ' If Open failed, the error is shown to the user. The table stays empty and
             ' no bindings are added.
             If mConnection.State = ConnectionState.Open Then
 
@@ -401,6 +402,7 @@ Public Class AbmVehiculosEstructura
 
             End If
 
+            Try
             mConnection.Open()
             mCommand = New SqlClient.SqlCommand(mQuery, mConnection)
             ' The values are sent as the raw EditValue, while the duplicate check above used the
@@ -412,7 +414,10 @@ Public Class AbmVehiculosEstructura
 
             ' The insert or update executes inside ExecuteReader. The reader itself is never read.
             Dim mDataReader As SqlDataReader = mCommand.ExecuteReader
-            mConnection.Close()
+            Finally
+                mConnection.Close()
+                mCommand.Dispose()
+            End Try
 
             If mbAddNewFlag Then
 
