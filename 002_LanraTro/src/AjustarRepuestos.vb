@@ -10,11 +10,14 @@ Public Class AjustarRepuestos
   Private Sub AjustarRepuestos_FormClosing(ByVal sender As Object, _
                                          ByVal e As System.Windows.Forms.FormClosingEventArgs) _
                                          Handles Me.FormClosing
-    ' Closing is refused unless m_cancelar is set, so the title-bar close does nothing. Only
+    ' A user close is refused unless m_cancelar is set, so the title-bar close does nothing. Only
     ' CERRAR or a successful GUARDAR close the form.
-    If m_cancelar = False Then
+    If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
       e.Cancel = True
     End If
+  End Sub
+  Private Sub AjustarRepuestos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Me.KeyPreview = True
   End Sub
   Private Sub AjustarRepuestos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     Select Case e.KeyCode
@@ -77,9 +80,8 @@ Public Class AjustarRepuestos
         '##############################################################################################################
         'Solo trabajo con REPUESTOS (los insumos son Picos de lubricantes Ej. C-01 Aceite SAE 10W/40 Negro Glicerinado)
         Dim sIDIC As String = Presupuestos.GridViewITEMS.GetRowCellDisplayText(ll, "ID_ARTICULO")
-        ' An ID shorter than two characters throws here and aborts the run through the outer
-        ' handler.
-        Dim sCaracter As String = sIDIC.Substring(0, 2)
+        ' An ID shorter than two characters yields only what it has.
+        Dim sCaracter As String = Strings.Left(sIDIC, 2)
 
         ' Only rows whose displayed ID starts with "C-" are adjusted and logged. All other rows
         ' are left as they are.
@@ -119,7 +121,8 @@ Public Class AjustarRepuestos
             ' If it throws, the outer handler ends the loop: earlier rows stay saved, and this row
             ' is changed only in the grid.
             If USR_SQL.EJECUTAR_SQL("update [PRE ITEMS] set PUNIT=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(dPU.ToString) & ",IVA=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(dTotalII.ToString) & ",TOTAL=" & SIS_FuncionesGenerales.FORMATO_IMPORTE((dPU * dCant).ToString) & " WHERE ID_IC=" & Presupuestos.GridViewITEMS.GetRowCellValue(ll, "ID_IC") & " and ID_PRE=" & USR_VariablesGlobalesProyecto.IdPreAjusteRep) = False Then
-              Debugger.Break()
+              If Debugger.IsAttached Then Debugger.Break()
+              Throw New Exception("Update error")
             End If
           Catch ex As Exception
             Throw New Exception("Update error :" & ex.ToString)
@@ -129,7 +132,7 @@ Public Class AjustarRepuestos
       Next
 
       If Len(sDet_Repuestos) > 2 Then
-        sDet_Repuestos = sDet_Repuestos.Substring(0, (Len(sDet_Repuestos) - 1))
+        sDet_Repuestos = sDet_Repuestos.Substring(0, (Len(sDet_Repuestos) - 2))
       End If
 
       'Registro el suceso
