@@ -106,17 +106,18 @@ Public Class AjusteListaPrecios
     ''' earlier rows already changed and returns False.
     ''' </summary>
     Private Function APLICAR_AJUSTE() As Boolean
+        Dim CnxWin As SqlClient.SqlConnection = Nothing
+        Dim Rl As SqlClient.SqlDataReader = Nothing
         Try
             Dim vPrecioCosto As Double
             Dim vPrecioVenta As Double
             Dim vMargenUtilidad As Double
             Dim vUltFechaCosto As String
-            Dim CnxWin As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            CnxWin = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
 
             Dim Cmd As New SqlClient.SqlCommand
             Dim Fn As New KRN_FuncionesGenerales.FuncionesGenerales
             CnxWin.Open()
-            Dim Rl As SqlClient.SqlDataReader
             ' Compares the displayed text, so it must match exactly the name preselected on load;
             ' that supplier means every eligible item, whatever its supplier.
             If Me.GridLookUpEditEntidades.Text <> "N/A (00-00000000-0)" Then
@@ -146,6 +147,7 @@ Public Class AjusteListaPrecios
                 vPrecioVenta = vPrecioCosto + (vPrecioCosto * (vMargenUtilidad / 100))
                 If Not EJECUTAR_SQL("update [ARTICULOS] set PRECIO_COSTO=" & FORMATO_IMPORTE(vPrecioCosto.ToString) & ",PRECIO_VENTA=" & FORMATO_IMPORTE(vPrecioVenta.ToString) & ",ULT_FECHA_COSTO='" & FORMATO_FECHA(Fn.DEVOLVER_FECHA_SERVER(False)) & "' WHERE ID_ARTICULO=" & Rl("ID_ARTICULO")) Then
                     System.Diagnostics.Debugger.Break()
+                    Return False
                 End If
                 System.Threading.Thread.Sleep(5)
             End While
@@ -156,6 +158,9 @@ Public Class AjusteListaPrecios
             PROCESAR_ERROR("APLICAR_AJUSTE", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If Rl IsNot Nothing Then Rl.Close()
+            If CnxWin IsNot Nothing Then CnxWin.Dispose()
         End Try
     End Function
 
@@ -206,7 +211,7 @@ Public Class AjusteListaPrecios
 
     Private Sub GUARDAR()
         ' A zero percentage is rejected before any row is touched.
-        If Me.txtPorcentaje.Text = 0 Then
+        If Not IsNumeric(Me.txtPorcentaje.Text) OrElse Me.txtPorcentaje.Text = 0 Then
             DevExpress.XtraEditors.XtraMessageBox.Show("Debe ingresar al menos un valor.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
