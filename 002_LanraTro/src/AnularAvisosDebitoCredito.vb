@@ -67,7 +67,7 @@ Public Class AnularAvisosDebitoCredito
             Try
                 Sql_cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False)
             End Try
             If Sql_cn.State = ConnectionState.Open Then
                 Try
@@ -116,7 +116,7 @@ Public Class AnularAvisosDebitoCredito
         ACTUALIZAR_DETALLE()
         If IdRegistroActual <> "..." Then
             If txtCircuito.Text = "Ventas" Then
-                If CANTIDAD_REGISTROS("Select REFERENCIA from [CP] where REFERENCIA='" & Referencia & "'") > 0 Then
+                If CANTIDAD_REGISTROS("Select REFERENCIA from [CP] where REFERENCIA='" & Referencia.Replace("'", "''") & "'") > 0 Then
                     IdRegistroActual = DEVOLUCION_PRIMARIA("CP", "REFERENCIA", "ID_CP", Referencia, True)
                     EsProveedor = False
                     ComprobantesItem.ShowDialog()
@@ -125,7 +125,7 @@ Public Class AnularAvisosDebitoCredito
                     XtraMessageBox.Show("El comprobante que desea consultar no existe en el sistema.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 End If
             Else
-                If CANTIDAD_REGISTROS("Select REFERENCIA from [CP] where REFERENCIA='" & Referencia & "'") > 0 Then
+                If CANTIDAD_REGISTROS("Select REFERENCIA from [CP] where REFERENCIA='" & Referencia.Replace("'", "''") & "'") > 0 Then
                     IdRegistroActual = DEVOLUCION_PRIMARIA("CP", "REFERENCIA", "ID_CP", Referencia, True)
                     EsProveedor = True
                     If CANTIDAD_REGISTROS("Select ID_CP from [CP ITEMS CONCEPTO] where ID_CP=" & IdRegistroActual) > 0 Then
@@ -234,13 +234,13 @@ Public Class AnularAvisosDebitoCredito
         End If
 
         Dim Referencia As String = tipo_comp & letra & "-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text
-        Dim Id_Reg_Doc As String = DEVOLUCION_PRIMARIA_SQL("Select ID_DC,REFERENCIA from [AVISOS DC] where REFERENCIA='" & Referencia & "'", "ID_DC")
+        Dim Id_Reg_Doc As String = DEVOLUCION_PRIMARIA_SQL("Select ID_DC,REFERENCIA from [AVISOS DC] where REFERENCIA='" & Referencia.Replace("'", "''") & "'", "ID_DC")
         If Id_Reg_Doc = "..." Then
             If XtraMessageBox.Show("El comprobante solicitado no existe en el sistema.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then
                 txtCircuito.Select() : Return False
             End If
         End If
-        Dim anulado_b As String = DEVOLUCION_PRIMARIA_SQL("Select ANULADO_B,REFERENCIA from [AVISOS DC] where REFERENCIA='" & Referencia & "'", "ANULADO_B")
+        Dim anulado_b As String = DEVOLUCION_PRIMARIA_SQL("Select ANULADO_B,REFERENCIA from [AVISOS DC] where REFERENCIA='" & Referencia.Replace("'", "''") & "'", "ANULADO_B")
         If anulado_b = "True" Or anulado_b = "Verdadero" Then
             If XtraMessageBox.Show("El comprobante solicitado ya se encuentra anulado.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = System.Windows.Forms.DialogResult.OK Then
                 txtCircuito.Select() : Return False
@@ -261,7 +261,7 @@ Public Class AnularAvisosDebitoCredito
             If nrotiene = 0 Then Exit Function
             If numrandom <> nrotiene Then Exit Function
 
-            If Not (EJECUTAR_SQL("delete from [CTACTE] where REFERENCIA='" & Referencia & "'")) Then Stop
+            If Not (EJECUTAR_SQL("delete from [CTACTE] where REFERENCIA='" & Referencia.Replace("'", "''") & "'")) Then Stop
             If Not (EJECUTAR_SQL("delete from [AVISOS DC] where ID_DC=" & Id_Reg_Doc)) Then Stop
 
             XtraMessageBox.Show("Anulación realizada correctamente.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
