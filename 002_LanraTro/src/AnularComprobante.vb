@@ -80,7 +80,7 @@ Public Class AnularComprobante
             End If
         End If
 
-        TCceros = TC & SUB_MODULO & "-" & txtLETRA.Text & "-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text
+        TCceros = TC & SUB_MODULO & "-" & txtLETRA.Text.Replace("'", "''") & "-" & txtNroTalonario.Text.Replace("'", "''") & "-" & txtNroComprobante.Text.Replace("'", "''")
 
         NroCP = DEVOLUCION_PRIMARIA_SQL("Select ID_CP,REFERENCIA from [CP] where REFERENCIA='" & TCceros & "' AND ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue, "ID_CP")
 
@@ -147,6 +147,8 @@ Public Class AnularComprobante
                     If nro = validar Then
                         If EJECUTAR_SQL("update [CP] SET ANULADA_B=1 where ID_CP=" & NroCP) = False Then
                             Diagnostics.Debugger.Break()
+                            XtraMessageBox.Show("No se pudo anular el comprobante " & TCceros & ".", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Exit Function
                         Else
                             XtraMessageBox.Show("El comprobante " & TCceros & " se anuló con éxito.", "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Return True
@@ -155,15 +157,23 @@ Public Class AnularComprobante
                 Else
                     If EJECUTAR_SQL("delete from [CTACTE] where REF_CTACTE='" & TCceros & "' AND ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue) = False Then
                         Diagnostics.Debugger.Break()
+                        XtraMessageBox.Show("No se pudo anular el comprobante " & TCceros & ".", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Function
                     End If
                     If EJECUTAR_SQL("delete from [CP ITEMS] where ID_CP=" & NroCP) = False Then
                         Diagnostics.Debugger.Break()
+                        XtraMessageBox.Show("No se pudo anular el comprobante " & TCceros & ".", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Function
                     End If
                     If EJECUTAR_SQL("delete from [CP ITEMS CONCEPTO] where ID_CP=" & NroCP) = False Then
                         Diagnostics.Debugger.Break()
+                        XtraMessageBox.Show("No se pudo anular el comprobante " & TCceros & ".", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Function
                     End If
                     If EJECUTAR_SQL("delete from [CP] where ID_CP=" & NroCP) = False Then
                         Diagnostics.Debugger.Break()
+                        XtraMessageBox.Show("No se pudo anular el comprobante " & TCceros & ".", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        Exit Function
                     End If
                 End If
 
@@ -244,7 +254,7 @@ Public Class AnularComprobante
 
         Try
 
-            Try : cn.Open() : Catch ex As Exception : Console.WriteLine(ex.Message) : End Try
+            Try : cn.Open() : Catch ex As Exception : PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False) : End Try
             If cn.State = ConnectionState.Open Then
                 Try
                     da.Fill(ds, "consulta")
