@@ -29,13 +29,14 @@ Public Class AnularComprobanteStock
 
     ''' <summary>
     ''' Reverses the stock and ledger of every line of the voucher in Referencia and marks the
-    ''' voucher voided. Returns True only when the loop ends without a failed update.
+    ''' voucher voided. Returns True only when the loop ends without a failed update and the
+    ''' voucher is marked voided.
     ''' </summary>
     Private Function ANULAR_COMPROBANTE() As Boolean
+        Dim Cnn As SqlClient.SqlConnection = Nothing
         Try
             Dim SQL As SqlClient.SqlCommand
             Dim StockAnterior As Double = 0
-            Dim Cnn As SqlClient.SqlConnection
             Dim Es_Entrada_Bool As Boolean
             Cnn = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             SQL = New SqlClient.SqlCommand
@@ -101,7 +102,7 @@ Public Class AnularComprobanteStock
                         End If
                         ' This marks the whole voucher and runs once per line, setting the same
                         ' flag each time. If the view returns no rows, the voucher is never
-                        ' marked, yet True is still returned.
+                        ' marked and False is returned.
                         If ANULA_COMPROBANTE_STOCK() = False Then
                             Return Nothing
                         Else
@@ -175,13 +176,17 @@ Public Class AnularComprobanteStock
                         End If
                 End Select
             Loop
-            Cnn.Close()
-            Return True 'Toda la tarea fue exitosa.
+            DR.Close()
+            SQL = New SqlClient.SqlCommand("Select count(*) from [CS] where REFERENCIA=@REFERENCIA and ANULADO_B = 1", Cnn)
+            SQL.Parameters.AddWithValue("@REFERENCIA", If(Referencia, ""))
+            Return SQL.ExecuteScalar() > 0 'Toda la tarea fue exitosa.
         Catch
             ' Any exception is reported and the function returns False.
             PROCESAR_ERROR("ANULAR_COMPROBANTE", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return Nothing
+        Finally
+            If Cnn IsNot Nothing Then Cnn.Close()
         End Try
     End Function
 
