@@ -69,14 +69,14 @@ Public Class AnularOP
                 Return False
             End If
         End If
-        Dim NumDevuelto As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_OP,REFERENCIA from [OP] where REFERENCIA='" & Referencia & "' and ANULADO_B <> 1", "ID_OP")
+        Dim NumDevuelto As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_OP,REFERENCIA from [OP] where REFERENCIA='" & Referencia.Replace("'", "''") & "' and ANULADO_B <> 1", "ID_OP")
         If NumDevuelto = "..." Then
             If XtraMessageBox.Show("El comprobante solicitado no existe en el sistema o se anuló anteriormente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                 txtNroTalonario.Select()
                 Return False
             End If
         End If
-        Dim Anulado As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ANULADO_B,REFERENCIA from [OP] where REFERENCIA='" & Referencia & "'", "ANULADO_B")
+        Dim Anulado As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ANULADO_B,REFERENCIA from [OP] where REFERENCIA='" & Referencia.Replace("'", "''") & "'", "ANULADO_B")
         If Anulado = "True" Or Anulado = "Verdadero" Then
             If XtraMessageBox.Show("El comprobante solicitado ya se encuentra anulado.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                 txtNroTalonario.Select()
@@ -111,8 +111,9 @@ Public Class AnularOP
 
             '*****************************************************************************************************************
 
+            Dim sqlConnection1 As System.Data.SqlClient.SqlConnection = Nothing
             Try
-                Dim sqlConnection1 As New System.Data.SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+                sqlConnection1 = New System.Data.SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                 Dim cmd As New System.Data.SqlClient.SqlCommand
                 sqlConnection1.Open()
                 'leer los valores de la OP, si posee efectivo/cheque/cheque propio/transfrencia hacer los ajustes correspondientes
@@ -153,6 +154,7 @@ Public Class AnularOP
                             End If
                             If USR_SQL.HABILITA_ANULACION_CHEQUE(ProveedorCheque, dr.Item("CHQ_ID")) = False Then
                                 XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 4.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Return False
                             Else
                                 If USR_SQL.EJECUTAR_SQL("update [VDT] set FECHA_EGRESO='01/01/1900', FECHA_OP='01/01/1900', NRO_OP='', ENTREGADOA='' where ID=" & dr.Item("CHQ_ID")) = False Then
                                     XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 7.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -167,8 +169,9 @@ Public Class AnularOP
                         Case "Cheque Propio"
                             If USR_SQL.HABILITA_ANULACION_CHEQUE_PROPIO(Referencia, dr.Item("CHQ_NRO"), dr.Item("ID_BP")) = False Then
                                 XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 8.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Return False
                             Else
-                                If USR_SQL.EJECUTAR_SQL("update [VP] set ANULADO_B=1 where REFERENCIA='" & Referencia & "' and NRO_COMPROBANTE=" & dr.Item("CHQ_NRO") & " and ID_BP=" & dr.Item("ID_BP")) = False Then
+                                If USR_SQL.EJECUTAR_SQL("update [VP] set ANULADO_B=1 where REFERENCIA='" & Referencia.Replace("'", "''") & "' and NRO_COMPROBANTE=" & dr.Item("CHQ_NRO") & " and ID_BP=" & dr.Item("ID_BP")) = False Then
                                     XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 9.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                     Return False
                                 End If
@@ -178,8 +181,9 @@ Public Class AnularOP
                 End While
 
                 'últimos ajustes en la cuenta corriente ****************************************************************
+                Dim sqlConnection3 As System.Data.SqlClient.SqlConnection = Nothing
                 Try
-                    Dim sqlConnection3 As New System.Data.SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+                    sqlConnection3 = New System.Data.SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                     Dim cmd3 As New System.Data.SqlClient.SqlCommand
                     sqlConnection3.Open()
 
@@ -214,28 +218,36 @@ Public Class AnularOP
                     End While
                     sqlConnection3.Close()
 
-                    If USR_SQL.EJECUTAR_SQL("delete from [CTACTE] where REF_CTACTE2='OP-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text & "'") = False Then
+                    If USR_SQL.EJECUTAR_SQL("delete from [CTACTE] where REF_CTACTE2='OP-X-" & txtNroTalonario.Text.Replace("'", "''") & "-" & txtNroComprobante.Text.Replace("'", "''") & "'") = False Then
                         System.Diagnostics.Debugger.Break()
                     End If
                 Catch
                     KRN_ManejoDeErrores.PROCESAR_ERROR("HABILITA_ANULACION_OP", Err.Number, Err.Description, True, False)
                     Err.Clear()
                     Return False
+                Finally
+                    If sqlConnection3 IsNot Nothing Then sqlConnection3.Close()
                 End Try
 
                 'ELIMINAR TODO EL MOVIMIENTO DE LA CUENTA CORRIENTE
-                If USR_SQL.EJECUTAR_SQL("delete from [CTACTE] where REF_CTACTE='" & Referencia & "'") = False Then
+                If USR_SQL.EJECUTAR_SQL("delete from [CTACTE] where REF_CTACTE='" & Referencia.Replace("'", "''") & "'") = False Then
                     System.Diagnostics.Debugger.Break()
+                    XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error al actualizar los datos.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Return False
                 End If
                 KRN_PadronWeb.RetieneIB = USR_SQL.PARAMETRO_SISTEMA("AGPERIB")
                 If KRN_PadronWeb.RetieneIB = "P" Then
-                    If USR_SQL.EJECUTAR_SQL("delete from [RETENCIONES EMITIDAS] where OP='" & Referencia & "'") = False Then
+                    If USR_SQL.EJECUTAR_SQL("delete from [RETENCIONES EMITIDAS] where OP='" & Referencia.Replace("'", "''") & "'") = False Then
                         System.Diagnostics.Debugger.Break()
+                        XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error al actualizar los datos.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Return False
                     End If
                 End If
                 'ANULAR EL COMPROBANTE ***********************************************************************************************************
-                If USR_SQL.EJECUTAR_SQL("update [OP] SET ANULADO_B=1 where REFERENCIA='" & Referencia & "'") = False Then
+                If USR_SQL.EJECUTAR_SQL("update [OP] SET ANULADO_B=1 where REFERENCIA='" & Referencia.Replace("'", "''") & "'") = False Then
                     System.Diagnostics.Debugger.Break()
+                    XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error al actualizar los datos.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Return False
                 End If
 
                 sqlConnection1.Close()
@@ -245,6 +257,8 @@ Public Class AnularOP
                 Err.Clear()
                 XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 3.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
+            Finally
+                If sqlConnection1 IsNot Nothing Then sqlConnection1.Close()
             End Try
 
             XtraMessageBox.Show("Comprobante anulado correctamente.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -259,7 +273,7 @@ Public Class AnularOP
         Else
             Referencia = "OP-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text
         End If
-        If (USR_SQL.CANTIDAD_REGISTROS("Select REFERENCIA from [OP] where REFERENCIA='" & Referencia & "'") > 0) Then
+        If (USR_SQL.CANTIDAD_REGISTROS("Select REFERENCIA from [OP] where REFERENCIA='" & Referencia.Replace("'", "''") & "'") > 0) Then
             USR_VariablesGlobalesProyecto.IdRegistroActual = USR_SQL.DEVOLUCION_PRIMARIA("OP", "REFERENCIA", "ID_OP", Referencia, True)
             OrdenDePago.ShowDialog()
             OrdenDePago.Dispose()
