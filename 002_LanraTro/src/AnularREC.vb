@@ -135,8 +135,8 @@ Public Class AnularREC
             Return False
         End If
 
+        Dim Con As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
         Try
-            Dim Con As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim Cmd As New SqlClient.SqlCommand
 
             Con.Open()
@@ -263,10 +263,10 @@ Public Class AnularREC
 
             End While
 
+            Dim con_sucursal As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Try
                 'Elimino los registros de las cuentas
 
-                Dim con_sucursal As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
                 Dim cmd_sucursal As New SqlClient.SqlCommand
                 con_sucursal.Open()
 
@@ -291,13 +291,15 @@ Public Class AnularREC
                     ' SALDADO_B for its CONTROL.
                     If dr_sucursal.Item("REFERENCIA").StartsWith(DETALLE) = True Then
                         If EJECUTAR_COMANDO("delete from [CTACTE] where REFERENCIA=@REFERENCIA", _
-                                            New SqlClient.SqlParameter("@REFERENCIA", ID_CLIENTE)) = False Then
-                            Stop
+                                            New SqlClient.SqlParameter("@REFERENCIA", CStr(dr_sucursal.Item("REFERENCIA")))) = False Then
+                            XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 3.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Return False
                         End If
                     Else
                         If EJECUTAR_COMANDO("update [CTACTE] SET SALDADO_B=0 where CONTROL=@CONTROL", _
                                             New SqlClient.SqlParameter("@CONTROL", CONTROL)) = False Then
-                            Stop
+                            XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 3.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Return False
                         End If
                     End If
                 End While
@@ -306,27 +308,32 @@ Public Class AnularREC
                 ' Removes the account entries that point back to this receipt through REF_CTACTE2.
                 If EJECUTAR_COMANDO("delete from [CTACTE] where REF_CTACTE2=@REF_CTACTE2", _
                                     New SqlClient.SqlParameter("@REF_CTACTE2", "RC-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text)) = False Then
-                    Stop
+                    XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 3.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Return False
                 End If
 
             Catch ex As Exception
                 PROCESAR_ERROR("HABILITA_ANULACION_REC", Err.Number, Err.Description, True, False)
                 Err.Clear()
                 Return False
+            Finally
+                con_sucursal.Close()
             End Try
 
             ' This runs after the loop above, which reads these REF_CTACTE rows to find the
             ' entries to reopen. Deleting them first would leave nothing for the loop to read.
             If EJECUTAR_COMANDO("delete from [CTACTE] where REF_CTACTE=@REF_CTACTE", _
                                 New SqlClient.SqlParameter("@REF_CTACTE", Referencia)) = False Then
-                Stop
+                XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 3.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return False
             End If
 
             ' The void flag is set last, after all reversals and deletions. Every earlier return
             ' leaves ANULADO_B unchanged.
             If EJECUTAR_COMANDO("update [RECIBOS] SET ANULADO_B=1 where REFERENCIA=@REFERENCIA", _
                                 New SqlClient.SqlParameter("@REFERENCIA", Referencia)) = False Then
-                Stop
+                XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 3.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Return False
             End If
 
             Con.Close()
@@ -336,6 +343,8 @@ Public Class AnularREC
             Err.Clear()
             XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 3.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
+        Finally
+            Con.Close()
         End Try
 
         XtraMessageBox.Show("Comprobante anulado correctamente.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Information)
