@@ -15,6 +15,7 @@ Public Class AvisoDebitoCredito
     Private Campos() As String = {"ID_DC", "FECHA", "TALONARIO", "NRO", "ID_ENTIDAD", "IMPORTE", "REFERENCIA", "N_B", "DEBITO_B", "ANULADO_B", "FECHA_VENC", "ID_CC"}
     Private Referencia As String = ""
     Private m_cancelar As Boolean = False
+    Private m_bloqueado As Boolean = False
 
     ''' <summary>
     ''' Returns the 12 fields in Campos order, matching the column order built in CreateDataTable.
@@ -42,10 +43,17 @@ Public Class AvisoDebitoCredito
         Return Nothing
     End Function
     ''' <summary>
-    ''' Releases the lock keyed by the table name and the shown number, masked to width 8.
+    ''' Releases the lock taken in Load, keyed like BloquearNroMOV ("?" or the table name) and the
+    ''' shown number, masked to width 8.
     ''' </summary>
     Private Sub AvisoDebitoCredito_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        USR_SQL.BORRAR_BLOQUEO(NombreTabla, USR_SQL.MASCARA_CEROS(txtNroMOV.Text, 8))
+        If m_bloqueado Then
+            If USR_VariablesGlobalesProyecto.EnNegro Then
+                USR_SQL.BORRAR_BLOQUEO("?", USR_SQL.MASCARA_CEROS(txtNroMOV.Text, 8))
+            Else
+                USR_SQL.BORRAR_BLOQUEO(NombreTabla, USR_SQL.MASCARA_CEROS(txtNroMOV.Text, 8))
+            End If
+        End If
         FG = Nothing
     End Sub
 
@@ -75,11 +83,13 @@ Public Class AvisoDebitoCredito
         CreateDataTableCC(False)
         CreateDataTable()
 
-        ' If the number cannot be locked, the form closes before anything is shown.
-        If Not BloquearNroMOV() Then
-            Me.Close()
+        ' If the data could not be loaded or the number cannot be locked, the form closes before
+        ' anything is shown.
+        If m_cancelar OrElse Not BloquearNroMOV() Then
+            CERRAR()
             Exit Sub
         End If
+        m_bloqueado = True
 
         txtEMPRESA.Text = USR_VariablesGlobalesProyecto.msEmpresa
         txtCUIT_EMPRESA.Text = USR_VariablesGlobalesProyecto.msCuitEmpresa
@@ -190,10 +200,12 @@ Public Class AvisoDebitoCredito
                 cnAplicacion.Open()
             Catch ex As Exception
                 Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
+                m_cancelar = True
             End Try
 
-            ' If the connection could not be opened, the error only goes to the console and the
-            ' fields keep their designer values.
+            ' If the connection could not be opened, the error is reported and Load closes the
+            ' form.
             If (cnAplicacion.State = ConnectionState.Open) Then
                 Try
                     da.Fill(ds, "consulta")
@@ -445,7 +457,8 @@ ReCargarAC:
 
             Dim cnAplicacion As SqlClient.SqlConnection
             Dim Sql As String
-            Dim dr As SqlClient.SqlDataReader
+            Dim dr As SqlClient.SqlDataReader = Nothing
+            Dim nuevoId As Object = Nothing
             cnAplicacion = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim cm As New SqlClient.SqlCommand
 
@@ -493,6 +506,7 @@ ReCargarAC:
                 Sql = Sql & "@ID_CC"
                 cm.Parameters.AddWithValue("@ID_CC", GridLookUpEditCC.EditValue)
                 Sql &= ")"
+                Sql &= "; SELECT CAST(SCOPE_IDENTITY() AS INT)"
             Else
                 Sql = "update [" & NombreTabla & "] SET "
                 Sql &= "[" & Campos(1) & "]=@FECHA,"
@@ -527,15 +541,27 @@ ReCargarAC:
                 cm.Parameters.AddWithValue("@ID_DC", USR_VariablesGlobalesProyecto.IdRegistroActual)
             End If
 
-            cnAplicacion.Open()
-            cm.CommandText = Sql
-            cm.Connection = cnAplicacion
-            dr = cm.ExecuteReader
-            cnAplicacion.Close()
+            Try
+                cnAplicacion.Open()
+                cm.CommandText = Sql
+                cm.Connection = cnAplicacion
+                dr = cm.ExecuteReader
+                If mbAddNewFlag AndAlso dr.Read() Then nuevoId = dr(0)
+            Finally
+                If dr IsNot Nothing Then dr.Close()
+                cm.Dispose()
+                cnAplicacion.Close()
+                cnAplicacion.Dispose()
+            End Try
             If mbAddNewFlag Then
                 ' The new ID_DC is found by looking up the reference, so each reference must match
-                ' a single row of AVISOS DC.
-                USR_VariablesGlobalesProyecto.ValorNuevoSimple = USR_SQL.DEVOLUCION_PRIMARIA(NombreTabla, "REFERENCIA", "ID_DC", Referencia, True)
+                ' a single row of AVISOS DC. A note without a reference takes the ID returned by
+                ' the insert.
+                If Referencia = "" Then
+                    USR_VariablesGlobalesProyecto.ValorNuevoSimple = nuevoId
+                Else
+                    USR_VariablesGlobalesProyecto.ValorNuevoSimple = USR_SQL.DEVOLUCION_PRIMARIA(NombreTabla, "REFERENCIA", "ID_DC", Referencia, True)
+                End If
             End If
 
             Return True
@@ -585,7 +611,24 @@ ReCargarAC:
                         e.Cancel = True
                         Exit Sub
                     End If
-                    AgregarComprobanteCtaCte()
+                    Try
+                        AgregarComprobanteCtaCte()
+                    Catch ex As Exception
+                        Try
+                            Using cnBorrar As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+                                Dim cmBorrar As New SqlClient.SqlCommand("DELETE from [AVISOS DC] where [ID_DC]=@ID_DC", cnBorrar)
+                                cmBorrar.Parameters.AddWithValue("@ID_DC", USR_VariablesGlobalesProyecto.ValorNuevoSimple)
+                                cnBorrar.Open()
+                                cmBorrar.ExecuteNonQuery()
+                            End Using
+                        Catch
+                            KRN_ManejoDeErrores.PROCESAR_ERROR("AvisoDebitoCredito_FormClosing", Err.Number, Err.Description, True, False)
+                            Err.Clear()
+                        End Try
+                        MessageBox.Show(ex.Message, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        e.Cancel = True
+                        Exit Sub
+                    End Try
 
                 End If
             Else
@@ -595,7 +638,7 @@ ReCargarAC:
                 If Not m_cancelar Then e.Cancel = True
                 If mbAddNewFlag Then
                     COMPONER_REFERENCIA()
-                    If Not USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [AVISOS DC] where [REFERENCIA]='" & Referencia & "'") Then Stop
+                    If Referencia <> "" AndAlso Not USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [AVISOS DC] where [REFERENCIA]='" & Referencia & "'") Then Stop
                 End If
 
 
@@ -711,11 +754,11 @@ Public Sub AgregarComprobanteCtaCte()
         Select Case ClickBoton
             Case "(F11) Confirmar"
                 GUARDAR()
-            Case "(F12) Salir"
+            Case "(F12) Salir", "Volver"
                 If mbAddNewFlag Then
                     ' Leaving a new note deletes its row by reference before closing.
                     COMPONER_REFERENCIA()
-                    If Not USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [AVISOS DC] where [REFERENCIA]='" & Referencia & "'") Then Stop
+                    If Referencia <> "" AndAlso Not USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [AVISOS DC] where [REFERENCIA]='" & Referencia & "'") Then Stop
                 End If
                 CERRAR()
         End Select
@@ -729,7 +772,7 @@ Public Sub AgregarComprobanteCtaCte()
     End Sub
     Private Sub GUARDAR()
         ' F11 does nothing while the confirm button is hidden.
-        If Not BOTONERA.Properties.Buttons(0).Visible Then Exit Sub
+        If Not BOTONERA.Properties.Buttons(1).Visible Then Exit Sub
         m_cambios = True
         m_confirmar = False
         m_guardar = True
