@@ -119,7 +119,7 @@ Public Class BancosCuentas
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableBANCOS", Err.Number, ex.Message, True, False)
             End Try
             If cn.State = ConnectionState.Open Then
                 Try
@@ -278,7 +278,7 @@ Public Class BancosCuentas
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableBC", Err.Number, ex.Message, True, False)
             End Try
             If cn.State = ConnectionState.Open Then
                 Try
@@ -310,6 +310,7 @@ Public Class BancosCuentas
             IdRegistroActualCombo = GridLookUpEditENTIDADES.EditValue
             GridControlBC.Enabled = True
         End If
+        If tblBC.Columns.Count > 0 Then CreateDataTableBC(True)
     End Sub
 
     Private Sub ADD_ITEM(ByVal TablaCombo As String)
@@ -450,7 +451,8 @@ Public Class BancosCuentas
         e.Row("ID_ENTIDAD") = GridLookUpEditENTIDADES.EditValue
         If e.Row("OBSERVACIONES").ToString = Nothing Then e.Row("OBSERVACIONES") = "(Sin detallar)"
         '5TO CONTROL.- existencia del CBU tanto en proveedor como en cliente
-        If DetailView.IsNewItemRow(DetailView.FocusedRowHandle) Then CantRegistros = 0 Else CantRegistros = 1
+        ' A stored row counts itself only while its stored bank and CBU are still the ones entered.
+        If DetailView.IsNewItemRow(DetailView.FocusedRowHandle) Then CantRegistros = 0 Else CantRegistros = CONSULTAR_CBU("Select count(*) from [BANCO-CUENTA] WHERE ID_BC=@ID_BC and ID_ENTIDAD=@ID_ENTIDAD and ID_BANCO=@ID_BANCO and NRO_CBU=@NRO_CBU AND TIPO=@TIPO", e.Row)
         If CANTIDAD_REGISTROS("Select ID_ENTIDAD,ID_BANCO,TIPO,NRO_CBU from [BANCO-CUENTA] WHERE ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " and ID_BANCO=" & e.Row("ID_BANCO").ToString & " and NRO_CBU='" & Replace(e.Row("NRO_CBU").ToString, "'", "''") & "' AND TIPO='" & TipoTitular & "'") > CantRegistros Then
             DevExpress.XtraEditors.XtraMessageBox.Show("El número de CBU y Banco respectivamente ya se encuentran ingresados, debe verificar dicha información.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             e.Valid = False
@@ -459,8 +461,8 @@ Public Class BancosCuentas
         '*******************************************************************************************************************************************
         If e.RowHandle < 0 Then
             Try
-                If Not EJECUTAR_SQL("insert into [BANCO-CUENTA] (TITULAR,ID_BANCO,NRO_CUENTA,NRO_CBU,ID_TCB,PROPIA_B,ID_ENTIDAD,OBSERVACIONES,TIPO) values ( '" & Replace(e.Row("TITULAR").ToString, "'", "''") & "'," & e.Row("ID_BANCO").ToString & ",'" & Replace(e.Row("NRO_CUENTA").ToString, "'", "''") & "','" & Replace(e.Row("NRO_CBU").ToString, "'", "''") & "'," & e.Row("ID_TCB").ToString & "," & tmpPROPIA_B & "," & e.Row("ID_ENTIDAD").ToString & ",'" & Replace(e.Row("OBSERVACIONES").ToString, "'", "''") & "','" & TipoTitular & "')") Then : Stop : End If
-                e.Row("ID_BC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_BC from [BANCO-CUENTA] ORDER BY ID_BC DESC", "ID_BC"))
+                If Not EJECUTAR_SQL("insert into [BANCO-CUENTA] (TITULAR,ID_BANCO,NRO_CUENTA,NRO_CBU,ID_TCB,PROPIA_B,ID_ENTIDAD,OBSERVACIONES,TIPO) values ( '" & Replace(e.Row("TITULAR").ToString, "'", "''") & "'," & e.Row("ID_BANCO").ToString & ",'" & Replace(e.Row("NRO_CUENTA").ToString, "'", "''") & "','" & Replace(e.Row("NRO_CBU").ToString, "'", "''") & "'," & e.Row("ID_TCB").ToString & "," & tmpPROPIA_B & "," & e.Row("ID_ENTIDAD").ToString & ",'" & Replace(e.Row("OBSERVACIONES").ToString, "'", "''") & "','" & TipoTitular & "')") Then : DevExpress.XtraEditors.XtraMessageBox.Show("No se pudo guardar el registro.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error) : e.Valid = False : Exit Sub : End If
+                e.Row("ID_BC") = CInt(CONSULTAR_CBU("Select TOP 1 ID_BC from [BANCO-CUENTA] WHERE ID_ENTIDAD=@ID_ENTIDAD and ID_BANCO=@ID_BANCO and NRO_CBU=@NRO_CBU AND TIPO=@TIPO ORDER BY ID_BC DESC", e.Row))
             Catch ex As Exception
                 Throw New Exception("system row: " + ex.ToString())
             End Try
@@ -474,6 +476,23 @@ Public Class BancosCuentas
         End If
     End Sub
 
+    ''' <summary>
+    ''' Runs Consulta with the row's ID_BC, entity, bank and CBU and the holder type as parameters
+    ''' and gives its first value.
+    ''' </summary>
+    Private Function CONSULTAR_CBU(ByVal Consulta As String, ByVal Fila As Object) As Object
+        Using cn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            Dim cm As New SqlClient.SqlCommand(Consulta, cn)
+            cm.Parameters.AddWithValue("@ID_BC", Fila("ID_BC"))
+            cm.Parameters.AddWithValue("@ID_ENTIDAD", Fila("ID_ENTIDAD"))
+            cm.Parameters.AddWithValue("@ID_BANCO", Fila("ID_BANCO"))
+            cm.Parameters.AddWithValue("@NRO_CBU", Fila("NRO_CBU").ToString)
+            cm.Parameters.AddWithValue("@TIPO", If(TipoTitular, ""))
+            cn.Open()
+            Return cm.ExecuteScalar()
+        End Using
+    End Function
+
     Public Sub ELIMINAR_FILA_ACTUAL()
         Dim currentView As DevExpress.XtraGrid.Views.Grid.GridView
         currentView = GridControlBC.FocusedView
@@ -483,7 +502,7 @@ Public Class BancosCuentas
             Exit Sub
         End If
         If DevExpress.XtraEditors.XtraMessageBox.Show("Desea eliminar el registro con CBU [ " & currentView.GetRowCellValue(currentView.FocusedRowHandle, "NRO_CBU") & " ] ?", "Eliminación", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Cancel Then Exit Sub
-        If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [BANCO-CUENTA] where ID_BC=" & currentView.GetRowCellValue(currentView.FocusedRowHandle, "ID_BC")) Then : Stop : Else : currentView.DeleteRow(currentView.FocusedRowHandle) : currentView.LayoutChanged()
+        If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [BANCO-CUENTA] where ID_BC=" & currentView.GetRowCellValue(currentView.FocusedRowHandle, "ID_BC")) Then : DevExpress.XtraEditors.XtraMessageBox.Show("No se pudo eliminar el registro.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error) : Else : currentView.DeleteRow(currentView.FocusedRowHandle) : currentView.LayoutChanged()
         End If
     End Sub
 
