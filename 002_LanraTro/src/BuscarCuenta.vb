@@ -59,10 +59,10 @@ Public Class BuscarCuenta
             Try
                 CONN.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCUENTAS", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If the open failed, the error only goes to the console and the table stays empty, or
+            ' If the open failed, the error is reported to the user and the table stays empty, or
             ' cleared on refresh.
             If CONN.State = ConnectionState.Open Then
                 Try
