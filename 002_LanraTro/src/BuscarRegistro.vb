@@ -108,8 +108,6 @@ Public Class BuscarRegistro
 
     Private Sub GridControlITEMS_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridControlITEMS.KeyDown
 
-        Dim hi As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = GridViewITEMS.CalcHitInfo(GridControlITEMS.PointToClient(MousePosition))
-        If hi.RowHandle < 0 Then Exit Sub
         If GridViewITEMS.IsGroupRow(GridViewITEMS.FocusedRowHandle) Then Exit Sub
         If GridViewITEMS.FocusedRowHandle < 0 Then Exit Sub
 
@@ -367,9 +365,10 @@ Public Class BuscarRegistro
             Try
                 cn.Open()
             Catch ex As Exception
-                ' A failed open is only written to the console. The table, already cleared on
-                ' refresh, comes back empty with no message.
+                ' A failed open is written to the console and reported to the user. The table,
+                ' already cleared on refresh, comes back empty.
                 Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
