@@ -14,6 +14,7 @@ Public Class BusquedaRepuesto
         Select Case kkey
             Case Keys.Enter
                 ' Keys reach the form first because KeyPreview is set in the designer.
+                If GridViewARTICULOS.GetFocusedRowCellValue("ID_ARTICULO") Is Nothing Then Exit Sub
                 IdRepuestoBusqueda = GridViewARTICULOS.GetFocusedRowCellValue("ID_ARTICULO").ToString
                 CERRAR()
             Case Keys.F12
@@ -62,9 +63,9 @@ Public Class BusquedaRepuesto
             Try
                 sqlConn.Open()
             Catch ex As Exception
-                System.Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
-            ' If opening failed, the message went only to the console and the grid gets an empty
+            ' If opening failed, the message was reported and the grid gets an empty
             ' table.
             If sqlConn.State = ConnectionState.Open Then
                 Try
@@ -95,6 +96,7 @@ Public Class BusquedaRepuesto
     End Sub
 
     Private Sub GridControlARTICULOS_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridControlARTICULOS.DoubleClick
+        If GridViewARTICULOS.GetFocusedRowCellValue("ID_ARTICULO") Is Nothing Then Exit Sub
         IdRepuestoBusqueda = GridViewARTICULOS.GetFocusedRowCellValue("ID_ARTICULO").ToString
         CERRAR()
     End Sub
