@@ -104,11 +104,11 @@ Public Class CancelacionesFC
 
         Try
             Try
-                ' A failed open is only written to the console. The state check below then skips
+                ' A failed open is reported through PROCESAR_ERROR. The state check below then skips
                 ' the query, and an empty table is returned.
                 ConexionSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), ex.Message, True, False)
             End Try
 
             If ConexionSQL.State = ConnectionState.Open Then
