@@ -99,10 +99,10 @@ compruebo:
         ds = New DataSet("consulta")
         Try
             Try
-                ' A failed open is only written to the console, and the table comes back empty.
+                ' A failed open is reported to the user, and the table comes back empty.
                 cnn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If cnn.State = ConnectionState.Open Then
