@@ -24,9 +24,9 @@ Partial Public Class CanjeValores
             Case "VISTA MOVIMIENTOS-VALORES"
                 ' Rows.Add places these values by position, so this order has to follow the column
                 ' order added in CreateDataTableINGRESOS, not the names read from the view.
-                Return New Object(46) {dr("ID_RV"), dr("NRO_MOV"), dr("ID_TC"),
+                Return New Object(47) {dr("ID_RV"), dr("NRO_MOV"), dr("ID_TC"),
                                        dr("DESCRIPCION"), dr("CANTIDAD"), dr("IMPORTE"),
-                                       dr("ID_MONEDA"), dr("COTIZACION"), dr("FECHA"),
+                                       dr("COTIZACION"), dr("ID_MONEDA"), dr("FECHA"),
                                        dr("ID_BC"), dr("TITULAR"), dr("NRO_TRAN"),
                                        dr("ID_BP"), dr("ID_TARJETA"), dr("NRO_CUPON"),
                                        dr("FECHA_CUPON"), dr("CUOTAS"), dr("TITULAR_TARJETA"),
@@ -39,7 +39,7 @@ Partial Public Class CanjeValores
                                        dr("CHQ_LIBRADOR"), dr("CHQ_CUIT"), dr("CHQ_LIBRADO"),
                                        dr("CHQ_ENDOSO"), dr("CHQ_DIFERIDO_B"), dr("CHQ_ENDOSO2"),
                                        dr("CHQ_OBSERVACIONES"), dr("CHQ_ID"), dr("CHQ_VTO"),
-                                       dr("CHQ_ENTREGADOA"), dr("INGRESO_B")}
+                                       dr("CHQ_ENTREGADOA"), dr("ID_MOV"), dr("INGRESO_B")}
 
 
             Case "TIPOS CANJE"
@@ -109,11 +109,11 @@ Partial Public Class CanjeValores
 
             '// BUSCA LOS CAMPOS PARA LA TABLA.
             Try
-                ' An open failure only reaches the console; the state check below then skips
+                ' An open failure is reported to the user; the state check below then skips
                 ' loading and the table comes back without rows.
                 mConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             '// CONTROLA Y CARGA DE DATOS EN EL RECORDSET.
@@ -380,9 +380,9 @@ Partial Public Class CanjeValores
 
         '// ARMA LA SENTENCIA SELECT A EJECUTAR.
         If mbAddNewFlag Then
-            ' CInt drops the zero padding the label carries, so "00000123" filters on 123. It runs
-            ' before any Try, so a non-numeric label throws straight to the caller.
-            sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] WHERE INGRESO_B = 1 AND NRO_MOV=" & CInt(txtNroMovimiento.Text).ToString()
+            ' CInt drops the zero padding the label carries, so "00000123" filters on 123. Val
+            ' turns an empty label into 0, so no rows load until the number is set.
+            sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] WHERE INGRESO_B = 1 AND NRO_MOV=" & CInt(Val(txtNroMovimiento.Text)).ToString()
         Else
             sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] where INGRESO_B = 1 AND ID_RV=@ID"
         End If
@@ -432,7 +432,7 @@ Partial Public Class CanjeValores
         ' Removes every stored value line for this movement number before the grid is reloaded, so
         ' a new movement starts with no incomings. The number goes in as the label text.
         If USR_SQL.EJECUTAR_SQL("Delete from [MOVIMIENTOS-VALORES] where NRO_MOV=" & txtNroMovimiento.Text) = False Then
-            Stop
+            KRN_ManejoDeErrores.PROCESAR_ERROR("BORRAR_GRILLAS", Err.Number, Err.Description, True, False)
         End If
         CreateDataTableINGRESOS(True)
     End Sub
