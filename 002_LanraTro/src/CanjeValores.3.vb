@@ -32,11 +32,11 @@ Partial Public Class CanjeValores
         Dim MyDataSetSQLServer As New DataSet("consulta")
         Try
             Try
-                ' An open failure is only written to the console. The State check below then skips
+                ' An open failure is reported to the user. The State check below then skips
                 ' the fill, and the table comes back empty, or cleared on refresh.
                 MyConnSQLServer.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableTPE", Err.Number, ex.Message, True, False)
             End Try
 
             If MyConnSQLServer.State = ConnectionState.Open Then
@@ -152,28 +152,27 @@ Partial Public Class CanjeValores
 
         Dim DBSql3 As String
 
-        ' With mbAddNewFlag set, every egress line of the movement is loaded. Otherwise only the
-        ' record in IdRegistroActual is loaded. CInt runs before the Try, so a non-numeric
-        ' movement number throws to the caller.
+        ' In both modes every egress line of the movement is loaded. CInt runs before the Try,
+        ' so a non-numeric movement number throws to the caller.
         If mbAddNewFlag = True Then
             ' Converting through CInt means only an integer's digits are concatenated into the SQL
             ' text.
             DBSql3 = "Select * from [VISTA MOVIMIENTOS-VALORES] WHERE INGRESO_B <> 1 AND NRO_MOV=" & CInt(txtNroMovimiento.Text).ToString
         Else
-            DBSql3 = "Select * from [VISTA MOVIMIENTOS-VALORES] where INGRESO_B <> 1 AND ID_RV=@ID_RV"
+            DBSql3 = "Select * from [VISTA MOVIMIENTOS-VALORES] where INGRESO_B <> 1 AND NRO_MOV=@NRO_MOV"
         End If
 
         Dim MyConnSQLServer As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
         Dim MyDataAdapterSQLServer As New SqlDataAdapter(DBSql3, MyConnSQLServer)
         If mbAddNewFlag = False Then
-            MyDataAdapterSQLServer.SelectCommand.Parameters.AddWithValue("@ID_RV", USR_VariablesGlobalesProyecto.IdRegistroActual)
+            MyDataAdapterSQLServer.SelectCommand.Parameters.AddWithValue("@NRO_MOV", CInt(txtNroMovimiento.Text))
         End If
         Dim MyDataSetSQLServer As New DataSet("consulta")
         Try
             Try
                 MyConnSQLServer.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableEGRESOS", Err.Number, ex.Message, True, False)
             End Try
 
             If MyConnSQLServer.State = ConnectionState.Open Then
