@@ -18,8 +18,8 @@ Partial Public Class CanjeValores
         Try
 
 
-            Dim FECHA As Date = txtFechaMovimiento.Text
-            If FECHA.ToString = "" Then
+            Dim FECHA As String = txtFechaMovimiento.Text
+            If FECHA.Trim = "" Then
                 If XtraMessageBox.Show("Debe ingresar la fecha del movimiento.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                     Return False
                 End If
@@ -100,6 +100,8 @@ Partial Public Class CanjeValores
             Return True
 
         Catch ex As Exception
+            If Dr IsNot Nothing Then Dr.Close()
+            If MiConexion IsNot Nothing Then MiConexion.Close()
             MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
 
@@ -142,7 +144,7 @@ Partial Public Class CanjeValores
                                         SIS_FuncionesGenerales.FORMATO_FECHA(GridViewIngresos.GetRowCellValue(i, "CHQ_VENCIMIENTO")) & "'," & _
                                         SIS_FuncionesGenerales.FORMATO_IMPORTE(GridViewIngresos.GetRowCellValue(i, "CHQ_IMPORTE")) & ",'" & _
                                         Replace(Convert.ToString(USR_SQL.DEVOLUCION_PRIMARIA("BANCOS", "ID_BANCO", "BANCO", GridViewIngresos.GetRowCellValue(i, "CHQ_ID_BANCO"), False)), "'", "''") & "','" & _
-                                        Replace(Convert.ToString(SIS_FuncionesGenerales.FORMATO_FECHA(GridViewIngresos.GetRowCellValue(i, "CHQ_OBSERVACIONES"))), "'", "''") & "',0" & "," & _
+                                        Replace(Convert.ToString(GridViewIngresos.GetRowCellValue(i, "CHQ_OBSERVACIONES")), "'", "''") & "',0" & "," & _
                                         USR_SQL.DEVOLUCION_PRIMARIA("MONEDAS", "NOMBRE", "ID_MONEDA", "1-Pesos", True) & ",'" & "MOV-X-" & Me.txtNroTalonario.Text & "-" & Me.txtNroMovimiento.Text.Trim & "','" & _
                                         Replace(Convert.ToString(GridViewIngresos.GetRowCellValue(i, "CHQ_CUIT")), "'", "''") & "','" & _
                                         Replace(Convert.ToString(GridViewIngresos.GetRowCellValue(i, "CHQ_LIBRADOR")), "'", "''") & "','" & _
@@ -150,7 +152,7 @@ Partial Public Class CanjeValores
                                         Replace(Convert.ToString(GridViewIngresos.GetRowCellValue(i, "CHQ_ENDOSO")), "'", "''") & "','" & _
                                         Replace(Convert.ToString(GridViewIngresos.GetRowCellValue(i, "CHQ_ENDOSO2")), "'", "''") & "','" & Replace(Convert.ToString(GridViewIngresos.GetRowCellValue(i, "CHQ_NRO_CTA")), "'", "''") & "'," & DIFERIDO & ",0" & ",'" & CADENA_ID & "',0" & "," & CLng(Id_BCo) & ",'01/01/1900'" & ")"
                                 If USR_SQL.EJECUTAR_SQL(Secuencia) = False Then
-                                    Stop
+                                    XtraMessageBox.Show("Hubo al menos un error al ingresar el cheque, contactese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 End If
                             Catch ex As Exception
                                 Err.Clear()
@@ -186,7 +188,7 @@ Partial Public Class CanjeValores
                             Case "CHEQUE TERCERO"
 
                                 'quita el cheque del sistema
-                                If USR_SQL.EJECUTAR_SQL("update [VDT] set FECHA_EGRESO='" & Replace(txtFechaMovimiento.Text, "'", "''") & "', FECHA_OP='01/01/1900', NRO_OP='', ENTREGADOA=''" & " where ID=" & CLng(GridViewEgresos.GetRowCellValue(i, "CHQ_ID"))) = False Then
+                                If USR_SQL.EJECUTAR_SQL("update [VDT] set FECHA_EGRESO='" & SIS_FuncionesGenerales.FORMATO_FECHA(txtFechaMovimiento.Text) & "', FECHA_OP='01/01/1900', NRO_OP='', ENTREGADOA=''" & " where ID=" & CLng(GridViewEgresos.GetRowCellValue(i, "CHQ_ID"))) = False Then
                                     Stop
                                 End If
 
@@ -212,8 +214,10 @@ Partial Public Class CanjeValores
                     e.Cancel = True
                 End If
 
-                If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [" & "MOVIMIENTOS" & "] where [" & "NRO_MOV" & "]=" & CInt(Me.txtNroMovimiento.Text)) = False Then Stop
-                If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [" & "MOVIMIENTOS-VALORES" & "] where [" & "NRO_MOV" & "]=" & CInt(Me.txtNroMovimiento.Text)) = False Then Stop
+                If mbAddNewFlag = True Then
+                    If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [" & "MOVIMIENTOS" & "] where [" & "NRO_MOV" & "]=" & CInt(Me.txtNroMovimiento.Text)) = False Then Stop
+                    If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [" & "MOVIMIENTOS-VALORES" & "] where [" & "NRO_MOV" & "]=" & CInt(Me.txtNroMovimiento.Text)) = False Then Stop
+                End If
 
             Case Else
 
