@@ -95,12 +95,11 @@ Public Class CentroDeCostos
             ' ============================================
 
             Try
-                ' An open failure is only written to the console. The state check below then skips
-                ' the load, and the method returns the table without new rows and without a
-                ' message to the user.
+                ' An open failure is reported to the user. The state check below then skips
+                ' the load, and the method returns the table without new rows.
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCENTROS", Err.Number, ex.Message, True, False)
             End Try
 
             ' ============================================
@@ -170,7 +169,7 @@ Public Class CentroDeCostos
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableUSUARIOS", Err.Number, ex.Message, True, False)
             End Try
 
             ' ============================================
@@ -319,7 +318,7 @@ Public Class CentroDeCostos
                 ' ==========================================
                 '   borrado fisico en DB
                 ' ============================================
-                If Not EJECUTAR_SQL("delete from [CENTRO COSTO] where ID_CC=" & id_cc) Then Stop
+                If Not EJECUTAR_SQL("delete from [CENTRO COSTO] where ID_CC=" & id_cc) Then XtraMessageBox.Show("No se pudo borrar el registro.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) : Exit Sub
 
                 ' ==========================================
                 '  borrdo film en grilla
@@ -406,9 +405,10 @@ Public Class CentroDeCostos
         If view.IsNewItemRow(e.RowHandle) Then     'si es alta
             Try
                 ' Single quotes in text values are doubled so they stay inside the SQL literals.
-                ' ID_CC is not sent; the database assigns it, and this code does not copy it back
+                ' ID_CC is not sent; the database assigns it, and this code copies it back
                 ' to the grid row.
-                If Not EJECUTAR_SQL("insert into [CENTRO COSTO] (CC,GRUPO,GESTION,ID_USUARIO) values ('" & Replace(e.Row("CC").ToString, "'", "''") & "','" & Replace(e.Row("GRUPO").ToString, "'", "''") & "','" & Replace(e.Row("GESTION").ToString, "'", "''") & "'," & e.Row("ID_USUARIO").ToString & ")") Then Stop
+                If Not EJECUTAR_SQL("insert into [CENTRO COSTO] (CC,GRUPO,GESTION,ID_USUARIO) values ('" & Replace(e.Row("CC").ToString, "'", "''") & "','" & Replace(e.Row("GRUPO").ToString, "'", "''") & "','" & Replace(e.Row("GESTION").ToString, "'", "''") & "'," & e.Row("ID_USUARIO").ToString & ")") Then e.Valid = False : view.SetColumnError(view.Columns("CC"), "No se pudo grabar el centro de costo.") : Exit Sub
+                e.Row("ID_CC") = DEVOLUCION_PRIMARIA("CENTRO COSTO", "CC", "ID_CC", e.Row("CC").ToString, True)
             Catch ex As Exception
                 Throw New Exception("Insert error: " & ex.ToString())
             End Try
