@@ -93,9 +93,9 @@ Public Class Chequeras
             Try
                 DbConn.Open()
             Catch exConexion As Exception
-                Console.WriteLine(exConexion.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableBP", Err.Number, exConexion.Message, True, False)
             End Try
-            ' A failed Open is only written to the console. The fill is then skipped, and the
+            ' A failed Open is reported through PROCESAR_ERROR. The fill is then skipped, and the
             ' table comes back with no rows.
             If DbConn.State = ConnectionState.Open Then
                 Try
@@ -163,7 +163,7 @@ Public Class Chequeras
             Try
                 DbConn.Open()
             Catch exConexion As Exception
-                Console.WriteLine(exConexion.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableTABLA", Err.Number, exConexion.Message, True, False)
             End Try
             If DbConn.State = ConnectionState.Open Then
                 Try
@@ -218,7 +218,8 @@ Public Class Chequeras
                 If USR_SQL.CANTIDAD_REGISTROS("Select NRO_COMPROBANTE,ID_BP from [VP] where NRO_COMPROBANTE >= " & view.GetRowCellValue(view.FocusedRowHandle, "DESDE").ToString & " AND ID_BP=" & view.GetRowCellValue(view.FocusedRowHandle, "ID_BC").ToString) < 1 Then
                     If XtraMessageBox.Show("Desea borrar la chequera ( " & view.GetRowCellValue(view.FocusedRowHandle, "DESCRIPCION") & " ) ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         If Not USR_SQL.EJECUTAR_SQL("delete from [CHEQUERAS] where ID_CH=" & vid_ch) Then
-                            Stop
+                            XtraMessageBox.Show("No se pudo eliminar la chequera.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Exit Sub
                         End If
                         ' The grid row is removed only after the delete statement has run.
                         view.DeleteRow(view.FocusedRowHandle)
@@ -302,10 +303,10 @@ Public Class Chequeras
             Exit Sub
         End If
 
-        ' Rejects a new row only when more than one checkbook for the same bank, description and
-        ' type already lies inside the entered range.
+        ' Rejects a new row when any checkbook for the same bank and type already overlaps the
+        ' entered range.
         If view.IsNewItemRow(e.RowHandle) Then
-            If USR_SQL.CANTIDAD_REGISTROS("Select ID_BC,DESDE,HASTA,TIPO from [CHEQUERAS] where ID_BC=" & e.Row().Item("ID_BC").ToString & " and DESCRIPCION='" & e.Row().Item("DESCRIPCION").ToString.Replace("'", "''") & "' and DESDE >= " & e.Row().Item("DESDE").ToString & " and HASTA <= " & e.Row().Item("HASTA").ToString & " and TIPO='" & e.Row().Item("TIPO").ToString & "'") > 1 Then
+            If USR_SQL.CANTIDAD_REGISTROS("Select ID_BC,DESDE,HASTA,TIPO from [CHEQUERAS] where ID_BC=" & e.Row().Item("ID_BC").ToString & " and DESDE <= " & e.Row().Item("HASTA").ToString & " and HASTA >= " & e.Row().Item("DESDE").ToString & " and TIPO='" & e.Row().Item("TIPO").ToString.Replace("'", "''") & "'") > 0 Then
                 view.SetColumnError(view.Columns("DESDE"), "El rango de valores ya fué utilizado para esta cuenta bancaria.")
                 e.Valid = False
                 Exit Sub
@@ -317,7 +318,7 @@ Public Class Chequeras
         If view.IsNewItemRow(e.RowHandle) Then
             ' Takes the newest checkbook (highest ID_CH) with the same bank, type and description.
             ' The new DESDE must follow its HASTA, so after HASTA 500, DESDE must be 501.
-            NumeroHASTA = USR_SQL.DEVOLUCION_PRIMARIA_SQL("SELECT top 1 ID_CH,ID_BC,HASTA,TIPO FROM [CHEQUERAS] WHERE ID_BC=" & e.Row().Item("ID_BC").ToString & " and TIPO='" & e.Row().Item("TIPO").ToString & "' and DESCRIPCION='" & e.Row().Item("DESCRIPCION").ToString.Replace("'", "''") & "' ORDER BY ID_CH DESC", "HASTA")
+            NumeroHASTA = USR_SQL.DEVOLUCION_PRIMARIA_SQL("SELECT top 1 ID_CH,ID_BC,HASTA,TIPO FROM [CHEQUERAS] WHERE ID_BC=" & e.Row().Item("ID_BC").ToString & " and TIPO='" & e.Row().Item("TIPO").ToString.Replace("'", "''") & "' and DESCRIPCION='" & e.Row().Item("DESCRIPCION").ToString.Replace("'", "''") & "' ORDER BY ID_CH DESC", "HASTA")
 
             ' When the lookup returns "...", the consecutive-number check is skipped.
             If NumeroHASTA <> "..." Then
@@ -331,8 +332,8 @@ Public Class Chequeras
 
         End If
 
-        ' Only the texts False and Falso give 0. Every other value gives 1.
-        Dim numautolocal As Integer = If(e.Row().Item("NUM_AUT").ToString = "False" Or e.Row().Item("NUM_AUT").ToString = "Falso", 0, 1)
+        ' Only the texts False and Falso give 0, as does an empty NUM_AUT. Every other value gives 1.
+        Dim numautolocal As Integer = If(e.Row().Item("NUM_AUT").ToString = "False" Or e.Row().Item("NUM_AUT").ToString = "Falso" Or e.Row().Item("NUM_AUT").ToString = "", 0, 1)
         Dim USADA_Blocal As Integer = If(e.Row().Item("USADA_B").ToString = "False" Or e.Row().Item("USADA_B").ToString = "Falso", 0, 1)
 
         If view.IsNewItemRow(e.RowHandle) Then
@@ -342,7 +343,7 @@ Public Class Chequeras
                         e.Row().Item("ID_BC").ToString & "," & _
                         CInt(e.Row().Item("DESDE").ToString) & "," & _
                         CInt(e.Row().Item("HASTA").ToString) & ",'" & _
-                        e.Row().Item("TIPO").ToString & "','" & _
+                        e.Row().Item("TIPO").ToString.Replace("'", "''") & "','" & _
                         e.Row().Item("PROXIMO").ToString & "','" & _
                         e.Row().Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & _
                         numautolocal & "," & USADA_Blocal & ")"
@@ -351,9 +352,15 @@ Public Class Chequeras
                     Stop
                 End If
 
-                ' Reads back the highest ID_CH and stores it in the grid row, so later edits of
-                ' this row take the update branch keyed on ID_CH.
-                e.Row().Item("ID_CH") = CType(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CH from [CHEQUERAS] ORDER BY ID_CH DESC", "ID_CH"), Integer)
+                ' Reads back the ID_CH of the row just inserted, found by its bank and unique
+                ' description, and stores it in the grid row, so later edits of this row take the
+                ' update branch keyed on ID_CH.
+                Using cn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlCommand("Select TOP 1 ID_CH from [CHEQUERAS] where ID_BC=@ID_BC and DESCRIPCION=@DESCRIPCION ORDER BY ID_CH DESC", cn)
+                    cmd.Parameters.AddWithValue("@ID_BC", e.Row().Item("ID_BC"))
+                    cmd.Parameters.AddWithValue("@DESCRIPCION", e.Row().Item("DESCRIPCION").ToString)
+                    cn.Open()
+                    e.Row().Item("ID_CH") = CType(cmd.ExecuteScalar(), Integer)
+                End Using
             Catch ex As Exception
                 Throw New Exception("Insert error: " & ex.ToString())
             End Try
@@ -364,7 +371,7 @@ Public Class Chequeras
                 sSQL = "update [CHEQUERAS] set ID_BC=" & e.Row().Item("ID_BC").ToString & _
                     ",DESDE=" & e.Row().Item("DESDE").ToString & _
                     ",HASTA=" & e.Row().Item("HASTA").ToString & _
-                    ",TIPO='" & e.Row().Item("TIPO").ToString & _
+                    ",TIPO='" & e.Row().Item("TIPO").ToString.Replace("'", "''") & _
                     "',PROXIMO=" & e.Row().Item("PROXIMO").ToString & _
                     ",DESCRIPCION='" & e.Row().Item("DESCRIPCION").ToString.Replace("'", "''") & _
                     "',NUM_AUT=" & numautolocal & _
