@@ -123,10 +123,9 @@ Public Class ChequesDisponiblesOP
             Try
                 objConexSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), ex.Message, True, False)
             End Try
-            ' When the connection does not open, the error only goes to the console and the grid
-            ' stays empty.
+            ' When the connection does not open, the error is reported and the grid stays empty.
             If objConexSQL.State = ConnectionState.Open Then
                 Try
                     objadapter.Fill(myDataSet, "consulta")
@@ -258,7 +257,7 @@ L1:
                             Sql = Sql & GridViewCHEQUES.GetRowCellValue(li_i, "ID").ToString
                             Sql = Sql & ")"
                         End If
-                        If mbAddNewFlag = False Then
+                        If mbAddNewFlag = False And Sql <> "?" Then
                             Sql = Sql & " WHERE ID_RV=" & USR_VariablesGlobalesProyecto.IdRegistroActual
                         End If
 
@@ -281,6 +280,8 @@ L1:
             ' the form afterwards.
             MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Err.Clear()
+        Finally
+            objConexSQL.Dispose()
         End Try
     End Sub
 
