@@ -60,7 +60,7 @@ Partial Public Class CompensacionComprobantes
         ' With SISBUS set to "S", the first entity load only asks for ID_ENTIDAD=0. An existing
         ' voucher's party must therefore be loaded on its own so the lookup can show it. This
         ' needs tbl to hold the voucher row.
-        If PARAMETRO_SISTEMA("SISBUS") = "S" And mbAddNewFlag = False Then
+        If PARAMETRO_SISTEMA("SISBUS") = "S" And mbAddNewFlag = False And tbl.Rows.Count > 0 Then
             CreateDataTableENTIDADES(True, tbl.Rows(0)("ID_ENTIDAD"))
         End If
 
@@ -152,11 +152,11 @@ Partial Public Class CompensacionComprobantes
 
         Try
             Try
-                ' A failed Open only goes to the console. The State check then skips the fill, so
-                ' tbl stays empty and no message is shown.
+                ' A failed Open is reported. The State check then skips the fill, so
+                ' tbl stays empty.
                 Dbconeccion.Open()
             Catch Excepcion As System.Exception
-                Console.WriteLine(Excepcion.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, Excepcion.Message, True, False)
             End Try
 
             'Verifica el estado de la conexión
@@ -459,8 +459,8 @@ Partial Public Class CompensacionComprobantes
             'Verifica el estado de la conexión
             If Dbconeccion.State = ConnectionState.Open Then
                 Try
-                    ' Unlike the other loaders, a failed fill here shows no message; the grid
-                    ' keeps whatever rows were already added.
+                    ' A failed fill shows a message; the grid keeps whatever rows were already
+                    ' added.
                     DbComando.Fill(DbDataSet, "consulta")
                     Dbconeccion.Close()
 
@@ -470,6 +470,7 @@ Partial Public Class CompensacionComprobantes
                     Next
 
                 Catch Excepcion As Exception
+                    PROCESAR_ERROR("CreateDataTableSALDOS", Err.Number, Excepcion.Message, True, False)
                 End Try
             End If
 
