@@ -42,11 +42,11 @@ Partial Public Class CompensacionComprobantes
         Dim ds As New DataSet("consulta")
         Try
             Try
-                ' A failed open is only written to the console. The state check below then skips
+                ' A failed open is reported to the user. The state check below then skips
                 ' the fill, so the table comes back with no rows.
                 conexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCTACTE", Err.Number, ex.Message, True, False)
             End Try
             If conexion.State = ConnectionState.Open Then
                 Try
