@@ -173,7 +173,7 @@ Partial Public Class CompensacionComprobantes
             ' Writes the amount straight to the saved row, keyed by ID_RS and the voucher number
             ' currently on screen.
             If Not EJECUTAR_SQL("update [MI-SALDOS] set SALDO=" & FORMATO_IMPORTE(Saldo) & " where ID_RS=" & IdItem & " and NRO=" & CInt(txtNroMOV.Text).ToString) Then
-                Stop
+                MessageBox.Show("No se pudo actualizar el saldo del comprobante.", "error", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
             End If
 
         Catch ex As Exception
@@ -339,17 +339,18 @@ Partial Public Class CompensacionComprobantes
 
             End If
 
-            ' The net total must lie in (-0.04, 0.04]. So 0.04 is accepted, -0.04 is rejected, and
+            ' The net total must lie in [-0.04, 0.04]. So 0.04 and -0.04 are accepted, and
             ' 0.03 passes.
-            If CType(Me.txtTotalSaldos.Text, Double) > 0.04 Or CType(Me.txtTotalSaldos.Text, Double) <= -0.04 Then
+            If CType(Me.txtTotalSaldos.Text, Double) > 0.04 Or CType(Me.txtTotalSaldos.Text, Double) < -0.04 Then
                 If XtraMessageBox.Show("La compensación de valores debe ser cero o mas/menos 4 centavos.", "Validación", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Warning) = DialogResult.OK Then
                     m_guardar = False
                     Return False
                 End If
 
             End If
-            ' Only an empty grid is rejected here; a single row passes this check.
-            If Me.GridViewSaldos.RowCount < 1 Then
+            ' RowCount includes the new-item row, so an empty grid or a single balance is
+            ' rejected here.
+            If Me.GridViewSaldos.RowCount < 3 Then
                 If XtraMessageBox.Show("Debe ingresar al menos dos saldos para realizar la compensación.", "Validación", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Warning) = DialogResult.OK Then
                     m_guardar = False
                     Return False
@@ -422,12 +423,15 @@ Partial Public Class CompensacionComprobantes
                 strSQL &= " WHERE " & Me.Campos(0) & "=" & IdRegistroActual
             End If
             DBConn.Open()
-            Command = New SqlClient.SqlCommand(strSQL, DBConn)
-            Dim DR As SqlClient.SqlDataReader
+            Try
+                Command = New SqlClient.SqlCommand(strSQL, DBConn)
+                Dim DR As SqlClient.SqlDataReader
 
-            ' The statement runs through ExecuteReader, and the connection is closed right after.
-            DR = Command.ExecuteReader()
-            DBConn.Close()
+                ' The statement runs through ExecuteReader, and the connection is closed right after.
+                DR = Command.ExecuteReader()
+            Finally
+                DBConn.Close()
+            End Try
             If mbAddNewFlag = True Then
                 ' Reads back the ID_MI of the voucher just inserted, by its NRO, for the next
                 ' add-new.
