@@ -128,14 +128,14 @@ Partial Public Class ComprobantesConcepto
         End Select
 
         ' In this mode taxable and exempt are zeroed, no tax is computed, and the total is
-        ' Subtotal - s1.
+        ' Subtotal + s1.
         If USR_VariablesGlobalesProyecto.EnNegro Then
             ActualizarImportes = False
             Balancear = False
             txtGravado.Text = "0,00"
             txtExento.Text = "0,00"
             Balancear = True
-            txtTotal.Text = Subtotal - s1
+            txtTotal.Text = Subtotal + s1
             ActualizarImportes = True
             Exit Sub
         End If
