@@ -111,14 +111,14 @@ Partial Public Class ComprobantesConcepto
                     ' The movement is therefore booked as cash in that currency whatever currency
                     ' the voucher used.
                     If SIS_FuncionesCaja.INGRESAR_MOVIMIENTO_CAJA(True, Referencia, USR_SQL.DEVOLUCION_PRIMARIA("CONCEPTOS CAJA", "CC", "ID_CC", "EFECTIVO", True), DEBE, USR_SQL.DEVOLUCION_PRIMARIA("TIPOS PAGO CAJA", "TP", "ID_TP", "EFECTIVO", True), FORMATO_FECHA(Me.txtFechaComprobante.Text), USR_SQL.DEVOLUCION_PRIMARIA("MONEDAS", "NOMBRE", "ID_MONEDA", "1-Pesos", True), Me.txtTotal.Text, 1, "S/D") = False Then
-                        Stop
+                        MessageBox.Show("No se pudo registrar el movimiento de caja.", "Caja", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
 
                     System.Threading.Thread.Sleep(1000)
                     ' The entry is marked settled only where both REFERENCIA and CONTROL equal the
                     ' reference.
                     If USR_SQL.EJECUTAR_SQL("update [CTACTE] set SALDADO_B=1 WHERE REFERENCIA='" & RefSQL & "' AND CONTROL='" & RefSQL & "'") = False Then
-                        Stop
+                        MessageBox.Show("No se pudo marcar como saldado el movimiento de cuenta corriente.", "Cuenta corriente", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
 
                 End If
