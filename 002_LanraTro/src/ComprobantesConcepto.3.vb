@@ -113,12 +113,12 @@ Partial Public Class ComprobantesConcepto
         Dim dsC As New DataSet("consulta")
         Try
 
-            ' A failed Open is only written to the console. The connection then stays closed,
+            ' A failed Open is reported through PROCESAR_ERROR. The connection then stays closed,
             ' nothing is filled, and the table is returned empty, or cleared when refreshing.
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableITEM_CONCEPTOS", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
@@ -371,7 +371,7 @@ Partial Public Class ComprobantesConcepto
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
