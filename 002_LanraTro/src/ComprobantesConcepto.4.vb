@@ -173,7 +173,7 @@ Partial Public Class ComprobantesConcepto
                                     EnNegro = True
                                 End If
                             Case Else
-                                Stop
+                                EnNegro = False
                         End Select
 
                         Me.txtTC.Text = tipoComp
@@ -440,13 +440,16 @@ Partial Public Class ComprobantesConcepto
 
         Dim SQLdc As String = "insert into [CP] (NRO) values (@NRO)"
 
-        sConect.Open()
+        Try
+            sConect.Open()
 
-        cmd = New SqlCommand(SQLdc, sConect)
-        cmd.Parameters.AddWithValue("@NRO", "-" & txtCONTROL.Text)
-        ' Executing the command is what performs the insert; nothing is read from the reader.
-        Dim rs As SqlDataReader = cmd.ExecuteReader
-        sConect.Close()
+            cmd = New SqlCommand(SQLdc, sConect)
+            cmd.Parameters.AddWithValue("@NRO", "-" & txtCONTROL.Text)
+            ' Executing the command is what performs the insert; nothing is read from the reader.
+            Dim rs As SqlDataReader = cmd.ExecuteReader
+        Finally
+            sConect.Close()
+        End Try
 
         ' Quotes in the CONTROL text are doubled so they stay inside the SQL literal.
         Return DEVOLUCION_PRIMARIA_SQL("Select ID_CP,NRO from [CP] where NRO='-" & Replace(txtCONTROL.Text, "'", "''") & "'", "ID_CP")
