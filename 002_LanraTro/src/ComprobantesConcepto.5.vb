@@ -197,8 +197,9 @@ Partial Public Class ComprobantesConcepto
                 ''aquí tengo que borrar en la tabla [CP ITEMS CONCEPTO]
                 If Not EJECUTAR_SQL("delete from [CP ITEMS CONCEPTO] where ID_IC=" & ID_IC) Then
                     System.Diagnostics.Debugger.Break()
+                    Exit Sub
                 End If
-                ' The row leaves the grid even when EJECUTAR_SQL reports that the delete failed.
+                ' The row leaves the grid only when EJECUTAR_SQL reports that the delete succeeded.
                 gridView.DeleteRow(gridView.FocusedRowHandle)
                 ActualizarImportes = True
                 ACTUALIZAR_IMPORTES()
@@ -277,12 +278,11 @@ Partial Public Class ComprobantesConcepto
 
     Private Function COMPROBANTE_DUPLICADO() As Boolean
         Dim strTC As String
-        If txtNroComprobante.Text = "" Or IsDBNull(txtTC.EditValue) Or IsDBNull(GridLookUpEditEntidades.EditValue) Or GridLookUpEditEntidades.Text = "[Elija un Item]" Then
+        If txtNroComprobante.Text = "" Or txtNroTalonario.Text = "" Or IsDBNull(txtTC.EditValue) Or IsDBNull(GridLookUpEditEntidades.EditValue) Or GridLookUpEditEntidades.Text = "[Elija un Item]" Then
             Return False
         End If
         Dim Compr As String = txtTC.Text
-        ' The retention types set no strTC, so the query compares TC with whatever TextoSql makes
-        ' of an unset string.
+        ' The retention types take their strTC from the TIPO COMPROBANTES table by description.
         Select Case Compr
             Case "Factura"
                 strTC = "FC"
@@ -291,11 +291,14 @@ Partial Public Class ComprobantesConcepto
             Case "Nota de Crédito"
                 strTC = "NC"
             Case "Retención Ganancias"
+                strTC = USR_SQL.DEVOLUCION_PRIMARIA("TIPO COMPROBANTES", "DESCRIPCION", "TC", txtTC.Text, True)
             Case "Retención Ingresos Brutos"
+                strTC = USR_SQL.DEVOLUCION_PRIMARIA("TIPO COMPROBANTES", "DESCRIPCION", "TC", txtTC.Text, True)
             Case "Retención SUSS"
+                strTC = USR_SQL.DEVOLUCION_PRIMARIA("TIPO COMPROBANTES", "DESCRIPCION", "TC", txtTC.Text, True)
         End Select
-        ' CInt throws if the talonario or number is not numeric. Only an empty voucher number is
-        ' screened out above.
+        ' CInt throws if the talonario or number is not numeric. Only an empty voucher number or
+        ' talonario is screened out above.
         If CANTIDAD_REGISTROS("Select NRO_ENTIDAD,TC,LETRA,TALONARIO,NRO from [VISTA CP] where TC='" & TextoSql(strTC) & "' and ID_ENTIDAD=" & ValorIdSql(GridLookUpEditEntidades.EditValue) & " and LETRA='" & txtLETRA.Text.Replace("'", "''") & "' and TALONARIO=" & CInt(txtNroTalonario.Text) & " and NRO=" & CInt(txtNroComprobante.Text)) > 0 Then
             Return True
         End If
@@ -439,9 +442,10 @@ Partial Public Class ComprobantesConcepto
 
             If Not EJECUTAR_SQL(strTabla) Then
                 System.Diagnostics.Debugger.Break()
+                Exit Function
             End If
             FG = Nothing
-            ' The result is True on every path that reaches here, whatever EJECUTAR_SQL returned.
+            ' The result is True on every path that reaches here, after EJECUTAR_SQL succeeded.
             AlgunError = True
             AgregarComprobanteCtaCteEntidad = AlgunError
         Catch ex As Exception
