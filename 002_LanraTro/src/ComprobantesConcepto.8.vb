@@ -15,7 +15,7 @@ Partial Public Class ComprobantesConcepto
 
         ' Needs more than one grid row, a rate not starting with "[" and rate text; otherwise VAT
         ' is reset to zero.
-        If Not GridLookUpEditIVA.EditValue.ToString.StartsWith("[") And GridViewITEMS.RowCount - 1 > 0 And Not GridLookUpEditIVA.Text = "" Then
+        If Not Convert.ToString(GridLookUpEditIVA.EditValue).StartsWith("[") And GridViewITEMS.RowCount - 1 > 0 And Not GridLookUpEditIVA.Text = "" Then
             Iva = GridLookUpEditIVA.Text
             ' ActualizarImportes stays False while txtIVA is written and is set back afterwards.
             ActualizarImportes = False
