@@ -269,7 +269,7 @@ Partial Public Class ComprobantesConcepto
                                 siiIvaOtros = siiIvaOtros + CDbl(GridViewITEMS.GetRowCellValue(iI, "IVA")) * CDbl(GridViewITEMS.GetRowCellValue(iI, "CANTIDAD"))
                         End Select
 
-                        If mBonificacion > 0 Then
+                        If mBonificacion > 0 AndAlso EsUltimaFilaDelGrupoIva(iI) Then
                             'actualiza los importes para que cuadre con el iva mostrado en la cabecera cuando hay alguna bonificación.
                             Select Case CDbl(GridViewITEMS.GetRowCellValue(iI, "PORC_IVA"))
                                 Case 21
@@ -368,14 +368,14 @@ Partial Public Class ComprobantesConcepto
                     Dim nIva As Double
                     If CDbl(txtBonificacion.Text) <> 0 Then
                         If CheckEditDESCUENTO.Checked Then
-                            nIva = (CDbl(txtSubtotal.Text) / (pIVA + 1) * pIVA) - ((CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100)) / 1.21 * 0.21)
+                            nIva = (CDbl(txtSubtotal.Text) / (pIVA + 1) * pIVA) - ((CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100)) / (pIVA + 1) * pIVA)
                         Else
-                            nIva = (CDbl(txtSubtotal.Text) / (pIVA + 1) * pIVA) - (CDbl(txtBonificacion.Text) / 1.21 * 0.21)
+                            nIva = (CDbl(txtSubtotal.Text) / (pIVA + 1) * pIVA) - (CDbl(txtBonificacion.Text) / (pIVA + 1) * pIVA)
                         End If
                     Else
                         nIva = CDbl(txtSubtotal.Text) / (pIVA + 1) * pIVA
                     End If
-                    StrSql = StrSql & "[IVA]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(nIva) & ","
+                    StrSql = StrSql & "[IVA]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(nIva * lSigno) & ","
                 Else
 
                     StrSql = StrSql & "[IVA]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(txtIVA.Text) * lSigno) & ","
@@ -402,8 +402,8 @@ Partial Public Class ComprobantesConcepto
                     If CDbl(txtBonificacion.Text) <> 0 Then
                         If CheckEditDESCUENTO.Checked Then
                             If siii21 > 0 Then siii21 = siii21 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.21) * 0.21
-                            If siii105 > 0 Then siii105 = siii105 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.21) * 0.21
-                            If siii27 > 0 Then siii27 = siii27 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.21) * 0.21
+                            If siii105 > 0 Then siii105 = siii105 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.105) * 0.105
+                            If siii27 > 0 Then siii27 = siii27 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.27) * 0.27
                         Else
                             If siii21 > 0 Then siii21 = siii21 - ((CDbl(txtBonificacion.Text) / 1.21) * 0.21)
                             If siii105 > 0 Then siii105 = siii105 - ((CDbl(txtBonificacion.Text) / 1.21) * 0.21)
@@ -476,6 +476,7 @@ Partial Public Class ComprobantesConcepto
                             Case 27
                                 pGravado = (pGravado - siii27) * lSigno
                             Case 99
+                                pGravado = pGravado * lSigno
                                 GoTo continuar
                             Case 0
                                 pGravado = (pGravado - (siii21 + siii27 + siii105)) * lSigno
@@ -606,6 +607,7 @@ continuar:
 
 
             sqlcn.Open()
+            Try
             sqlCmd1 = New System.Data.SqlClient.SqlCommand(StrSql, sqlcn)
             sqlCmd1.Parameters.AddWithValue("@FECHA", vFecha)
             sqlCmd1.Parameters.AddWithValue("@COT_MONEDA", vCotMoneda)
@@ -613,6 +615,7 @@ continuar:
             sqlCmd1.Parameters.AddWithValue("@FECHA_VENC", vFechaVenc)
             Dim sqlrd As System.Data.SqlClient.SqlDataReader
             sqlrd = sqlCmd1.ExecuteReader
+            sqlrd.Close()
 
             Select Case txtTC.Text
                 Case "Factura"
@@ -634,7 +637,9 @@ continuar:
                     Stop
             End Select
 
-            sqlcn.Close()
+            Finally
+                sqlcn.Close()
+            End Try
 
             If mbAddNewFlag = True Then
                 USR_VariablesGlobalesProyecto.ValorNuevoSimple = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,REFERENCIA,ID_ENTIDAD from [CP] where REFERENCIA='" & Replace(Prefijo, "'", "''") & "' and ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue, "ID_CP")
@@ -653,6 +658,16 @@ continuar:
             MessageBox.Show(EX.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
+    End Function
+
+    Private Function EsUltimaFilaDelGrupoIva(ByVal fila As Integer) As Boolean
+        Dim tasas() As Double = {21, 10.5, 27}
+        Dim tasaFila As Double = CDbl(GridViewITEMS.GetRowCellValue(fila, "PORC_IVA"))
+        For j As Integer = fila + 1 To GridViewITEMS.RowCount - 1
+            Dim tasa As Double = CDbl(GridViewITEMS.GetRowCellValue(j, "PORC_IVA"))
+            If tasa = tasaFila OrElse (Array.IndexOf(tasas, tasa) < 0 AndAlso Array.IndexOf(tasas, tasaFila) < 0) Then Return False
+        Next
+        Return True
     End Function
 
 End Class
