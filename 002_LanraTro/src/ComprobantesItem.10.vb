@@ -30,7 +30,7 @@ Partial Public Class ComprobantesItem
         If Not mbAddNewFlag Then Exit Sub
         ' Recalculates only when the rate is not a "[" placeholder, the grid has at least two rows
         ' and a rate is chosen. Otherwise the tax is reset to zero.
-        If Not GridLookUpEditIVA.EditValue.ToString.StartsWith("[") And GridViewITEMS.RowCount - 1 > 0 And GridLookUpEditIVA.Text <> "" Then
+        If GridLookUpEditIVA.Text <> "" AndAlso Not IsNothing(GridLookUpEditIVA.EditValue) AndAlso Not GridLookUpEditIVA.EditValue.ToString.StartsWith("[") AndAlso GridViewITEMS.RowCount - 1 > 0 Then
             Iva = GridLookUpEditIVA.Text
             ActualizarImportes = False
             If EsProveedor Then
