@@ -535,7 +535,7 @@ Partial Public Class ComprobantesItem
                                                        FORMATO_IMPORTE(ImporteTotal) & _
                                                         ",0" & ")"
 
-                                    If Not (EJECUTAR_SQL(SQL)) Then Stop
+                                    If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                     ' Capturamos el ID_IC
                                     Object_IC = DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [CP ITEMS] ORDER BY ID_IC DESC", "ID_IC")
@@ -629,10 +629,10 @@ SALTEAR_FILA:
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "RAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
-                                                                                                FORMATO_IMPORTE(Presupuestos.GridLookUpEditIVA.Text) & "," & _
+                                                                                                FORMATO_IMPORTE(PU * (CDbl(Presupuestos.GridLookUpEditIVA.Text) / 100)) & "," & _
                                                                                                 FORMATO_IMPORTE(ImporteTotal) & _
                                                                                                 ",0)"
-                                If Not (EJECUTAR_SQL(SQL)) Then Stop
+                                If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
                                 Object_IC = DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [CP ITEMS] ORDER BY ID_IC DESC", "ID_IC")
@@ -676,12 +676,12 @@ SALTEAR_FILA:
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "CAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
-                                                                                                FORMATO_IMPORTE(Presupuestos.GridLookUpEditIVA.Text) & "," & _
+                                                                                                FORMATO_IMPORTE(PU * (CDbl(Presupuestos.GridLookUpEditIVA.Text) / 100)) & "," & _
                                                                                                 FORMATO_IMPORTE(ImporteTotal) & _
                                                                                                 ",0)"
 
 
-                                If Not (EJECUTAR_SQL(SQL)) Then Stop
+                                If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
                                 Object_IC = DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [CP ITEMS] ORDER BY ID_IC DESC", "ID_IC")
@@ -724,12 +724,12 @@ SALTEAR_FILA:
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "MAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
-                                                                                                FORMATO_IMPORTE(Presupuestos.GridLookUpEditIVA.Text) & "," & _
+                                                                                                FORMATO_IMPORTE(PU * (CDbl(Presupuestos.GridLookUpEditIVA.Text) / 100)) & "," & _
                                                                                                 FORMATO_IMPORTE(ImporteTotal) & _
                                                                                                 ",0)"
 
 
-                                If Not (EJECUTAR_SQL(SQL)) Then Stop
+                                If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
                                 Object_IC = DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [CP ITEMS] ORDER BY ID_IC DESC", "ID_IC")
@@ -772,12 +772,12 @@ SALTEAR_FILA:
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "OAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
-                                                                                                FORMATO_IMPORTE(Presupuestos.GridLookUpEditIVA.Text) & "," & _
+                                                                                                FORMATO_IMPORTE(PU * (CDbl(Presupuestos.GridLookUpEditIVA.Text) / 100)) & "," & _
                                                                                                 FORMATO_IMPORTE(ImporteTotal) & _
                                                                                                 ",0)"
 
 
-                                If Not (EJECUTAR_SQL(SQL)) Then Stop
+                                If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
                                 Object_IC = DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [CP ITEMS] ORDER BY ID_IC DESC", "ID_IC")
@@ -820,12 +820,12 @@ SALTEAR_FILA:
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "SAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
-                                                                                                FORMATO_IMPORTE(Presupuestos.GridLookUpEditIVA.Text) & "," & _
+                                                                                                FORMATO_IMPORTE(PU * (CDbl(Presupuestos.GridLookUpEditIVA.Text) / 100)) & "," & _
                                                                                                 FORMATO_IMPORTE(ImporteTotal) & _
                                                                                                 ",0)"
 
 
-                                If Not (EJECUTAR_SQL(SQL)) Then Stop
+                                If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
                                 Object_IC = DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [CP ITEMS] ORDER BY ID_IC DESC", "ID_IC")
@@ -876,6 +876,7 @@ SALTEAR_FILA:
                     SETEAR_FECHA_VENCIMIENTO()
 
                 Catch ex As Exception
+                    XtraMessageBox.Show("No se pudo completar la facturación: " & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Err.Clear()
                     CERRAR()
                     Exit Sub
