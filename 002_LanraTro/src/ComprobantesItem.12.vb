@@ -45,11 +45,11 @@ Partial Public Class ComprobantesItem
     ''' stop in an attached debugger.
     ''' </summary>
     Private Sub AxHASAR1_ErrorImpresora(ByVal sender As Object, ByVal e As AxFiscalPrinterLib._FiscalEvents_ErrorImpresoraEvent) Handles AxHASAR1.ErrorImpresora
-        Debugger.Break()
+        If Debugger.IsAttached Then Debugger.Break()
     End Sub
 
     Private Sub AxHASAR1_ImpresoraNoResponde(ByVal sender As Object, ByVal e As AxFiscalPrinterLib._FiscalEvents_ImpresoraNoRespondeEvent) Handles AxHASAR1.ImpresoraNoResponde
-        Debugger.Break()
+        If Debugger.IsAttached Then Debugger.Break()
     End Sub
     Private Sub AxHASAR1_ImpresoraOcupada(ByVal sender As Object, ByVal e As System.EventArgs) Handles AxHASAR1.ImpresoraOcupada
 
@@ -174,11 +174,11 @@ Partial Public Class ComprobantesItem
 
         Try
             Try
-                ' A failed open is only written to the console. The state check below then skips
+                ' A failed open is reported through PROCESAR_ERROR. The state check below then skips
                 ' the load, and the table is returned as it was.
                 sqlCnn.Open()
             Catch e
-                Console.WriteLine(e.Message)
+                PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, e.Message, True, False)
             End Try
 
             If sqlCnn.State = ConnectionState.Open Then
