@@ -562,8 +562,9 @@ Partial Public Class ComprobantesItem
 
             End If
 
-        Catch
+        Catch ex As Exception
 
+            XtraMessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Err.Clear()
 
         End Try
