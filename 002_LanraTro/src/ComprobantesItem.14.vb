@@ -137,7 +137,7 @@ Partial Public Class ComprobantesItem
                         Case "B"
                             AxHASAR1.AbrirComprobanteFiscal(DocumentosFiscales.NotaDebitoB)
                         Case Else
-                            Stop
+                            Throw New Exception("Letra de comprobante no soportada por la impresora fiscal: " & letraFiscal)
                     End Select
                     'ITEMS 
                     Dim grillaDet As DevExpress.XtraGrid.Views.Grid.GridView
@@ -190,7 +190,7 @@ Partial Public Class ComprobantesItem
                         Case "B"
                             AxHASAR1.AbrirDNFH(DocumentosNoFiscales.NotaCreditoB)
                         Case Else
-                            Stop
+                            Throw New Exception("Letra de comprobante no soportada por la impresora fiscal: " & letraFiscal)
                     End Select
                     'ITEMS 
                     Dim grillaDet As DevExpress.XtraGrid.Views.Grid.GridView
@@ -229,7 +229,7 @@ Partial Public Class ComprobantesItem
                         Case "B"
                             AxHASAR1.AbrirComprobanteFiscal(DocumentosFiscales.FacturaB)
                         Case Else
-                            Stop
+                            Throw New Exception("Letra de comprobante no soportada por la impresora fiscal: " & letraFiscal)
                     End Select
 
                     'ITEMS 
