@@ -186,7 +186,7 @@ Partial Public Class ComprobantesItem
                             Case "FCE Nota de Crédito"
                                 strComprobante = "NOTA DE CREDITO ELECTRONICA"
                             Case Else
-                                QR2 = "?"
+                                strComprobante = "?"
                         End Select
                         .RPT_Parametros &= "&TIPO_COMPROBANTE=" & strComprobante & " N° " & txtNroTalonario.Text & " - " & txtNroComprobante.Text & "&LETRA=" & txtLETRA.Text
                         .RPT_Parametros &= "&IB=" & PARAMETRO_SISTEMA("IB")
@@ -352,7 +352,7 @@ Partial Public Class ComprobantesItem
                         Case "FCE Nota de Crédito"
                             strComprobanteFiscal = "NOTA DE CREDITO ELECTRONICA"
                         Case Else
-                            QR2Fiscal = "?"
+                            strComprobanteFiscal = "?"
                     End Select
                     .RPT_Parametros &= "&TIPO_COMPROBANTE=" & strComprobanteFiscal & " N° " & txtNroTalonario.Text & " - " & txtNroComprobante.Text & "&LETRA=" & txtLETRA.Text
                     .RPT_Parametros &= "&IB=" & PARAMETRO_SISTEMA("IB")
@@ -370,7 +370,7 @@ Partial Public Class ComprobantesItem
                     If EJECUTAR_SQL("update [CP] set COD_BARRAS='" & Replace(COD_BARRAS_FE, "'", "''") & "' WHERE ID_CP=" & IdNexoItemLocal) = False Then Stop
 
                     .RPT_Parametros &= "&BARRAS=" & Replace(Code25I(COD_BARRAS_FE, False), "&", "")
-                    If EsEmisorFCE AndAlso .RPT_Name.StartsWith(PathRPT & "FEC") Then
+                    If EsEmisorFCE AndAlso .RPT_Name.StartsWith(PathRPT & "CIEC") Then
                         .RPT_Parametros &= "&CBU=" & PARAMETRO_SISTEMA("FCE_CBU")
                     End If
                     .RPT_Comprobante = txtTC.Text
