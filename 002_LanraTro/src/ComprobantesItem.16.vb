@@ -126,7 +126,8 @@ Partial Public Class ComprobantesItem
                 Me.m_cambios = True
                 Me.m_confirmar = False
                 Me.m_guardar = True
-                Me.CERRAR()
+                Me.m_cancelar = False
+                Me.Close()
 
             Case "Cancelar", "(F12) Salir"
                 Me.GridViewITEMS.CancelUpdateCurrentRow()
@@ -264,7 +265,7 @@ Partial Public Class ComprobantesItem
                     Case "FCE Factura" : miComprobanteBorde = "FACTURA DE CREDITO"
                     Case "FCE Nota de Débito" : miComprobanteBorde = "NOTA DE DEBITO ELECTRONICA"
                     Case "FCE Nota de Crédito" : miComprobanteBorde = "NOTA DE CREDITO ELECTRONICA"
-                    Case Else : miCOMPROBANTE = "?"
+                    Case Else : miComprobanteBorde = "?"
                 End Select
 
                 oRPT.RPT_Parametros = oRPT.RPT_Parametros & "&TIPO_COMPROBANTE=" & miComprobanteBorde & " N° " & Me.txtNroTalonario.Text & " - " & Me.txtNroComprobante.Text & "&LETRA=" & Me.txtLETRA.Text
@@ -297,7 +298,10 @@ Partial Public Class ComprobantesItem
                     oRPT.RPT_Parametros = oRPT.RPT_Parametros & "&IVACONTENIDO=0"
                 End If
 
-                If EJECUTAR_SQL("update [CP] set COD_BARRAS='" & COD_BARRAS_FE & "' WHERE ID_CP=" & IdNexoItemLocal) = False Then Stop
+                If EJECUTAR_SQL("update [CP] set COD_BARRAS='" & COD_BARRAS_FE & "' WHERE ID_CP=" & IdNexoItemLocal) = False Then
+                    XtraMessageBox.Show("No se pudo guardar el código de barras del comprobante.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
                 ' Parameters are "&"-separated name=value pairs, so any "&" in the barcode output
                 ' is removed to keep it from splitting the list.
                 oRPT.RPT_Parametros = oRPT.RPT_Parametros & "&BARRAS=" & Replace(Code25I(COD_BARRAS_FE, 0), "&", "")
