@@ -125,7 +125,7 @@ Partial Public Class ComprobantesItem
                 If EXISTE_SEGUIMIENTO("Select ID_REF from [SEGUIMIENTOS] where SUSPENDIDO_B <> 1 AND CONCRETADO_B=0 AND ID_REF=" & IdNexoItemLocal) = False Then
                     'No lo saco pero ahora el sistema en vez de salvar el ID esta descartando la info automaticamente
                     If INGRESAR_PRIMER_SEGUIMIENTO("Seguimiento Inicial", "FP", IdNexoItemLocal, "Control Comprobante", "(Sin Detallar)", txtFechaVencimiento.Text, IdUsuarioActivo) = False Then
-                        Stop
+                        MsgBox("No se pudo ingresar el seguimiento inicial.", MsgBoxStyle.Exclamation)
                     End If
                 End If
             End If
@@ -347,7 +347,7 @@ Partial Public Class ComprobantesItem
                     ' After a failed attempt with no network, it returns False at once instead of
                     ' spending the remaining attempts.
                     If My.Computer.Network.IsAvailable = False Then
-                        AvisoFE.Dispose()
+                        AvisoControlFE.Dispose()
                         Return False
                     End If
 
@@ -370,7 +370,7 @@ Partial Public Class ComprobantesItem
 
 
         Catch
-            AvisoFE.Dispose()
+            AvisoControlFE.Dispose()
             CONSULTA_COMPROBANTE_AFIP = False
         End Try
 
@@ -395,6 +395,7 @@ Partial Public Class ComprobantesItem
         Dim ii As Integer
         Dim PORC As Double
         Dim cantIva As Integer
+        Dim UltimoIva As Double = -1
 
         cantIva = 0
         PORC = 0
@@ -416,11 +417,12 @@ Partial Public Class ComprobantesItem
             End If
 
 
-            ' A zero-rate row resets both the count and the current rate, so the next nonzero rate
-            ' counts as the first again.
+            ' A zero-rate row sets the current rate but keeps the count and the last nonzero rate,
+            ' so a later different nonzero rate still counts as a second rate.
             If PORC <> 0 Then ' evitar el anualeve
-                If IvaUnico <> PORC Then
-                    IvaUnico = PORC
+                IvaUnico = PORC
+                If UltimoIva <> PORC Then
+                    UltimoIva = PORC
                     cantIva = cantIva + 1
 
                     ' Stops as soon as a second distinct nonzero rate appears.
@@ -431,7 +433,6 @@ Partial Public Class ComprobantesItem
                     IvaUnico = PORC
                 End If
             Else
-                cantIva = 0
                 IvaUnico = PORC
 
             End If
