@@ -45,7 +45,7 @@ Partial Public Class ComprobantesItem
     Private Sub SETEAR_NUMERACION()
         CARGAR_TALONARIO()
         Dim NroTalonario As Integer
-        Dim NumeroFactura As String
+        Dim NumeroFactura As String = "00000000"
 
         ' Numbering runs only for new entries, so an edited voucher keeps the number it was loaded
         ' with.
@@ -313,7 +313,7 @@ VerificarNumeracion:
                 Else
                     ' Without electronic invoicing the source is chosen by priority: manual
                     ' parameters first, then the fiscal printer counters, then the database.
-                    Dim nro As String
+                    Dim nro As String = "00000000"
                     Select Case txtTC.Text
                         Case "Factura"
                             Select Case txtLETRA.Text
