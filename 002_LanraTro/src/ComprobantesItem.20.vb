@@ -346,13 +346,18 @@ verifico:
 
             'verificamos que el comprobante de referencia no se encuentre con referencia en una nota de crédito existente
 
-            If CANTIDAD_REGISTROS("Select TC,LETRA,TAL_REFNC,NRO_REFNC from [VISTA CP] where " _
-                                    & "(TC='FC' OR TC='FCE') and LETRA='" & Replace(txtLETRA.Text, "'", "''") & "' and TAL_REFNC=" & CInt(txtTalonarioRef.Text) _
+            Dim daRef As New SqlDataAdapter("Select TC,LETRA,TAL_REFNC,NRO_REFNC from [VISTA CP] where " _
+                                    & "(TC='NC' OR TC='ND' OR TC='NCE' OR TC='NDE') and LETRA='" & Replace(txtLETRA.Text, "'", "''") & "' and TAL_REFNC=" & CInt(txtTalonarioRef.Text) _
                                 & " and NRO_REFNC=" & CInt(txtNumeroRef.Text) _
-                                  ) > 0 Then
+                                & IIf(EsProveedor = True, " and PROVEEDOR_B=1 and ID_ENTIDAD=@ID_ENTIDAD", " and PROVEEDOR_B <> 1"), CadenaConexionSQLWindows)
+            daRef.SelectCommand.Parameters.AddWithValue("@ID_ENTIDAD", GridLookUpEditEntidades.EditValue)
+            Dim tblRef As New DataTable
+            daRef.Fill(tblRef)
 
-                ' This is reached when an invoice of the same letter already stores this booklet
-                ' and number as its reference.
+            If tblRef.Rows.Count > 0 Then
+
+                ' This is reached when a credit or debit note of the same letter already stores
+                ' this booklet and number as its reference.
                 If XtraMessageBox.Show("El comprobante de referencia se encuentra asignado a otra nota de crédito o débito.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
                     txtTalonarioRef.Select()
                     Return False
@@ -548,15 +553,20 @@ SALTO:
                 action = action & "[DESC_LP]=" & FORMATO_IMPORTE(DescuentoLista)
 
             End If
-            action = action & " where ID_CP=" & IdNexoItemLocal
+            action = action.TrimEnd(","c) & " where ID_CP=" & IdNexoItemLocal
 
             cnComprobantes.Open()
-            cms = New SqlCommand(action, cnComprobantes)
-            cms.Parameters.AddWithValue("@LETRA", txtLETRA.Text)
-            cms.Parameters.AddWithValue("@CAI", txtNroCAI.Text)
-            cms.Parameters.AddWithValue("@LP", GridLookUpEditLP.Text)
+            Try
+                cms = New SqlCommand(action, cnComprobantes)
+                cms.Parameters.AddWithValue("@LETRA", txtLETRA.Text)
+                cms.Parameters.AddWithValue("@CAI", txtNroCAI.Text)
+                cms.Parameters.AddWithValue("@LP", GridLookUpEditLP.Text)
 
-            Dim drComprobante As SqlDataReader : drComprobante = cms.ExecuteReader
+                Dim drComprobante As SqlDataReader : drComprobante = cms.ExecuteReader
+                drComprobante.Close()
+            Finally
+                cnComprobantes.Close()
+            End Try
             Threading.Thread.Sleep(1500)
 
             ' The second argument sets the ledger side. Invoices and debit notes pass Not
@@ -598,14 +608,18 @@ SALTO:
 
             ' signo True means the item quantity is subtracted from EXISTENCIA_REAL and False
             ' means it is added. Purchases add and sales subtract, and credit notes reverse either
-            ' direction. For suppliers, only Factura, Nota de Débito and Nota de Crédito are
-            ' handled; every other type falls to Case Else.
+            ' direction. Retention types move no stock and end the save here; any other
+            ' unknown type falls to Case Else.
             Dim signo As Boolean
             If EsProveedor Then
                 Select Case txtTC.Text
                     Case "Factura" : signo = False                                 'sumo al stock
                     Case "Nota de Débito" : signo = False                          'sumo al stock
                     Case "Nota de Crédito" : signo = True                          'resto
+                    Case "FCE Factura" : signo = False
+                    Case "FCE Nota de Débito" : signo = False
+                    Case "FCE Nota de Crédito" : signo = True
+                    Case "Retención Ganancias", "Retención Ingresos Brutos", "Retención SUSS" : Return True
                     Case Else
                         'MARCO ERROR
                         Stop
@@ -619,6 +633,7 @@ SALTO:
                     Case "FCE Nota de Débito" : signo = True
                     Case "Nota de Crédito" : signo = False                         'sumo al stock
                     Case "FCE Nota de Crédito" : signo = False                     'sumo al stock
+                    Case "Retención Ganancias", "Retención Ingresos Brutos", "Retención SUSS" : Return True
                     Case Else
                         'MARCO ERROR
                         Stop
