@@ -83,7 +83,7 @@ Partial Public Class ComprobantesItem
             txtGravado.Text = "0,00"
             txtExento.Text = "0,00"
             Balancear = True
-            txtTotal.Text = Subtotal - Bonificacion
+            txtTotal.Text = Subtotal + Bonificacion
             ActualizarImportes = True
             Exit Sub
         End If
@@ -133,6 +133,7 @@ Partial Public Class ComprobantesItem
                 ' leaves txtTotal unchanged.
                 txtTotal.Text = Subtotal + Bonificacion + txtPIBPROV.Text
         End Select
+        ActualizarImportes = True
 
         If EsEmisorFCE Then
 
