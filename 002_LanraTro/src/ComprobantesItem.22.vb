@@ -445,7 +445,7 @@ Partial Public Class ComprobantesItem
                     KRN_FacturacionElectronica.StatusFE = "Pendiente"
                     KRN_FacturacionElectronica.ErrorFE = ""
                     If Not USR_SQL.EJECUTAR_SQL("update [CP] set ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue & ",CAE=NULL," & "FECHA_CAE=NULL," & "STATUS_FE='" & KRN_FacturacionElectronica.StatusFE & "',ERROR_FE='" & KRN_FacturacionElectronica.ErrorFE & "' WHERE ID_CP=" & IdNexoItemLocal) Then
-                        Stop
+                        Return False
                     End If
 
                     Return True
@@ -455,7 +455,7 @@ Partial Public Class ComprobantesItem
                         KRN_FacturacionElectronica.StatusFE = "Pendiente"
                         KRN_FacturacionElectronica.ErrorFE = ""
                         If Not USR_SQL.EJECUTAR_SQL("update [CP] set ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue & ",CAE=NULL," & "FECHA_CAE=NULL," & "STATUS_FE='" & KRN_FacturacionElectronica.StatusFE & "',ERROR_FE='" & KRN_FacturacionElectronica.ErrorFE & "' WHERE ID_CP=" & IdNexoItemLocal) Then
-                            Stop
+                            Return False
                         End If
                         Return True
                     End If
