@@ -27,7 +27,7 @@ Partial Public Class ComprobantesItem
 #Region " FACTURACIÓN ELECTRÓNICA... "
     Private Function CONTROL_CTACTE() As Boolean
         If USR_VariablesGlobalesProyecto.EsProveedor = True Then
-            Return Nothing
+            Return True
         End If
         ' A reference ending in "-00000000" is a customer electronic invoice, debit note or credit
         ' note saved with an all-zero number. Any such row blocks the check.
@@ -126,7 +126,7 @@ Partial Public Class ComprobantesItem
         Dim bINI As New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")
         Dim FECHA_VTO_CAE As String = ""
         FECHA_VTO_CAE = USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "FECHA_CAE", IdNexoItemLocal, False)
-        FECHA_VTO_CAE = Format(CDate(FECHA_VTO_CAE), "yyyyMMdd")
+        If FECHA_VTO_CAE = "" Or FECHA_VTO_CAE = "..." Then FECHA_VTO_CAE = "" Else FECHA_VTO_CAE = Format(CDate(FECHA_VTO_CAE), "yyyyMMdd")
         Dim CAE As String = ""
         CAE = USR_SQL.DEVOLUCION_PRIMARIA("CP", "ID_CP", "CAE", IdNexoItemLocal, False)
 
@@ -188,7 +188,7 @@ Partial Public Class ComprobantesItem
         End Select
         Dim RET_ID_TC As String = USR_SQL.DEVOLUCION_PRIMARIA("TIPO COMPROBANTES", "TC", "ID_TC", CONSTANTE_TC, True)
 
-        Dim connection As SqlConnection
+        Dim connection As SqlConnection = Nothing
         Dim sqlReader As SqlDataReader
         Dim sqlCommand As SqlCommand
         Try
@@ -227,6 +227,7 @@ Partial Public Class ComprobantesItem
             connection.Close()
             Return True
         Catch ex As Exception
+            If connection IsNot Nothing Then connection.Close()
             Call KRN_ManejoDeErrores.PROCESAR_ERROR("CONTROL_NUMERACION", Err.Number, Err.Description, True, False)
             Err.Clear()
             ' As above, Nothing returns False, so any error also stops the voucher.
