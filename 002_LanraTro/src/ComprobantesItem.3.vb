@@ -95,6 +95,8 @@ Partial Public Class ComprobantesItem
                 ' If another user holds the lock, the dialog is not shown at all.
                 If REGISTRO_BLOQUEADO("Entidades", IdRegistroActual) Then
                     XtraMessageBox.Show("El registro actual se encuentra bloqueado por otro usuario, inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    ModoAddSimple = Ind
+                    IdRegistroActual = mant
                     Exit Sub
                 Else
                     INGRESAR_BLOQUEO("Entidades", IdRegistroActual)
@@ -238,10 +240,13 @@ Partial Public Class ComprobantesItem
         SQL1 = "insert into [CP] (NRO) values (@NRO)"
 
         dc.Open()
-        cmd = New SqlCommand(SQL1, dc)
-        cmd.Parameters.AddWithValue("@NRO", "-" + txtCONTROL.Text)
-        Dim dr As SqlDataReader = cmd.ExecuteReader()
-        dc.Close()
+        Try
+            cmd = New SqlCommand(SQL1, dc)
+            cmd.Parameters.AddWithValue("@NRO", "-" + txtCONTROL.Text)
+            Dim dr As SqlDataReader = cmd.ExecuteReader()
+        Finally
+            dc.Close()
+        End Try
         ' Quotes are doubled because the control text is embedded directly in the SQL literal.
         Return DEVOLUCION_PRIMARIA_SQL("Select ID_CP,NRO from [CP] where NRO='-" + Replace(txtCONTROL.Text, "'", "''") + "'", "ID_CP")
     End Function
