@@ -40,13 +40,17 @@ Partial Public Class ComprobantesItem
 Salto:
         ' Supplier numbers only clash within the same supplier; the business's own sales numbers
         ' are compared against every non-supplier record.
+        Try
         If EsProveedor = True Then
             ' CInt throws if the booklet or voucher number is not a whole number within Int32;
-            ' only emptiness of the voucher number was checked.
+            ' such input counts as not duplicated.
             SQL = "Select TC,ID_ENTIDAD,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B=1 and TC='" & TC & "' and ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue & " and LETRA='" & Replace(txtLETRA.Text, "'", "''") & "' and TALONARIO=" & CInt(txtNroTalonario.Text) & " and NRO=" & CInt(txtNroComprobante.Text)
         Else
             SQL = "Select TC,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 and TC='" & TC & "' and LETRA='" & Replace(txtLETRA.Text, "'", "''") & "' and TALONARIO=" & CInt(txtNroTalonario.Text) & " and NRO=" & CInt(txtNroComprobante.Text)
         End If
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+            Return False
+        End Try
 
 
         If CANTIDAD_REGISTROS(SQL) > 0 Then
