@@ -26,6 +26,7 @@ Partial Public Class ComprobantesItem
 
                         Case Windows.Forms.DialogResult.Cancel
 
+                            m_guardar = False
                             e.Cancel = True
 
                     End Select
@@ -155,7 +156,7 @@ Partial Public Class ComprobantesItem
 
                                                             If EJECUTAR_SQL(f_sql) = False Then
                                                                 MsgBox("07")
-                                                                Stop
+                                                                If System.Diagnostics.Debugger.IsAttached Then Stop
 
                                                             End If
 
@@ -392,14 +393,14 @@ Partial Public Class ComprobantesItem
 
                                             If CDbl(txtTotal.Text) = DEVOLVER_SALDO_CTACTE(GridLookUpEditEntidades.EditValue, XMsXControl, False) And XCantidadCTVR = 1 Then
 
-                                                If EJECUTAR_SQL("update [CTACTE] set SALDADO_B=1 where CONTROL='" & Replace(XMsXControl, "'", "''") & "'") = False Then
+                                                If EJECUTAR_SQL_PARAMETROS("update [CTACTE] set SALDADO_B=1 where ID_ENTIDAD=@p0 and CONTROL=@p1", GridLookUpEditEntidades.EditValue, XMsXControl) = False Then
                                                     XtraMessageBox.Show("COD 0007", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                                     Stop
                                                 End If
 
                                                 System.Threading.Thread.Sleep(300)
 
-                                                If EJECUTAR_SQL("update [CTACTE] set SALDADO_B=1 where CONTROL='" & Replace(Referencia, "'", "''") & "'") = False Then
+                                                If EJECUTAR_SQL_PARAMETROS("update [CTACTE] set SALDADO_B=1 where ID_ENTIDAD=@p0 and CONTROL=@p1", GridLookUpEditEntidades.EditValue, Referencia) = False Then
                                                     XtraMessageBox.Show("COD 0008", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                                     Stop
                                                 End If
@@ -428,7 +429,7 @@ Partial Public Class ComprobantesItem
 
                             End If
 
-                            If mbAddNewFlag = True Then
+                            If mbAddNewFlag = True And e.Cancel = False Then
 
                                 If RadioGroupFormaImputacion.SelectedIndex = 1 Then
                                     If USR_VariablesGlobalesProyecto.EsProveedor = True Then
