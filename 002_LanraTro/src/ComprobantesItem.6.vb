@@ -81,6 +81,14 @@ Partial Public Class ComprobantesItem
     End Sub
 
 
+    Private msLetraAlEntrar As String
+
+    Private Sub txtLETRA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLETRA.GotFocus
+
+        msLetraAlEntrar = txtLETRA.Text
+
+    End Sub
+
     Private Sub txtLETRA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLETRA.LostFocus
 
         If GridLookUpEditEntidades.Text = "" Then Exit Sub
@@ -100,7 +108,7 @@ Partial Public Class ComprobantesItem
 
             ' Changing the letter on a sale deletes the stored items of this voucher, because
             ' article prices are looked up per letter.
-            BORRAR_ITEMS()
+            If txtLETRA.Text <> msLetraAlEntrar Then BORRAR_ITEMS()
         End If
 
         ActualizarImportes = True
@@ -178,7 +186,7 @@ Partial Public Class ComprobantesItem
             '' Intentamos ejecutar y si falla volvemos atras 
 
             If USR_SQL.EJECUTAR_SQL(sSQLDetalle) = False Then
-                Stop
+                Return False
             End If
 
             fg = Nothing
@@ -313,6 +321,7 @@ Partial Public Class ComprobantesItem
             If COMPROBANTE_DUPLICADO_CLIENTE() = True Then
 
                 DevExpress.XtraEditors.XtraMessageBox.Show("Se encontró una incoherencia de numeración, comuníquese con el administrador para solucionar el inconveniente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Me.BeginInvoke(New MethodInvoker(AddressOf GridViewITEMS.CancelUpdateCurrentRow))
                 Exit Sub
 
             End If
@@ -339,7 +348,7 @@ Partial Public Class ComprobantesItem
 
         If USR_SQL.EJECUTAR_SQL(sSQLPrimarias) = False Then
             DevExpress.XtraEditors.XtraMessageBox.Show("COD 0033", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Stop
+            Exit Sub
         End If
 
         tblItems.Rows.Clear()
@@ -526,10 +535,12 @@ Partial Public Class ComprobantesItem
 
         PrecioUnitario = vista.GetRowCellValue(vista.FocusedRowHandle, "PUNIT")
         Cantidad = vista.GetRowCellValue(vista.FocusedRowHandle, "CANTIDAD")
-        ' IVA is the tax on one unit, using the rate of the article last loaded into mItemVenta,
+        ' IVA is the tax on one unit, using the row's PORC_IVA rate,
         ' while TOTAL is the net line amount. For example, PorcIva 21, PUNIT 100 and CANTIDAD 3
         ' give IVA 21 and TOTAL 300.
-        Iva = ((mItemVenta.PorcIva / 100) * PrecioUnitario)
+        Dim PorcIvaFila As Object = vista.GetRowCellValue(vista.FocusedRowHandle, "PORC_IVA")
+        If PorcIvaFila Is Nothing OrElse IsDBNull(PorcIvaFila) Then PorcIvaFila = mItemVenta.PorcIva
+        Iva = ((CDbl(PorcIvaFila) / 100) * PrecioUnitario)
 
         vista.SetRowCellValue(vista.FocusedRowHandle, "IVA", Iva)
         vista.SetRowCellValue(vista.FocusedRowHandle, "TOTAL", PrecioUnitario * Cantidad)
