@@ -155,7 +155,9 @@ Partial Public Class ComprobantesItem
                 & FORMATO_IMPORTE(e.Row.Item("PORC_IVA").ToString) & "," _
                 & FORMATO_IMPORTE(e.Row.Item("IVA").ToString) & "," _
                 & FORMATO_IMPORTE(e.Row.Item("TOTAL").ToString) & ",0)") = False Then
-                    System.Diagnostics.Debugger.Break()
+                    e.ErrorText = "No se pudo guardar el item."
+                    e.Valid = False
+                    Exit Sub
                 End If
                 e.Row.Item("ID_IC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [CP ITEMS] ORDER BY ID_IC DESC", "ID_IC"))
             Catch ex As Exception
@@ -173,7 +175,9 @@ Partial Public Class ComprobantesItem
                                 & ",TOTAL=" & FORMATO_IMPORTE(e.Row.Item("TOTAL").ToString) _
                                 & " WHERE ID_IC=" & e.Row.Item("ID_IC").ToString _
                                 & " and ID_CP=" & IdNexoItemLocal) = False Then
-                    System.Diagnostics.Debugger.Break()
+                    e.ErrorText = "No se pudo guardar el item."
+                    e.Valid = False
+                    Exit Sub
                 End If
 
             Catch ex As Exception
@@ -232,7 +236,7 @@ Partial Public Class ComprobantesItem
                 If txtTC.Text = "FCE Nota de Crédito" Then
                     RadioGroupMotivoNC.Visible = True
                     If mbAddNewFlag = False Then
-                        System.Diagnostics.Debugger.Break()
+                        If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
                     End If
                 End If
                 btnCancelaCP.Visible = True
