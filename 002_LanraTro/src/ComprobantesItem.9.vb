@@ -48,7 +48,6 @@ Partial Public Class ComprobantesItem
 
             'Obtengo la referencia
             Try
-                COMPONER_REFERENCIA()
                 'Armo la sentencia sql de insert
                 SQL_INSERT_MAESTROS = "insert into [REM] (FECHA,ID_ENTIDAD,ID_TC,LETRA,TALONARIO,NRO,ID_MONEDA,COT_MONEDA,OBSERVACIONES,ANULADA_B," & _
                                         "CONTROL,FECHA_VENC,REFERENCIA,PROVEEDOR_B,ID_TRANSPORTE,VALOR_DECLARADO,BULTOS) values (@p0,@p1,@p2,'R',@p3,@p4,@p5,1,@p6,0,@p7,'01/01/1900',@p8,0,1,@p9,0)"
@@ -56,7 +55,7 @@ Partial Public Class ComprobantesItem
                 If EJECUTAR_SQL_PARAMETROS(SQL_INSERT_MAESTROS, txtFechaComprobante.Text, GridLookUpEditEntidades.EditValue, _
                                         USR_SQL.DEVOLUCION_PRIMARIA("TIPO COMPROBANTES", "DESCRIPCION", "ID_TC", CStr(txtTC.EditValue), True), _
                                         CInt(CONTROL_CLAVE("TAL_REM", "N")), ProximoNumero, GridLookUpEditMONEDAS.EditValue, _
-                                        coment, Buscar, Referencia, FORMATO_IMPORTE(txtTotal.Text)) = False Then System.Diagnostics.Debugger.Break()
+                                        coment, Buscar, Referencia, FORMATO_IMPORTE(txtTotal.Text)) = False Then Throw New Exception("insert into [REM] failed")
 
                 'Obtengo el numerador del último insert
                 mIdRegistroActual = USR_SQL.DEVOLUCION_PRIMARIA("REM", "CONTROL", "ID_REM", Buscar, True) 'ID_REM de REMITOS para insertar los detalles
@@ -79,7 +78,7 @@ Partial Public Class ComprobantesItem
                         SQL_INSERT_MAESTROS = "insert into [REM ITEMS] (ID_REM,ID_ARTICULO,CODIGO,DESCRIPCION,CANTIDAD) values (@p0,@p1,@p2,@p3,@p4)"
                         If EJECUTAR_SQL_PARAMETROS(SQL_INSERT_MAESTROS, mIdRegistroActual, GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO"), _
                                                 DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", CStr(GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")), False), _
-                                                GridViewITEMS.GetRowCellDisplayText(i, "DESCRIPCION"), FORMATO_IMPORTE(GridViewITEMS.GetRowCellDisplayText(i, "CANTIDAD"))) = False Then System.Diagnostics.Debugger.Break()
+                                                GridViewITEMS.GetRowCellDisplayText(i, "DESCRIPCION"), FORMATO_IMPORTE(GridViewITEMS.GetRowCellDisplayText(i, "CANTIDAD"))) = False Then Throw New Exception("insert into [REM ITEMS] failed")
                     End If
                 Next
 
@@ -427,7 +426,7 @@ Partial Public Class ComprobantesItem
             Try
                 ' The stored line is deleted before the grid row, so the grid never drops a line
                 ' whose delete failed silently.
-                If USR_SQL.EJECUTAR_SQL("delete from [CP ITEMS] where ID_IC=" & CStr(Registro)) = False Then System.Diagnostics.Debugger.Break()
+                If USR_SQL.EJECUTAR_SQL("delete from [CP ITEMS] where ID_IC=" & CStr(Registro)) = False Then Throw New Exception("delete from [CP ITEMS] failed")
                 View.DeleteRow(View.FocusedRowHandle)
                 Threading.Thread.Sleep(500)
                 ActualizarImportes = True
