@@ -181,7 +181,7 @@ Partial Public Class ComprobantesItem
             Try
                 CONEXION.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), ex.Message, True, False)
             End Try
             If CONEXION.State = ConnectionState.Open Then
                 Try
@@ -252,7 +252,7 @@ Partial Public Class ComprobantesItem
                             Case "Nota de Crédito", "Crédito Interno", "FCE Nota de Crédito"
                                 If TipoCom = "Crédito Interno" Then EnNegro = True
                             Case Else
-                                Stop
+                                ' Any other type keeps EnNegro False.
                         End Select
 
                         txtTC.Text = TipoCom
