@@ -194,11 +194,11 @@ Partial Public Class ComprobantesStock
 
         Try
             Try
-                ' A failed open is only written to the console. The state check below then skips
+                ' A failed open is reported to the user. The state check below then skips
                 ' the fill, and the table comes back empty, or unchanged on a refresh.
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable_ITEMS", Err.Number, ex.Message, True, False)
             End Try
 
 
