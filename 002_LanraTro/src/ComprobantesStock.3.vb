@@ -62,6 +62,7 @@ Partial Public Class ComprobantesStock
             ' the inserted header.
             Return CType(DEVOLUCION_PRIMARIA_SQL("Select ID_CS,NRO,ID_TC from [CS] where NRO=" & txtCONTROL.Text & " and ID_TC=" & TipoMov, "ID_CS"), Integer)
         Catch ex As Exception
+            cn.Close()
             MsgBox("Error clave item..." & Err.Description)
             Err.Clear()
             Return -1
@@ -225,7 +226,7 @@ Partial Public Class ComprobantesStock
                 End If
 
                 ' An unsaved new voucher has its header and its item rows removed.
-                If mbAddNewFlag Then
+                If mbAddNewFlag AndAlso Not e.Cancel Then
                     If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [CS] where [ID_CS]=" & IdNexoItemLocal) Then
                         Stop
                     End If
