@@ -89,7 +89,11 @@ Partial Public Class ComprobantesStock
 
                 ' Single quotes are doubled in the text fields, and quantity and price go through
                 ' FORMATO_IMPORTE. The ID fields are added to the SQL text as they stand.
-                If EJECUTAR_SQL("insert into [CS ITEMS] (ID_CS,ID_ARTICULO,DESCRIPCION,ID_DEPOSITO,ID_UM,CANTIDAD,PUNIT,TM) values (" & e.Row.Item("ID_CS") & "," & e.Row.Item("ID_ARTICULO") & ",'" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & e.Row.Item("ID_DEPOSITO") & "," & e.Row.Item("ID_UM") & "," & FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & "," & FORMATO_IMPORTE(e.Row.Item("PUNIT").ToString) & ",'" & e.Row.Item("TM_ITEM").ToString.Replace("'", "''") & "')") = False Then Stop
+                If EJECUTAR_SQL("insert into [CS ITEMS] (ID_CS,ID_ARTICULO,DESCRIPCION,ID_DEPOSITO,ID_UM,CANTIDAD,PUNIT,TM) values (" & e.Row.Item("ID_CS") & "," & e.Row.Item("ID_ARTICULO") & ",'" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & e.Row.Item("ID_DEPOSITO") & "," & e.Row.Item("ID_UM") & "," & FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & "," & FORMATO_IMPORTE(e.Row.Item("PUNIT").ToString) & ",'" & e.Row.Item("TM_ITEM").ToString.Replace("'", "''") & "')") = False Then
+                    e.ErrorText = "No se pudo guardar el item."
+                    e.Valid = False
+                    Exit Sub
+                End If
 
                 'obtengo el ID del ultimo movimiento y lo asigno a la fila correspondiente
                 e.Row.Item("ID") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID from [CS ITEMS] ORDER BY ID DESC", "ID"))
@@ -150,8 +154,11 @@ Partial Public Class ComprobantesStock
                 'si borro
                 Try
                     ' The database row is deleted before the grid row. The grid row is removed and
-                    ' the total updated only after EJECUTAR_SQL returns.
-                    If EJECUTAR_SQL("delete from [CS ITEMS] where ID=" & iID_MOVIMIENTO) = False Then Stop
+                    ' the total updated only after EJECUTAR_SQL succeeds.
+                    If EJECUTAR_SQL("delete from [CS ITEMS] where ID=" & iID_MOVIMIENTO) = False Then
+                        DevExpress.XtraEditors.XtraMessageBox.Show("No se pudo borrar el registro.", "Validación", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                        Exit Sub
+                    End If
                     'quito la fila seleccionada
                     vista.DeleteRow(vista.FocusedRowHandle)
                     ACTUALIZAR_IMPORTES()
@@ -198,11 +205,12 @@ Partial Public Class ComprobantesStock
         Dim i As Integer
         Try
             Try
-                ' A failed open is only written to the console. The load is then skipped and the
+                ' A failed open is written to the console and reported. The load is then skipped and the
                 ' table is returned empty.
                 cn.Open()
             Catch eq As Exception
                 Console.WriteLine(eq.Message)
+                Call PROCESAR_ERROR("CreateDataTableCOD_ARTICULOS", Err.Number, eq.Message, True, False)
             End Try
 
             If (cn.State = ConnectionState.Open) Then
