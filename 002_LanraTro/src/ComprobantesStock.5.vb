@@ -156,7 +156,7 @@ style1:
     Private Function CALCULO_TOTAL_ITEMS() As Double
         Dim Fin As Integer
 
-        IIf(GridViewITEMS.RowCount <= 1, Fin = 1, Fin = 0)
+        Fin = If(GridViewITEMS.RowCount <= 1, 1, 0)
 
         TotalComprobante = 0
         CALCULO_TOTAL_ITEMS = 0
