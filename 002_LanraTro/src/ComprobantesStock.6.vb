@@ -162,6 +162,8 @@ Partial Public Class ComprobantesStock
             Dim V_READERLOCAL As SqlDataReader
 
             V_READERLOCAL = V_COMANDOSQLLOCAL.ExecuteReader
+            V_READERLOCAL.Close()
+            V_CONEXIONSQLLOCAL.Close()
             System.Threading.Thread.Sleep(1500)
 
             If USR_SQL.PARAMETRO_SISTEMA("CTACTESTK") = "S" Then
@@ -187,7 +189,7 @@ Partial Public Class ComprobantesStock
 
             If USR_SQL.PARAMETRO_SISTEMA("CTACTESTK") = "S" Then
 
-                txtObservaciones.Text = txtObservaciones.Text & GridLookUpEditEntidades.Text & " / " & txtObservaciones.Text
+                If Not txtObservaciones.Text.StartsWith(GridLookUpEditEntidades.Text & " / ") Then txtObservaciones.Text = GridLookUpEditEntidades.Text & " / " & txtObservaciones.Text
 
             End If
 
@@ -488,9 +490,11 @@ RG7:
                         System.Threading.Thread.Sleep(50)
                         ' ESTE DEPOSITO INCREMENTAMOS EN EL DEPOSITO DESTINO
                         bl_MOVIMIENTO = False
+                        If USR_SQL.CANTIDAD_REGISTROS("Select ID_ARTICULO,KARDEX_B from [ARTICULOS] WHERE ID_ARTICULO=" & V_ID_ARTICULO & " AND KARDEX_B=1") > 0 Then
                         USR_SQL.MOVIMIENTO_KARDEX(V_ID_ARTICULO, CDbl(GridViewITEMS.GetRowCellValue(I, "CANTIDAD")), ComprobanteStock & "-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text, _
                         bl_MOVIMIENTO, Replace(txtObservaciones.Text, "´", ""), False, 0, GridLookUpEditDEP_DEST.EditValue, _
                         GridLookUpEditDEP_DEST.Text, V_PRECIO, 1, Valorizado)
+                        End If
 
 
                 End Select
