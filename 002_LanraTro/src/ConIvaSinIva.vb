@@ -71,6 +71,7 @@ Public Class ConIvaSinIva
         Me.Close()
     End Sub
     Private Sub GUARDAR()
+        If txtSinIva.ContainsFocus Then txtConIva.Text = txtSinIva.Text * (1 + (IvaPre / 100))
         Presupuestos.GridViewITEMS.SetFocusedRowCellValue("PUNIT", txtConIva.Text)
 
         ' This must be set before Close, or FormClosing cancels the close.
