@@ -84,6 +84,11 @@ Public Class ConIvaSinIvaComp
     End Sub
 
     Private Sub GUARDAR()
+        If txtSinIva.ContainsFocus Then
+            txtSinIva_LostFocus(txtSinIva, EventArgs.Empty)
+        ElseIf txtConIva.ContainsFocus Then
+            txtConIva_LostFocus(txtConIva, EventArgs.Empty)
+        End If
         ' Any other letter writes nothing back but still closes the dialog.
         Select Case ComprobantesItem.txtLETRA.Text
             Case "A", "X", "M"
