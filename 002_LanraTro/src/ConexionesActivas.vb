@@ -60,9 +60,9 @@ Public Class ConexionesActivas
             Try
                 m_cnn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
-            ' If the connection fails to open, the error only goes to the console, and the table
+            ' If the connection fails to open, the error is reported through PROCESAR_ERROR, and the table
             ' comes back with columns but no rows.
             If m_cnn.State = ConnectionState.Open Then
                 Try
@@ -121,11 +121,9 @@ Public Class ConexionesActivas
 
         Dim FUNCIONES_GENERALES As New KRN_FuncionesGenerales.FuncionesGenerales
 
-        Dim FechaIngresoString As String = DEVOLUCION_PRIMARIA_SQL(
-            "Select TAS,USUARIO,UID,APPN,FECHA_INGRESO from [CONEXIONES] where USUARIO='" & Replace(msUsuarioActivo, "'", "''") & _
-            "' and APPN='" & My.Application.Info.ProductName & "'", "FECHA_INGRESO")
+        Dim FechaIngresoString As String = Convert.ToString(Me.GridView1.GetRowCellValue(e.RowHandle, Campos(1)))
 
-        If FechaIngresoString = "..." Then Exit Sub
+        If FechaIngresoString = "..." OrElse FechaIngresoString = "" Then Exit Sub
 
         If e.Column.FieldName = "ICONO" Then
 
@@ -133,10 +131,13 @@ Public Class ConexionesActivas
             ' MinutosTAS minutes, in either direction. For example, with MinutosTAS = 30, an entry
             ' 40 minutes old is shown as UNCHECK.
             Dim IsActivo As Boolean = Not (Math.Abs(DateDiff("n", FUNCIONES_GENERALES.DEVOLVER_FECHA_SERVER(True), CDate(FechaIngresoString))) > MinutosTAS)
+            Dim Estado As String = "ACTIVO"
             If Not IsActivo Then
-                tbl.Rows(e.Handled)("ICONO") = "UNCHECK"
-            Else
-                tbl.Rows(e.Handled)("ICONO") = "ACTIVO"
+                Estado = "UNCHECK"
+            End If
+            Dim Fila As DataRow = Me.GridView1.GetDataRow(e.RowHandle)
+            If Fila IsNot Nothing AndAlso Not Estado.Equals(Fila("ICONO").ToString) Then
+                Fila("ICONO") = Estado
             End If
         End If
 
@@ -145,7 +146,7 @@ Public Class ConexionesActivas
     Private Sub GridControl1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridControl1.DoubleClick
         If Me.GridView1.RowCount < 1 Then Exit Sub
         If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [CONEXIONES] where [ID_CONEXION]=" & Me.GridView1.GetRowCellValue(Me.GridView1.FocusedRowHandle, Campos(0))) Then
-            Stop
+            MsgBox("No se pudo eliminar la conexión.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
         ' The grid row is removed only after the database delete succeeds.
