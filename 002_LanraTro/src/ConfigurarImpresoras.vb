@@ -147,15 +147,16 @@ Public Class ConfigurarImpresoras
         '//Actualizar Impresoras en la DB
         Try
             ' The row is matched by REPORTE and ID_SUCURSAL, not by ID_IMPRESORA. An empty COPIAS
-            ' makes CInt throw, which surfaces as the exception below.
+            ' makes CInt throw, and the catch below marks the row invalid.
             If Not EJECUTAR_SQL(
                 "update [IMPRESORAS] set IMPRESORA='" + e.Row.Item("IMPRESORA").ToString.Replace("'", "''") + "',COPIAS=" + CInt(e.Row.Item("COPIAS").ToString).ToString + ",VIA_IMPRESION='" + e.Row.Item("VIA_IMPRESION").ToString.Replace("'", "''") + "' WHERE REPORTE='" + e.Row.Item("REPORTE").ToString.Replace("'", "''") + "' and ID_SUCURSAL=" + e.Row.Item("ID_SUCURSAL").ToString
             ) Then
-                Stop
+                e.Valid = False
             End If
         Catch ex As Exception
             '//Problemas con la DB?....Avisar...
-            Throw New Exception("Update error :" + ex.ToString())
+            e.Valid = False
+            e.ErrorText = "Update error :" + ex.Message
         End Try
 
     End Sub
