@@ -427,11 +427,14 @@ Partial Public Class AbmArticulos
             End Try
 
             If mbAddNewFlag Then
-                ValorNuevoSimple = DEVOLUCION_PRIMARIA(NombreTabla, _
-                                                "CODIGO", _
-                                                "ID_ARTICULO", _
-                                                 txtCodArticulo.Text, _
-                                                True)
+                Using cnId As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+                    Using cmId As New SqlClient.SqlCommand("Select ID_ARTICULO from [" & NombreTabla & "] where CODIGO=@CODIGO AND ID_SR=@ID_SR", cnId)
+                        cmId.Parameters.AddWithValue("@CODIGO", txtCodArticulo.Text)
+                        cmId.Parameters.AddWithValue("@ID_SR", GridLookUpEditSR.EditValue)
+                        cnId.Open()
+                        ValorNuevoSimple = Convert.ToString(cmId.ExecuteScalar())
+                    End Using
+                End Using
             End If
             Return True
         Catch ex As Exception
