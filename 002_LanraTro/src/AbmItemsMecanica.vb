@@ -60,9 +60,7 @@ Public Class AbmItemsMecanica
             e.Cancel = True
           End If
         Else
-          If (e.CloseReason <> CloseReason.UserClosing) Then
-            m_guardar = True
-          End If
+          m_guardar = True
         End If
 
 
