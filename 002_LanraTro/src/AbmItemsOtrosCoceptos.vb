@@ -53,7 +53,7 @@ Public Class AbmItemsOtrosCoceptos
                         Case Windows.Forms.DialogResult.Cancel
                             e.Cancel = True
                     End Select
-                ElseIf Not e.CloseReason = CloseReason.UserClosing Then
+                Else
                     m_guardar = True
                 End If
                 ' A failed or rejected save cancels the close so the user can correct the data.
