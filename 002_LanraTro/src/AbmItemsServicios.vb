@@ -39,9 +39,7 @@ Public Class AbmItemsServicios
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
 
                 If m_guardar Then
