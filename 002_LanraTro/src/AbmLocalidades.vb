@@ -490,9 +490,7 @@ Public Class AbmLocalidades
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
 
                 ' A failed validation or save cancels the close, so the window stays open for the
