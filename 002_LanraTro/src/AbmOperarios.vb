@@ -60,7 +60,7 @@ Public Class AbmOperarios
                         Case DialogResult.Cancel
                             e.Cancel = True
                     End Select
-                ElseIf e.CloseReason <> CloseReason.UserClosing Then
+                Else
                     m_guardar = True
                 End If
                 If m_guardar Then
