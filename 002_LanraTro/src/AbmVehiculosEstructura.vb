@@ -63,9 +63,7 @@ Public Class AbmVehiculosEstructura
 
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
                 ' After GUARDAR, m_guardar is already True here, so the save runs without a
                 ' prompt. A failed save cancels the close and keeps the form open with the user's
