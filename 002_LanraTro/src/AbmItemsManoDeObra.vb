@@ -871,9 +871,8 @@ Public Class AbmItemsManoDeObra
                         txtCodArticulo.Text = tbl.Rows(0)("CODIGO").ToString
 
                         ' Código ARTICULO-R
-                        Dim CAMPO As String = tbl.Rows(0)("ARTICULO").ToString.Substring(0, 2)
-                        ' The first two characters are the stored prefix. A name shorter than two
-                        ' characters makes Substring throw into the catch below.
+                        Dim CAMPO As String = Strings.Left(tbl.Rows(0)("ARTICULO").ToString, 2)
+                        ' The first two characters are the stored prefix.
                         Select Case CAMPO
                             Case "C-"
                                 txtArticulo.Text = tbl.Rows(0)("ARTICULO").ToString.Substring(2, Len(tbl.Rows(0)("ARTICULO").ToString) - 2)
