@@ -711,9 +711,7 @@ Public Class AbmItemsMecanica
             ' Edit mode reads tbl.Rows(0), so the record for IdRegistroActual must exist. With no
             ' row, the exception goes to the Catch below.
             txtCodArticulo.Text = tbl.Rows(0).Item("CODIGO").ToString
-            ' ARTICULO needs at least two characters here. A shorter value makes Substring throw,
-            ' and the Catch below reports it through PROCESAR_ERROR.
-            Dim cadena As String = tbl.Rows(0).Item("ARTICULO").ToString.Substring(0, 2)
+            Dim cadena As String = Strings.Left(tbl.Rows(0).Item("ARTICULO").ToString, 2)
 
             Select Case cadena
               'En el caso de haber codigo circunstancial ó requerimientos
