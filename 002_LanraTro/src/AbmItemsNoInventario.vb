@@ -695,11 +695,11 @@ Public Class AbmItemsNoInventario
                         GridLookUpEditCC.EditValue = USR_SQL.DEVOLUCION_PRIMARIA("CENTRO COSTO", "CC", "ID_CC", "N/A", True)
                         GridLookUpEditCCC.EditValue = USR_SQL.DEVOLUCION_PRIMARIA("CCC", "CCC", "ID_CCC", "N/A", True)
                     Else
-                        ' Edit mode expects the row to exist. A missing row or a name shorter than
-                        ' two characters throws, and PROCESAR_ERROR reports it.
+                        ' Edit mode expects the row to exist. A missing row throws, and
+                        ' PROCESAR_ERROR reports it.
                         txtCodArticulo.Text = tbl.Rows(0)("CODIGO").ToString
 
-                        sigla = tbl.Rows(0)("ARTICULO").ToString.Substring(0, 2)
+                        sigla = Strings.Left(tbl.Rows(0)("ARTICULO").ToString, 2)
 
                         ' Known two-character prefixes are stripped and the name is shown unbound,
                         ' while other names are bound unchanged. Save always prefixes "C-", so a
