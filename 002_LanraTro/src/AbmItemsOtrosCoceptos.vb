@@ -680,9 +680,7 @@ Public Class AbmItemsOtrosCoceptos
                         ' Edit mode reads row 0 directly. If no row matched IdRegistroActual, the
                         ' exception goes to the inner catch and nothing is loaded.
                         Me.txtCodArticulo.Text = tbl.Rows(0).Item("CODIGO").ToString()
-                        ' A name shorter than two characters makes Substring throw. The inner
-                        ' catch then skips the remaining bindings.
-                        Dim patron As String = tbl.Rows(0).Item("ARTICULO").ToString().Substring(0, 2)
+                        Dim patron As String = Strings.Left(tbl.Rows(0).Item("ARTICULO").ToString(), 2)
                         Select Case patron
                             Case "C-", "R-", "M-", "O-", "S-"
                                 ' A known two-character prefix is stripped for display. Saving
