@@ -591,7 +591,7 @@ Public Class AbmItemsServicios
                     Else
                         txtCodArticulo.Text = tbl.Rows(0)("CODIGO").ToString
 
-                        Dim TX As String = (tbl.Rows(0)("ARTICULO").ToString).Substring(0, 2)
+                        Dim TX As String = Strings.Left(tbl.Rows(0)("ARTICULO").ToString, 2)
                         Select Case TX
                             Case "C-", "R-", "M-", "O-", "S-"
                                 txtArticulo.Text = (tbl.Rows(0)("ARTICULO").ToString).Substring(2, Len(tbl.Rows(0)("ARTICULO").ToString) - 2)
