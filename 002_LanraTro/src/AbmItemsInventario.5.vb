@@ -81,11 +81,11 @@ Partial Public Class AbmItemsInventario
 
         Try
             Try
-                ' A failed Open is only written to the console. The state check below then skips
-                ' loading, and tbl is returned unchanged.
+                ' A failed Open is reported. The state check below then skips loading, and tbl is
+                ' returned unchanged.
                 conn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True)
             End Try
             If conn.State = ConnectionState.Open Then
                 Try
