@@ -835,11 +835,11 @@ Public Class AbmItemsManoDeObra
         Try
 
             Try
-                ' A failed open is only written to the console. The form then opens with nothing
-                ' loaded and none of the new-item defaults set.
+                ' A failed open is reported. The form then opens with nothing loaded and none of
+                ' the new-item defaults set.
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
