@@ -668,11 +668,11 @@ Public Class AbmItemsNoInventario
         Dim ds As New DataSet("consulta")
         Try
             Try
-                ' A failed Open is only written to the console. The state check below then skips
-                ' loading, and the fields keep their designer values.
+                ' A failed Open is reported. The state check below then skips loading, and the
+                ' fields keep their designer values.
                 cb.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
             If Not cb.State = ConnectionState.Open Then
             Else
