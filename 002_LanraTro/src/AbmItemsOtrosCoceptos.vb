@@ -664,7 +664,7 @@ Public Class AbmItemsOtrosCoceptos
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
