@@ -263,9 +263,9 @@ Public Class AbmLocalidades
 
             Catch ex As Exception
 
-                ' An open failure is only written to the console. The State check below then skips
-                ' filling and binding.
-                Console.WriteLine(ex.Message)
+                ' An open failure is reported. The State check below then skips filling and
+                ' binding.
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
 
             End Try
 
