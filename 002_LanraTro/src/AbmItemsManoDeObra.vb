@@ -215,7 +215,7 @@ Public Class AbmItemsManoDeObra
                 End If
             End If
 
-            If txtArticulo.Text = "" Then
+            If Trim(txtArticulo.Text) = "" Then
                 If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
                     txtArticulo.Focus()
                     m_guardar = False
