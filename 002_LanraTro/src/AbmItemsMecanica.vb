@@ -206,7 +206,7 @@ Public Class AbmItemsMecanica
         End If
       End If
 
-      If txtArticulo.Text = "" Then
+      If Trim(txtArticulo.Text) = "" Then
         If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
           txtArticulo.Focus()
           m_guardar = False
