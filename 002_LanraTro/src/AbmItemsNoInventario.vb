@@ -207,7 +207,7 @@ Public Class AbmItemsNoInventario
                 End If
             End If
 
-            If txtArticulo.Text = "" Then
+            If Trim(txtArticulo.Text) = "" Then
                 If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                     txtArticulo.Focus()
                     m_guardar = False
