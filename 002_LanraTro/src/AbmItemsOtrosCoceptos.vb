@@ -181,7 +181,7 @@ Public Class AbmItemsOtrosCoceptos
                 End If
             End If
 
-            If txtArticulo.Text = "" Then
+            If Trim(txtArticulo.Text) = "" Then
                 If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) = DialogResult.OK Then
                     txtArticulo.Focus()
                     m_guardar = False
@@ -189,8 +189,8 @@ Public Class AbmItemsOtrosCoceptos
                 End If
             End If
 
-            ' The name and description are trimmed after the empty check, so the check sees the
-            ' untrimmed text.
+            ' The name and description are trimmed after the empty check, which compares the
+            ' trimmed name.
             txtArticulo.Text = Trim(txtArticulo.Text)
             txtDescripcion.Text = Trim(txtDescripcion.Text)
 
