@@ -143,7 +143,7 @@ Public Class AbmItemsServicios
                 End If
             End If
 
-            If txtArticulo.Text = "" Then
+            If Trim(txtArticulo.Text) = "" Then
                 If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
                     txtArticulo.Focus()
                     m_guardar = False
