@@ -238,7 +238,7 @@ Partial Public Class AbmItemsInventario
 #Region "Precios"
     Private Sub CALCULAR_PRECIO_SUGERIDO()
         Dim SinIva, PrecioFinal, PorcentajeIva, PorcentajeUtilidad As Double
-        If Trim(txtMargenUtilidad.Text) = "" Then Exit Sub
+        If Not IsNumeric(txtPrecioCosto.Text) OrElse Not IsNumeric(txtPVenta.Text) OrElse Not IsNumeric(txtMargenUtilidad.Text) Then Exit Sub
         SinIva = txtPrecioCosto.Text : PrecioFinal = txtPVenta.Text : PorcentajeUtilidad = txtMargenUtilidad.Text
 
         ' The price is only recalculated when cost is above zero. Otherwise the price already
