@@ -652,6 +652,7 @@ Public Class AbmItemsManoDeObra
     ''' </summary>
     Private Sub CALCULAR_PRECIO_SUGERIDO()
         Dim mPrecioCosto, mPVenta As Double
+        If Not IsNumeric(txtPrecioCosto.Text) OrElse Not IsNumeric(txtPVenta.Text) OrElse Not IsNumeric(txtMargenUtilidad.Text) Then Exit Sub
 
         mPrecioCosto = txtPrecioCosto.Text
 
