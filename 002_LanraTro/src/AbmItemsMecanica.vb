@@ -507,6 +507,7 @@ Public Class AbmItemsMecanica
   End Sub
 
   Private Sub CALCULAR_PRECIO_SUGERIDO()
+    If Not IsNumeric(txtPrecioCosto.Text) OrElse Not IsNumeric(txtPVenta.Text) OrElse Not IsNumeric(txtMargenUtilidad.Text) Then Exit Sub
     Dim dblPrecioCosto As Double = CType(txtPrecioCosto.Text, Double)
     Dim dblPrecioVenta As Double = CType(txtPVenta.Text, Double)
     Dim dblMargenUtilidad As Double = CType(txtMargenUtilidad.Text, Double)
