@@ -229,6 +229,12 @@ Public Class AbmItemsManoDeObra
             If txtDescripcion.Text = "" Then txtDescripcion.Text = txtArticulo.Text
             txtArticulo.Text = txtArticulo.Text.ToUpper()
 
+            If (mbAddNewFlag And GridLookUpEditTASAS_IVA.Text = "") Or GridLookUpEditCC.Text = "" Or GridLookUpEditCCC.Text = "" Then
+                XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                m_guardar = False
+                Return False
+            End If
+
             If CONTROL_DUPLICADO() = False Then
                 m_guardar = False
                 ' Exit Function returns the default False, which FormClosing treats as a failed
