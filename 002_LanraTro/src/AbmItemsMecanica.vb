@@ -225,6 +225,12 @@ Public Class AbmItemsMecanica
 
       txtArticulo.Text = txtArticulo.Text.ToUpper
 
+      If (mbAddNewFlag And GridLookUpEditTASAS_IVA.Text = "") Or GridLookUpEditCC.Text = "" Or GridLookUpEditCCC.Text = "" Then
+        XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
+        m_guardar = False
+        Return False
+      End If
+
       If Not CONTROL_DUPLICADO() Then
         m_guardar = False
         Return False
