@@ -227,6 +227,12 @@ Public Class AbmItemsNoInventario
 
             txtArticulo.Text = txtArticulo.Text.ToUpper
 
+            If GridLookUpEditTASAS_IVA.Text = "" Or GridLookUpEditCC.Text = "" Or GridLookUpEditCCC.Text = "" Then
+                XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                m_guardar = False
+                Return False
+            End If
+
             If Not CONTROL_DUPLICADO() Then
                 m_guardar = False
                 ' Exit Function returns the default False, which keeps the form open.
