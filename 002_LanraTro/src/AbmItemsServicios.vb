@@ -156,6 +156,12 @@ Public Class AbmItemsServicios
 
             If txtDescripcion.Text = "" Then txtDescripcion.Text = txtArticulo.Text
             txtArticulo.Text = txtArticulo.Text.ToUpper
+            If (mbAddNewFlag And GridLookUpEditTASAS_IVA.Text = "") Or GridLookUpEditCC.Text = "" Or GridLookUpEditCCC.Text = "" Then
+                XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                m_guardar = False
+                Return False
+            End If
+
             If Not CONTROL_DUPLICADO() Then
                 m_guardar = False
                 Exit Function
