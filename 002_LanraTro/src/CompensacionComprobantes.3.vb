@@ -281,7 +281,7 @@ Partial Public Class CompensacionComprobantes
             Try
                 Dbconeccion.Open()
             Catch Excepcion As Exception
-                Console.WriteLine(Excepcion.Message)
+                PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, Excepcion.Message, True, False)
             End Try
 
             'Verifica el estado de la conexión
@@ -453,7 +453,7 @@ Partial Public Class CompensacionComprobantes
             Try
                 Dbconeccion.Open()
             Catch Excepcion As Exception
-                Console.WriteLine(Excepcion.Message)
+                PROCESAR_ERROR("CreateDataTableSALDOS", Err.Number, Excepcion.Message, True, False)
             End Try
 
             'Verifica el estado de la conexión
