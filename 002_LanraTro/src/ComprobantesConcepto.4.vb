@@ -82,10 +82,10 @@ Partial Public Class ComprobantesConcepto
             Try
                 sest.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), ex.Message, True, False)
             End Try
 
-            ' If Open failed, the message goes only to the console, no controls are filled, and
+            ' If Open failed, the error is reported, no controls are filled, and
             ' tbl is returned as it was.
             If sest.State = ConnectionState.Open Then
 
@@ -379,7 +379,7 @@ Partial Public Class ComprobantesConcepto
             Try
                 sest.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCONCEPTOS", CStr(Err.Number), ex.Message, True, False)
             End Try
 
             Dim tmpCon As Integer
