@@ -575,26 +575,26 @@ SALTO:
             Select Case txtTC.Text
 
                 Case "Factura"
-                    If AgregarComprobanteCtaCteEntidad(Referencia, Not EsProveedor) = False Then Stop
+                    If AgregarComprobanteCtaCteEntidad(Referencia, Not EsProveedor) = False Then Return False
                 Case "Nota de Débito"
-                    If AgregarComprobanteCtaCteEntidad(Referencia, Not EsProveedor) = False Then Stop
+                    If AgregarComprobanteCtaCteEntidad(Referencia, Not EsProveedor) = False Then Return False
                 Case "Nota de Crédito"
-                    If AgregarComprobanteCtaCteEntidad(Referencia, EsProveedor) = False Then Stop
+                    If AgregarComprobanteCtaCteEntidad(Referencia, EsProveedor) = False Then Return False
 
 
                 Case "FCE Factura"
-                    If AgregarComprobanteCtaCteEntidad(Referencia, Not EsProveedor) = False Then Stop
+                    If AgregarComprobanteCtaCteEntidad(Referencia, Not EsProveedor) = False Then Return False
                 Case "FCE Nota de Débito"
-                    If AgregarComprobanteCtaCteEntidad(Referencia, Not EsProveedor) = False Then Stop
+                    If AgregarComprobanteCtaCteEntidad(Referencia, Not EsProveedor) = False Then Return False
                 Case "FCE Nota de Crédito"
-                    If AgregarComprobanteCtaCteEntidad(Referencia, EsProveedor) = False Then Stop
+                    If AgregarComprobanteCtaCteEntidad(Referencia, EsProveedor) = False Then Return False
 
 
                 Case "Retención Ganancias" : XtraMessageBox.Show("El tipo de comprobante seleccionado no se asienta en cuenta corriente, el mismo se ingresa en condición de contado.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Case "Retención Ingresos Brutos" : XtraMessageBox.Show("El tipo de comprobante seleccionado no se asienta en cuenta corriente, el mismo se ingresa en condición de contado.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Case "Retención SUSS" : XtraMessageBox.Show("El tipo de comprobante seleccionado no se asienta en cuenta corriente, el mismo se ingresa en condición de contado.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Case "Asistencia Técnica"
-                    If AgregarComprobanteCtaCteEntidad(Referencia, True) = False Then Stop
+                    If AgregarComprobanteCtaCteEntidad(Referencia, True) = False Then Return False
 
                 Case Else : Stop
 
