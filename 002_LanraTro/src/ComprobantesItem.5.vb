@@ -213,7 +213,7 @@ Partial Public Class ComprobantesItem
 
                                                             If EJECUTAR_SQL(f_sql) = False Then
                                                                 MsgBox("07")
-                                                                Stop
+                                                                If System.Diagnostics.Debugger.IsAttached Then Stop
 
                                                             End If
 
