@@ -438,7 +438,7 @@ Partial Public Class ComprobantesItem
                                             If KRN_Seguimientos.EXISTE_SEGUIMIENTO("Select ID_REF from [SEGUIMIENTOS] where SUSPENDIDO_B <> 1 AND CONCRETADO_B=0 AND ID_REF=" & IdNexoItemLocal) = False Then
 
                                                 If KRN_Seguimientos.INGRESAR_PRIMER_SEGUIMIENTO("Seguimiento Inicial " & Referencia & " > " & GridLookUpEditEntidades.Text, "FP", IdNexoItemLocal, "Control Comprobante", "(Sin Detallar)", txtFechaVencimiento.Text, USR_VariablesGlobalesProyecto.IdUsuarioActivo) = False Then
-                                                    Stop
+                                                    MsgBox("No se pudo ingresar el seguimiento inicial.", MsgBoxStyle.Exclamation)
                                                 End If
                                             Else
                                                 If EJECUTAR_SQL("update [SEGUIMIENTOS] SET TITULO='Seguimiento Inicial " & Replace(Referencia, "'", "''") & " > " & Replace(GridLookUpEditEntidades.Text, "'", "''") & "' where SUSPENDIDO_B <> 1 AND CONCRETADO_B=0 AND ID_REF=" & IdNexoItemLocal) = False Then
@@ -455,7 +455,7 @@ Partial Public Class ComprobantesItem
                                             If KRN_Seguimientos.EXISTE_SEGUIMIENTO("Select ID_REF from [SEGUIMIENTOS] where SUSPENDIDO_B <> 1 AND CONCRETADO_B=0 AND ID_REF=" & IdNexoItemLocal) = False Then
 
                                                 If KRN_Seguimientos.INGRESAR_PRIMER_SEGUIMIENTO("Seguimiento Inicial " & Referencia & " > " & GridLookUpEditEntidades.Text, "FP", IdNexoItemLocal, "Control Comprobante", "(Sin Detallar)", txtFechaVencimiento.Text, USR_VariablesGlobalesProyecto.IdUsuarioActivo) = False Then
-                                                    Stop
+                                                    MsgBox("No se pudo ingresar el seguimiento inicial.", MsgBoxStyle.Exclamation)
                                                 End If
                                             Else
                                                 If EJECUTAR_SQL("update [SEGUIMIENTOS] SET TITULO='Seguimiento Inicial " & Replace(Referencia, "'", "''") & " > " & Replace(GridLookUpEditEntidades.Text, "'", "''") & "' where SUSPENDIDO_B <> 1 AND CONCRETADO_B=0 AND ID_REF=" & IdNexoItemLocal) = False Then
