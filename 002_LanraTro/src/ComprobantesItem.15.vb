@@ -202,7 +202,7 @@ Partial Public Class ComprobantesItem
                         ' throws here.
                         OBTENER_CODIGO_BARRAS2(Replace(DEVOLUCION_PRIMARIA("VISTA ENTIDADES", "ID_ENTIDAD", "CUIT", GridLookUpEditEntidades.EditValue, False), "-", ""), iTipoComprobante, CInt(txtNroTalonario.Text).ToString)
                         'guardar codigo de barras en tabla cp
-                        If EJECUTAR_SQL("update [CP] set COD_BARRAS='" & Replace(COD_BARRAS_FE, "'", "''") & "' WHERE ID_CP=" & IdNexoItemLocal) = False Then Stop
+                        If EJECUTAR_SQL("update [CP] set COD_BARRAS='" & Replace(COD_BARRAS_FE, "'", "''") & "' WHERE ID_CP=" & IdNexoItemLocal) = False AndAlso System.Diagnostics.Debugger.IsAttached Then Stop
 
                         ' Ampersands are stripped from the encoded barcode because RPT_Parametros
                         ' uses "&" to separate its name=value pairs.
@@ -367,7 +367,7 @@ Partial Public Class ComprobantesItem
                     ' runs only for electronic documents.
                     OBTENER_CODIGO_BARRAS(Replace(DEVOLUCION_PRIMARIA("VISTA ENTIDADES", "ID_ENTIDAD", "CUIT", GridLookUpEditEntidades.EditValue, False), "-", ""), iTipoComprobante, CInt(txtNroTalonario.Text).ToString)
                     'guardar codigo de barras en tabla cp
-                    If EJECUTAR_SQL("update [CP] set COD_BARRAS='" & Replace(COD_BARRAS_FE, "'", "''") & "' WHERE ID_CP=" & IdNexoItemLocal) = False Then Stop
+                    If EJECUTAR_SQL("update [CP] set COD_BARRAS='" & Replace(COD_BARRAS_FE, "'", "''") & "' WHERE ID_CP=" & IdNexoItemLocal) = False AndAlso System.Diagnostics.Debugger.IsAttached Then Stop
 
                     .RPT_Parametros &= "&BARRAS=" & Replace(Code25I(COD_BARRAS_FE, False), "&", "")
                     If EsEmisorFCE AndAlso .RPT_Name.StartsWith(PathRPT & "CIEC") Then
