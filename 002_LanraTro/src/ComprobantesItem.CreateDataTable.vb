@@ -40,10 +40,10 @@ Partial Public Class ComprobantesItem
             Try
                 CONEXION.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableCC_ITEMS", CStr(Err.Number), ex.Message, True, False)
             End Try
-            ' When Open fails, the message only goes to the console and the query is skipped, so
-            ' the caller gets the table with no rows rather than an exception.
+            ' When Open fails, the error is reported and the query is skipped, so the caller gets
+            ' the table with no rows rather than an exception.
             If CONEXION.State = ConnectionState.Open Then
                 Try
                     DA.Fill(ds, "consulta")
