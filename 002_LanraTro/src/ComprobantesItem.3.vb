@@ -172,7 +172,7 @@ Partial Public Class ComprobantesItem
                 dc.Open()
 
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableARTICULOS", Err.Number, ex.Message, True, False)
             End Try
 
             If dc.State = ConnectionState.Open Then
