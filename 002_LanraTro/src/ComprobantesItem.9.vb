@@ -237,7 +237,7 @@ Partial Public Class ComprobantesItem
             Try
                 cnn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCOD_ARTICULOS", Err.Number, ex.Message, True, False)
             End Try
 
             ' If the connection fails to open, the table is returned unchanged, and after a
