@@ -280,7 +280,7 @@ Partial Public Class ComprobantesStock
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
 
@@ -401,7 +401,7 @@ Partial Public Class ComprobantesStock
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableARTICULOS", Err.Number, ex.Message, True, False)
             End Try
 
 
@@ -487,7 +487,7 @@ Partial Public Class ComprobantesStock
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableDEPOSITOITEMS", Err.Number, ex.Message, True, False)
             End Try
 
 
