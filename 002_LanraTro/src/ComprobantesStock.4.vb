@@ -286,7 +286,7 @@ Partial Public Class ComprobantesStock
                 ' As with the article list, a failed open leaves tblUM empty.
                 cn.Open()
             Catch eq As Exception
-                Console.WriteLine(eq.Message)
+                Call PROCESAR_ERROR("CreateDataTableUM", Err.Number, eq.Message, True, False)
             End Try
 
             If (cn.State = ConnectionState.Open) Then
