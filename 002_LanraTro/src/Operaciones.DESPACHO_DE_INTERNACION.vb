@@ -176,7 +176,7 @@ Partial Public Class ComprobantesStock
         dsENTID = New DataSet("consulta")
         Try
             ' Open connection.
-            Try : SQLENTID.Open() : Catch ex As Exception : Console.WriteLine(ex.Message) : End Try
+            Try : SQLENTID.Open() : Catch ex As Exception : PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False) : End Try
             ' Execute query.
             If SQLENTID.State = ConnectionState.Open Then
                 Try
