@@ -44,7 +44,7 @@ Public Class AjustarRepuestos
   End Sub
 
   Private Sub GUARDAR()
-    If txtPorcentaje.Text = 0 Then
+    If Not IsNumeric(txtPorcentaje.Text) OrElse txtPorcentaje.Text = 0 Then
       XtraMessageBox.Show("Debe ingresar al menos un valor.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
       Exit Sub
     End If
