@@ -192,7 +192,7 @@ Public Class AnularOP
                     Dim dr4 As SqlClient.SqlDataReader = cmd3.ExecuteReader
                     While dr4.Read
                         NumControl = dr4.Item("CONTROL")
-                        nroref1 = dr4.Item("REF_CTACTE")
+                        nroref1 = dr4.Item("REFERENCIA")
                         If USR_VariablesGlobalesProyecto.EnNegro = True Then
                             SubTipoMovimiento = "AD"
                         Else
