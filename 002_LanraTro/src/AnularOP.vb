@@ -201,6 +201,8 @@ Public Class AnularOP
                         If dr4.Item("REFERENCIA").StartsWith(SubTipoMovimiento) Then
                             If USR_SQL.EJECUTAR_SQL("delete from [CTACTE] where REFERENCIA='" & nroref1 & "'") = False Then
                                 System.Diagnostics.Debugger.Break()
+                                XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error al actualizar los datos.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Return False
                             End If
                         Else
 
@@ -208,6 +210,8 @@ Public Class AnularOP
                             If ProveedorCheque <> "..." Then
                                 If USR_SQL.EJECUTAR_SQL("update [CTACTE] SET SALDADO_B=0 where ID_ENTIDAD=" & ProveedorCheque & " AND CONTROL='" & NumControl & "'") = False Then
                                     System.Diagnostics.Debugger.Break()
+                                    XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error al actualizar los datos.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                    Return False
                                 End If
                             Else
                                 XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error en la operación 214.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -220,6 +224,8 @@ Public Class AnularOP
 
                     If USR_SQL.EJECUTAR_SQL("delete from [CTACTE] where REF_CTACTE2='OP-X-" & txtNroTalonario.Text.Replace("'", "''") & "-" & txtNroComprobante.Text.Replace("'", "''") & "'") = False Then
                         System.Diagnostics.Debugger.Break()
+                        XtraMessageBox.Show("No se puede anular este comprobante, se encontró un error al actualizar los datos.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Return False
                     End If
                 Catch
                     KRN_ManejoDeErrores.PROCESAR_ERROR("HABILITA_ANULACION_OP", Err.Number, Err.Description, True, False)
