@@ -469,7 +469,7 @@ Public Class BancosCuentas
         End If
         If e.RowHandle > -1 Then
             Try
-                If Not EJECUTAR_SQL("update [BANCO-CUENTA] set TITULAR='" & Replace(e.Row("TITULAR").ToString, "'", "''") & "',ID_BANCO=" & e.Row("ID_BANCO").ToString & ",NRO_CUENTA='" & Replace(e.Row("NRO_CUENTA").ToString, "'", "''") & "',NRO_CBU='" & Replace(e.Row("NRO_CBU").ToString, "'", "''") & "',ID_TCB=" & e.Row("ID_TCB").ToString & ",PROPIA_B=" & tmpPROPIA_B & ",ID_ENTIDAD=" & e.Row("ID_ENTIDAD").ToString & ",OBSERVACIONES='" & Replace(e.Row("OBSERVACIONES").ToString, "'", "''") & "',TIPO='" & TipoTitular & "' WHERE ID_BC=" & e.Row("ID_BC").ToString) Then : Stop : End If
+                If Not EJECUTAR_SQL("update [BANCO-CUENTA] set TITULAR='" & Replace(e.Row("TITULAR").ToString, "'", "''") & "',ID_BANCO=" & e.Row("ID_BANCO").ToString & ",NRO_CUENTA='" & Replace(e.Row("NRO_CUENTA").ToString, "'", "''") & "',NRO_CBU='" & Replace(e.Row("NRO_CBU").ToString, "'", "''") & "',ID_TCB=" & e.Row("ID_TCB").ToString & ",PROPIA_B=" & tmpPROPIA_B & ",ID_ENTIDAD=" & e.Row("ID_ENTIDAD").ToString & ",OBSERVACIONES='" & Replace(e.Row("OBSERVACIONES").ToString, "'", "''") & "',TIPO='" & TipoTitular & "' WHERE ID_BC=" & e.Row("ID_BC").ToString) Then : DevExpress.XtraEditors.XtraMessageBox.Show("No se pudo guardar el registro.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error) : e.Valid = False : Exit Sub : End If
             Catch ex As Exception
                 Throw New Exception("Update error :" + ex.ToString())
             End Try
