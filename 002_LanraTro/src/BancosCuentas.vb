@@ -194,7 +194,7 @@ Public Class BancosCuentas
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCUENTAS", Err.Number, ex.Message, True, False)
             End Try
             If cn.State = ConnectionState.Open Then
                 Try
