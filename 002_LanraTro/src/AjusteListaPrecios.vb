@@ -47,11 +47,10 @@ Public Class AjusteListaPrecios
             Try
                 Cnn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If the connection did not open, the error only goes to the console and the lookup is
-            ' left unbound.
+            ' If the connection did not open, the error is reported and the lookup is left unbound.
             If Cnn.State = ConnectionState.Open Then
                 Try
                     da.Fill(ds, "consulta")
