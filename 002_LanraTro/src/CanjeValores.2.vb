@@ -384,13 +384,13 @@ Partial Public Class CanjeValores
             ' turns an empty label into 0, so no rows load until the number is set.
             sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] WHERE INGRESO_B = 1 AND NRO_MOV=" & CInt(Val(txtNroMovimiento.Text)).ToString()
         Else
-            sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] where INGRESO_B = 1 AND ID_RV=@ID"
+            sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] where INGRESO_B = 1 AND NRO_MOV=@NRO_MOV"
         End If
 
         mConexion = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
         mDataAdapter = New SqlDataAdapter(sSql, mConexion)
         If Not mbAddNewFlag Then
-            mDataAdapter.SelectCommand.Parameters.AddWithValue("@ID", USR_VariablesGlobalesProyecto.IdRegistroActual)
+            mDataAdapter.SelectCommand.Parameters.AddWithValue("@NRO_MOV", CInt(txtNroMovimiento.Text))
         End If
         mDataSet = New DataSet("consulta")
 
