@@ -258,7 +258,7 @@ Partial Public Class CanjeValores
             Try
                 mConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableTPI", Err.Number, ex.Message, True, False)
             End Try
 
             '// CONTROLA Y CARGA DE DATOS EN EL RECORDSET.
@@ -400,7 +400,7 @@ Partial Public Class CanjeValores
             Try
                 mConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableINGRESOS", Err.Number, ex.Message, True, False)
             End Try
 
             '// CONTROLA Y CARGA DE DATOS EN EL RECORDSET.
