@@ -189,7 +189,7 @@ Partial Public Class CanjeValores
 
                                 'quita el cheque del sistema
                                 If USR_SQL.EJECUTAR_SQL("update [VDT] set FECHA_EGRESO='" & SIS_FuncionesGenerales.FORMATO_FECHA(txtFechaMovimiento.Text) & "', FECHA_OP='01/01/1900', NRO_OP='', ENTREGADOA=''" & " where ID=" & CLng(GridViewEgresos.GetRowCellValue(i, "CHQ_ID"))) = False Then
-                                    Stop
+                                    XtraMessageBox.Show("Hubo al menos un error al quitar el cheque, contactese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 End If
 
                                 Dim Id_CC As Integer = USR_SQL.DEVOLUCION_PRIMARIA("CUENTAS CAJA", "CC", "ID_CC", "Canje Valores", True)
@@ -215,8 +215,8 @@ Partial Public Class CanjeValores
                 End If
 
                 If mbAddNewFlag = True Then
-                    If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [" & "MOVIMIENTOS" & "] where [" & "NRO_MOV" & "]=" & CInt(Me.txtNroMovimiento.Text)) = False Then Stop
-                    If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [" & "MOVIMIENTOS-VALORES" & "] where [" & "NRO_MOV" & "]=" & CInt(Me.txtNroMovimiento.Text)) = False Then Stop
+                    If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [" & "MOVIMIENTOS" & "] where [" & "NRO_MOV" & "]=" & CInt(Me.txtNroMovimiento.Text)) = False Then KRN_ManejoDeErrores.PROCESAR_ERROR("CanjeValores_FormClosing", Err.Number, Err.Description, True, False)
+                    If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [" & "MOVIMIENTOS-VALORES" & "] where [" & "NRO_MOV" & "]=" & CInt(Me.txtNroMovimiento.Text)) = False Then KRN_ManejoDeErrores.PROCESAR_ERROR("CanjeValores_FormClosing", Err.Number, Err.Description, True, False)
                 End If
 
             Case Else
