@@ -53,7 +53,7 @@ Public Class AbmArticuloPreOt
                         Case System.Windows.Forms.DialogResult.No : m_guardar = False
                         Case System.Windows.Forms.DialogResult.Cancel : e.Cancel = True
                     End Select
-                ElseIf e.CloseReason <> CloseReason.UserClosing Then
+                Else
                     m_guardar = True
                 End If
 
