@@ -105,7 +105,7 @@ Partial Public Class AbmArticulos
                             e.Cancel = True
                     End Select
 
-                ElseIf e.CloseReason <> CloseReason.UserClosing Then
+                Else
                     m_guardar = True
                 End If
 
