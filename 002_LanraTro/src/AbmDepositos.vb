@@ -272,7 +272,7 @@ Public Class AbmDepositos
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then m_guardar = True
+                    m_guardar = True
                 End If
                 If m_guardar = True Then
                     ' If saving fails or validation rejects the data, the close is cancelled and
