@@ -431,8 +431,7 @@ Partial Public Class AbmEntidades
         ' and saving.
         If e.CloseReason = CloseReason.UserClosing Then
             If m_cambios Then
-                ' Without m_confirmar no question is asked, and m_guardar keeps the value it
-                ' already had.
+                ' Without m_confirmar no question is asked, and the save runs.
                 If m_confirmar Then
                     Select Case XtraMessageBox.Show("¿Desea guardar los cambios?", "Validación", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Asterisk)
                         Case Windows.Forms.DialogResult.Yes
@@ -450,9 +449,7 @@ Partial Public Class AbmEntidades
 
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
                 If m_guardar Then
                     ' A failed save keeps the form open so the edits are not lost.
