@@ -168,9 +168,7 @@ Public Class AbmPaquetes
                         Case System.Windows.Forms.DialogResult.Retry
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
 
                 ' If saving the header fails, the close is cancelled so the user can correct the
