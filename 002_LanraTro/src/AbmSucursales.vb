@@ -89,11 +89,8 @@ Public Class AbmSucursales
                             e.Cancel = True
                     End Select
                 Else
-                    ' This branch sits inside the UserClosing check, so m_guardar keeps whatever
-                    ' value was set before Close was called.
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    ' Without the prompt, as after GUARDAR, the save is always attempted.
+                    m_guardar = True
                 End If
 
                 If m_guardar = True Then
