@@ -42,7 +42,7 @@ Public Class AbmVehiculos
                         Case Windows.Forms.DialogResult.Cancel
                             e.Cancel = True
                     End Select
-                ElseIf e.CloseReason <> CloseReason.UserClosing Then
+                Else
                     m_guardar = True
                 End If
                 ' GUARDAR sets m_guardar and clears m_confirmar before closing, so F11 arrives
