@@ -104,9 +104,7 @@ Partial Public Class CompensacionComprobantes
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        Me.m_guardar = True
-                    End If
+                    Me.m_guardar = True
                 End If
                 If m_guardar Then
                     ' If the record cannot be saved, closing is cancelled before any voucher is
