@@ -440,7 +440,7 @@ Public Class DatosAdicionales
                         Case Windows.Forms.DialogResult.Cancel
                             e.Cancel = True
                     End Select
-                ElseIf e.CloseReason <> CloseReason.UserClosing Then
+                Else
                     m_guardar = True
                 End If
                 If m_guardar Then
