@@ -91,9 +91,7 @@ Public Class DepositoEfectivo
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
 
                 ' If saving fails, the close is cancelled so the user can correct the amount.
