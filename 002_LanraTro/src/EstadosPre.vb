@@ -53,11 +53,8 @@ Public Class EstadosPre
                             e.Cancel = True
                     End Select
                 Else
-                    ' GUARDAR clears m_confirmar but sets m_guardar itself, so an F11 close skips
-                    ' the question and saves with the value it already set.
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        Me.m_guardar = True
-                    End If
+                    ' GUARDAR clears m_confirmar, so an F11 close skips the question and saves.
+                    Me.m_guardar = True
                 End If
 
                 If Me.m_guardar = True Then
