@@ -131,11 +131,8 @@ Public Class GestorSeguimientos
                             e.Cancel = True
                     End Select
                 Else
-                    ' Inside the UserClosing branch this test is never true, so m_guardar keeps
-                    ' the value the caller set before Me.Close().
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    ' Without the prompt, as after GUARDAR, the save is always attempted.
+                    m_guardar = True
                 End If
                 If m_guardar = True Then
                     If ACTUALIZAR_REGISTRO() = False Then
