@@ -363,9 +363,7 @@ Public Class MovEfectivo
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
 
                 If m_guardar = True Then
