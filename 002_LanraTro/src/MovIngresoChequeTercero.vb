@@ -20,7 +20,7 @@ Public Class MovIngresoChequeTercero
                         Case Windows.Forms.DialogResult.No : m_guardar = False
                         Case Windows.Forms.DialogResult.Cancel : e.Cancel = True
                     End Select
-                ElseIf e.CloseReason <> CloseReason.UserClosing Then
+                Else
                     m_guardar = True
                 End If
                 If m_guardar Then
