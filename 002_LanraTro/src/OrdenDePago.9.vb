@@ -42,9 +42,7 @@ Partial Public Class OrdenDePago
                     End Select
                 Else
                     ' Si el evento producido es CloseReason.Closing es un cierre normal, tiene que guardar
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
 
                 ' Se selecciona ir a Guardar
