@@ -61,11 +61,8 @@ Public Class OrdenLegal
                             e.Cancel = True
                     End Select
                 Else
-                    ' Inside this branch the reason is always UserClosing, so m_guardar keeps the
-                    ' value GUARDAR or CERRAR left in it.
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    ' Without the prompt, as after GUARDAR, the save is always attempted.
+                    m_guardar = True
                 End If
                 If m_guardar Then
                     'GUARDAR
