@@ -38,9 +38,7 @@ Public Class OrdenPagoChequePropio
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True '(Cuando se llama al formulario clientes más de una vez)
-                    End If
+                    m_guardar = True '(Cuando se llama al formulario clientes más de una vez)
                 End If
 
                 If m_guardar = True Then
