@@ -46,9 +46,7 @@ Public Class OrdenPagoDebitoAut
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
                 ' A failed save cancels the close, so the dialog stays open and the user can
                 ' correct the data.
