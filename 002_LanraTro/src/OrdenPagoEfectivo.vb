@@ -228,9 +228,7 @@ Public Class OrdenPagoEfectivo
                 Else
 
                     ' Si no hace falta confirmar, guardamos directamente 
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
 
                 ' m_guardar was set by GUARDAR or by the Yes answer. A failed save cancels the
