@@ -28,7 +28,7 @@ Public Class OrdenPagoRetencionGanancias
                             e.Cancel = True
                     End Select
                 Else
-                    If Not e.CloseReason = CloseReason.UserClosing Then m_guardar = True
+                    m_guardar = True
                 End If
                 If m_guardar Then
                     ' A failed save cancels the close, so the user keeps the typed values and can
