@@ -44,7 +44,7 @@ Public Class OrdenPagoRetencionIva
                         Case Else
                     End Select
 
-                ElseIf e.CloseReason <> CloseReason.UserClosing Then
+                Else
                     Me.m_guardar = True
 
                 End If
