@@ -33,9 +33,7 @@ Public Class OrdenPagoTransferencia
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
                 ' A failed save cancels the close, so the dialog stays open with the user's input
                 ' still in place.
