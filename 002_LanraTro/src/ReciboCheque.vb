@@ -17,9 +17,7 @@ Public Class ReciboCheque
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
                 If m_guardar Then
                     If Not ACTUALIZAR_REGISTRO() Then
