@@ -174,9 +174,7 @@ Public Class ReciboEfectivo
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
                 If m_guardar = True Then
                     ' A failed or rejected save cancels the close, so the user stays on the form
