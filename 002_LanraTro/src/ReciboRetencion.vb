@@ -41,9 +41,7 @@ Public Class ReciboRetencion
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
                 If m_guardar Then
                     ' A failed validation or a database error keeps the dialog open, so the user
