@@ -33,9 +33,7 @@ Public Class ReciboTarjeta
                             e.Cancel = True
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then
-                        m_guardar = True
-                    End If
+                    m_guardar = True
                 End If
 
                 ' Saving happens here, inside the close. If validation or the database call fails,
