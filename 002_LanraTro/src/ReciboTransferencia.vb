@@ -40,7 +40,7 @@ Public Class ReciboTransferencia
                         Case DialogResult.Abort, DialogResult.Ignore, DialogResult.Retry
                     End Select
                 Else
-                    If e.CloseReason <> CloseReason.UserClosing Then m_guardar = True
+                    m_guardar = True
                 End If
                 ' A failed save cancels the close, so the entry stays on screen for correction.
                 If m_guardar Then If Not ACTUALIZAR_REGISTRO() Then e.Cancel = True
