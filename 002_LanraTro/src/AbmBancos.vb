@@ -181,7 +181,7 @@ Public Class AbmBancos
             Try
                 conSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call PROCESAR_ERROR("CreateDataTableLOCALIDADES", Err.Number, ex.Message, True, False)
             End Try
             If conSQL.State = ConnectionState.Open Then
                 Try
