@@ -217,7 +217,7 @@ Public Class AbmContactos
             Try
                 cnConsulta.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableLOCALIDADES", Err.Number, ex.Message, True, False)
             End Try
             If cnConsulta.State = ConnectionState.Open Then
                 Try
