@@ -174,7 +174,7 @@ Public Class AbmDepositos
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableLOCALIDADES", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
