@@ -353,7 +353,7 @@ Partial Public Class AbmEntidades
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableLOCALIDADES", Err.Number, ex.Message, True, False)
             End Try
             If cn.State = ConnectionState.Open Then
                 Try
