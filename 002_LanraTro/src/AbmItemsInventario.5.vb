@@ -239,7 +239,7 @@ Partial Public Class AbmItemsInventario
             Try
                 conn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTablePROVEEDORES", Err.Number, ex.Message, True)
             End Try
             If conn.State = ConnectionState.Open Then
                 Try
