@@ -107,11 +107,11 @@ Public Class AbmPaquetes
 
         Try
             Try
-                ' An open failure is only written to the console, so the caller gets back an empty
-                ' or unchanged table and no message.
+                ' An open failure is reported, so the caller gets back an empty or unchanged
+                ' table.
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCC_ITEMS", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
@@ -365,7 +365,7 @@ Public Class AbmPaquetes
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
@@ -434,7 +434,7 @@ Public Class AbmPaquetes
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableARTICULOS", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
@@ -505,7 +505,7 @@ Public Class AbmPaquetes
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableACCIONES", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
