@@ -166,11 +166,11 @@ Public Class AbmSucursales
         Try
 
             Try
-                ' An open failure only goes to the console. The State check below then skips
-                ' loading, and the table is returned with no rows.
+                ' An open failure is reported. The State check below then skips loading, and the
+                ' table is returned with no rows.
                 sqlconn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
 
@@ -248,7 +248,7 @@ Public Class AbmSucursales
             Try
                 sqlconn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableLOCALIDADES", Err.Number, ex.Message, True, False)
             End Try
 
 
@@ -332,7 +332,7 @@ Public Class AbmSucursales
             Try
                 sqlconn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableEMPRESAS", Err.Number, ex.Message, True, False)
             End Try
 
 
