@@ -165,11 +165,11 @@ Public Class AbmVehiculos
         Try
             ' ABRIR CONEXION
             Try
-                ' A failed open is only written to the console. The State check below then skips
-                ' loading, and the form shows no record and no message.
+                ' A failed open is reported. The State check below then skips loading, and the
+                ' form shows no record.
                 dbconn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), ex.Message, True, False)
             End Try
 
             If dbconn.State = ConnectionState.Open Then
@@ -271,7 +271,7 @@ Public Class AbmVehiculos
             Try
                 dbconnVEHICULOS.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableVEHICULOS", CStr(Err.Number), ex.Message, True, False)
             End Try
 
             If dbconnVEHICULOS.State = ConnectionState.Open Then
