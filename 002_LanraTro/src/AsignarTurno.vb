@@ -97,11 +97,11 @@ Public Class AsignarTurno
         ds = New DataSet("consulta")
         Try
             Try
-                ' A failed open is only written to the console. The table is then left empty, or
-                ' with its rows cleared on a refresh, and no error is shown.
+                ' A failed open is reported. The table is then left empty, or with its rows
+                ' cleared on a refresh.
                 Conx.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableVEHICULOS", Err.Number, ex.Message, True, False)
             End Try
             If Conx.State = ConnectionState.Open Then
                 Try
@@ -208,7 +208,7 @@ Public Class AsignarTurno
             Try
                 Conx.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableSUCURSALES", Err.Number, ex.Message, True, False)
             End Try
             If Conx.State = ConnectionState.Open Then
                 Try
