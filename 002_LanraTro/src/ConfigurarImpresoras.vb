@@ -49,11 +49,10 @@ Public Class ConfigurarImpresoras
         '//Si no se pudo abrir la conexion,no lo cargamos....
         Try
             Try
-                ' An open failure is only written to the console, and the table comes back empty
-                ' without any message.
+                ' An open failure is reported, and the table comes back empty.
                 conexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable_ITEMS", Err.Number, ex.Message, True, False)
             End Try
             If conexion.State = ConnectionState.Open Then
                 Try
