@@ -107,12 +107,12 @@ Public Class ConfirmacionValores
         End If
         Dim ds As New DataSet("consulta")
         Try
-            ' An open failure is only written to the console; the state check below then skips the
-            ' fill, leaving an empty table.
+            ' An open failure is reported; the state check below then skips the fill, leaving an
+            ' empty table.
             Try
                 conexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If conexion.State = ConnectionState.Open Then
