@@ -147,9 +147,8 @@ Public Class ConsultaCheque
                 Cnn.Open()
 
             Catch ex As Exception
-                ' An open failure is only written to the console. The form then keeps its designer
-                ' defaults and shows no error.
-                Console.WriteLine(ex.Message)
+                ' An open failure is reported. The form then keeps its designer defaults.
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
 
