@@ -120,11 +120,11 @@ Public Class ConsultaChequesPropios
 
         Try
             Try
-                ' A failed Open is only written to the console. The fill is skipped, and an empty
-                ' or just-cleared tbl is returned without any message.
+                ' A failed Open is reported. The fill is skipped, and an empty or just-cleared tbl
+                ' is returned.
                 Conexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If Conexion.State = ConnectionState.Open Then
