@@ -458,11 +458,11 @@ Public Class ConsultaComprobantes2
         Try
             'Abrimos la conexion
             Try
-                ' An open failure is only written to the console. The fill below is skipped, and
-                ' tbl stays empty after a refresh without any message to the user.
+                ' An open failure is reported. The fill below is skipped, and tbl stays empty
+                ' after a refresh.
                 ConexionSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
 
             End Try
 
