@@ -110,12 +110,12 @@ Public Class CustomizarItemPanelOt
         Dim dss As New DataSet("consulta")
 
         Try
-            ' An open failure is only written to the console; the State check then skips the load
-            ' and leaves tbl empty.
+            ' An open failure is reported; the State check then skips the load and leaves tbl
+            ' empty.
             Try
                 cnnx.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
             If cnnx.State = ConnectionState.Open Then
                 Try
