@@ -153,10 +153,9 @@ Public Class DatosAdicionales
             Try
                 sqlConnection1.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
-            ' If Open failed, the error only goes to the console; the table stays empty and the
-            ' method returns with no message.
+            ' If Open failed, the error is reported; the table stays empty and the method returns.
             If sqlConnection1.State = ConnectionState.Open Then
                 Try
                     sqlComm1.Fill(DataSet1, "consulta")
@@ -229,7 +228,7 @@ Public Class DatosAdicionales
             Try
                 sqlConnection1.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableVEHICULOS", Err.Number, ex.Message, True, False)
             End Try
             If sqlConnection1.State = ConnectionState.Open Then
                 Try
@@ -335,7 +334,7 @@ Public Class DatosAdicionales
             Try
                 sqlConnection1.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableLOCALIDADES", Err.Number, ex.Message, True, False)
             End Try
             If sqlConnection1.State = ConnectionState.Open Then
                 Try
