@@ -94,7 +94,7 @@ Public Class DepositoBancos
             Try
                 miConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableTPE", Err.Number, ex.Message, True, False)
             End Try
             If miConexion.State = ConnectionState.Open Then
                 Try
@@ -147,7 +147,7 @@ Public Class DepositoBancos
             Try
                 miConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableVALORES", Err.Number, ex.Message, True, False)
             End Try
             If miConexion.State = ConnectionState.Open Then
                 Try
