@@ -102,11 +102,11 @@ Public Class EmpresasCAI
 
         Try
             Try
-                ' An open failure is only written to the console. The State check below then skips
-                ' the fill, and the grid gets a table with no rows and no visible error.
+                ' An open failure is reported. The State check below then skips the fill, and the
+                ' grid gets a table with no rows.
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableCAI", Err.Number, ex.Message, True, False)
             End Try
 
             If cn.State = ConnectionState.Open Then
