@@ -95,7 +95,7 @@ Public Class EntidadContactos
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call PROCESAR_ERROR("CreateDataTableTABLA", Err.Number, ex.Message, True, False)
             End Try
 
             ' If the open failed, no rows are loaded and the table is returned empty.
