@@ -86,11 +86,11 @@ Public Class EnviarEmail
             Try
                 DBCONN.Open()   ' Conecta a la base
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCLIENTES", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If Open failed, the error only goes to the console, no rows are loaded and the
-            ' lookup is left unbound.
+            ' If Open failed, the error is reported, no rows are loaded and the lookup is left
+            ' unbound.
             If DBCONN.State = ConnectionState.Open Then
                 Try
                     adAP.Fill(dsDS, "consulta")  ' lleva el resultado de la consulta
@@ -163,7 +163,7 @@ Public Class EnviarEmail
             Try
                 DBCONN.Open()   ' Conecta a la base
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableSEGUROS", Err.Number, ex.Message, True, False)
             End Try
 
             If DBCONN.State = ConnectionState.Open Then
