@@ -100,10 +100,10 @@ Public Class EnviarEmailPresupuesto
             Try
                 conec.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCLIENTES", Err.Number, ex.Message, True, False)
             End Try
-            ' If the connection fails to open, the error only goes to the console, leaving the
-            ' table empty and the lookup without a data source.
+            ' If the connection fails to open, the error is reported, leaving the table empty and
+            ' the lookup without a data source.
             If conec.State = ConnectionState.Open Then
                 Try
                     adap.Fill(ds, "consulta")
@@ -161,7 +161,7 @@ Public Class EnviarEmailPresupuesto
             Try
                 conec.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableSEGUROS", Err.Number, ex.Message, True, False)
             End Try
             If conec.State = ConnectionState.Open Then
                 Try
