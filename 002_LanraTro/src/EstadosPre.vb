@@ -177,11 +177,10 @@ Public Class EstadosPre
             Try
                 cnn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If Open failed, the error is only written to the console and the form shows without
-            ' data.
+            ' If Open failed, the error is reported and the form shows without data.
             If cnn.State = ConnectionState.Open Then
                 Try
                     da.Fill(ds, "consulta")
