@@ -186,12 +186,11 @@ Public Class GestorFotos
                 'Abrimos la conexión
                 con.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
 
-            ' If Open failed, the error only goes to the console and the table comes back with no
-            ' rows.
+            ' If Open failed, the error is reported and the table comes back with no rows.
             If con.State = System.Data.ConnectionState.Open Then
 
                 Try
