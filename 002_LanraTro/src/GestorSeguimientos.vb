@@ -83,10 +83,10 @@ Public Class GestorSeguimientos
             Try
                 cnnConsulta.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableTABLA", Err.Number, ex.Message, True, False)
             End Try
-            ' If the connection cannot open, the error only goes to the console and the table
-            ' comes back without rows.
+            ' If the connection cannot open, the error is reported and the table comes back
+            ' without rows.
             If cnnConsulta.State = ConnectionState.Open Then
                 Try
                     adpConsulta.Fill(ds, "consulta")
