@@ -606,13 +606,12 @@ Partial Public Class GrillaPanel
         Dim adapter As New SqlClient.SqlDataAdapter(TablaTablock, connection)
         Dim ds As New DataSet("consulta")
         Try
-            ' A failed open is only written to the console. No error goes through PROCESAR_ERROR,
-            ' the state check below skips the fill, and the caller gets tblX with its columns and
-            ' no rows.
+            ' A failed open is reported through PROCESAR_ERROR, the state check below skips the
+            ' fill, and the caller gets tblX with its columns and no rows.
             Try
                 connection.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
             ' SqlDataAdapter.Fill would open a closed connection by itself. This check keeps a
             ' connection that failed to open from being opened again inside Fill.
