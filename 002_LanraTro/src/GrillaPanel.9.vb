@@ -97,12 +97,12 @@ Partial Public Class GrillaPanel
         Dim DS As New DataSet("consulta")
 
         Try
-            ' An open failure is only written to the console; the state check then skips the fill,
-            ' and the grid is left empty because tbl was already cleared.
+            ' An open failure is reported; the state check then skips the fill, and the grid is
+            ' left empty because tbl was already cleared.
             Try
                 DbConnection.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("Refrescar_Click", Err.Number, ex.Message, True, False)
             End Try
             If DbConnection.State = ConnectionState.Open Then
                 Dim i As Integer
