@@ -146,10 +146,10 @@ Public Class IngresoComprobanteManual
             Try
                 Cnx.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False)
             End Try
-            ' If the connection cannot open, the error goes only to the console and the table is
-            ' returned unchanged.
+            ' If the connection cannot open, the error is reported and the table is returned
+            ' unchanged.
             If Cnx.State = ConnectionState.Open Then
                 Try
                     Dad.Fill(setT1, "consulta")
