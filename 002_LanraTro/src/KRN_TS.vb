@@ -509,7 +509,7 @@ Module KRN_TS
                 Try
                     MySQLConnection.Open()
                 Catch ex As Exception
-                    Console.WriteLine(ex.Message)
+                    KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_EMPRESA_GRUPO", Err.Number, ex.Message, True, False)
                 End Try
 
                 If MySQLConnection.State = ConnectionState.Open Then
