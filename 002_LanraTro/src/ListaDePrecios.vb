@@ -67,11 +67,10 @@ Public Class ListaDePrecios
             Try
                 objCon.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableTABLA", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If Open failed, the error only goes to the console and tbl comes back with no rows
-            ' added.
+            ' If Open failed, the error is reported and tbl comes back with no rows added.
             If objCon.State = ConnectionState.Open Then
                 Try
                     objAdapter.Fill(objDs, "consulta")
