@@ -220,10 +220,9 @@ Public Class MercaderiaEnTransito
             Try
                 cnn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
-            ' If the open fails the error only goes to the console, and the grid is left with no
-            ' rows.
+            ' If the open fails the error is reported, and the grid is left with no rows.
             If cnn.State = ConnectionState.Open Then
                 Try
                     dta.Fill(ds, "consulta")
