@@ -73,7 +73,7 @@ Partial Public Class MovCajas
             Try
                 conn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable_ITEMS", Err.Number, ex.Message, True, False)
             End Try
 
             If conn.State = ConnectionState.Open Then
