@@ -144,7 +144,7 @@ Public Class MovChequesTerceros
             Try
                 sqlConn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), ex.Message, True, False)
             End Try
 
             ' If the connection did not open, no rows are loaded. On a refresh the grid is left
