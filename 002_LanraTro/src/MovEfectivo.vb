@@ -59,11 +59,10 @@ Public Class MovEfectivo
             Dim i As Integer
 
             Try
-                ' An open failure is only written to the console, and the method then returns the
-                ' table with no rows.
+                ' An open failure is reported, and the method then returns the table with no rows.
                 con.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableMONEDAS", Err.Number, ex.Message, True, False)
             End Try
 
             If con.State = ConnectionState.Open Then
