@@ -140,11 +140,11 @@ Public Class NotaPedidoDiario
 
         Try
             Try
-                ' A failed open is only written to the console. The State check below then skips
-                ' filling, and the table is returned as it is.
+                ' A failed open is reported. The State check below then skips filling, and the
+                ' table is returned as it is.
                 oConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If oConexion.State = ConnectionState.Open Then
@@ -193,7 +193,7 @@ Public Class NotaPedidoDiario
             Try
                 oConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False)
             End Try
 
             If oConexion.State = ConnectionState.Open Then
@@ -266,7 +266,7 @@ Public Class NotaPedidoDiario
             Try
                 oConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTablePROVEEDORES", Err.Number, ex.Message, True, False)
             End Try
 
             If oConexion.State = ConnectionState.Open Then
