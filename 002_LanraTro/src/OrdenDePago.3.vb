@@ -412,7 +412,7 @@ Partial Public Class OrdenDePago
             Try
                 ConexionSQLWin.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", CStr(Err.Number), ex.Message, True, False)
             End Try
 
             If ConexionSQLWin.State = ConnectionState.Open Then
