@@ -139,12 +139,11 @@ Partial Public Class OrdenDePago
         Try
             ''ABRO LA CONEXION          
             Try
-                ' A failed open is only written to the console. The State check below then skips
-                ' loading, so the method returns the table as it stands, which is empty after a
-                ' refresh clear.
+                ' A failed open is reported. The State check below then skips loading, so the
+                ' method returns the table as it stands, which is empty after a refresh clear.
                 cn1.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableSALDOS", CStr(Err.Number), ex.Message, True, False)
             End Try
             ''SI LA CONEXION ES EXITOSA ENTONCES
             If cn1.State = ConnectionState.Open Then
@@ -237,7 +236,7 @@ Partial Public Class OrdenDePago
             Try
                 cn1.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableVALORES", CStr(Err.Number), ex.Message, True, False)
             End Try
             ''SI LA CONEXION ES EXITOSA ENTONCES
             If cn1.State = ConnectionState.Open Then
@@ -302,7 +301,7 @@ Partial Public Class OrdenDePago
             Try
                 cn1.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableTPE", CStr(Err.Number), ex.Message, True, False)
             End Try
             ''SI LA CONEXION ES EXITOSA ENTONCES
             If cn1.State = ConnectionState.Open Then
@@ -401,7 +400,7 @@ Partial Public Class OrdenDePago
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCTACTE", CStr(Err.Number), ex.Message, True, False)
             End Try
             ''SI LA CONEXION ES EXITOSA ENTONCES
             If cn.State = ConnectionState.Open Then
