@@ -152,11 +152,10 @@ Public Class OrdenLegal
             Try
                 CurrentSqlConnection.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableLOCALIDADES", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If Open failed, the error only went to the console and the lookup is left without
-            ' data.
+            ' If Open failed, the error was reported and the lookup is left without data.
             If CurrentSqlConnection.State = ConnectionState.Open Then
                 Try
                     CurrentSqlDataAdapter.Fill(CurrentDataSet, "consulta")
@@ -247,7 +246,7 @@ Public Class OrdenLegal
             Try
                 CurrentSqlConnection.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If CurrentSqlConnection.State = ConnectionState.Open Then
