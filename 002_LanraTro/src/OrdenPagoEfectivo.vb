@@ -111,11 +111,11 @@ Public Class OrdenPagoEfectivo
 
             'Abro la conexion con la base
             Try
-                ' An open failure goes only to the console. The state check below then skips the
-                ' fill, and an empty table is returned.
+                ' An open failure is reported. The state check below then skips the fill, and an
+                ' empty table is returned.
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableMONEDAS", CStr(Err.Number), ex.Message, True, False)
             End Try
 
             'Control que la Base esta abierta
