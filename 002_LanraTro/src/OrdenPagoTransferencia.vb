@@ -102,10 +102,10 @@ Public Class OrdenPagoTransferencia
             Try
                 scon.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableBANCOSDESTINO", Err.Number, ex.Message, True, False)
             End Try
-            ' If the connection fails to open, the error goes only to the console and the table is
-            ' returned with no rows.
+            ' If the connection fails to open, the error is reported and the table is returned
+            ' with no rows.
             If scon.State = ConnectionState.Open Then
                 Try
                     adp.Fill(ds, "consulta")
