@@ -169,11 +169,11 @@ Partial Public Class OrdenTrabajo
 
         Try
             Try
-                ' A failed open is only written to the console. The State test below then skips
-                ' the fill, so the table comes back empty, or cleared on a refresh.
+                ' A failed open is reported. The State test below then skips the fill, so the
+                ' table comes back empty, or cleared on a refresh.
                 SqlSRV.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCC_ITEMS", Err.Number, ex.Message, True, False)
             End Try
             If SqlSRV.State = ConnectionState.Open Then
                 Dim rdoRecords As SqlClient.SqlDataReader
@@ -448,7 +448,7 @@ Partial Public Class OrdenTrabajo
             Try
                 SqlSRV.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableACCIONES", Err.Number, ex.Message, True, False)
             End Try
             If SqlSRV.State = ConnectionState.Open Then
                 Dim rdoRecords As SqlClient.SqlDataReader
@@ -534,7 +534,7 @@ Partial Public Class OrdenTrabajo
             Try
                 SqlSRV.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False)
             End Try
             If SqlSRV.State = ConnectionState.Open Then
                 Dim rdoRecords As SqlClient.SqlDataReader
