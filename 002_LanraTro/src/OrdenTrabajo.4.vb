@@ -67,11 +67,11 @@ Partial Public Class OrdenTrabajo
         ds = New DataSet("consulta")
         Try
             Try
-                ' A failed open is only written to the console. The State check then skips both
-                ' loading and defaults, and tbl is returned unchanged.
+                ' A failed open is reported. The State check then skips both loading and defaults,
+                ' and tbl is returned unchanged.
                 CADENA.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If CADENA.State = ConnectionState.Open Then
