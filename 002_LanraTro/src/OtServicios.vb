@@ -88,11 +88,11 @@ Public Class OtServicios
         Try
             'abre la conexion
             Try
-                ' A failed open is only written to the console. The method then skips loading and
-                ' returns the table with no new rows, and no error is shown.
+                ' A failed open is reported. The method then skips loading and returns the table
+                ' with no new rows.
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableUT", Err.Number, ex.Message, True, False)
             End Try
 
             'si la conexion esta abierta
@@ -178,7 +178,7 @@ Public Class OtServicios
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableOPERARIOS", Err.Number, ex.Message, True, False)
             End Try
 
             'si la conexion esta abierta
@@ -264,7 +264,7 @@ Public Class OtServicios
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableARTICULOS", Err.Number, ex.Message, True, False)
             End Try
 
             'si la conexion esta abierta
@@ -390,7 +390,7 @@ Public Class OtServicios
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             'si la conexion esta abierta
