@@ -151,12 +151,11 @@ Public Class ParametrosSistema
         Try
             'Abrimos la Conexion para comenzar trabajar
             Try
-                ' A failed open is only written to the console. The state check below then skips
-                ' the fill, and the table is returned empty after a refresh, with no message to
-                ' the user.
+                ' A failed open is reported. The state check below then skips the fill, and the
+                ' table is returned empty after a refresh.
                 Conexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableTABLA", Err.Number, ex.Message, True, False)
             End Try
 
             If Conexion.State = ConnectionState.Open Then
@@ -210,7 +209,7 @@ Public Class ParametrosSistema
             Try
                 Conexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCUENTAS", Err.Number, ex.Message, True, False)
             End Try
 
             If Conexion.State = ConnectionState.Open Then
