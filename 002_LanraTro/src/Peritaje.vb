@@ -184,12 +184,12 @@ Public Class Peritaje
 
             'abro la conexion y controlo errores
             Try
-                ' An open failure is only written to the console. The check below then skips the
-                ' fill, leaving the form without data and without a message.
+                ' An open failure is reported. The check below then skips the fill, leaving the
+                ' form without data.
                 sqlConn.Open()
             Catch ex As System.Exception
 
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If sqlConn.State = ConnectionState.Open Then
