@@ -54,10 +54,10 @@ Public Class PresupuestoAvisos
             Try
                 G_Sql_conection.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableITEMS", Err.Number.ToString, ex.Message, True, False)
             End Try
-            ' If Open failed, the error only goes to the console, and the table is returned empty
-            ' or holding its earlier rows.
+            ' If Open failed, the error is reported, and the table is returned empty or holding
+            ' its earlier rows.
             If G_Sql_conection.State = ConnectionState.Open Then
                 Dim i As Integer
                 Try
