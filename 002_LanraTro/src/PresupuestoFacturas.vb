@@ -111,10 +111,9 @@ Public Class PresupuestoFacturas
             Try
                 Conexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
-            ' If opening fails, the message only goes to the console and the table comes back
-            ' without new rows.
+            ' If opening fails, the error is reported and the table comes back without new rows.
             If Conexion.State = ConnectionState.Open Then
                 Try
                     Comando.Fill(Data, "consulta")
