@@ -51,12 +51,11 @@ Partial Public Class Presupuestos
 
         Try
             Try
-                ' If the connection cannot open, the error only goes to the console. The method
-                ' then returns tblItems with no new rows, and on a refresh its old rows are
-                ' already gone.
+                ' If the connection cannot open, the error is reported. The method then returns
+                ' tblItems with no new rows, and on a refresh its old rows are already gone.
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCC_ITEMS", Err.Number, ex.Message, True, False)
             End Try
             If cn.State = ConnectionState.Open Then    'La conexion esta abierta
                 Try
@@ -345,7 +344,7 @@ Partial Public Class Presupuestos
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False)
             End Try
             If cn.State = ConnectionState.Open Then    'La conexion esta abierta
                 Try
@@ -420,7 +419,7 @@ Partial Public Class Presupuestos
             Try
                 cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableSEGUROS", Err.Number, ex.Message, True, False)
             End Try
             If cn.State = ConnectionState.Open Then    'La conexion esta abierta
                 Try
