@@ -115,11 +115,11 @@ Partial Public Class Presupuestos
         Dim DS As New DataSet("consulta")
         Try
             Try
-                ' A failed open is only written to the console; the state check below then skips
-                ' all loading, and tbl is returned with its columns but no rows.
+                ' A failed open is reported; the state check below then skips all loading, and tbl
+                ' is returned with its columns but no rows.
                 DBconexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If DBconexion.State = ConnectionState.Open Then
