@@ -149,7 +149,7 @@ Public Class PropiedadesCuenta
             Try
                 sqlConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
             If sqlConexion.State = ConnectionState.Open Then
                 Try
@@ -225,7 +225,7 @@ Public Class PropiedadesCuenta
             Try
                 sqlConexion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableCUENTAS", Err.Number, ex.Message, True, False)
             End Try
             If sqlConexion.State = ConnectionState.Open Then
                 Try
