@@ -110,12 +110,12 @@ Public Class ProveedorCAI
         sqlDataadapter1.SelectCommand.Parameters.AddWithValue("@REFERENCIA", If(RefCompras, ""))
         DataSet1 = New DataSet("consulta")
         Try
-            ' A failed open is only written to the console. The state check below then skips the
-            ' fill, and the table comes back with no rows.
+            ' A failed open is reported. The state check below then skips the fill, and the table
+            ' comes back with no rows.
             Try
                 sqlConnection1.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableCAI", Err.Number, ex.Message, True, False)
             End Try
             If sqlConnection1.State = ConnectionState.Open Then
                 Try
