@@ -93,11 +93,11 @@ Public Class ReciboEfectivo
 
         Try
             Try
-                ' An open failure is only written to the console. The method then returns an empty
-                ' table and the lookup gets no data source.
+                ' An open failure is reported. The method then returns an empty table and the
+                ' lookup gets no data source.
                 cnnDB.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableMONEDAS", Err.Number, ex.Message, True, False)
             End Try
 
             If cnnDB.State = ConnectionState.Open Then
