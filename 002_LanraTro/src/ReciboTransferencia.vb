@@ -105,7 +105,7 @@ Public Class ReciboTransferencia
             Try
                 SCRSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableBC", Err.Number, ex.Message, True, False)
             End Try
             ' If the connection did not open, the table is returned with no new rows.
             If SCRSQL.State = ConnectionState.Open Then
