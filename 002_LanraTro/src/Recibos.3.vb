@@ -300,12 +300,12 @@ Partial Public Class Recibos
 
         Try
             Try
-                ' A failed open is only written to the console. The State check below then skips
-                ' the fill, and an empty table is returned.
+                ' A failed open is reported. The State check below then skips the fill, and an
+                ' empty table is returned.
                 connection.Open()
 
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number.ToString, ex.Message, True, False)
             End Try
 
             If (connection.State = ConnectionState.Open) Then
@@ -470,7 +470,7 @@ Partial Public Class Recibos
                 connection.Open()
 
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableSALDOS", Err.Number.ToString, ex.Message, True, False)
             End Try
 
             If (connection.State = ConnectionState.Open) Then
