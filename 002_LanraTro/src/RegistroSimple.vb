@@ -76,7 +76,7 @@ Public Class RegistroSimple
             Try '------ Trata de conectar con la base de datos ------------
                 Cn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If Cn.State = ConnectionState.Open Then '--- si se conecto a la base ejecuta la consulta ---
