@@ -83,11 +83,11 @@ Partial Public Class Remitos
 
             Try : SqlConn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call PROCESAR_ERROR("CreateDataTableARTICULOS", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If the open failed, only a console message is written, and the table is returned
-            ' unchanged (empty on first load).
+            ' If the open failed, the error is reported, and the table is returned unchanged
+            ' (empty on first load).
             If SqlConn.State = ConnectionState.Open Then
                 Try
                     adapter.Fill(ds, "consulta")
