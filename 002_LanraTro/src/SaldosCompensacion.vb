@@ -144,11 +144,11 @@ Public Class SaldosCompensacion
         Try
             'Abrimos la conexión
             Try
-                ' A failed open is only written to the console; the State check below then skips
-                ' the fill, and the method returns the table with its columns and no rows.
+                ' A failed open is reported; the State check below then skips the fill, and the
+                ' method returns the table with its columns and no rows.
                 connection.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             'Comprobamos que se haya abierto
