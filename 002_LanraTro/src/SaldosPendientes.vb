@@ -188,12 +188,12 @@ Public Class SaldosPendientes
 
         Try
 
-            ' A failed Open only reaches the console. The method then returns tbl with no rows
-            ' added, and on a refresh its old rows are already cleared.
+            ' A failed Open is reported. The method then returns tbl with no rows added, and on a
+            ' refresh its old rows are already cleared.
             Try
                 cnADO.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If cnADO.State = ConnectionState.Open Then
