@@ -139,11 +139,10 @@ Public Class SaldosRecibos2
             Try
                 CONN.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                Call PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If Open failed, the error only reaches the console and the grid shows an empty
-            ' table.
+            ' If Open failed, the error is reported and the grid shows an empty table.
             If CONN.State = ConnectionState.Open Then
                 Try
                     DA.Fill(DS, "consulta")
