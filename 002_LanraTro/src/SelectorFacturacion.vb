@@ -226,12 +226,12 @@ Public Class SelectorFacturacion
 
         Try
             Try
-                ' A failed open is only written to the console. The state check below then skips
-                ' loading, so on a refresh the list stays empty.
+                ' A failed open is reported. The state check below then skips loading, so on a
+                ' refresh the list stays empty.
                 mySQLConnection.Open()
 
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, ex.Message, True, False)
             End Try
 
             If mySQLConnection.State = ConnectionState.Open Then
