@@ -97,11 +97,11 @@ Public Class SelectorPaquete
 
         Try
             Try
-                ' An open failure is only written to the console. The table then comes back with
-                ' no new rows, which is empty after a refresh.
+                ' An open failure is reported. The table then comes back with no new rows, which
+                ' is empty after a refresh.
                 cnSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableCC_ITEMS", Err.Number, ex.Message, True, False)
             End Try
 
             If cnSQL.State = ConnectionState.Open Then
@@ -294,7 +294,7 @@ Public Class SelectorPaquete
             Try
                 cnSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableARTICULOS", Err.Number, ex.Message, True, False)
             End Try
 
             If cnSQL.State = ConnectionState.Open Then
@@ -373,7 +373,7 @@ Public Class SelectorPaquete
             Try
                 cnSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableACCIONES", Err.Number, ex.Message, True, False)
             End Try
 
             If cnSQL.State = ConnectionState.Open Then
@@ -505,7 +505,7 @@ Public Class SelectorPaquete
             Try
                 cnSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTablePAQUETES", Err.Number, ex.Message, True, False)
             End Try
 
             If cnSQL.State = ConnectionState.Open Then
