@@ -134,12 +134,12 @@ Public Class SelectorRepuestos
 
         Try
 
-            ' A failed open is only written to the console; the Open check below then skips the
-            ' fill, and the grid stays empty.
+            ' A failed open is reported; the Open check below then skips the fill, and the grid
+            ' stays empty.
             Try
                 mSqlConn.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If mSqlConn.State = ConnectionState.Open Then
