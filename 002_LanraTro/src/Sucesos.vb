@@ -79,10 +79,9 @@ Public Class Sucesos
             Try
                 CnSQL.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable_ITEMS", Err.Number, ex.Message, True, False)
             End Try
-            ' If Open failed, the error only goes to the console and the returned table has no
-            ' rows.
+            ' If Open failed, the error is reported and the returned table has no rows.
             If CnSQL.State = ConnectionState.Open Then
                 Try
                     da.Fill(ds, "consulta")
