@@ -67,11 +67,10 @@ Public Class TablaRetencionGanancias
         Dim dsVendedores As New DataSet("consulta")
         Try
             Try
-                ' If the connection fails, the message only goes to the console and the table
-                ' stays empty, with no message to the user.
+                ' If the connection fails, the error is reported and the table stays empty.
                 sqlCon.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableTABLA_RG", Err.Number, ex.Message, True, False)
             End Try
             If sqlCon.State = ConnectionState.Open Then
                 Try
@@ -116,7 +115,7 @@ Public Class TablaRetencionGanancias
             Try
                 sqlCon.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableTABLA_DETALLE", Err.Number, ex.Message, True, False)
             End Try
             If sqlCon.State = ConnectionState.Open Then
                 Try
