@@ -54,11 +54,11 @@ Public Class TitularesBancoPropio
                 cnx.Open()
 
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTableTABLA", Err.Number, ex.Message, True, False)
 
             End Try
-            ' If the connection cannot be opened, the error only goes to the console and the table
-            ' is returned empty.
+            ' If the connection cannot be opened, the error is reported and the table is returned
+            ' empty.
             If cnx.State = ConnectionState.Open Then
                 Try
                     da.Fill(ds, "consulta")
