@@ -40,9 +40,9 @@ Public Class Turno
         Dim ds As DataSet = New DataSet("consulta")
 
         Try
-            Try : cnn.Open() : Catch ex As Exception : Console.WriteLine(ex.Message) : End Try
-            ' If opening fails, the error only goes to the console. The table is returned empty on
-            ' a refresh, or with only its columns on first load.
+            Try : cnn.Open() : Catch ex As Exception : Call PROCESAR_ERROR("CreateDataTableVEHICULOS", Err.Number, ex.Message, True, False) : End Try
+            ' If opening fails, the error is reported. The table is returned empty on a refresh,
+            ' or with only its columns on first load.
             If ((cnn.State = ConnectionState.Open)) = True Then
                 Try
                     da.Fill(ds, "consulta")
@@ -130,7 +130,7 @@ Public Class Turno
         Dim ds As DataSet = New DataSet("consulta")
 
         Try
-            Try : cnn.Open() : Catch ex As Exception : Console.WriteLine(ex.Message) : End Try
+            Try : cnn.Open() : Catch ex As Exception : Call PROCESAR_ERROR("CreateDataTableSUCURSALES", Err.Number, ex.Message, True, False) : End Try
             If ((cnn.State = ConnectionState.Open)) = True Then
                 Try
                     da.Fill(ds, "consulta")
