@@ -86,8 +86,8 @@ Public Class ValoresPropios
             Try
                 oConexion.Open()
             Catch ex As Exception
-                ' A failed open is only written to the console, and the grid stays empty.
-                Console.WriteLine(ex.Message)
+                ' A failed open is reported, and the grid stays empty.
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
             If oConexion.State = ConnectionState.Open Then
                 Try
