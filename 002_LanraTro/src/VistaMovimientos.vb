@@ -153,12 +153,12 @@ Public Class VistaMovimientos
 
         Try
 
-            ' If opening fails, the error only goes to the console, the fill is skipped, and an
-            ' empty table is returned.
+            ' If opening fails, the error is reported, the fill is skipped, and an empty table is
+            ' returned.
             Try
                 MicrosoftConnection.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
             If MicrosoftConnection.State = ConnectionState.Open Then
