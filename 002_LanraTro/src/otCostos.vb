@@ -104,11 +104,11 @@ Public Class OtCostos
         Dim dataset As New DataSet("consulta")
         Try
             Try
-                ' A failed open is only written to the console; the State check below then skips
-                ' the fill and the table is returned without rows.
+                ' A failed open is reported; the State check below then skips the fill and the
+                ' table is returned without rows.
                 objCon.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableARTICULOS", CStr(Err.Number), ex.Message, True, False)
             End Try
 
             'Si el estado de la conexión es Open entonces
@@ -214,7 +214,7 @@ Public Class OtCostos
             Try
                 objCon.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableITEMS", CStr(Err.Number), ex.Message, True, False)
             End Try
 
             'Si el estado de la conexión es Open entonces
