@@ -600,7 +600,7 @@ ReCargarAC:
                         Case Windows.Forms.DialogResult.Ignore
 
                     End Select
-                ElseIf e.CloseReason <> CloseReason.UserClosing Then
+                Else
                     m_guardar = True
                 End If
 
