@@ -153,6 +153,7 @@ Partial Public Class AbmItemsInventario
                         GridLookUpEditPROVEEDORES.DataBindings.Add("EditValue", tbl, Campos(11))
                         txtCodSegunProveedor.DataBindings.Add("EditValue", tbl, Campos(12))
                         txtUbicacionFisica.DataBindings.Add("EditValue", tbl, Campos(13))
+                        txtPuntoPedido.DataBindings.Add("EditValue", tbl, Campos(17))
                         txtUltFechaCosto.DataBindings.Add("EditValue", tbl, Campos(19))
                         txtUltFechaVenta.DataBindings.Add("EditValue", tbl, Campos(20))
                         txtExistenciaMinima.DataBindings.Add("EditValue", tbl, Campos(21))
