@@ -117,6 +117,7 @@ Public Class StockTests
                     a.txtCodArticulo.Text = "BUJ1"
                     a.txtArticulo.Text = "BUJIA"
                     a.txtPrecioCosto.EditValue = 20
+                    a.txtPuntoPedido.EditValue = 5
                     Pulsar(a.BOTONERA, "(F11) Guardar y Cerrar")
                 End Sub)
             Dim f = Formularios.ComprobantesStock
@@ -136,11 +137,12 @@ Public Class StockTests
                 f.Dispose()
             End Try
         End Using
-        Dim Fila = SesionDePrueba.Consultar("SELECT ID_ARTICULO, ARTICULO, KARDEX_B, PRECIO_COSTO FROM [ARTICULOS] WHERE CODIGO='BUJ1'").Rows(0)
+        Dim Fila = SesionDePrueba.Consultar("SELECT ID_ARTICULO, ARTICULO, KARDEX_B, PRECIO_COSTO, PUNTO_PEDIDO FROM [ARTICULOS] WHERE CODIGO='BUJ1'").Rows(0)
         Assert.Equal(CStr(Fila("ID_ARTICULO")), CStr(Nuevo))
         Assert.Equal("C-BUJIA", Fila("ARTICULO"))
         Assert.True(CBool(Fila("KARDEX_B")))
         Assert.Equal(20D, CDec(Fila("PRECIO_COSTO")))
+        Assert.Equal(5D, CDec(Fila("PUNTO_PEDIDO")))
     End Sub
 
     <Fact>
@@ -514,6 +516,26 @@ Public Class StockTests
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CS] WHERE ID_CS > @p0", IdAjuste).Rows.Count)
         Assert.Equal(24, CInt(SesionDePrueba.Consultar("SELECT ID_TC FROM [CS] WHERE REFERENCIA=@p0", Ajuste).Rows(0)(0)))
         Assert.Equal(4D, CDec(SesionDePrueba.Consultar("SELECT CANTIDAD FROM [VISTA CS ITEMS] WHERE REFERENCIA=@p0", Ajuste).Rows(0)(0)))
+    End Sub
+
+    ''' <summary>
+    ''' A new Ingreso closed from its title bar with nothing saved stays open with its draft, so F11
+    ''' then stores the voucher with its line.
+    ''' </summary>
+    <Fact>
+    Public Sub UnComprobanteNuevoCerradoDesdeSuBarraDeTituloQuedaAbiertoYSeGuarda()
+        SesionDePrueba.Iniciar()
+        Dim Dep = NuevoDeposito("D82")
+        Dim Art = NuevoRepuesto("TOR82", 10D)
+        EntradaStock(Dep, Sub(c)
+                              c.Close()
+                              Assert.True(c.Visible)
+                              Cargar(c.GridViewITEMS, "ID_ARTICULO", Art)
+                              Cargar(c.GridViewITEMS, "CANTIDAD", 6)
+                              Assert.True(c.GridViewITEMS.UpdateCurrentRow())
+                              Pulsar(c.BOTONERA, "(F11) Guardar y Cerrar")
+                          End Sub)
+        Assert.Equal(6D, CDec(SesionDePrueba.Consultar("SELECT CANTIDAD FROM [VISTA CS ITEMS] WHERE ID_ARTICULO=@p0", Art).Rows(0)(0)))
     End Sub
 
     <Fact>

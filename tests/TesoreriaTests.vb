@@ -617,6 +617,16 @@ Public Class TesoreriaTests
             Cargar(v, "TIPO", "Común")
             Cargar(v, "PROXIMO", 100)
             Assert.True(v.UpdateCurrentRow())
+            ' A second checkbook of the account whose range overlaps the first one's is refused.
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "ID_BC", Cuenta)
+            Cargar(v, "DESCRIPCION", "CHEQUERA 120-200")
+            Cargar(v, "DESDE", 120)
+            Cargar(v, "HASTA", 200)
+            Cargar(v, "TIPO", "Común")
+            Cargar(v, "PROXIMO", 120)
+            Assert.False(v.UpdateCurrentRow())
+            v.CancelUpdateCurrentRow()
             Pulsar(c.BOTONERA, "(F12) Salir")
             Assert.Empty(r.Textos)
         End Using
