@@ -736,6 +736,10 @@ Namespace DevExpress.XtraBars.Ribbon
         Private Sub Rebuild()
             mRebuildPending = False
             mBuilding = True
+            ' Mono's tab control focuses itself when a page is selected as it is added: disabled, it
+            ' leaves the focus where it is (a grid that lost it would post and validate its row).
+            Dim tabsEnabled = mTabs.Enabled
+            If Not mTabs.ContainsFocus Then mTabs.Enabled = False
             Try
                 For Each tp As TabPage In mTabs.TabPages
                     For Each c As Control In tp.Controls
@@ -778,6 +782,7 @@ Namespace DevExpress.XtraBars.Ribbon
                 End If
                 If i >= 0 AndAlso i < mTabs.TabPages.Count Then mTabs.SelectedIndex = i
             Finally
+                mTabs.Enabled = tabsEnabled
                 mBuilding = False
             End Try
         End Sub
