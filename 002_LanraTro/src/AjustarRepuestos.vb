@@ -16,9 +16,6 @@ Public Class AjustarRepuestos
       e.Cancel = True
     End If
   End Sub
-  Private Sub AjustarRepuestos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-    Me.KeyPreview = True
-  End Sub
   Private Sub AjustarRepuestos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
     Select Case e.KeyCode
       Case Keys.F12
