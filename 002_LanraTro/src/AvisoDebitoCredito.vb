@@ -199,7 +199,6 @@ Public Class AvisoDebitoCredito
             Try
                 cnAplicacion.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
                 KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
                 m_cancelar = True
             End Try

@@ -365,9 +365,8 @@ Public Class BuscarRegistro
             Try
                 cn.Open()
             Catch ex As Exception
-                ' A failed open is written to the console and reported to the user. The table,
-                ' already cleared on refresh, comes back empty.
-                Console.WriteLine(ex.Message)
+                ' A failed open is reported to the user. The table, already cleared on refresh,
+                ' comes back empty.
                 PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
