@@ -123,7 +123,7 @@ Public Class ConexionesActivas
 
         Dim FechaIngresoString As String = Convert.ToString(Me.GridView1.GetRowCellValue(e.RowHandle, Campos(1)))
 
-        If FechaIngresoString = "..." OrElse FechaIngresoString = "" Then Exit Sub
+        If FechaIngresoString = "" Then Exit Sub
 
         If e.Column.FieldName = "ICONO" Then
 
