@@ -380,9 +380,9 @@ Partial Public Class CanjeValores
 
         '// ARMA LA SENTENCIA SELECT A EJECUTAR.
         If mbAddNewFlag Then
-            ' CInt drops the zero padding the label carries, so "00000123" filters on 123. Val
-            ' turns an empty label into 0, so no rows load until the number is set.
-            sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] WHERE INGRESO_B = 1 AND NRO_MOV=" & CInt(Val(txtNroMovimiento.Text)).ToString()
+            ' CInt drops the zero padding the label carries, so "00000123" filters on 123. It runs
+            ' before any Try, so a non-numeric label throws straight to the caller.
+            sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] WHERE INGRESO_B = 1 AND NRO_MOV=" & CInt(txtNroMovimiento.Text).ToString()
         Else
             sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] where INGRESO_B = 1 AND NRO_MOV=@NRO_MOV"
         End If
