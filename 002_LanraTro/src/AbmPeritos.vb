@@ -97,7 +97,6 @@ Public Class AbmPeritos
                 ' leaving the editors empty and unbound, and in edit mode saving is refused.
                 con.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
                 PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
                 If Not mbAddNewFlag Then m_cargaFallida = True
             End Try

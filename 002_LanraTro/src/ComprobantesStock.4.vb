@@ -205,11 +205,10 @@ Partial Public Class ComprobantesStock
         Dim i As Integer
         Try
             Try
-                ' A failed open is written to the console and reported. The load is then skipped and the
-                ' table is returned empty.
+                ' A failed open is reported. The load is then skipped and the table is returned
+                ' empty.
                 cn.Open()
             Catch eq As Exception
-                Console.WriteLine(eq.Message)
                 Call PROCESAR_ERROR("CreateDataTableCOD_ARTICULOS", Err.Number, eq.Message, True, False)
             End Try
 
