@@ -290,11 +290,7 @@ Partial Public Class ComprobantesConcepto
                 strTC = "ND"
             Case "Nota de Crédito"
                 strTC = "NC"
-            Case "Retención Ganancias"
-                strTC = USR_SQL.DEVOLUCION_PRIMARIA("TIPO COMPROBANTES", "DESCRIPCION", "TC", txtTC.Text, True)
-            Case "Retención Ingresos Brutos"
-                strTC = USR_SQL.DEVOLUCION_PRIMARIA("TIPO COMPROBANTES", "DESCRIPCION", "TC", txtTC.Text, True)
-            Case "Retención SUSS"
+            Case "Retención Ganancias", "Retención Ingresos Brutos", "Retención SUSS"
                 strTC = USR_SQL.DEVOLUCION_PRIMARIA("TIPO COMPROBANTES", "DESCRIPCION", "TC", txtTC.Text, True)
         End Select
         ' CInt throws if the talonario or number is not numeric. Only an empty voucher number or
