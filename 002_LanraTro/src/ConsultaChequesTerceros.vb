@@ -6,7 +6,7 @@ Public Class ConsultaChequesTerceros
     Private Sub ConsultaChequesTerceros_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing is refused until CERRAR or GUARDAR sets m_cancelar, so the window's close box
         ' and Alt+F4 do nothing on their own.
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
@@ -25,6 +25,10 @@ Public Class ConsultaChequesTerceros
         AddHandler RepositoryItemCheckEditSELECCION.CheckStateChanged, AddressOf ControlColor
 
         'DEFINIR CHEQUES SELECCIONADOS
+        MARCAR_SELECCIONADOS()
+    End Sub
+
+    Private Sub MARCAR_SELECCIONADOS()
 
         For INT_FILA As Integer = 0 To GridViewCHEQUES.RowCount - 1 Step 1
 
@@ -120,11 +124,11 @@ Public Class ConsultaChequesTerceros
 
         Try
             Try
-                ' An open failure only goes to the console; Fill is then skipped and the table
+                ' An open failure is reported to the user; Fill is then skipped and the table
                 ' comes back empty.
                 sqlc.Open()
             Catch oEr As Exception
-                Console.WriteLine(oEr.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, oEr.Message, True, False)
             End Try
             If sqlc.State = ConnectionState.Open Then
                 Try
@@ -165,6 +169,7 @@ Public Class ConsultaChequesTerceros
             Exit Sub
         End If
         CreateDataTable(True)
+        MARCAR_SELECCIONADOS()
     End Sub
 
     Private Sub ControlColor(sender As Object, e As System.EventArgs)
@@ -249,6 +254,16 @@ Public Class ConsultaChequesTerceros
                         MessageBox.Show(Err.Message.ToString(), "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
+            Else
+                Try
+                    SQLCmd = New SqlCommand("delete from [DEPOSITO-ITEMS] where ID_COMPROBANTE=@ID_COMPROBANTE and ID_USUARIO=@ID_USUARIO and ID_TD=@ID_TD", sqlc)
+                    SQLCmd.Parameters.AddWithValue("@ID_COMPROBANTE", GridViewCHEQUES.GetRowCellValue(INT_FILA, "ID"))
+                    SQLCmd.Parameters.AddWithValue("@ID_USUARIO", IDUsuarioActivo)
+                    SQLCmd.Parameters.AddWithValue("@ID_TD", IDTD)
+                    SQLCmd.ExecuteNonQuery()
+                Catch Err As Exception
+                    MessageBox.Show(Err.Message.ToString(), "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
             End If
         Next
 
