@@ -16,9 +16,9 @@ Public Class ConsultaComprobantes2
 
     Private Sub ConsultaComprobantes2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only CERRAR sets m_cancelar, so the title-bar close button and Alt+F4 are cancelled
-        ' here. The form closes only through F12 or the "(F12) Salir" button. KeyPreview is on, so
+        ' here; a user closes the form only through F12 or the "(F12) Salir" button. KeyPreview is on, so
         ' F12 reaches the form's KeyDown from any child control.
-        If Not m_cancelar Then e.Cancel = True
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
     Private Sub ConsultaComprobantes2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
@@ -297,7 +297,7 @@ Public Class ConsultaComprobantes2
         '--------------------------------------- FECHAS
         If Not txtDesde.Text = "" And Not txtHasta.Text = "" Then
 
-            SQL = SQL & " and FECHA_COMPROBANTE >= '" & txtDesde.Text & "' AND FECHA_COMPROBANTE <= '" & txtHasta.Text & "'"
+            SQL = SQL & " and FECHA_COMPROBANTE >= '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND FECHA_COMPROBANTE <= '" & FORMATO_FECHA(txtHasta.DateTime) & "'"
 
         End If
 
@@ -330,12 +330,12 @@ Public Class ConsultaComprobantes2
             Case "Compras"
                 SQL = SQL & " AND PROVEEDOR_B=1 AND REFERENCIA NOT LIKE 'MIP%'"
 
-                If Not GENERAR_CONSULTA_COMPROBANTES_LOCAL_CTACTE(SQL, Usuario) Then Debugger.Break()
+                If Not GENERAR_CONSULTA_COMPROBANTES_LOCAL_CTACTE(SQL, Usuario) AndAlso Debugger.IsAttached Then Debugger.Break()
 
             Case "Ventas"
                 SQL = SQL & " AND PROVEEDOR_B <> 1 AND REFERENCIA NOT LIKE 'MIC%'"
 
-                If Not GENERAR_CONSULTA_COMPROBANTES_LOCAL_CTACTE(SQL, Usuario) Then Debugger.Break()
+                If Not GENERAR_CONSULTA_COMPROBANTES_LOCAL_CTACTE(SQL, Usuario) AndAlso Debugger.IsAttached Then Debugger.Break()
 
         End Select
 
@@ -354,7 +354,7 @@ Public Class ConsultaComprobantes2
         '-----------------------------------------------------------------------------
         If Not txtDesde.Text = "" And Not txtHasta.Text = "" Then
 
-            SQL = SQL & "  and FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "'"
+            SQL = SQL & "  and FECHA >= '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND FECHA <= '" & FORMATO_FECHA(txtHasta.DateTime) & "'"
 
         End If
 
@@ -434,7 +434,7 @@ Public Class ConsultaComprobantes2
         'SERIE
         If Not txtLETRA.Text = "" Then
             ' The series letter is matched as a field between dashes anywhere in COMPROBANTE.
-            SQL = SQL & " and COMPROBANTE LIKE '%-" & txtLETRA.Text & "-%' "
+            SQL = SQL & " and COMPROBANTE LIKE '%-" & txtLETRA.Text.Replace("'", "''") & "-%' "
         End If
 
         'NRO.TALONARIO
@@ -569,10 +569,11 @@ Public Class ConsultaComprobantes2
 
     Public Function GENERAR_CONSULTA_COMPROBANTES_LOCAL_CTACTE(ByVal SQL As String, ByVal IdUsuario As String) As Boolean
 
+        Dim ConexionSQL As SqlClient.SqlConnection = Nothing
+
         Try
 
             '----------------------------------------------------------------------------------------
-            Dim ConexionSQL As SqlClient.SqlConnection
             ConexionSQL = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim ID_REF As String = ""
 
@@ -678,7 +679,7 @@ Public Class ConsultaComprobantes2
 
                     End Select
 
-                    If ID_REF = 4737 Then Debugger.Break()
+                    If ID_REF = "4737" AndAlso Debugger.IsAttached Then Debugger.Break()
 
                     'FORMATEO DE NUMEROS
                     If dr.Item("CONTROL").ToString.StartsWith("OP-X-") And dr.Item("REFERENCIA").ToString.StartsWith("ANP-X-") Then
@@ -711,7 +712,7 @@ Public Class ConsultaComprobantes2
                            "'" & dr.Item("NRO_SINIESTRO").ToString.Replace("'", "''") & "'," &
                            FLAG & ")"
 
-                    If Not EJECUTAR_SQL(SQL) Then Debugger.Break()
+                    If Not EJECUTAR_SQL(SQL) AndAlso Debugger.IsAttached Then Debugger.Break()
 
 
                 Loop
@@ -729,6 +730,8 @@ Public Class ConsultaComprobantes2
             Err.Clear()
             Return False
 
+        Finally
+            If ConexionSQL IsNot Nothing Then ConexionSQL.Dispose()
         End Try
 
     End Function
@@ -751,9 +754,9 @@ Public Class ConsultaComprobantes2
         ' This runs after the red rule, so FCE, NCE and NDE rows show Thistle even when annulled.
         ' The colour matches the legend LabelControl12 that Load shows.
         If USR_VariablesGlobalesProyecto.EsEmisorFCE Then
-            If View.GetRowCellDisplayText(e.RowHandle, "VALOR").ToString.Substring(0, 3) = "FCE" Or
-                View.GetRowCellDisplayText(e.RowHandle, "VALOR").ToString.Substring(0, 3) = "NCE" Or
-                    View.GetRowCellDisplayText(e.RowHandle, "VALOR").ToString.Substring(0, 3) = "NDE" Then
+            If View.GetRowCellDisplayText(e.RowHandle, "VALOR").ToString.StartsWith("FCE") Or
+                View.GetRowCellDisplayText(e.RowHandle, "VALOR").ToString.StartsWith("NCE") Or
+                    View.GetRowCellDisplayText(e.RowHandle, "VALOR").ToString.StartsWith("NDE") Then
                 e.Appearance.BackColor = Color.Thistle
                 e.Appearance.ForeColor = ColorTranslator.FromHtml("#000000")
             End If
