@@ -5,11 +5,11 @@ Public Class ConsultarCAE
     Dim m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Closing is cancelled unless CERRAR has set m_cancelar, so the title-bar close button does
-    ''' nothing. Only F12 or the Salir button close the form.
+    ''' A user's close is cancelled unless CERRAR has set m_cancelar, so the title-bar close button
+    ''' does nothing. Only F12 or the Salir button close the form for the user.
     ''' </summary>
     Private Sub ConsultarCAE_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not m_cancelar Then e.Cancel = True
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 
     ''' <summary>
@@ -122,12 +122,14 @@ Public Class ConsultarCAE
                         ProcessHelper.ManejarProcesoVELNEVEX()
 
 
-                        ' Waits on the UI thread until the helper writes a non-empty CAE key, and
+                        ' Waits on the UI thread until the helper writes a non-empty CAE key or
+                        ' the attempts run out, and
                         ' the form does not respond meanwhile. CAE is emptied just before the
                         ' request, so this wait cannot end with the previous answer.
                         While ProInI.GetString("FE", "CAE", "") = ""
                             Intentos = Intentos + 1
-
+                            If Intentos > 3000 Then MsgBox("No se recibió respuesta del servicio de facturación electrónica.") : Exit Sub
+                            System.Threading.Thread.Sleep(100)
                         End While
 
                         ' Only CAE is polled. The other FE keys are read after this pause.
@@ -180,7 +182,8 @@ Public Class ConsultarCAE
                                  ProInI.GetString("FE", "CMD6", "???") & vbCrLf & _
                                  ProInI.GetString("FE", "CMD7", "???") & vbCrLf & _
                                  ProInI.GetString("FE", "CMD8", "???") & vbCrLf)
-                    Catch
+                    Catch ex As Exception
+                        MsgBox(ex.Message)
                     End Try
                 Else
 
@@ -225,8 +228,9 @@ Public Class ConsultarCAE
                         ' CInt drops the zero padding, so "00000125" becomes "125". The edit masks
                         ' allow digits only. If the lookup throws, the notice is disposed.
                         VER_CMP_AFIP_INGRESADO(Concepto2, CInt(txtNroComprobante.Text).ToString, CInt(txtNroTalonario.Text))
-                    Catch
+                    Catch ex As Exception
                         AvisoFE.Dispose()
+                        MsgBox(ex.Message)
                     End Try
                 End If
 
@@ -366,11 +370,12 @@ Public Class ConsultarCAE
 
                                 ProcessHelper.ManejarProcesoVELNEVEX()
 
-                                ' Same wait as in the query branch. It ends only when CAE is
-                                ' non-empty, and CAE was emptied above.
+                                ' Same wait as in the query branch. It ends when CAE is
+                                ' non-empty or the attempts run out, and CAE was emptied above.
                                 While ProInI.GetString("FE", "CAE", "") = ""
                                     Intentos = Intentos + 1
-
+                                    If Intentos > 3000 Then MsgBox("No se recibió respuesta del servicio de facturación electrónica.") : Exit Sub
+                                    System.Threading.Thread.Sleep(100)
                                 End While
 
                                 System.Threading.Thread.Sleep(400)
@@ -432,15 +437,18 @@ Public Class ConsultarCAE
                                     ' "C.A.E. N° 123 - C.A.E. Vto. X". Single quotes in each value
                                     ' are doubled for the SQL literal.
                                     If Not USR_SQL.EJECUTAR_SQL("update [CP] set CAE='" & Replace(Numero_CAE, "'", "''") & "',FECHA_CAE='" & Replace(Vto_CAE, "'", "''") & "',STATUS_FE='" & Replace(Nota_Fiscal, "'", "''") & "',ERROR_FE='" & CAEESTADO & "' WHERE ID_CP=" & ID_CP) Then
-                                        Stop
+                                        MsgBox("Error al actualizar el ASIGNAR CAE")
+                                        Exit Sub
                                     End If
                                 Catch ex As Exception
                                     MsgBox("Error al actualizar el ASIGNAR CAE")
+                                    Exit Sub
                                 End Try
 
                                 XtraMessageBox.Show("El proceso se realizó correctamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                            Catch
+                            Catch ex As Exception
+                                MsgBox(ex.Message)
                             End Try
 
                         Else
