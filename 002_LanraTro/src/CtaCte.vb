@@ -16,11 +16,11 @@ Public Class CtaCte
   End Sub
 
   ''' <summary>
-  ''' Every close attempt is cancelled unless it comes through CERRAR, so the window's close box
-  ''' does nothing.
+  ''' Every close attempt made by the user is cancelled unless it comes through CERRAR, so the
+  ''' window's close box does nothing.
   ''' </summary>
   Private Sub CtaCte_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-    If m_cancelar Then
+    If m_cancelar OrElse e.CloseReason <> CloseReason.UserClosing Then
       Return
     End If
     e.Cancel = True
@@ -125,11 +125,11 @@ Public Class CtaCte
       Dim dtsSQL As New DataSet("consulta")
       Try
         Try
-          ' A failed open is written only to the console. The state check below then skips the
-          ' fill, and the grid stays empty with no message.
+          ' A failed open is reported. The state check below then skips the fill, and the grid
+          ' stays empty.
           cnnSQL.Open()
         Catch sql As Exception
-          Console.WriteLine(sql.Message)
+          PROCESAR_ERROR("CreateDataTable", Err.Number, sql.Message, True, False)
         End Try
         If cnnSQL.State = ConnectionState.Open Then
           Try
@@ -230,9 +230,9 @@ Public Class CtaCte
       If Me.GridViewCTACTE.FocusedRowHandle < 0 Then Exit Sub
 
       Dim sConcepto As String = .GetRowCellValue(GridViewCTACTE.FocusedRowHandle, "CONCEPTO")
-      ' Only REF_CTACTE2 is checked for DBNull. CONCEPTO and REF_CTACTE are assumed to be non-null
+      ' REF_CTACTE2 and REF_CTACTE are read as "" when null. CONCEPTO is assumed to be non-null
       ' here.
-      Dim sReferencia As String = .GetRowCellValue(GridViewCTACTE.FocusedRowHandle, "REF_CTACTE")
+      Dim sReferencia As String = Convert.ToString(.GetRowCellValue(GridViewCTACTE.FocusedRowHandle, "REF_CTACTE"))
 
       Dim sReferencia2 As String
       If IsDBNull(.GetRowCellValue(GridViewCTACTE.FocusedRowHandle, "REF_CTACTE2")) Then
@@ -249,7 +249,6 @@ Public Class CtaCte
         ' The dialogs receive no arguments. IdRegistroActual, ModoAddSimple and TipoMovimiento are
         ' set before each ShowDialog.
         IdRegistroActual = DEVOLUCION_PRIMARIA("CC", "REFERENCIA", "ID_CP", sReferencia, True)
-        Stop
         Exit Sub
       End If
 
@@ -541,7 +540,7 @@ Public Class CtaCte
 
   ''' <summary>
   ''' This is the only place that sets m_cancelar, which FormClosing requires before it lets the
-  ''' form close.
+  ''' user close the form.
   ''' </summary>
   Private Sub CERRAR()
     m_cancelar = True
@@ -553,15 +552,14 @@ Public Class CtaCte
   End Sub
 
   ''' <summary>
-  ''' Sums DEBE − HABER from row 0, stopping at the focused row or at the first row dated after
-  ''' Hasta, whichever comes first. The result is therefore correct only while the rows stay in date
-  ''' order and the focus is at or past the cut-off. For example, DEBE 1000, then HABER 400, then
-  ''' DEBE 200 give 800.
+  ''' Sums DEBE − HABER from row 0, stopping at the first row dated after Hasta. The result is
+  ''' therefore correct only while the rows stay in date order. For example, DEBE 1000, then HABER
+  ''' 400, then DEBE 200 give 800.
   ''' </summary>
   Private Function SALDO_INICIAL_DESDE_GRILLA(ByVal Hasta As String) As Double
     SALDO_INICIAL_DESDE_GRILLA = 0
 
-    For n = 0 To Me.GridViewCTACTE.FocusedRowHandle
+    For n = 0 To Me.GridViewCTACTE.RowCount - 1
       If (CDate(Me.GridViewCTACTE.GetRowCellDisplayText(n, "FECHA_COMPROBANTE").ToString) > CDate(Hasta)) Then Exit For
       SALDO_INICIAL_DESDE_GRILLA -= Me.GridViewCTACTE.GetRowCellDisplayText(n, "HABER").ToString
       SALDO_INICIAL_DESDE_GRILLA += Me.GridViewCTACTE.GetRowCellDisplayText(n, "DEBE").ToString
@@ -587,7 +585,7 @@ Public Class CtaCte
     Dim sID_USUARIO As String = DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", msUsuarioActivo, True)
     ' Every row in the report table carries ID_USUARIO. Clearing this user's earlier rows first
     ' keeps an earlier print from mixing into this one without touching other users' rows.
-    If Not EJECUTAR_SQL("Delete from [RPT CTACTE] where ID_USUARIO=" + sID_USUARIO) Then Stop
+    If Not EJECUTAR_SQL("Delete from [RPT CTACTE] where ID_USUARIO=" + sID_USUARIO) Then Exit Sub
 
     Dim Pos As Double
     Dim dDebe As Double = 0, dHaber As Double = 0
@@ -632,7 +630,7 @@ Public Class CtaCte
                       "'," + sID_USUARIO +
                       "," + PAGO_CONTADO_B.ToString + ")"
 
-          If Not EJECUTAR_SQL(sINSERT_SQL) Then Stop
+          If Not EJECUTAR_SQL(sINSERT_SQL) Then Exit Sub
         Next
     Else
         DEVOLUCION_DETALLE_ENTIDAD_CLIENTE(sNRO_CUIT)
@@ -664,7 +662,7 @@ Public Class CtaCte
                         "'," + sID_USUARIO +
                         "," + PAGO_CONTADO_B.ToString + ")"
 
-          If Not EJECUTAR_SQL(sINSERT_SQL) Then Stop
+          If Not EJECUTAR_SQL(sINSERT_SQL) Then Exit Sub
         Next
     End If
 
@@ -693,7 +691,7 @@ Public Class CtaCte
       .RPT_FiltroSQL = "{RPT_CTACTE.ID_USUARIO}=" & sID_USUARIO & " and " & sRango
       .RPT_ModoImpresion = 1
       .RPT_CopiasImpresion = 1
-      .RPT_Parametros = "ESPROVEEDOR=F&DETALLADO=V&EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=Resumen de Cuenta&SUBTITULO=(Fecha de pago desde el " & txtDesde.Text & " al " & txtHasta.Text & ")&SALDO_INICIAL=" & sRangoSaldoInicial & "&TOTAL_SALDO=" & Format(Pos + CDbl(sRangoSaldoInicial), "c2")
+      .RPT_Parametros = "ESPROVEEDOR=" & IIf(EsProveedor, "T", "F").ToString & "&DETALLADO=V&EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=Resumen de Cuenta&SUBTITULO=(Fecha de pago desde el " & txtDesde.Text & " al " & txtHasta.Text & ")&SALDO_INICIAL=" & sRangoSaldoInicial & "&TOTAL_SALDO=" & Format(Pos, "c2")
       .ShowDialog()
     End With
 
@@ -732,8 +730,8 @@ Public Class CtaCte
 
   ''' <summary>
   ''' Rows are hidden by these rules, in order. "-1" is never hidden. MIC and MIP references are
-  ''' always hidden. If a row with a null REF_CTACTE is reached before the count passes 1, every
-  ''' caller gets True. Otherwise a reference is hidden when it appears more than once in tbl, so
+  ''' always hidden. A reference is hidden when a row carrying it with a null REF_CTACTE is reached
+  ''' before the count passes 1. Otherwise a reference is hidden when it appears more than once in tbl, so
   ''' all copies of a duplicated REFERENCIA disappear, not just the extras.
   ''' </summary>
   Private Function EXISTE_REFERENCIA(ByVal Referencia As String) As Boolean
@@ -745,7 +743,7 @@ Public Class CtaCte
 
     Dim Repetir As Integer = 0
     For n = 0 To Me.tbl.Rows.Count - 1
-      If IsDBNull(Me.tbl.Rows(n)("REF_CTACTE")) Then
+      If IsDBNull(Me.tbl.Rows(n)("REF_CTACTE")) AndAlso Me.tbl.Rows(n).Item("REFERENCIA") = Referencia Then
         Return True
       End If
 
