@@ -15,7 +15,7 @@ Public Class CtaCteDetallada
     Dim Campos() As String
     Dim tbl As New DataTable("CtaCte")
     ''' <summary>
-    ''' Only CERRAR sets this, so the form closes only through F12 or the Salir button.
+    ''' Only CERRAR sets this, so the user closes the form only through F12 or the Salir button.
     ''' </summary>
     Dim m_cancelar As Boolean = False
 
@@ -24,10 +24,10 @@ Public Class CtaCteDetallada
     End Sub
 
     ''' <summary>
-    ''' Cancels every close that does not come through CERRAR, including the window's own close box.
+    ''' Cancels every user close that does not come through CERRAR, including the window's close box.
     ''' </summary>
     Private Sub CtaCteDetallada_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
@@ -106,7 +106,7 @@ Public Class CtaCteDetallada
         Dim strConcepto As String
 
         If dr(Campos(14)).ToString.StartsWith("F") Then
-            strConcepto = ""
+            strConcepto = dr(Campos(4)).ToString
         Else
             If dr(Campos(7)).ToString.StartsWith("FC") Or dr(Campos(7)).ToString.StartsWith("NC") Or dr(Campos(7)).ToString.StartsWith("ND") Then
                 strConcepto = dr(Campos(4)) & " [Contado]"
@@ -206,12 +206,12 @@ Public Class CtaCteDetallada
 
         Try
 
-            ' A failed open is only written to the console. The state check below then skips
-            ' loading, and the table comes back empty.
+            ' A failed open is reported. The state check below then skips loading, and the table
+            ' comes back empty.
             Try
                 objDBConnection.Open()
             Catch exp As Exception
-                Console.WriteLine(exp.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, exp.Message, True, False)
             End Try
 
             If objDBConnection.State = ConnectionState.Open Then
@@ -245,8 +245,8 @@ Public Class CtaCteDetallada
                             ' receipt number. If they are not numeric, CInt throws and the Catch
                             ' below reports it.
                             If Mid(drFila("REFERENCIA").ToString, 1, 3) = "RC-" AndAlso drFila("REFERENCIA") <> strReferenciaAnt Then
+                                Dim cn As New SqlConnection(CadenaConexionSQLWindows)
                                 Try
-                                    Dim cn As New SqlConnection(CadenaConexionSQLWindows)
                                     Dim cm As New SqlCommand
                                     cn.Open()
 
@@ -267,6 +267,8 @@ Public Class CtaCteDetallada
                                     PantallaPrincipal.Cursor = Cursors.Default
                                     PROCESAR_ERROR("INGRESAR_ANC_CTACTE", Err.Number, Err.Description, True, False)
                                     Err.Clear()
+                                Finally
+                                    cn.Dispose()
                                 End Try
                                 strReferenciaAnt = drFila("REFERENCIA")
                             End If
@@ -319,7 +321,7 @@ Public Class CtaCteDetallada
         If GridViewCTACTE.FocusedRowHandle < 0 Then Exit Sub
 
         sStr = "" & GridViewCTACTE.GetRowCellValue(GridViewCTACTE.FocusedRowHandle, "CONCEPTO")
-        Dim strReferencia As String = GridViewCTACTE.GetRowCellValue(GridViewCTACTE.FocusedRowHandle, "REF_CTACTE")
+        Dim strReferencia As String = Convert.ToString(GridViewCTACTE.GetRowCellValue(GridViewCTACTE.FocusedRowHandle, "REF_CTACTE"))
         Dim strReferencia2 As String
 
         If IsDBNull(GridViewCTACTE.GetRowCellValue(GridViewCTACTE.FocusedRowHandle, "REF_CTACTE2")) Then
@@ -335,7 +337,6 @@ Public Class CtaCteDetallada
             mbModoConsulta = True
             ModoAddSimple = False
             IdRegistroActual = DEVOLUCION_PRIMARIA("CC", "REFERENCIA", "ID_CP", strReferencia, True)
-            Stop
             Exit Sub
         End If
 
@@ -566,16 +567,16 @@ Public Class CtaCteDetallada
     End Sub
 
     ''' <summary>
-    ''' DEBE minus HABER from the first row up to the focused row, stopping at the first receipt
+    ''' DEBE minus HABER from the first row onwards, stopping at the first receipt
     ''' date after Hasta. This works only while rows stay ordered by receipt date. Example: DEBE 100
     ''' then HABER 40, both before Hasta, gives 60.
     ''' </summary>
     Private Function SALDO_INICIAL_DESDE_GRILLA(ByVal Hasta As String) As Double
         Dim dSaldo As Double = 0
 
-        For A = 0 To GridViewCTACTE.FocusedRowHandle
+        For A = 0 To GridViewCTACTE.RowCount - 1
 
-            If CDate(GridViewCTACTE.GetRowCellDisplayText(A, "FECHA_COMPROBANTE").ToString) > CDate(Hasta) Then
+            If GridViewCTACTE.GetRowCellDisplayText(A, "FECHA_COMPROBANTE").ToString <> "" AndAlso CDate(GridViewCTACTE.GetRowCellDisplayText(A, "FECHA_COMPROBANTE").ToString) > CDate(Hasta) Then
                 Exit For
             End If
 
@@ -612,7 +613,7 @@ Public Class CtaCteDetallada
         ' Clears only this user's earlier statement rows, so the report filter by ID_USUARIO sees
         ' only this run.
         If EJECUTAR_SQL("Delete from [RPT CTACTE] where ID_USUARIO=" & strUsuario) = False Then
-            Stop
+            Exit Sub
         End If
 
         Dim C As Integer
@@ -672,7 +673,7 @@ Public Class CtaCteDetallada
                     & strUsuario & "," & lCONTADO & ")"
 
                 If EJECUTAR_SQL(ssqlCO) = False Then
-                    Stop
+                    Exit Sub
                 End If
 
             Next
@@ -720,7 +721,7 @@ Public Class CtaCteDetallada
                     & strUsuario & "," & lCONTADO & ")"
 
                 If EJECUTAR_SQL(ssqlCO) = False Then
-                    Stop
+                    Exit Sub
                 End If
 
             Next
@@ -760,12 +761,12 @@ Public Class CtaCteDetallada
             .RPT_ModoImpresion = 1
             .RPT_CopiasImpresion = 1
 
-            ' TOTAL_SALDO adds the full-grid running balance to the opening balance, read back
-            ' from its currency text.
+            ' TOTAL_SALDO is the full-grid running balance, which already includes the movements
+            ' before Desde.
             .RPT_Parametros = strComboTipoCuenta & "&DETALLADO=V&EMPRESA=" & _
             msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & _
             "&TITULO=Resumen de Cuenta&SUBTITULO=(Fecha de pago desde el " & txtDesde.Text & " al " & txtHasta.Text & ")&SALDO_INICIAL=" & strSaldoInicial & _
-            "&TOTAL_SALDO=" & Format(dSaldo + CDbl(strSaldoInicial), "c2")
+            "&TOTAL_SALDO=" & Format(dSaldo, "c2")
 
             .ShowDialog()
 
