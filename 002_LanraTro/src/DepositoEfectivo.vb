@@ -50,7 +50,7 @@ Public Class DepositoEfectivo
         Else
             Me.Text = Me.Text + " - MODIFICACION"
             txtCantidad.Text = DEVOLUCION_PRIMARIA("RECIBOS-VALORES", "ID_RV", "COTIZACION", IdRegistroActual, False)
-            txtImporte.Text = DEVOLUCION_PRIMARIA("RECIBOS-VALORES", "ID_RV", "IMPORTE", IdRegistroActual, False)
+            txtImporte.Text = DEVOLUCION_PRIMARIA("DEPOSITO-ITEMS", "ID_RV", "IMPORTE", IdRegistroActual, False)
             ImporteOriginal = CDbl(txtImporte.Text)
 
             txtImporte.Select()
@@ -118,7 +118,11 @@ Public Class DepositoEfectivo
         txtSonSimbolo.Text = "Son $"
         ' Pads the words with dashes to 88 characters, e.g. a 10-character result gets 78 dashes.
         ' Longer text is not cut.
-        txtImporteLetras.Text = Numeros2Letras(CDbl(txtImporte.Text), "Pesos").PadRight(88, "-"c)
+        If IsNumeric(txtImporte.Text) Then
+            txtImporteLetras.Text = Numeros2Letras(CDbl(txtImporte.Text), "Pesos").PadRight(88, "-"c)
+        Else
+            txtImporteLetras.Text = String.Empty.PadRight(88, "-"c)
+        End If
     End Sub
 
     Private Sub ACTUALIZA_IMPORTE()
@@ -153,7 +157,7 @@ Public Class DepositoEfectivo
             End If
 
             ' The amount may not exceed the deposit's remaining balance; equal is accepted.
-            If CDbl(txtImporte.Text) > DepositoBancos.SALDO_DEPOSITO() Then
+            If CDbl(txtImporte.Text) > DepositoBancos.SALDO_DEPOSITO() + ImporteOriginal Then
                 If XtraMessageBox.Show("El importe ingresado es superior al saldo del depósito.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                     txtImporte.Select()
                     m_guardar = False
@@ -193,16 +197,20 @@ Public Class DepositoEfectivo
             End If
 
             ' ***** ESTO SE EJECUTA SIEMPRE ******
-            cn.Open()
-            comm = New SqlCommand(cadena, cn)
-            comm.Parameters.AddWithValue("@ID_TD", USR_VariablesGlobalesProyecto.IdTD)
-            comm.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE(txtImporte.Text))
-            comm.Parameters.AddWithValue("@ID_USUARIO", IdUsuarioActivo)
-            ' SqlClient accepts parameters the text never references, so the same four parameters
-            ' serve both the insert and the update.
-            comm.Parameters.AddWithValue("@ID_RV", IdRegistroActual)
-            Dim dr As SqlDataReader = comm.ExecuteReader() ' no devuelve filas (INSERT, DELETE, etc) SOLO EJECUTA
-            cn.Close()
+            Try
+                cn.Open()
+                comm = New SqlCommand(cadena, cn)
+                comm.Parameters.AddWithValue("@ID_TD", USR_VariablesGlobalesProyecto.IdTD)
+                comm.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE(txtImporte.Text))
+                comm.Parameters.AddWithValue("@ID_USUARIO", IdUsuarioActivo)
+                ' SqlClient accepts parameters the text never references, so the same four parameters
+                ' serve both the insert and the update.
+                comm.Parameters.AddWithValue("@ID_RV", IdRegistroActual)
+                Dim dr As SqlDataReader = comm.ExecuteReader() ' no devuelve filas (INSERT, DELETE, etc) SOLO EJECUTA
+                dr.Close()
+            Finally
+                cn.Close()
+            End Try
 
             Return True
 
