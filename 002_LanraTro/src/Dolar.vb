@@ -40,7 +40,7 @@ Public Class Dolar
 
             'INSERTO EL NUEVO VALOR DEL DOLAR
             If Not EJECUTAR_SQL("insert into [DOLAR] (FECHA,HORA,VALOR) values ('" & cdFecha & "','" & cdHora & "'," & _
-                                SIS_FuncionesGenerales.FORMATO_IMPORTE(cdValorDolar) & ")") Then Stop
+                                SIS_FuncionesGenerales.FORMATO_IMPORTE(cdValorDolar) & ")") Then Return False
 
 
             Return True
@@ -70,7 +70,7 @@ Public Class Dolar
                 End If
                 If m_guardar Then
                     If Not ACTUALIZAR_REGISTRO() Then
-                        XtraMessageBox.Show("Hubo errores al guardar el registro, comuníquese con el administrador.", "Validación", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Asterisk)
+                        XtraMessageBox.Show("Hubo errores al guardar el registro, comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                         ' Keeping the form open lets the user retry after a failed save.
                         e.Cancel = True
                     End If
