@@ -5,12 +5,12 @@ Public Class EnviarEmailComprobante
 
     Private m_cancelar As Boolean = False
     ''' <summary>
-    ''' The form refuses every close, including the title-bar X, unless CERRAR has set m_cancelar
-    ''' first.
+    ''' The form refuses every user close, including the title-bar X, unless CERRAR has set
+    ''' m_cancelar first.
     ''' </summary>
     Private Sub EnviarEmailComprobante_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If Not m_cancelar Then 'Si no se ha pulsado el boton Cerrar
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then 'Si no se ha pulsado el boton Cerrar
             e.Cancel = True
         End If
     End Sub
@@ -61,8 +61,9 @@ Public Class EnviarEmailComprobante
 
     Private Function ENVIAR_EMAILS() As Boolean
 
-        ' The send is blocked only when all four address fields are empty.
-        If txtContactosCliente.Text = "" And txtEmailCliente.Text = "" And txtEmailOtros.Text = "" And txtEmailOtros2.Text = "" Then
+        ' The send is blocked only when all four address fields are empty; the client fields count
+        ' only while the client option is checked.
+        If (Not CheckEditCliente.Checked Or (txtContactosCliente.Text = "" And txtEmailCliente.Text = "")) And txtEmailOtros.Text = "" And txtEmailOtros2.Text = "" Then
             XtraMessageBox.Show("Debe ingresar al menos una dirección de correo.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txtEmailOtros.Select()
             Return False
@@ -74,12 +75,22 @@ Public Class EnviarEmailComprobante
         Dim REFENTIDAD = DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,REF_ENTIDAD,ENTIDAD from [VISTA CP] where REFERENCIA='" & TextoSQL(g_REFERENCIA) & "'", "ENTIDAD")
         ' The code treats "..." from DEVOLUCION_PRIMARIA_SQL as no row; Exit Function then returns
         ' False.
-        If REFENTIDAD = "..." Then Exit Function
+        If REFENTIDAD = "..." Then
+            PantallaPrincipal.Cursor = Cursors.Default
+            Me.Cursor = Cursors.Default
+            XtraMessageBox.Show("No se encontró la entidad del comprobante.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Function
+        End If
         ' This is a two-step lookup: the entity code of the document, then that entity's full
         ' name, which goes into the PDF file name.
         REFENTIDAD = DEVOLUCION_PRIMARIA_SQL("Select ENTIDAD,ENTIDAD_COMPLETA from [VISTA ENTIDADES] where ENTIDAD='" & TextoSQL(REFENTIDAD) & "'", "ENTIDAD_COMPLETA")
 
-        If REFENTIDAD = "..." Then Exit Function
+        If REFENTIDAD = "..." Then
+            PantallaPrincipal.Cursor = Cursors.Default
+            Me.Cursor = Cursors.Default
+            XtraMessageBox.Show("No se encontró la entidad del comprobante.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Function
+        End If
         '
         'Si existe la FC.PDF
         Dim ArchivoPDF As String = PARAMETRO_SISTEMA("FEPPDF") & g_REFERENCIA & "-" & Replace(REFENTIDAD, "/", "") & ".pdf"
@@ -104,7 +115,7 @@ Public Class EnviarEmailComprobante
                 If txtContactosCliente.Text.Length > 6 Then
                     GV5_FEMAIL_RECEPTOR = txtContactosCliente.Text
                     arr = Split(GV5_FEMAIL_RECEPTOR, " > ")
-                    GV5_FEMAIL_RECEPTOR = arr(1)
+                    If arr.Length > 1 Then GV5_FEMAIL_RECEPTOR = arr(1) Else GV5_FEMAIL_RECEPTOR = ""
                 Else
                     GV5_FEMAIL_RECEPTOR = ""
                 End If
@@ -117,7 +128,7 @@ Public Class EnviarEmailComprobante
             emailTO3 = txtEmailOtros.Text
             emailTO4 = txtEmailOtros2.Text
 
-            EmailTO = txtEmailCliente.Text
+            If CheckEditCliente.Checked Then EmailTO = txtEmailCliente.Text Else EmailTO = ""
             emailCC1 = ""
             emailCC2 = ""
             '
@@ -125,6 +136,7 @@ Public Class EnviarEmailComprobante
             ' Only the invoice PDF is passed as an attachment, and both CC arguments are empty.
             If Not SendMailPresupuesto(USR_SQL.PARAMETRO_SISTEMA("SMTP_USR"), "Envío Comprobante Electrónico Taller " & USR_SQL.PARAMETRO_SISTEMA("TITULOEMPRESA"), txtAsunto.Text, txtMensaje.Text, GV5_FEMAIL_RECEPTOR, emailTO3, emailTO4, EmailTO, emailCC1, emailCC2, ArchivoPDF) Then
                 PantallaPrincipal.Cursor = Cursors.Default
+                Me.Cursor = Cursors.Default
                 ' A message box with only an OK button returns OK, so this branch always returns
                 ' False.
                 If XtraMessageBox.Show("Hubo errores al enviar el correo, inténtelo nuevamente o comuníquese con el administrador del sistema.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
@@ -147,10 +159,13 @@ Public Class EnviarEmailComprobante
         'CARGO Grilla LOOKUP clientes
         CreateDataTableENTIDADES(False)
         'ID DEL CLIENTE DEL COMPROBANTE-----------
-        GridLookUpEditCLIENTES.EditValue = DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,ID_ENTIDAD from [VISTA CP] where REFERENCIA='" & TextoSQL(g_REFERENCIA) & "'", "ID_ENTIDAD")
+        Dim IdEntidadCP As String = DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,ID_ENTIDAD from [VISTA CP] where REFERENCIA='" & TextoSQL(g_REFERENCIA) & "'", "ID_ENTIDAD")
+        If IdEntidadCP <> "..." Then
+            GridLookUpEditCLIENTES.EditValue = IdEntidadCP
 
-        ' CInt needs ID_ENTIDAD to be numeric.
-        CARGAR_CONTACTOS(CInt(GridLookUpEditCLIENTES.EditValue), txtContactosCliente)
+            ' CInt needs ID_ENTIDAD to be numeric.
+            CARGAR_CONTACTOS(CInt(GridLookUpEditCLIENTES.EditValue), txtContactosCliente)
+        End If
 
         txtAsunto.Text = "Adjunto Comprobante " & g_REFERENCIA & " - " & DEVOLUCION_PRIMARIA_SQL("Select PATENTE,REFERENCIA from [VISTA CP ADICIONALES] where REFERENCIA='" & TextoSQL(g_REFERENCIA) & "'", "PATENTE") & " - Nro. Siniestro:" & DEVOLUCION_PRIMARIA_SQL("Select NRO_SINIESTRO,REFERENCIA from [VISTA CP ADICIONALES] where REFERENCIA='" & TextoSQL(g_REFERENCIA) & "'", "NRO_SINIESTRO")
         ' Two CR+LF pairs leave a blank line before the closing.
@@ -232,8 +247,8 @@ Public Class EnviarEmailComprobante
 
     Private Sub CheckEditCliente_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckEditCliente.CheckedChanged
 
-        ' Unchecking only hides these fields. txtEmailCliente keeps its text, and ENVIAR_EMAILS
-        ' still reads it.
+        ' Unchecking only hides these fields. txtEmailCliente keeps its text, but ENVIAR_EMAILS
+        ' reads it only while the option is checked.
         If CheckEditCliente.Checked Then
             GridLookUpEditCLIENTES.Visible = True
             lblcntcliente.Visible = True
@@ -262,12 +277,13 @@ Public Class EnviarEmailComprobante
     'Cargar ComboBox Contactos por Entidad-------------------------------------------------------------------------------
     Private Function CARGAR_CONTACTOS(ByVal IdEntidad As Integer, ByVal LISTA As DevExpress.XtraEditors.ComboBoxEdit)
         Dim CANTIDAD As Double
+        Dim cn As SqlConnection = Nothing
         Try
             LISTA.Properties.Items.Clear()
 
             LISTA.Properties.Items.Add("Ninguno")
 
-            Dim cn As New SqlConnection(CadenaConexionSQLWindows)
+            cn = New SqlConnection(CadenaConexionSQLWindows)
             Dim cmm As New SqlCommand
             cn.Open()
             cmm = New SqlCommand("SELECT * from [ENTIDADES-CONTACTOS] WHERE ID_ENTIDAD=" & IdEntidad, cn)
@@ -279,6 +295,7 @@ Public Class EnviarEmailComprobante
             cn.Close()
             Return CANTIDAD
         Catch
+            If cn IsNot Nothing Then cn.Close()
             PROCESAR_ERROR("CARGAR_CONTACTOS", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return -1
