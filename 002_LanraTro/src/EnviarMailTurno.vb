@@ -4,11 +4,11 @@ Public Class EnviarMailTurno
    Dim m_cancelar As Boolean = False
 
    ''' <summary>
-   ''' Closing is blocked unless CERRAR has set m_cancelar first, so the title-bar close button does
-   ''' nothing and only F12 or Salir close the form.
+   ''' A user close is blocked unless CERRAR has set m_cancelar first, so the title-bar close button
+   ''' does nothing and only F12 or Salir close the form.
    ''' </summary>
    Private Sub EnviarMailTurno_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-      If Not m_cancelar Then
+      If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
          e.Cancel = True
       End If
    End Sub
@@ -112,10 +112,11 @@ Public Class EnviarMailTurno
       ' leading space, as " 09:30".
       Dim fecha As String = Mid(fechahora, 1, 10)
       Dim hora As String = Mid(fechahora, 11, 6)
-      ' Subject words are split on single spaces, so it must have at least five words; word 0 is
-      ' shown as the plate and words 3 and 4 follow it. A double space adds an empty entry and
-      ' shifts the indices.
+      ' Subject words are split on single spaces, and missing words up to the fifth show as empty;
+      ' word 0 is shown as the plate and words 3 and 4 follow it. A double space adds an empty
+      ' entry and shifts the indices.
       Dim Tema_Cita() As String = tema.Split(" "c)
+      If Tema_Cita.Length < 5 Then ReDim Preserve Tema_Cita(4)
       txtMensaje.Text = txtMensaje.Text & "Datos de la reserva : Patente " & Tema_Cita(0) & " " & vbNewLine & Tema_Cita(3) & " " & Tema_Cita(4) & vbNewLine & "Presupuesto: " & referencia & vbNewLine & vbNewLine
       txtMensaje.Text = txtMensaje.Text & "Fecha y Hora de Reserva: " & fecha & " -> " & hora & " Hs." & vbNewLine & vbNewLine & vbNewLine
 
