@@ -192,7 +192,7 @@ Partial Public Class EsquemaAuto
         Dim Funciones As New KRN_FuncionesGenerales.FuncionesGenerales
 
         Try
-            Dim connect As New System.Data.SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            Using connect As New System.Data.SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim comando As New SqlClient.SqlCommand
             Dim instruccion As String
             Dim resultado As SqlClient.SqlDataReader
@@ -324,13 +324,14 @@ Partial Public Class EsquemaAuto
             comando.Parameters.AddWithValue("@DESCRIPCION_ITEM", If(item(Indice), ""))
             resultado = comando.ExecuteReader()
             connect.Close()
+            End Using
 
             Funciones = Nothing
 
         Catch ex As Exception
-            ' Any failure in the lookups, the date call or the insert ends here, and nothing is
+            ' Any failure in the lookups, the date call or the insert ends here, and its message is
             ' shown to the user.
-            Stop
+            XtraMessageBox.Show(ex.Message)
         End Try
     End Sub
 
