@@ -187,10 +187,10 @@ Partial Public Class EsquemaAuto
         btnBajada2.Enabled = False
 
         If Not cancelar Then
-            Call BAJAR_ARTICULOS()
             txtEstado.Text = "Procesando items... (aguarde unos minutos)"
             txtEstado.Refresh()
             PantallaPrincipal.Cursor = Cursors.WaitCursor
+            Call BAJAR_ARTICULOS()
             PantallaPrincipal.Cursor = Cursors.Default
         End If
 
@@ -203,7 +203,7 @@ Partial Public Class EsquemaAuto
         ' added so far is not reported.
         If cancelar Then
             XtraMessageBox.Show("Actualización cancelada por el usuario.", "Información", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        Else
+        ElseIf Not ErrorBajada Then
             If ItemsNuevos = 0 Then
                 XtraMessageBox.Show("Actualización completada con éxito,  no se encontraron items nuevos en la web LanraTro.", "Información", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
@@ -219,17 +219,20 @@ Partial Public Class EsquemaAuto
         cancelar = True
     End Sub
 
+    Private ErrorBajada As Boolean
+
     Public Sub BAJAR_ARTICULOS()
         ItemsNuevos = 0
+        ErrorBajada = False
         ' The count runs as a separate query outside the Try, so a failure here is not handled by
         ' the MySqlException handler below. It sets the progress maximum. Because
         ' ProgressBar.Value cannot exceed Maximum, the reader must return no more rows than this
         ' count.
         Dim TotalRegistros As Integer = KRN_MySQLLanratro.CANTIDAD_REGISTROS_MYSQL_LANRATRO("Select COUNT(*) from `ITEMS`")
+        Dim ConexionContact As New MySqlConnection(KRN_MySQLLanratro.CadenaConexionMySQLLanraTro)
+        Dim readerContact As MySqlDataReader = Nothing
         Try
-            Dim ConexionContact As New MySqlConnection(KRN_MySQLLanratro.CadenaConexionMySQLLanraTro)
             Dim CommContact As New MySqlCommand
-            Dim readerContact As MySqlDataReader
             ConexionContact.Open()
             'tomo los items del lanratro para su insercion
             CommContact = New MySqlCommand("Select ID,TIPO,CODIGO,ARTICULO,DESCRIPCION from `ITEMS`", ConexionContact)
@@ -261,9 +264,9 @@ Partial Public Class EsquemaAuto
                 'traigo todos los items para su verificacion de existencia
                 While readerContact.Read And Not cancelar
                     ' A catalogue row counts as already present when an article exists whose code
-                    ' is TIPO trimmed, then "-X", then CODIGO, with single quotes doubled so they
+                    ' is TIPO trimmed, then "-X", then CODIGO trimmed, with single quotes doubled so they
                     ' stay inside the SQL literal. Rows found here are left untouched.
-                    If USR_SQL.CANTIDAD_REGISTROS("Select CODIGO from [ARTICULOS] where CODIGO='" & readerContact("TIPO").ToString.Trim.Replace("'", "''") & "-X" & readerContact("CODIGO").ToString.Replace("'", "''") & "'") > 0 Then
+                    If USR_SQL.CANTIDAD_REGISTROS("Select CODIGO from [ARTICULOS] where CODIGO='" & readerContact("TIPO").ToString.Trim.Replace("'", "''") & "-X" & readerContact("CODIGO").ToString.Trim.Replace("'", "''") & "'") > 0 Then
                         Try
                         Catch exip As Exception
                             Throw New Exception("Update error :" & exip.ToString)
@@ -363,6 +366,7 @@ Partial Public Class EsquemaAuto
                             InsertSql = InsertSql & "0"
                             InsertSql = InsertSql & ")"
                             ConexionIns.Open()
+                            Try
                             CmdIns = New SqlClient.SqlCommand(InsertSql, ConexionIns)
                             ' This key must match the one tested above, for example TIPO "P" and
                             ' CODIGO "12" give "P-X12". If the two formats drift apart, every run
@@ -373,12 +377,14 @@ Partial Public Class EsquemaAuto
                             CmdIns.Parameters.AddWithValue("@ARTICULO", readerContact("TIPO").ToString.Trim & "-" & readerContact("ARTICULO").ToString.Trim)
                             CmdIns.Parameters.AddWithValue("@DESCRIPCION", readerContact("DESCRIPCION").ToString.Trim)
                             readerIns = CmdIns.ExecuteReader()
-                            ConexionIns.Close()
+                            Finally
+                                ConexionIns.Close()
+                            End Try
                             ' An item is counted only after its insert completes. A row whose
                             ' insert throws is not counted, and the loop moves on to the next row.
                             ItemsNuevos += 1
                         Catch exip As Exception
-                            System.Diagnostics.Debugger.Break()
+                            If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
                         End Try
 
                     End If
@@ -403,8 +409,12 @@ Partial Public Class EsquemaAuto
             ProgressBar1.Visible = False
             MessageBox.Show("Error " & exmy.Number & " has occurred: " & exmy.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Err.Clear()
+            ErrorBajada = True
             txtEstado.Text = "..."
             btnBajada2.Enabled = True
+        Finally
+            If readerContact IsNot Nothing Then readerContact.Close()
+            ConexionContact.Close()
         End Try
 
     End Sub
