@@ -51,7 +51,7 @@ Partial Public Class EsquemaAuto
                 ' deleted, and flow continues below without inserting.
                 If CANTIDAD_REGISTROS("Select ID_PAQ,ID_ARTICULO from [PAQ ITEMS] WHERE ID_PAQ=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado) = 1 Then
                     If Not EJECUTAR_SQL("Delete from [PAQ ITEMS] where ID_PAQ=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado) Then
-                        Stop
+                        XtraMessageBox.Show("Hubo error al intentar eliminar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
                     Exit Sub
@@ -59,7 +59,7 @@ Partial Public Class EsquemaAuto
             Else
                 If CANTIDAD_REGISTROS("Select ID_PRE,ID_ARTICULO from [PRE ITEMS] WHERE ID_PRE=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado) = 1 Then
                     If Not EJECUTAR_SQL("Delete from [PRE ITEMS] where ID_PRE=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado) Then
-                        Stop
+                        XtraMessageBox.Show("Hubo error al intentar eliminar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
                     Exit Sub
@@ -92,12 +92,12 @@ Partial Public Class EsquemaAuto
                         ' PORC_IVA is always 21, while IVA and TOTAL are stored as 0. item(Indice)
                         ' supplies the description.
                         If Not EJECUTAR_SQL("insert into [PAQ ITEMS] (ID_PAQ,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(item(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")") Then
-                            Stop
+                            XtraMessageBox.Show("Hubo error al intentar agregar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             Exit Sub
                         End If
                     Else
                         If Not EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(item(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")") Then
-                            Stop
+                            XtraMessageBox.Show("Hubo error al intentar agregar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         End If
                     End If
                 Catch ex As Exception
