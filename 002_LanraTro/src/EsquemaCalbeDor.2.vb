@@ -100,8 +100,9 @@ Partial Public Class EsquemaCalbeDor
 
         ' A new tooltip is built on every hover, so it reflects the current check state and image
         ' index.
+        Dim oldTip As SuperToolTip = ch.SuperTip
         ch.SuperTip = superTip
-        superTip.Dispose()
+        If oldTip IsNot Nothing Then oldTip.Dispose()
     End Sub
 
     Private Sub myEditValueChangedHandler(ByVal sender As Object, ByVal e As System.EventArgs)
