@@ -110,14 +110,17 @@ Partial Public Class EsquemaCalbeDor
             Item = Item & DEVOLUCION_PRIMARIA("CCC", "CCC", "ID_CCC", "N/A", True)
             Item = Item & ")"
             Cnxx.Open()
-            cmx = New SqlCommand(Item, Cnxx)
-            rdx = cmx.ExecuteReader
-            Cnxx.Close()
+            Try
+                cmx = New SqlCommand(Item, Cnxx)
+                rdx = cmx.ExecuteReader
+            Finally
+                Cnxx.Close()
+            End Try
             FG = Nothing
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            Debugger.Break()
+            If Debugger.IsAttached Then Debugger.Break()
         End Try
 
 
@@ -159,7 +162,7 @@ Partial Public Class EsquemaCalbeDor
 
                     If Not EJECUTAR_SQL(Instrucc) Then
 
-                        Debugger.Break()
+                        If Debugger.IsAttached Then Debugger.Break()
                         Exit Sub
 
                     End If
@@ -170,7 +173,7 @@ Partial Public Class EsquemaCalbeDor
 
                     If Not EJECUTAR_SQL(Instrucc) Then
 
-                        Debugger.Break()
+                        If Debugger.IsAttached Then Debugger.Break()
 
                     End If
 
@@ -243,7 +246,7 @@ Partial Public Class EsquemaCalbeDor
                             ENVIA_ITEM_A_PRESUPUESTO(SE, SE.Tag)
 
                         Case "6" 'TERMINADO
-                            Debugger.Break()
+                            If Debugger.IsAttached Then Debugger.Break()
 
                         Case "1", "3" 'OK - X
                             Daño = "N/A"
