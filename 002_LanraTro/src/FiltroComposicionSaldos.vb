@@ -83,6 +83,11 @@ Public Class FiltroComposicionSaldos
         If RadioGroupENTIDAD.SelectedIndex = 0 Then
             Subtitulo = Subtitulo & "Todas las entidades ;"
         Else
+            If String.IsNullOrEmpty(Convert.ToString(GridLookUpEditENTIDAD.EditValue)) Then
+                XtraMessageBox.Show("Seleccione una entidad.")
+                GridLookUpEditENTIDAD.Select()
+                Exit Sub
+            End If
             Subtitulo = Subtitulo & "Entidad: " & USR_SQL.DEVOLUCION_PRIMARIA("VISTA ENTIDADES", "ENTIDAD_COMPLETA", "ENTIDAD", GridLookUpEditENTIDAD.Text, True) & " ;"
 
             ' EditValue is appended unquoted, so ID_ENTIDAD must be numeric for the Crystal
