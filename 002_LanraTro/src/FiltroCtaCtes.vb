@@ -117,7 +117,7 @@ Public Class FiltroCtaCtes
         Dim msUsuario As String = DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", msUsuarioActivo, True)
         ' Rows are kept per user, so only this user's previous rows are cleared, and the report
         ' filters on the same ID_USUARIO.
-        If EJECUTAR_SQL("Delete from [RPT CTACTE] where ID_USUARIO=" & msUsuario) = False Then Stop
+        If EJECUTAR_SQL("Delete from [RPT CTACTE] where ID_USUARIO=" & msUsuario) = False Then Exit Function
         Dim msEntidad As String = CStr(GridLookUpEditENTIDAD.EditValue)
         Dim lectordar As SqlDataReader
         Dim lectordar2 As SqlDataReader
@@ -220,12 +220,14 @@ Public Class FiltroCtaCtes
                     & "'" & FORMATO_FECHA(lectordar("FECHA_COMPROBANTE").ToString) & "','" & FORMATO_FECHA(lectordar("FECHA_VENCIMIENTO").ToString) & "','" & Replace(lectordar("REF_CTACTE").ToString, "'", "''") & "','" & sLeyenda & Replace(lectordar("CONCEPTO").ToString, "'", "''") & "'," _
                     & FORMATO_IMPORTE(lectordar("DEBE").ToString) & "," & FORMATO_IMPORTE(lectordar("HABER").ToString) & "," & FORMATO_IMPORTE(CStr(dAcumulador)) & ",'" _
                     & Replace(mEntidad.NombreEntidad, "'", "''") & "','" & Replace(mEntidad.Direccion, "'", "''") & "','" & Replace(mEntidad.Localidad, "'", "''") & "','" & Replace(mEntidad.CatIva, "'", "''") & "','" & Replace(mEntidad.Cuit, "'", "''") & "'," & msUsuario & "," & FORMATO_IMPORTE(CStr(dSaldoInicial)) & "," & FORMATO_IMPORTE(CStr(dSaldoInicial2)) & "," & Contador & ")"
-                    If EJECUTAR_SQL(msSQL) = False Then Stop
+                    If EJECUTAR_SQL(msSQL) = False Then Throw New Exception("No se pudo grabar el reporte.")
                 End While
                 cn.Close()
             Catch ex As Exception
                 PROCESAR_ERROR("PROCESAR_CTACTES", Err.Number, Err.Description, True, False)
                 Err.Clear()
+                cn.Dispose()
+                cn2.Dispose()
                 Return False
             End Try
         End While
@@ -264,9 +266,9 @@ Public Class FiltroCtaCtes
             ' The two branches differ only in DETALLADO: F for the summary, V for the detailed
             ' report.
             If Me.RadioGroupDETALLE.SelectedIndex = 0 Then
-                .RPT_Parametros = "ESPROVEEDOR=" & "F" & "&DETALLADO=" & "F" & "&EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=" & "Resumen de Cuenta" & "&SUBTITULO=" & "(Fecha de pago desde el " & txtDesde.Text & " al " & txtHasta.Text & ")" & "&SALDO_INICIAL=" & CStr(dSaldoInicial) & "&TOTAL_SALDO=" & DEVOLVER_SALDO_INICIAL(msEntidad, CStr(DateAdd(DateInterval.Day, 0, CDate(txtHasta.Text)))).ToString("C2")
+                .RPT_Parametros = "ESPROVEEDOR=" & IIf(EsProveedor, "V", "F").ToString & "&DETALLADO=" & "F" & "&EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=" & "Resumen de Cuenta" & "&SUBTITULO=" & "(Fecha de pago desde el " & txtDesde.Text & " al " & txtHasta.Text & ")" & "&SALDO_INICIAL=" & CStr(dSaldoInicial) & "&TOTAL_SALDO=" & DEVOLVER_SALDO_INICIAL(msEntidad, CStr(DateAdd(DateInterval.Day, 0, CDate(txtHasta.Text)))).ToString("C2")
             Else
-                .RPT_Parametros = "ESPROVEEDOR=" & "F" & "&DETALLADO=" & "V" & "&EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=" & "Resumen de Cuenta" & "&SUBTITULO=" & "(Fecha de pago desde el " & txtDesde.Text & " al " & txtHasta.Text & ")" & "&SALDO_INICIAL=" & CStr(dSaldoInicial) & "&TOTAL_SALDO=" & DEVOLVER_SALDO_INICIAL(msEntidad, CStr(DateAdd(DateInterval.Day, 0, CDate(txtHasta.Text)))).ToString("C2")
+                .RPT_Parametros = "ESPROVEEDOR=" & IIf(EsProveedor, "V", "F").ToString & "&DETALLADO=" & "V" & "&EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=" & "Resumen de Cuenta" & "&SUBTITULO=" & "(Fecha de pago desde el " & txtDesde.Text & " al " & txtHasta.Text & ")" & "&SALDO_INICIAL=" & CStr(dSaldoInicial) & "&TOTAL_SALDO=" & DEVOLVER_SALDO_INICIAL(msEntidad, CStr(DateAdd(DateInterval.Day, 0, CDate(txtHasta.Text)))).ToString("C2")
             End If
             .ShowDialog()
         End With
