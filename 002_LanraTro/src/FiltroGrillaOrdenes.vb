@@ -20,7 +20,7 @@ Public Class FiltroGrillaOrdenes
         If txtHasta.Text = "" Then txtHasta.DateTime = FuncGenerales.DEVOLVER_FECHA_SERVER(False)
 
         ' A reversed range stops here, so the previous query and title stay as they were.
-        If CDate(txtDesde.Text) > CDate(txtHasta.Text) Then
+        If Me.RadioGroupFECHAS.SelectedIndex <> 3 AndAlso CDate(txtDesde.Text) > CDate(txtHasta.Text) Then
             If DevExpress.XtraEditors.XtraMessageBox.Show("La fecha inicial no puede ser superior a la final.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
                 txtDesde.Focus()
                 Exit Sub
@@ -68,15 +68,15 @@ Public Class FiltroGrillaOrdenes
         Select Case Me.RadioGroupFECHAS.SelectedIndex
             Case 0
                 TituloVentana += ",(Alta desde " & txtDesde.Text & " hasta " & txtHasta.Text & " )"
-                ' Both bounds are inclusive, and the dates go into the query as the editor's
-                ' display text.
-                VistaSQL += " AND (FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "') "
+                ' Both bounds are inclusive, and the dates go into the query as yyyyMMdd,
+                ' independent of the client's regional format.
+                VistaSQL += " AND (FECHA >= '" & txtDesde.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FECHA <= '" & txtHasta.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "') "
             Case 1
                 TituloVentana += ",(Entrega desde " & txtDesde.Text & " hasta " & txtHasta.Text & " )"
-                VistaSQL += " AND (FECHA_ENTREGA >= '" & txtDesde.Text & "' AND FECHA_ENTREGA <= '" & txtHasta.Text & "') "
+                VistaSQL += " AND (FECHA_ENTREGA >= '" & txtDesde.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FECHA_ENTREGA <= '" & txtHasta.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "') "
             Case 2
                 TituloVentana += ",(Vencimiento desde " & txtDesde.Text & " hasta " & txtHasta.Text & " )"
-                VistaSQL += " AND (FECHA_VENC >= '" & txtDesde.Text & "' AND FECHA_VENC <= '" & txtHasta.Text & "') "
+                VistaSQL += " AND (FECHA_VENC >= '" & txtDesde.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FECHA_VENC <= '" & txtHasta.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "') "
             ' "Ninguna" adds no date condition, even though the date boxes were filled above.
             Case 3
         End Select
