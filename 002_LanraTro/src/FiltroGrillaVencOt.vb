@@ -21,7 +21,7 @@ Public Class FiltroGrillaVencOt
             Case 2
                 TituloVentana = "Ordenes (Sólo Vencidas)"
                 VistaSQL = VistaSQL & " AND FECHA_VENC < '" & FORMATO_FECHA(SubFUNC.DEVOLVER_FECHA_SERVER(False)) & "'"
-            Case 3
+            Case Else
                 TituloVentana = "Ordenes (Las de Hoy, Pendientes y Vencidas)"
         End Select
         btnBUSCAR_Click(Nothing, Nothing)
@@ -34,8 +34,8 @@ Public Class FiltroGrillaVencOt
 
     Private Sub FiltroVencOt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' If no option is selected, no Case matches, so no date filter is added and TituloVentana
-        ' keeps its previous value.
+        ' If no option is selected, Case Else applies, so no date filter is added and TituloVentana
+        ' shows the title for all orders.
         ARMAR_CONSULTA()
 
     End Sub
