@@ -76,14 +76,14 @@ Public Class FrmItem
 
     Public Function IndexControl() As Integer
         Try
-            IndexControl = CInt(mFormStruct.mlIndex)
+            IndexControl = mFormStruct.miIndexControl
         Catch
         End Try
     End Function
 
     Public Sub IndexControl(ByVal sNewValue As Integer)
         Try
-            mFormStruct.mlIndex = sNewValue
+            mFormStruct.miIndexControl = sNewValue
         Catch
         End Try
     End Sub
