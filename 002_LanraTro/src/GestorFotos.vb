@@ -50,8 +50,6 @@ Public Class GestorFotos
 
     Private Sub ClearGalleryAndImages()
 
-        GalleryControl1.Gallery.Groups.Clear()
-
         Dim Group As GalleryItemGroup
         Dim Item As GalleryItem
 
@@ -59,15 +57,17 @@ Public Class GestorFotos
             If Group.CaptionControl IsNot Nothing Then
                 Group.CaptionControl.Dispose()
                 Group.CaptionControl = Nothing
-                For Each Item In Group.Items
-                    If Item.Image IsNot Nothing Then
-                        Item.Image.Dispose()
-                        Item.Image = Nothing
-                    End If
-                Next
             End If
+            For Each Item In Group.Items
+                If Item.Image IsNot Nothing Then
+                    Item.Image.Dispose()
+                    Item.Image = Nothing
+                End If
+            Next
 
         Next
+
+        GalleryControl1.Gallery.Groups.Clear()
 
     End Sub
 
@@ -336,7 +336,8 @@ Public Class GestorFotos
 
     Private Sub ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.Ribbon.GalleryItemClickEventArgs) Handles GalleryControl1.Gallery.ItemClick
 
-        ' This throws if the item has no image, because Tag is only set when the file loaded.
+        ' Items with no image are skipped, because Tag is only set when the file loaded.
+        If e.Item.Image Is Nothing Then Exit Sub
         ArchivoSeleccionado = e.Item.Image.Tag.ToString
 
         ArchivoFotoPreSeleccionado = ArchivoSeleccionado
@@ -455,6 +456,9 @@ Public Class GestorFotos
 
                     MsgBox(Err.Description)
                     Err.Clear()
+                    BOTONERA.Properties.Buttons(0).Enabled = True
+                    Cursor = (Cursors.Default)
+                    CARGAR_FOTOS()
 
                 End Try
 
@@ -485,12 +489,11 @@ Public Class GestorFotos
     Private Function AsignarImagenItem(ByVal P As Image, ByVal PathArchivo As String) As Image
         Try
 
-            Dim W As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, FileAccess.Read)
-
-            P = System.Drawing.Image.FromStream(W)
-
-            W.Close()
-            W.Dispose()
+            Using W As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, FileAccess.Read)
+                Using Original As Image = System.Drawing.Image.FromStream(W)
+                    P = New Bitmap(Original)
+                End Using
+            End Using
 
             Return P
 
