@@ -29,10 +29,11 @@ Public Class Grafico
     End Sub
 
     Function PAÑOS_POR_PINTOR() As Boolean
+        Dim oCnn As SqlConnection = Nothing
         Try
             'ABRIMOS LA CONEXION
             Dim series As New Series("Series 2", CType(43, ViewType))
-            Dim oCnn As New SqlConnection(CadenaConexionSQLWindows)
+            oCnn = New SqlConnection(CadenaConexionSQLWindows)
             Dim Command As New SqlCommand
             oCnn.Open()
 
@@ -70,6 +71,7 @@ Public Class Grafico
             ' The error is reported and False is returned so that Load hides the chart.
             PROCESAR_ERROR("PAÑOS_POR_PINTOR", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If oCnn IsNot Nothing Then oCnn.Dispose()
             Return False
         End Try
 
@@ -77,17 +79,18 @@ Public Class Grafico
 
 
     Function DIAS_TALTEDEX_POR_PINTOR() As Boolean
+        Dim oCnn As SqlConnection = Nothing
         Try
             'ABRIMOS LA CONEXION
             Dim series As New Series("Series 2", CType(43, ViewType))
-            Dim oCnn As New SqlConnection(CadenaConexionSQLWindows)
+            oCnn = New SqlConnection(CadenaConexionSQLWindows)
             Dim Command As New SqlCommand
             oCnn.Open()
 
             Dim dr As SqlDataReader
-            ' COUNT gives the number of orders, not the total days: orders with 2, 5 and 1 days
-            ' count as 3, not 8.
-            Command = New SqlCommand("select CHAPISTA,COUNT (DIAS_TALTEDEX) AS DIAS from [VISTA OT] where FECHA >=@Desde" _
+            ' SUM gives the total days of the orders: orders with 2, 5 and 1 days
+            ' add up to 8.
+            Command = New SqlCommand("select CHAPISTA,ISNULL(SUM (DIAS_TALTEDEX),0) AS DIAS from [VISTA OT] where FECHA >=@Desde" _
                                      & " and FECHA <=@Hasta GROUP BY CHAPISTA order by CHAPISTA", oCnn)
             Command.Parameters.AddWithValue("@Desde", DesdeEstadistico)
             Command.Parameters.AddWithValue("@Hasta", HastaEstadistico)
@@ -114,6 +117,7 @@ Public Class Grafico
         Catch
             PROCESAR_ERROR("DIAS_TALTEDEX_POR_PINTOR", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If oCnn IsNot Nothing Then oCnn.Dispose()
             Return False
         End Try
 
