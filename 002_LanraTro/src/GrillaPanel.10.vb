@@ -25,8 +25,9 @@ Partial Public Class GrillaPanel
 
                 Dim Value As String
                 ' The display text must parse as a number in the current culture; an empty cell
-                ' makes CDbl throw.
+                ' keeps its default look.
                 Value = View.GetRowCellDisplayText(e.RowHandle, View.Columns("EXISTENCIA_REAL"))
+                If String.IsNullOrEmpty(Value) Then Exit Sub
 
                 Dim V As Double
                 V = CDbl(Value)
@@ -144,15 +145,19 @@ Partial Public Class GrillaPanel
                 ' RGB is read as a packed 32-bit ARGB value, so the alpha byte must be set.
                 ' &HFF0000 (16711680) paints fully transparent, and -65536 (&HFFFF0000) paints
                 ' opaque red.
-                Dim v As String = CStr(View.GetRowCellValue(e.RowHandle, View.Columns("RGB")))
-                e.Appearance.BackColor = Color.FromArgb(CInt(v))
-                e.Appearance.BackColor2 = Color.FromArgb(CInt(v))
+                Dim v As String = Convert.ToString(View.GetRowCellValue(e.RowHandle, View.Columns("RGB")))
+                If v <> "" Then
+                    e.Appearance.BackColor = Color.FromArgb(CInt(v))
+                    e.Appearance.BackColor2 = Color.FromArgb(CInt(v))
+                End If
 
 
-                Dim ColorTexto As String = CStr(View.GetRowCellValue(e.RowHandle, View.Columns("TXTBN")))
+                Dim ColorTexto As String = Convert.ToString(View.GetRowCellValue(e.RowHandle, View.Columns("TXTBN")))
 
                 ' Only exactly 0 gives black text; any other number gives white.
-                If CDbl(ColorTexto) = 0 Then
+                If ColorTexto = "" Then
+                    ' No text colour stored; keep the default.
+                ElseIf CDbl(ColorTexto) = 0 Then
                     e.Appearance.ForeColor = Color.Black
                 Else
                     e.Appearance.ForeColor = Color.White
@@ -169,7 +174,7 @@ Partial Public Class GrillaPanel
                 Value = View.GetRowCellDisplayText(e.RowHandle, View.Columns("FECHA_VENC"))
 
                 Dim OT_B As String
-                OT_B = CStr(View.GetRowCellValue(e.RowHandle, View.Columns("OT_B")))
+                OT_B = Convert.ToString(View.GetRowCellValue(e.RowHandle, View.Columns("OT_B")))
 
                 If Not IsNothing(OT_B) Then
 
