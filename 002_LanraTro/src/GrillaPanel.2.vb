@@ -201,7 +201,7 @@ Partial Public Class GrillaPanel
                     FRM_Seg = Nothing
                     'fin: seg.
 
-                Case "Proformas"
+                Case "PROFORMAS"
                     FiltroGrillaProformas.Close()
                     FiltroGrillaProformas.Dispose()
                     'fin: proformas
