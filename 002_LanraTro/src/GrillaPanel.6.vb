@@ -97,7 +97,7 @@ Partial Public Class GrillaPanel
                                 ' KARDEX_B counts as true if its text is "True" or "Verdadero".
                                 ' Any other text, including an empty DBNull, opens the
                                 ' non-inventory dialog.
-                                If GridView1.GetDataRow(GridView1.FocusedRowHandle)("KARDEX_B").ToString = "True" Or GridView1.GetDataRow(GridView1.FocusedRowHandle)("KARDEX_B").ToString = "Verdadero" Then
+                                If GridView1.FocusedRowHandle >= 0 AndAlso (GridView1.GetDataRow(GridView1.FocusedRowHandle)("KARDEX_B").ToString = "True" Or GridView1.GetDataRow(GridView1.FocusedRowHandle)("KARDEX_B").ToString = "Verdadero") Then
                                     My.Forms.AbmItemsInventario.ShowDialog() : My.Forms.AbmItemsInventario.Dispose()
                                 Else
                                     My.Forms.AbmItemsNoInventario.ShowDialog() : My.Forms.AbmItemsNoInventario.Dispose()
@@ -134,7 +134,9 @@ Partial Public Class GrillaPanel
                 My.Forms.Proformas.Dispose()
             Case "Inspecciones"
                 'Desde Inspecciones
-                KRN_Seguimientos.msRefSeg = GridView1.GetDataRow(GridView1.FocusedRowHandle)("ID_INS").ToString
+                If GridView1.FocusedRowHandle >= 0 Then
+                    KRN_Seguimientos.msRefSeg = GridView1.GetDataRow(GridView1.FocusedRowHandle)("ID_INS").ToString
+                End If
                 My.Forms.Inspecciones.ShowDialog()
                 My.Forms.Inspecciones.Dispose()
             Case "EP"
