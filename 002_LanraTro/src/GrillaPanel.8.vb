@@ -112,9 +112,8 @@ Partial Public Class GrillaPanel
                         BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual)
                         Exit Sub
                     Else
-                        ' Both answers release the lock taken above. The referential check and the
-                        ' deletes below run with no lock held.
-                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual)
+                        ' The lock taken above is held through the referential check and the
+                        ' deletes below, and released once they finish.
 
                         ' When the check fails nothing is deleted. Only a critical error is shown
                         ' on the Campos(1) column.
@@ -142,6 +141,7 @@ Partial Public Class GrillaPanel
                                 ' deletion before anything has been removed.
                                 If ESTADO <> "..." Then
                                     DevExpress.XtraEditors.XtraMessageBox.Show("El presupuesto en cuestión posee comprobantes asociados, no se puede eliminar dicho presupuesto.", "Eliminación", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual)
                                     Exit Sub
                                 Else
                                     Dim REFERENCIA_BORRADA As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,REFERENCIA from [PRE] where ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "REFERENCIA")
@@ -253,12 +253,15 @@ Partial Public Class GrillaPanel
 
                             'VARIABLE GLOBAL NOMBRE TABLA
                             If NombreTablaGrillaPanel = "Pre" Then NombreTablaGrillaPanel = "Presupuestos"
+                            If NombreTablaGrillaPanel = "Vehiculos" Then NombreTablaGrillaPanel = "Vehículos"
                             If NombreTablaGrillaPanel = "TARJETAS CREDITO" Then NombreTablaGrillaPanel = "Tarjetas de Crédito"
                             If NombreTablaGrillaPanel = "PAQ" Then NombreTablaGrillaPanel = "Paquetes"
                             If NombreTablaGrillaPanel = "ESTADOS PRE" Then NombreTablaGrillaPanel = "EP"
                             If NombreTablaGrillaPanel = "DEPOSITOS" Then NombreTablaGrillaPanel = "Depósitos"
 
                         End If
+
+                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual)
 
                         ' This runs after any confirmed deletion attempt, including one stopped by
                         ' the referential check.
