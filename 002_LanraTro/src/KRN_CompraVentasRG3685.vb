@@ -92,6 +92,7 @@ Module KRN_CompraVentasRG3685
             System.IO.Directory.CreateDirectory(PathPRG + "AFIP\" + AñoPeriodo + MASCARA_CEROS(MesPeriodo, 2))
         End If
 
+        Dim Conex As SqlClient.SqlConnection = Nothing
         Try
             ''CABEZERA
             fic = PathPRG + "AFIP\" + AñoPeriodo + MASCARA_CEROS(MesPeriodo, 2) + "\REGINFO_CV_CABECERA_" + AñoPeriodo + MASCARA_CEROS(MesPeriodo, 2) + ".TXT"
@@ -109,7 +110,6 @@ Module KRN_CompraVentasRG3685
             System.IO.File.Delete(fic)
             System.Threading.Thread.Sleep(500)
 
-            Dim Conex As SqlClient.SqlConnection
             Dim Comando As SqlClient.SqlCommand
             Dim Lector As SqlClient.SqlDataReader
 
@@ -195,6 +195,7 @@ Module KRN_CompraVentasRG3685
         Catch ex As Exception
             PROCESAR_ERROR("GENERAR_TXT", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If Conex IsNot Nothing Then Conex.Close()
             Return False
         End Try
 
@@ -369,7 +370,6 @@ Module KRN_CompraVentasRG3685
                 ' carries code "0003" with zero net and zero tax, and it is never written for
                 ' letter C vouchers.
                 If CDbl(mComprobante.Exento) / 100 > 0 And mComprobante.Letra <> "C" Then
-                    If CDbl(IdComprobante) = 16921 Then Stop
                     mComprobante.AlicuotaIVA = "0003"
                     mComprobante.ImporteAlicuotaIVA = 0
                     mComprobante.ImporteNetoAlicuotaIVA = 0
@@ -385,7 +385,7 @@ Module KRN_CompraVentasRG3685
                 mComprobante.PercepcionesIVA = MASCARA_CEROS(Math.Abs(Math.Round(CDbl(dt.Rows(0).Item("PER_IVA")) * 100)).ToString, 15)
 
                 Cotizacion = CDbl(dt.Rows(0).Item("COT_MONEDA"))
-                mComprobante.TipoCambio = MASCARA_CEROS(Int(Cotizacion).ToString, 4) + MASCARA_CEROS(Cotizacion - Int(Cotizacion), 6)
+                mComprobante.TipoCambio = MASCARA_CEROS(Int(Cotizacion).ToString, 4) + MASCARA_CEROS(Math.Round((Cotizacion - Int(Cotizacion)) * 1000000).ToString, 6)
 
                 ' The currency is matched on the full display text of NOMBRE. Any other text stops
                 ' the fill with a message and returns False.
@@ -460,7 +460,7 @@ Module KRN_CompraVentasRG3685
             Dim Linea As String
             Linea = ""
 
-            DEVOLUCION_INFO_COMPROBANTE(IdComprobante, True)
+            If Not DEVOLUCION_INFO_COMPROBANTE(IdComprobante, True) Then Return False
 
             ' mComprobante.Fecha is parsed back with CDate, so FORMATO_FECHA's output must be
             ' readable as a date in the current culture.
@@ -576,7 +576,7 @@ Module KRN_CompraVentasRG3685
             Dim Linea As String
             Linea = ""
 
-            DEVOLUCION_INFO_COMPROBANTE(IdComprobante, False)
+            If Not DEVOLUCION_INFO_COMPROBANTE(IdComprobante, False) Then Return False
 
             Linea = Linea + CDate(mComprobante.Fecha).ToString("yyyy")
             Linea = Linea + CDate(mComprobante.Fecha).ToString("MM")
