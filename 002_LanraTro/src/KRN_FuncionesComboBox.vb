@@ -37,9 +37,9 @@ Module KRN_FuncionesComboBox
             Try
                 ConeccionSQL.Open()
             Catch e As Exception
-                Console.WriteLine(e.Message)
+                PROCESAR_ERROR("CARGAR_COMBOBOX", Err.Number, e.Message)
             End Try
-            ' If opening fails, the message only goes to the console and tbl comes back with no
+            ' If opening fails, the error goes to PROCESAR_ERROR and tbl comes back with no
             ' rows loaded.
             If ConeccionSQL.State = ConnectionState.Open Then
                 'LLENA EL DATATABLE DE DATOS DEL SERVER
@@ -85,7 +85,7 @@ Module KRN_FuncionesComboBox
                             'Asigna el Id del combo como el primer elemento que existe
                             Combo.EditValue = USR_SQL.DEVOLUCION_PRIMARIA(NombreTabla, NombreCampo, NombreCampoID, "0", True)
                         ElseIf NombreTabla = "VISTA BANCO-CUENTA-PROPIAS" Then
-                            Combo.EditValue = 1
+                            Combo.EditValue = "1"
                         Else
 
                             Dim ValorID As String = USR_SQL.DEVOLUCION_PRIMARIA(NombreTabla, NombreCampo, NombreCampoID, "N/A", True)
