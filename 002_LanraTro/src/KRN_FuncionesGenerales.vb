@@ -68,6 +68,7 @@ Module KRN_FuncionesGenerales
             ProcessReult = p.StandardOutput.ReadLine()
             'macOutput = 'Physical Address:  XXXXXXXXXX''
             p.WaitForExit()
+            p.Dispose()
 
             MACaddr = ProcessReult.Substring(23)
             Return MACaddr
