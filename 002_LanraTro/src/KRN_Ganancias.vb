@@ -20,6 +20,7 @@ Module KRN_Ganancias
     ''' month. It returns -1 on error, which callers must tell apart from a real total.
     ''' </summary>
     Public Function DEVOLVER_GRAVADO_MES_CURSO(ByVal IdProveedor As Integer) As Double
+        Dim ConexionSQL As SqlClient.SqlConnection = Nothing
         Try
             Dim fn As New KRN_FuncionesGenerales.FuncionesGenerales
             Dim FechaDev = fn.DEVOLVER_FECHA_SERVER(False)
@@ -29,7 +30,7 @@ Module KRN_Ganancias
             Dim mes As Integer = Month(sFechaActual)
             Dim año As Integer = Year(sFechaActual)
 
-            Dim ConexionSQL As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            ConexionSQL = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim Control As String = "?"
 
@@ -58,9 +59,7 @@ Module KRN_Ganancias
                         ' e.g. 1210 gives 1000.
                         Gravado += Math.Round(CDbl(rs.Item("SALDO")) / 1.21, 2)
                     ElseIf IsDBNull(rs.Item("GRAVADO")) Then
-                        ' A null GRAVADO sets the running total back to zero, discarding rows
-                        ' summed before it.
-                        Gravado = 0
+                        ' A null GRAVADO adds nothing; rows summed before it are kept.
                     Else
                         Gravado += Math.Round(CDbl(rs.Item("GRAVADO")), 2)
                     End If
@@ -76,6 +75,7 @@ Module KRN_Ganancias
         Catch
             PROCESAR_ERROR("DEVOLVER_GRAVADO_MES_CURSO", Err.Number, Err.Description)
             Err.Clear()
+            If ConexionSQL IsNot Nothing Then ConexionSQL.Close()
 
             DEVOLVER_GRAVADO_MES_CURSO = -1
         End Try
@@ -137,16 +137,18 @@ Module KRN_Ganancias
     ''' and stores it in the Gan_ globals. Returns True even when no bracket matches.
     ''' </summary>
     Public Function CALCULA_IMPORTE_GANANCIAS(ByVal IdEntidad As Integer, ByVal Regimen As Integer, ByVal Gravado As Double) As Boolean
+        Dim ConexionSQL As SqlClient.SqlConnection = Nothing
         Try
-            Dim ConexionSQL As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            ConexionSQL = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim Ganancias As Double = 0
 
-            ' Only these three are reset; Gan_GravadoCalculo and Gan_Piso keep values from an
-            ' earlier call when nothing matches.
+            ' All five are reset, so they stay zero when nothing matches.
             Gan_MinimoNoImponible = 0
             Gan_Minimo = 0
             Gan_Alicuota = 0
+            Gan_GravadoCalculo = 0
+            Gan_Piso = 0
 
             Dim Impo As Double
             Dim Gra_Calc As Double
@@ -190,6 +192,7 @@ Module KRN_Ganancias
         Catch
             PROCESAR_ERROR("CALCULA_IMPORTE_GANANCIAS", Err.Number, Err.Description)
             Err.Clear()
+            If ConexionSQL IsNot Nothing Then ConexionSQL.Close()
             Return False
         End Try
 
