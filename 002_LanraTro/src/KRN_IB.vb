@@ -101,6 +101,7 @@ Module KRN_IB
             nFichero = New StreamWriter(fic, True, System.Text.Encoding.GetEncoding(1252))
             nFichero.WriteLine(sLinea)
             nFichero.Close()
+            Return True
         Catch xEx As Exception
             PROCESAR_ERROR("REGISTRAR_COMPROBANTE_IB_PERCEPCION", Err.Number, Err.Description, True, False)
             Err.Clear()
@@ -133,6 +134,7 @@ Module KRN_IB
             nFichero = New StreamWriter(fic, True, System.Text.Encoding.GetEncoding(1252))
             nFichero.WriteLine(sLinea)
             nFichero.Close()
+            Return True
         Catch xEx As Exception
             PROCESAR_ERROR("REGISTRAR_COMPROBANTE_IB_RETENCION", Err.Number, Err.Description, True, False)
             Err.Clear()
@@ -167,6 +169,7 @@ Module KRN_IB
             dfMonto = 0
 
             cn.Open()
+            Try
 
             'PERCEPCIONES
             sSQL = "SELECT ID_CP,ANULADA_B,CUIT,FECHA,TC,LETRA,NRO,GRAVADO,PER_IB_PCIA,TALONARIO,PROVEEDOR_B FROM [VISTA PERCEPCIONES PERCIBIDAS] WHERE FECHA >=@Desde AND FECHA <=@Hasta AND ANULADA_B <> 1 AND PROVEEDOR_B <> 1 ORDER BY ID_CP"
@@ -190,7 +193,7 @@ Module KRN_IB
                         mComprobantePer.TipoComprobante = "D"
                     Case Else
                         MsgBox("No se reconoce el tipo de comprobante, comuníquese con el administador.")
-                        Stop
+                        Return False
                 End Select
                 mComprobantePer.LetraComprobante = objReader.Item("LETRA").ToString
                 ' Branch width 4 and number width 8 are written back to back as one field.
@@ -218,10 +221,13 @@ Module KRN_IB
                     mComprobantePer.MontoPercepcion = "-" & mComprobantePer.MontoPercepcion
                 End If
 
-                REGISTRAR_COMPROBANTE_IB_PERCEPCION(CStr(objReader.Item("ID_CP")))
+                If Not CBool(REGISTRAR_COMPROBANTE_IB_PERCEPCION(CStr(objReader.Item("ID_CP")))) Then Return False
 
             Loop
-            cn.Close()
+            Finally
+                If objReader IsNot Nothing Then objReader.Close()
+                cn.Close()
+            End Try
 
             Return True
 
@@ -235,10 +241,10 @@ Module KRN_IB
 
     Public Function GENERAR_IB_RETENCIONES_TXT(ByVal Desde As String, ByVal Hasta As String, ByVal Modo As Integer) As Boolean
 
+        Dim cn As SqlConnection = Nothing
         Try
 
             Dim sSQL As String
-            Dim cn As SqlConnection
             Dim cmd As SqlCommand
             Dim dfIva As Double
             Dim AntNroRetencion As String
@@ -283,7 +289,10 @@ Module KRN_IB
                     ' appears in the output. The field is padded to width 11, with "," as the
                     ' decimal separator.
                     mComprobanteRet.Retenido = Replace(USR_SQL.MASCARA_CEROS(FormatNumber(dfMonto, 2, TriState.False, TriState.True, TriState.False), 11), ".", ",")
-                    REGISTRAR_COMPROBANTE_IB_RETENCION(CStr(objReader.Item("ID_CP")))
+                    If Not CBool(REGISTRAR_COMPROBANTE_IB_RETENCION(CStr(objReader.Item("ID_CP")))) Then
+                        cn.Close()
+                        Return False
+                    End If
                 End If
             Loop
 
@@ -294,6 +303,7 @@ Module KRN_IB
         Catch xEx As Exception
             PROCESAR_ERROR("GENERAR_IB_RETENCIONES", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If cn IsNot Nothing Then cn.Close()
             Return False
         End Try
     End Function
