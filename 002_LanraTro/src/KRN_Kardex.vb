@@ -42,11 +42,13 @@ Module KRN_Kardex
             cmd.InsertCommand.Parameters.AddWithValue("@UID", IDPC & "")
             cmd.InsertCommand.Parameters.AddWithValue("@APPN", Application.ProductName & "")
             cmd.InsertCommand.ExecuteNonQuery()
+            INGRESAR_KARDEX = True
             cn.Close()
             cmd.Dispose()
             cn = Nothing
 
         Catch xEx As Exception
+            If cn IsNot Nothing Then cn.Dispose()
             PROCESAR_ERROR("INGRESAR_KARDEX", Err.Number, Err.Description, True, False)
             Err.Clear()
         End Try
