@@ -142,7 +142,7 @@ Reintento:
         EXTRAER_DIGITOS_FILEVERSION(myFileVersionInfo.FileVersion.ToString)
         FVLOCAL = FV
         Try
-            CONECTAR_MYSQL(CadenaConexionMySQL)
+            If Not CONECTAR_MYSQL(CadenaConexionMySQL) Then Return False
             Dim strsql As String = "Select * from UPDATES where PROGRAMA='" & UCase(Application.ProductName) & "'"
             Dim sqlcomm As New MySqlCommand(strsql, ConexionMySQL)
             Dim dr As MySqlDataReader = sqlcomm.ExecuteReader
@@ -173,7 +173,7 @@ Reintento:
         FECHA_SERVER_WEB = Nothing
         Dim Fecha As Date = Nothing
         Try
-            CONECTAR_MYSQL(CadenaConexionMySQL)
+            If Not CONECTAR_MYSQL(CadenaConexionMySQL) Then Return Nothing
             Dim strsql As String = "select now()"
             Dim sqlcomm As New MySqlCommand(strsql, ConexionMySQL)
             Dim dr As MySqlDataReader = sqlcomm.ExecuteReader
