@@ -119,16 +119,20 @@ a:
         If Not CONECTAR_MYSQL_WS(CadenaConexionMySQLWS) Then Return 0
         SQLWS = SQL
         objRsWS = New MySql.Data.MySqlClient.MySqlCommand(SQLWS, ConexionMySQLWS)
-        dtrWS = objRsWS.ExecuteReader
-        dtrWS.Read()
-        If dtrWS.HasRows Then
-            rws = CLng(dtrWS.Item(0).ToString)
-        Else
-            rws = 0
-        End If
-        dtrWS.Close()
-        ' The connection is closed after every call, so the next helper reopens it.
-        DESCONECTAR_MYSQL_WS()
+        dtrWS = Nothing
+        Try
+            dtrWS = objRsWS.ExecuteReader
+            dtrWS.Read()
+            If dtrWS.HasRows Then
+                rws = CLng(dtrWS.Item(0).ToString)
+            Else
+                rws = 0
+            End If
+        Finally
+            If dtrWS IsNot Nothing Then dtrWS.Close()
+            ' The connection is closed after every call, so the next helper reopens it.
+            DESCONECTAR_MYSQL_WS()
+        End Try
         CANTIDAD_REGISTROS_MYSQL_WS = rws
     End Function
 
@@ -174,14 +178,14 @@ a:
         Select Case Tabla
             Case "CONTACTOS"
                 'INSERTO CONTACTO
-                If CANTIDAD_REGISTROS_MYSQL_WS("SELECT CONTACTO FROM `contactos` WHERE CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ValorCampo, "")) & "'") <= 0 Then
+                If CANTIDAD_REGISTROS_MYSQL_WS("SELECT COUNT(*) FROM `contactos` WHERE CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ValorCampo, "")) & "'") <= 0 Then
                     With AbmContactos
-                        If Not MODIFICAR_DATOS_WS("INSERT INTO `contactos` SET CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(.txtContacto.Text) & "', password = '") Then Return False
+                        If Not MODIFICAR_DATOS_WS("INSERT INTO `contactos` SET CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(.txtContacto.Text) & "', password = ''") Then Return False
                     End With
                 End If
             Case Else
                 If Not PROCESAR_REGISTRO_MYSQL_WS(Tabla, NombreCampo, ValorCampo, IdSQL) Then
-                    Stop
+                    Return False
                 End If
         End Select
 
@@ -252,14 +256,14 @@ a:
         Select Case Tabla
             Case "CONTACTOS"
                 'INSERTO CONTACTO
-                If CANTIDAD_REGISTROS_MYSQL_WS("SELECT CONTACTO FROM `contactos` WHERE CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ValorCampo, "")) & "'") <= 0 Then
+                If CANTIDAD_REGISTROS_MYSQL_WS("SELECT COUNT(*) FROM `contactos` WHERE CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ValorCampo, "")) & "'") <= 0 Then
                     With AbmContactos
-                        If Not MODIFICAR_DATOS_WS("INSERT INTO `contactos` SET CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(.txtContacto.Text) & "', password = '") Then Return False
+                        If Not MODIFICAR_DATOS_WS("INSERT INTO `contactos` SET CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(.txtContacto.Text) & "', password = ''") Then Return False
                     End With
                 End If
             Case Else
                 If Not PROCESAR_REGISTRO_MYSQL_WS(Tabla, NombreCampo, ValorCampo, IdSQL) Then
-                    Stop
+                    Return False
                 End If
         End Select
 
@@ -280,7 +284,7 @@ a:
         SQL = "insert into [SYNC] (FECHAYHORA,ACCION,USUARIO,TABLA,CAMPO,VALOR,IDSQL,SUBIDA,PROCESADO,FECHAPROCESO,IDNOMBRE) values (GETDATE(),'" & Replace(Accion, "'", "''") & "','" & Replace(msUsuarioActivo, "'", "''") & "','" & Replace(Tabla, "'", "''") & "','" & Replace(Campo, "'", "''") & "','" & Replace(valor, "'", "''") & "'," & IdSQL & ",1,0,'01/01/1900','" & Replace(IdCampoNombre, "'", "''") & "')"
         Try
             If Not EJECUTAR_SQL(SQL) Then
-                Stop
+                Return False
             End If
             Return True
         Catch ex As MySql.Data.MySqlClient.MySqlException
