@@ -23,6 +23,7 @@ Module KRN_PDF
             Dim PDFPagina As PdfImportedPage
             Dim Texto1, Texto2, Texto3, Texto4 As String
 
+            Try
             PDFOriginal = New PdfReader(ArchivoPDF)
             TamanioPDF = PDFOriginal.GetPageSizeWithRotation(1)
             DocumentoPDF = New Document(TamanioPDF)
@@ -30,6 +31,9 @@ Module KRN_PDF
             WriterPDF = PdfWriter.GetInstance(DocumentoPDF, InputDocumento)
             DocumentoPDF.Open()
             ContenidoPDF = WriterPDF.DirectContent
+            ' The imported page is painted first, so the notice is drawn on top of it.
+            PDFPagina = WriterPDF.GetImportedPage(PDFOriginal, 1)
+            ContenidoPDF.AddTemplate(PDFPagina, 0, 0)
             ' CP1252 covers the accented letters and "º" in the notice.
             FuenteTabla = BaseFont.CreateFont(BaseFont.HELVETICA_BOLD, BaseFont.CP1252, BaseFont.NOT_EMBEDDED)
             ContenidoPDF.SetColorFill(BaseColor.DarkGray)
@@ -46,15 +50,17 @@ Module KRN_PDF
             ContenidoPDF.ShowTextAligned(Element.ALIGN_JUSTIFIED, Texto2, 160, 130, 0)
             ContenidoPDF.ShowTextAligned(Element.ALIGN_JUSTIFIED, Texto1, 160, 140, 0)
             ContenidoPDF.EndText()
-            ' The imported page is painted after the text, so it covers the notice wherever the
-            ' page has content of its own.
-            PDFPagina = WriterPDF.GetImportedPage(PDFOriginal, 1)
-            ContenidoPDF.AddTemplate(PDFPagina, 0, 0)
             ' All handles must be released before the original file is deleted.
             DocumentoPDF.Close()
             InputDocumento.Close()
             WriterPDF.Close()
             PDFOriginal.Close()
+            Catch
+                If InputDocumento IsNot Nothing Then InputDocumento.Close()
+                If PDFOriginal IsNot Nothing Then PDFOriginal.Close()
+                If File.Exists(strNombreSalidaPDF) Then File.Delete(strNombreSalidaPDF)
+                Throw
+            End Try
             If File.Exists(ArchivoPDF) Then
                 File.Delete(ArchivoPDF)
                 System.Threading.Thread.Sleep(1500)
