@@ -62,6 +62,7 @@ Module KRN_PadronWeb
             PantallaPrincipal.Cursor = Cursors.Default
             Application.DoEvents()
         Catch
+            PantallaPrincipal.Cursor = Cursors.Default
             PROCESAR_ERROR("DEVOLVER_COEFICIENTES_PADRON", Err.Number, Err.Description, True, False)
             Err.Clear()
             CoefPercIB = -99
@@ -75,9 +76,10 @@ Module KRN_PadronWeb
     ''' </summary>
     Function DEVOLVER_RETENCION(Control As String, Coef As Double) As Double
         Dim Cb1 As Double = -1
+        Dim db As SqlClient.SqlConnection = Nothing
 
         Try
-            Dim db As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            db = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim sqlcomand As New SqlCommand
             Dim v2 As Double = 0
             Dim Resultado As SqlDataReader
@@ -95,6 +97,7 @@ Module KRN_PadronWeb
         Catch
             PROCESAR_ERROR("DEVOLVER_RETENCION", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If db IsNot Nothing Then db.Close()
             Return -1
         End Try
     End Function
