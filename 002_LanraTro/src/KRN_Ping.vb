@@ -8,7 +8,7 @@ Module KRN_Ping
         ''' empty Ip makes Send throw, and nothing is caught here.
         ''' </summary>
         Public Function RespuestaIP(Ip As String) As Boolean
-            Dim objPing As New System.Net.NetworkInformation.Ping
+            Using objPing As New System.Net.NetworkInformation.Ping
             Dim Intentos As Integer = 1
             Dim objResultadoPing As System.Net.NetworkInformation.PingReply
             objResultadoPing = objPing.Send(Ip)
@@ -17,6 +17,7 @@ Module KRN_Ping
             Else
                 Return False
             End If
+            End Using
         End Function
     End Class
 
