@@ -13,8 +13,8 @@ Module KRN_ProcedimientosAlmacenados
     ''' </summary>
     Public Class ProcedimientosAlmacenados
         Function prOBTENER_PARAMETRO2(ByVal Tag As String) As String
+            Dim SQLcon As New SqlConnection
             Try
-                Dim SQLcon As New SqlConnection
                 ' Typed: Mono's late binder cannot resolve SQLcmd.Parameters("@Retorno") on an Object.
                 Dim SQLcmd As SqlCommand
                 Dim SQLparametro As SqlParameter
@@ -73,6 +73,7 @@ Module KRN_ProcedimientosAlmacenados
                 PROCESAR_ERROR("prOBTENER_PARAMETRO", Err.Number, Err.Description, True, False)
                 ' Clearing Err keeps later Err checks from seeing this failure.
                 Err.Clear()
+                SQLcon.Dispose()
                 Return "?"
             End Try
         End Function
@@ -82,8 +83,8 @@ Module KRN_ProcedimientosAlmacenados
         ''' on failure, so callers can check it after the call.
         ''' </summary>
         Function prTIME_SERVER() As Date
+            Dim SQLcon As New SqlConnection
             Try
-                Dim SQLcon As New SqlConnection
                 Dim SQLcmd As SqlCommand
                 Dim SQLparametro As SqlParameter
                 Dim SQLresultado As Integer
@@ -121,6 +122,7 @@ Module KRN_ProcedimientosAlmacenados
                 ' Nothing is assigned on this path, so the function returns the Date default,
                 ' midnight of 1 January of year 1.
                 Err.Clear()
+                SQLcon.Dispose()
 
             End Try
         End Function
@@ -149,12 +151,12 @@ Module KRN_ProcedimientosAlmacenados
                 ' cases.
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prDEVOLVER_EQUIPO_LOGUEADO = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prDEVOLVER_EQUIPO_LOGUEADO", Err.Number, ex.Message, True, False)
                 Return "?"
             Finally
-                prDEVOLVER_EQUIPO_LOGUEADO = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -179,12 +181,12 @@ Module KRN_ProcedimientosAlmacenados
                 Cmd.Parameters("@Retorno").Direction = ParameterDirection.Output
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prDEVOLVER_PERFIL_EQUIPO_LOGUEADO = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prDEVOLVER_PERFIL_EQUIPO_LOGUEADO", Err.Number, ex.Message, True, False)
                 Return "?"
             Finally
-                prDEVOLVER_PERFIL_EQUIPO_LOGUEADO = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -198,8 +200,8 @@ Module KRN_ProcedimientosAlmacenados
         ''' </summary>
         Function prPERMITE_ACCION(ByVal TagMenu As String) As Boolean
             'Devuelve 0 si no tiene permisos
+            Dim SQLcon As New SqlConnection
             Try
-                Dim SQLcon As New SqlConnection
                 Dim SQLcmd As SqlCommand
                 Dim SQLparametro As SqlParameter
                 Dim SQLparametro2 As SqlParameter
@@ -261,6 +263,7 @@ Module KRN_ProcedimientosAlmacenados
             Catch ex As Exception
                 PROCESAR_ERROR("prPERMITE_ACCION", Err.Number, Err.Description, True, False)
                 Err.Clear()
+                SQLcon.Dispose()
                 Return False
             End Try
         End Function
@@ -287,12 +290,12 @@ Module KRN_ProcedimientosAlmacenados
 
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prELIMINAR_USUARIO_LOGUEADO = True
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prELIMINAR_USUARIO_LOGUEADO", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prELIMINAR_USUARIO_LOGUEADO = True
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -323,12 +326,12 @@ Module KRN_ProcedimientosAlmacenados
 
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prBUSCAR_USUARIO_LOGUEADO = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prBUSCAR_USUARIO_LOGUEADO", Err.Number, ex.Message, True, False)
                 Return True
             Finally
-                prBUSCAR_USUARIO_LOGUEADO = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -358,12 +361,12 @@ Module KRN_ProcedimientosAlmacenados
                 Cmd.Parameters("@Retorno").Direction = ParameterDirection.Output
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prAUTENTICAR_EQUIPO_LOGUEADO = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prAUTENTICAR_EQUIPO_LOGUEADO", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prAUTENTICAR_EQUIPO_LOGUEADO = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -397,12 +400,12 @@ Module KRN_ProcedimientosAlmacenados
 
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prLEER_ESTADO_CIERRE_SISTEMA = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prLEER_ESTADO_CIERRE_SISTEMA", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prLEER_ESTADO_CIERRE_SISTEMA = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -435,12 +438,12 @@ Module KRN_ProcedimientosAlmacenados
 
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prBUSCAR_PUESTO_LOGUEADO = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prBUSCAR_PUESTO_LOGUEADO", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prBUSCAR_PUESTO_LOGUEADO = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -472,12 +475,12 @@ Module KRN_ProcedimientosAlmacenados
 
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prBUSCAR_PUESTO_BLOQUEADO = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prBUSCAR_PUESTO_BLOQUEADO", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prBUSCAR_PUESTO_BLOQUEADO = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -505,12 +508,12 @@ Module KRN_ProcedimientosAlmacenados
                 Cmd.Parameters("@APPN").Value = My.Application.Info.AssemblyName.ToString
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prELIMINAR_USUARIO_ESTADO = True
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prELIMINAR_USUARIO_ESTADO", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prELIMINAR_USUARIO_ESTADO = True
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -557,12 +560,12 @@ Module KRN_ProcedimientosAlmacenados
 
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prINGRESAR_USUARIO_LOGUEADO = True
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prINGRESAR_USUARIO_LOGUEADO", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prINGRESAR_USUARIO_LOGUEADO = True
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -590,12 +593,12 @@ Module KRN_ProcedimientosAlmacenados
                 Cmd.Parameters("@Retorno").Direction = ParameterDirection.Output
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prDEVOLVER_SUCURSAL_EQUIPO_LOGUEADO = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prDEVOLVER_SUCURSAL_EQUIPO_LOGUEADO", Err.Number, ex.Message, True, False)
                 Return "Desconocido"
             Finally
-                prDEVOLVER_SUCURSAL_EQUIPO_LOGUEADO = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -653,14 +656,14 @@ Module KRN_ProcedimientosAlmacenados
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prGUARDA_FECHA_ACTUAL", Err.Number, ex.Message, True, False)
-                prGUARDA_FECHA_ACTUAL = True
+                Return False
 
             Finally
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
             End Try
-            Return False
+            Return True
         End Function
 
 
@@ -690,12 +693,12 @@ Module KRN_ProcedimientosAlmacenados
                 Cmd.Parameters("@Retorno").Direction = ParameterDirection.Output
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prSETEAR_ESTADO_CIERRE_SISTEMA = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prSETEAR_ESTADO_CIERRE_SISTEMA", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prSETEAR_ESTADO_CIERRE_SISTEMA = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -720,12 +723,12 @@ Module KRN_ProcedimientosAlmacenados
 
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prELIMINAR_BLOQUEOS = True
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prELIMINAR_BLOQUEOS", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prELIMINAR_BLOQUEOS = True
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -751,12 +754,12 @@ Module KRN_ProcedimientosAlmacenados
 
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prSETEAR_TAS = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prSETEAR_TAS", Err.Number, ex.Message, True, False)
                 Return False
             Finally
-                prSETEAR_TAS = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
@@ -785,12 +788,12 @@ Module KRN_ProcedimientosAlmacenados
 
                 Conex.Open()
                 Cmd.ExecuteNonQuery()
+                prBACKUP = Cmd.Parameters("@Retorno").Value
             Catch ex As Exception
                 MessageBox.Show("Error: " & ex.Message)
                 PROCESAR_ERROR("prBACKUP", Err.Number, ex.Message, True, False)
-                Return Cmd.Parameters("@Retorno").Value
+                Return False
             Finally
-                prBACKUP = Cmd.Parameters("@Retorno").Value
                 If Not Conex Is Nothing AndAlso Conex.State <> ConnectionState.Closed Then
                     Conex.Close()
                 End If
