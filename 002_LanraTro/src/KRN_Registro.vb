@@ -6,16 +6,18 @@ Public Class KRN_Registro
     Sub CREAR_NODO_BASE(ByVal NombreProducto As String)
         Dim VarMaestra As RegistryKey
         VarMaestra = Registry.LocalMachine.OpenSubKey("SOFTWARE", True)
-        VarMaestra.CreateSubKey("SistemasObrinia")
+        VarMaestra.CreateSubKey("SistemasObrinia").Close()
+        VarMaestra.Close()
 
         VarMaestra = Registry.LocalMachine.OpenSubKey("SOFTWARE\SistemasObrinia", True)
-        VarMaestra.CreateSubKey(NombreProducto)
+        VarMaestra.CreateSubKey(NombreProducto).Close()
         VarMaestra.Close()
     End Sub
     Sub GUARDAR_SETEOS_FORM(ByVal NombreProducto As String, ByVal NombreFormulario As String, ByVal Width As Integer, ByVal Height As Integer)
         Dim VarMaestra As RegistryKey
         VarMaestra = Registry.LocalMachine.OpenSubKey("SOFTWARE\SistemasObrinia\" & NombreProducto, True)
-        VarMaestra.CreateSubKey(NombreFormulario)
+        VarMaestra.CreateSubKey(NombreFormulario).Close()
+        VarMaestra.Close()
 
         VarMaestra = Registry.LocalMachine.OpenSubKey("SOFTWARE\SistemasObrinia\" & NombreProducto & "\" & NombreFormulario, True)
         VarMaestra.SetValue("Ancho", Width)
@@ -25,7 +27,8 @@ Public Class KRN_Registro
     Sub LEER_SETEOS_FORM(ByVal NombreProducto As String, ByVal NombreFormulario As String, ByVal FORMULARIO As DevExpress.XtraEditors.XtraForm)
         Dim VarMaestra As RegistryKey
         VarMaestra = Registry.LocalMachine.OpenSubKey("SOFTWARE\SistemasObrinia\" & NombreProducto, True)
-        VarMaestra.CreateSubKey(NombreFormulario)
+        VarMaestra.CreateSubKey(NombreFormulario).Close()
+        VarMaestra.Close()
 
         VarMaestra = Registry.LocalMachine.OpenSubKey("SOFTWARE\SistemasObrinia\" & NombreProducto & "\" & NombreFormulario, True)
         If VarMaestra.GetValue("Ancho", 0) > 100 Then
