@@ -34,6 +34,7 @@ Module KRN_SYNC
         Catch
             PROCESAR_ERROR("INGRESAR_SYNC", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If cn IsNot Nothing Then cn.Dispose()
             Return False
         End Try
     End Function
@@ -63,10 +64,11 @@ Module KRN_SYNC
             cn.Close()
             da.Dispose()
             cn = Nothing
-
+            Return True
         Catch
             PROCESAR_ERROR("INGRESAR_SYNC_LOG", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If cn IsNot Nothing Then cn.Dispose()
         End Try
     End Function
 End Module
