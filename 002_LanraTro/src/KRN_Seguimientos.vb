@@ -73,6 +73,7 @@ Module KRN_Seguimientos
             Return True
         Catch
             FuncionesGenerales = Nothing
+            If cn IsNot Nothing Then cn.Close()
             PROCESAR_ERROR("INGRESAR_PRIMER_SEGUIMIENTO", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
@@ -90,7 +91,7 @@ Module KRN_Seguimientos
         Dim da As SqlDataAdapter
         Dim Dia As Integer = 0
         Try
-            da = New SqlDataAdapter("Select TOP 1 ID_SEG,ID_REF,FECHA_SEG from [VISTA SEGUIMIENTOS] where [ID_REF]=@IdRef AND CONCRETADO_B=0 ORDER BY ID_REF DESC", cn)
+            da = New SqlDataAdapter("Select TOP 1 ID_SEG,ID_REF,FECHA_SEG from [VISTA SEGUIMIENTOS] where [ID_REF]=@IdRef AND CONCRETADO_B=0 ORDER BY ID_SEG DESC", cn)
             da.SelectCommand.Parameters.AddWithValue("@IdRef", IdRef)
             da.Fill(ds)
             Dim dt As DataTable = ds.Tables(0)
