@@ -193,7 +193,7 @@ Module KRN_TS
 
                 hServer = WTSOpenServer(ServerName)
 
-                If hServer = 1 Then
+                If hServer = IntPtr.Zero Then
                     MessageBox.Show("Terminal Services not running on : " & ServerName)
                     Return False
                 End If
@@ -218,6 +218,7 @@ Module KRN_TS
                         ' Freeing is allowed only after the loop, because every station name has
                         ' already been copied into a managed string.
                         WTSFreeMemory(SessionInfo)
+                        SessionInfo = IntPtr.Zero
 
                         Dim sessionsinfo(Si.GetUpperBound(0)) As strSessionsInfo
                         For i = 0 To sessionsinfo.GetUpperBound(0)
@@ -234,10 +235,13 @@ Module KRN_TS
                 Catch ex As Exception
                     ' Appends the last Win32 error code on a new line. The outer Catch rethrows
                     ' with the message only.
-                    Throw New Exception(ex.Message & Chr(13) & Chr(10) & Runtime.InteropServices.Marshal.GetLastWin32Error)
+                    Dim msg As String = ex.Message & Chr(13) & Chr(10) & Runtime.InteropServices.Marshal.GetLastWin32Error
+                    If SessionInfo <> IntPtr.Zero Then WTSFreeMemory(SessionInfo)
+                    Throw New Exception(msg)
 
                 End Try
             Catch ex As Exception
+                If hServer <> IntPtr.Zero Then WTSCloseServer(hServer)
                 Throw New Exception(ex.Message)
             Finally
             End Try
@@ -293,6 +297,7 @@ Module KRN_TS
                     ClientInfo.Address(4) = C.Address(4)
                     ClientInfo.Address(5) = C.Address(5)
 
+                    WTSFreeMemory(Pt)
                 End If
             End If
             WTSCloseServer(hServer)
@@ -359,6 +364,7 @@ Module KRN_TS
                     RtlMoveMemory(t, pWork, NumProcesses * Len(t(0)))
                     For i = 0 To NumProcesses - 1
                         If t(i).ProcessID = mySessionID Then
+                            WTSFreeMemory(p)
                             Return t(i).SessionID
                         End If
                     Next
@@ -479,6 +485,7 @@ Module KRN_TS
 
             Catch ex As Exception
                 KRN_ManejoDeErrores.PROCESAR_ERROR("DevolverCantidadRegistros", Err.Number, Err.Description, True, False)
+                If MySQLConnection IsNot Nothing Then MySQLConnection.Close()
                 Err.Clear()
             End Try
 
@@ -528,6 +535,7 @@ Module KRN_TS
 
                     Catch ex As Exception
                         KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_EMPRESA_GRUPO", Err.Number, ex.Message, True, False)
+                        MySQLConnection.Close()
                     End Try
                 End If
 
@@ -558,7 +566,7 @@ Module KRN_TS
                 Dim MyDataTable As DataTable = MyDataSet.Tables(0)
 
                 If MyDataTable.Rows.Count <= 0 Then
-                    Return Format(Now.AddDays(-10), "M/d/yyyy H:mm")
+                    Return Date.ParseExact(Now.AddDays(-10).ToString("M/d/yyyy H:mm", System.Globalization.CultureInfo.InvariantCulture), "M/d/yyyy H:mm", System.Globalization.CultureInfo.InvariantCulture)
                 End If
 
                 If MyDataTable.Rows(0).Item("TAS").ToString = "" Then
@@ -597,9 +605,10 @@ Module KRN_TS
             '	Es necesaria para mantener bien limpia la tabla y para conocer los usuarios que se encuentran conectados
             'sumários concretos.
 
+            Dim cn As SqlClient.SqlConnection = Nothing
             Try
                 'Limpieza de la tabla de conexiones
-                Dim cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+                cn = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                 Dim da As New SqlClient.SqlDataAdapter("Select * from [CONEXIONES]", cn)
                 Dim ds As New DataSet
                 Dim i As Integer
@@ -677,6 +686,7 @@ Module KRN_TS
                     Err.Clear()
                 End If
                 Err.Clear()
+                If cn IsNot Nothing Then cn.Close()
 
             End Try
 
