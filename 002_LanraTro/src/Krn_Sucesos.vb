@@ -24,7 +24,9 @@ Module Krn_Sucesos
             cn.Close()
             da.Dispose()
             cn = Nothing
+            INGRESAR_SUCESO = True
         Catch
+            If cn IsNot Nothing Then cn.Close()
             PROCESAR_ERROR("INGRESAR_SUCESO", Err.Number, Err.Description, True, False)
             Err.Clear()
         End Try
