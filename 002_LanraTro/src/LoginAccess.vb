@@ -5,6 +5,7 @@ Partial Public NotInheritable Class LoginAccess
     Private ArchivoINI = New KRN_INI.ArchivosIni(PathPRG & "config.ini")
     Private ArchivoINIRpt = New KRN_INI.ArchivosIni(PathPRG & "config2K5.dsn")
     Private FG As New KRN_FuncionesGenerales.FuncionesGenerales
+    Private mbInicioEjecutado As Boolean
 
     'determina si hay otra instancia de esta aplicacion ejecutandose.
     Public Function PrevInstance() As Boolean
@@ -43,8 +44,8 @@ Partial Public NotInheritable Class LoginAccess
 
     ''' <summary>
     ''' Activated fires on every activation. The first one only sets mbActivate and leaves, so the
-    ''' startup checks run from the next activation. Because the flag stays set, any later
-    ''' activation of this form runs the whole sequence again.
+    ''' startup checks run from the next activation. The sequence runs only once; later
+    ''' activations of this form leave at once.
     ''' </summary>
     Private Sub LoginAccess_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Dim SQL As KRN_GestorSQL.SQL
@@ -57,6 +58,10 @@ Partial Public NotInheritable Class LoginAccess
                 mbActivate = True
                 Exit Sub
             End If
+            If mbInicioEjecutado Then
+                Exit Sub
+            End If
+            mbInicioEjecutado = True
             'XXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXXX
 
             'Configuraciones Cliente
@@ -182,7 +187,7 @@ Partial Public NotInheritable Class LoginAccess
             Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
-            Stop
+            HUBO_ERRORES()
         End Try
     End Sub
 
