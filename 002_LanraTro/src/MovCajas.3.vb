@@ -20,12 +20,12 @@ Partial Public Class MovCajas
     End Sub
 
     Private Sub MovCajas_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The form only closes through CERRAR, which sets m_cancelar first. Any other close
+        ' The form only closes through CERRAR, which sets m_cancelar first. Any other user close
         ' attempt is cancelled.
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
-        FG = Nothing
+        If e.Cancel = False Then FG = Nothing
     End Sub
 
     Public Function CreateDataTableCC_ADD(ByVal Refrescar As Boolean) As DataTable
