@@ -10,11 +10,11 @@ Public Class MovChequesTerceros
     Dim m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Closing is cancelled unless m_cancelar was set first, so only CERRAR and GUARDAR can close
+    ''' A user close is cancelled unless m_cancelar was set first, so only CERRAR and GUARDAR can close
     ''' the form; the title-bar close button does nothing.
     ''' </summary>
     Private Sub MovChequesTerceros_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
@@ -315,7 +315,7 @@ Public Class MovChequesTerceros
 
                         If mbAddNewFlag Then
                             REM NADA
-                        Else
+                        ElseIf Proceso <> "?" Then
                             Proceso = Proceso & " WHERE ID_RV=" & IdRegistroActual
                         End If
 
@@ -341,6 +341,7 @@ Public Class MovChequesTerceros
         Catch excSQL As Exception
 
             MessageBox.Show(excSQL.Message.ToString(), "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            cnUpd.Close()
             Err.Clear()
 
         End Try
