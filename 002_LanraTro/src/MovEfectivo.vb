@@ -228,9 +228,9 @@ Public Class MovEfectivo
                 If Me.GridLookUpEditMONEDAS.Text = "1-Pesos" Then
                     Cadena += "[CANTIDAD]=" & FORMATO_IMPORTE(txtImporte.Text) & ","
                 Else
-                    Cadena += "[CANTIDAD]=" & FORMATO_IMPORTE(txtCantidad.Text) & ","
+                    Cadena += "[CANTIDAD]=" & FORMATO_IMPORTE(txtImporte.Text) & ","
                 End If
-                Cadena += "[IMPORTE]=" & FORMATO_IMPORTE(txtImporte.Text) & ","
+                Cadena += "[IMPORTE]=" & FORMATO_IMPORTE(CType(txtImporte.Text * txtCantidad.Text, String)) & ","
 
                 Cadena += "[COTIZACION]=" & FORMATO_IMPORTE(txtCantidad.Text)
             End If
@@ -243,13 +243,18 @@ Public Class MovEfectivo
 
             End If
 
-            Conexion.Open()
-            Comando.CommandText = Cadena
-            Comando.Connection = Conexion
-            Dim dr As SqlClient.SqlDataReader
-            dr = Comando.ExecuteReader
+            Try
+                Conexion.Open()
+                Comando.CommandText = Cadena
+                Comando.Connection = Conexion
+                Dim dr As SqlClient.SqlDataReader
+                dr = Comando.ExecuteReader
 
-            Conexion.Close()
+                Conexion.Close()
+            Finally
+                Comando.Dispose()
+                Conexion.Dispose()
+            End Try
 
             Return True
 
@@ -278,17 +283,12 @@ Public Class MovEfectivo
                 ' The padding fills the label with dashes up to 88 characters.
                 txtImporteLetras.Text = Numeros2Letras(txtImporte.Text, "Pesos").PadRight(88, "-"c)
             Case "2-Dólares"
-                txtCantidad.Text = Format(cdValorDolar, "#.00")
+                ' An edited movement keeps the rate stored with it.
+                If mbAddNewFlag = True Then txtCantidad.Text = Format(cdValorDolar, "#.00")
                 Me.txtImporteSimbolo.Text = "Importe U$S"
                 Me.txtSonSimbolo.Text = "Son U$S"
 
-                If mbAddNewFlag = True Then
-                    ' In add mode the prefilled amount is in pesos and is converted to dollars
-                    ' here: 35000 / 350 gives 100.00.
-                    txtImporte.Text = Format(txtImporte.Text / cdValorDolar, "#.00")
-                Else
-                    txtImporte.Text = Format(CDbl(txtImporte.Text), "#.00")
-                End If
+                txtImporte.Text = Format(CDbl(txtImporte.Text), "#.00")
 
                 txtImporteLetras.Text = Numeros2Letras(txtImporte.Text, "Dólares").PadRight(88, "-"c)
         End Select
@@ -310,7 +310,12 @@ Public Class MovEfectivo
                 End If
 
             Case "2-Dólares"
-                'no debe modificarse el importe
+                ' In add mode the prefilled amount is in pesos and is converted to dollars once,
+                ' when the currency is chosen: 35000 / 350 gives 100.00.
+                If mbAddNewFlag = True Then
+                    LEER_COT_DOLAR()
+                    txtImporte.Text = Format(txtImporte.Text / cdValorDolar, "#.00")
+                End If
         End Select
 
 
@@ -410,12 +415,12 @@ Public Class MovEfectivo
         Else
             Me.Text = Me.Text + " - MODIFICACION"
             Me.GridLookUpEditMONEDAS.Enabled = False
-            ' Setting the currency fires EditValueChanged, so the rate and amount are loaded after
+            ' Setting the currency fires EditValueChanged, so the rate and amount are loaded before
             ' it, then CompletarCadena runs again with them.
-            Me.GridLookUpEditMONEDAS.EditValue = DEVOLUCION_PRIMARIA("MOVIMIENTOS-VALORES", "ID_RV", "ID_MONEDA", USR_VariablesGlobalesProyecto.IdRegistroActual, False)
             txtCantidad.Text = DEVOLUCION_PRIMARIA("MOVIMIENTOS-VALORES", "ID_RV", "COTIZACION", USR_VariablesGlobalesProyecto.IdRegistroActual, False)
-            txtImporte.Text = DEVOLUCION_PRIMARIA("MOVIMIENTOS-VALORES", "ID_RV", "IMPORTE", USR_VariablesGlobalesProyecto.IdRegistroActual, False)
+            txtImporte.Text = DEVOLUCION_PRIMARIA("MOVIMIENTOS-VALORES", "ID_RV", "CANTIDAD", USR_VariablesGlobalesProyecto.IdRegistroActual, False)
             ImporteOriginal = txtImporte.Text
+            Me.GridLookUpEditMONEDAS.EditValue = DEVOLUCION_PRIMARIA("MOVIMIENTOS-VALORES", "ID_RV", "ID_MONEDA", USR_VariablesGlobalesProyecto.IdRegistroActual, False)
             Call CompletarCadena()
         End If
 
