@@ -360,6 +360,7 @@ PROCESO_DESPACHADO:
                 Else
                     sSQL = sSQL & "[CHQ_VENCIMIENTO]='" & FORMATO_FECHA(txtFechaEmision.Text) & "',"
                 End If
+                sSQL = sSQL & "[CHQ_NRO_CTA]=@CHQ_NRO_CTA,"
                 sSQL = sSQL & "[CHQ_LIBRADOR]=@CHQ_LIBRADOR,"
                 sSQL = sSQL & "[CHQ_CUIT]=@CHQ_CUIT,"
                 sSQL = sSQL & "[CHQ_LIBRADO]=@CHQ_LIBRADO,"
@@ -374,6 +375,7 @@ PROCESO_DESPACHADO:
                 sSQL = sSQL & " WHERE ID_RV=" & USR_VariablesGlobalesProyecto.IdRegistroActual
             End If
 
+            Try
             oCn.Open()
             oCm = New SqlClient.SqlCommand(sSQL, oCn)
             If swInsert Then
@@ -384,6 +386,7 @@ PROCESO_DESPACHADO:
                 oCm.Parameters.AddWithValue("@CHQ_OBSERVACIONES", txtObservaciones.Text.ToUpper)
             Else
                 oCm.Parameters.AddWithValue("@CHQ_OBSERVACIONES", txtObservaciones.Text)
+                oCm.Parameters.AddWithValue("@CHQ_NRO_CTA", txtNroCta.Text.ToUpper)
             End If
             oCm.Parameters.AddWithValue("@CHQ_LIBRADOR", txtLibrador.Text.ToUpper)
             oCm.Parameters.AddWithValue("@CHQ_CUIT", txtCUIT.Text)
@@ -391,7 +394,10 @@ PROCESO_DESPACHADO:
             oCm.Parameters.AddWithValue("@CHQ_ENDOSO", txtEndoso.Text.ToUpper)
             oCm.Parameters.AddWithValue("@CHQ_ENDOSO2", txtEndoso2.Text.ToUpper)
             Dim oRd As SqlClient.SqlDataReader = oCm.ExecuteReader()
+            oRd.Close()
+            Finally
             oCn.Close()
+            End Try
 
             oFuncionesGenerales = Nothing
 
