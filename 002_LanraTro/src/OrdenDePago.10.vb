@@ -37,11 +37,9 @@ Partial Public Class OrdenDePago
             SQLNewInsert += "@NRO_OP,"
             SQLNewInsert += "13,"
             SQLNewInsert += "'Correspondiente a FC M 0001 - 00000049 - MONEDA PESOS',"
-            ' CDbl reads "1246,12" with the current culture. With a comma decimal separator this
-            ' gives 1246.12, but with a period separator the comma is read as grouping and gives
-            ' 124612.
-            SQLNewInsert += FORMATO_IMPORTE(CDbl("1246,12")) & ","
-            SQLNewInsert += FORMATO_IMPORTE(CDbl("1246,12")) & ","
+            ' The amount is written as a numeric literal so it reads as 1246.12 under any culture.
+            SQLNewInsert += FORMATO_IMPORTE(1246.12) & ","
+            SQLNewInsert += FORMATO_IMPORTE(1246.12) & ","
             SQLNewInsert += 1 & ","
             SQLNewInsert += 1 & ","
             SQLNewInsert += "@FECHA,"
@@ -51,13 +49,17 @@ Partial Public Class OrdenDePago
             SQLNewInsert += "0"
             SQLNewInsert += ")"
 
-            cnn.Open()
+            Try
+                cnn.Open()
 
-            bSQL = New SqlCommand(SQLNewInsert, cnn)
-            bSQL.Parameters.AddWithValue("@NRO_OP", txtNroOP.Text)
-            bSQL.Parameters.AddWithValue("@FECHA", txtFecha.Text)
-            Dim SQLReader As SqlDataReader = bSQL.ExecuteReader
-            cnn.Close()
+                bSQL = New SqlCommand(SQLNewInsert, cnn)
+                bSQL.Parameters.AddWithValue("@NRO_OP", txtNroOP.Text)
+                bSQL.Parameters.AddWithValue("@FECHA", txtFecha.Text)
+                Dim SQLReader As SqlDataReader = bSQL.ExecuteReader
+            Finally
+                bSQL.Dispose()
+                cnn.Close()
+            End Try
 
         End If
 
