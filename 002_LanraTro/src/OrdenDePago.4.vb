@@ -70,7 +70,7 @@ Partial Public Class OrdenDePago
         End If
         ' The income-tax withholding code is re-read only for a real supplier value. Otherwise the
         ' previous value stays and is shown again in lblRG.
-        If Not GridLookUpEditENTIDADES.EditValue.ToString.StartsWith("[") Then
+        If GridLookUpEditENTIDADES.EditValue IsNot Nothing AndAlso Not GridLookUpEditENTIDADES.EditValue.ToString.StartsWith("[") Then
             RetencionGanancias = DEVOLUCION_PRIMARIA("VISTA ENTIDADES PROVEEDOR", "ID_ENTIDAD", "RG", CStr(GridLookUpEditENTIDADES.EditValue), False)
         End If
         lblRG.Text = "Ret.Gan. " & RetencionGanancias
