@@ -27,6 +27,7 @@ Partial Public Class OrdenDePago
 
         Dim Control As DevExpress.XtraEditors.GridLookUpEdit
         Control = DirectCast(sender, DevExpress.XtraEditors.GridLookUpEdit)
+        Dim IdRegistroPrevio As Object = USR_VariablesGlobalesProyecto.IdRegistroActual
         ' IdTPE is shared state. GENERO_RETENCION_EN_VALORES and
         ' GENERO_RETENCION_EN_VALORES_GANANCIAS write whatever this lookup stored last into
         ' ID_TPE. Payment types with RECIBO_B = 1 are excluded.
@@ -180,6 +181,8 @@ Partial Public Class OrdenDePago
 
         End Select
 
+        USR_VariablesGlobalesProyecto.IdRegistroActual = IdRegistroPrevio
+
     End Sub
 
 
@@ -235,9 +238,12 @@ Partial Public Class OrdenDePago
             Sql1 += ")"
 
             Connection.Open()
-            Command = New SqlCommand(Sql1, Connection)
-            Dim Dr As SqlDataReader = Command.ExecuteReader
-            Connection.Close()
+            Try
+                Command = New SqlCommand(Sql1, Connection)
+                Dim Dr As SqlDataReader = Command.ExecuteReader
+            Finally
+                Connection.Close()
+            End Try
 
         End If
 
@@ -295,9 +301,12 @@ Partial Public Class OrdenDePago
             Sql1 += ")"
 
             Connection.Open()
-            Command = New SqlCommand(Sql1, Connection)
-            Dim Dr As SqlDataReader = Command.ExecuteReader
-            Connection.Close()
+            Try
+                Command = New SqlCommand(Sql1, Connection)
+                Dim Dr As SqlDataReader = Command.ExecuteReader
+            Finally
+                Connection.Close()
+            End Try
 
         End If
 
@@ -465,11 +474,14 @@ Partial Public Class OrdenDePago
 
             ' The statement runs when ExecuteReader is called; no rows are read from it.
             Connection.Open()
-            Command = New SqlCommand(Sql1, Connection)
+            Try
+                Command = New SqlCommand(Sql1, Connection)
 
-            Dim Dr As SqlDataReader = Command.ExecuteReader
+                Dim Dr As SqlDataReader = Command.ExecuteReader
 
-            Connection.Close()
+            Finally
+                Connection.Close()
+            End Try
 
             'Recupera el ultimo nro de ID para poder asignarlo al control y actualizar la consulta con dicho valor
 
