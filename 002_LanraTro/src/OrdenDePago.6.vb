@@ -78,7 +78,7 @@ Partial Public Class OrdenDePago
 
             '----------------------------
             If EJECUTAR_SQL(sql) = False Then
-                Stop
+                Throw New Exception("EJECUTAR_SQL returned False")
             End If
         Catch ex As Exception
             ' ex.ToString keeps the inner stack trace in the new message.
@@ -324,7 +324,7 @@ Partial Public Class OrdenDePago
         Try
             ' CInt throws on a non-numeric OP number, and that is rethrown with the method name.
             If EJECUTAR_SQL("update [OP-SALDOS] set SALDO=" & FORMATO_IMPORTE(Saldo) & " where ID_RS=" & IdItem & " and NRO_OP=" & CInt(txtNroOP.Text).ToString) = False Then
-                Stop
+                Throw New Exception("EJECUTAR_SQL returned False")
             End If
 
         Catch ex As Exception
