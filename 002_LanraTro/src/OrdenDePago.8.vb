@@ -35,16 +35,19 @@ Partial Public Class OrdenDePago
                     Dim IdCp As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,REFERENCIA from [CP] where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA='" & Replace(Ref, "'", "''") & "'", "ID_CP")
                     ' Items go before the invoice header so no item rows are left pointing at a
                     ' removed header.
-                    If Not USR_SQL.EJECUTAR_SQL("delete from [CP ITEMS] where ID_CP=" & IdCp) Then
-                        ' A failed delete only breaks into the debugger. The remaining deletes
-                        ' still run and the form still closes.
-                        System.Diagnostics.Debugger.Break()
+                    If IdCp <> "..." AndAlso Not USR_SQL.EJECUTAR_SQL("delete from [CP ITEMS] where ID_CP=" & IdCp) Then
+                        ' A failed delete shows a message and stops. The remaining deletes
+                        ' do not run and the form stays open.
+                        XtraMessageBox.Show("No se pudo eliminar la factura asociada.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
                     End If
-                    If Not USR_SQL.EJECUTAR_SQL("delete from [CP] where ID_CP=" & IdCp) Then
-                        System.Diagnostics.Debugger.Break()
+                    If IdCp <> "..." AndAlso Not USR_SQL.EJECUTAR_SQL("delete from [CP] where ID_CP=" & IdCp) Then
+                        XtraMessageBox.Show("No se pudo eliminar la factura asociada.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
                     End If
                     If Not USR_SQL.EJECUTAR_SQL("delete from [CTACTE] where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA='" & Replace(Ref, "'", "''") & "' AND CONTROL='" & Replace(Ref, "'", "''") & "'") Then
-                        System.Diagnostics.Debugger.Break()
+                        XtraMessageBox.Show("No se pudo eliminar la cuenta corriente asociada.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
                     End If
 
                 End If
@@ -73,6 +76,8 @@ Partial Public Class OrdenDePago
                             TotalEfectivo = TotalEfectivo + CDbl(GridViewValores.GetRowCellValue(i, "IMPORTE"))
                         Case "Transferencia"
                             TotalTransferencia = TotalTransferencia + CDbl(GridViewValores.GetRowCellValue(i, "IMPORTE"))
+                        Case "Retención Ganancias"
+                            TotalRetencionIvaGanancias = TotalRetencionIvaGanancias + CDbl(GridViewValores.GetRowCellValue(i, "IMPORTE"))
                         Case "Retención"
                             ' A withholding row counts only if its description starts with one of
                             ' these four prefixes, case-sensitive. Any other withholding is left
@@ -178,10 +183,12 @@ Partial Public Class OrdenDePago
             ' The key joins the book number as an integer with the order number text. Example:
             ' "0003" and "125" give "3125". A non-numeric book number throws here.
             If Not USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-SALDOS] where [NRO_OP]='" & CInt(txtNroTalonario.Text) & txtNroOP.Text & "'") Then
-                System.Diagnostics.Debugger.Break()
+                XtraMessageBox.Show("No se pudieron eliminar los saldos de la orden de pago.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
             End If
             If Not USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-VALORES] where [NRO_OP]='" & CInt(txtNroTalonario.Text) & txtNroOP.Text & "'") Then
-                System.Diagnostics.Debugger.Break()
+                XtraMessageBox.Show("No se pudieron eliminar los valores de la orden de pago.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
             End If
         End If
         Me.Close()
