@@ -81,7 +81,7 @@ Partial Public Class OrdenDePago
                             If USR_SQL.EJECUTAR_SQL("update [CTACTE] set CONTROL='" & Nota_Original & "'" & _
                                                     " where ID_CTACTE=" & QLote) = False Then
 
-                                Stop
+                                Throw New Exception("system row: update CTACTE ID_CTACTE=" & QLote)
                             End If
 
                             'DEBO AGREGAR LO DEBE A LO DEBE DEL COMPROBANTE ORIGINAL, ESTO QUE ES LO QUE ME DESCUENTAN DE LO ORIGINAL AL APLICAR SEA INT UTILIDAD O PRONTO PAGO        
@@ -91,7 +91,7 @@ Partial Public Class OrdenDePago
                                 dAuxiliarExtra -= Math.Abs(CDbl(GridViewSaldos.GetRowCellValue(i, "SALDO")))
                                 If USR_SQL.EJECUTAR_SQL("update [CTACTE] set DEBE=" & FORMATO_IMPORTE(dAuxiliarExtra.ToString) & _
                                                             " where REFERENCIA='" & Nota & "'") = False Then
-                                    Stop
+                                    Throw New Exception("system row: update CTACTE DEBE REFERENCIA=" & Nota)
                                 End If
                             End If
 
@@ -114,14 +114,14 @@ Partial Public Class OrdenDePago
                                 If USR_SQL.EJECUTAR_SQL("update [CTACTE] set SALDADO_B=1" & _
                                                       " where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & _
                                                       " and REFERENCIA='" & GridViewSaldos.GetRowCellValue(i, "CONTROL") & "'") = False Then
-                                    Stop
+                                    Throw New Exception("system row: update CTACTE SALDADO_B REFERENCIA=" & GridViewSaldos.GetRowCellValue(i, "CONTROL"))
 
                                 End If
                                 System.Threading.Thread.Sleep(150)
                                 If USR_SQL.EJECUTAR_SQL("update [CTACTE] set SALDADO_B=1" & _
                                                       " where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & _
                                                       " and CONTROL='" & GridViewSaldos.GetRowCellValue(i, "CONTROL") & "'") = False Then
-                                    Stop
+                                    Throw New Exception("system row: update CTACTE SALDADO_B CONTROL=" & GridViewSaldos.GetRowCellValue(i, "CONTROL"))
 
                                 End If
 
@@ -190,7 +190,7 @@ Partial Public Class OrdenDePago
                                                                                   GridViewValores.GetRowCellValue(i, "CANTIDAD"), _
                                                                                   GridLookUpEditENTIDADES.Text) = False Then
 
-                                    Stop
+                                    Throw New Exception("system row: INGRESAR_MOVIMIENTO_BANCOS transferencia")
                                 End If
 
                             Case "RETENCIÓN"
@@ -208,11 +208,11 @@ Partial Public Class OrdenDePago
                                        "set FECHA_EGRESO='" + txtFecha.Text + "', " + _
                                        "FECHA_OP='" + txtFecha.Text + "', " + _
                                        "NRO_OP='" + "OP-X-" + txtNroTalonario.Text + "-" + txtNroOP.Text + "', " + _
-                                       "ENTREGADOA='" + GridLookUpEditENTIDADES.Text + "'" + _
+                                       "ENTREGADOA='" + GridLookUpEditENTIDADES.Text.Replace("'", "''") + "'" + _
                                        " where ID=" & GridViewValores.GetRowCellValue(i, "CHQ_ID")
 
                                 If USR_SQL.EJECUTAR_SQL(Sql) = False Then
-                                    Stop
+                                    Throw New Exception("system row: update VDT ID=" & GridViewValores.GetRowCellValue(i, "CHQ_ID"))
                                 End If
 
                                 '#### MOV DE CAJA
@@ -265,15 +265,15 @@ Partial Public Class OrdenDePago
                                               & "values ( 'C'," & GridViewValores.GetRowCellValue(i, "CHQ_NRO") & _
                                                          ",'" & FORMATO_FECHA(GridViewValores.GetRowCellValue(i, "CHQ_EMISION")) & _
                                                          "','" & FORMATO_FECHA(GridViewValores.GetRowCellValue(i, "CHQ_VTO")) & _
-                                                         "','" & GridViewValores.GetRowCellValue(i, "CHQ_ENTREGADOA") & "'," & _
+                                                         "','" & Convert.ToString(GridViewValores.GetRowCellValue(i, "CHQ_ENTREGADOA")).Replace("'", "''") & "'," & _
                                                           FORMATO_IMPORTE(GridViewValores.GetRowCellValue(i, "IMPORTE")) & "," & _
                                                           GridViewValores.GetRowCellValue(i, "ID_BP") & ",'" & _
-                                                          ObservacionesOP & "',0" & _
+                                                          Convert.ToString(ObservacionesOP).Replace("'", "''") & "',0" & _
                                                           ",'01/01/1900'," & "'" & "OP-X-" & txtNroTalonario.Text & "-" & txtNroOP.Text.Trim & "','01/01/1900" & "'," & _
                                                           _Diferido & "," & GridViewValores.GetRowCellValue(i, "ID_CH") & ")"
 
                                     If USR_SQL.EJECUTAR_SQL(QSqlx) = False Then
-                                        Stop
+                                        Throw New Exception("system row: insert VP")
                                     End If
 
                                 Catch ex As Exception
@@ -298,7 +298,7 @@ Partial Public Class OrdenDePago
                                                                                  GridViewValores.GetRowCellValue(i, "COTIZACION"), _
                                                                                  GridViewValores.GetRowCellValue(i, "CANTIDAD"), _
                                                                                  "(Debito Automático)") = False Then
-                                    Stop
+                                    Throw New Exception("system row: INGRESAR_MOVIMIENTO_BANCOS debito automatico")
                                 End If
 
                         End Select
@@ -323,6 +323,8 @@ Partial Public Class OrdenDePago
                                 TotalEfectivo += CDbl(GridViewValores.GetRowCellValue(i, "IMPORTE"))
                             Case "Transferencia"
                                 TotalTransferencia += CDbl(GridViewValores.GetRowCellValue(i, "IMPORTE"))
+                            Case "Retención Ganancias"
+                                TotalRetencionIvaGanancias += CDbl(GridViewValores.GetRowCellValue(i, "IMPORTE"))
                             Case "Retención"
                                 If GridViewValores.GetRowCellValue(i, "DESCRIPCION").ToString.StartsWith("IVA RETENCIONES") Then
                                     TotalRetencionIva += CDbl(GridViewValores.GetRowCellValue(i, "IMPORTE"))
@@ -470,7 +472,7 @@ Partial Public Class OrdenDePago
                                         sQl = "insert into [RETENCIONES EMITIDAS] (FECHA,TIPO,BENEFICIARIO,NRO,IMP_BASE,IMP_ALICUOTA,IMP_RETENC,COMPROBANTES,ANULADA,REFERENCIA,CONTROL,OP) " & _
                                                                  "values ( '" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'," & _
                                                                             "'B" & _
-                                                                            "','" & GridLookUpEditENTIDADES.Text & _
+                                                                            "','" & GridLookUpEditENTIDADES.Text.Replace("'", "''") & _
                                                                             "'," & CInt(vRetNumBase) & _
                                                                             "," & FORMATO_IMPORTE(DEVOLUCION_PRIMARIA_SQL("Select * from [VISTA OP-CP] where CONTROL='" & GridViewSaldos.GetDataRow(j)("CONTROL") & "'", "GRAVADO")) & _
                                                                            "," & FORMATO_IMPORTE((KRN_PadronWeb.CoefRetIB / 100).ToString) & _
@@ -482,7 +484,7 @@ Partial Public Class OrdenDePago
                                                                             & "-" & MASCARA_CEROS(vRetNumBase, 8) & "','" & "OP-X-" & txtNroTalonario.Text & "-" & txtNroOP.Text.Trim() & "')"
 
                                         If USR_SQL.EJECUTAR_SQL(sQl) = False Then
-                                            Stop
+                                            Throw New Exception("system row: insert RETENCIONES EMITIDAS")
                                         End If
                                         System.Threading.Thread.Sleep(100)
                                     End If
@@ -494,10 +496,9 @@ Partial Public Class OrdenDePago
                                 ' marcar el numero de retencion en la op 
                                 If USR_SQL.EJECUTAR_SQL("update [OP] set NRO_RET=" & NroRetencion & _
                                                         " WHERE " & Campos(3) & "=" & CInt(txtNroOP.Text)) = False Then
-                                    Stop
+                                    Throw New Exception("system row: update OP NRO_RET")
                                 End If
                             Catch ex As Exception
-                                Stop
                                 Throw New Exception("system row: " + ex.ToString)
                             End Try
                         End If
@@ -523,7 +524,7 @@ Partial Public Class OrdenDePago
                         '*********************************************************************************************************************
                         sQl = "insert into [RET GANANCIAS] (FECHA,ID_ENTIDAD,ENTIDAD,NRO,IMP_BASE,ALICUOTA,IMP_RETENC,COMPROBANTES,ANULADA,REFERENCIA,CONTROL,OP,MENSUAL_ACUMULADO,MINIMO,REGIMEN) " & _
                               "values ( '" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'," & _
-                                         GridLookUpEditENTIDADES.EditValue & ",'" & GridLookUpEditENTIDADES.Text & "'," & _
+                                         GridLookUpEditENTIDADES.EditValue & ",'" & GridLookUpEditENTIDADES.Text.Replace("'", "''") & "'," & _
                                          CInt(txtNroOP.Text) & "," & _
                                          FORMATO_IMPORTE(KRN_Ganancias.DEVOLVER_GRAVADO_OP(CInt(txtNroOP.Text))) & "," & _
                                          FORMATO_IMPORTE(KRN_Ganancias.Gan_Alicuota * 100) & "," & _
@@ -537,7 +538,7 @@ Partial Public Class OrdenDePago
                                          DEVOLUCION_PRIMARIA("VISTA ENTIDADES", "ID_ENTIDAD", "RG", GridLookUpEditENTIDADES.EditValue, False) & "'" & ")"
 
                         If USR_SQL.EJECUTAR_SQL(sQl) = False Then
-                            Stop
+                            Throw New Exception("system row: insert RET GANANCIAS")
                         End If
 
                         System.Threading.Thread.Sleep(100)
@@ -568,7 +569,7 @@ Partial Public Class OrdenDePago
                                                                       CInt(txtNroOP.Text) & ")"
 
                             If USR_SQL.EJECUTAR_SQL(sQl) = False Then
-                                Stop
+                                Throw New Exception("system row: insert RET GANANCIAS-CP")
                             End If
 
                             System.Threading.Thread.Sleep(50)
@@ -587,7 +588,7 @@ Partial Public Class OrdenDePago
                         ' marcar el numero de retencion en la op 
                         If USR_SQL.EJECUTAR_SQL("update [OP] set NRO_RET_GAN=" & txtNroOP.Text & _
                                                 " WHERE " & Campos(3) & "=" & CInt(txtNroOP.Text)) = False Then
-                            Stop
+                            Throw New Exception("system row: update OP NRO_RET_GAN")
                         End If
                         '************************************************************************
                     End If
@@ -601,7 +602,7 @@ Partial Public Class OrdenDePago
                         If USR_SQL.EJECUTAR_SQL("update [CTACTE] set SALDADO_B=1,CONTROL='" & NotaEXTRA & "'" & _
                                                 " WHERE ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & _
                                                 " AND REFERENCIA='" & NotaEXTRA & "'") = False Then
-                            Stop
+                            Throw New Exception("system row: update CTACTE SALDADO_B REFERENCIA=" & NotaEXTRA)
                         End If
 
                         '************************************************************************
