@@ -140,7 +140,7 @@ Partial Public Class OrdenDePago
             recor = ComandoSQL.ExecuteReader
 
             While recor.Read
-                If recor("COMPROBANTES").ToString.Contains(Ref) Then
+                If Array.IndexOf(Split(recor("COMPROBANTES").ToString, " / "), Ref) >= 0 Then
                     Encontro = True
                     Exit While
                 End If
@@ -246,16 +246,16 @@ Partial Public Class OrdenDePago
         Dim Importe As String
 
         DEVOLVER_GRAVADO_OP3 = 0
-        If Lista(Contador).ToString = "..." Then Stop
+        If Lista(Contador).ToString = "..." Then Return 0
 
         For Contador = 0 To Lista.Length - 1
             Try
-                If Lista(Contador).StartsWith("OP-") Then
+                If Lista(Contador).StartsWith("OP-") Or Lista(Contador).StartsWith("ANP-") Then
                     Importe = FORMATO_IMPORTE(Math.Abs(USR_SQL.DEVOLUCION_PRIMARIA("VISTA OP-SALDOS", "CONTROL", "SALDO", Lista(Contador), True) / 1.21))
                 Else
                     Importe = FORMATO_IMPORTE(Math.Abs(CDbl(USR_SQL.DEVOLUCION_PRIMARIA("CP", "REFERENCIA", "GRAVADO", Lista(Contador), True))))
                 End If
-                DEVOLVER_GRAVADO_OP3 = DEVOLVER_GRAVADO_OP3 + Importe
+                DEVOLVER_GRAVADO_OP3 = DEVOLVER_GRAVADO_OP3 + Double.Parse(Importe, System.Globalization.CultureInfo.InvariantCulture)
             Catch ex As Exception
                 PROCESAR_ERROR("DEVOLVER_GRAVADO_OP3", Err.Number, Err.Description, True, False)
                 Err.Clear()
@@ -340,8 +340,8 @@ Partial Public Class OrdenDePago
             Qry = Qry & txtNroOP.Text & ","
             Qry = Qry & "13,"
             Qry = Qry & "'Correspondiente a FC M 0001 - 00000049 - MONEDA PESOS',"
-            Qry = Qry & FORMATO_IMPORTE(CDbl("1246,12")) & ","
-            Qry = Qry & FORMATO_IMPORTE(CDbl("1246,12")) & ","
+            Qry = Qry & FORMATO_IMPORTE(1246.12) & ","
+            Qry = Qry & FORMATO_IMPORTE(1246.12) & ","
             Qry = Qry & "1,"
             Qry = Qry & "1,"
             Qry = Qry & "'" & txtFecha.Text & "',"
@@ -351,9 +351,12 @@ Partial Public Class OrdenDePago
             Qry = Qry & ")"
 
             ConexionSQL.Open()
-            ComandoSQL = New SqlClient.SqlCommand(Qry, ConexionSQL)
-            recor = ComandoSQL.ExecuteReader
-            ConexionSQL.Close()
+            Try
+                ComandoSQL = New SqlClient.SqlCommand(Qry, ConexionSQL)
+                recor = ComandoSQL.ExecuteReader
+            Finally
+                ConexionSQL.Close()
+            End Try
         End If
         CreateDataTableVALORES(True)
         ACTUALIZAR_SALDO_VALORES()
