@@ -213,7 +213,7 @@ Public Class OrdenPagoChequePropio
                 End If
             End If
             'Verifica que el número de cheque no esté vacío
-            If txtNumero.Text = "" Then
+            If txtNumero.Text = "" OrElse Not Long.TryParse(txtNumero.Text, Nothing) Then
                 If XtraMessageBox.Show("El número de Cheque no corresponde a una Chequera válida.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
                     txtNumero.Select()
                     m_guardar = False
@@ -273,8 +273,11 @@ Public Class OrdenPagoChequePropio
                         Return False
                     End If
                 Case Is = 1 'El cheque estaba cargado en la chequera
-                Case Is > 1
-                    Debugger.Break() 'Problemas!
+                Case Is > 1 'Problemas!
+                    XtraMessageBox.Show("El Cheque en cuestión corresponde a más de una chequera declarada.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    txtNumero.Select()
+                    m_guardar = False
+                    Return False
             End Select
             '####################################################################################################################
             Dim mAnulado_B As Integer
@@ -341,15 +344,18 @@ Public Class OrdenPagoChequePropio
             End If
 
             mCN.Open()
-            mCM = New SqlCommand(mSQL_QRY, mCN)
-            If mbAddNewFlag = True Then
-                mCM.Parameters.AddWithValue("@DESCRIPCION", mDescripcion)
-                mCM.Parameters.AddWithValue("@BENEFICIARIO", txtBeneficiario.Text)
-                mCM.Parameters.AddWithValue("@FECHA_EMISION", txtFechaEmision.Text)
-                mCM.Parameters.AddWithValue("@FECHA_VTO", txtFechaVencimiento.Text)
-            End If
-            mDR = mCM.ExecuteReader()
-            mCN.Close()
+            Try
+                mCM = New SqlCommand(mSQL_QRY, mCN)
+                If mbAddNewFlag = True Then
+                    mCM.Parameters.AddWithValue("@DESCRIPCION", mDescripcion)
+                    mCM.Parameters.AddWithValue("@BENEFICIARIO", txtBeneficiario.Text)
+                    mCM.Parameters.AddWithValue("@FECHA_EMISION", txtFechaEmision.Text)
+                    mCM.Parameters.AddWithValue("@FECHA_VTO", txtFechaVencimiento.Text)
+                End If
+                mDR = mCM.ExecuteReader()
+            Finally
+                mCN.Close()
+            End Try
             Return True
         Catch ex As System.Exception
             System.Windows.Forms.MessageBox.Show(ex.Message.ToString, "error", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
@@ -398,7 +404,7 @@ Public Class OrdenPagoChequePropio
             Try
                 MiConexion.Open()
             Catch objExcepcion As Exception
-                Console.WriteLine(objExcepcion.Message)
+                PROCESAR_ERROR("CreateDataTableCHEQUERAS", Err.Number, objExcepcion.Message, True, False)
             End Try
 
             If MiConexion.State = ConnectionState.Open Then
