@@ -115,7 +115,7 @@ Public Class OrdenPagoDebitoAut
             ' In edit mode the account is fixed. The save below updates only the amount, so date
             ' and number edits are not stored.
             GridLookUpEditBANCOS.Enabled = False
-            GridLookUpEditBANCOS.EditValue = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "ID_BC", IdRegistroActual, False)
+            GridLookUpEditBANCOS.EditValue = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "ID_BP", IdRegistroActual, False)
             txtFecha.Text = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "FECHA", IdRegistroActual, False)
             txtImporte.Text = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "IMPORTE", IdRegistroActual, False)
             txtNumero.Text = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "NRO_TRAN", IdRegistroActual, False)
@@ -145,6 +145,10 @@ Public Class OrdenPagoDebitoAut
     End Sub
 
     Private Function ACTUALIZAR_REGISTRO() As Boolean
+
+        Dim oCon As SqlConnection = Nothing
+        Dim Cmd As SqlCommand = Nothing
+        Dim dr As SqlDataReader = Nothing
 
         Try
             m_guardar = True
@@ -177,8 +181,7 @@ Public Class OrdenPagoDebitoAut
                 End If
             End If
 
-            Dim oCon As New SqlConnection(CadenaConexionSQLWindows)
-            Dim Cmd As New SqlCommand
+            oCon = New SqlConnection(CadenaConexionSQLWindows)
             Dim sSQL As String
 
             If mbAddNewFlag Then
@@ -235,7 +238,7 @@ Public Class OrdenPagoDebitoAut
             End If
 
             ' Execute query. 
-            Dim dr As SqlDataReader = Cmd.ExecuteReader
+            dr = Cmd.ExecuteReader
             ' The statement has already run during ExecuteReader, so closing the connection here
             ' does not undo it.
             oCon.Close()
@@ -247,6 +250,10 @@ Public Class OrdenPagoDebitoAut
             MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
 
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            If Cmd IsNot Nothing Then Cmd.Dispose()
+            If oCon IsNot Nothing Then oCon.Dispose()
         End Try
 
     End Function
