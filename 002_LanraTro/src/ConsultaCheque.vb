@@ -11,11 +11,11 @@ Public Class ConsultaCheque
     Private m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Every close request is cancelled unless CERRAR has set m_cancelar first, so the title-bar
+    ''' Every user close request is cancelled unless CERRAR has set m_cancelar first, so the title-bar
     ''' close button and Alt+F4 do nothing. The flag is never reset, so once set the form closes.
     ''' </summary>
     Private Sub ConsultaCheque_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
@@ -172,9 +172,7 @@ Public Class ConsultaCheque
                     Else
                         CheckEditDIFERIDO.Checked = True
                     End If
-                    ' BANCO, CUIT and LIBRADO are assigned without the "" & prefix, so a DBNull in
-                    ' them throws and stops filling the remaining fields.
-                    txtBanco.Text = tbl.Rows(0).Item(Campos(4))
+                    txtBanco.Text = "" & tbl.Rows(0).Item(Campos(4))
                     ' Prefixing "" turns DBNull into an empty string.
                     txtNroCuenta.Text = "" & tbl.Rows(0).Item(Campos(5))
                     txtFechaEmision.EditValue = tbl.Rows(0).Item(Campos(6))
@@ -186,8 +184,8 @@ Public Class ConsultaCheque
                     txtImporteLetras.Text = SIS_FuncionesGenerales.Numeros2Letras(CDbl(txtImporte.Text), "Pesos").PadRight(88, "-")
 
                     txtLibrador.Text = "" & tbl.Rows(0).Item(Campos(9))
-                    txtCUIT.Text = tbl.Rows(0).Item(Campos(10))
-                    txtLibrado.Text = tbl.Rows(0).Item(Campos(11))
+                    txtCUIT.Text = "" & tbl.Rows(0).Item(Campos(10))
+                    txtLibrado.Text = "" & tbl.Rows(0).Item(Campos(11))
                     txtEndoso.Text = "" & tbl.Rows(0).Item(Campos(12))
                     txtEndoso2.Text = "" & tbl.Rows(0).Item(Campos(13))
                     txtBancoPropio.Text = "" & tbl.Rows(0).Item(Campos(14))
