@@ -8,7 +8,7 @@ Public Class ConsultaChequesPropios
     Private Sub ConsultaChequesPropios_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The form refuses to close until CERRAR or GUARDAR set m_cancelar, so the title-bar close
         ' button and Alt+F4 do nothing.
-        If Not m_cancelar Then e.Cancel = True
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
     ''' <summary>
     ''' F11 and F12 reach the form because KeyPreview is on.
@@ -26,7 +26,10 @@ Public Class ConsultaChequesPropios
         ' column names and throw.
         Me.GridControlCHEQUES.DataSource = CreateDataTable(False)
         AddHandler Me.RepositoryItemCheckEditSELECCION.CheckStateChanged, AddressOf ControlColor
+        MARCAR_SELECCIONADOS()
+    End Sub
 
+    Private Sub MARCAR_SELECCIONADOS()
         Dim r As Integer
         ' Ticks the cheques this user already has in DEPOSITO-ITEMS, so reopening the screen shows
         ' what was added before.
@@ -174,9 +177,10 @@ Public Class ConsultaChequesPropios
             End If
         End If
         ' A refresh clears every row, so ticks made on screen are lost, and the DEPOSITO-ITEMS
-        ' ticks applied in Load are not applied again. The grid stays bound to the same tbl, which
+        ' ticks are applied again. The grid stays bound to the same tbl, which
         ' is why the return value is not needed here.
         CreateDataTable(True)
+        MARCAR_SELECCIONADOS()
     End Sub
 #End Region
 
@@ -225,8 +229,8 @@ Public Class ConsultaChequesPropios
                 If USR_SQL.CANTIDAD_REGISTROS("Select ID_COMPROBANTE,ID_USUARIO from [DEPOSITO-ITEMS] where ID_COMPROBANTE=" & Me.GridViewCHEQUES.GetRowCellValue(r, "ID") & " and ID_USUARIO=" & USR_VariablesGlobalesProyecto.IdUsuarioActivo) < 1 Then
 
                     Me.GridViewCHEQUES.SetRowCellValue(r, "SELECCION_B", True)
+                    Dim cnn As New System.Data.SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                     Try
-                        Dim cnn As New System.Data.SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                         Dim Comando As New SqlClient.SqlCommand
                         Dim SSQL As String
 
@@ -261,9 +265,24 @@ Public Class ConsultaChequesPropios
                         cnn.Close()
                     Catch ex As Exception
                         MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Finally
+                        cnn.Dispose()
                     End Try
 
                 End If
+            Else
+                Using cnn As New System.Data.SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+                    Try
+                        Dim Comando As New SqlClient.SqlCommand("delete from [DEPOSITO-ITEMS] where ID_COMPROBANTE=@ID_COMPROBANTE and ID_USUARIO=@ID_USUARIO and ID_TD=@ID_TD", cnn)
+                        Comando.Parameters.AddWithValue("@ID_COMPROBANTE", Me.GridViewCHEQUES.GetRowCellValue(r, "ID"))
+                        Comando.Parameters.AddWithValue("@ID_USUARIO", USR_VariablesGlobalesProyecto.IdUsuarioActivo)
+                        Comando.Parameters.AddWithValue("@ID_TD", USR_VariablesGlobalesProyecto.IdTD)
+                        cnn.Open()
+                        Comando.ExecuteNonQuery()
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End Try
+                End Using
             End If
 
         Next
