@@ -41,8 +41,8 @@ Public Class DepositoBancos
         End Select
     End Sub
     Private Sub DepositoBancos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then e.Cancel = True
-        FG = Nothing
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
+        If e.Cancel = False Then FG = Nothing
     End Sub
     Public Function CreateRow(ByVal Tabla As String, ByVal dr As System.Data.DataRow) As Object()
         Select Case Tabla
@@ -290,8 +290,10 @@ Public Class DepositoBancos
                         idbanc = DEVOLUCION_PRIMARIA("VISTA BANCO-CUENTA-PROPIAS", "ID_BC", "ID_TCB", codcuenta, False)
                         nro = DEVOLUCION_PRIMARIA("VISTA BANCO-CUENTA-PROPIAS", "ID_BC", "NRO_CBU", codcuenta, False)
                         codbanc = DEVOLUCION_PRIMARIA("VISTA BANCO-CUENTA-PROPIAS", "ID_BC", "ID_BANCO", codcuenta, False)
-                        If INGRESAR_MOVIMIENTO_BANCOS(FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)), CInt(codcuenta), CInt(idbanc), CStr(nro), "Depósito EF.$ ," & Replace(GridLookUpEditBP.Text, "'", "''") & " ,Comp. " & Replace(txtComprobante.Text, "'", "''") & " ," & Replace(txtComentario.Text, "'", "''"), True, nombremon, 1, GridViewValores.GetRowCellValue(i, "IMPORTE"), "(Sin Detallar)") = False Then : Stop : End If
-                    Catch ex As Exception : Stop
+                        If INGRESAR_MOVIMIENTO_BANCOS(FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)), CInt(codcuenta), CInt(idbanc), CStr(nro), "Depósito EF.$ ," & Replace(GridLookUpEditBP.Text, "'", "''") & " ,Comp. " & Replace(txtComprobante.Text, "'", "''") & " ," & Replace(txtComentario.Text, "'", "''"), True, nombremon, 1, GridViewValores.GetRowCellValue(i, "IMPORTE"), "(Sin Detallar)") = False Then Return False
+                    Catch ex As Exception
+                        PROCESAR_ERROR("GENERAR_DEPOSITO", Err.Number, ex.Message, True, False)
+                        Return False
                     End Try
                 Case "Efectivo Caja"  'Efectivo Caja
                     Try
@@ -303,23 +305,32 @@ Public Class DepositoBancos
                         idbanc = DEVOLUCION_PRIMARIA("VISTA BANCO-CUENTA-PROPIAS", "ID_BC", "ID_TCB", codcuenta, False)
                         nro = DEVOLUCION_PRIMARIA("VISTA BANCO-CUENTA-PROPIAS", "ID_BC", "NRO_CBU", codcuenta, False)
                         codbanc = DEVOLUCION_PRIMARIA("VISTA BANCO-CUENTA-PROPIAS", "ID_BC", "ID_BANCO", codcuenta, False)
-                        If INGRESAR_MOVIMIENTO_BANCOS(FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)), CInt(codcuenta), CInt(idbanc), CStr(nro), "Depósito EF.$ ," & Replace(GridLookUpEditBP.Text, "'", "''") & " ,Comp. " & Replace(txtComprobante.Text, "'", "''") & " ," & Replace(txtComentario.Text, "'", "''"), True, nombremon, 1, GridViewValores.GetRowCellValue(i, "IMPORTE"), "(Sin Detallar)") = False Then : Stop : End If
+                        If INGRESAR_MOVIMIENTO_BANCOS(FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)), CInt(codcuenta), CInt(idbanc), CStr(nro), "Depósito EF.$ ," & Replace(GridLookUpEditBP.Text, "'", "''") & " ,Comp. " & Replace(txtComprobante.Text, "'", "''") & " ," & Replace(txtComentario.Text, "'", "''"), True, nombremon, 1, GridViewValores.GetRowCellValue(i, "IMPORTE"), "(Sin Detallar)") = False Then Return False
                     Catch ex As Exception
                         Return False
                     End Try
             End Select
         Next
 
+        Dim idmovimiento As String
         Try
             If EJECUTAR_SQL("insert into [MOV] (ID_BP,COMPROBANTE,COMENTARIO,FECHA,FECHA_DEPOSITO,IMPORTE,ID_CC) values ( " &
                      GridLookUpEditBP.EditValue & ",'" & Replace(txtComprobante.Text, "'", "''") & "','" & Replace(txtComentario.Text, "'", "''") & "','" & txtFecha.Text & "','" & txtFechaDeposito.Text & "'," & FORMATO_IMPORTE(txtImporte.Text) & "," & GridLookUpEditCC.EditValue & ")") = False Then
                 Return False
             End If
+            Using cnMov As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+                Using cmMov As New SqlClient.SqlCommand("Select TOP 1 ID_MO from [MOV] WHERE ID_BP=@ID_BP AND COMPROBANTE=@COMPROBANTE ORDER BY ID_MO DESC", cnMov)
+                    cmMov.Parameters.AddWithValue("@ID_BP", GridLookUpEditBP.EditValue)
+                    cmMov.Parameters.AddWithValue("@COMPROBANTE", txtComprobante.Text)
+                    cnMov.Open()
+                    idmovimiento = Convert.ToString(cmMov.ExecuteScalar())
+                End Using
+            End Using
         Catch ex As Exception
+            PROCESAR_ERROR("GENERAR_DEPOSITO", Err.Number, ex.Message, True, False)
             Return False
         End Try
 
-        Dim idmovimiento As String = DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_MO from [MOV] ORDER BY ID_MO DESC", "ID_MO")
         For i = 0 To GridViewValores.RowCount - 2
             Try
                 Dim sql As String = "insert into [DET MOV] (ID_MO,ID_TD,DESCRIPCION,IMPORTE) values ( " & idmovimiento & "," & GridViewValores.GetRowCellValue(i, "ID_TD") & ",'" & Replace(GridViewValores.GetRowCellValue(i, "DETALLE") & "", "'", "''") & "'," & FORMATO_IMPORTE(GridViewValores.GetRowCellValue(i, "IMPORTE")) & ")"
@@ -332,10 +343,10 @@ Public Class DepositoBancos
                         Dim cbpropia As String = DEVOLUCION_PRIMARIA("VP", "ID", "ID_BP", GridViewValores.GetRowCellValue(i, "ID_COMPROBANTE"), False)
                         Dim nrocbum As String = DEVOLUCION_PRIMARIA("BANCO-CUENTA", "ID_BC", "NRO_CBU", cbpropia, False)
                         Dim idbancom As String = DEVOLUCION_PRIMARIA("BANCO-CUENTA", "ID_BC", "ID_TCB", cbpropia, False)
-                        If INGRESAR_MOVIMIENTO_BANCOS(FORMATO_FECHA(txtFecha.Text), CInt(cbpropia), CInt(idbancom), CStr(nrocbum), "Depósito CH.PR. ," & Replace(GridLookUpEditBP.Text, "'", "''") & " ,Comp. " & Replace(txtComprobante.Text, "'", "''") & " ," & Replace(txtComentario.Text, "'", "''"), False, 1, 1, CDbl(Me.GridViewValores.GetRowCellValue(i, "IMPORTE")), "(Sin Detallar)") = False Then : Stop : End If
+                        If INGRESAR_MOVIMIENTO_BANCOS(FORMATO_FECHA(txtFecha.Text), CInt(cbpropia), CInt(idbancom), CStr(nrocbum), "Depósito CH.PR. ," & Replace(GridLookUpEditBP.Text, "'", "''") & " ,Comp. " & Replace(txtComprobante.Text, "'", "''") & " ," & Replace(txtComentario.Text, "'", "''"), False, 1, 1, CDbl(Me.GridViewValores.GetRowCellValue(i, "IMPORTE")), "(Sin Detallar)") = False Then Return False
                 End Select
             Catch ex As Exception
-                Err.Clear() : Return False
+                PROCESAR_ERROR("GENERAR_DEPOSITO", Err.Number, ex.Message, True, False) : Err.Clear() : Return False
             End Try
         Next
         Return True
