@@ -11,11 +11,11 @@ Public Class ConfirmacionValores
     Dim tblBP As New DataTable("BANCOS PROPIOS")
     Dim m_cancelar As Boolean = False
     ''' <summary>
-    ''' Closing is refused unless m_cancelar is set, so the title-bar close does nothing and the
-    ''' form only closes through CERRAR or GUARDAR.
+    ''' A user close is refused unless m_cancelar is set, so the title-bar close does nothing and the
+    ''' user can only close the form through CERRAR or GUARDAR.
     ''' </summary>
     Private Sub ConfirmacionValores_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
