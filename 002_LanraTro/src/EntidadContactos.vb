@@ -6,9 +6,9 @@ Public Class EntidadContactos
 
     Private Sub EntidadContactos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        ' Every close attempt, including the title bar and Alt+F4, is cancelled unless CERRAR set
+        ' Every user close attempt, including the title bar and Alt+F4, is cancelled unless CERRAR set
         ' the flag first. This is what limits closing to the exit button and F12.
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
             Exit Sub
         End If
@@ -165,23 +165,26 @@ Public Class EntidadContactos
         ' have handles of 0 or more and are updated below, so only one branch runs per validation.
         If e.RowHandle < 0 Then
             Try
-                ' Quotes are doubled so that a name like O'Neil stays inside the SQL string
-                ' literal.
-                If EJECUTAR_SQL("insert into [ENTIDADES-CONTACTOS] (ID_ENTIDAD,CONTACTO,EMAIL) values ( " & USR_VariablesGlobalesProyecto.IdRegistroActual & ",'" & e.Row.Item("CONTACTO").ToString.Replace("'", "''") & "','" & e.Row.Item("EMAIL").ToString.ToLower.Replace("'", "''") & "')") = False Then
-                    Stop
-                End If
-                ' The new ID is written back into the row so that later edits and deletes of this
-                ' row find it by ID.
-                e.Row.Item("ID") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID from [ENTIDADES-CONTACTOS] ORDER BY ID DESC", "ID"))
+                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+                    Dim cm As New SqlClient.SqlCommand("insert into [ENTIDADES-CONTACTOS] (ID_ENTIDAD,CONTACTO,EMAIL) values (@ID_ENTIDAD,@CONTACTO,@EMAIL); SELECT CAST(SCOPE_IDENTITY() AS INT)", cn)
+                    cm.Parameters.AddWithValue("@ID_ENTIDAD", USR_VariablesGlobalesProyecto.IdRegistroActual)
+                    cm.Parameters.AddWithValue("@CONTACTO", e.Row.Item("CONTACTO").ToString)
+                    cm.Parameters.AddWithValue("@EMAIL", e.Row.Item("EMAIL").ToString.ToLower)
+                    cn.Open()
+                    ' The new ID is written back into the row so that later edits and deletes of this
+                    ' row find it by ID.
+                    e.Row.Item("ID") = CInt(cm.ExecuteScalar())
+                End Using
             Catch ex As Exception
-                Throw New Exception("system row: " & ex.ToString)
+                Call PROCESAR_ERROR("GridViewITEMS_ValidateRow", Err.Number, ex.Message, True, False)
+                e.Valid = False
             End Try
         End If
 
         If e.RowHandle > -1 Then
             Try
                 If EJECUTAR_SQL("update [ENTIDADES-CONTACTOS] set ID_ENTIDAD=" & USR_VariablesGlobalesProyecto.IdRegistroActual & ",CONTACTO='" & e.Row.Item("CONTACTO").ToString.Replace("'", "''") & "',EMAIL='" & e.Row.Item("EMAIL").ToString.ToLower.Replace("'", "''") & "' WHERE ID=" & e.Row.Item("ID").ToString) = False Then
-                    Stop
+                    e.Valid = False
                 End If
             Catch ex As Exception
                 Throw New Exception("Update error :" & ex.ToString)
@@ -226,10 +229,9 @@ Public Class EntidadContactos
 
             Try
                 If EJECUTAR_SQL("delete from [ENTIDADES-CONTACTOS] where ID=" & IDACTUAL) = False Then
-                    Stop
+                    Exit Sub
                 End If
-                ' The grid row is removed only after the database delete call returns without
-                ' throwing.
+                ' The grid row is removed only after the database delete succeeds.
                 GridViewITEMS.DeleteRow(GridViewITEMS.FocusedRowHandle)
             Catch ex As Exception
                 Throw New Exception("Delete error: " & ex.ToString)
