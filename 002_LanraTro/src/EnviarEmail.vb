@@ -3,12 +3,12 @@ Public Class EnviarEmail
     Private tblSEGUROS As New DataTable("SEGUROS")
     Private m_cancelar As Boolean = False
     ''' <summary>
-    ''' Closing is cancelled unless m_cancelar is set, so the title-bar close button does nothing.
+    ''' A user close is cancelled unless m_cancelar is set, so the title-bar close button does nothing.
     ''' The window only closes through CERRAR, reached from F12, the Salir button or a finished
     ''' send.
     ''' </summary>
     Private Sub EnviarEmail_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
