@@ -19,9 +19,9 @@ Public Class EnviarEmailPresupuesto
 
     Private Sub EnviarEmailPresupuesto_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only CERRAR sets m_cancelar, so the title-bar close button and Alt+F4 are ignored. The
-        ' form closes only through F12, the Salir button or a successful send. m_cancelar is never
+        ' user closes it only through F12, the Salir button or a successful send. m_cancelar is never
         ' reset, so once it is set every later close goes through.
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
     ''' <summary>
     ''' KeyPreview is on, so F11 and F12 reach this handler even while an editor has focus.
@@ -361,6 +361,7 @@ Public Class EnviarEmailPresupuesto
         Application.DoEvents()
         If Not SendMailPresupuesto(PARAMETRO_SISTEMA("SMTP_USR"), "Presupuesto Taller " & PARAMETRO_SISTEMA("TITULOEMPRESA"), txtAsunto.Text, txtMensaje.Text, EmailCliente, EmailSeguro, EmailOtrosEmail1, EmailOtrosEmail2, ContactoCliente, ContactoSeguro, USR_VariablesGlobalesProyecto.PathRPT & ArchivoPDF) Then
             PantallaPrincipal.Cursor = Cursors.Default
+            Me.Cursor = Cursors.Default
             EnviandoEmail.Dispose()
             If XtraMessageBox.Show("Hubo errores al enviar el correo, inténtelo nuevamente o comuníquese con el administrador del sistema.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
                 ' OK is the only button, so this always returns False and GUARDAR leaves the form
