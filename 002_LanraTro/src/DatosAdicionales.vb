@@ -155,7 +155,8 @@ Public Class DatosAdicionales
             Catch ex As Exception
                 PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
-            ' If Open failed, the error is reported; the table stays empty and the method returns.
+            ' If Open failed, the error is reported; the table stays empty and saving in update mode
+            ' is then refused.
             If sqlConnection1.State = ConnectionState.Open Then
                 Try
                     sqlComm1.Fill(DataSet1, "consulta")
@@ -618,6 +619,12 @@ Public Class DatosAdicionales
                 End If
             End If
 
+            If Not mbAddNewFlag AndAlso tbl.Rows.Count = 0 Then
+                XtraMessageBox.Show("No se pudieron cargar los datos existentes.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                m_guardar = False
+                Return False
+            End If
+
             Dim sqlConnection1 As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim reader As SqlClient.SqlDataReader
@@ -675,6 +682,7 @@ Public Class DatosAdicionales
             End If
 
             sqlConnection1.Open()
+            Try
             cmd = New SqlClient.SqlCommand(sSQL, sqlConnection1)
             ' @ID_CP is bound in both cases: it is an insert value or the where key.
             cmd.Parameters.AddWithValue("@" & Campos(1), msIdCP)
@@ -692,7 +700,9 @@ Public Class DatosAdicionales
             ' Integer.
             cmd.Parameters.AddWithValue("@" & Campos(12), Me.txtKMS.Value)
             reader = cmd.ExecuteReader()
-            sqlConnection1.Close()
+            Finally
+                sqlConnection1.Close()
+            End Try
             Return True
 
         Catch ex As Exception
