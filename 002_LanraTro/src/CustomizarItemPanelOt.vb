@@ -56,10 +56,14 @@ Public Class CustomizarItemPanelOt
     End Sub
 
     Private Sub GUARDAR()
-        ' Only the first row loaded for the current panel index is updated, so at least one row
-        ' must exist. RGB is stored as the signed ARGB integer from ToArgb, e.g. opaque red FF0000
-        ' gives -65536; the value is read back with Color.FromArgb.
-        If USR_SQL.EJECUTAR_SQL("update [ESTADOS OT PANEL] set ID_EO=" & Me.GridLookUpEditEO.EditValue & ",RGB=" & Me.lblcolor.BackColor.ToArgb & " where ID_EP=" & tbl.Rows(0)("ID_EP")) = False Then Stop
+        ' Only the first row loaded for the current panel index is updated; with none loaded, or
+        ' a failed update, the form stays open. RGB is stored as the signed ARGB integer from
+        ' ToArgb, e.g. opaque red FF0000 gives -65536; the value is read back with Color.FromArgb.
+        If tbl.Rows.Count = 0 Then
+            DevExpress.XtraEditors.XtraMessageBox.Show("No hay datos cargados para guardar.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If USR_SQL.EJECUTAR_SQL("update [ESTADOS OT PANEL] set ID_EO=" & Me.GridLookUpEditEO.EditValue & ",RGB=" & Me.lblcolor.BackColor.ToArgb & " where ID_EP=" & tbl.Rows(0)("ID_EP")) = False Then Exit Sub
         Me.Close()
     End Sub
 
