@@ -180,7 +180,8 @@ Public Class EstadosPre
                 PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
-            ' If Open failed, the error is reported and the form shows without data.
+            ' If Open failed, the error is reported and the form shows without data; saving in edit
+            ' mode is then refused.
             If cnn.State = ConnectionState.Open Then
                 Try
                     da.Fill(ds, "consulta")
@@ -258,6 +259,13 @@ Public Class EstadosPre
                 End If
             End If
 
+            ' In edit mode nothing is saved unless the record was loaded.
+            If mbAddNewFlag = False AndAlso tbl.Rows.Count = 0 Then
+                XtraMessageBox.Show("No se pudo cargar el registro...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                m_guardar = False
+                Return False
+            End If
+
             'Verificar si ya existe
 
             If mbAddNewFlag = True Then
@@ -325,13 +333,16 @@ Public Class EstadosPre
             End If
 
             cnn2.Open()
+            Try
             cmd2 = New SqlClient.SqlCommand(SSQL, cnn2)
             cmd2.Parameters.AddWithValue("@EP", txtEP.Text)
             If mbAddNewFlag = False Then
                 cmd2.Parameters.AddWithValue("@ID", USR_VariablesGlobalesProyecto.IdRegistroActual)
             End If
             Dim rs As SqlDataReader = cmd2.ExecuteReader
-            cnn2.Close()
+            Finally
+                cnn2.Close()
+            End Try
 
             If mbAddNewFlag = True Then
                 'GUARDAR EL ULTIMO ID AGREGADO
