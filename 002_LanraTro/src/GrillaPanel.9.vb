@@ -18,6 +18,7 @@ Partial Public Class GrillaPanel
         End If
 
         mbCargandoGrilla = True ' Para que no se pueda seleccionar otra opcion del menu mientras carga la grilla.
+        Try
         Me.Refrescar.Enabled = False
         BUSCAR.Enabled = False
         PantallaPrincipal.Cursor = Cursors.WaitCursor
@@ -131,10 +132,12 @@ Partial Public Class GrillaPanel
         FOCALIZAR_FILA()
         ACTUALIZA_CONTADOR_REGISTROS()
         ' ACA RECIEN TERMINO'
+        Finally
         Me.Refrescar.Enabled = True
         BUSCAR.Enabled = True
         PantallaPrincipal.Cursor = Cursors.Default
         mbCargandoGrilla = False
+        End Try
     End Sub
 
     Public Sub REFRESCA_FILA_ACTUAL()
@@ -248,7 +251,7 @@ Partial Public Class GrillaPanel
             Next
             tblFila.Clear()
             tblFila.Dispose()
-            GridView1.MakeRowVisible(n)
+            GridView1.MakeRowVisible(GridView1.GetRowHandle(n))
         Catch
             Err.Clear()
         End Try
@@ -312,12 +315,6 @@ Partial Public Class GrillaPanel
 
 
     Private Sub GridControl1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridControl1.KeyDown
-        ' The hit test uses the mouse pointer, not the keyboard focus, so keys are ignored unless
-        ' the pointer is over a data row.
-        Dim hitInfo As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = GridView1.CalcHitInfo(GridControl1.PointToClient(MousePosition))
-        If hitInfo.RowHandle < 0 Then
-            Exit Sub
-        End If
         If GridView1.IsGroupRow(GridView1.FocusedRowHandle) Then Exit Sub
         If GridView1.FocusedRowHandle < 0 Then
             Exit Sub
