@@ -155,7 +155,7 @@ Public Class GestorSeguimientos
                 If mbCancelar = False Then
                     ' This restores the date and texts of the focused row, discarding unsaved
                     ' edits, before the list is reloaded.
-                    txtFechaAviso.DateTime = GridViewITEMS.GetRowCellDisplayText(GridViewITEMS.FocusedRowHandle, "FECHA_SEG")
+                    If GridViewITEMS.FocusedRowHandle >= 0 Then txtFechaAviso.DateTime = GridViewITEMS.GetRowCellDisplayText(GridViewITEMS.FocusedRowHandle, "FECHA_SEG")
                     ACTUALIZA_INFO()
                     GridViewITEMS.Focus()
                     CreateDataTableTABLA(True)
@@ -254,10 +254,10 @@ Public Class GestorSeguimientos
                 End If
             End If
 
-            ' An empty response is refused while the row stays pending. When the row is being
-            ' marked done, the empty response is filled with a placeholder instead.
+            ' An empty response is refused when the row is being marked done. While the row
+            ' stays pending, the empty response is filled with a placeholder instead.
             If RESPUESTA.Text = "" Then
-                If PENDIENTE.Visible = True Then
+                If PENDIENTE.Visible = False Then
                     If XtraMessageBox.Show("Falta ingresar alguna respuesta del seguimiento.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
                         RESPUESTA.Focus()
                         m_guardar = False
@@ -281,8 +281,8 @@ Public Class GestorSeguimientos
                     End If
                 End If
 
+                Dim cnnConexion As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                 Try
-                    Dim cnnConexion As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                     Dim cmdConsulta As New SqlClient.SqlCommand()
 
                     Dim strSQL As String
@@ -315,6 +315,7 @@ Public Class GestorSeguimientos
                     cnnConexion.Close()
 
                 Catch ex As Exception
+                    cnnConexion.Close()
                     MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
                 End Try
@@ -331,8 +332,8 @@ Public Class GestorSeguimientos
                     End If
                 End If
 
+                Dim cnnConexion As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                 Try
-                    Dim cnnConexion As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                     Dim cmdConsulta As New SqlClient.SqlCommand()
 
                     Dim strSQL As String
@@ -361,6 +362,7 @@ Public Class GestorSeguimientos
                     cnnConexion.Close()
 
                 Catch ex As Exception
+                    cnnConexion.Close()
                     MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
                 End Try
@@ -371,7 +373,7 @@ Public Class GestorSeguimientos
                 ' If the insert fails, the last row stays marked done with no new pending row
                 ' after it, and False is returned.
                 Try
-                    Dim cnnConexion As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+                    cnnConexion = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                     Dim cmdConsulta As New SqlClient.SqlCommand()
 
                     Dim strSQL As String
@@ -415,7 +417,7 @@ Public Class GestorSeguimientos
                     cnnConexion.Open()
                     cmdConsulta = New SqlClient.SqlCommand(strSQL, cnnConexion)
                     cmdConsulta.Parameters.AddWithValue("@FECHA_ASIENTO", CStr(FG.DEVOLVER_FECHA_SERVER(False)))
-                    cmdConsulta.Parameters.AddWithValue("@TITULO", USR_SQL.DEVOLUCION_PRIMARIA_SQL("SELECT ID_CP, REFERENCIA + N' ->  ' + ENTIDAD AS VALOR FROM [VISTA CP]", "VALOR"))
+                    cmdConsulta.Parameters.AddWithValue("@TITULO", USR_SQL.DEVOLUCION_PRIMARIA("VISTA CP", "ID_CP", "REFERENCIA", KRN_Seguimientos.msRefSeg) & " ->  " & USR_SQL.DEVOLUCION_PRIMARIA("VISTA CP", "ID_CP", "ENTIDAD", KRN_Seguimientos.msRefSeg))
                     cmdConsulta.Parameters.AddWithValue("@ID_REF", KRN_Seguimientos.msRefSeg)
                     cmdConsulta.Parameters.AddWithValue("@FECHA_SEG", sFechaSeg)
                     cmdConsulta.Parameters.AddWithValue("@DET_LLAMADA", FG.DEVOLVER_FECHA_SERVER(True) & " LLamar para contactar.-")
@@ -426,6 +428,7 @@ Public Class GestorSeguimientos
                     cnnConexion.Close()
 
                 Catch ex As Exception
+                    cnnConexion.Close()
                     MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
                 End Try
@@ -604,7 +607,7 @@ Public Class GestorSeguimientos
         If XtraMessageBox.Show("Confirma la suspensión del seguimiento actual ?", "Confirmación de Anulación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             ' This marks every follow-up of the reference as suspended, not only the last one.
             If EXISTE_SEGUIMIENTO("Select ID_REF from [SEGUIMIENTOS] where ID_REF=" & msRefSeg) Then
-                If Not USR_SQL.EJECUTAR_SQL("update SEGUIMIENTOS set SUSPENDIDO_B=1 where ID_REF=" & msRefSeg) Then Stop
+                If Not USR_SQL.EJECUTAR_SQL("update SEGUIMIENTOS set SUSPENDIDO_B=1 where ID_REF=" & msRefSeg) Then Exit Sub
             End If
             ' mbCancelar True with m_cambios False lets FormClosing close the form.
             mbCancelar = True
