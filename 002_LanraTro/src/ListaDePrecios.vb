@@ -131,7 +131,8 @@ Public Class ListaDePrecios
                 Try
                     ' The row is matched by ID_LP; NRO is never written back.
                     If Not USR_SQL.EJECUTAR_SQL("update [LISTA PRECIOS] set LP='" & Replace(e.Row.Item("LP").ToString, "'", "''") & "',DESCUENTO=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("DESCUENTO").ToString) & " WHERE ID_LP=" & e.Row.Item("ID_LP").ToString) Then
-                        Debugger.Break()
+                        View.SetColumnError(View.Columns("LP"), "No se pudo guardar el registro.")
+                        e.Valid = False
                     End If
 
                 Catch ex As Exception
