@@ -399,13 +399,25 @@ Public Class NotaPedidoDiario
             Try
 
                 ' The NPD line is flagged as ordered before the MET entry is created.
-                If Not EJECUTAR_SQL("update [NPD] set PEDIR_B=1 where ID_NPD=" & GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_NPD")) Then Stop
+                If Not EJECUTAR_SQL("update [NPD] set PEDIR_B=1 where ID_NPD=" & GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_NPD")) Then GoTo end_
             Catch ex As Exception
                 GridViewITEMS.EndDataUpdate() 'end LOADING DATA
+                BORRAR_BLOQUEO("NPD", GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_NPD"))
                 Throw New Exception("ControlPedir error: " & ex.ToString)
             End Try
 
             If Not INGRESAR_MET(idarticulo, CInt(num), 10, GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "REFERENCIA")) Then
+                ' With no MET entry the line is not ordered, so its flag goes back and it stays listed.
+                Try
+                    Using cn As New SqlConnection(CadenaConexionSQLWindows)
+                        Dim cm As New SqlCommand("update [NPD] set PEDIR_B=0 where ID_NPD=@ID_NPD", cn)
+                        cm.Parameters.AddWithValue("@ID_NPD", GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_NPD"))
+                        cn.Open()
+                        cm.ExecuteNonQuery()
+                    End Using
+                Catch ex As Exception
+                    KRN_ManejoDeErrores.PROCESAR_ERROR("ControlPedir", Err.Number, ex.Message, True, False)
+                End Try
                 XtraMessageBox.Show("Hubo un error en ingreso marca MET, comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Else
 
@@ -413,7 +425,7 @@ Public Class NotaPedidoDiario
                     System.Threading.Thread.Sleep(50)
                     ' The OT item quantity is set to the entered amount, even when it equals the
                     ' original.
-                    If Not EJECUTAR_SQL("update [OT ITEMS] set CANTIDAD=" & CInt(num).ToString() & " where ID_ARTICULO=" & idarticulo & " and ID_OT=" & DEVOLUCION_PRIMARIA("OT", "REFERENCIA", "ID_OT", GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "REFERENCIA"), True)) Then Stop
+                    EJECUTAR_SQL("update [OT ITEMS] set CANTIDAD=" & CInt(num).ToString() & " where ID_ARTICULO=" & idarticulo & " and ID_OT=" & DEVOLUCION_PRIMARIA("OT", "REFERENCIA", "ID_OT", GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "REFERENCIA"), True))
                     If EstaAbierto(OrdenTrabajo) Then
                         ' The flag is raised only for the duration of the work order item refresh.
                         mbRefrescarItemsOt = True
@@ -422,6 +434,7 @@ Public Class NotaPedidoDiario
                     End If
                 Catch ex As Exception
                     GridViewITEMS.EndDataUpdate() 'end LOADING DATA
+                    BORRAR_BLOQUEO("NPD", GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_NPD"))
                     Throw New Exception("ControlPedir error: " & ex.ToString)
                 End Try
 
