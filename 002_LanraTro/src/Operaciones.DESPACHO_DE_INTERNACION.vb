@@ -312,7 +312,7 @@ Partial Public Class ComprobantesStock
             i_SQL = i_SQL & "'" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(True)) & "',"
             i_SQL = i_SQL & "'" & Referencia & "'"
             i_SQL = i_SQL & ")"
-            If EJECUTAR_SQL(i_SQL) = False Then System.Diagnostics.Debugger.Break()
+            If EJECUTAR_SQL(i_SQL) = False Then Throw New Exception("EJECUTAR_SQL returned False")
         Catch ex As Exception
             Throw New Exception("AgregarComprobanteCtaCte Insert error: " & ex.ToString)
         End Try
@@ -344,11 +344,14 @@ Partial Public Class ComprobantesStock
         End If
         SQL_DC = SQL_DC & ")"
         SQLDC.Open()
-        adaptadorDC = New SqlClient.SqlCommand(SQL_DC, SQLDC)
-        adaptadorDC.Parameters.AddWithValue("@ID_ENTIDAD", GridLookUpEditEntidades.EditValue)
-        adaptadorDC.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE(txtTotalComprobante.Text))
-        Dim dsDC As SqlClient.SqlDataReader = adaptadorDC.ExecuteReader()
-        SQLDC.Close()
+        Try
+            adaptadorDC = New SqlClient.SqlCommand(SQL_DC, SQLDC)
+            adaptadorDC.Parameters.AddWithValue("@ID_ENTIDAD", GridLookUpEditEntidades.EditValue)
+            adaptadorDC.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE(txtTotalComprobante.Text))
+            Dim dsDC As SqlClient.SqlDataReader = adaptadorDC.ExecuteReader()
+        Finally
+            SQLDC.Close()
+        End Try
     End Sub
     '------------------------------------------------------------------------------------------------------------------
 End Class
