@@ -270,7 +270,7 @@ Public Class OrdenLegal
                     txtCalle.DataBindings.Add("EditValue", tbl, Campos(3))
                     ' Assumes the existing order returned at least one row. Otherwise the
                     ' exception goes to PROCESAR_ERROR.
-                    GridLookUpEditLocalidades.EditValue = tbl.Rows(0).Item("ID_LOCALIDAD")
+                    GridLookUpEditLocalidades.EditValue = tbl.Rows(0).Item("ID_LOCALIDAD").ToString()
                     txtFecha.DataBindings.Add("EditValue", tbl, Campos(5))
                 Catch ex As Exception
                     KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
@@ -316,7 +316,7 @@ Public Class OrdenLegal
                 GUARDAR()
                 ' If the save inside Close succeeded, the row now exists and this call takes the
                 ' update path.
-                ACTUALIZAR_REGISTRO()
+                If Not m_guardar OrElse Not ACTUALIZAR_REGISTRO() Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 With Reportes
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "OtLegal.rpt"
@@ -392,16 +392,19 @@ Public Class OrdenLegal
             End If
 
             myConnection.Open()
-            myCommand = New SqlCommand(strResult, myConnection)
-            myCommand.Parameters.AddWithValue("@NRO_OT", nroOt)
-            myCommand.Parameters.AddWithValue("@IMPORTE", CDbl(txtImporte.Text))
-            myCommand.Parameters.AddWithValue("@CALLE", txtCalle.Text)
-            ' CInt throws if the lookup still holds non-numeric text. The catch then reports it
-            ' and returns False.
-            myCommand.Parameters.AddWithValue("@ID_LOCALIDAD", CInt(GridLookUpEditLocalidades.EditValue))
-            myCommand.Parameters.AddWithValue("@FECHA", fecha)
-            myDataReader = myCommand.ExecuteReader()
-            myConnection.Close()
+            Try
+                myCommand = New SqlCommand(strResult, myConnection)
+                myCommand.Parameters.AddWithValue("@NRO_OT", nroOt)
+                myCommand.Parameters.AddWithValue("@IMPORTE", CDbl(txtImporte.Text))
+                myCommand.Parameters.AddWithValue("@CALLE", txtCalle.Text)
+                ' CInt throws if the lookup still holds non-numeric text. The catch then reports it
+                ' and returns False.
+                myCommand.Parameters.AddWithValue("@ID_LOCALIDAD", CInt(GridLookUpEditLocalidades.EditValue))
+                myCommand.Parameters.AddWithValue("@FECHA", fecha)
+                myDataReader = myCommand.ExecuteReader()
+            Finally
+                myConnection.Close()
+            End Try
             ACTUALIZAR_REGISTRO = True
         Catch E As Exception
             m_guardar = False
