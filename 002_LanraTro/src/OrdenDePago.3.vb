@@ -159,7 +159,7 @@ Partial Public Class OrdenDePago
 
                         iSQL = "insert into [OP-SALDOS] (NRO_OP,ID_CTACTE,SALDO,CONCEPTO,DETALLE,CONTROL,N_B) values (" & USR_SQL.MASCARA_CEROS(txtNroOP.Text, 8) & "," & 0 & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ComprobantesItem.txtTotal.Text) & ",'Anticipo Proveedores','" & TextoSQL(ComprobantesItem.txtTC.Text & " " & ComprobantesItem.txtLETRA.Text & " " & ComprobantesItem.txtNroTalonario.Text & "-" & ComprobantesItem.txtNroComprobante.Text) & "','" & TextoSQL("OP-X-" & txtNroTalonario.Text & "-" & txtNroOP.Text) & "'," & 0 & ")"
 
-                        If Not USR_SQL.EJECUTAR_SQL(iSQL) Then Stop
+                        If Not USR_SQL.EJECUTAR_SQL(iSQL) Then Throw New Exception("EJECUTAR_SQL devolvió False")
                     Catch ex As Exception
                         Me.GridViewSaldos.EndDataUpdate()
                         Throw New Exception("AgregarItemSaldo Insert error: " + ex.ToString())
@@ -213,7 +213,7 @@ Partial Public Class OrdenDePago
                         iSQL = "insert into [OP-SALDOS] (NRO_OP,ID_CTACTE,SALDO,CONCEPTO,DETALLE,CONTROL,N_B) values (" & USR_SQL.MASCARA_CEROS(txtNroOP.Text, 8) & "," & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select * from [CTACTE] where ID_ENTIDAD=" & ComprobantesItem.GridLookUpEditEntidades.EditValue & " AND REFERENCIA='" & TextoSQL(Ref) & "' AND CONTROL='" & TextoSQL(Ref) & "'", "ID_CTACTE") & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ComprobantesItem.txtTotal.Text) & ",'" & TextoSQL("Pago Saldos " & Ref) & "','" & TextoSQL(ComprobantesItem.txtTC.Text & " " & ComprobantesItem.txtLETRA.Text & " " & ComprobantesItem.txtNroTalonario.Text & "-" & ComprobantesItem.txtNroComprobante.Text) & "','" & TextoSQL(Ref) & "'," & 0 & ")"
                     End If
 
-                    If Not USR_SQL.EJECUTAR_SQL(iSQL) Then Stop
+                    If Not USR_SQL.EJECUTAR_SQL(iSQL) Then Throw New Exception("EJECUTAR_SQL devolvió False")
 
                 Catch ex As Exception
                     Me.GridViewSaldos.EndDataUpdate()
