@@ -43,11 +43,11 @@ Public Class IngresoComprobanteManual
     End Function
 
     ''' <summary>
-    ''' Closing is refused unless m_cancelar is set, and only CERRAR sets it. The window close box
-    ''' does nothing, so F12 or Salir, or a successful save, are the only ways out.
+    ''' A user's close is refused unless m_cancelar is set, and only CERRAR sets it. The window close
+    ''' box does nothing, so F12 or Salir, or a successful save, are the user's only ways out.
     ''' </summary>
     Private Sub IngresoComprobanteManual_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
@@ -281,8 +281,7 @@ Public Class IngresoComprobanteManual
                     EsRI = False
                     Select Case USR_VariablesGlobalesProyecto.msIvaEmpresa
                         Case "Responsable Inscripto"
-                            Me.txtLETRA.Properties.Items.Add("B")
-                            ' Here the list holds "B" while the text is set to "C".
+                            Me.txtLETRA.Properties.Items.Add("C")
                             Me.txtLETRA.Text = "C"
                         Case "Monotributo"
                             Me.txtLETRA.Properties.Items.Add("C")
@@ -452,11 +451,11 @@ Public Class IngresoComprobanteManual
             End If
         End If
         Funcion = Nothing
-        ' Reference format is type code, "C", letter, point of sale and number joined by dashes.
-        ' For Factura, letter A, 0002 and 00000015 this gives "FCC-A-0002-00000015". FCE types
-        ' give "FCEC-...", while COMPONER_REFERENCIA builds "FCE-...".
-        Dim miReferencia As String = "" & varC0 & varC1 & "-" & Me.txtLETRA.Text & "-" & Me.txtNroTalonario.Text & "-" & Me.txtNroComprobante.Text & ""
-        varR0 = DEVOLUCION_PRIMARIA_SQL("Select ID_CP,REFERENCIA from [CP] where REFERENCIA='" & miReferencia & "'", "ID_CP")
+        ' Reference format is type code, "C" (not for FCE types), letter, point of sale and number
+        ' joined by dashes. For Factura, letter A, 0002 and 00000015 this gives
+        ' "FCC-A-0002-00000015". FCE types give "FCE-...", as COMPONER_REFERENCIA builds.
+        Dim miReferencia As String = "" & varC0 & If(varC0.Length = 3, "", varC1) & "-" & Me.txtLETRA.Text & "-" & Me.txtNroTalonario.Text & "-" & Me.txtNroComprobante.Text & ""
+        varR0 = DEVOLUCION_PRIMARIA_SQL("Select ID_CP,REFERENCIA from [CP] where REFERENCIA='" & Replace(miReferencia, "'", "''") & "'", "ID_CP")
         Select Case varR0
             ' Both "..." and "-1" are taken as no matching row in CP.
             Case "...", "-1" 'Continúa con el proceso
@@ -511,9 +510,9 @@ Public Class IngresoComprobanteManual
             Me.txtNroComprobante.Select()
             Return False
         Else
-            ' The typed number must be strictly lower than the last number returned in CMD2. If
-            ' CMD2 is 120, then 00000120 and 00000121 are rejected and 00000119 goes on.
-            If CInt(infoReader.GetString("FE", "CMD2", "-1")) <= CInt(txtNroComprobante.Text) Then
+            ' The typed number must not be greater than the last number returned in CMD2. If
+            ' CMD2 is 120, then 00000121 is rejected and 00000120 goes on.
+            If CInt(infoReader.GetString("FE", "CMD2", "-1")) < CInt(txtNroComprobante.Text) Then
                 If XtraMessageBox.Show("El número de comprobante sugerido es mayor al último emitido ( " & CStr(CInt(infoReader.GetString("FE", "CMD2", "-1"))) & " ) en el sistema de ARCA.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
                     Me.txtNroComprobante.Select()
                     Return False
