@@ -245,8 +245,8 @@ Public Class EmpresasCAI
         End If
 
         ' Either answer to this question lets the row continue to be saved. Yes also runs the
-        ' range check below, which rejects a new range that contains a stored one with the same
-        ' CAI, TIPO and TALONARIO (new 1..100 against stored 10..50 is refused).
+        ' range checks below, which reject a new range that contains or overlaps a stored one with
+        ' the same CAI, TIPO and TALONARIO (new 1..100 against stored 10..50 or 90..150 is refused).
         If CANTIDAD_REGISTROS("Select REFERENCIA,CAI from [EMPRESAS-CAI] where REFERENCIA='" & TextoSQL(MASCARA_CEROS(ComprobantesConcepto.txtCONTROL.Text, 8)) & "' and CAI='" & TextoSQL(e.Row("CAI")) & "'") > 0 Then
             If XtraMessageBox.Show("El Número de C.A.I. se encuentra Repetido. Desea ingresarlo de todas maneras ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                 If CANTIDAD_REGISTROS("Select CAI,TIPO,TALONARIO,DESDE,HASTA from [EMPRESAS-CAI] where CAI='" & TextoSQL(e.Row("CAI")) & "' and TIPO='" & TextoSQL(e.Row("TIPO")) & "' and TALONARIO='" & TextoSQL(e.Row("TALONARIO")) & "' and DESDE >=" & CInt(e.Row("DESDE").ToString) & " and HASTA <=" & CInt(e.Row("HASTA").ToString)) > 0 Then
@@ -256,7 +256,7 @@ Public Class EmpresasCAI
                     Exit Sub
                 End If
 
-                If CANTIDAD_REGISTROS("Select CAI,TIPO,TALONARIO,DESDE,HASTA from [EMPRESAS-CAI] where CAI='" & TextoSQL(e.Row("CAI")) & "' and TIPO='" & TextoSQL(e.Row("TIPO")) & "' and TALONARIO='" & TextoSQL(e.Row("TALONARIO")) & "' and HASTA <=" & CInt(e.Row("HASTA").ToString) & " and DESDE >=" & CInt(e.Row("DESDE").ToString)) > 0 Then
+                If CANTIDAD_REGISTROS("Select CAI,TIPO,TALONARIO,DESDE,HASTA from [EMPRESAS-CAI] where CAI='" & TextoSQL(e.Row("CAI")) & "' and TIPO='" & TextoSQL(e.Row("TIPO")) & "' and TALONARIO='" & TextoSQL(e.Row("TALONARIO")) & "' and DESDE <=" & CInt(e.Row("HASTA").ToString) & " and HASTA >=" & CInt(e.Row("DESDE").ToString)) > 0 Then
                     e.ErrorText = "El Número de Comprobante Desde ingresado no es Válido."
                     e.Valid = False
                     view.SetColumnError(view.Columns("DESDE"), e.ErrorText)
@@ -272,7 +272,10 @@ Public Class EmpresasCAI
 
             Try
                 If Not EJECUTAR_SQL("insert into [EMPRESAS-CAI] (CAI,DESDE,HASTA,TIPO,LETRA,TALONARIO,VENCIMIENTO,REFERENCIA) values ('" & TextoSQL(e.Row("CAI")) & "'," & CInt(e.Row("DESDE").ToString) & "," & CInt(e.Row("HASTA").ToString) & ",'" & TextoSQL(e.Row("TIPO")) & "','" & TextoSQL(e.Row("LETRA")) & "'," & CInt(e.Row("TALONARIO").ToString) & ",'" & FORMATO_FECHA(e.Row("VENCIMIENTO").ToString) & "','" & TextoSQL(msCuitEmpresa) & "')") Then
-                    Debugger.Break()
+                    e.ErrorText = "No se pudo guardar el registro."
+                    e.Valid = False
+                    view.SetColumnError(view.Columns("CAI"), e.ErrorText)
+                    Exit Sub
                 End If
                 ' ID_PC is read back so later updates and deletes of this grid row target the
                 ' inserted record.
@@ -286,7 +289,10 @@ Public Class EmpresasCAI
             Try
                 ' REFERENCIA is not updated, so an edited row keeps its company.
                 If EJECUTAR_SQL("update [EMPRESAS-CAI] set CAI='" & TextoSQL(e.Row("CAI")) & "',DESDE=" & CInt(e.Row("DESDE").ToString) & ",HASTA=" & CInt(e.Row("HASTA").ToString) & ",TIPO='" & TextoSQL(e.Row("TIPO")) & "',LETRA='" & TextoSQL(e.Row("LETRA")) & "',TALONARIO=" & CInt(e.Row("TALONARIO").ToString) & ",VENCIMIENTO='" & FORMATO_FECHA(e.Row("VENCIMIENTO").ToString) & "' WHERE ID_PC=" & e.Row("ID_PC").ToString) = False Then
-                    Debugger.Break()
+                    e.ErrorText = "No se pudo guardar el registro."
+                    e.Valid = False
+                    view.SetColumnError(view.Columns("CAI"), e.ErrorText)
+                    Exit Sub
                 End If
             Catch ex As Exception
                 Throw New Exception("Update error :" & ex.ToString)
@@ -321,7 +327,7 @@ Public Class EmpresasCAI
             Else
                 Try
                     If EJECUTAR_SQL("delete from [EMPRESAS-CAI] where ID_PC=" & Id) = False Then
-                        Debugger.Break()
+                        Exit Sub
                     End If
                     view.DeleteRow(view.FocusedRowHandle)
                 Catch ex As Exception
