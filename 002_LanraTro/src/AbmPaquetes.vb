@@ -920,7 +920,8 @@ Public Class AbmPaquetes
                 ' RUBRO is not written.
                 If Not EJECUTAR_SQL("insert into [PAQ ITEMS] (ID_PAQ,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & e.Row.Item("ID_PAQ") & "," & e.Row.Item("ID_ARTICULO") & ",'" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & _
                                  FORMATO_IMPORTE(e.Row.Item("PUNIT").ToString) & "," & FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & "," & FORMATO_IMPORTE(e.Row.Item("PORC_IVA").ToString) & "," & FORMATO_IMPORTE(e.Row.Item("IVA").ToString) & "," & FORMATO_IMPORTE(e.Row.Item("TOTAL").ToString) & ",0" & "," & FueraBit & "," & e.Row.Item("ID_ACCION") & ")") Then
-                    Stop
+                    e.Valid = False
+                    Exit Sub
                 End If
                 ' Takes the highest ID_IC in the whole table as the id of the row just inserted.
                 ' It must be set before the grid commits the row, because the key column disallows
@@ -937,7 +938,7 @@ Public Class AbmPaquetes
 
                 ' The ID_PAQ condition limits the update to rows of this package.
                 If Not EJECUTAR_SQL(("update [PAQ ITEMS] set ") & "ID_ARTICULO=" & e.Row.Item("ID_ARTICULO").ToString & ",DESCRIPCION='" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "',PUNIT=" & FORMATO_IMPORTE(e.Row.Item("PUNIT").ToString) & ",CANTIDAD=" & FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & ",PORC_IVA=" & FORMATO_IMPORTE(e.Row.Item("PORC_IVA").ToString) & ",IVA=" & FORMATO_IMPORTE(e.Row.Item("IVA").ToString) & ",TOTAL=" & FORMATO_IMPORTE(e.Row.Item("TOTAL").ToString) & ",FUERA_B=" & FueraBit & ",ID_ACCION=" & e.Row.Item("ID_ACCION").ToString & " WHERE ID_IC=" & e.Row.Item("ID_IC").ToString & " and ID_PAQ=" & IdNexoItemLocal) Then
-                    Stop
+                    e.Valid = False
                 End If
 
             Catch ex As Exception
@@ -973,7 +974,7 @@ Public Class AbmPaquetes
                 ' The database delete happens immediately. Leaving later with F12 does not bring
                 ' the row back.
                 If Not EJECUTAR_SQL("delete from [PAQ ITEMS] where ID_IC=" & IdCC_ItemsLocal) Then
-                    Stop
+                    Exit Sub
                 End If
 
 
