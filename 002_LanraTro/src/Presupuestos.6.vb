@@ -185,7 +185,7 @@ Partial Public Class Presupuestos
                 = Windows.Forms.DialogResult.Yes Then
 
                 Try
-                    If Not EJECUTAR_SQL("delete from [PRE ITEMS] where ID_IC=" & IdItem) Then Stop
+                    If Not EJECUTAR_SQL("delete from [PRE ITEMS] where ID_IC=" & IdItem) Then Exit Sub
                     ' The grid row is removed only after the delete statement has run.
                     VIEW.DeleteRow((VIEW.FocusedRowHandle))
                     '*******************************************************************
