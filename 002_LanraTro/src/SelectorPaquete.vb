@@ -777,7 +777,7 @@ Public Class SelectorPaquete
                     ' Yes deletes the quote line and then inserts the package line. No or Cancel
                     ' skip only this row, and the loop continues with the next one.
                     If DevExpress.XtraEditors.XtraMessageBox.Show("El item " & GridViewITEMS.GetRowCellValue(i, "DESCRIPCION") & " ya existe en el presupuesto en cuestión, ¿Desea eliminar el item del presupuesto y reemplazarlo por el del paquete?", "Validación", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
-                        If Not USR_SQL.EJECUTAR_SQL("Delete from [PRE ITEMS] where ID_PRE=" & USR_VariablesGlobalesProyecto.IdPreRepuestos & " AND ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) Then Debugger.Break()
+                        If Not USR_SQL.EJECUTAR_SQL("Delete from [PRE ITEMS] where ID_PRE=" & USR_VariablesGlobalesProyecto.IdPreRepuestos & " AND ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) Then Return False
 
                         Threading.Thread.Sleep(150)
 
@@ -800,14 +800,14 @@ Public Class SelectorPaquete
                 ' concatenated.
                 sSQL = "insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & USR_VariablesGlobalesProyecto.IdPreRepuestos & "," & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO") & ",'" & Convert.ToString(GridViewITEMS.GetRowCellValue(i, "DESCRIPCION")).Replace("'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "PUNIT"), String)) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"), String)) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "PORC_IVA"), String)) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "IVA"), String)) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "TOTAL"), String)) & "," & GridViewITEMS.GetRowCellValue(i, "ID_PH") & "," & vFUERA_B & "," & GridViewITEMS.GetRowCellValue(i, "ID_ACCION") & ")"
 
-                If Not USR_SQL.EJECUTAR_SQL(sSQL) Then Debugger.Break()
+                If Not USR_SQL.EJECUTAR_SQL(sSQL) Then Return False
 
 
             Next
 
 
-            ' Only an exception returns False. A failed delete or insert reaches Debugger.Break
-            ' and the loop carries on.
+            ' A failed delete or insert, already reported by EJECUTAR_SQL, or an exception returns
+            ' False.
             Return True
 
         Catch ex As Exception
