@@ -261,8 +261,8 @@ Public Class AnularAvisosDebitoCredito
             If nrotiene = 0 Then Exit Function
             If numrandom <> nrotiene Then Exit Function
 
-            If Not (EJECUTAR_SQL("delete from [CTACTE] where REFERENCIA='" & Referencia.Replace("'", "''") & "'")) Then Stop
-            If Not (EJECUTAR_SQL("delete from [AVISOS DC] where ID_DC=" & Id_Reg_Doc)) Then Stop
+            If Not (EJECUTAR_SQL("delete from [CTACTE] where REFERENCIA='" & Referencia.Replace("'", "''") & "'")) Then Return False
+            If Not (EJECUTAR_SQL("delete from [AVISOS DC] where ID_DC=" & Id_Reg_Doc)) Then Return False
 
             XtraMessageBox.Show("Anulación realizada correctamente.", "Verificación", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Return True
