@@ -81,7 +81,7 @@ Partial Public Class Recibos
                                 RefCtaCte.Replace("'", "''") & "','" & REF_CTACTE.Replace("'", "''") & "')"
 
             If Not USR_SQL.EJECUTAR_SQL(SQL) Then
-                Stop
+                Throw New Exception("EJECUTAR_SQL returned False")
 
             End If
         Catch ex As Exception
