@@ -280,7 +280,7 @@ Partial Public Class Recibos
         Try
             ' The receipt number is also matched, so only an item of this receipt can change.
             If Not EJECUTAR_SQL("update [RECIBOS-SALDOS] set SALDO=" & FORMATO_IMPORTE(Saldo) & " where ID_RS=" & IdItem & " and NRO_REC=" & CInt(txtNroRecibo.Text).ToString) Then
-                System.Diagnostics.Debugger.Break()
+                Throw New Exception("EJECUTAR_SQL returned False")
             End If
 
         Catch ex As Exception
