@@ -62,7 +62,7 @@ Partial Class OrdenDePago
             nb = 0
         End If
         Try
-            If Not EJECUTAR_SQL("insert into [OP-SALDOS] (NRO_OP,ID_CTACTE,SALDO,CONCEPTO,DETALLE,CONTROL,N_B) values (" & NroOP & "," & IdCtaCte & "," & FORMATO_IMPORTE(Saldo) & ",'" & Replace(Concepto, "'", "''") & "','" & Replace(Detalle, "'", "''") & "','" & Replace(Referencia, "'", "''") & "'," & nb & ")") Then Stop
+            If Not EJECUTAR_SQL("insert into [OP-SALDOS] (NRO_OP,ID_CTACTE,SALDO,CONCEPTO,DETALLE,CONTROL,N_B) values (" & NroOP & "," & IdCtaCte & "," & FORMATO_IMPORTE(Saldo) & ",'" & Replace(Concepto, "'", "''") & "','" & Replace(Detalle, "'", "''") & "','" & Replace(Referencia, "'", "''") & "'," & nb & ")") Then Throw New Exception("EJECUTAR_SQL devolvió False")
         Catch ex As Exception
             ' Ends the grid update before rethrowing so the view is not left in update mode.
             GridViewSaldos.EndDataUpdate()
@@ -110,10 +110,10 @@ Partial Class OrdenDePago
 
     Private Sub BORRAR_GRILLAS()
         'Se borran las grillas
-        If Not EJECUTAR_SQL("Delete from [OP-SALDOS] where NRO_OP=" & txtNroOP.Text) Then Stop 'Saldos
+        If Not EJECUTAR_SQL("Delete from [OP-SALDOS] where NRO_OP=" & txtNroOP.Text) Then Exit Sub 'Saldos
         CreateDataTableSALDOS(True)
 
-        If Not EJECUTAR_SQL("Delete from [OP-VALORES] where NRO_OP=" & txtNroOP.Text) Then Stop 'Valores
+        If Not EJECUTAR_SQL("Delete from [OP-VALORES] where NRO_OP=" & txtNroOP.Text) Then Exit Sub 'Valores
         CreateDataTableVALORES(True)
 
         ACTUALIZAR_SALDO()
