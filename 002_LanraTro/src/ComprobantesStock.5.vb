@@ -179,7 +179,7 @@ style1:
         End If
         ' A new source depot invalidates the lines already entered, so every saved line of this
         ' voucher is deleted before the grid is reloaded.
-        If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [CS ITEMS] where [ID_CS]=" & IdNexoItemLocal) Then Stop
+        If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [CS ITEMS] where [ID_CS]=" & IdNexoItemLocal) Then Exit Sub
 
         CreateDataTable_ITEMS(True)
     End Sub
