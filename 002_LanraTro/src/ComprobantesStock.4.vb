@@ -109,7 +109,11 @@ Partial Public Class ComprobantesStock
 
                 ' The WHERE clause also matches ID_CS, so only an item of this voucher can be
                 ' changed.
-                If EJECUTAR_SQL("update [CS ITEMS] set ID_ARTICULO=" + e.Row.Item("ID_ARTICULO").ToString + ",DESCRIPCION='" + e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") + "',ID_DEPOSITO=" + e.Row.Item("ID_DEPOSITO").ToString + ",ID_UM=" + e.Row.Item("ID_UM").ToString + ",CANTIDAD=" + FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) + ",PUNIT=" + FORMATO_IMPORTE(e.Row.Item("PUNIT").ToString) + ",TM='" + e.Row.Item("TM_ITEM").ToString.Replace("'", "''") + "' WHERE ID=" + e.Row.Item("ID").ToString + " and ID_CS=" + IdNexoItemLocal.ToString) = False Then Stop
+                If EJECUTAR_SQL("update [CS ITEMS] set ID_ARTICULO=" + e.Row.Item("ID_ARTICULO").ToString + ",DESCRIPCION='" + e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") + "',ID_DEPOSITO=" + e.Row.Item("ID_DEPOSITO").ToString + ",ID_UM=" + e.Row.Item("ID_UM").ToString + ",CANTIDAD=" + FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) + ",PUNIT=" + FORMATO_IMPORTE(e.Row.Item("PUNIT").ToString) + ",TM='" + e.Row.Item("TM_ITEM").ToString.Replace("'", "''") + "' WHERE ID=" + e.Row.Item("ID").ToString + " and ID_CS=" + IdNexoItemLocal.ToString) = False Then
+                    e.ErrorText = "No se pudo guardar el item."
+                    e.Valid = False
+                    Exit Sub
+                End If
 
             Catch ex As Exception
                 Throw New Exception("Update error :" + ex.ToString)
