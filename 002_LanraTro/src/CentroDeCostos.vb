@@ -420,7 +420,7 @@ Public Class CentroDeCostos
             Try
                 ' Updates by ID_CC, so the row must have come from the database with its ID
                 ' loaded.
-                If Not EJECUTAR_SQL("update [CENTRO COSTO] set CC='" & Replace(e.Row("CC").ToString, "'", "''") & "',GRUPO='" & Replace(e.Row("GRUPO").ToString, "'", "''") & "',GESTION='" & Replace(e.Row("GESTION").ToString, "'", "''") & "',ID_USUARIO=" & e.Row("ID_USUARIO").ToString & " WHERE ID_CC=" & e.Row("ID_CC").ToString) Then Stop
+                If Not EJECUTAR_SQL("update [CENTRO COSTO] set CC='" & Replace(e.Row("CC").ToString, "'", "''") & "',GRUPO='" & Replace(e.Row("GRUPO").ToString, "'", "''") & "',GESTION='" & Replace(e.Row("GESTION").ToString, "'", "''") & "',ID_USUARIO=" & e.Row("ID_USUARIO").ToString & " WHERE ID_CC=" & e.Row("ID_CC").ToString) Then e.Valid = False : view.SetColumnError(view.Columns("CC"), "No se pudo grabar el centro de costo.")
             Catch ex As Exception
                 Throw New Exception("Update error :" & ex.ToString())
             End Try
