@@ -57,10 +57,10 @@ Public Class AjusteStockLista
             Try
                 sqlConnection1.Open()
             Catch myerror As Exception
-                Console.WriteLine(myerror.Message)
+                PROCESAR_ERROR("CreateDataTableTABLA", Err.Number, myerror.Message, True, False)
             End Try
-            ' If the connection could not open, the error only reaches the console and the table
-            ' comes back without rows.
+            ' If the connection could not open, the error is reported and the table comes back
+            ' without rows.
             If sqlConnection1.State = Data.ConnectionState.Open Then
                 Try
                     cmd.Fill(DS, "consulta")
@@ -120,7 +120,7 @@ Public Class AjusteStockLista
                "=" & _
                    FORMATO_IMPORTE(e.Row.Item("MARGEN_UTILIDAD").ToString) & _
                " WHERE ID_ARTICULO=" & e.Row.Item("ID_ARTICULO").ToString
-                If EJECUTAR_SQL(strSQL) = False Then Stop
+                If EJECUTAR_SQL(strSQL) = False Then View.SetColumnError(View.Columns("EXISTENCIA_REAL"), "No se pudo guardar el registro.") : e.Valid = False
             Catch ex As Exception
                 Throw New Exception("Update error :" & ex.ToString)
             End Try
