@@ -145,7 +145,6 @@ Public Class AjusteListaPrecios
                 ' result.
                 vPrecioVenta = vPrecioCosto + (vPrecioCosto * (vMargenUtilidad / 100))
                 If Not EJECUTAR_SQL("update [ARTICULOS] set PRECIO_COSTO=" & FORMATO_IMPORTE(vPrecioCosto.ToString) & ",PRECIO_VENTA=" & FORMATO_IMPORTE(vPrecioVenta.ToString) & ",ULT_FECHA_COSTO='" & FORMATO_FECHA(Fn.DEVOLVER_FECHA_SERVER(False)) & "' WHERE ID_ARTICULO=" & Rl("ID_ARTICULO")) Then
-                    System.Diagnostics.Debugger.Break()
                     Return False
                 End If
                 System.Threading.Thread.Sleep(5)
