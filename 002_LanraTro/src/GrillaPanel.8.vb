@@ -127,9 +127,9 @@ Partial Public Class GrillaPanel
                                 ' DELETE fails.
                                 Dim NRO_CLIENTE_BORRADO As String = DEVOLUCION_PRIMARIA_SQL("Select ID_CLIENTE,NRO_CLIENTE from [CLIENTES] where ID_CLIENTE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "NRO_CLIENTE")
                                 If EJECUTAR_SQL("delete from [CLIENTES-IB] WHERE NRO_CLIENTE='" & Replace(NRO_CLIENTE_BORRADO, "'", "''") & "'") = False Then
-                                    ' A failed dependent delete only breaks into the debugger.
-                                    ' Execution continues to the main DELETE.
-                                    Debugger.Break()
+                                    ' A failed dependent delete releases the lock and stops
+                                    ' before the main DELETE.
+                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
                                 End If
                                 INGRESAR_REGISTRO_ELIMINACION("CLIENTES", NRO_CLIENTE_BORRADO)
                             End If 'chequeo nombretabla clientes
@@ -148,17 +148,17 @@ Partial Public Class GrillaPanel
                                     ' Photos and events are keyed by the quote's REFERENCIA, so it
                                     ' is read before [PRE] is deleted.
                                     If EJECUTAR_SQL("delete from [FOTOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA, "'", "''") & "'") = False Then
-                                        Debugger.Break()
+                                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
                                     End If
                                     If EJECUTAR_SQL("delete from [PRE ITEMS] WHERE ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                                        Debugger.Break()
+                                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
                                     End If
                                     If EJECUTAR_SQL("delete from [Appointments] WHERE ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                                        Debugger.Break()
+                                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
                                     End If
                                     'BORRADO TEXTOS SUCESOS
                                     If EJECUTAR_SQL("delete from [SUCESOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA, "'", "''") & "'") = False Then
-                                        Debugger.Break()
+                                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
                                     End If
 
                                     'SACO DE LA CARPETA DE IMAGENES LAS FOTOS ASOCIADAS AL PRESUPUESTO
@@ -178,26 +178,26 @@ Partial Public Class GrillaPanel
                                 Dim REFERENCIA_BORRADA_OT As String = DEVOLUCION_PRIMARIA_SQL("Select ID_OT,REFERENCIA from [OT] where ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "REFERENCIA")
                                 ' Photos are matched by REFERENCIA, so the reference is read from
                                 ' [OT] while the row still exists.
-                                If EJECUTAR_SQL("delete from [FOTOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA_OT, "'", "''") & "'") = False Then Debugger.Break()
+                                If EJECUTAR_SQL("delete from [FOTOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA_OT, "'", "''") & "'") = False Then BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
 
                                 Dim ID_PRE_DE_LA_OT As String = DEVOLUCION_PRIMARIA_SQL("Select ID_OT,ID_PRE from [OT] where ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "ID_PRE")
                                 ' This clears OT_B on the quote the work order came from. CInt
                                 ' throws if ID_PRE is not numeric.
-                                If EJECUTAR_SQL("UPDATE [PRE] set OT_B=0 where ID_PRE=" & CInt(ID_PRE_DE_LA_OT)) = False Then Debugger.Break()
+                                If EJECUTAR_SQL("UPDATE [PRE] set OT_B=0 where ID_PRE=" & CInt(ID_PRE_DE_LA_OT)) = False Then BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
 
-                                If EJECUTAR_SQL("delete from [OT ITEMS] WHERE ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then Debugger.Break()
+                                If EJECUTAR_SQL("delete from [OT ITEMS] WHERE ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
                             End If
 
 
                             If NombreTablaGrillaPanel = "Vehículos" Then
                                 If EJECUTAR_SQL("delete from [Appointments] WHERE ID_VEHICULO=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                                    Debugger.Break()
+                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
                                 End If
                             End If
 
                             If NombreTablaGrillaPanel = "Paquetes" Then
                                 If EJECUTAR_SQL("delete from [PAQ ITEMS] WHERE ID_PAQ=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                                    Debugger.Break()
+                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
                                 End If
                             End If
 
@@ -205,7 +205,7 @@ Partial Public Class GrillaPanel
                             If NombreTablaGrillaPanel = "Proveedores" Then
                                 Dim NRO_PROVEEDOR_BORRADO As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PROVEEDOR,NRO_PROVEEDOR from [PROVEEDORES] where ID_PROVEEDOR=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "NRO_PROVEEDOR")
                                 If EJECUTAR_SQL("delete from [PROVEEDORES-IB] WHERE NRO_PROVEEDOR='" & Replace(NRO_PROVEEDOR_BORRADO, "'", "''") & "'") = False Then
-                                    Debugger.Break()
+                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
                                 End If
                             End If
 
@@ -225,7 +225,6 @@ Partial Public Class GrillaPanel
                             ' DELETE targets it. The name is global, so the renames are mapped
                             ' back to display names after the delete.
                             If ELIMINAR_REGISTRO_GENERAL("DELETE from [" & NombreTablaGrillaPanel & "] where [" & Campos(0) & "]=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                                Debugger.Break()
                             Else
                                 Dim Elemento As String
                                 ' This matches on the renamed name "Pre", not "Presupuestos".
