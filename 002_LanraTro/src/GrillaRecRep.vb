@@ -86,10 +86,10 @@ Public Class GrillaRecRep
             Try
                 cnEventos.Open()
             Catch Exc As Exception
-                Console.WriteLine(Exc.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable_ITEMS", Err.Number, Exc.Message, True, False)
             End Try
 
-            ' If Open failed, the error went only to the console and the table comes back empty.
+            ' If Open failed, the error was reported and the table comes back empty.
             If cnEventos.State = ConnectionState.Open Then
                 Try
                     Dim i As Integer
@@ -131,7 +131,7 @@ Public Class GrillaRecRep
             Try
                 cnEventos.Open()
             Catch Exc As Exception
-                Console.WriteLine(Exc.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTablePROVEEDORES", Err.Number, Exc.Message, True, False)
             End Try
 
             If cnEventos.State = ConnectionState.Open Then
