@@ -106,12 +106,12 @@ Partial Public Class OrdenTrabajo
         Dim MyDatasetCommand As New SqlDataAdapter(Comm, myconnection)
         Dim MyData As New DataSet("consulta")
         Try
-            ' An open failure is only written to the console. The state check then skips the fill,
-            ' and the table is returned unchanged, empty on first load.
+            ' An open failure is reported. The state check then skips the fill, and the table is
+            ' returned unchanged, empty on first load.
             Try
                 myconnection.Open()
             Catch objException As Exception
-                Console.WriteLine(objException.Message)
+                PROCESAR_ERROR("CreateDataTableVEHICULOS", Err.Number, objException.Message, True, False)
             End Try
             If myconnection.State = ConnectionState.Open Then
                 Try
