@@ -136,13 +136,13 @@ Public Class SaldosOP2
         da.SelectCommand.Parameters.AddWithValue("@ID_ENTIDAD", OrdenDePago.GridLookUpEditENTIDADES.EditValue)
         Dim ds As New DataSet("consulta")
 
-        ' If the connection cannot open, the message only goes to the console and the table is
-        ' returned without new rows.
+        ' If the connection cannot open, the error is reported and the table is returned without
+        ' new rows.
         Try
             Try
                 cnn.Open()
             Catch sqlex As Exception
-                Console.WriteLine(sqlex.Message)
+                PROCESAR_ERROR("CreateDataTable", Err.Number, sqlex.Message, True, False)
             End Try
 
             If cnn.State = ConnectionState.Open Then
