@@ -157,7 +157,6 @@ Public Class AbmVehiculosEstructura
             Try
                 mConnection.Open()
             Catch ex As Exception
-                Console.WriteLine(ex.Message)
                 XtraMessageBox.Show(ex.Message, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
