@@ -77,8 +77,9 @@ Partial Module USR_SQL
     End Function
 
     Public Function EJECUTAR_SQL(ByVal mSQL As String) As Boolean
+        Dim Conexion As SqlConnection = Nothing
         Try
-            Dim Conexion As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+            Conexion = New SqlConnection(CadenaConexionSQLWindows)
             Dim Comando_Select As SqlCommand
             Comando_Select = New SqlCommand
             Conexion.Open()
@@ -89,6 +90,7 @@ Partial Module USR_SQL
             Conexion.Close()
             Return True
         Catch
+            If Conexion IsNot Nothing Then Conexion.Close()
             PROCESAR_ERROR("EJECUTAR_SQL", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
