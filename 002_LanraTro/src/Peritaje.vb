@@ -456,10 +456,13 @@ Public Class Peritaje
             End If
 
             SQL_CONN.Open()
-            SQL_CMD = New System.Data.SqlClient.SqlCommand(msSQL, SQL_CONN)
-            SQL_CMD.Parameters.AddWithValue("@NRO_OT", OrdenTrabajo.txtNroComprobante.Text)
-            SQL_R = SQL_CMD.ExecuteReader
-            SQL_CONN.Close()
+            Try
+                SQL_CMD = New System.Data.SqlClient.SqlCommand(msSQL, SQL_CONN)
+                SQL_CMD.Parameters.AddWithValue("@NRO_OT", OrdenTrabajo.txtNroComprobante.Text)
+                SQL_R = SQL_CMD.ExecuteReader
+            Finally
+                SQL_CONN.Close()
+            End Try
             ACTUALIZAR_REGISTRO = True
             ' After a successful save the form behaves as editing an existing row.
             mbAddNewFlag = False
@@ -504,9 +507,9 @@ Public Class Peritaje
             Case "(F12) Salir"
                 CERRAR()
             Case "Imprimir Peritaje"
-                ' Saves first so the report reads the current values. The result is not checked,
-                ' so printing goes on even if the save failed.
-                ACTUALIZAR_REGISTRO()
+                ' Saves first so the report reads the current values. Nothing is printed if the
+                ' save failed.
+                If Not ACTUALIZAR_REGISTRO() Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 Dim RPT As Reportes = My.Forms.Reportes
                 'Conectar la variable del formulario a la del reporte
@@ -533,7 +536,7 @@ Public Class Peritaje
             ' Same flow as the filled-in print, with a different report file and the same log
             ' text.
             Case "Imprimir Peritaje en Blanco"
-                ACTUALIZAR_REGISTRO()
+                If Not ACTUALIZAR_REGISTRO() Then Exit Sub
                 Me.Cursor = Cursors.WaitCursor
                 Dim RPT As Reportes = My.Forms.Reportes
                 'Conectar la variable del formulario a la del reporte
