@@ -53,10 +53,11 @@ Public Class ReciboEfectivo
             ' updated.
             GridLookUpEditMONEDAS.Enabled = False
 
-            GridLookUpEditMONEDAS.EditValue = DEVOLUCION_PRIMARIA("RECIBOS-VALORES", "ID_RV", "ID_MONEDA", IdRegistroActual, False)
+            ' The rate and amount are loaded before the currency, whose change handler reads them.
             txtCantidad.Text = DEVOLUCION_PRIMARIA("RECIBOS-VALORES", "ID_RV", "COTIZACION", IdRegistroActual, False)
-            txtImporte.Text = DEVOLUCION_PRIMARIA("RECIBOS-VALORES", "ID_RV", "IMPORTE", IdRegistroActual, False)
+            txtImporte.Text = DEVOLUCION_PRIMARIA("RECIBOS-VALORES", "ID_RV", "CANTIDAD", IdRegistroActual, False)
             ImporteOriginal = txtImporte.Text
+            GridLookUpEditMONEDAS.EditValue = DEVOLUCION_PRIMARIA("RECIBOS-VALORES", "ID_RV", "ID_MONEDA", IdRegistroActual, False)
             CompletarCadena()
             txtImporte.Select()
 
@@ -268,11 +269,11 @@ Public Class ReciboEfectivo
                         cmmEFECTIVO.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
                     Case Else
                         sSQL &= "[CANTIDAD]=@CANTIDAD,"
-                        cmmEFECTIVO.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtCantidad.Text))
+                        cmmEFECTIVO.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
                 End Select
 
                 sSQL &= "[IMPORTE]=@IMPORTE,"
-                cmmEFECTIVO.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE(txtImporte.Text))
+                cmmEFECTIVO.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE((txtImporte.Text * txtCantidad.Text)))
                 sSQL &= "[COTIZACION]=@COTIZACION"
                 cmmEFECTIVO.Parameters.AddWithValue("@COTIZACION", FORMATO_IMPORTE(txtCantidad.Text))
             End If
@@ -311,16 +312,11 @@ Public Class ReciboEfectivo
                 ' cut.
                 txtImporteLetras.Text = Numeros2Letras(txtImporte.Text, "Pesos").PadRight(88, "-"c)
             Case "2-Dólares"
-                txtCantidad.Text = Format(cdValorDolar, "#.00")
+                ' An edited line keeps the rate stored with it.
+                If mbAddNewFlag = True Then txtCantidad.Text = Format(cdValorDolar, "#.00")
                 txtImporteSimbolo.Text = "Importe U$S"
                 txtSonSimbolo.Text = "Son U$S"
-                If mbAddNewFlag = True Then
-                    ' In add mode the default pesos balance is turned into dollars by dividing by
-                    ' the rate. For example, 1100.00 / 220.00 = 5.00.
-                    txtImporte.Text = Format((txtImporte.Text / cdValorDolar), "#.00")
-                Else
-                    txtImporte.Text = Format(CDbl(txtImporte.Text), "#.00")
-                End If
+                txtImporte.Text = Format(CDbl(txtImporte.Text), "#.00")
                 txtImporteLetras.Text = Numeros2Letras(txtImporte.Text, "Dólares").PadRight(88, "-"c)
         End Select
     End Sub
@@ -333,6 +329,13 @@ Public Class ReciboEfectivo
                     ' In modify mode, choosing pesos reloads the stored amount. In add mode the
                     ' typed amount is kept.
                     txtImporte.Text = DEVOLUCION_PRIMARIA("RECIBOS-VALORES", "ID_RV", "IMPORTE", IdRegistroActual, False)
+                End If
+            Case "2-Dólares"
+                If mbAddNewFlag = True Then
+                    ' In add mode the default pesos balance is turned into dollars once, when the
+                    ' currency is chosen. For example, 1100.00 / 220.00 = 5.00.
+                    LEER_COT_DOLAR()
+                    txtImporte.Text = Format((txtImporte.Text / cdValorDolar), "#.00")
                 End If
         End Select
     End Sub
