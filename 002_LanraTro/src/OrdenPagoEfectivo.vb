@@ -60,12 +60,12 @@ Public Class OrdenPagoEfectivo
             Me.Text = Me.Text & " - MODIFICACION"
             ' The currency of an existing line cannot be changed.
             GridLookUpEditMONEDAS.Enabled = False
-            ' The lookup is set before the amount is loaded. For pesos, the change handler reads
-            ' IMPORTE from the database itself.
-            GridLookUpEditMONEDAS.EditValue = USR_SQL.DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "ID_MONEDA", IdRegistroActual, False)
+            ' The rate and amount are loaded before the lookup is set, because the change handler
+            ' reads them. For pesos, it reads IMPORTE from the database itself.
             txtCantidad.Text = USR_SQL.DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "COTIZACION", IdRegistroActual, False)
-            txtImporte.Text = USR_SQL.DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "IMPORTE", IdRegistroActual, False)
+            txtImporte.Text = USR_SQL.DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "CANTIDAD", IdRegistroActual, False)
             ImporteOriginal = CDbl(txtImporte.Text)
+            GridLookUpEditMONEDAS.EditValue = USR_SQL.DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "ID_MONEDA", IdRegistroActual, False)
             CompletarCadena()
             txtImporte.Select()
 
@@ -352,11 +352,11 @@ Public Class OrdenPagoEfectivo
                     n_comm.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
                 Else
                     n_cadena &= "[CANTIDAD]=@CANTIDAD,"
-                    n_comm.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtCantidad.Text))
+                    n_comm.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
                 End If
 
                 n_cadena &= "[IMPORTE]=@IMPORTE,"
-                n_comm.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE(txtImporte.Text))
+                n_comm.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE(CStr(CDbl(txtImporte.Text) * CDbl(txtCantidad.Text))))
                 n_cadena &= "[COTIZACION]=@COTIZACION"
                 n_comm.Parameters.AddWithValue("@COTIZACION", FORMATO_IMPORTE(txtCantidad.Text))
 
@@ -416,18 +416,13 @@ Public Class OrdenPagoEfectivo
                 txtImporteLetras.Text = Numeros2Letras(CDbl(txtImporte.Text), "Pesos").PadRight(88, "-"c)
 
             Case "2-Dólares"
-                txtCantidad.Text = Format(USR_VariablesGlobalesProyecto.cdValorDolar, "#.00")
+                ' An edited line keeps the rate stored with it.
+                If mbAddNewFlag Then txtCantidad.Text = Format(USR_VariablesGlobalesProyecto.cdValorDolar, "#.00")
                 txtImporteSimbolo.Text = "Importe U$S"
                 txtSonSimbolo.Text = "Son U$S"
 
-                ' In add mode, txtImporte holds the peso balance, which is divided by the rate as
-                ' it stands at each call. For example, 9500.00 / 950.00 = 10.00. In edit mode, the
-                ' stored amount is already in dollars and is only reformatted.
-                If mbAddNewFlag Then
-                    txtImporte.Text = Format(CDbl(txtImporte.Text) / USR_VariablesGlobalesProyecto.cdValorDolar, "#.00")
-                Else
-                    txtImporte.Text = Format(CDbl(txtImporte.Text), "#.00")
-                End If
+                ' The amount is already in dollars here and is only reformatted.
+                txtImporte.Text = Format(CDbl(txtImporte.Text), "#.00")
 
                 txtImporteLetras.Text = Numeros2Letras(CDbl(txtImporte.Text), "Dólares").PadRight(88, "-"c)
 
@@ -445,12 +440,19 @@ Public Class OrdenPagoEfectivo
                 Exit Sub
 
             Case "1-Pesos"
-                ' Only pesos restores the amount. For dollars, txtImporte is left as is so that
-                ' CompletarCadena converts it.
+                ' Pesos restores the amount.
                 If Not mbAddNewFlag Then
                     txtImporte.Text = USR_SQL.DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "IMPORTE", IdRegistroActual, False)
                 Else
                     txtImporte.Text = Format(CDbl(OrdenDePago.txtTotalSaldos.Text) - CDbl(OrdenDePago.txtTotalOP.Text), "#.00")
+                End If
+
+            Case "2-Dólares"
+                ' In add mode, txtImporte holds the peso balance, which is divided by the rate once,
+                ' when the currency is chosen. For example, 9500.00 / 950.00 = 10.00.
+                If mbAddNewFlag Then
+                    USR_SQL.LEER_COT_DOLAR()
+                    txtImporte.Text = Format(CDbl(txtImporte.Text) / USR_VariablesGlobalesProyecto.cdValorDolar, "#.00")
                 End If
 
         End Select
