@@ -370,6 +370,7 @@ continuar:
                 Else
                     strsql += "[CHQ_VENCIMIENTO]='" & SIS_FuncionesGenerales.FORMATO_FECHA(txtFechaEmision.Text) & "',"
                 End If
+                strsql += "[CHQ_NRO_CTA]=@CHQ_NRO_CTA,"
                 strsql += "[CHQ_LIBRADOR]='" & Replace(txtLibrador.Text.ToUpper, "'", "''") & "',"
                 strsql += "[CHQ_CUIT]=@CHQ_CUIT,"
                 strsql += "[CHQ_LIBRADO]='" & Replace(txtLibrado.Text.ToUpper, "'", "''") & "',"
@@ -382,11 +383,16 @@ continuar:
                     strsql += " WHERE ID_RV=" & USR_VariablesGlobalesProyecto.IdRegistroActual
                 End If
             End If
+            Try
             cn.Open()
             cm = New SqlClient.SqlCommand(strsql, cn)
             cm.Parameters.AddWithValue("@CHQ_CUIT", txtCUIT.Text)
+            cm.Parameters.AddWithValue("@CHQ_NRO_CTA", txtNroCta.Text.ToUpper)
             Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader()
+            dr.Close()
+            Finally
             cn.Close()
+            End Try
             myFunciones = Nothing
             Return True
         Catch exError As Exception
