@@ -383,7 +383,7 @@ Public Class ReciboTransferencia
 
         ' Skips the empty value and placeholder text such as "[Seleccione un Item]", which CLng
         ' could not convert.
-        If GridLookUpEditBC.EditValue = "" Or GridLookUpEditBC.EditValue.ToString.StartsWith("[") Then Exit Sub
+        If GridLookUpEditBC.EditValue = "" OrElse GridLookUpEditBC.EditValue.ToString.StartsWith("[") Then Exit Sub
         txtTitular.Text = DEVOLUCION_PRIMARIA_SQL("Select ID_BC,TITULAR from [BANCO-CUENTA]" & _
                                                                           "where ID_BC=" & CLng(GridLookUpEditBC.EditValue), _
                                                                              "TITULAR")
