@@ -342,7 +342,7 @@ Public Class OrdenPagoTransferencia
     Private Sub GridLookUpEditBANCOSDESTINO_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditBANCOSDESTINO.EditValueChanged
         ' Placeholder values such as "[Seleccione un Item]" start with "[" and must not be used to
         ' look up a holder.
-        If GridLookUpEditBANCOSDESTINO.EditValue = "" Or GridLookUpEditBANCOSDESTINO.EditValue.ToString.StartsWith("[") Then Exit Sub
+        If GridLookUpEditBANCOSDESTINO.EditValue = "" OrElse GridLookUpEditBANCOSDESTINO.EditValue.ToString.StartsWith("[") Then Exit Sub
         Me.txtTitular.Text = DEVOLUCION_PRIMARIA_SQL("Select ID_BC,TITULAR from [BANCO-CUENTA]" & "where ID_BC=" & Me.GridLookUpEditBANCOSDESTINO.EditValue, "TITULAR")
     End Sub
 
