@@ -619,7 +619,7 @@ Public Class SelectorPaquete
         If IsNothing(GridControlITEMS.DataSource) Then Exit Sub
 
         'SI NO ESTA SELECCIONADO EL NUEVO
-        If GridLookUpEditPAQUETES.EditValue.ToString.StartsWith("[") Then Exit Sub
+        If IsNothing(GridLookUpEditPAQUETES.EditValue) OrElse GridLookUpEditPAQUETES.EditValue.ToString.StartsWith("[") Then Exit Sub
 
         ' ID_PAQ is held as String in tblPaquetes and is converted to Integer here.
         IdNexoItemLocal = GridLookUpEditPAQUETES.EditValue
