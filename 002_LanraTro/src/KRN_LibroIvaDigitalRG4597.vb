@@ -57,6 +57,7 @@ Module KRN_LibroIvaDigitalRG4597
             System.IO.Directory.CreateDirectory(USR_VariablesGlobalesProyecto.PathPRG & "AFIP\" & AñoPeriodo & USR_SQL.MASCARA_CEROS(MesPeriodo, 2))
         End If
 
+        Dim Conexion1 As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
         Try
 
             Thread.Sleep(500)
@@ -80,7 +81,6 @@ Module KRN_LibroIvaDigitalRG4597
 
             Thread.Sleep(500)
 
-            Dim Conexion1 As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim cmd1 As New SqlCommand
 
             Dim Monto As Double = 0
@@ -146,6 +146,7 @@ Module KRN_LibroIvaDigitalRG4597
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("GENERAR_LIBRO_IVA_DIGITAL", Err.Number, Err.Description, True, False)
             Err.Clear()
+            Conexion1.Close()
             Return False
         End Try
 
@@ -386,9 +387,6 @@ Module KRN_LibroIvaDigitalRG4597
                 'Alicuota exenta, salvo en factura C
                 If CDbl(mComprobante.Exento) / 100 > 0 And mComprobante.Letra <> "C" Then
 
-                    If CDbl(IdComprobante) = 16921 Then
-                        Stop
-                    End If
                     ' The exempt rate line, with zero net and zero tax, is added only when the
                     ' exempt amount is positive and the letter is not C.
                     mComprobante.AlicuotaIVA = "0003"
@@ -419,7 +417,7 @@ Module KRN_LibroIvaDigitalRG4597
                 ' The rate is split into an integer part masked to 4 and a fraction masked to 6.
                 ' Only the purchase line writes this value; the sales line writes its own fixed
                 ' rate.
-                mComprobante.TipoCambio = USR_SQL.MASCARA_CEROS(Int(Cotizacion).ToString, 4) & USR_SQL.MASCARA_CEROS(Cotizacion - Int(Cotizacion), 6)
+                mComprobante.TipoCambio = USR_SQL.MASCARA_CEROS(Int(Cotizacion).ToString, 4) & USR_SQL.MASCARA_CEROS(Math.Round((Cotizacion - Int(Cotizacion)) * 1000000).ToString, 6)
 
                 'Tipo de moneda
                 Select Case dt.Rows(0).Item("NOMBRE").ToString
@@ -512,8 +510,8 @@ Module KRN_LibroIvaDigitalRG4597
 
     ''' <summary>
     ''' Writes one sales voucher line. Currency and exchange rate are written as fixed PES and
-    ''' 0001000000 (1.000000 in the 4+6 digit layout), whatever the voucher's currency. The return
-    ''' value of DEVOLUCION_INFO_COMPROBANTE is not checked.
+    ''' 0001000000 (1.000000 in the 4+6 digit layout), whatever the voucher's currency. A voucher
+    ''' that fails to load returns False.
     ''' </summary>
     Public Function REGISTRAR_VENTAS_COMPROBANTES(ByVal IdComprobante As String) As Boolean
 
@@ -521,7 +519,7 @@ Module KRN_LibroIvaDigitalRG4597
             Dim linea As String
             linea = ""
 
-            DEVOLUCION_INFO_COMPROBANTE(IdComprobante, True)
+            If Not DEVOLUCION_INFO_COMPROBANTE(IdComprobante, True) Then Return False
 
             '*************************************************
             'VENTAS CABECERA
@@ -710,7 +708,7 @@ Module KRN_LibroIvaDigitalRG4597
             Dim linea As String
             linea = ""
 
-            DEVOLUCION_INFO_COMPROBANTE(IdComprobante, False)
+            If Not DEVOLUCION_INFO_COMPROBANTE(IdComprobante, False) Then Return False
 
             '*************************************************
             'COMPRAS CABECERA
