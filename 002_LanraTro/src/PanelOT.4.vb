@@ -46,6 +46,9 @@ Partial Public Class PanelOT
                     ' colour.
                     Dim EO As String = DEVOLUCION_PRIMARIA("ESTADOS OT", "ID_EO", "EO", dr("ID_EO"), False)
                     NUMBER = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                    ' A NULL RGB gives the tile no colour, as for "N/A".
+                    Dim ColorEO As Color = Color.Transparent
+                    If Not IsDBNull(dr("RGB")) Then ColorEO = Color.FromArgb(dr("RGB"))
                     ' INDICE picks the slot: 1 to 28 map to tit01/btn01 through tit28/btn28. Any
                     ' other value matches no Case, and that row is read but changes nothing. A
                     ' DBNull INDICE fails in CInt and jumps to the Catch block. Slots filled by
@@ -77,11 +80,8 @@ Partial Public Class PanelOT
                                     ' (0x00FF0000) gives red with alpha 0, which draws fully
                                     ' transparent. -65536 (0xFFFF0000) gives opaque red. So the
                                     ' RGB column must hold the alpha byte as well as the colour.
-                                    ' dr("RGB") is an Object converted late, and a DBNull here
-                                    ' raises an exception that ends the whole load in the Catch
-                                    ' block.
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     ' The title is made visible again here, so a slot hidden by an
                                     ' earlier call reappears once its status is no longer "N/A".
                                     Me.tit01.Visible = True
@@ -100,8 +100,8 @@ Partial Public Class PanelOT
                                     Me.tit02.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit02.Visible = True
                                 End If
                             End With
@@ -114,8 +114,8 @@ Partial Public Class PanelOT
                                     Me.tit03.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit03.Visible = True
                                 End If
                             End With
@@ -128,8 +128,8 @@ Partial Public Class PanelOT
                                     Me.tit04.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit04.Visible = True
                                 End If
                             End With
@@ -142,8 +142,8 @@ Partial Public Class PanelOT
                                     Me.tit05.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit05.Visible = True
                                 End If
                             End With
@@ -156,8 +156,8 @@ Partial Public Class PanelOT
                                     Me.tit06.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit06.Visible = True
                                 End If
                             End With
@@ -170,8 +170,8 @@ Partial Public Class PanelOT
                                     Me.tit07.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit07.Visible = True
                                 End If
                             End With
@@ -184,8 +184,8 @@ Partial Public Class PanelOT
                                     Me.tit08.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit08.Visible = True
                                 End If
                             End With
@@ -198,8 +198,8 @@ Partial Public Class PanelOT
                                     Me.tit09.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit09.Visible = True
                                 End If
                             End With
@@ -212,8 +212,8 @@ Partial Public Class PanelOT
                                     Me.tit10.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit10.Visible = True
                                 End If
                             End With
@@ -226,8 +226,8 @@ Partial Public Class PanelOT
                                     Me.tit11.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit11.Visible = True
                                 End If
                             End With
@@ -240,8 +240,8 @@ Partial Public Class PanelOT
                                     Me.tit12.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit12.Visible = True
                                 End If
                             End With
@@ -254,8 +254,8 @@ Partial Public Class PanelOT
                                     Me.tit13.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit13.Visible = True
                                 End If
                             End With
@@ -268,8 +268,8 @@ Partial Public Class PanelOT
                                     Me.tit14.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit14.Visible = True
                                 End If
                             End With
@@ -282,8 +282,8 @@ Partial Public Class PanelOT
                                     Me.tit15.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit15.Visible = True
                                 End If
                             End With
@@ -296,8 +296,8 @@ Partial Public Class PanelOT
                                     Me.tit16.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit16.Visible = True
                                 End If
                             End With
@@ -310,8 +310,8 @@ Partial Public Class PanelOT
                                     Me.tit17.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit17.Visible = True
                                 End If
                             End With
@@ -324,8 +324,8 @@ Partial Public Class PanelOT
                                     Me.tit18.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit18.Visible = True
                                 End If
                             End With
@@ -338,8 +338,8 @@ Partial Public Class PanelOT
                                     Me.tit19.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit19.Visible = True
                                 End If
                             End With
@@ -352,8 +352,8 @@ Partial Public Class PanelOT
                                     Me.tit20.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit20.Visible = True
                                 End If
                             End With
@@ -366,8 +366,8 @@ Partial Public Class PanelOT
                                     Me.tit21.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit21.Visible = True
                                 End If
                             End With
@@ -380,8 +380,8 @@ Partial Public Class PanelOT
                                     Me.tit22.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit22.Visible = True
                                 End If
                             End With
@@ -394,8 +394,8 @@ Partial Public Class PanelOT
                                     Me.tit23.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit23.Visible = True
                                 End If
                             End With
@@ -408,8 +408,8 @@ Partial Public Class PanelOT
                                     Me.tit24.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit24.Visible = True
                                 End If
                             End With
@@ -422,8 +422,8 @@ Partial Public Class PanelOT
                                     Me.tit25.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit25.Visible = True
                                 End If
                             End With
@@ -436,8 +436,8 @@ Partial Public Class PanelOT
                                     Me.tit26.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit26.Visible = True
                                 End If
                             End With
@@ -450,8 +450,8 @@ Partial Public Class PanelOT
                                     Me.tit27.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit27.Visible = True
                                 End If
                             End With
@@ -464,8 +464,8 @@ Partial Public Class PanelOT
                                     Me.tit28.Visible = False
                                 Else
                                     .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
-                                    .Appearance.BackColor = Color.FromArgb(dr("RGB"))
-                                    .Appearance.BorderColor = Color.FromArgb(dr("RGB"))
+                                    .Appearance.BackColor = ColorEO
+                                    .Appearance.BorderColor = ColorEO
                                     Me.tit28.Visible = True
                                 End If
                             End With
