@@ -201,11 +201,12 @@ Public Class EstadosPre
                         Me.lblcolor.BackColor = Color.White
                     Else
                         ' RGB holds the value from Color.ToArgb, e.g. white is -1 and opaque red
-                        ' is -65536.
-                        Me.lblcolor.BackColor = Color.FromArgb(CInt(tbl.Rows(0)("RGB")))
-                        ' TXTBN is the radio index: 0 for black text, anything else for white.
+                        ' is -65536; a NULL shows white, as for a new record.
+                        Me.lblcolor.BackColor = If(IsDBNull(tbl.Rows(0)("RGB")), Color.White, Color.FromArgb(CInt(tbl.Rows(0)("RGB"))))
+                        ' TXTBN is the radio index: 0 for black text, anything else for white; a
+                        ' NULL leaves it unset, as for a new record.
                         ' Setting it fires SelectedIndexChanged, which recolours the sample.
-                        Me.RadioGroupBN.SelectedIndex = CInt(tbl.Rows(0)("TXTBN"))
+                        If Not IsDBNull(tbl.Rows(0)("TXTBN")) Then Me.RadioGroupBN.SelectedIndex = CInt(tbl.Rows(0)("TXTBN"))
                     End If
 
 
