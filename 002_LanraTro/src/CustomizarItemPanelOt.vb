@@ -133,8 +133,8 @@ Public Class CustomizarItemPanelOt
                     ' status already saved for this button.
                     GridLookUpEditEO.DataBindings.Add("EditValue", tbl, Campos(1))
                     ' Row 0 is taken as the row being edited; with no rows this throws and the
-                    ' error handler runs.
-                    lblcolor.BackColor = Color.FromArgb(tbl.Rows(0)("RGB"))
+                    ' error handler runs. A NULL RGB keeps the designer colour.
+                    If Not IsDBNull(tbl.Rows(0)("RGB")) Then lblcolor.BackColor = Color.FromArgb(tbl.Rows(0)("RGB"))
                 Catch ex As Exception
                     KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
 
