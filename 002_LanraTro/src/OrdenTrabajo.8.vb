@@ -17,7 +17,7 @@ Partial Public Class OrdenTrabajo
             End If
 
             If grid.GetRowCellDisplayText(e.RowHandle, "ID_ARTICULO").ToString().StartsWith("C-", StringComparison.Ordinal) Then
-                If CBool(grid.GetRowCellValue(e.RowHandle, "RECIBIDO_B")) Then
+                If Convert.ToString(grid.GetRowCellValue(e.RowHandle, "RECIBIDO_B")) <> "" AndAlso CBool(grid.GetRowCellValue(e.RowHandle, "RECIBIDO_B")) Then
                     e.Appearance.BackColor = Color.LightGreen
                     e.Appearance.ForeColor = Color.Black
                 Else
@@ -29,7 +29,7 @@ Partial Public Class OrdenTrabajo
                 e.Appearance.ForeColor = Color.Black
             End If
 
-            If CBool(grid.GetRowCellValue(e.RowHandle, "FUERA_B")) Then
+            If Convert.ToString(grid.GetRowCellValue(e.RowHandle, "FUERA_B")) <> "" AndAlso CBool(grid.GetRowCellValue(e.RowHandle, "FUERA_B")) Then
                 e.Appearance.BackColor = Color.DodgerBlue
                 e.Appearance.ForeColor = Color.White
             End If
