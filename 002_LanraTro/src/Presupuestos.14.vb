@@ -176,9 +176,10 @@ Partial Public Class Presupuestos
         ' yields " hh:mm".
         Dia = Mid(Fecha, 1, 10)
         Hora = Mid(Fecha, 11, 6)
-        ' The appointment subject is split on spaces. The message uses words 0, 3 and 4, so the
-        ' subject needs at least five words.
+        ' The appointment subject is split on spaces. The message uses words 0, 3 and 4; missing
+        ' words up to the fifth show as empty.
         Datos = DatosReserva.Split(" ")
+        If Datos.Length < 5 Then ReDim Preserve Datos(4)
 
         Mensaje = Mensaje & "Datos%20de%20la%20reserva%20:" & "%0D%0A%0D%0A" & "Patente%20" & Datos(0) & "%20" & "%0D%0A" & Datos(3) & "%20" & Datos(4) & "%0D%0A" & "Presupuesto:%20" & Observaciones & "%0D%0A%0D%0A"
 
