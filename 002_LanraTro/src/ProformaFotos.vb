@@ -85,11 +85,12 @@ Public Class ProformaFotos
 
         Try
 
-            Dim fs As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, IO.FileAccess.Read)
-            P.Image = System.Drawing.Image.FromStream(fs)
+            Using fs As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, IO.FileAccess.Read)
+                Using Original As Image = System.Drawing.Image.FromStream(fs)
+                    P.Image = New Bitmap(Original)
+                End Using
+            End Using
             P.Image.Tag = PathArchivo
-            fs.Close()
-            fs.Dispose()
 
         Catch
 
