@@ -111,13 +111,12 @@ Public Class PresupuestosFotos
     ''' </summary>
     Public Sub AsignarImagenPictureBox(ByVal P As DevExpress.XtraEditors.PictureEdit, ByVal PathArchivo As String)
         Try
-            Dim s As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, IO.FileAccess.Read)
-
-            P.Image = Image.FromStream(s)
+            Using s As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, IO.FileAccess.Read)
+                Using Original As Image = Image.FromStream(s)
+                    P.Image = New Bitmap(Original)
+                End Using
+            End Using
             P.Image.Tag = PathArchivo
-
-            s.Close()
-            s.Dispose()
 
         Catch
             Exit Sub
