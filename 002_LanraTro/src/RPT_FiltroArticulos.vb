@@ -49,7 +49,7 @@ Public Class RPT_FiltroArticulos
 
         CreateDataTableRubros(False)
 
-        GridLookUpEditRUBROS.EditValue = 1
+        GridLookUpEditRUBROS.EditValue = "1"
         GridLookUpEditRUBROS.Select()
 
     End Sub
