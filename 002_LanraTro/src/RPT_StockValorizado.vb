@@ -37,7 +37,7 @@ Public Class RPT_StockValorizado
 
     Private Sub RPT_Kardex_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CreateDataTableRubros(False)
-        GridLookUpEditRUBROS.EditValue = 1
+        GridLookUpEditRUBROS.EditValue = "1"
         GridLookUpEditRUBROS.Select()
     End Sub
     
