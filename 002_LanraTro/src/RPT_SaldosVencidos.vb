@@ -13,7 +13,7 @@ Public Class RPT_SaldosVencidos
         Cursor.Current = Cursors.WaitCursor
         CreateDataTableENTIDADES(True)
         Cursor.Current = Cursors.Default
-        GridLookUpEditENTIDAD.EditValue = 1
+        GridLookUpEditENTIDAD.EditValue = "1"
         GridLookUpEditENTIDAD.Select()
         CreateDataTableVIAJANTES(False)
 
