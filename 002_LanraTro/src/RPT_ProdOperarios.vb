@@ -31,7 +31,7 @@ Public Class RPT_ProdOperarios
     Private Sub RPT_ProdOperarios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Creamos los DataTables que utilizaremos para las busquedas
         CreateDataTableOperarios(False)
-        GridLookUpEditOPERARIOS.EditValue = 1
+        GridLookUpEditOPERARIOS.EditValue = "1"
 
 
         RadioGroup1.SelectedIndex = 1
