@@ -7,7 +7,7 @@ Public Class AbmSelectorItem
     Private m_cancelar As Boolean = False
     Private Sub AbmSelectorItem_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'anula el cierre de la ventana (si se presiono el boton de la VENTANA)
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True '<-- anula el cierre de la ventana
         End If
     End Sub
