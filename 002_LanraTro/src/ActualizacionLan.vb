@@ -13,7 +13,8 @@ Public Class ActualizacionLan
     End Sub
 
     Private Sub ActualizacionLan_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar Then e.Cancel = True
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
+        If Not m_cancelar AndAlso e.CloseReason <> CloseReason.UserClosing Then CerrarSistema = True
     End Sub
 
     Private Sub ActualizacionLan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
