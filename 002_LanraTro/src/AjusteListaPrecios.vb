@@ -166,11 +166,11 @@ Public Class AjusteListaPrecios
 
     Private m_cancelar As Boolean = False
     ''' <summary>
-    ''' Closing is refused unless CERRAR or a successful GUARDAR set the flag first, so the
+    ''' A user close is refused unless CERRAR or a successful GUARDAR set the flag first, so the
     ''' title-bar close button does nothing.
     ''' </summary>
     Private Sub AjusteListaPrecios_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
