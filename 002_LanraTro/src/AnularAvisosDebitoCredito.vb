@@ -16,7 +16,7 @@ Public Class AnularAvisosDebitoCredito
     End Sub
 
     Private Sub AnularAvisosDebitoCredito_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
     Private Sub AnularAvisosDebitoCredito_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
