@@ -191,7 +191,7 @@ Public Class AnularComprobante
     End Sub
 
     Private Sub AnularComprobante_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
