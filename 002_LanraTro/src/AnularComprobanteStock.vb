@@ -227,7 +227,7 @@ Public Class AnularComprobanteStock
     ''' The form only closes through CERRAR. The window close box is cancelled.
     ''' </summary>
     Private Sub AnularComprobanteStock_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True 'no se cierra el formulario
         End If
     End Sub
