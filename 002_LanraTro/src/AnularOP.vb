@@ -32,7 +32,7 @@ Public Class AnularOP
         FG = Nothing
     End Sub
     Private Sub AnularOP_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
