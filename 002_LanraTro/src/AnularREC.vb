@@ -38,9 +38,9 @@ Public Class AnularREC
     End Sub
 
     Private Sub AnularREC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is blocked unless CERRAR set m_cancelar. The title-bar close button does
+        ' A user close is blocked unless CERRAR set m_cancelar. The title-bar close button does
         ' nothing, and only F12, Salir, or a successful void closes the form.
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
