@@ -16,12 +16,14 @@ Public Class AsignarTurno
 
     End Sub
     ''' <summary>
-    ''' The form refuses to close unless m_cancelar is set, so the title-bar close button does
+    ''' The form refuses a user close unless m_cancelar is set, so the title-bar close button does
     ''' nothing and only CERRAR or GUARDAR can close it.
     ''' </summary>
     Private Sub CustomAppointmentForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf Not m_cancelar Then
+            CancelaCambiosTurno = True
         End If
     End Sub
 
