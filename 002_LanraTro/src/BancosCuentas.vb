@@ -9,7 +9,7 @@ Public Class BancosCuentas
     Dim m_cancelar As Boolean = False
 
     Private Sub BancosCuentas_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
         If Not GridViewBC.UpdateCurrentRow Then
