@@ -21,12 +21,12 @@ Public Class BuscarRegistro
     End Sub
 
     ''' <summary>
-    ''' Every close is cancelled unless CERRAR set m_cancelar first. The title-bar X and Alt+F4 do
+    ''' Every user close is cancelled unless CERRAR set m_cancelar first. The title-bar X and Alt+F4 do
     ''' nothing; only Esc, the Salir button or choosing a record close the form.
     ''' </summary>
     Private Sub BuscarRegistro_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
 
