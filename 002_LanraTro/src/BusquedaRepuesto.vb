@@ -4,9 +4,9 @@ Public Class BusquedaRepuesto
     Dim Campos As String() = {"ID_ARTICULO", "ARTICULO", "CODIGO", "DESCRIPCION", "PRECIO_VENTA", "ULT_FECHA_VENTA", "EXISTENCIA_REAL"}
     Private m_cancelar As Boolean = False
     Private Sub BusquedaRepuesto_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is refused unless CERRAR has set m_cancelar, so the window's close box does
+        ' A user close is refused unless CERRAR has set m_cancelar, so the window's close box does
         ' nothing; the layout below is still saved on every attempt.
-        If Not m_cancelar Then e.Cancel = True
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
         GridViewARTICULOS.SaveLayoutToRegistry(regKeysBusquedaRepuestos)
     End Sub
     Private Sub BusquedaRepuesto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
