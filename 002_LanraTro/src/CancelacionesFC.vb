@@ -16,11 +16,11 @@ Public Class CancelacionesFC
 
 
     ''' <summary>
-    ''' Closing is blocked unless m_cancelar is set, so the title-bar close button and Alt+F4 do
+    ''' A user close is blocked unless m_cancelar is set, so the title-bar close button and Alt+F4 do
     ''' nothing; only CERRAR can close the form.
     ''' </summary>
     Private Sub CancelacionesFC_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
