@@ -9,7 +9,7 @@ Public Class CancelacionesFCE
 
     Private Sub CancelacionesFCE_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The form closes only through CERRAR, so the title-bar close is refused.
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
     Private Sub CancelacionesFCE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
