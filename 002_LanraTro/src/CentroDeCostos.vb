@@ -18,12 +18,12 @@ Public Class CentroDeCostos
     Dim m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Closing is cancelled unless m_cancelar is set, and only CERRAR sets it. The title bar close
+    ''' A user close is cancelled unless m_cancelar is set, and only CERRAR sets it. The title bar close
     ''' button and Alt+F4 therefore do nothing; the window closes only through F12 or the Salir
     ''' button.
     ''' </summary>
     Private Sub CentroDeCostos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = false then
+        If m_cancelar = false AndAlso e.CloseReason = CloseReason.UserClosing then
             e.Cancel = True
             Exit sub
         End If
