@@ -23,9 +23,9 @@ Public Class Chequeras
     Private m_cancelar As Boolean = False
 
     Private Sub Chequeras_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Any close that does not go through CERRAR, such as the title-bar button or Alt+F4, is
+        ' Any user close that does not go through CERRAR, such as the title-bar button or Alt+F4, is
         ' cancelled.
-        If m_cancelar = False Then e.Cancel = True : Exit Sub
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True : Exit Sub
     End Sub
 
     Private Sub Chequeras_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
