@@ -38,9 +38,9 @@ Public Class ChequesDisponiblesOP
         Next
     End Sub
     Private Sub ChequesDisponiblesOP_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Closing is refused unless CERRAR set the flag first, so the title-bar close button does
+        ' A user close is refused unless CERRAR set the flag first, so the title-bar close button does
         ' nothing and F12 or the Salir button is the way out.
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
