@@ -12,7 +12,7 @@ Public Class CierrePeriodoIva
     Private Sub CierrePeriodoIva_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only CERRAR sets m_cancelar, so the title-bar close button and Alt+F4 never close this
         ' dialog; only F12 or a completed close does.
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
     ''' <summary>
     ''' KeyPreview, set in the designer, lets F11 and F12 reach the form whichever control has
