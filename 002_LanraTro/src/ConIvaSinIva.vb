@@ -9,9 +9,9 @@ Public Class ConIvaSinIva
     Dim m_cancelar As Boolean = False
 
     Private Sub ConIvaSinIva_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Any close not started by CERRAR or GUARDAR, including the title-bar button, is cancelled
+        ' Any user close not started by CERRAR or GUARDAR, including the title-bar button, is cancelled
         ' here.
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
