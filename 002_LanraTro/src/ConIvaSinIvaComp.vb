@@ -5,11 +5,11 @@ Public Class ConIvaSinIvaComp
     Private m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Any close not started by CERRAR is cancelled, so the title-bar close button and Alt+F4 leave
+    ''' Any user close not started by CERRAR is cancelled, so the title-bar close button and Alt+F4 leave
     ''' the dialog open; only F11, F12 or the buttons close it.
     ''' </summary>
     Private Sub ConIvaSinIvaComp_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
