@@ -95,9 +95,9 @@ Public Class ConexionesActivas
 
 
     Private Sub ConexionesActivas_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The form closes only through CERRAR, from F12 or the Salir button. Any other close, such
+        ' The form closes only through CERRAR, from F12 or the Salir button. Any other user close, such
         ' as the title-bar button, is cancelled while m_cancelar is False.
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
