@@ -109,7 +109,7 @@ Public Class ConfigurarImpresoras
     ''' Alt+F4 are ignored; F12 and the Salir button are the only exits.
     ''' </summary>
     Private Sub ConfigurarImpresoras_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
