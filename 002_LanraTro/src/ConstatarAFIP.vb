@@ -2,12 +2,12 @@ Public Class ConstatarAFIP
     Dim m_cancelar As Boolean = False
     
     ''' <summary>
-    ''' Closing is cancelled unless CERRAR set m_cancelar first, so the title-bar close button does
+    ''' A user close is cancelled unless CERRAR set m_cancelar first, so the title-bar close button does
     ''' nothing and only F12 or the Salir button closes the form.
     ''' </summary>
     Private Sub ConstatarAFIP_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Evento que se produce al cerrar el formulario.
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
