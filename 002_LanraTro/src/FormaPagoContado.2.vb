@@ -128,7 +128,7 @@ Partial Public Class FormaPagoContado
     End Sub
 
     Private Sub FormaPagoContado_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 
     Private Sub FormaPagoContado_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
