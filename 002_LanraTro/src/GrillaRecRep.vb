@@ -9,9 +9,9 @@ Public Class GrillaRecRep
 
 
     Private Sub GrillaRecRep_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled unless CERRAR set m_cancelar first, so the title-bar close and
+        ' A user close is cancelled unless CERRAR set m_cancelar first, so the title-bar close and
         ' Alt+F4 do nothing; only F12 or the Salir button close the form.
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
 
     End Sub
 
