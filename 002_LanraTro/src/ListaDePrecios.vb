@@ -9,11 +9,11 @@ Public Class ListaDePrecios
     Private m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Closing is cancelled unless CERRAR set m_cancelar first, so the title-bar button and Alt+F4
+    ''' A user close is cancelled unless CERRAR set m_cancelar first, so the title-bar button and Alt+F4
     ''' do nothing; only F12 or the exit button close the form.
     ''' </summary>
     Private Sub ListaDePrecios_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
