@@ -20,7 +20,7 @@ Public Class OtServicios
     ''' </summary>
     Private Sub OtServicios_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         'Esto sirve para que el formulario no pueda ser cerrado por el usuario usando ALT+F4
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 
     ''' <summary>
