@@ -14,7 +14,7 @@ Public Class ParametrizacionAFIP
     Private Sub ParametrizacionAFIP_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The form only closes after CERRAR or GUARDAR has set m_cancelar. The title-bar close
         ' button does nothing until one of them has run.
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
     Private Sub ParametrizacionAFIP_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
