@@ -45,9 +45,9 @@ Public Class ParametrosSistema
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub ParametrosSistema_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Every close request is cancelled unless CERRAR set m_cancelar first, so Alt+F4 and the
+        ' Every user close request is cancelled unless CERRAR set m_cancelar first, so Alt+F4 and the
         ' title-bar close button do nothing; only F12 and the Salir button close the form.
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
