@@ -17,7 +17,7 @@ Public Class PerfilPermisos
     ''' </summary>
     Dim m_cancelar As Boolean = False
     Private Sub PerfilPermisos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
