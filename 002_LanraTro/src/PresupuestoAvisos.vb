@@ -2,9 +2,9 @@ Public Class PresupuestoAvisos
     Dim tblItems As New DataTable("ITEMS")
     Dim m_cancelar As Boolean = False
     Private Sub PresupuestoAvisos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Any close not started by CERRAR is cancelled, so the title-bar close and Alt+F4 do
+        ' Any user close not started by CERRAR is cancelled, so the title-bar close and Alt+F4 do
         ' nothing.
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
