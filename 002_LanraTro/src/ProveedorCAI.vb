@@ -21,7 +21,7 @@ Public Class ProveedorCAI
     ''' through F12 or the Salir button.
     ''' </summary>
     Private Sub ProveedorCAI_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
