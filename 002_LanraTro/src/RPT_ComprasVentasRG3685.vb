@@ -5,12 +5,12 @@ Imports DevExpress.XtraEditors.Repository
 Public Class RPT_ComprasVentasRG3685
 
     ''' <summary>
-    ''' Closing is blocked unless this is True, so the title-bar close button does nothing; only
+    ''' A user close is blocked unless this is True, so the title-bar close button does nothing; only
     ''' CERRAR or GUARDAR can close the form.
     ''' </summary>
     Dim m_cancelar As Boolean = False
     Private Sub RPT_ComprasVentasRG3685_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar Then e.Cancel = True
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 #Region "Botonera y KEY_EVENTS"
     ''' <summary>
