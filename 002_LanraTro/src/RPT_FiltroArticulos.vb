@@ -26,9 +26,9 @@ Public Class RPT_FiltroArticulos
 #Region "Eventos Privados"
 
     Private Sub RPT_FiltroArticulos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close is refused until m_cancelar is set, so the title-bar button and Alt+F4 do
+        ' Every user close is refused until m_cancelar is set, so the title-bar button and Alt+F4 do
         ' nothing; only GUARDAR and CERRAR close the window.
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
