@@ -6,11 +6,11 @@ Public Class RPT_FiltroBancos
     Private m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Closing is blocked unless m_cancelar was set first, so the window's close box does nothing
+    ''' A user close is blocked unless m_cancelar was set first, so the window's close box does nothing
     ''' and only CERRAR or GUARDAR can close the form.
     ''' </summary>
     Private Sub RPT_FiltroBancos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
