@@ -9,12 +9,14 @@ Public Class RPT_FiltroCaja
         Return TABLA
     End Function
     ''' <summary>
-    ''' Closing is vetoed unless m_cancelar is True, so Alt+F4 or the title-bar X leave the dialog
+    ''' A user close is vetoed unless m_cancelar is True, so Alt+F4 or the title-bar X leave the dialog
     ''' open. Only CERRAR and GUARDAR set the flag before calling Close.
     ''' </summary>
     Private Sub RPT_FiltroCaja_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Me.m_cancelar = False Then
+        If Me.m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf Me.m_cancelar = False Then
+            mbCancelar = True
         End If
     End Sub
 
