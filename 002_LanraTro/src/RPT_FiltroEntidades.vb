@@ -21,13 +21,15 @@ Public Class RPT_FiltroEntidades
     End Function
 
     ''' <summary>
-    ''' Closing is vetoed unless m_cancelar is set, so only CERRAR and GUARDAR can close this
+    ''' A user close is vetoed unless m_cancelar is set, so only CERRAR and GUARDAR can close this
     ''' window; the form also has no control box.
     ''' </summary>
     Private Sub RPT_FiltroEntidades_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf Not m_cancelar Then
+            USR_VariablesGlobalesProyecto.mbCancelar = True
         End If
     End Sub
 
