@@ -17,12 +17,14 @@ Public Class RPT_FiltroFechas
     End Sub
 
     ''' <summary>
-    ''' Every close attempt is refused until m_cancelar is True, so the title-bar close button does
+    ''' Every user close attempt is refused until m_cancelar is True, so the title-bar close button does
     ''' nothing and the form ends only through GUARDAR or CERRAR.
     ''' </summary>
     Private Sub RPT_FiltroFechas_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf m_cancelar = False Then
+            USR_VariablesGlobalesProyecto.mbCancelar = True
         End If
     End Sub
 
