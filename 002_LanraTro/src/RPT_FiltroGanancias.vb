@@ -1,13 +1,15 @@
 Public Class RPT_FiltroGanancias
     Dim m_cancelar As Boolean = False
     ''' <summary>
-    ''' Every close is cancelled until CERRAR or GUARDAR sets m_cancelar, so the title-bar close
+    ''' Every user close is cancelled until CERRAR or GUARDAR sets m_cancelar, so the title-bar close
     ''' button and Alt+F4 do nothing on their own.
     ''' </summary>
     Private Sub RPT_FiltroGanancias_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
             Exit Sub
+        ElseIf m_cancelar = False Then
+            mbCancelar = True
         End If
     End Sub
     ''' <summary>
