@@ -18,12 +18,14 @@ Public Class RPT_FiltroMovStock
     End Sub
 
     ''' <summary>
-    ''' Closing is blocked until m_cancelar is set, so the title-bar close and Alt+F4 do nothing.
+    ''' A user close is blocked until m_cancelar is set, so the title-bar close and Alt+F4 do nothing.
     ''' Only CERRAR and GUARDAR set it before calling Close.
     ''' </summary>
     Private Sub RPT_FiltroMovStock_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf m_cancelar = False Then
+            USR_VariablesGlobalesProyecto.mbCancelar = True
         End If
     End Sub
 
