@@ -28,12 +28,14 @@ Public Class RPT_FiltroOT
     End Function
 
     ''' <summary>
-    ''' Closing is refused unless CERRAR or GUARDAR set m_cancelar first; with ControlBox off, those
+    ''' A user close is refused unless CERRAR or GUARDAR set m_cancelar first; with ControlBox off, those
     ''' two are the only ways out.
     ''' </summary>
     Private Sub RPT_FiltroOT_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf Not m_cancelar Then
+            USR_VariablesGlobalesProyecto.mbCancelar = True
         Else
             Exit Sub
         End If
