@@ -5,10 +5,12 @@ Public Class RPT_FiltroRetenciones
     Dim m_cancelar As Boolean = False
 
     Private Sub RPT_FiltroRetenciones_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is blocked until CERRAR or GUARDAR sets m_cancelar, so the window's close box
+        ' A user close is blocked until CERRAR or GUARDAR sets m_cancelar, so the window's close box
         ' and Alt+F4 do nothing.
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf m_cancelar = False Then
+            mbCancelar = True
         End If
     End Sub
 
