@@ -35,13 +35,15 @@ Public Class RPT_FiltroStock
     End Function
 
     ''' <summary>
-    ''' Closing is refused unless m_cancelar is True, so the title-bar close box and Alt+F4 do
+    ''' A user close is refused unless m_cancelar is True, so the title-bar close box and Alt+F4 do
     ''' nothing. Only CERRAR and GUARDAR set it, just before calling Close.
     ''' </summary>
     Private Sub RPT_FiltroStock_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf m_cancelar = False Then
+            USR_VariablesGlobalesProyecto.mbCancelar = True
         End If
 
     End Sub
