@@ -3,13 +3,15 @@ Public Class RPT_Flujo_IE
     Dim m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Closing is refused until CERRAR or GUARDAR sets m_cancelar, so the window close box and
+    ''' A user close is refused until CERRAR or GUARDAR sets m_cancelar, so the window close box and
     ''' Alt+F4 do nothing; every exit path must set the flag before calling Close.
     ''' </summary>
     Private Sub RPT_Flujo_IE_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
             Exit Sub
+        ElseIf m_cancelar = False Then
+            USR_VariablesGlobalesProyecto.mbCancelar = True
         End If
     End Sub
 
