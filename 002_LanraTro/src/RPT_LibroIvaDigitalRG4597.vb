@@ -3,9 +3,9 @@ Public Class RPT_LibroIvaDigitalRG4597
     Dim m_cancelar As Boolean = False
 
     Private Sub RPT_LibroIvaDigitalRG4597_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close is cancelled unless m_cancelar was set first, so the title-bar X and Alt+F4
+        ' Every user close is cancelled unless m_cancelar was set first, so the title-bar X and Alt+F4
         ' do nothing; only CERRAR and GUARDAR can close the form.
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 
     ''' <summary>
