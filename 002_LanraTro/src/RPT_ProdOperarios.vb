@@ -11,10 +11,12 @@ Public Class RPT_ProdOperarios
     Dim m_cancelar As Boolean = False
 
     Private Sub RPT_ProdOperarios_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyClass.FormClosing
-        ' Every close is blocked unless CERRAR or GUARDAR set m_cancelar first, so the title-bar
+        ' Every user close is blocked unless CERRAR or GUARDAR set m_cancelar first, so the title-bar
         ' close button and Alt+F4 do nothing.
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf m_cancelar = False Then
+            mbCancelar = True
         End If
     End Sub
 
