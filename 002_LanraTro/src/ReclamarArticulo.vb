@@ -25,7 +25,7 @@ Public Class ReclamarArticulo
     Private Sub ReclamarArticulo_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only the button handlers set Cerrar, so the title-bar close box and Alt+F4 are cancelled
         ' here.
-        If Cerrar = False Then
+        If Cerrar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         Else
             e.Cancel = False
