@@ -4,10 +4,10 @@ Public Class ReportesFiscales
 
 
     Private Sub ReportesFiscales_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled unless CERRAR has set m_cancelar first, so the title-bar close
+        ' A user close is cancelled unless CERRAR has set m_cancelar first, so the title-bar close
         ' button and Alt+F4 do nothing; the form closes only through F12, the Salir button or a
         ' successful emission.
-        If Not m_cancelar Then e.Cancel = True
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 
     ''' <summary>
