@@ -19,11 +19,11 @@ Public Class SaldosCompensacion
 
     Dim m_cancelar As Boolean = False
     ''' <summary>
-    ''' Closing is blocked unless m_cancelar is set first; only CERRAR and GUARDAR set it, so the
+    ''' A user close is blocked unless m_cancelar is set first; only CERRAR and GUARDAR set it, so the
     ''' title-bar close button does nothing and F11/F12 or the button bar are the only ways out.
     ''' </summary>
     Private Sub SaldosCompensacion_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
