@@ -12,11 +12,11 @@ Public Class SaldosOP2
     Private m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Closing is cancelled unless m_cancelar is set, which only CERRAR and GUARDAR do, so the
+    ''' A user close is cancelled unless m_cancelar is set, which only CERRAR and GUARDAR do, so the
     ''' window's own close box does not close the dialog.
     ''' </summary>
     Private Sub SaldosOP2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
 
             e.Cancel = True
 
