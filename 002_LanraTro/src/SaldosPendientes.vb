@@ -19,12 +19,12 @@ Public Class SaldosPendientes
 
 
     ''' <summary>
-    ''' Closing is cancelled unless CERRAR set m_cancelar first, so the title-bar close button and
+    ''' A user close is cancelled unless CERRAR set m_cancelar first, so the title-bar close button and
     ''' Alt+F4 do nothing. Only F12 or the Salir button close the form, and the flag is never
     ''' cleared once set.
     ''' </summary>
     Private Sub SaldosPendientes_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not (m_cancelar) Then
+        If Not (m_cancelar) AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
