@@ -16,11 +16,11 @@ Public Class SaldosRecibos2
     Private m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' Closing is cancelled unless CERRAR or GUARDAR has set m_cancelar first, so the title-bar
+    ''' A user close is cancelled unless CERRAR or GUARDAR has set m_cancelar first, so the title-bar
     ''' close and Alt+F4 do nothing.
     ''' </summary>
     Private Sub SaldosRecibos2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then e.Cancel = True
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 
     ''' <summary>
