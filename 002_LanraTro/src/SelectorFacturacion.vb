@@ -9,12 +9,14 @@ Public Class SelectorFacturacion
     Dim m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' The form refuses to close until m_cancelar is set, and only CERRAR and GUARDAR set it. With
+    ''' The form refuses a user close until m_cancelar is set, and only CERRAR and GUARDAR set it. With
     ''' ControlBox off, the title bar and Alt+F4 cannot dismiss the dialog.
     ''' </summary>
     Private Sub SelectorFacturacion_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
+        ElseIf m_cancelar = False Then
+            USR_VariablesGlobalesProyecto.CancelaFacturacion = True
         End If
     End Sub
 
