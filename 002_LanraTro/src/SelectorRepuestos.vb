@@ -15,11 +15,11 @@ Public Class SelectorRepuestos
     Dim mbAddNewFlag As Boolean
 
     ''' <summary>
-    ''' The form refuses to close until CERRAR or GUARDAR sets m_cancelar, so the window's close box
+    ''' The form refuses a user close until CERRAR or GUARDAR sets m_cancelar, so the window's close box
     ''' does nothing.
     ''' </summary>
     Private Sub SelectorRepuestos_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
