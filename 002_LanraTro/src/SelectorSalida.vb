@@ -1,10 +1,11 @@
 Public Class SelectorSalida
 
     Private Sub SelectorSalida_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is refused until a choice sets mbCancelar, so the title-bar close cannot dismiss
+        ' A user close is refused until a choice sets mbCancelar, so the title-bar close cannot dismiss
         ' the window without a destination. Every exit path must set mbCancelar to True before
         ' calling Close.
-        If mbCancelar = False Then e.Cancel = True
+        If mbCancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
+        If mbCancelar = False AndAlso e.CloseReason <> CloseReason.UserClosing Then SalidaDatos = "NINGUNA"
     End Sub
 
     ''' <summary>
