@@ -4,9 +4,9 @@ Public Class Sucesos
     Dim m_cancelar As Boolean = False
 
     Private Sub Sucesos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close is cancelled unless CERRAR set m_cancelar first, so the title-bar close
+        ' Every user close is cancelled unless CERRAR set m_cancelar first, so the title-bar close
         ' button and Alt+F4 do nothing; only F12 or the Salir button close the window.
-        If Not m_cancelar Then e.Cancel = True
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 
     Private Sub Sucesos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
