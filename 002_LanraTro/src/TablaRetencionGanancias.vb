@@ -5,11 +5,11 @@ Public Class TablaRetencionGanancias
     Dim tblDetalle As New DataTable("DETALLE")
     Dim m_cancelar As Boolean = False
     ''' <summary>
-    ''' Closing is blocked unless CERRAR set m_cancelar first, so the title-bar close box and Alt+F4
+    ''' A user close is blocked unless CERRAR set m_cancelar first, so the title-bar close box and Alt+F4
     ''' do nothing; only F12 or the Salir button close the form.
     ''' </summary>
     Private Sub TablaRetencionGanancias_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar Then
+        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
