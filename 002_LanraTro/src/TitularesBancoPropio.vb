@@ -5,11 +5,11 @@ Public Class TitularesBancoPropio
     Dim m_cancelar As Boolean = False
 
     ''' <summary>
-    ''' The form refuses to close unless m_cancelar is set, so the title-bar close button does
+    ''' The form refuses a user close unless m_cancelar is set, so the title-bar close button does
     ''' nothing. Only CERRAR, reached through F12 or the Salir button, can close it.
     ''' </summary>
     Private Sub TitularesBancoPropio_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If m_cancelar = False Then
+        If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         End If
     End Sub
