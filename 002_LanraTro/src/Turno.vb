@@ -182,9 +182,10 @@ Public Class Turno
     End Function
 
     Private Sub Turno_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled unless CERRAR or GUARDAR has set m_cancelar first, so the window's
+        ' A user close is cancelled unless CERRAR or GUARDAR has set m_cancelar first, so the window's
         ' own close box does nothing.
-        If (m_cancelar = False) Then e.Cancel = True
+        If (m_cancelar = False) AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
+        If (m_cancelar = False) AndAlso e.CloseReason <> CloseReason.UserClosing Then CancelaCambiosTurno = True
     End Sub
 
     Private Sub Turno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
