@@ -15,10 +15,11 @@ Public Class RPT_FiltroIva
     End Function
 
     Private Sub RPT_FiltroIva_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' The title bar's close (a window manager shows one though ControlBox is False) leaves as "(F12) Salir" does.
+        ' The title bar's close (a window manager shows one though ControlBox is False) leaves as "(F12) Salir" does;
+        ' a close that is not the user's (exit, shutdown, main window) goes through, reporting a cancel.
         If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then CERRAR()
         If m_cancelar = False Then
-            e.Cancel = True
+            USR_VariablesGlobalesProyecto.mbCancelar = True
         End If
     End Sub
 
