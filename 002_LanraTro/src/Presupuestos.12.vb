@@ -303,7 +303,7 @@ L0:
 
                         ' The database row is deleted before the grid row, so a failed delete
                         ' leaves the grid line in place.
-                        If USR_SQL.EJECUTAR_SQL("delete from [PRE ITEMS] where ID_IC=" & IdItem) = False Then Stop
+                        If USR_SQL.EJECUTAR_SQL("delete from [PRE ITEMS] where ID_IC=" & IdItem) = False Then Exit While
 
                         GridViewITEMS.DeleteRow(IndFor)
                         GridViewITEMS.LayoutChanged()
