@@ -390,7 +390,7 @@ Partial Public Class Recibos
         Try
             'guardar el item en la tabla 
             If Not EJECUTAR_SQL("insert into [RECIBOS-SALDOS] (NRO_REC,ID_CTACTE,SALDO,CONCEPTO,DETALLE,CONTROL,N_B) values (" & NroRec & "," & IdCtaCte & "," & FORMATO_IMPORTE(Saldo) & ",'" & Replace(Concepto, "'", "''") & "','" & Replace(DetalleData, "'", "''") & "','" & Replace(ComprobanteData, "'", "''") & "'," & Tipo & ")") Then
-                System.Diagnostics.Debugger.Break()
+                Throw New Exception("EJECUTAR_SQL returned False")
             End If
 
         Catch ex As Exception
@@ -446,12 +446,12 @@ Partial Public Class Recibos
         ' Clears both grids of this receipt in the database, reloads each and recomputes both
         ' totals.
         If EJECUTAR_SQL("Delete from [RECIBOS-SALDOS] where NRO_REC=" & txtNroRecibo.Text) = False Then
-            System.Diagnostics.Debugger.Break()
+            Exit Sub
         End If
         CreateDataTableSALDOS(True)
 
         If EJECUTAR_SQL("Delete from [RECIBOS-VALORES] where NRO_REC=" & txtNroRecibo.Text) = False Then
-            System.Diagnostics.Debugger.Break()
+            Exit Sub
         End If
         CreateDataTableVALORES(True)
 
