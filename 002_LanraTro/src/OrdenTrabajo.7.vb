@@ -244,7 +244,7 @@ Partial Public Class OrdenTrabajo
             Try
                 myconnection.Open()
             Catch objException As Exception
-                Console.WriteLine(objException.Message)
+                PROCESAR_ERROR("CreateDataTableSEGUROS", Err.Number, objException.Message, True, False)
             End Try
             If myconnection.State = ConnectionState.Open Then
                 Try
