@@ -32,7 +32,7 @@ Partial Public Class CompensacionComprobantes
             End If
             Try
                 If EJECUTAR_SQL("insert into [MI-SALDOS] (NRO,ID_CTACTE,SALDO,CONCEPTO,DETALLE,CONTROL,N_B) values (" _
-                                    & NroRec & "," & IdCtaCte & "," & FORMATO_IMPORTE(Saldo) & ",'" & Replace(Concepto, "'", "''") & "','" & Replace(LetraConcepto, "'", "''") & "','" & Replace(CTA_CTE_REF, "'", "''") & "'," & NEGRITA_B & ")") = False Then Stop
+                                    & NroRec & "," & IdCtaCte & "," & FORMATO_IMPORTE(Saldo) & ",'" & Replace(Concepto, "'", "''") & "','" & Replace(LetraConcepto, "'", "''") & "','" & Replace(CTA_CTE_REF, "'", "''") & "'," & NEGRITA_B & ")") = False Then Throw New Exception("EJECUTAR_SQL returned False")
             Catch ex As Exception
                 ' The grid update is ended before rethrowing so the view is not left locked in
                 ' update mode.
@@ -66,7 +66,7 @@ Partial Public Class CompensacionComprobantes
             End If
             Try
                 If EJECUTAR_SQL("insert into [MI-SALDOS] (NRO,ID_CTACTE,SALDO,CONCEPTO,DETALLE,CONTROL,N_B) values (" _
-                                    & NroRec & "," & IdCtaCte & "," & FORMATO_IMPORTE(Saldo) & ",'" & Replace(Concepto, "'", "''") & "','" & Replace(LetraConcepto, "'", "''") & "','" & Replace(CTA_CTE_REF, "'", "''") & "'," & NEGRITA_B & ")") = False Then Stop
+                                    & NroRec & "," & IdCtaCte & "," & FORMATO_IMPORTE(Saldo) & ",'" & Replace(Concepto, "'", "''") & "','" & Replace(LetraConcepto, "'", "''") & "','" & Replace(CTA_CTE_REF, "'", "''") & "'," & NEGRITA_B & ")") = False Then Throw New Exception("EJECUTAR_SQL returned False")
             Catch ex As Exception
                 GridViewSaldos.EndDataUpdate()
                 Throw New Exception("AgregarItemSaldo Insert error: " & ex.ToString)
@@ -140,10 +140,10 @@ Partial Public Class CompensacionComprobantes
                                     ' give a new HABER of 700; a row SALDO of -1000 gives 0 and
                                     ' the entry is marked settled below.
                                     IMPO -= Math.Abs(CDbl(GridViewSaldos.GetRowCellValue(X, "SALDO")))
-                                    If EJECUTAR_SQL("update [CTACTE] set HABER=" & FORMATO_IMPORTE(IMPO.ToString) & ",CONCEPTO='" & Replace(Concepto, "'", "''") & "' where ID_CTACTE=" & CTACTE_REF) = False Then Stop
+                                    If EJECUTAR_SQL("update [CTACTE] set HABER=" & FORMATO_IMPORTE(IMPO.ToString) & ",CONCEPTO='" & Replace(Concepto, "'", "''") & "' where ID_CTACTE=" & CTACTE_REF) = False Then Exit Sub
                                     Threading.Thread.Sleep(1000)
                                     If IMPO <= 0 Then
-                                        If EJECUTAR_SQL("update [CTACTE] set SALDADO_B=" & 1 & ",CONCEPTO='" & Replace(Concepto, "'", "''") & "' where ID_CTACTE=" & CTACTE_REF) = False Then Stop
+                                        If EJECUTAR_SQL("update [CTACTE] set SALDADO_B=" & 1 & ",CONCEPTO='" & Replace(Concepto, "'", "''") & "' where ID_CTACTE=" & CTACTE_REF) = False Then Exit Sub
                                         Threading.Thread.Sleep(1000)
                                     End If
                                 ElseIf (GridViewSaldos.GetRowCellDisplayText(X, "CONTROL").ToString.StartsWith("NCC") Or GridViewSaldos.GetRowCellDisplayText(X, "CONTROL").ToString.StartsWith("NCE") Or GridViewSaldos.GetRowCellDisplayText(X, "CONTROL").ToString.StartsWith("ACC")) Then
@@ -162,10 +162,10 @@ Partial Public Class CompensacionComprobantes
                                     ' Same rule applied to DEBE. For example, DEBE 500 and a row
                                     ' SALDO of -500 give 0, which marks the advance settled.
                                     IMPO -= Math.Abs(CDbl(GridViewSaldos.GetRowCellValue(X, "SALDO")))
-                                    If EJECUTAR_SQL("update [CTACTE] set DEBE=" & FORMATO_IMPORTE(IMPO.ToString) & ",CONCEPTO='" & Replace(Concepto, "'", "''") & "' where ID_CTACTE=" & CTACTE_REF) = False Then Stop
+                                    If EJECUTAR_SQL("update [CTACTE] set DEBE=" & FORMATO_IMPORTE(IMPO.ToString) & ",CONCEPTO='" & Replace(Concepto, "'", "''") & "' where ID_CTACTE=" & CTACTE_REF) = False Then Exit Sub
                                     Threading.Thread.Sleep(1000)
                                     If IMPO <= 0 Then
-                                        If EJECUTAR_SQL("update [CTACTE] set SALDADO_B=" & 1 & ",CONCEPTO='" & Replace(Concepto, "'", "''") & "' where ID_CTACTE=" & CTACTE_REF) = False Then Stop
+                                        If EJECUTAR_SQL("update [CTACTE] set SALDADO_B=" & 1 & ",CONCEPTO='" & Replace(Concepto, "'", "''") & "' where ID_CTACTE=" & CTACTE_REF) = False Then Exit Sub
                                         Threading.Thread.Sleep(1000)
                                     End If
                                 ElseIf (GridViewSaldos.GetRowCellDisplayText(X, "CONTROL").ToString.StartsWith("NCP") Or GridViewSaldos.GetRowCellDisplayText(X, "CONTROL").ToString.StartsWith("ACP")) Then
@@ -186,7 +186,7 @@ Partial Public Class CompensacionComprobantes
                             ' balance is between 0 and 0.05 inclusive; a negative remainder leaves
                             ' it open.
                             If SALDOX >= 0 And SALDOX <= 0.05 Then
-                                If EJECUTAR_SQL("update [CTACTE] set SALDADO_B=1 where CONTROL='" & Replace(Convert.ToString(GridViewSaldos.GetRowCellValue(X, "CONTROL")), "'", "''") & "'") = False Then Stop
+                                If EJECUTAR_SQL("update [CTACTE] set SALDADO_B=1 where CONTROL='" & Replace(Convert.ToString(GridViewSaldos.GetRowCellValue(X, "CONTROL")), "'", "''") & "'") = False Then Exit Sub
                                 Threading.Thread.Sleep(1000)
                             End If
                         End If
