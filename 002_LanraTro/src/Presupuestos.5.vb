@@ -76,8 +76,8 @@ Partial Public Class Presupuestos
                 ' A new quotation closed without changes is discarded: its PRE row, its PRE ITEMS
                 ' rows and its attachments folder.
                 If mbAddNewFlag Then
-                    If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE] where [ID_PRE]=" & IdNexoItemLocal) Then Stop
-                    If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE ITEMS] where [ID_PRE]=" & IdNexoItemLocal) Then Stop
+                    If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE] where [ID_PRE]=" & IdNexoItemLocal) Then Exit Sub
+                    If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE ITEMS] where [ID_PRE]=" & IdNexoItemLocal) Then Exit Sub
                     ' For example, talonario 0001 and comprobante 00000012 give
                     ' "PRC-X-0001-00000012".
                     NroPropiedad = "PRC-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text
@@ -93,8 +93,8 @@ Partial Public Class Presupuestos
         Else
             ' Closes not started by the user discard a new quotation without asking.
             If mbAddNewFlag Then
-                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE] where [ID_PRE]=" & IdNexoItemLocal) Then Stop
-                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE ITEMS] where [ID_PRE]=" & IdNexoItemLocal) Then Stop
+                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE] where [ID_PRE]=" & IdNexoItemLocal) Then Exit Sub
+                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE ITEMS] where [ID_PRE]=" & IdNexoItemLocal) Then Exit Sub
                 NroPropiedad = "PRC-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text
                 If Directory.Exists(PathIMGFOTOS & NroPropiedad & "\adjuntos") Then My.Computer.FileSystem.RenameDirectory(PathIMGFOTOS & NroPropiedad, NroPropiedad & "_BAK" & Now.Second.ToString & Now.Millisecond.ToString)
             End If
