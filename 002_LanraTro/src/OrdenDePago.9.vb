@@ -630,23 +630,15 @@ Partial Public Class OrdenDePago
 
                 ' Trato de eliminar la OP pendiente
 
-                If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-SALDOS] where [NRO_OP]='" & txtNroOP.Text & "'") = False Then
-                    Stop
-                End If
-                If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-VALORES] where [NRO_OP]='" & txtNroOP.Text & "'") = False Then
-                    Stop
-                End If
+                USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-SALDOS] where [NRO_OP]='" & txtNroOP.Text & "'")
+                USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-VALORES] where [NRO_OP]='" & txtNroOP.Text & "'")
 
             End If ' m_cambios
 
             ' Cierre por otro motivo
         Else
-            If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-SALDOS] where [NRO_OP]='" & txtNroOP.Text & "'") = False Then
-                Stop
-            End If
-            If USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-VALORES] where [NRO_OP]='" & txtNroOP.Text & "'") = False Then
-                Stop
-            End If
+            USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-SALDOS] where [NRO_OP]='" & txtNroOP.Text & "'")
+            USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-VALORES] where [NRO_OP]='" & txtNroOP.Text & "'")
         End If ' Boton X o Boton del Menu
 
     End Sub
