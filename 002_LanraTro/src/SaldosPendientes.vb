@@ -252,7 +252,7 @@ Public Class SaldosPendientes
             Exit Sub
         End If
 
-        Dim Referencia As String = GridViewCOMPROBANTES.GetRowCellValue(Me.GridViewCOMPROBANTES.FocusedRowHandle, "REF_CTACTE")
+        Dim Referencia As String = Convert.ToString(GridViewCOMPROBANTES.GetRowCellValue(Me.GridViewCOMPROBANTES.FocusedRowHandle, "REF_CTACTE"))
         Dim Tabla As String
 
         USR_VariablesGlobalesProyecto.mbModoConsulta = False
@@ -264,8 +264,6 @@ Public Class SaldosPendientes
             USR_VariablesGlobalesProyecto.mbModoConsulta = True
             USR_VariablesGlobalesProyecto.ModoAddSimple = False
             USR_VariablesGlobalesProyecto.IdRegistroActual = USR_SQL.DEVOLUCION_PRIMARIA("CC", "REFERENCIA", "ID_CP", Referencia, True)
-
-            Debugger.Break()
 
             Exit Sub
 
