@@ -559,7 +559,8 @@ Module SIS_FuncionesCtaCte
 
 				mSQL = "insert into [RPT CTACTE] (FECHA_COMPROBANTE,FECHA_VENCIMIENTO,REFERENCIA,CONCEPTO,DEBE,HABER,SALDO,ENTIDAD,DIRECCION,LOCALIDAD,CAT_IVA,CUIT,ID_USUARIO) values ('" & TEXTO_SQL(FORMATO_FECHA(Desde)) & "'," & "'" & TEXTO_SQL(FORMATO_FECHA(Hasta)) & "'," & "'','No hay comprobantes en este rango de fechas.',0,0,0," & "'" & TEXTO_SQL(mEntidad.NombreEntidad) & "'," & "'" & TEXTO_SQL(mEntidad.Direccion) & "'," & "'" & TEXTO_SQL(mEntidad.Localidad) & "'," & "'" & TEXTO_SQL(mEntidad.CatIva) & "'," & "'" & TEXTO_SQL(mEntidad.Cuit) & "'," & mStrUsuario & ")"
 				If EJECUTAR_SQL(mSQL) = False Then
-					Stop
+					mcConn.Close()
+					Return False
 				End If
 
 			Else
@@ -1940,7 +1941,8 @@ Module SIS_FuncionesCtaCte
 				Dim SaldoActual As Double = DEVOLVER_SALDO_INICIAL(mcRegistro.Item("ID_ENTIDAD"), DateAdd(DateInterval.Day, -1, CDate(Desde)))
 
 				If EJECUTAR_SQL("UPDATE [RPT CTACTE] SET SALDO_TOTAL=" & FORMATO_IMPORTE(SaldoActualCtaCte.ToString) & ", SALDO_INICIAL=" & FORMATO_IMPORTE(SaldoActual.ToString) & " where ENTIDAD='" & TEXTO_SQL(mcRegistro.Item("ENTIDAD")) & "' and ID_USUARIO=" & mStrUsuario) = False Then
-					Stop
+					mcConn.Close()
+					Return False
 				End If
 
 			Loop
