@@ -74,9 +74,8 @@ Partial Public Class Recibos
         ' Only the edit query has a parameter, and it filters by ID_REC equal to IdRegistroActual.
         If Not mbAddNewFlag Then da.SelectCommand.Parameters.AddWithValue("@ID_REC", IdRegistroActual)
         Dim ds As DataSet = New DataSet("consulta")
-        ' A failed Open is only written to the console. The table then comes back empty, or
-        ' cleared when refreshing.
-        Try : cn.Open() : Catch exc1 As Exception : Console.WriteLine(exc1.Message) : End Try
+        ' A failed Open is reported. The table then comes back empty, or cleared when refreshing.
+        Try : cn.Open() : Catch exc1 As Exception : PROCESAR_ERROR("CreateDataTableVALORES", Err.Number, exc1.Message, True, False) : End Try
         If cn.State = ConnectionState.Open Then
             Try
                 da.Fill(ds, "consulta")
@@ -120,7 +119,7 @@ Partial Public Class Recibos
         Dim cn As SqlClient.SqlConnection = New SqlClient.SqlConnection(strconexion)
         Dim da As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(sql, cn)
         Dim ds As DataSet = New DataSet("consulta")
-        Try : cn.Open() : Catch exc1 As Exception : Console.WriteLine(exc1.Message) : End Try
+        Try : cn.Open() : Catch exc1 As Exception : PROCESAR_ERROR("CreateDataTableTPE", Err.Number, exc1.Message, True, False) : End Try
         If cn.State = ConnectionState.Open Then
             Try
                 da.Fill(ds, "consulta")
@@ -188,7 +187,7 @@ Partial Public Class Recibos
         ' and a Nothing EditValue gives "0" instead of an empty value.
         If Me.GridLookUpEditENTIDADES.Text <> "" Then da.SelectCommand.Parameters.AddWithValue("@ID_ENTIDAD", "0" & Me.GridLookUpEditENTIDADES.EditValue)
         Dim ds As DataSet = New DataSet("consulta")
-        Try : cn.Open() : Catch exc1 As Exception : Console.WriteLine(exc1.Message) : End Try
+        Try : cn.Open() : Catch exc1 As Exception : PROCESAR_ERROR("CreateDataTableCTACTE", Err.Number, exc1.Message, True, False) : End Try
         If cn.State = ConnectionState.Open Then
             Try
                 da.Fill(ds, "consulta")
