@@ -106,10 +106,10 @@ Partial Public Class Remitos
             Try
                 Cn.Open()
             Catch exc As Exception
-                Console.WriteLine(exc.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableCC_ITEMS", Err.Number, exc.Message, True, False)
             End Try
-            ' An open failure is only written to the console. The fill is then skipped, and the
-            ' table is returned empty or unchanged.
+            ' An open failure is reported. The fill is then skipped, and the table is returned
+            ' empty or unchanged.
             If Cn.State = ConnectionState.Open Then
                 Try
                     ' The connection is closed right after the fill, and rows are copied from the
@@ -246,7 +246,7 @@ Partial Public Class Remitos
             Try
                 Cn.Open()
             Catch exc As Exception
-                Console.WriteLine(exc.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTableENTIDADES", Err.Number, exc.Message, True, False)
             End Try
             If Cn.State = ConnectionState.Open Then
                 Try
@@ -364,7 +364,7 @@ Partial Public Class Remitos
             Try
                 Cn.Open()
             Catch exc As Exception
-                Console.WriteLine(exc.Message)
+                KRN_ManejoDeErrores.PROCESAR_ERROR("CreateDataTable", Err.Number, exc.Message, True, False)
             End Try
             If Cn.State = ConnectionState.Open Then
                 Try
