@@ -145,9 +145,9 @@ Partial Public Class MovCajas
         HastaM = CDate(txtHasta.Text).Month.ToString
         HastaD = CDate(txtHasta.Text).Day.ToString
 
-        KRN_Cajas.SaldoInicialEF = SUMAR_SQL("Select sum(INGRESO) from [VISTA MOV CAJAS] where FECHA < '" & txtDesde.Text & "' AND TP='EFECTIVO'") - SUMAR_SQL("Select sum(EGRESO) from [VISTA MOV CAJAS] where FECHA < '" & txtDesde.Text & "' AND TP='EFECTIVO'")
-        KRN_Cajas.SaldoInicialCH = SUMAR_SQL("Select sum(INGRESO) from [VISTA MOV CAJAS] where FECHA < '" & txtDesde.Text & "' AND TP='CHEQUE'") - SUMAR_SQL("Select sum(EGRESO) from [VISTA MOV CAJAS] where FECHA < '" & txtDesde.Text & "' AND TP='CHEQUE'")
-        KRN_Cajas.SaldoInicialTR = SUMAR_SQL("Select sum(INGRESO) from [VISTA MOV CAJAS] where FECHA < '" & txtDesde.Text & "' AND TP='TARJETA'") - SUMAR_SQL("Select sum(EGRESO) from [VISTA MOV CAJAS] where FECHA < '" & txtDesde.Text & "' AND TP='TARJETA'")
+        KRN_Cajas.SaldoInicialEF = SUMAR_SQL("Select sum(INGRESO) from [VISTA MOV CAJAS] where FECHA < '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND TP='EFECTIVO'") - SUMAR_SQL("Select sum(EGRESO) from [VISTA MOV CAJAS] where FECHA < '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND TP='EFECTIVO'")
+        KRN_Cajas.SaldoInicialCH = SUMAR_SQL("Select sum(INGRESO) from [VISTA MOV CAJAS] where FECHA < '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND TP='CHEQUE'") - SUMAR_SQL("Select sum(EGRESO) from [VISTA MOV CAJAS] where FECHA < '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND TP='CHEQUE'")
+        KRN_Cajas.SaldoInicialTR = SUMAR_SQL("Select sum(INGRESO) from [VISTA MOV CAJAS] where FECHA < '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND TP='TARJETA'") - SUMAR_SQL("Select sum(EGRESO) from [VISTA MOV CAJAS] where FECHA < '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND TP='TARJETA'")
 
         Dim SQLRPT As String
         SQLRPT = "{VISTA_MOV_CAJAS.FECHA} in Date(" & DesdeA & "," & DesdeM & "," & DesdeD & " ) to Date(" & HastaA & "," & HastaM & "," & HastaD & ") "
