@@ -509,7 +509,7 @@ end_:
                     ' e.Value is the newly chosen supplier id. The row is identified by IdLocal,
                     ' captured on focus change.
                     Dim sSQL As String = "update [NPD] set ID_ENTIDAD=" & CInt(e.Value).ToString() & " WHERE ID_NPD=" & CInt(IdLocal).ToString()
-                    If Not EJECUTAR_SQL(sSQL) Then Stop
+                    EJECUTAR_SQL(sSQL)
 
                     ' CreateDataTable returns the same tbl instance, so the DataSource is detached
                     ' first to force the grid to rebind.
