@@ -539,6 +539,11 @@ Public Class TesoreriaTests
                                             End Sub)
             Dim f = LanraTro.My.MyProject.Forms.DepositoBancos
             f.Show()
+            ' A title-bar close the form refuses leaves it whole: the deposit date still follows the interval.
+            f.Close()
+            f.txtIntervalo.Text = "24 Horas"
+            Assert.Equal(Date.Today.AddDays(1), CDate(f.txtFechaDeposito.EditValue).Date)
+            f.txtIntervalo.Text = "Hoy"
             f.GridLookUpEditBP.EditValue = Cuenta
             f.txtComprobante.Text = "BOLETA 77"
             f.txtImporte.EditValue = 700D
@@ -562,7 +567,7 @@ Public Class TesoreriaTests
         EmitirAviso(Cliente, True, False, 400D)
         CobrarConCheque(Cliente, NuevoBanco("BANCO ENDOSADO"), "00077777", Date.Today, Date.Today.AddDays(20))
         Dim Cheque = CInt(SesionDePrueba.Consultar("SELECT ID FROM [VDT] WHERE NRO_COMPROBANTE='00077777'").Rows(0)(0))
-        Dim Proveedor = NuevaEntidad("PROVEEDOR ENDOSO", "Proveedor")
+        Dim Proveedor = NuevaEntidad("PROVEEDOR D'ENDOSO", "Proveedor")
         EmitirAviso(Proveedor, True, True, 400D)
 
         USR_VariablesGlobalesProyecto.ModoAddSimple = True
@@ -597,7 +602,7 @@ Public Class TesoreriaTests
 
         Dim Orden = CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [OP] WHERE ID_PROVEEDOR=@p0", Proveedor).Rows(0)(0))
         Dim Entregado = SesionDePrueba.Consultar("SELECT ENTREGADOA, NRO_OP FROM [VDT] WHERE ID=@p0", Cheque).Rows(0)
-        Assert.Equal("PROVEEDOR ENDOSO", Entregado("ENTREGADOA"))
+        Assert.Equal("PROVEEDOR D'ENDOSO", Entregado("ENTREGADOA"))
         Assert.Equal(Orden, Entregado("NRO_OP"))
     End Sub
 
