@@ -454,4 +454,32 @@ Public Class TallerTests
         Assert.Equal(2D, CDec(t.Rows(0)("PAÑOS")))
         SesionDePrueba.Consultar("DELETE FROM [Appointments]")
     End Sub
+
+    ''' <summary>
+    ''' A budget's appointment with the subject the panel gives it ("plate - Paño/s: n", four
+    ''' words): "Enviar Turno" opens the reminder email, which names the plate.
+    ''' </summary>
+    <Fact>
+    Public Sub ElRecordatorioDeUnTurnoConAsuntoCortoSeAbreConSuPatente()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(3, 1D)
+        Dim Horario = Date.Today.AddDays(1).AddHours(10)
+        SesionDePrueba.Consultar("INSERT INTO [Appointments] (Type, StartDate, EndDate, Subject, Label, ResourceID, ID_VEHICULO, ID_PRE, PAÑOS, PATENTE) " &
+                                 "SELECT 0, @p1, @p2, 'AAA111 - Paño/s: 2', 1, 1, MAX(ID_VEHICULO), @p0, 2, 'AAA111' FROM [VEHICULOS]", Id, Horario, Horario.AddMinutes(30))
+        Dim Mensaje As String = Nothing
+        Using r As New RespuestasDeMensajes()
+            Dim f = AbrirPresupuesto(Id)
+            Assert.True(f.btnEnviarTurno.Visible)
+            Using d As New EnDialogo(Of EnviarMailTurno)(Sub(m)
+                                                             Mensaje = m.txtMensaje.Text
+                                                             Pulsar(m.BOTONERA, "(F12) Salir")
+                                                         End Sub)
+                f.btnEnviarTurno.PerformClick()
+            End Using
+            Assert.Empty(r.Textos)
+            f.Dispose()
+        End Using
+        Assert.Contains("Datos de la reserva : Patente AAA111 ", Mensaje)
+        SesionDePrueba.Consultar("DELETE FROM [Appointments]")
+    End Sub
 End Class

@@ -49,10 +49,10 @@ Public Class TesoreriaTests
 
     ''' <summary>
     ''' A receipt as the ribbon's Recibo issues it: the customer, Aplicar Saldos with every open
-    ''' voucher ticked, one Efectivo value for what is due, then F11 and the printout. Gives the
-    ''' texts of the boxes it showed.
+    ''' voucher ticked, one Efectivo value for what is due (filled in by Efectivo, if given), then
+    ''' F11 and the printout. Gives the texts of the boxes it showed.
     ''' </summary>
-    Private Shared Function EmitirRecibo(ByVal Cliente As Integer) As List(Of String)
+    Private Shared Function EmitirRecibo(ByVal Cliente As Integer, Optional ByVal Efectivo As Action(Of ReciboEfectivo) = Nothing) As List(Of String)
         USR_VariablesGlobalesProyecto.ModoAddSimple = True
         USR_VariablesGlobalesProyecto.EsProveedor = False
         USR_VariablesGlobalesProyecto.EnNegro = False
@@ -65,7 +65,10 @@ Public Class TesoreriaTests
                                        Next
                                        s.BOTONERA.PerformClick(s.BOTONERA.Properties.Buttons(0))
                                    End Sub)
-            d.Al("ReciboEfectivo", Sub(v As ReciboEfectivo) v.BOTONERA.PerformClick(v.BOTONERA.Properties.Buttons(0)))
+            d.Al("ReciboEfectivo", Sub(v As ReciboEfectivo)
+                                       If Efectivo IsNot Nothing Then Efectivo(v)
+                                       v.BOTONERA.PerformClick(v.BOTONERA.Properties.Buttons(0))
+                                   End Sub)
             d.Al("Reportes", Sub(p As Form) p.Close())
 
             Dim f = LanraTro.My.MyProject.Forms.Recibos
@@ -98,6 +101,22 @@ Public Class TesoreriaTests
         Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO FROM [MOV CAJAS] WHERE CONCEPTO LIKE @p0", "Cobro Recibo " & CStr(Recibo.Rows(0)("REFERENCIA")) & "%")
         Assert.Equal(1500D, CDec(Caja.Rows(0)("INGRESO")))
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [BLOQUEOS] WHERE TABLA='RECIBOS'").Rows.Count)
+
+        ' Paid in dollars at the day's rate (Dolar enters it): the balance is turned into dollars
+        ' once, however often the user tabs out of the amount box. 1500.00 / 4.00 = 375.00 U$S.
+        SesionDePrueba.Consultar("INSERT INTO [DOLAR] (FECHA, HORA, VALOR) VALUES (NOW(), '09:00 AM', 4)")
+        Dim ClienteDolares = NuevaEntidad("CLIENTE RECIBO DOLARES", "Cliente")
+        EmitirAviso(ClienteDolares, True, False, 1500D)
+        EmitirRecibo(ClienteDolares, Sub(v)
+                                         v.GridLookUpEditMONEDAS.EditValue = 2
+                                         Salir(v.txtImporte)
+                                         Salir(v.txtImporte)
+                                     End Sub)
+        SesionDePrueba.Consultar("DELETE FROM [DOLAR] WHERE VALOR=4")
+        Dim Dolares = SesionDePrueba.Consultar("SELECT v.CANTIDAD, v.IMPORTE, v.COTIZACION FROM [RECIBOS-VALORES] v JOIN [RECIBOS] r ON r.NRO_REC=v.NRO_REC WHERE r.ID_CLIENTE=@p0", ClienteDolares).Rows(0)
+        Assert.Equal(375D, CDec(Dolares("CANTIDAD")))
+        Assert.Equal(1500D, CDec(Dolares("IMPORTE")))
+        Assert.Equal(4D, CDec(Dolares("COTIZACION")))
     End Sub
 
     <Fact>
