@@ -737,8 +737,9 @@ Namespace DevExpress.XtraBars.Ribbon
             mRebuildPending = False
             mBuilding = True
             ' Mono's tab control focuses itself when a page is selected as it is added: disabled, it
-            ' leaves the focus where it is (a grid that lost it would post and validate its row).
-            Dim tabsEnabled = mTabs.Enabled
+            ' leaves the focus where it is (a grid that lost it would post and validate its row). Only
+            ' this sets its Enabled, so it is enabled again after (the getter would also read False while
+            ' the form is disabled under a modal dialog, and keeping that left the tabs dead).
             If Not mTabs.ContainsFocus Then mTabs.Enabled = False
             Try
                 For Each tp As TabPage In mTabs.TabPages
@@ -782,7 +783,7 @@ Namespace DevExpress.XtraBars.Ribbon
                 End If
                 If i >= 0 AndAlso i < mTabs.TabPages.Count Then mTabs.SelectedIndex = i
             Finally
-                mTabs.Enabled = tabsEnabled
+                mTabs.Enabled = True
                 mBuilding = False
             End Try
         End Sub
