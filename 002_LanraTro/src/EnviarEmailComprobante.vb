@@ -73,18 +73,12 @@ Public Class EnviarEmailComprobante
         Me.Cursor = Cursors.WaitCursor
         '
         Dim REFENTIDAD = DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,REF_ENTIDAD,ENTIDAD from [VISTA CP] where REFERENCIA='" & TextoSQL(g_REFERENCIA) & "'", "ENTIDAD")
-        ' The code treats "..." from DEVOLUCION_PRIMARIA_SQL as no row; Exit Function then returns
-        ' False.
-        If REFENTIDAD = "..." Then
-            PantallaPrincipal.Cursor = Cursors.Default
-            Me.Cursor = Cursors.Default
-            XtraMessageBox.Show("No se encontró la entidad del comprobante.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Function
-        End If
         ' This is a two-step lookup: the entity code of the document, then that entity's full
         ' name, which goes into the PDF file name.
         REFENTIDAD = DEVOLUCION_PRIMARIA_SQL("Select ENTIDAD,ENTIDAD_COMPLETA from [VISTA ENTIDADES] where ENTIDAD='" & TextoSQL(REFENTIDAD) & "'", "ENTIDAD_COMPLETA")
 
+        ' The code treats "..." from DEVOLUCION_PRIMARIA_SQL as no row; a missing document gives it
+        ' at both steps. Exit Function then returns False.
         If REFENTIDAD = "..." Then
             PantallaPrincipal.Cursor = Cursors.Default
             Me.Cursor = Cursors.Default
