@@ -13,8 +13,9 @@ Public Class ActualizacionLan
     End Sub
 
     Private Sub ActualizacionLan_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
-        If Not m_cancelar AndAlso e.CloseReason <> CloseReason.UserClosing Then CerrarSistema = True
+        If Not m_cancelar Then
+            If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True Else CerrarSistema = True
+        End If
     End Sub
 
     Private Sub ActualizacionLan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -14,7 +14,7 @@ Public Class PresupuestoFacturas
 
     Private Sub PresupuestoFacturas_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only CERRAR sets m_cancelar, so closing from the title bar or Alt+F4 is cancelled. F12
-        ' and the Salir button are the only ways out.
+        ' and the Salir button are the user's only ways out.
         If (m_cancelar = False) AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
     End Sub
 

@@ -17,8 +17,8 @@ Public Class ProveedorCAI
     End Sub
 
     ''' <summary>
-    ''' Only CERRAR sets m_cancelar, so the close box and Alt+F4 are ignored. The form closes only
-    ''' through F12 or the Salir button.
+    ''' Only CERRAR sets m_cancelar, so the close box and Alt+F4 are ignored. The user closes the
+    ''' form only through F12 or the Salir button.
     ''' </summary>
     Private Sub ProveedorCAI_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If m_cancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then

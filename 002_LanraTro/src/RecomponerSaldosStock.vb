@@ -4,8 +4,8 @@ Public Class RecomponerSaldosStock
 
 
     ''' <summary>
-    ''' FormClosing cancels every close until this is set. Only CERRAR and GUARDAR set it, so the
-    ''' window closes only through F11, F12 or the buttons.
+    ''' FormClosing cancels every user close until this is set. Only CERRAR and GUARDAR set it, so
+    ''' the user closes the window only through F11, F12 or the buttons.
     ''' </summary>
     Dim m_cancelar As Boolean = False
 

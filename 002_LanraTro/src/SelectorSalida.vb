@@ -4,8 +4,9 @@ Public Class SelectorSalida
         ' A user close is refused until a choice sets mbCancelar, so the title-bar close cannot dismiss
         ' the window without a destination. Every exit path must set mbCancelar to True before
         ' calling Close.
-        If mbCancelar = False AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
-        If mbCancelar = False AndAlso e.CloseReason <> CloseReason.UserClosing Then SalidaDatos = "NINGUNA"
+        If mbCancelar = False Then
+            If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True Else SalidaDatos = "NINGUNA"
+        End If
     End Sub
 
     ''' <summary>

@@ -184,8 +184,9 @@ Public Class Turno
     Private Sub Turno_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A user close is cancelled unless CERRAR or GUARDAR has set m_cancelar first, so the window's
         ' own close box does nothing.
-        If (m_cancelar = False) AndAlso e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
-        If (m_cancelar = False) AndAlso e.CloseReason <> CloseReason.UserClosing Then CancelaCambiosTurno = True
+        If (m_cancelar = False) Then
+            If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True Else CancelaCambiosTurno = True
+        End If
     End Sub
 
     Private Sub Turno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

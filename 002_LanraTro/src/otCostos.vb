@@ -16,8 +16,8 @@ Public Class OtCostos
     End Sub
 
     Private Sub OtCostos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The form closes only after CERRAR sets m_cancelar; the window's close box and Alt+F4 are
-        ' cancelled here, so F12 or the Salir button is the only way out.
+        ' A user close goes through only after CERRAR sets m_cancelar; the window's close box and
+        ' Alt+F4 are cancelled here, so F12 or the Salir button is the user's only way out.
         If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             'Cancela el cierre del form
             e.Cancel = True
