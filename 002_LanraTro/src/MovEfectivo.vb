@@ -225,11 +225,7 @@ Public Class MovEfectivo
                 Cadena += ")"
             Else
                 Cadena = "update [MOVIMIENTOS-VALORES] SET "
-                If Me.GridLookUpEditMONEDAS.Text = "1-Pesos" Then
-                    Cadena += "[CANTIDAD]=" & FORMATO_IMPORTE(txtImporte.Text) & ","
-                Else
-                    Cadena += "[CANTIDAD]=" & FORMATO_IMPORTE(txtImporte.Text) & ","
-                End If
+                Cadena += "[CANTIDAD]=" & FORMATO_IMPORTE(txtImporte.Text) & ","
                 Cadena += "[IMPORTE]=" & FORMATO_IMPORTE(CType(txtImporte.Text * txtCantidad.Text, String)) & ","
 
                 Cadena += "[COTIZACION]=" & FORMATO_IMPORTE(txtCantidad.Text)

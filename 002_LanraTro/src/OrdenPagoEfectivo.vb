@@ -347,13 +347,8 @@ Public Class OrdenPagoEfectivo
 
                 n_cadena = "update [OP-VALORES] SET "
 
-                If GridLookUpEditMONEDAS.Text = "1-Pesos" Then
-                    n_cadena &= "[CANTIDAD]=@CANTIDAD,"
-                    n_comm.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
-                Else
-                    n_cadena &= "[CANTIDAD]=@CANTIDAD,"
-                    n_comm.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
-                End If
+                n_cadena &= "[CANTIDAD]=@CANTIDAD,"
+                n_comm.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
 
                 n_cadena &= "[IMPORTE]=@IMPORTE,"
                 n_comm.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE(CStr(CDbl(txtImporte.Text) * CDbl(txtCantidad.Text))))

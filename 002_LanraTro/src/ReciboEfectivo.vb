@@ -263,14 +263,8 @@ Public Class ReciboEfectivo
             Else
                 sSQL = "update [RECIBOS-VALORES] SET "
 
-                Select Case GridLookUpEditMONEDAS.Text
-                    Case "1-Pesos"
-                        sSQL &= "[CANTIDAD]=@CANTIDAD,"
-                        cmmEFECTIVO.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
-                    Case Else
-                        sSQL &= "[CANTIDAD]=@CANTIDAD,"
-                        cmmEFECTIVO.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
-                End Select
+                sSQL &= "[CANTIDAD]=@CANTIDAD,"
+                cmmEFECTIVO.Parameters.AddWithValue("@CANTIDAD", FORMATO_IMPORTE(txtImporte.Text))
 
                 sSQL &= "[IMPORTE]=@IMPORTE,"
                 cmmEFECTIVO.Parameters.AddWithValue("@IMPORTE", FORMATO_IMPORTE((txtImporte.Text * txtCantidad.Text)))
