@@ -42,13 +42,14 @@ Public Class ExtenderVencimientoRepuesto
             Case 3 : Dim objFuncionesGenerales As KRN_FuncionesGenerales.FuncionesGenerales = New KRN_FuncionesGenerales.FuncionesGenerales()
                 ' Days are counted from the server date, not the local clock. A past date or more
                 ' than 90 days leaves 0 in the shared value, is warned and keeps the form open.
-                If DateDiff(DateInterval.Day, objFuncionesGenerales.DEVOLVER_FECHA_SERVER(False), CDate(txtHasta.Text)) < 0 OrElse DateDiff(DateInterval.Day, objFuncionesGenerales.DEVOLVER_FECHA_SERVER(False), CDate(txtHasta.Text)) > 90 Then
+                Dim Dias As Long = DateDiff(DateInterval.Day, objFuncionesGenerales.DEVOLVER_FECHA_SERVER(False), CDate(txtHasta.Text))
+                If Dias < 0 OrElse Dias > 90 Then
                     USR_VariablesGlobalesProyecto.ExtenderDiasVencRep = 0
                     XtraMessageBox.Show("El vencimiento de la publicación debe estar entre hoy y los próximos 90 días.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     txtHasta.SelectAll()
                     Exit Sub
                 Else
-                    USR_VariablesGlobalesProyecto.ExtenderDiasVencRep = CInt(DateDiff(DateInterval.Day, objFuncionesGenerales.DEVOLVER_FECHA_SERVER(False), CDate(txtHasta.Text)))
+                    USR_VariablesGlobalesProyecto.ExtenderDiasVencRep = CInt(Dias)
                     objFuncionesGenerales = Nothing
                 End If
         End Select
