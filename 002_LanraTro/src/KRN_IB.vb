@@ -71,7 +71,7 @@ Module KRN_IB
     ''' Appends one line built from mComprobantePer. IdComprobante does not go into the line.
     ''' Returns False when writing fails.
     ''' </summary>
-    Function REGISTRAR_COMPROBANTE_IB_PERCEPCION(ByVal IdComprobante As String)
+    Function REGISTRAR_COMPROBANTE_IB_PERCEPCION(ByVal IdComprobante As String) As Boolean
         Dim sLinea As String
         Dim nFichero As StreamWriter
         'SCHEMA DE LINEA
@@ -109,7 +109,7 @@ Module KRN_IB
         End Try
     End Function
 
-    Function REGISTRAR_COMPROBANTE_IB_RETENCION(ByVal IdComprobante As String)
+    Function REGISTRAR_COMPROBANTE_IB_RETENCION(ByVal IdComprobante As String) As Boolean
         Dim sLinea As String
         Dim nFichero As StreamWriter
         'SCHEMA DE LINEA
@@ -221,7 +221,7 @@ Module KRN_IB
                     mComprobantePer.MontoPercepcion = "-" & mComprobantePer.MontoPercepcion
                 End If
 
-                If Not CBool(REGISTRAR_COMPROBANTE_IB_PERCEPCION(CStr(objReader.Item("ID_CP")))) Then Return False
+                If Not REGISTRAR_COMPROBANTE_IB_PERCEPCION(CStr(objReader.Item("ID_CP"))) Then Return False
 
             Loop
             Finally
@@ -289,22 +289,18 @@ Module KRN_IB
                     ' appears in the output. The field is padded to width 11, with "," as the
                     ' decimal separator.
                     mComprobanteRet.Retenido = Replace(USR_SQL.MASCARA_CEROS(FormatNumber(dfMonto, 2, TriState.False, TriState.True, TriState.False), 11), ".", ",")
-                    If Not CBool(REGISTRAR_COMPROBANTE_IB_RETENCION(CStr(objReader.Item("ID_CP")))) Then
-                        cn.Close()
-                        Return False
-                    End If
+                    If Not REGISTRAR_COMPROBANTE_IB_RETENCION(CStr(objReader.Item("ID_CP"))) Then Return False
                 End If
             Loop
-
-            cn.Close()
 
             Return True
 
         Catch xEx As Exception
             PROCESAR_ERROR("GENERAR_IB_RETENCIONES", Err.Number, Err.Description, True, False)
             Err.Clear()
-            If cn IsNot Nothing Then cn.Close()
             Return False
+        Finally
+            If cn IsNot Nothing Then cn.Close()
         End Try
     End Function
 End Module
