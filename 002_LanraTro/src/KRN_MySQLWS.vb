@@ -241,33 +241,10 @@ a:
     End Function
 
     ''' <summary>
-    ''' Same body as SINCRONIZAR_DATOS_WS2.
+    ''' Same as SINCRONIZAR_DATOS_WS2.
     ''' </summary>
     Function SINCRONIZAR_DATOS_WS(Tabla As String, NombreCampo As String, ValorCampo As String, IdSQL As Int32) As Boolean
-        Dim sTablas As String
-
-        sTablas = Tabla
-        Select Case sTablas
-            Case "[CATEGORIAS CNT]"
-                Tabla = "categorias"
-                NombreCampo = "CATEGORIA"
-
-        End Select
-        Select Case Tabla
-            Case "CONTACTOS"
-                'INSERTO CONTACTO
-                If CANTIDAD_REGISTROS_MYSQL_WS("SELECT COUNT(*) FROM `contactos` WHERE CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(ValorCampo, "")) & "'") <= 0 Then
-                    With AbmContactos
-                        If Not MODIFICAR_DATOS_WS("INSERT INTO `contactos` SET CONTACTO = '" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(.txtContacto.Text) & "', password = ''") Then Return False
-                    End With
-                End If
-            Case Else
-                If Not PROCESAR_REGISTRO_MYSQL_WS(Tabla, NombreCampo, ValorCampo, IdSQL) Then
-                    Return False
-                End If
-        End Select
-
-        Return True
+        Return SINCRONIZAR_DATOS_WS2(Tabla, NombreCampo, ValorCampo, IdSQL)
     End Function
 
 #End Region
