@@ -679,8 +679,6 @@ Public Class ConsultaComprobantes2
 
                     End Select
 
-                    If ID_REF = "4737" AndAlso Debugger.IsAttached Then Debugger.Break()
-
                     'FORMATEO DE NUMEROS
                     If dr.Item("CONTROL").ToString.StartsWith("OP-X-") And dr.Item("REFERENCIA").ToString.StartsWith("ANP-X-") Then
 

@@ -224,8 +224,7 @@ Partial Public Class GrillaPanel
                             ' NombreTablaGrillaPanel now holds the physical table name, so this
                             ' DELETE targets it. The name is global, so the renames are mapped
                             ' back to display names after the delete.
-                            If ELIMINAR_REGISTRO_GENERAL("DELETE from [" & NombreTablaGrillaPanel & "] where [" & Campos(0) & "]=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                            Else
+                            If ELIMINAR_REGISTRO_GENERAL("DELETE from [" & NombreTablaGrillaPanel & "] where [" & Campos(0) & "]=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) Then
                                 Dim Elemento As String
                                 ' This matches on the renamed name "Pre", not "Presupuestos".
                                 Select Case NombreTablaGrillaPanel

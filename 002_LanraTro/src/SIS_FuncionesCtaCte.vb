@@ -615,7 +615,8 @@ Module SIS_FuncionesCtaCte
 
 						mSQL = "insert into [RPT CTACTE] (FECHA_COMPROBANTE,FECHA_VENCIMIENTO,REFERENCIA,CONCEPTO,DEBE,HABER,SALDO,ENTIDAD,DIRECCION,LOCALIDAD,CAT_IVA,CUIT,ID_USUARIO) values ('" & FORMATO_FECHA(CStr(mcRegistro.Item("FECHA_COMPROBANTE"))) & "'," & "'" & FORMATO_FECHA(CStr(mcRegistro.Item("FECHA_VENCIMIENTO"))) & "'," & "'" & TEXTO_SQL(mcRegistro.Item("REFERENCIA")) & "'," & "'" & TEXTO_SQL(mcRegistro.Item("CONCEPTO")) & "'," & FORMATO_IMPORTE(CStr(mcRegistro.Item("DEBE"))) & "," & FORMATO_IMPORTE(CStr(mcRegistro.Item("HABER"))) & "," & FORMATO_IMPORTE(CStr(SaldoAnterior)) & "," & "'" & TEXTO_SQL(mEntidad.NombreEntidad) & "'," & "'" & TEXTO_SQL(mEntidad.Direccion) & "'," & "'" & TEXTO_SQL(mEntidad.Localidad) & "'," & "'" & TEXTO_SQL(mEntidad.CatIva) & "'," & "'" & TEXTO_SQL(mcRegistro.Item("NRO_CUIT")) & "'," & mStrUsuario & ")"
 						If EJECUTAR_SQL(mSQL) = False Then
-							Stop
+							mcConn.Close()
+							Return False
 						End If
 
 					End If

@@ -178,7 +178,7 @@ Partial Module USR_SQL
 
             Return True
         Catch
-            If Conectar IsNot Nothing Then Conectar.Close()
+            Conectar.Close()
             PROCESAR_ERROR("INGRESAR_REGISTRO_SIMPLE", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
