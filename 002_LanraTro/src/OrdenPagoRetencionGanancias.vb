@@ -178,6 +178,7 @@ Public Class OrdenPagoRetencionGanancias
                 consulta = consulta & " WHERE ID_RV=@ID_RV"
             End If
 
+            Try
             cn.Open()
             cm = New SqlClient.SqlCommand(consulta, cn)
             cm.Parameters.AddWithValue("@DESCRIPCION", Replace(txtDetalle.Text, "'", ""))
@@ -196,6 +197,9 @@ Public Class OrdenPagoRetencionGanancias
             Dim dr As SqlClient.SqlDataReader
             dr = cm.ExecuteReader()
             cn.Close()
+            Finally
+                cn.Dispose()
+            End Try
 
             Return True
         Catch ex As Exception
