@@ -158,8 +158,8 @@ Public Class OrdenPagoRetencionIva
 
         Dim sqlquery As String
         Dim dr As SqlDataReader
-        Dim sCnn As SqlConnection
-        Dim sCmd As SqlCommand
+        Dim sCnn As SqlConnection = Nothing
+        Dim sCmd As SqlCommand = Nothing
 
         Try
             Me.m_guardar = True
@@ -249,6 +249,9 @@ Public Class OrdenPagoRetencionIva
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            If sCmd IsNot Nothing Then sCmd.Dispose()
+            If sCnn IsNot Nothing Then sCnn.Close()
         End Try
 
     End Function
