@@ -32,6 +32,8 @@ Partial Public Class OrdenTrabajo
                     XtraMessageBox.Show( _
                     "El registro actual se encuentra bloqueado por otro usuario, inténtelo nuevamente.", _
                     "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    ModoAddSimple = sINTERNO1
+                    IdRegistroActual = sINTERNO2
                 Else
                     'NO EXISTE BLOQUEO
                     INGRESAR_BLOQUEO("Entidades", IdRegistroActual)
@@ -98,11 +100,11 @@ Partial Public Class OrdenTrabajo
             Try
                 gConexion.Open()
             Catch ex1 As Exception
-                System.Console.WriteLine(ex1.Message)
+                Call PROCESAR_ERROR("CreateDataTableARTICULOS", Err.Number, ex1.Message, True, False)
             End Try
 
-            ' If the connection cannot open, the error is only written to the console. On a
-            ' refresh the table is then left empty.
+            ' If the connection cannot open, the error is reported. On a refresh the table is then
+            ' left empty.
             If gConexion.State = ConnectionState.Open Then
 
                 Dim i As Integer
@@ -169,11 +171,14 @@ Partial Public Class OrdenTrabajo
 
         Consulta = "insert into [OT] (NRO) values (@NRO)"
 
-        mConexion.Open()
-        cmd = New SqlClient.SqlCommand(Consulta, mConexion)
-        cmd.Parameters.AddWithValue("@NRO", txtCONTROL.Text)
-        dr = cmd.ExecuteReader
-        mConexion.Close()
+        Try
+            mConexion.Open()
+            cmd = New SqlClient.SqlCommand(Consulta, mConexion)
+            cmd.Parameters.AddWithValue("@NRO", txtCONTROL.Text)
+            dr = cmd.ExecuteReader
+        Finally
+            mConexion.Close()
+        End Try
 
         ' The new ID_OT is read back by NRO, so the number in txtCONTROL is what identifies the
         ' row just inserted.
@@ -298,7 +303,7 @@ Partial Public Class OrdenTrabajo
                     End Select
 
 
-                ElseIf e.CloseReason <> CloseReason.UserClosing Then
+                Else
                     m_guardar = True
                 End If
 
@@ -339,9 +344,9 @@ Partial Public Class OrdenTrabajo
                     e.Cancel = True
                 End If
 
-                ' A new order with no changes has its header and items deleted. An existing order
-                ' stays open.
-                If Me.mbAddNewFlag Then
+                ' A new order with no changes whose close goes ahead has its header and items deleted.
+                ' An existing order stays open.
+                If Me.mbAddNewFlag AndAlso Not e.Cancel Then
                     If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT] where [ID_OT]=" & IdNexoItemLocal) Then Stop
                     If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT ITEMS] where [ID_OT]=" & IdNexoItemLocal) Then Stop
                 Else
@@ -392,6 +397,7 @@ Partial Public Class OrdenTrabajo
                         If v.GetRowCellDisplayText(v.FocusedRowHandle, "ID_ARTICULO").Substring(0, 2) = "C-" Then
                             e.Valid = False
                             e.ErrorText = "El artículo no se puede modificar, ya ingreso al circuito de mercadería en tránsito."
+                            Exit Sub
 
                         End If
                     End If
