@@ -26,7 +26,7 @@ Partial Public Class OrdenTrabajo
             e.Valid = False
             Exit Sub
         Else
-            If CDbl(e.Row.Item("CANTIDAD")) < 0 Then
+            If CDbl(e.Row.Item("CANTIDAD")) <= 0 Then
                 e.ErrorText = "La cantidad ingresada debe ser mayor de cero."
                 View.SetColumnError(View.Columns("CANTIDAD"), e.ErrorText)
                 e.Valid = False
@@ -66,8 +66,12 @@ Partial Public Class OrdenTrabajo
         End If
         If View.IsNewItemRow(e.RowHandle) Then
             Try
-                If USR_SQL.EJECUTAR_SQL("insert into [OT ITEMS] (ID_OT,ID_ARTICULO,DESCRIPCION,CANTIDAD,ASIGNADOA,FUERA_B,ID_ACCION,RECIBIDO_B) values (" & e.Row.Item("ID_OT") & "," & e.Row.Item("ID_ARTICULO") & ",'" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & ",'" & e.Row.Item("ASIGNADOA").ToString.Replace("'", "''") & "'," & fuera & "," & e.Row.Item("ID_ACCION") & "," & Reserva & ")") = False Then System.Diagnostics.Debugger.Break()
-                e.Row.Item("ID_IC") = CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [OT ITEMS] ORDER BY ID_IC DESC", "ID_IC"))
+                If USR_SQL.EJECUTAR_SQL("insert into [OT ITEMS] (ID_OT,ID_ARTICULO,DESCRIPCION,CANTIDAD,ASIGNADOA,FUERA_B,ID_ACCION,RECIBIDO_B) values (" & e.Row.Item("ID_OT") & "," & e.Row.Item("ID_ARTICULO") & ",'" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & ",'" & e.Row.Item("ASIGNADOA").ToString.Replace("'", "''") & "'," & fuera & "," & e.Row.Item("ID_ACCION") & "," & Reserva & ")") = False Then
+                    e.ErrorText = "No se pudo guardar el item."
+                    e.Valid = False
+                    Exit Sub
+                End If
+                e.Row.Item("ID_IC") = CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [OT ITEMS] where ID_OT=" & IdNexoItemLocal & " and ID_ARTICULO=" & e.Row.Item("ID_ARTICULO") & " ORDER BY ID_IC DESC", "ID_IC"))
 
                 If USR_SQL.PARAMETRO_SISTEMA("OT2PRE") = "S" Then
                     Dim ID_PRE As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_OT,ID_PRE from [OT] where ID_OT=" & IdNexoItemLocal, "ID_PRE")
@@ -80,7 +84,9 @@ Partial Public Class OrdenTrabajo
                             Dim ValorIva As Double = ValorPesos + USR_VariablesGlobalesProyecto.mArticulo.Precio
                             Dim ValorTotal As Double = ValorIva * e.Row.Item("CANTIDAD").ToString
 
-                            If USR_SQL.EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & ID_PRE & "," & e.Row.Item("ID_ARTICULO") & ",'" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(USR_VariablesGlobalesProyecto.mArticulo.Precio * (1 + (USR_VariablesGlobalesProyecto.mArticulo.Piva / 100))) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(USR_VariablesGlobalesProyecto.mArticulo.Piva) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorPesos) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorTotal) & ",0" & ",1" & "," & e.Row.Item("ID_ACCION") & ")") = False Then System.Diagnostics.Debugger.Break()
+                            If USR_SQL.EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & ID_PRE & "," & e.Row.Item("ID_ARTICULO") & ",'" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(USR_VariablesGlobalesProyecto.mArticulo.Precio * (1 + (USR_VariablesGlobalesProyecto.mArticulo.Piva / 100))) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(USR_VariablesGlobalesProyecto.mArticulo.Piva) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorPesos) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorTotal) & ",0" & ",1" & "," & e.Row.Item("ID_ACCION") & ")") = False Then
+                                DevExpress.XtraEditors.XtraMessageBox.Show("Hubo un error al ingresar el artículo en el presupuesto de la orden.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            End If
                             If EstaAbierto(Presupuestos) Then
                                 Presupuestos.CreateDataTableCC_ITEMS(True)
                             End If
@@ -110,7 +116,11 @@ Partial Public Class OrdenTrabajo
             Try
                 sql = "update [OT ITEMS] set ID_ARTICULO=" & e.Row.Item("ID_ARTICULO").ToString & ",DESCRIPCION='" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "',CANTIDAD=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & ",ASIGNADOA='" & e.Row.Item("ASIGNADOA").ToString.Replace("'", "''") & "',FUERA_B=" & fuera & ",ID_ACCION=" & e.Row.Item("ID_ACCION").ToString & ",RECIBIDO_B=" & Reserva & " WHERE ID_IC=" & e.Row.Item("ID_IC").ToString & " and ID_OT=" & IdNexoItemLocal
 
-                If USR_SQL.EJECUTAR_SQL(sql) = False Then System.Diagnostics.Debugger.Break()
+                If USR_SQL.EJECUTAR_SQL(sql) = False Then
+                    e.ErrorText = "No se pudo actualizar el item."
+                    e.Valid = False
+                    Exit Sub
+                End If
             Catch ex As Exception
                 Throw New Exception("Update error :" & ex.ToString)
             End Try
