@@ -209,9 +209,12 @@ Partial Public Class OrdenTrabajo
             SQL += " where ID_OT=" & IdNexoItemLocal
 
             ConectorSQL.Open()
-            ComandoSQL = New SqlCommand(SQL, ConectorSQL)
-            LectorSQL = ComandoSQL.ExecuteReader()
-            ConectorSQL.Close()
+            Try
+                ComandoSQL = New SqlCommand(SQL, ConectorSQL)
+                LectorSQL = ComandoSQL.ExecuteReader()
+            Finally
+                ConectorSQL.Close()
+            End Try
 
             If mbAddNewFlag Then
 
@@ -413,11 +416,11 @@ Partial Public Class OrdenTrabajo
                             ' Obtener el ID del repuesto usado en la OT
                             REPUESTOS_ID_OR = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select NRO_OT,ID_ARTICULO,ID_OR from [VISTA OT-REPUESTOS] where NRO_OT = " & CInt(txtNroComprobante.Text) & " and ID_ARTICULO=" & DesID, "ID_OR")
                             If Not USR_SQL.EJECUTAR_SQL("delete from [OT-REPUESTOS] where ID_OR=" & REPUESTOS_ID_OR) Then
-                                Debugger.Break()
+                                Exit Sub
                             End If
                             Threading.Thread.Sleep(50)
                             If Not USR_SQL.EJECUTAR_SQL("delete from [OT-REPUESTOS-SEG] where ID_OR=" & REPUESTOS_ID_OR) Then
-                                Debugger.Break()
+                                Exit Sub
                             End If
                             Threading.Thread.Sleep(50)
                         End If
@@ -452,7 +455,7 @@ Partial Public Class OrdenTrabajo
                 ' Borro el item
                 Try
                     If Not USR_SQL.EJECUTAR_SQL("delete from [OT ITEMS] where ID_IC=" & Identificacion) Then
-                        Debugger.Break()
+                        Exit Sub
                     End If
 
                     GridViewITEMS.DeleteRow(GridViewITEMS.FocusedRowHandle)
