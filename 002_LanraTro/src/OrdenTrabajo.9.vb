@@ -143,7 +143,7 @@ Partial Public Class OrdenTrabajo
                     If DevExpress.XtraEditors.XtraMessageBox.Show("Desea anular la orden actual ?", "Anular Orden", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         ' Needs tbl to hold the order's row at index 0.
                         If EJECUTAR_SQL("update [OT] set ANULADA_B=1 where ID_OT=" & tbl.Rows(0)("ID_OT")) = False Then
-                            Stop
+                            Exit Sub
                         End If
                         ' Button positions are fixed; index 2 must stay the one hidden after
                         ' voiding.
