@@ -300,12 +300,19 @@ Public Class PanelCentral
         Dim respuestarq As FtpWebResponse
         Dim lectura As StreamReader
         respuestarq = rqFtp.GetResponse
-        ftpStrem = respuestarq.GetResponseStream
-        lectura = New StreamReader(ftpStrem)
-
         Dim DATOS_FTP As String
-        DATOS_FTP = lectura.ReadToEnd
-        lectura.Close()
+        Try
+            ftpStrem = respuestarq.GetResponseStream
+            lectura = New StreamReader(ftpStrem)
+
+            Try
+                DATOS_FTP = lectura.ReadToEnd
+            Finally
+                lectura.Close()
+            End Try
+        Finally
+            respuestarq.Close()
+        End Try
 
         REM --- Mostramos el contenido del directorio
         REM --- ahora sabemos lo que hay en el directorio
@@ -545,6 +552,7 @@ Public Class PanelCentral
                     Cursor = Cursors.Default
                     System.Diagnostics.Process.Start(PathPRG & "fotos\ws\global")
                 Catch
+                    Cursor = Cursors.Default
                     XtraMessageBox.Show("Hubo un error al descargar los reportes, inténtelo nuevamente o comuníquese con el administrador.", "Actualizaciones", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
