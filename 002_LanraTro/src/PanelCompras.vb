@@ -109,7 +109,8 @@ Public Class PanelCompras
         f = New KRN_FuncionesGenerales.FuncionesGenerales
 
         If USR_SQL.ULTIMO_PERIODO_IVA_ABIERTO = False Then
-            Stop
+            XtraMessageBox.Show("El último período de Iva no se encuentra abierto, no es posible cargar comprobantes.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
         End If
 
         ' The check runs only from day msCierreIva of the month onward. For example, with
@@ -152,7 +153,8 @@ Public Class PanelCompras
         f = New KRN_FuncionesGenerales.FuncionesGenerales
 
         If USR_SQL.ULTIMO_PERIODO_IVA_ABIERTO = False Then
-            Stop
+            XtraMessageBox.Show("El último período de Iva no se encuentra abierto, no es posible cargar comprobantes.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
         End If
 
         If f.DEVOLVER_FECHA_SERVER(False).Day >= msCierreIva Then
