@@ -50,6 +50,7 @@ Public Class PanelEstadisticas
 
             Dim COMANDOPRE As SqlCommand = New SqlCommand
 
+            Using CONEXIONPRE
             CONEXIONPRE.Open()
 
             ' Rows are grouped by the exact FECHA value, giving one point per distinct value. If
@@ -72,6 +73,7 @@ Public Class PanelEstadisticas
             End If
 
             CONEXIONPRE.Close()
+            End Using
 
             ChartControl1.Series.Clear()
             ChartControl1.Series.AddRange(New DevExpress.XtraCharts.Series() {MISERIEPRE})
@@ -101,6 +103,7 @@ Public Class PanelEstadisticas
 
             Dim COMANDOPRE As SqlCommand = New SqlCommand
 
+            Using CONEXIONPRE
             CONEXIONPRE.Open()
 
             COMANDOPRE = New SqlCommand("select FECHA,COUNT (FECHA) AS OT from [OT] where FECHA >=@DESDE and FECHA <=@HASTA GROUP BY FECHA order by FECHA", CONEXIONPRE)
@@ -117,6 +120,7 @@ Public Class PanelEstadisticas
             End If
 
             CONEXIONPRE.Close()
+            End Using
 
             ChartControl2.Series.Clear()
             ChartControl2.Series.AddRange(New DevExpress.XtraCharts.Series() {MISERIEPRE})
