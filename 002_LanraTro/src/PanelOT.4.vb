@@ -18,11 +18,12 @@ Partial Public Class PanelOT
     ''' True when every row was processed and False after the error has been reported.
     ''' </summary>
     Public Function CARGAR_CUSTOMIZACION() As Boolean
+        Dim CNX As SqlConnection = Nothing
         Try
             Dim NUMBER As Integer
             ' The connection string comes from the shared project variables. The connection is
-            ' opened just below and closed only on the success path.
-            Dim CNX As New SqlConnection(CadenaConexionSQLWindows)
+            ' opened just below and closed on the success path or released in the Catch block.
+            CNX = New SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlCommand
             Dim I As Integer = 0
 
@@ -477,6 +478,7 @@ Partial Public Class PanelOT
             ' the table at this point.
             Return True
         Catch ex As Exception
+            If CNX IsNot Nothing Then CNX.Dispose()
             ' The default cursor on PantallaPrincipal is restored before the error is reported.
             ' The success path never changes the cursor.
             PantallaPrincipal.Cursor = Cursors.Default
