@@ -196,7 +196,8 @@ Public Class PanelReportes
 
                 'VACIAR LA TABLA RP05
                 If Not USR_SQL.EJECUTAR_SQL("delete from [RPT_05] where ID_USUARIO=" & ID_USUARIO) Then
-                    Stop
+                    MessageBox.Show("No se pudo vaciar la tabla RPT_05.", USR_VariablesGlobalesProyecto.NombreReporte, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    RPT_FiltroFechas.Dispose() : Exit Sub
                 End If
                 ' Sleep blocks the UI thread, so the form does not repaint during these pauses.
                 Threading.Thread.Sleep(1000)
@@ -219,8 +220,9 @@ Public Class PanelReportes
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "FacturacionItemsExcel.rpt"
                     SUBTITULO_RPT05 = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    ' This appends the per-user condition straight after the date filter text,
-                    ' with nothing added in between.
+                    ' This appends the per-user condition after the date filter text,
+                    ' joined with AND when a date filter is present.
+                    If .RPT_FiltroSQL <> "" Then .RPT_FiltroSQL &= " AND "
                     .RPT_FiltroSQL &= "{RPT_05.ID_USUARIO}=" & ID_USUARIO
                     ' MENU05 uses mode 7 together with RPT_PATH_XLS, while the other reports use
                     ' mode 1.
