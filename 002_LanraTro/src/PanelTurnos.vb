@@ -45,6 +45,7 @@ Public Class PanelTurnos
         Me.SchedulerStorage1.Appointments.Mappings.Subject = "Subject"
         Me.SchedulerStorage1.Appointments.Mappings.Type = "Type"
         Me.SchedulerStorage1.Appointments.Mappings.ResourceId = "ResourceIDs"
+        Me.SchedulerStorage1.Appointments.CustomFieldMappings.Clear()
         Me.SchedulerStorage1.Appointments.CustomFieldMappings.Add(New DevExpress.XtraScheduler.AppointmentCustomFieldMapping("UsuarioActivo", "USUARIO"))
         Me.SchedulerStorage1.Appointments.CustomFieldMappings.Add(New DevExpress.XtraScheduler.AppointmentCustomFieldMapping("IdVehiculo", "ID_VEHICULO"))
         Me.SchedulerStorage1.Appointments.CustomFieldMappings.Add(New DevExpress.XtraScheduler.AppointmentCustomFieldMapping("IdPre", "ID_PRE"))
@@ -66,7 +67,7 @@ Public Class PanelTurnos
             'Obtengo el valor del Identity
             Dim newID As Integer = 0
             Using comm As SqlCommand = New SqlCommand _
-            ("SELECT IDENT_CURRENT('Appointments')", DXSchedulerConn)
+            ("SELECT @@IDENTITY", DXSchedulerConn)
                 newID = Convert.ToInt32(comm.ExecuteScalar())
             End Using
 
@@ -253,6 +254,7 @@ Public Class PanelTurnos
 
         DXSchedulerConn = New SqlConnection(CadenaConexionSQLWindows)
         DXSchedulerConn.Open()
+        Try
 
         Me.AppointmentDataAdapter = New SqlDataAdapter(cadenaSql_Citas, DXSchedulerConn)
         AddHandler Me.AppointmentDataAdapter.RowUpdated, AddressOf AppointmentDataAdapter_RowUpdated
@@ -276,7 +278,9 @@ Public Class PanelTurnos
 
         'Cerramos Conexión DB
         'ESTAMOS CERRANDO LA CONEXION, SE ESTA EJECUTANDO LA DEVOLUCION DEL DATASOURCE A SEGUIDA + TABLE SIN ESTAR ABIERTA LA CONEXION
-        DXSchedulerConn.Close()
+        Finally
+            DXSchedulerConn.Close()
+        End Try
 
         ' Relacionamos el almacen de citas con el set de datos
         Me.SchedulerStorage1.Appointments.DataSource = Me.DXSchedulerDataset
@@ -331,7 +335,6 @@ Public Class PanelTurnos
 
             If DateDiff(DateInterval.Second, DateProgramador, DateSistema) > 2 Then
                 Refrescar_Click(Nothing, Nothing)
-                If Not USR_SQL.EJECUTAR_SQL("update [REFRESCOS] set ULTIMO='" & FuncionesGenerales.DEVOLVER_FECHA_SERVER(True) & "' where NOMBRE='TURNOS'") Then Stop
                 ArchivoINI.WriteString("CLOCK", "ULTIMO", FuncionesGenerales.DEVOLVER_FECHA_SERVER(True))
             End If
 
@@ -364,7 +367,7 @@ Public Class PanelTurnos
         Dim ArchivoINI = New KRN_INI.ArchivosIni(PathPRG & "config.ini")
 
         Dim FechaSistema As Date = FuncionesGenerales.DEVOLVER_FECHA_SERVER(True)
-        If Not USR_SQL.EJECUTAR_SQL("update [REFRESCOS] set ULTIMO='" & FechaSistema & "' where NOMBRE='TURNOS'") Then Stop
+        If Not USR_SQL.EJECUTAR_SQL("update [REFRESCOS] set ULTIMO='" & FechaSistema & "' where NOMBRE='TURNOS'") Then MsgBox("SETEAR_ULTIMO_REFRESCO Error")
         ArchivoINI.WriteString("CLOCK", "ULTIMO", FechaSistema)
 
         FuncionesGenerales = Nothing
@@ -386,7 +389,7 @@ Public Class PanelTurnos
     Private Function RequiredApt(ByVal apt As Appointment) As Boolean
         Select Case CampoBusqueda
             Case "Comentario"
-                If apt.Subject.Contains(ValorBusqueda) Then
+                If apt.Subject.ToUpper.Contains(ValorBusqueda) Then
                     Return True
                 Else
                     Return False
@@ -415,10 +418,14 @@ Public Class PanelTurnos
     End Sub
 
     Private Sub SchedulerControl1_AllowAppointmentDelete(ByVal sender As System.Object, ByVal e As DevExpress.XtraScheduler.AppointmentOperationEventArgs) Handles SchedulerControl1.AllowAppointmentDelete
+    End Sub
+
+    Private Sub SchedulerStorage1_AppointmentDeleting(ByVal sender As Object, ByVal e As PersistentObjectCancelEventArgs) Handles SchedulerStorage1.AppointmentDeleting
+        Dim apt As Appointment = CType(e.Object, Appointment)
         'Si es un presupuesto
-        If USR_SQL.CANTIDAD_REGISTROS("Select ID_PRE FROM [Appointments] where ID_PRE=" & e.Appointment.CustomFields("IdPre")) > 0 Then
+        If USR_SQL.CANTIDAD_REGISTROS("Select ID_PRE FROM [Appointments] where ID_PRE=" & apt.CustomFields("IdPre")) > 0 Then
             'Elimino el turno como seteado en el presupuesto
-            If Not USR_SQL.EJECUTAR_SQL("update [PRE] set TURNO_B=0 where ID_PRE=" & e.Appointment.CustomFields("IdPre")) Then Stop
+            If Not USR_SQL.EJECUTAR_SQL("update [PRE] set TURNO_B=0 where ID_PRE=" & apt.CustomFields("IdPre")) Then e.Cancel = True
         End If
     End Sub
 
