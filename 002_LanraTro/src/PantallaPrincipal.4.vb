@@ -1671,6 +1671,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Movimientos Bancarios" & "&" & "SUBTITULO" & "=" & Subtitulo & "&" & "SALDO_INICIAL=" & USR_VariablesGlobalesProyecto.mdSaldoAnterior.ToString("C2") & "&" & "TOTAL_SALDO=" & USR_VariablesGlobalesProyecto.mdSaldoActual.ToString("C2")
 
                     .ShowDialog()
+                    .Dispose()
                 End With
 
             Case "Parametrización A.F.I.P."
