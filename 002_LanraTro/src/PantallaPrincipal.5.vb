@@ -132,15 +132,6 @@ Partial Public Class PantallaPrincipal
         ' Called before the save below, which writes to PathRegistro.
         Call SETEAR_PATH_REGISTRO(Nombre)
 
-        ' Every name except these five panels saves GrillaPanel's grid layout, and this must run
-        ' before the Select below closes and disposes the forms.
-        If Not Nombre = "PanelReportes" And Not Nombre = "PanelCentral" And Not Nombre = "PanelCompras" And _
-        Not Nombre = "PanelVentas" And Not Nombre = "PanelStock" Then
-            GrillaPanel.GridView1.SaveLayoutToRegistry(PathRegistro)
-            ' Blocks the UI thread for 250 ms before the close.
-            System.Threading.Thread.Sleep(250)
-        End If
-
 
         Select Case Nombre
             Case "PanelReportes"
@@ -210,6 +201,10 @@ Partial Public Class PantallaPrincipal
             "Bancos", "Recibos", "OP", "EP", "Operarios", "Articulos", "Alquileres"
 
                 With GrillaPanel
+                    ' The grid layout is saved before the form is closed and disposed.
+                    .GridView1.SaveLayoutToRegistry(PathRegistro)
+                    ' Blocks the UI thread for 250 ms before the close.
+                    System.Threading.Thread.Sleep(250)
                     FormularioActual = "?"
                     .Close()
                     .Dispose()
