@@ -71,7 +71,8 @@ Partial Public Class PantallaPrincipal
         End If
         If AUTORIZAR_PERMISO("CP_ADD_COMPR") Then
             If Not ULTIMO_PERIODO_IVA_ABIERTO() Then
-                Stop
+                DevExpress.XtraEditors.XtraMessageBox.Show("El último período de Iva no se encuentra abierto.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
             End If
 
             If FG.DEVOLVER_FECHA_SERVER(False).Day >= msCierreIva Then
@@ -86,7 +87,8 @@ Partial Public Class PantallaPrincipal
             End If
 
             If NombreTablaGrillaPanel = "Entidades" Then
-                If Not GrillaPanel.GridView1.GetDataRow(GrillaPanel.GridView1.FocusedRowHandle)("TP").ToString = "Articulos" Then
+                Dim loFila As System.Data.DataRow = GrillaPanel.GridView1.GetDataRow(GrillaPanel.GridView1.FocusedRowHandle)
+                If loFila IsNot Nothing AndAlso Not loFila("TP").ToString = "Articulos" Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("El proveedor seleccionado no es de artículos.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit Sub
                 End If
