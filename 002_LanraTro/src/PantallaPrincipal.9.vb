@@ -214,7 +214,8 @@ Partial Public Class PantallaPrincipal
         RPT_FiltroGanancias.Dispose()
 
         If Not EJECUTAR_SQL("Delete from [RPT SALDOS] where ID_USUARIO=" & IdUsuarioActivo) Then
-            Stop
+            DevExpress.XtraEditors.XtraMessageBox.Show("No se pudieron eliminar los datos anteriores del reporte.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End If
 
         Dim dr As SqlDataReader
@@ -234,6 +235,7 @@ Partial Public Class PantallaPrincipal
 
         con = New SqlConnection(CadenaConexionSQLWindows)
         cmd = New SqlCommand
+        Try
         con.Open()
 
         ' Entities with ID_ENTIDAD of 0 or less are skipped. If no entity matches, the loop does
@@ -255,7 +257,10 @@ Partial Public Class PantallaPrincipal
             End If
         End With
 
-        con.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            con.Close()
+        End Try
 
 
         ' The wait cursor is set only after the per-entity loop, so it is not shown while the
