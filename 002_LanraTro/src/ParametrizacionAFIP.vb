@@ -88,7 +88,7 @@ Public Class ParametrizacionAFIP
         Dim SQL1 As String
         Try
             SQL1 = "update [PARAMETROS SISTEMA] set VALOR='" & txtCUIT.Text.Replace("'", "''") & "' WHERE CODIGO='CUIT'"
-            If Not USR_SQL.EJECUTAR_SQL(SQL1) Then Stop
+            If Not USR_SQL.EJECUTAR_SQL(SQL1) Then MsgBox("No se pudo actualizar el CUIT en la base de datos.")
         Catch ex As Exception
             Throw New System.Exception("Update error :" & ex.ToString)
         End Try
@@ -117,12 +117,12 @@ Public Class ParametrizacionAFIP
 
         If DevExpress.XtraEditors.XtraMessageBox.Show("Confirma generar un nuevo certificado PFX ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
 
-        ' This only rejects blank paths. The "?" default from Load passes this check.
-        If String.IsNullOrEmpty(txtCRT.Text.Trim) Then
+        ' This rejects blank paths and the "?" default from Load.
+        If String.IsNullOrEmpty(txtCRT.Text.Trim) OrElse txtCRT.Text.Trim = "?" Then
             MsgBox("No asignó archivo CRT")
             Exit Sub
         End If
-        If String.IsNullOrEmpty(txtKEY.Text.Trim) Then
+        If String.IsNullOrEmpty(txtKEY.Text.Trim) OrElse txtKEY.Text.Trim = "?" Then
             MsgBox("No asignó archivo KEY")
             Exit Sub
         End If
@@ -183,20 +183,21 @@ Public Class ParametrizacionAFIP
         startInfo.UseShellExecute = False
         startInfo.CreateNoWindow = True
 
-        Dim process As System.Diagnostics.Process = System.Diagnostics.Process.Start(startInfo)
+        Using process As System.Diagnostics.Process = System.Diagnostics.Process.Start(startInfo)
 
-        ' 4. Leer la salida y errores del proceso
-        Dim salida As String = process.StandardOutput.ReadToEnd()
-        Dim errores As String = process.StandardError.ReadToEnd()
+            ' 4. Leer la salida y errores del proceso
+            Dim salida As String = process.StandardOutput.ReadToEnd()
+            Dim errores As String = process.StandardError.ReadToEnd()
 
-        ' Both streams are fully read before waiting, so the process has already finished writing.
-        process.WaitForExit()
+            ' Both streams are fully read before waiting, so the process has already finished writing.
+            process.WaitForExit()
 
-        ' 5. Verificar errores
-        If errores <> "" Then
-            MsgBox("El proceso OpenSSL generó errores: " & errores)
-            Exit Sub
-        End If
+            ' 5. Verificar errores
+            If errores <> "" Then
+                MsgBox("El proceso OpenSSL generó errores: " & errores)
+                Exit Sub
+            End If
+        End Using
 
         ' 1. Asegurarse de que la carpeta de Certificados exista
         If Not System.IO.Directory.Exists(rutaCompletaBase) Then
