@@ -193,6 +193,7 @@ Public Class PerfilPermisos
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLUCION_VALOR_ARBOL", Err.Number, Err.Description, True, False)
             Err.Clear()
+            DEVOLUCION_VALOR_ARBOL = True
         End Try
     End Function
 
