@@ -2,14 +2,14 @@ Public Class PlanDeCuentas
     Private NivelNodo As Integer
 
     Private Sub PlanDeCuentas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        If CARGAR_ARBOL() = False Then Stop
+        If CARGAR_ARBOL() = False Then Exit Sub
 
         ARBOL.CollapseAll()
     End Sub
     Private Function CARGAR_ARBOL() As Boolean
-        Dim myConnection As System.Data.SqlClient.SqlConnection
+        Dim myConnection As System.Data.SqlClient.SqlConnection = Nothing
         Dim myCommand As System.Data.SqlClient.SqlCommand
-        Dim myReader As System.Data.SqlClient.SqlDataReader
+        Dim myReader As System.Data.SqlClient.SqlDataReader = Nothing
 
         Try
             myConnection = New System.Data.SqlClient.SqlConnection(CadenaConexionSQLWindows)
@@ -37,7 +37,6 @@ Public Class PlanDeCuentas
                     Nuevo.Nodes.Item(myReader.Item("PLAN_NRO").ToString).Tag = myReader.Item("PLAN_NRO").ToString
                 End If
             End While
-            ARBOL.EndUpdate()
             myConnection.Close()
 
             CARGAR_ARBOL = True
@@ -45,6 +44,10 @@ Public Class PlanDeCuentas
             KRN_ManejoDeErrores.PROCESAR_ERROR("EJECUTAR_SQL", Err.Number, Err.Description, True, False)
             Err.Clear()
             CARGAR_ARBOL = False
+        Finally
+            If Not myReader Is Nothing Then myReader.Close()
+            If Not myConnection Is Nothing Then myConnection.Close()
+            ARBOL.EndUpdate()
         End Try
     End Function
     ''' <summary>
@@ -179,7 +182,7 @@ Public Class PlanDeCuentas
         ARBOL.SelectedNode = Nothing
         Dim footerNodes() As TreeNode
         footerNodes = ARBOL.Nodes.Find(NombreNodo, True)
-        ARBOL.SelectedNode = footerNodes(0)
+        If footerNodes.Length > 0 Then ARBOL.SelectedNode = footerNodes(0)
         ARBOL.Focus()
     End Sub
 
