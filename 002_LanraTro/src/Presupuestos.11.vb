@@ -54,6 +54,8 @@ Partial Public Class Presupuestos
                 ' closes.
                 If REGISTRO_BLOQUEADO("Entidades", IdRegistroActual) Then
                     XtraMessageBox.Show("El registro actual se encuentra bloqueado por otro usuario, inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    ModoAddSimple = mModoAddSimpl
+                    IdRegistroActual = miID
                     Exit Sub
                 Else
                     INGRESAR_BLOQUEO("Entidades", IdRegistroActual)
@@ -250,7 +252,7 @@ Partial Public Class Presupuestos
                     If CDbl(GridViewITEMS.GetRowCellValue(Fila, "TOTAL")) > 0 Then
                         'Recupero el valor de manera visible para controlar si es R,S,C,O,M
                         Dim mValor As String = GridViewITEMS.GetRowCellDisplayText(Fila, "ID_ARTICULO")
-                        Dim TipoItem As String = mValor.Substring(0, 2)
+                        Dim TipoItem As String = If(mValor.Length >= 2, mValor.Substring(0, 2), mValor)
                         Select Case TipoItem
                             Case "R-"
                                 SubtotalR = SubtotalR + CDbl(GridViewITEMS.GetRowCellValue(Fila, "TOTAL"))
@@ -324,11 +326,13 @@ Partial Public Class Presupuestos
                     ' = 900.
                     Me.txtTotal.Text = Math.Round(Subtotal - Descuento - Me.txtPIBPROV.Text, 2)
             End Select
+            ActualizarImportes = True
 
 
         Catch
             MsgBox(Err.Description)
             Err.Clear()
+            ActualizarImportes = True
         End Try
 
     End Sub
@@ -354,7 +358,7 @@ Partial Public Class Presupuestos
             CreateDataTableACCIONES(True)
             PantallaPrincipal.Cursor = Cursors.Default
 
-            If Not ValorNuevoSimple Is Nothing Then
+            If Not String.IsNullOrEmpty(ValorNuevoSimple) Then
                 If Not Me.GridViewITEMS.ActiveEditor Is Nothing Then
                     ' The name just added is turned back into its ID for the active cell.
                     Me.GridViewITEMS.ActiveEditor.EditValue = DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", ValorNuevoSimple, True)
