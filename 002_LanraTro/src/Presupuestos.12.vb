@@ -83,7 +83,9 @@ Partial Public Class Presupuestos
 
                 Case "C-"
 
-                    If (Mid(USR_SQL.DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "ARTICULO", CType(GridViewITEMS.ActiveEditor.EditValue, String), False), 1, 1).StartsWith("F")) Then
+                    ' Inventory parts are the ones kept in the kardex (KARDEX_B), as in GrillaPanel.
+                    Dim KardexLocal As String = USR_SQL.DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "KARDEX_B", CType(GridViewITEMS.ActiveEditor.EditValue, String), False)
+                    If KardexLocal = "True" Or KardexLocal = "Verdadero" Then
                         AbmItemsInventario.ShowDialog()
                         AbmItemsInventario.Dispose()
                     Else
