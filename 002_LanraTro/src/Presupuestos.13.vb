@@ -156,9 +156,9 @@ Partial Public Class Presupuestos
             If AUTORIZAR_PERMISO("VE_ANUL_PRE") Then
 
                 If XtraMessageBox.Show("Desea anular el presupuesto actual ?", "Anular presupuesto", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    ' On a failed update execution halts at Stop, before any of the screen state
-                    ' below changes.
-                    If Not EJECUTAR_SQL("update [PRE] set ANULADA_B=1 where ID_PRE=" & tbl.Rows(0)("ID_PRE")) Then Stop
+                    ' A failed update (EJECUTAR_SQL reports it) ends the void before any of the
+                    ' screen state below changes.
+                    If Not EJECUTAR_SQL("update [PRE] set ANULADA_B=1 where ID_PRE=" & tbl.Rows(0)("ID_PRE")) Then Exit Sub
                     ' Buttons are addressed by index, so reordering BOTONERA changes which action
                     ' these lines show or hide.
                     BOTONERA.Properties.Buttons(3).Visible = False
@@ -196,8 +196,15 @@ Partial Public Class Presupuestos
                 If XtraMessageBox.Show("Desea cerrar el presupuesto actual ?", "Cerrar presupuesto", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' Closing the quote also closes every OT row with the same ID_PRE. The two
                     ' updates run as separate statements.
-                    If Not EJECUTAR_SQL("update [PRE] set CERRADO_B=1 where ID_PRE=" & IdNexoItemLocal) Then Stop
-                    If Not EJECUTAR_SQL("update [OT] set CERRADA_B=1 where ID_PRE=" & IdNexoItemLocal) Then Stop
+                    If Not EJECUTAR_SQL("update [PRE] set CERRADO_B=1 where ID_PRE=" & IdNexoItemLocal) Then
+                        XtraMessageBox.Show("No se pudo cerrar el presupuesto, inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    End If
+                    If Not EJECUTAR_SQL("update [OT] set CERRADA_B=1 where ID_PRE=" & IdNexoItemLocal) Then
+                        EJECUTAR_SQL("update [PRE] set CERRADO_B=0 where ID_PRE=" & IdNexoItemLocal)
+                        XtraMessageBox.Show("No se pudo cerrar el presupuesto, inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Exit Sub
+                    End If
 
                     BOTONERA.Properties.Buttons(2).Visible = False
 
@@ -388,8 +395,8 @@ Partial Public Class Presupuestos
 
             If txtCerrado.Visible Or txtAnulada.Visible Then CONTROL_DESHABILITAR()
 
-            ' This lookup filters on NRO alone, unlike the one in EMITIR_REMITO.
-            IdPreFacturas = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,NRO from [PRE] where NRO=" & CInt(txtNroComprobante.Text), "ID_PRE")
+            ' This lookup filters on TALONARIO and NRO, like the one in EMITIR_REMITO.
+            IdPreFacturas = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO=" & CInt(txtNroComprobante.Text), "ID_PRE")
 
             ' The entity picker is locked once any PRE-CP row references this quote.
             If CANTIDAD_REGISTROS("Select ID_PRE from [PRE-CP] where ID_PRE=" & IdPreFacturas) > 0 Then  'SE HABILITA SI NO EXISTEN CHEQUES CARGADOS.
@@ -451,9 +458,9 @@ Partial Public Class Presupuestos
             Dim armo_vector As String
             Dim i As Integer = 0
 
-            ' Subfolders are included, so files under adjuntos are counted among the photos. Slots
+            ' Subfolders are not included, so files under adjuntos are not counted among the photos. Slots
             ' fill from index 0 and VerNroFotoMaxPre ends as the file count.
-            For Each armo_vector In My.Computer.FileSystem.GetFiles(USR_SQL.PARAMETRO_SISTEMA("P_IMG") & NroPropiedad & "\", FileIO.SearchOption.SearchAllSubDirectories, "*.*")
+            For Each armo_vector In My.Computer.FileSystem.GetFiles(USR_SQL.PARAMETRO_SISTEMA("P_IMG") & NroPropiedad & "\", FileIO.SearchOption.SearchTopLevelOnly, "*.*")
                 VerFotosPre(i) = armo_vector
                 i += 1
             Next
@@ -621,6 +628,10 @@ Partial Public Class Presupuestos
                 ' Overwrite is True, so a file with the same name replaces the earlier attachment,
                 ' even when the two come from different source folders.
                 File.Copy(archivo, PathIMGFOTOS & NroPropiedad & "\adjuntos\" & Path.GetFileName(archivo), True)
+                If Err.Number <> 0 Then
+                    XtraMessageBox.Show("No se pudo adjuntar el archivo " & archivo & " : " & Err.Description, "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Err.Clear()
+                End If
                 Thread.Sleep(150)
 
                 c += 1
