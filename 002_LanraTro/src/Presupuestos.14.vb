@@ -56,7 +56,7 @@ Partial Public Class Presupuestos
             SQL = "insert into [OT] (FECHA,ID_ENTIDAD,ID_TC,LETRA,TALONARIO,NRO,CONTROL,FECHA_VENC,REFERENCIA,CONCEPTO_B,PROVEEDOR_B,ID_VEHICULO,TIENE_OR_B,ID_CAUSA,ID_SEGURO,ID_USUARIO,NRO_PAÑOS,ID_CHAPISTA,ID_PINTOR,OBSERVACIONES,ANULADA_B,CERRADA_B,ID_PRE,REP_SEGURO_B,ID_EO,DIAS_TALTEDEX,DIAS_DM,KMS,FECHA_ENTREGA) values (" & "'" & SIS_FuncionesGenerales.FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'," & GridLookUpEditEntidades.EditValue & "," & IDTIPOCOMPTE & "," & "'X'," & CInt(IDNEX) & "," & CInt(NROINT) & ",'" & Replace(NRO, "'", "''") & "','" & SIS_FuncionesGenerales.FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "','" & Replace(EXT, "'", "''") & "',0,0," & GridLookUpEditVEHICULOS.EditValue & "," & TieneOR & "," & GridLookUpEditCAUSAS.EditValue & "," & GridLookUpEditSEGUROS.EditValue & "," & GridLookUpEditUSUARIOS.EditValue & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(txtNroPaños.Text) & "," & IDCHAPISTA & "," & IDPINTOR & ",'" & Replace(txtObservaciones.Text, "'", "''") & "',0,0," & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_PRE") & "," & 0 & "," & IDESTADO & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(txtDiasTaltedex.Text) & "," & 0 & "," & CInt(CInt(txtKMS.Text)) & ",'" & SIS_FuncionesGenerales.FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'" & ")"
 
             If USR_SQL.EJECUTAR_SQL(SQL) = False Then
-                System.Diagnostics.Debugger.Break()
+                Return False
             End If
 
             ' The order just inserted is found again by its REFERENCIA text, not by a returned
@@ -81,7 +81,7 @@ Partial Public Class Presupuestos
                     ' Parts-order entries are made only for articles whose displayed code starts
                     ' with "C-", and only when OT_SEG_AVANZ is "S". A failure here only warns, and
                     ' the loop goes on.
-                    If USR_SQL.PARAMETRO_SISTEMA("OT_SEG_AVANZ") = "S" AndAlso GridViewITEMS.GetRowCellDisplayText(ii, "ID_ARTICULO").Substring(0, 2) = "C-" Then
+                    If USR_SQL.PARAMETRO_SISTEMA("OT_SEG_AVANZ") = "S" AndAlso GridViewITEMS.GetRowCellDisplayText(ii, "ID_ARTICULO").StartsWith("C-") Then
                         If USR_SQL.INGRESAR_NPD(GridViewITEMS.GetRowCellValue(ii, "ID_ARTICULO"), GridViewITEMS.GetRowCellValue(ii, "CANTIDAD"), EXT, IdProveedor) = False Then
                             DevExpress.XtraEditors.XtraMessageBox.Show("Hubo un error al ingresar un artículo a la nota de pedido diario de la orden.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         End If
@@ -89,7 +89,7 @@ Partial Public Class Presupuestos
 
                     ' Parts tracking uses the same "C-" rule under OT_SEGREP and also only warns
                     ' on failure.
-                    If USR_SQL.PARAMETRO_SISTEMA("OT_SEGREP") = "S" AndAlso GridViewITEMS.GetRowCellDisplayText(ii, "ID_ARTICULO").Substring(0, 2) = "C-" Then
+                    If USR_SQL.PARAMETRO_SISTEMA("OT_SEGREP") = "S" AndAlso GridViewITEMS.GetRowCellDisplayText(ii, "ID_ARTICULO").StartsWith("C-") Then
                         If USR_SQL.INGRESAR_SEG_REPUESTO(IdOT, CDbl(GridViewITEMS.GetRowCellValue(ii, "ID_ARTICULO")), IdProveedor, GridViewITEMS.GetRowCellValue(ii, "CANTIDAD")) = False Then
                             DevExpress.XtraEditors.XtraMessageBox.Show("Hubo un error al ingresar un artículo a la nota de pedido diario de la orden.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         End If
@@ -161,9 +161,9 @@ Partial Public Class Presupuestos
         Dim Phone As String
         Dim Link As String
 
-        ' NRO_PRE holds the quote's ID_PRE, found by its NRO. It is the key for the appointment
+        ' NRO_PRE holds the quote's ID_PRE, found by its TALONARIO and NRO. It is the key for the appointment
         ' and reference lookups below.
-        NRO_PRE = USR_SQL.DEVOLUCION_PRIMARIA("PRE", "NRO", "ID_PRE", CInt(txtNroComprobante.Text), False)
+        NRO_PRE = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_PRE")
         Fecha = USR_SQL.DEVOLUCION_PRIMARIA("Appointments", "ID_PRE", "StartDate", NRO_PRE, False)
         DatosReserva = USR_SQL.DEVOLUCION_PRIMARIA("Appointments", "ID_PRE", "Subject", NRO_PRE, False)
         Observaciones = USR_SQL.DEVOLUCION_PRIMARIA("PRE", "ID_PRE", "REFERENCIA", NRO_PRE, False)
@@ -178,7 +178,7 @@ Partial Public Class Presupuestos
         Hora = Mid(Fecha, 11, 6)
         ' The appointment subject is split on spaces. The message uses words 0, 3 and 4; missing
         ' words up to the fifth show as empty.
-        Datos = DatosReserva.Split(" ")
+        Datos = (DatosReserva & "").Split(" ")
         If Datos.Length < 5 Then ReDim Preserve Datos(4)
 
         Mensaje = Mensaje & "Datos%20de%20la%20reserva%20:" & "%0D%0A%0D%0A" & "Patente%20" & Datos(0) & "%20" & "%0D%0A" & Datos(3) & "%20" & Datos(4) & "%0D%0A" & "Presupuesto:%20" & Observaciones & "%0D%0A%0D%0A"
