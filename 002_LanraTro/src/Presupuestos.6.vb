@@ -118,8 +118,8 @@ Partial Public Class Presupuestos
         '*******************************************************************
         If VIEW.IsNewItemRow(e.RowHandle) Then
 
-            ' After the insert, ID_IC is taken as the highest ID_IC in the whole table, so later
-            ' edits and deletes of this grid row address that record.
+            ' After the insert, ID_IC is read back from the line of this quote holding this article,
+            ' so later edits and deletes of this grid row address that record.
             Try
                 '*******************************************************************
                 If Not EJECUTAR_SQL("insert into [PRE ITEMS] " & _
@@ -134,7 +134,8 @@ Partial Public Class Presupuestos
                     FORMATO_IMPORTE(row.Item("TOTAL").ToString) & ",0," & ifBASE & "," & CLng(row.Item("ID_ACCION")) & ")") Then Stop
 
                 '*******************************************************************
-                row.Item("ID_IC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [PRE ITEMS] ORDER BY ID_IC DESC", "ID_IC"))
+                row.Item("ID_IC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [PRE ITEMS] where ID_PRE=" & CLng(row.Item("ID_PRE")) & _
+                    " and ID_ARTICULO=" & CLng(row.Item("ID_ARTICULO")) & " ORDER BY ID_IC DESC", "ID_IC"))
 
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
