@@ -45,6 +45,12 @@ Partial Public Class Presupuestos
                         Return False
                     End If
                 End If
+                If GridLookUpEditCAUSAS.Text = "" Then
+                    If XtraMessageBox.Show("Ingrese una causa.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
+                        GridLookUpEditCAUSAS.Select()
+                        Return False
+                    End If
+                End If
                 If txtFechaComprobante.Text = "" Then
                     txtFechaComprobante.Text = FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False))
                 End If
@@ -179,9 +185,12 @@ Partial Public Class Presupuestos
             sSQL += " where ID_PRE=" & IdNexoItemLocal
 
             oConexion.Open()
-            oComand = New SqlCommand(sSQL, oConexion)
-            Dim reader As SqlDataReader = oComand.ExecuteReader()
-            oConexion.Close()
+            Try
+                oComand = New SqlCommand(sSQL, oConexion)
+                Dim reader As SqlDataReader = oComand.ExecuteReader()
+            Finally
+                oConexion.Close()
+            End Try
             If mbAddNewFlag = True Then
                 USR_VariablesGlobalesProyecto.ValorNuevoSimple = USR_SQL.DEVOLUCION_PRIMARIA("PRE", "NRO", "ID_PRE", Me.txtCONTROL.Text, True)
             End If
