@@ -31,7 +31,7 @@ Digo:
             USR_VariablesGlobalesProyecto.ModoAddSimple = False
             USR_VariablesGlobalesProyecto.IdRegistroActual = lID
 
-            Me.Opacity = 50
+            Me.Opacity = 0.5
             OrdenTrabajo.Dispose()
             OrdenTrabajo.ShowDialog()
             OrdenTrabajo.Dispose()
@@ -83,7 +83,8 @@ Digo:
                 End If
 
                 If USR_SQL.EJECUTAR_SQL("UPDATE [PRE] set OT_B=1 where ID_PRE=" & Me.IdNexoItemLocal) = False Then
-                    Stop
+                    XtraMessageBox.Show("No se pudo marcar el presupuesto con orden asociada, comuníquese con el administrador.", "Validación", _
+                                        MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End If
 
                 If (XtraMessageBox.Show("Orden generada correctamente. Desea ir a dicha orden ahora ?",
