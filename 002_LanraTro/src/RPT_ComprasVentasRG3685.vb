@@ -57,7 +57,7 @@ Public Class RPT_ComprasVentasRG3685
         If KRN_CompraVentasRG3685.GENERAR_TXT(CStr(txtMes.EditValue), CStr(txtAño.EditValue)) Then
             XtraMessageBox.Show("La exportación COMPRAS/VENTAS RG3685 se realizó con exito.", "Régimen de información Compras y Ventas", MessageBoxButtons.OK, MessageBoxIcon.Information)
             If CheckArchivo.CheckState = CheckState.Checked Then
-                Shell("explorer.exe root = " & USR_VariablesGlobalesProyecto.PathPRG & "AFIP\" & txtAño.Text & USR_SQL.MASCARA_CEROS(txtMes.Text, 2), AppWinStyle.NormalFocus, False, -1)
+                Shell("explorer.exe /root,""" & USR_VariablesGlobalesProyecto.PathPRG & "AFIP\" & txtAño.Text & USR_SQL.MASCARA_CEROS(txtMes.Text, 2) & """", AppWinStyle.NormalFocus, False, -1)
             End If
         Else
             XtraMessageBox.Show("La exportación generó errores, por favor comuníquese con su administrador.", "Régimen de información Compras y Ventas", MessageBoxButtons.OK, MessageBoxIcon.Stop)
