@@ -86,7 +86,8 @@ Public Class RPT_FiltroBancos
         ' This user's previous rows are removed before the report table is rebuilt, so the report
         ' shows only this run and other users' rows are left alone.
         If EJECUTAR_SQL("Delete from [RPT CTACTE BANCOS] where ID_USUARIO=" & Usuario) = False Then
-            Stop
+            XtraMessageBox.Show("No se pudo preparar el reporte.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
         End If
         GENERAR_RPT_CTACTE_BANCOS(NroCbu, txtDesde.Text, txtHasta.Text)
 
@@ -108,7 +109,7 @@ Public Class RPT_FiltroBancos
         mbVerificarUsuario = True
 
         msFiltro = msFiltro & "AND {RPT_CTACTE_BANCOS.ID_BANCO} = " & DEVOLUCION_PRIMARIA("BANCO-CUENTA", "ID_BC", "ID_BANCO", CStr(GridLookUpEditBANCOS.EditValue), False)
-        msFiltro = msFiltro & "AND {RPT_CTACTE_BANCOS.ID_USUARIO} = " & Usuario
+        msFiltro = msFiltro & " AND {RPT_CTACTE_BANCOS.ID_USUARIO} = " & Usuario
         msConsultaSQL = msConsultaSQL & "Banco Propio: " & GridLookUpEditBANCOS.Text & ";"
 
         ' The results are left in the hidden labels txtFiltro and txtSubtitulo.
