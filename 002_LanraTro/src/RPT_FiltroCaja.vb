@@ -236,7 +236,7 @@ Public Class RPT_FiltroCaja
         OBSERVACION_TODOS = ""
 
         If EstaAbierto(MovCajas) Then
-            SELECT_TODOS = " AND {VISTA_MOV_CAJAS.CONCEPTO}=LIKE *" & MovCajas.txtFiltroConcepto.Text & "*"
+            SELECT_TODOS += " AND {VISTA_MOV_CAJAS.CONCEPTO} LIKE ""*" & MovCajas.txtFiltroConcepto.Text.Replace("""", """""") & "*"""
         End If
 
         OBSERVACION_TODOS += "" + OBSERVACION_TODOS + "Fecha desde ( " & txtDesde.Text & " hasta " & txtHasta.Text & ";"
