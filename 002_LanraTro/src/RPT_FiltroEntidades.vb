@@ -145,7 +145,7 @@ Public Class RPT_FiltroEntidades
         ssUSUARIO = USR_SQL.DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", USR_VariablesGlobalesProyecto.msUsuarioActivo, True)
         'Borrar los datos de RPT CTACTE
         If Not USR_SQL.EJECUTAR_SQL("Delete from [RPT CTACTE] where ID_USUARIO=" & ssUSUARIO) Then
-            Stop
+            Exit Sub
         End If
 
         If Me.RadioGroupDETALLE.SelectedIndex = 0 Then 'RESUMIDO
