@@ -149,6 +149,7 @@ Public Class RPT_FiltroStock
             Else
                 SQL_WHERE = "{VISTA_ARTICULOS.ID_MARCA} = " & GridLookUpEditMARCAS.EditValue
                 PONER_AND = True
+                Titulo_Filtro = ""
             End If
             'Se agrega al Titulo
             Titulo_Filtro = String.Concat(Titulo_Filtro, "Marca: ", GridLookUpEditMARCAS.Text, ";")
@@ -165,6 +166,7 @@ Public Class RPT_FiltroStock
             Else
                 SQL_WHERE = "{VISTA_ARTICULOS.ID_MODELO} = " & GridLookUpEditMODELOS.EditValue
                 PONER_AND = True
+                Titulo_Filtro = ""
             End If
             'Se agrega al Titulo
             Titulo_Filtro = String.Concat(Titulo_Filtro, "Modelo: ", GridLookUpEditMODELOS.Text, ";")
@@ -183,6 +185,7 @@ Public Class RPT_FiltroStock
             Else
                 SQL_WHERE = "{VISTA_ARTICULOS.ID_SR} = " & GridLookUpEditSR.EditValue
                 PONER_AND = True
+                Titulo_Filtro = ""
             End If
             'Se agrega al Titulo
             Titulo_Filtro = String.Concat(Titulo_Filtro, "Subrubro: ", GridLookUpEditSR.Text, ";")
