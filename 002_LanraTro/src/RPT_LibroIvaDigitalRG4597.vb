@@ -47,7 +47,7 @@ Public Class RPT_LibroIvaDigitalRG4597
             DevExpress.XtraEditors.XtraMessageBox.Show("La exportación LIBRO IVA DIGITAL RG4597/2019 se realizó con exito.", "LIBRO IVA DIGITAL RG4597/2019", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 
             If Me.CheckArchivo.CheckState = CheckState.Checked Then
-                Dim carpeta As String = "explorer.exe root = " & USR_VariablesGlobalesProyecto.PathPRG & "AFIP\" & txtAño.Text & USR_SQL.MASCARA_CEROS(Me.txtMes.Text, 2)
+                Dim carpeta As String = "explorer.exe /root,""" & USR_VariablesGlobalesProyecto.PathPRG & "AFIP\" & txtAño.Text & USR_SQL.MASCARA_CEROS(Me.txtMes.Text, 2) & """"
                 Shell(carpeta, AppWinStyle.NormalFocus)
             End If
         Else
