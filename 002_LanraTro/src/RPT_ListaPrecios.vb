@@ -46,9 +46,9 @@ Public Class RPT_ListaPrecios
             If Me.RadioGroupTIPO.SelectedIndex = 0 Then
                 lsCriterio = GridLookUpEditLISTAS.Text
                 .RPT_Name = PathRPT & "ListaPreciosUnica.rpt"
-                ' The list number is the first character of the shown list text turned into an
+                ' The list number is the leading number of the shown list text turned into an
                 ' Integer, so a text like "3 - Taller" gives 3.
-                lnEmpresa = Mid(GridLookUpEditLISTAS.Text, 1, 1)
+                lnEmpresa = CInt(Val(GridLookUpEditLISTAS.Text))
             Else
                 lsCriterio = "(Las primeras 5 Listas de Descuento)"
                 .RPT_Name = PathRPT & "ListaPrecios.rpt"
