@@ -110,6 +110,11 @@ Public Class RPT_ProdOperarios
             FILTROS_R = "{VISTA_RPT_PRODUCTIVIDAD_OPERARIOS.ID_OPERARIO} <> 0 "
             SUBTITULO_R = "Sin Filtrar"
         Else
+            If GridLookUpEditOPERARIOS.EditValue Is Nothing OrElse IsDBNull(GridLookUpEditOPERARIOS.EditValue) OrElse GridLookUpEditOPERARIOS.EditValue.ToString = "" Then
+                XtraMessageBox.Show("Debe seleccionar un operario.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                GridLookUpEditOPERARIOS.Select()
+                Exit Sub
+            End If
             FILTROS_R = "{VISTA_RPT_PRODUCTIVIDAD_OPERARIOS.ID_OPERARIO} = " & GridLookUpEditOPERARIOS.EditValue
             SeFiltoOperario = True
             SUBTITULO_R = "Operario: " & GridLookUpEditOPERARIOS.Text & ";"
