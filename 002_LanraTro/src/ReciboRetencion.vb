@@ -170,6 +170,7 @@ Public Class ReciboRetencion
     ''' returns False.
     ''' </summary>
     Private Function ACTUALIZAR_REGISTRO() As Boolean
+        Dim oConn As SqlConnection = Nothing
         Try
             m_guardar = True
             'VALIDACIONES:
@@ -270,7 +271,7 @@ Public Class ReciboRetencion
 
 
             '--------------------------------------------------
-            Dim oConn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            oConn = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim oCmd As New SqlCommand
             Dim mySQL As String
             Dim myRs As SqlDataReader
@@ -367,6 +368,7 @@ Public Class ReciboRetencion
             System.Windows.Forms.MessageBox.Show(ex.Message.ToString, "error", _
                                                             MessageBoxButtons.OK, _
                                                             MessageBoxIcon.Error)
+            If oConn IsNot Nothing Then oConn.Dispose()
             Return False
         End Try
     End Function
@@ -376,6 +378,7 @@ Public Class ReciboRetencion
     ''' rounded here; the editor's n2 mask controls what is shown.
     ''' </summary>
     Private Sub txtAlicuota_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAlicuota.LostFocus
+        If Me.txtBase.Text = "" OrElse Me.txtAlicuota.Text = "" Then Exit Sub
         Me.txtImporte.Text = CStr(CDbl(Me.txtBase.Text) * (CDbl(Me.txtAlicuota.Text) / 100))
     End Sub
 
@@ -385,6 +388,7 @@ Public Class ReciboRetencion
     ''' each other in a loop.
     ''' </summary>
     Private Sub txtImporte_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtImporte.LostFocus
+        If Me.txtBase.Text = "" OrElse Me.txtImporte.Text = "" Then Exit Sub
         If CDbl(Me.txtBase.Text) = 0 Then
             Me.txtAlicuota.Text = "0"
         Else
