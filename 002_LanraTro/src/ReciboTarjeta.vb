@@ -178,7 +178,9 @@ Public Class ReciboTarjeta
 
         m_guardar = True
 
-        Dim reader As SqlDataReader
+        Dim reader As SqlDataReader = Nothing
+        Dim sqlConnection As SqlConnection = Nothing
+        Dim cmd As SqlCommand = Nothing
         Dim Sql As String
 
         Dim Titulo As String
@@ -260,8 +262,8 @@ Public Class ReciboTarjeta
                 End If
             End If
 
-            Dim sqlConnection As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
-            Dim cmd As New SqlCommand
+            sqlConnection = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            cmd = New SqlCommand
 
             If Me.mbAddNewFlag Then
 
@@ -366,6 +368,10 @@ Public Class ReciboTarjeta
             ' Any exception is shown and reported as False, so the form stays open.
             MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            If cmd IsNot Nothing Then cmd.Dispose()
+            If sqlConnection IsNot Nothing Then sqlConnection.Dispose()
         End Try
 
     End Function
