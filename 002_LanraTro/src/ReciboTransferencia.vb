@@ -180,7 +180,7 @@ Public Class ReciboTransferencia
             ' "..." is the value treated as no matching system-generated account. In that case
             ' nothing is preselected.
             If SAV_campoClave_BC <> "..." Then 'CARGAR AUTOMATICAMENTE LA PRIMER CUENTA DEL CLIENTE---------------------------------------------
-                GridLookUpEditBC.EditValue = CInt(SAV_campoClave_BC)
+                GridLookUpEditBC.EditValue = SAV_campoClave_BC
                 ' The holder is loaded here because the EditValueChanged handler does nothing in
                 ' add mode.
                 txtTitular.Text = DEVOLUCION_PRIMARIA_SQL("Select ID_BC,TITULAR from [BANCO-CUENTA]" & _
@@ -300,6 +300,7 @@ Public Class ReciboTransferencia
                 StrSQL = StrSQL + " WHERE ID_RV=@ID_RV"
             End If
 
+            Using cnn
             cnn.Open() 'Abrimos la conexión
             cmd = New SqlClient.SqlCommand(StrSQL, cnn)
             cmd.Parameters.AddWithValue("@IMPORTE", txtImporte.Value)
@@ -320,6 +321,7 @@ Public Class ReciboTransferencia
             Dim lector As SqlClient.SqlDataReader
             lector = cmd.ExecuteReader()
             cnn.Close()
+            End Using
 
             Return True
         Catch ex As Exception
