@@ -148,7 +148,7 @@ Partial Public Class Recibos
                     Dim InsertSQL As String = "insert into [RECIBOS-SALDOS] (NRO_REC,ID_CTACTE,SALDO,CONCEPTO,DETALLE,CONTROL,N_B) values (" & USR_SQL.MASCARA_CEROS(txtNroRecibo.Text, 8) & "," & 0 & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ComprobantesItem.txtTotal.Text) & ",'" & "Anticipo Clientes" & "','" & (ComprobantesItem.txtTC.Text & " " & ComprobantesItem.txtLETRA.Text & " " & ComprobantesItem.txtNroTalonario.Text & "-" & ComprobantesItem.txtNroComprobante.Text).Replace("'", "''") & "','" & "RC-X-" & txtNroTalonario.Text & "-" & txtNroRecibo.Text & "'," & 0 & ")"
 
                     If Not USR_SQL.EJECUTAR_SQL(InsertSQL) Then
-                        Stop
+                        MsgBox("AgregarItemSaldo Insert error")
                     End If
 
                 Catch ex As Exception
@@ -451,6 +451,7 @@ Partial Public Class Recibos
             Else
 
                 'NO TRAIGO SALDOS PORQUE EN NEGRO NO SE MUESTRAN
+                Return tblSaldos
 
             End If
         Else
