@@ -285,7 +285,7 @@ Partial Public Class Recibos
                                              "','" & SIS_FuncionesGenerales.FORMATO_FECHA(GridViewValores.GetRowCellValue(fila, "CHQ_VENCIMIENTO")) & "'," & _
                                              SIS_FuncionesGenerales.FORMATO_IMPORTE(GridViewValores.GetRowCellValue(fila, "CHQ_IMPORTE")) & _
                                              ",'" & TextoSQL(USR_SQL.DEVOLUCION_PRIMARIA("BANCOS", "ID_BANCO", "BANCO", GridViewValores.GetRowCellValue(fila, "CHQ_ID_BANCO"), False)) & _
-                                             "','" & TextoSQL(SIS_FuncionesGenerales.FORMATO_FECHA(GridViewValores.GetRowCellValue(fila, "CHQ_OBSERVACIONES"))) & "',0" & _
+                                             "','" & TextoSQL(GridViewValores.GetRowCellValue(fila, "CHQ_OBSERVACIONES")) & "',0" & _
                                              "," & USR_SQL.DEVOLUCION_PRIMARIA("MONEDAS", "NOMBRE", "ID_MONEDA", "1-Pesos", True) & _
                                              ",'" & TextoSQL("RC-X-" & txtNroTalonario.Text & "-" & txtNroRecibo.Text.Trim) & "','" & _
                                              TextoSQL(GridViewValores.GetRowCellValue(fila, "CHQ_CUIT")) & "','" & _
