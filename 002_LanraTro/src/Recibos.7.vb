@@ -153,7 +153,7 @@ Partial Public Class Recibos
                 ' Narrows the lookup to the selected entity and to rows whose REFERENCIA equals
                 ' their own CONTROL column. The filter runs on a DataView over the shared table,
                 ' so the table itself is never filtered. HiddenEditor disposes this view.
-                clone.RowFilter = "ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA=CONTROL"
+                clone.RowFilter = If(IsNumeric(GridLookUpEditENTIDADES.EditValue), "ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA=CONTROL", "1=0")
 
                 clone.Sort = "REFERENCIA ASC"
 
