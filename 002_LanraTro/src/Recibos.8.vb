@@ -67,7 +67,7 @@ Partial Public Class Recibos
                                         "'" & "RC-X-" & txtNroTalonario.Text & "-" & txtNroRecibo.Text & "'," &
                                         0 & ")"
                             If Not EJECUTAR_SQL(sSQL) Then
-                                Stop
+                                Throw New Exception("No se pudo grabar el anticipo.")
                             End If
 
                         Catch ex As Exception
@@ -169,6 +169,7 @@ Partial Public Class Recibos
             End If
 
             SQLConn.Open()
+            Try
             SqlCmd = New SqlClient.SqlCommand(S, SQLConn)
             SqlCmd.Parameters.AddWithValue("@p1", FORMATO_FECHA(txtFecha.Text))
             ' CInt drops the zero padding, so "00000123" is stored as 123. Text that is not
@@ -186,7 +187,11 @@ Partial Public Class Recibos
             End If
             Dim DBReader As SqlClient.SqlDataReader
             DBReader = SqlCmd.ExecuteReader()
-            SQLConn.Close()
+            DBReader.Close()
+            Finally
+                SqlCmd.Dispose()
+                SQLConn.Close()
+            End Try
 
             If mbAddNewFlag Then
 
@@ -248,9 +253,6 @@ Partial Public Class Recibos
         For i = 0 To GridViewSaldos.RowCount - 1
             ObservacionesRecibo = ObservacionesRecibo & GridViewSaldos.GetRowCellValue(i, "CONCEPTO") & Chr(13)
         Next
-        ' Single quotes are doubled after the text is built. The 4000-character check in the
-        ' caller therefore measures the doubled text.
-        ObservacionesRecibo = Replace(ObservacionesRecibo, "'", "''")
 
     End Sub
 
