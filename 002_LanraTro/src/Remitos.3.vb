@@ -400,7 +400,9 @@ Partial Public Class Remitos
                     Else
 
                         txtFechaComprobante.DateTime = tbl.Rows(0).Item("FECHA")
-                        GridLookUpEditEntidades.EditValue = tbl.Rows(0).Item("ID_ENTIDAD")
+                        ' The lookup's ID_ENTIDAD is text (as ValorNuevoSimple sets it), so the
+                        ' integer id of the header is passed as text.
+                        GridLookUpEditEntidades.EditValue = tbl.Rows(0).Item("ID_ENTIDAD").ToString()
                         txtLETRA.Text = tbl.Rows(0).Item("LETRA")
                         txtNroTalonario.DataBindings.Add("EditValue", tbl, "TALONARIO")
                         ' The binding has just filled Text from TALONARIO. The padded value then
