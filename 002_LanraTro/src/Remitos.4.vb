@@ -158,7 +158,7 @@ Partial Public Class Remitos
             If ValorNuevoSimple = "" Then Exit Sub
             CreateDataTableARTICULOS(True)
             If Not ValorNuevoSimple Is Nothing Then
-                GridViewITEMS.SetFocusedRowCellValue(GridViewITEMS.Columns(mRegistroSimple.frmNombreRegistro), ValorNuevoSimple)
+                GridViewITEMS.SetFocusedRowCellValue(GridViewITEMS.Columns("ID_ARTICULO"), ValorNuevoSimple)
             End If
             ValorNuevoSimple = ""
         End If
@@ -224,7 +224,7 @@ Partial Public Class Remitos
                         Case System.Windows.Forms.DialogResult.Yes : m_guardar = True
                         Case System.Windows.Forms.DialogResult.No : m_guardar = False
                         ' Cancel keeps the form open and skips the save below.
-                        Case System.Windows.Forms.DialogResult.Cancel : e.Cancel = True
+                        Case System.Windows.Forms.DialogResult.Cancel : e.Cancel = True : m_guardar = False
                     End Select
                 ElseIf (e.CloseReason <> CloseReason.UserClosing) Then
                     'si se esta cerrando la aplicacion.
