@@ -46,7 +46,7 @@ Partial Public Class Remitos
             e.Valid = False
             Return
         End If
-        If CDbl(e.Row("CANTIDAD")) < 1 Then
+        If CDbl(e.Row("CANTIDAD")) <= 0 Then
             e.ErrorText = "La cantidad ingresada debe ser mayor de cero."
             view.SetColumnError(view.Columns("CANTIDAD"), e.ErrorText)
             e.Valid = False
@@ -84,7 +84,7 @@ Partial Public Class Remitos
             Try
                 Q = "insert into [REM ITEMS] (ID_REM,ID_ARTICULO,CODIGO,DESCRIPCION,CANTIDAD) values (" & e.Row("ID_REM") & "," & e.Row("ID_ARTICULO") & ",'" & Replace(e.Row("CODIGO") & "", "'", "''") & "','" & Replace(e.Row("DESCRIPCION").ToString, "'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row("CANTIDAD").ToString) & " )"
                 If USR_SQL.EJECUTAR_SQL(Q) = False Then : Stop : End If
-                e.Row("ID_IC") = CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [REM ITEMS] ORDER BY ID_IC DESC", "ID_IC"))
+                e.Row("ID_IC") = CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [REM ITEMS] where ID_REM=" & e.Row("ID_REM") & " and ID_ARTICULO=" & e.Row("ID_ARTICULO") & " ORDER BY ID_IC DESC", "ID_IC"))
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
             End Try
@@ -178,6 +178,7 @@ Partial Public Class Remitos
             sqlInsert = sqlInsert & "[ID_DEPOSITO]" & "=" & "@ID_DEPOSITO"
             sqlInsert = sqlInsert & " where ID_REM=" & "@ID_REM"
 
+            Try
             con.Open()
             comm = New SqlClient.SqlCommand(sqlInsert, con)
             comm.Parameters.AddWithValue("@FECHA", SIS_FuncionesGenerales.FORMATO_FECHA(Me.txtFechaComprobante.Text))
@@ -199,6 +200,7 @@ Partial Public Class Remitos
             comm.Parameters.AddWithValue("@ID_REM", IdNexoItemLocal)
             Dim res1 As SqlClient.SqlDataReader
             res1 = comm.ExecuteReader()
+            res1.Close()
             Dim ID_ARTICULO As Integer
             Dim EXISTENCIA_REAL As Double
             Dim EXISTENCI As Double
@@ -222,7 +224,9 @@ Partial Public Class Remitos
                     USR_SQL.MOVIMIENTO_KARDEX(ID_ARTICULO, GridViewITEMS.GetRowCellValue(i, "CANTIDAD"), "RMC-X-" & txtNroTalonario.Text & "-" & Me.txtNroComprobante.Text, True, Replace(txtObservaciones.Text, "´", ""), False, 0, GridViewITEMS.GetRowCellValue(i, "ID_DEPOSITO"), Me.GridLookUpEditDEP_ORIG.Text, EXISTENCI, 1, False)
                 End If
             Next
-            con.Close()
+            Finally
+                con.Close()
+            End Try
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
