@@ -17,9 +17,14 @@ Partial Public Class Remitos
         ' para que guarde los datos que está editando en grid
         CaptionBotonera = e.Button.Caption     ' esta variable/propiedad se usa sólo para saber si se canceló o no
         ' Closes the active cell editor before any button is handled, so no cell is left in edit
-        ' mode when the form closes.
+        ' mode when the form closes. Cancelar and Salir drop the row being edited; the other
+        ' buttons save it first, and stop if it is not valid.
         GridViewITEMS.CloseEditor()
-        GridViewITEMS.CancelUpdateCurrentRow()
+        If e.Button.Caption = "Cancelar" OrElse e.Button.Caption = "Salir" Then
+            GridViewITEMS.CancelUpdateCurrentRow()
+        ElseIf Not GridViewITEMS.UpdateCurrentRow() Then
+            Exit Sub
+        End If
         Select Case e.Button.Caption
             Case "Generar y Cerrar"   ' para guardar el comprobante y cerrar
                 m_cambios = True
@@ -42,7 +47,8 @@ Partial Public Class Remitos
                     ' Voids the note in row 0 of tbl, so tbl must hold the loaded note. The form
                     ' stays open and the close flags are left unchanged.
                     If Not EJECUTAR_SQL("update [REM] set ANULADA_B=1 where ID_REM=" & tbl.Rows(0)("ID_REM")) Then
-                        Stop
+                        DevExpress.XtraEditors.XtraMessageBox.Show("No se pudo anular el remito.", "Anular remito", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+                        Exit Sub
                     End If
                     BOTONERA.Properties.Buttons(2).Visible = False
                     txtAnulada.Visible = True
