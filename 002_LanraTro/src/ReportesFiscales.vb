@@ -190,9 +190,10 @@ Public Class ReportesFiscales
 
 
     Private Sub EMITIR()
-        ' The Emitir button stays hidden after a validation message or a printer error as well, so
-        ' any retry on this form goes through F11.
+        ' The Emitir button is hidden while the report is emitted and shown again afterwards,
+        ' unless the form has been closed.
         BOTONERA.Properties.Buttons(0).Visible = False
+        Try
 
         Select Case RadioGroupREPORTES.SelectedIndex
             Case 0
@@ -285,6 +286,9 @@ Public Class ReportesFiscales
                     CERRAR()
                 End If
         End Select
+        Finally
+            If Not m_cancelar Then BOTONERA.Properties.Buttons(0).Visible = True
+        End Try
     End Sub
     Private Sub BOTONERA_ButtonClick(sender As System.Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles BOTONERA.ButtonClick
         ' The buttons are matched by caption text, so changing a caption in the designer without
