@@ -48,9 +48,8 @@ Module SIS_FuncionesBancos
             'Crear filtro de valores
             Comando = "INSERT INTO [CTACTE BANCOS] (FECHA_MOV,ID_BC,ID_TCB,NRO_CBU,CONCEPTO,INGRESO,EGRESO,ID_MONEDA,COTIZACION,OBSERVACIONES)"
             Comando = Comando + " values ("
-            ' The date goes in as quoted text from the local Date-to-String conversion, so the
-            ' server must accept that format.
-            Comando = Comando + "'" & FechaAsiento & "',"
+            ' The date goes in as a typed parameter, so it does not depend on the local culture.
+            Comando = Comando & "@FECHA_MOV,"
             Comando = Comando & IdBP & ","
             Comando = Comando & IdTipoCuentaBancariaBP & ","
             Comando = Comando & "@NRO_CBU,"
@@ -68,6 +67,7 @@ Module SIS_FuncionesBancos
             Comando = Comando & "@OBSERVACIONES"
             Comando = Comando + ")"
             InsertarADA.InsertCommand.CommandText = Comando
+            InsertarADA.InsertCommand.Parameters.AddWithValue("@FECHA_MOV", FechaAsiento)
             ' Nothing becomes an empty string so every named parameter always carries a value.
             InsertarADA.InsertCommand.Parameters.AddWithValue("@NRO_CBU", If(NroCbuBP, ""))
             InsertarADA.InsertCommand.Parameters.AddWithValue("@CONCEPTO", If(Concepto, ""))
@@ -85,6 +85,7 @@ Module SIS_FuncionesBancos
         Catch ex As Exception
             KRN_ManejoDeErrores.PROCESAR_ERROR("INGRESAR_MOVIMIENTO_BANCOS", Err.Number, Err.Description)
             Err.Clear()
+            If MiconBD IsNot Nothing Then MiconBD.Close()
             Return False
         End Try
     End Function
