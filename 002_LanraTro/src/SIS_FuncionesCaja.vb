@@ -27,14 +27,14 @@ Module SIS_FuncionesCaja
             ' This three-way table choice must stay in step with the INSERT below, so the previous
             ' balance and the new row belong to the same ledger.
             If EsCajaChica = True Then
-                ' Only rows with the id equal to 0 are read. Saldo is the SALDO of the last one,
+                ' All rows are read in id order. Saldo is the SALDO of the last one,
                 ' or 0 when there are none.
-                Comando = "Select * from [CAJA CHICA] WHERE ID_CAJACHICA=0 order by ID_CAJACHICA"
+                Comando = "Select * from [CAJA CHICA] order by ID_CAJACHICA"
             Else
                 If USR_VariablesGlobalesProyecto.EnNegro Then
-                    Comando = "Select * from [BOLSA] WHERE ID_CAJA=0 order by ID_CAJA"
+                    Comando = "Select * from [BOLSA] order by ID_CAJA"
                 Else
-                    Comando = "Select * from [CAJA] WHERE ID_CAJA=0 order by ID_CAJA"
+                    Comando = "Select * from [CAJA] order by ID_CAJA"
                 End If
 
             End If
@@ -72,9 +72,8 @@ Module SIS_FuncionesCaja
                 End If
             End If
             Comando = Comando + " values ("
-            ' The date is embedded as text from the local Date-to-String conversion, so the server
-            ' must read that format.
-            Comando = Comando + "'" & FechaAsiento & "',"
+            ' The date is passed as a typed parameter, so no text format is involved.
+            Comando = Comando + "@FECHA_MOV,"
             Comando = Comando & IdConceptoCaja & ","
             Comando = Comando & "@CONCEPTO,"
             Comando = Comando + SIS_FuncionesGenerales.FORMATO_IMPORTE(Cantidad) + ","
@@ -97,6 +96,7 @@ Module SIS_FuncionesCaja
             Comando = Comando & "@OBSERVACIONES"
             Comando = Comando + ")"
             InsertarADA.InsertCommand.CommandText = Comando
+            InsertarADA.InsertCommand.Parameters.AddWithValue("@FECHA_MOV", FechaAsiento)
             ' Nothing is replaced by an empty string so both parameters always have a value.
             InsertarADA.InsertCommand.Parameters.AddWithValue("@CONCEPTO", If(Concepto, ""))
             InsertarADA.InsertCommand.Parameters.AddWithValue("@OBSERVACIONES", If(Detalle, ""))
@@ -112,6 +112,7 @@ Module SIS_FuncionesCaja
 
         Catch ex As Exception
             KRN_ManejoDeErrores.PROCESAR_ERROR("INGRESAR_MOVIMIENTO_CAJA", Err.Number, Err.Description)
+            If MiconBD IsNot Nothing Then MiconBD.Close()
             Err.Clear()
             Return False
         End Try
@@ -250,7 +251,7 @@ Module SIS_FuncionesCaja
 
         Try
 
-            If Not EJECUTAR_SQL("update [VISTA CHEQUES] set CAJA_CHICA_B = 0 where CAJA_CHICA_B=1 and EST_CHEQUE='EN CARTERA'") Then Stop
+            If Not EJECUTAR_SQL("update [VISTA CHEQUES] set CAJA_CHICA_B = 0 where CAJA_CHICA_B=1 and EST_CHEQUE='EN CARTERA'") Then Return False
 
             Return True
 
@@ -269,10 +270,10 @@ Module SIS_FuncionesCaja
     ''' </summary>
     Public Function DEVOLVER_SALDO_ACTUAL_A_FECHA_CAJA(ByVal Fecha As String, Optional ByVal IdConcepto As String = "") As Double
 
+        Dim conn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
         Try
 
 
-            Dim conn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim command As New SqlClient.SqlCommand
             Dim dataReader As SqlClient.SqlDataReader
             Dim TotalIngreso As Double = 0
@@ -314,6 +315,7 @@ Module SIS_FuncionesCaja
 
         Catch ex As Exception
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_SALDO_ACTUAL_A_FECHA_CAJA", Err.Number, Err.Description)
+            conn.Close()
             Err.Clear()
             Return -987654321
         End Try
