@@ -24,6 +24,7 @@ Public Class SelectorSalida
 
 
             Case Keys.F7
+                If Not (Me.btnImpresora.Enabled AndAlso Me.btnImpresora.Visible) Then Exit Sub
                 mbCancelar = True
                 SalidaDatos = "PAPEL"
                 Me.Close()
