@@ -16,7 +16,7 @@ Module Sis_ControlNum
                 End If
             End With
             If EJECUTAR_SQL("insert into [CONTROL NUM] (ID_USUARIO,CLAVE,NRO) values (" & CInt(IdUsuarioActivo) & ",'" & Replace(Clave, "'", "''") & "','" & Replace(Nro, "'", "''") & "')") = False Then
-                Stop
+                Return False
             End If
             CONTROL_NUM = True
             ds = Nothing
@@ -35,7 +35,7 @@ Module Sis_ControlNum
     ''' </summary>
     Public Function LIBERAR_NUM(ByVal Clave As String, ByVal Nro As String) As Boolean
         Try
-            If EJECUTAR_SQL("delete from [CONTROL NUM] where CLAVE='" & Replace(Clave, "'", "''") & "' AND NRO='" & Replace(Nro, "'", "''") & "'") = False Then Stop
+            If EJECUTAR_SQL("delete from [CONTROL NUM] where CLAVE='" & Replace(Clave, "'", "''") & "' AND NRO='" & Replace(Nro, "'", "''") & "'") = False Then Return False
             LIBERAR_NUM = True
         Catch
             PROCESAR_ERROR("LIBERAR_NUM", Err.Number, Err.Description, True, False)
