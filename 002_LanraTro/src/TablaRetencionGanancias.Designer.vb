@@ -477,9 +477,9 @@ Partial Class TablaRetencionGanancias
         Me.RepositoryItemCalcEditPORC.AutoHeight = False
         Me.RepositoryItemCalcEditPORC.DisplayFormat.FormatString = "n2"
         Me.RepositoryItemCalcEditPORC.DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
-        Me.RepositoryItemCalcEditPORC.EditFormat.FormatString = "P"
+        Me.RepositoryItemCalcEditPORC.EditFormat.FormatString = "n2"
         Me.RepositoryItemCalcEditPORC.EditFormat.FormatType = DevExpress.Utils.FormatType.Numeric
-        Me.RepositoryItemCalcEditPORC.Mask.EditMask = "P"
+        Me.RepositoryItemCalcEditPORC.Mask.EditMask = "n2"
         Me.RepositoryItemCalcEditPORC.Name = "RepositoryItemCalcEditPORC"
         Me.RepositoryItemCalcEditPORC.Precision = 2
         '
