@@ -37,12 +37,15 @@ Module USR_Fotos
             OleConn.Close()
             oCommand.Dispose()
             OleConn = Nothing
+            Return True
 
         Catch ex As Exception
             ' Errors are passed to PROCESAR_ERROR and not rethrown, so the caller gets no
             ' exception.
             PROCESAR_ERROR("INGRESAR_FOTO_PROPIEDAD", Err.Number, Err.Description, True, False)
             Err.Clear()
+        Finally
+            If OleConn IsNot Nothing Then OleConn.Dispose()
         End Try
     End Function
 
@@ -73,10 +76,13 @@ Module USR_Fotos
             OleConn.Close()
             oCommand.Dispose()
             OleConn = Nothing
+            Return True
 
         Catch ex As Exception
             PROCESAR_ERROR("INGRESAR_FOTO_PROPIEDAD_DUPLICADO", Err.Number, Err.Description, True, False)
             Err.Clear()
+        Finally
+            If OleConn IsNot Nothing Then OleConn.Dispose()
         End Try
     End Function
 
@@ -114,6 +120,7 @@ Module USR_Fotos
     Function COMPONER_FOTO(ByVal Archivo As String, ByVal NroFoto As Integer)
         Dim PathArchivoLocal As String = PathIMGFOTOS & NroPropiedad & "\" & NroPropiedad & "-" & MASCARA_CEROS(NroFoto.ToString, 2) & ".jpg"
         Dim img As Image = Image.FromFile(Archivo)
+        Try
 
         img = TestRotate(img, Archivo)
 
@@ -132,8 +139,10 @@ Module USR_Fotos
         imgresult.Save(PathArchivoLocal, ImageFormat.Jpeg)
         ' Image.FromFile keeps the source file open until Dispose, so it is released only after
         ' the JPEG is saved.
-        img.Dispose()
         imgresult.Dispose()
+        Finally
+            img.Dispose()
+        End Try
     End Function
 
     Function ResizeImage(ByVal image As Image, ByVal size As Size, Optional ByVal preserveAspectRatio As Boolean = True) As Image
