@@ -13,6 +13,7 @@ Partial Module USR_SQL
     ''' Retorno:     True o False
     ''' -----------------------------------------------------------------------------------------------
     Public Function SINCRONIZAR_IMPRESORAS(ByVal IdSucursal As String) As Boolean
+        Dim cnn As SqlConnection = Nothing
 
         Try
 
@@ -23,7 +24,7 @@ Partial Module USR_SQL
             ' can be joined into SQL text; a non-integer value throws and the function returns
             ' False. For example, " 007" becomes "7".
             Dim Sucursal As String = Long.Parse(IdSucursal, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
-            Dim cnn As SqlConnection = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            cnn = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim cm As SqlCommand = New SqlCommand
             Dim dr As SqlDataReader
             cnn.Open()
@@ -65,6 +66,7 @@ Salida:
             SINCRONIZAR_IMPRESORAS = True
 
         Catch
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("SINCRONIZAR_IMPRESORAS", Err.Number, Err.Description, True, False)
             Err.Clear()
             SINCRONIZAR_IMPRESORAS = False
@@ -324,7 +326,8 @@ SALIDA_OT:
             ' Date and time are joined into the text, and the other values are passed as
             ' parameters. Hour, minute and second are not zero-padded, so 9:05:07 is stored as
             ' "9:5:7".
-            SQL += "'" & Hour(MiTool.DEVOLVER_FECHA_SERVER(True)) & ":" & Minute(MiTool.DEVOLVER_FECHA_SERVER(True)) & ":" & Second(MiTool.DEVOLVER_FECHA_SERVER(True)) & "',"
+            Dim HoraServer As Date = MiTool.DEVOLVER_FECHA_SERVER(True)
+            SQL += "'" & Hour(HoraServer) & ":" & Minute(HoraServer) & ":" & Second(HoraServer) & "',"
             SQL += "@CLAVE,"
             SQL += "@TABLA,"
             SQL += "@USUARIO,"
@@ -351,8 +354,10 @@ SALIDA_OT:
             adapter.Dispose()
             cnn = Nothing
             MiTool = Nothing
+            INGRESAR_REGISTRO_ELIMINACION = True
 
         Catch
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("INGRESAR_REGISTRO_ELIMINACION", Err.Number, Err.Description, True, False)
             Err.Clear()
             MiTool = Nothing
@@ -397,6 +402,8 @@ SALIDA_OT:
                     ' The first failed delete returns False at once. Rows already deleted stay
                     ' deleted, and no count is shown.
                     If EJECUTAR_SQL("delete from [ARTICULOS] where ID_ARTICULO=" & CInt(DR("ID_ARTICULO"))) = False Then
+                        cnn.Close()
+                        My.Forms.PantallaPrincipal.Cursor = Cursors.Default
                         DEPURAR_ARTICULOS = False
                         Exit Function
                     Else
@@ -438,10 +445,11 @@ Salida2:
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub SETEO_FOTOS_IMPEESA()
+        Dim cnn As SqlClient.SqlConnection = Nothing
         Try
             Dim COMANDO As SqlCommand
             Dim DR As SqlDataReader
-            Dim cnn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             COMANDO = New SqlClient.SqlCommand
             Dim CONTADOR As Integer = 0
 
@@ -477,6 +485,7 @@ SALIDA:
 
         Catch
             My.Forms.PantallaPrincipal.Cursor = Cursors.Default
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("SETEO_FOTOS_IMPEESA", Err.Number, Err.Description, True, False)
             Err.Clear()
         End Try
