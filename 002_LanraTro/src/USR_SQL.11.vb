@@ -8,6 +8,7 @@ Partial Module USR_SQL
     ''' PROCESAR_ERROR.
     ''' </summary>
     Public Function GENERAR_RPT_FLUJO_IE_2(ByVal Desde As String, ByVal Hasta As String, ByVal IdEntidad As String) As Boolean
+        Dim Cnx As SqlConnection = Nothing
         Try
             ' Every run starts from an empty table. The name checks in the last partner pass and
             ' the final classification pass read every row in it, so they assume it holds only
@@ -17,7 +18,6 @@ Partial Module USR_SQL
             End If
             Threading.Thread.Sleep(500)
             Dim Cmd As SqlCommand
-            Dim Cnx As SqlConnection
             Dim Rst As SqlDataReader
             Dim intProveedorB As Integer
             Dim dblSigno As Integer
@@ -253,6 +253,13 @@ Partial Module USR_SQL
                 If CANTIDAD_REGISTROS("Select ENTIDAD,REFERENCIA from [RPT_FLUJO_IE] where REFERENCIA='" & "> Saldo Actual" & "' and ENTIDAD='" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "'") < 1 Then
                     ' Partners with no rows at all in the range get no balance rows.
                     If CANTIDAD_REGISTROS("Select ENTIDAD from [RPT_FLUJO_IE] where ENTIDAD='" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "'") > 0 Then
+                        If CANTIDAD_REGISTROS("Select ENTIDAD from [RPT_FLUJO_IE] where PROVEEDOR_B=1 and ENTIDAD='" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "'") > 0 Then
+                            intProveedorB = 1
+                            EsProveedor = True
+                        Else
+                            intProveedorB = 0
+                            EsProveedor = False
+                        End If
                         dblSaldoActual = DEVOLVER_SALDO_A_FECHA(Rst.Item("ID_ENTIDAD"), FORMATO_FECHA(DateAdd(DateInterval.Day, -1, CDate(Desde))))
                         If intProveedorB = 1 Then
                             dblSaldoActual = dblSaldoActual * -1
@@ -385,6 +392,7 @@ Partial Module USR_SQL
             ' sees False.
             PROCESAR_ERROR("GENERAR_RPT_FLUJO_IE_2", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If Cnx IsNot Nothing Then Cnx.Close()
             Return False
         End Try
     End Function
