@@ -19,6 +19,7 @@ Partial Module USR_SQL
     ''' returns False.
     ''' </summary>
     Public Function GENERAR_RPT_FLUJO_IE(ByVal Desde As String, ByVal Hasta As String, ByVal IdEntidad As String) As Boolean
+        Dim vConn As SqlConnection = Nothing
         Try
 
             ' Report rows are keyed by ID_USUARIO, resolved from the active alias, so each user
@@ -33,7 +34,7 @@ Partial Module USR_SQL
             Threading.Thread.Sleep(500)
 
             Dim fHelp As New FuncionesGenerales
-            Dim vConn As New SqlConnection(CadenaConexionSQLWindows)
+            vConn = New SqlConnection(CadenaConexionSQLWindows)
             Dim vCmd As New System.Data.SqlClient.SqlCommand
             Dim xFecha_Desde As String = "xxx"
             Dim xFecha_Hasta As String = FORMATO_FECHA(fHelp.DEVOLVER_FECHA_SERVER(False))
@@ -134,6 +135,7 @@ Partial Module USR_SQL
             Return True
 
         Catch ex As Exception
+            If vConn IsNot Nothing Then vConn.Close()
             PROCESAR_ERROR("GENERAR_RPT_FLUJO_IE", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
@@ -261,8 +263,9 @@ Partial Module USR_SQL
     ''' OT item is flagged RECIBIDO_B.
     ''' </summary>
     Public Function DESCONTAR_MET(ByVal IdArticulo As String, ByVal Cantidad As Integer, ByVal IdOT As String, ByVal Referencia As String) As Boolean
+        Dim vConn As SqlConnection = Nothing
         Try
-            Dim vConn As New SqlConnection(CadenaConexionSQLWindows)
+            vConn = New SqlConnection(CadenaConexionSQLWindows)
             Dim vCmd As New System.Data.SqlClient.SqlCommand
             Dim SQlreader As SqlDataReader
             Dim xDiff As Integer
@@ -273,7 +276,7 @@ Partial Module USR_SQL
             vCmd.Parameters.AddWithValue("@Referencia", If(Referencia, ""))
             vCmd.Parameters.AddWithValue("@IdArticulo", If(IdArticulo, ""))
             SQlreader = vCmd.ExecuteReader()
-            Do While SQlreader.Read Or Cantidad < 0
+            Do While SQlreader.Read
 
                 If Not EJECUTAR_SQL_PARAMETROS("update [MET] set CANT_RECIBIDA=" & CInt(SQlreader("CANT_RECIBIDA")) + Cantidad & " where ID_MET=@p0", SQlreader("ID_MET")) Then
                     System.Diagnostics.Debugger.Break()
@@ -312,6 +315,7 @@ Partial Module USR_SQL
 
             Return True
         Catch ex As Exception
+            If vConn IsNot Nothing Then vConn.Close()
             PROCESAR_ERROR("DESCONTAR_MET", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
