@@ -35,7 +35,7 @@ Partial Module USR_SQL
 
             System.Threading.Thread.Sleep(100)
 
-            Dim SQLConn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            Using SQLConn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim SQLCmd As New SqlCommand
 
             SQLConn.Open()
@@ -203,7 +203,7 @@ Partial Module USR_SQL
 
                 If EJECUTAR_SQL(Registros) = False Then
 
-                    Stop
+                    Return False
 
                 End If
 
@@ -212,6 +212,7 @@ Partial Module USR_SQL
             End While
 
             SQLConn.Close()
+            End Using
 
             ' The report opens only after every row is inserted and the reader's connection is
             ' closed.
@@ -271,7 +272,7 @@ Partial Module USR_SQL
 
             System.Threading.Thread.Sleep(100)
 
-            Dim SQLConn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            Using SQLConn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim SQLCmd As New SqlCommand
 
             SQLConn.Open()
@@ -428,7 +429,7 @@ Partial Module USR_SQL
 
                 If EJECUTAR_SQL(Registros) = False Then
 
-                    Stop
+                    Return False
 
                 End If
 
@@ -437,6 +438,7 @@ Partial Module USR_SQL
             End While
 
             SQLConn.Close()
+            End Using
 
             Stop
 
@@ -574,7 +576,7 @@ Partial Module USR_SQL
         Try
 
 
-            Dim SQLConn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            Using SQLConn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim SQLCmd As New SqlCommand
             Dim Costo As Double
             Dim Rec As Double = 0
@@ -602,6 +604,7 @@ Partial Module USR_SQL
             End While
 
             SQLConn.Close()
+            End Using
 
         Catch ex As Exception
 
