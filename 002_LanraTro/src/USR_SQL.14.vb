@@ -6,7 +6,7 @@ Partial Module USR_SQL
 
 
     Public Function RPT_INGRESOS_EGRESOS(ByVal Desde As String, ByVal Hasta As String) As Boolean
-        Dim SqlConex As SqlClient.SqlConnection
+        Dim SqlConex As SqlClient.SqlConnection = Nothing
         Dim SqlComm As SqlClient.SqlCommand
         Dim SqlDatos As SqlClient.SqlDataReader
         Dim Entidad As String
@@ -18,17 +18,17 @@ Partial Module USR_SQL
         Dim NumeroReferenciadScrit As Integer
         Dim NumeroReferencia As Integer
         Dim Recibo_Banco As String
+        Dim SqlConex2 As SqlClient.SqlConnection = Nothing
         Try
 
-            IdUsuarioActivo = 63
             ' Desde and Hasta are date-only strings. The added times make both ends of the range
             ' inclusive, covering the whole Hasta day.
             Desde = Desde + " 00:00:00"
             Hasta = Hasta + " 23:59:59"
 
             Total = 0
-            ' Starts at -1 so that it differs from NumeroReferencia, which starts at 0, and the
-            ' first "Cobro Recibo" row is expanded.
+            ' Starts at -1 so that it differs from every receipt number, and the first "Cobro
+            ' Recibo" row is expanded.
             NumeroReferenciadScrit = -1
 
             ' Clears this user's earlier report rows first, so a rerun does not duplicate them.
@@ -55,7 +55,7 @@ Partial Module USR_SQL
                 ' For example, INGRESO 100 and EGRESO 0 give a Total of 100.
                 Total = SqlDatos("INGRESO") + SqlDatos("EGRESO")
                 Fecha = FORMATO_FECHA(SqlDatos("FECHA"))
-                If Concepto.StartsWith("Cobro Recibo") And NumeroReferenciadScrit <> NumeroReferencia Then
+                If Concepto.StartsWith("Cobro Recibo") AndAlso NumeroReferenciadScrit <> CInt(Microsoft.VisualBasic.Mid(Microsoft.VisualBasic.Mid(Concepto, 14, 19), 11, 8)) Then
                     ' Mid is 1-based. "Cobro Recibo " is 13 characters, so the 19-character
                     ' reference starts at position 14.
                     Recibo_Banco = Microsoft.VisualBasic.Mid(Concepto, 14, 19)
@@ -74,14 +74,13 @@ Partial Module USR_SQL
                                             FORMATO_IMPORTE(Total) & "," & FORMATO_IMPORTE(0) & "," & FORMATO_IMPORTE(Total) & "," & _
                                             IdUsuarioActivo & ")") Then
                         Else
-                            Stop
+                            Throw New Exception("Error de insert en RPT_INGEGR")
                         End If
                     Catch ex As Exception
                         MsgBox("Error de insert transf " & Err.Description)
                         Throw New Exception("Error Insert transf: " & ex.ToString)
                     End Try
 
-                    Dim SqlConex2 As SqlClient.SqlConnection
                     Dim SqlComm2 As SqlClient.SqlCommand
                     Dim SqlDatos2 As SqlClient.SqlDataReader
                     Dim TR As String
@@ -111,7 +110,7 @@ Partial Module USR_SQL
                                                         FORMATO_IMPORTE(Total) & "," & FORMATO_IMPORTE(0) & "," & FORMATO_IMPORTE(Total) & "," & _
                                                         IdUsuarioActivo & ")") Then
                                     Else
-                                        Stop
+                                        Throw New Exception("Error de insert en RPT_INGEGR")
                                     End If
                                 Catch ex As Exception
                                     MsgBox("Error de insert transf " & Err.Description)
@@ -123,12 +122,12 @@ Partial Module USR_SQL
                 Else
                     Try
                         If EJECUTAR_SQL("insert into [RPT_INGEGR] (FECHA,ENTIDAD,CONCEPTO,CC,TP,INGRESO,EGRESO,TOTAL,ID_USUARIO) values ('" & FORMATO_FECHA(SqlDatos("FECHA")) & "','" & _
-                                            Replace(Entidad, "'", "''") & "','" & Replace(SqlDatos("CONCEPTO").ToString, "'", "''") & "','" & SqlDatos("CC") & "','" & _
+                                            Replace(If(Concepto.StartsWith("Cobro Recibo"), Entidad, ""), "'", "''") & "','" & Replace(SqlDatos("CONCEPTO").ToString, "'", "''") & "','" & SqlDatos("CC") & "','" & _
                                             Mid(SqlDatos("TP"), 1, 2) & "'," & _
                                             FORMATO_IMPORTE(SqlDatos("INGRESO")) & "," & FORMATO_IMPORTE(SqlDatos("EGRESO")) & "," & FORMATO_IMPORTE(SqlDatos("IMPORTE")) & "," & _
                                             IdUsuarioActivo & ")") Then
                         Else
-                            Stop
+                            Throw New Exception("Error de insert en RPT_INGEGR")
 
                         End If
 
@@ -143,6 +142,8 @@ Partial Module USR_SQL
 
             Return True
         Catch
+            If SqlConex2 IsNot Nothing Then SqlConex2.Close()
+            If SqlConex IsNot Nothing Then SqlConex.Close()
             PROCESAR_ERROR("RPT_INGRESOS_EGRESOS", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
