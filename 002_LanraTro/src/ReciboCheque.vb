@@ -134,10 +134,10 @@ Public Class ReciboCheque
             Dim cn As SqlClient.SqlConnection
             Dim cm As SqlClient.SqlCommand
             m_guardar = True
-            txtLibrador.Text.Trim()
-            txtLibrado.Text.Trim()
-            txtEndoso.Text.Trim()
-            txtEndoso2.Text.Trim()
+            txtLibrador.Text = txtLibrador.Text.Trim()
+            txtLibrado.Text = txtLibrado.Text.Trim()
+            txtEndoso.Text = txtEndoso.Text.Trim()
+            txtEndoso2.Text = txtEndoso2.Text.Trim()
             If GridLookUpEditBANCOS.Text = "" Or GridLookUpEditBANCOS.Text.StartsWith("[") Then
                 If XtraMessageBox.Show("Ingrese un banco válido.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                     GridLookUpEditBANCOS.Select()
