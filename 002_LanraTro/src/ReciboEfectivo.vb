@@ -279,11 +279,13 @@ Public Class ReciboEfectivo
                 cmmEFECTIVO.Parameters.AddWithValue("@ID_RV", IdRegistroActual)
             End If
 
+            Using cnnEFECTIVO
             cnnEFECTIVO.Open()
             cmmEFECTIVO.CommandText = sSQL
             cmmEFECTIVO.Connection = cnnEFECTIVO
             Dim rdr As SqlDataReader = cmmEFECTIVO.ExecuteReader
             cnnEFECTIVO.Close()
+            End Using
 
             Return True
         Catch ex As Exception
