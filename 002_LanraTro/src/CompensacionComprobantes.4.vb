@@ -280,7 +280,7 @@ Partial Public Class CompensacionComprobantes
                 ' Only the chosen entity's documents whose REFERENCIA equals CONTROL are offered.
                 ' Rows this form inserts carry the new reference in REFERENCIA and the offset
                 ' document in CONTROL, so they never show up here.
-                clone.RowFilter = "ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA=CONTROL"
+                clone.RowFilter = If(IsNumeric(GridLookUpEditENTIDADES.EditValue), "ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA=CONTROL", "1=0")
                 clone.Sort = "REFERENCIA ASC"
                 editor.Properties.DataSource = clone
             End If
