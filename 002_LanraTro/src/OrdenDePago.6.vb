@@ -194,7 +194,7 @@ Partial Public Class OrdenDePago
                 ' Payment entries written by AgregarComprobanteCtaCte against a document carry the
                 ' OP reference in REFERENCIA and the document's in CONTROL, so they drop out of
                 ' the list.
-                clone.RowFilter = "ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA=CONTROL"
+                clone.RowFilter = If(IsNumeric(GridLookUpEditENTIDADES.EditValue), "ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA=CONTROL", "1=0")
                 clone.Sort = "REFERENCIA ASC"
                 combo.Properties.DataSource = clone
             End If
