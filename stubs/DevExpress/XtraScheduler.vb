@@ -611,8 +611,13 @@ Namespace DevExpress.XtraScheduler
             Return Items.Count - 1
         End Function
 
+        ''' <summary>Removes an appointment (deletes its row when bound) unless AppointmentDeleting
+        ''' cancels it; raises AppointmentsDeleted.</summary>
         Public Sub Remove(apt As Appointment)
             If Not Items.Contains(apt) Then Return
+            Dim pe As New PersistentObjectCancelEventArgs(apt)
+            mOwner.RaiseAppointmentDeleting(pe)
+            If pe.Cancel Then Return
             Items.Remove(apt)
             If apt.Row IsNot Nothing AndAlso apt.Row.RowState <> DataRowState.Deleted AndAlso apt.Row.RowState <> DataRowState.Detached Then
                 Dim r = apt.Row
@@ -702,6 +707,7 @@ Namespace DevExpress.XtraScheduler
         Public Event AppointmentsInserted As PersistentObjectsEventHandler
         Public Event AppointmentsChanged As PersistentObjectsEventHandler
         Public Event AppointmentsDeleted As PersistentObjectsEventHandler
+        Public Event AppointmentDeleting As PersistentObjectCancelEventHandler
         Public Event FilterAppointment As PersistentObjectCancelEventHandler
         Public Event FilterResource As PersistentObjectCancelEventHandler
         Public Event AppointmentCollectionAutoReloading As CancelListChangedEventHandler
@@ -738,6 +744,10 @@ Namespace DevExpress.XtraScheduler
         Friend Sub RaiseDeleted(apt As Appointment)
             RaiseEvent AppointmentsDeleted(Me, New PersistentObjectsEventArgs(New Appointment() {apt}))
             OnChanged()
+        End Sub
+
+        Friend Sub RaiseAppointmentDeleting(e As PersistentObjectCancelEventArgs)
+            RaiseEvent AppointmentDeleting(Me, e)
         End Sub
 
         Friend Sub RaiseFilterAppointment(e As PersistentObjectCancelEventArgs)
