@@ -243,6 +243,7 @@ Partial Public Class PantallaPrincipal
                         & "&TITULO=RetencionesRecibidas" & "&SUBTITULO=" & lsSubtitulo
 
                         .ShowDialog()
+                        .Dispose()
                     End With
 
                 End If
@@ -321,6 +322,7 @@ Partial Public Class PantallaPrincipal
                         & "&TOTAL_SALDO=" & mdSaldoActual.ToString("C2")
 
                         .ShowDialog()
+                        .Dispose()
                     End With
 
                 End If
