@@ -280,6 +280,7 @@ Partial Public Class PantallaPrincipal
                               "(Fecha de pago desde el " & DesdeSel & " al " & HastaSel & ")"
 
             .ShowDialog()
+            .Dispose()
         End With
 
         Cursor = Cursors.Default
