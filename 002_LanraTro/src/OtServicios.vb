@@ -593,10 +593,22 @@ Public Class OtServicios
                 Sql = Sql + FORMATO_IMPORTE(e.Row.Item("CANT_UNI").ToString) & ","
                 Sql = Sql + FORMATO_IMPORTE(e.Row.Item("VALOR_UNI").ToString) & ","
                 Sql = Sql + FORMATO_IMPORTE(CStr(CDbl(e.Row.Item("IMPORTE").ToString))) & ")"
-                If EJECUTAR_SQL(Sql) = False Then Stop
-                ' After the insert, the highest ID_OS in the whole table is written back into the
-                ' grid row. Later updates and Delete-key removals use this ID_OS as their key.
-                e.Row.Item("ID_OS") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_OS from [OT SERVICIOS] ORDER BY ID_OS DESC", "ID_OS"))
+                If EJECUTAR_SQL(Sql) = False Then
+                    e.ErrorText = "No se pudo grabar el servicio."
+                    view.SetColumnError(view.Columns("ID_ARTICULO"), "No se pudo grabar el servicio.")
+                    e.Valid = False
+                    Exit Sub
+                End If
+                ' After the insert, the ID_OS of the row stored for this order, worker and service
+                ' is written back into the grid row. Later updates and Delete-key removals use this
+                ' ID_OS as their key.
+                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID_OS from [OT SERVICIOS] where ID_OT=@ID_OT and ID_OPERARIO=@ID_OPERARIO and ID_ARTICULO=@ID_ARTICULO ORDER BY ID_OS DESC", cn)
+                    cmd.Parameters.AddWithValue("@ID_OT", IdOTablaServicios)
+                    cmd.Parameters.AddWithValue("@ID_OPERARIO", e.Row.Item("ID_OPERARIO"))
+                    cmd.Parameters.AddWithValue("@ID_ARTICULO", e.Row.Item("ID_ARTICULO"))
+                    cn.Open()
+                    e.Row.Item("ID_OS") = CInt(cmd.ExecuteScalar())
+                End Using
             Catch ex As System.Exception
                 Throw New System.Exception("system row: " & ex.ToString)
             End Try
