@@ -629,7 +629,11 @@ Public Class OtServicios
             Sql = Sql + " WHERE ID_OS=" & e.Row.Item("ID_OS").ToString
             Sql = Sql + " and ID_OT=" & IdOTablaServicios
             Try
-                If EJECUTAR_SQL(Sql) = False Then Stop
+                If EJECUTAR_SQL(Sql) = False Then
+                    e.ErrorText = "No se pudo grabar el servicio."
+                    view.SetColumnError(view.Columns("ID_ARTICULO"), "No se pudo grabar el servicio.")
+                    e.Valid = False
+                End If
             Catch ex As System.Exception
                 Throw New System.Exception("Update error :" & ex.ToString)
             End Try
@@ -652,9 +656,9 @@ Public Class OtServicios
             If XtraMessageBox.Show("Desea borrar el servicio ( " & Me.GridViewITEMS.GetRowCellValue(Me.GridViewITEMS.FocusedRowHandle, "DESCRIPCION") & " ) ?",
                 "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Try
-                    ' The database row is deleted first. If that throws, the grid row stays in
+                    ' The database row is deleted first. If that fails, the grid row stays in
                     ' place.
-                    If EJECUTAR_SQL("delete from [OT SERVICIOS] where ID_OS=" & iClave) = False Then Stop
+                    If EJECUTAR_SQL("delete from [OT SERVICIOS] where ID_OS=" & iClave) = False Then Exit Sub
                     Me.GridViewITEMS.DeleteRow(Me.GridViewITEMS.FocusedRowHandle)
                 Catch ex As System.Exception
                     Throw New System.Exception("Delete error: " & ex.ToString)
