@@ -456,6 +456,35 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' Appointments: a panel whose refresh timer sees a change another workstation marked in
+    ''' [REFRESCOS] after the panel's last reload reloads, and leaves that shared mark as it was,
+    ''' so the other panels do not reload in turn (and so on without end).
+    ''' </summary>
+    <Fact>
+    Public Sub UnPanelDeTurnosQueRecargaNoVuelveAMarcarUnCambio()
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.msCalendarioUsuario = 0
+        SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='1' WHERE CODIGO='REF_TUR'")
+        SesionDePrueba.Consultar("UPDATE [REFRESCOS] SET ULTIMO=DATE_SUB(NOW(), INTERVAL 1 MINUTE) WHERE NOMBRE='TURNOS'")
+        Call New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini").WriteString("CLOCK", "ULTIMO", "01/01/2013 00:00:00")
+        Try
+            Dim Marca = CDate(SesionDePrueba.Consultar("SELECT ULTIMO FROM [REFRESCOS] WHERE NOMBRE='TURNOS'").Rows(0)(0))
+            Using r As New RespuestasDeMensajes()
+                Dim f = LanraTro.My.MyProject.Forms.PanelTurnos
+                f.Show()
+                f.Refrescar.Visible = True
+                GetType(PanelTurnos).GetMethod("TimerREFRESH_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f.TimerREFRESH, EventArgs.Empty})
+                Assert.Empty(r.Textos)
+                f.Dispose()
+            End Using
+            Assert.Equal(Marca, CDate(SesionDePrueba.Consultar("SELECT ULTIMO FROM [REFRESCOS] WHERE NOMBRE='TURNOS'").Rows(0)(0)))
+        Finally
+            SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='60' WHERE CODIGO='REF_TUR'")
+            SesionDePrueba.Consultar("UPDATE [REFRESCOS] SET ULTIMO=NOW() WHERE NOMBRE='TURNOS'")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A budget's appointment with the subject the panel gives it ("plate - Paño/s: n", four
     ''' words): "Enviar Turno" opens the reminder email, which names the plate.
     ''' </summary>
