@@ -154,6 +154,7 @@ Partial Public Class Presupuestos
             ActualizarImportes = False
             ' Item rows stored under ID_PRE 0 are deleted every time a new quote is opened.
             EJECUTAR_SQL("Delete from [PRE ITEMS] WHERE ID_PRE=0")
+            tblItems.Rows.Clear()
             Me.Text = Me.Text & " - NUEVO"
             ' The next number is padded to 8 digits and moved up one at a time until CONTROL_NUM
             ' accepts it. For example, 125 gives "00000125", and if that is refused it tries
