@@ -75,7 +75,7 @@ Partial Public Class Presupuestos
                 End If
                 ' A new quotation closed without changes is discarded: its PRE row, its PRE ITEMS
                 ' rows and its attachments folder.
-                If mbAddNewFlag Then
+                If mbAddNewFlag AndAlso Not e.Cancel Then
                     If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE] where [ID_PRE]=" & IdNexoItemLocal) Then Exit Sub
                     If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [PRE ITEMS] where [ID_PRE]=" & IdNexoItemLocal) Then Exit Sub
                     ' For example, talonario 0001 and comprobante 00000012 give
