@@ -79,10 +79,10 @@ Public Class ProformaFotos
 
     ''' <summary>
     ''' Loads the file into P and tags the image with its path. Any failure to open or decode is
-    ''' swallowed, so P keeps its previous image.
+    ''' swallowed, and P is left without an image. The previous image is disposed.
     ''' </summary>
     Public Sub AsignarImagenPictureBox(ByVal P As DevExpress.XtraEditors.PictureEdit, ByVal PathArchivo As String)
-
+        Dim anterior As Image = P.Image
         Try
 
             Using fs As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, IO.FileAccess.Read)
@@ -93,9 +93,9 @@ Public Class ProformaFotos
             P.Image.Tag = PathArchivo
 
         Catch
-
+            P.Image = Nothing
         End Try
-
+        If anterior IsNot Nothing Then anterior.Dispose()
     End Sub
 
 #End Region
