@@ -107,9 +107,10 @@ Public Class PresupuestosFotos
         AsignarImagenPictureBox(Me.Foto, txtPathFoto.Text)
     End Sub
     ''' <summary>
-    ''' Errors opening or decoding the file are swallowed and the previous picture stays.
+    ''' Errors opening or decoding the file are swallowed and leave no picture. The previous one is disposed.
     ''' </summary>
     Public Sub AsignarImagenPictureBox(ByVal P As DevExpress.XtraEditors.PictureEdit, ByVal PathArchivo As String)
+        Dim anterior As Image = P.Image
         Try
             Using s As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, IO.FileAccess.Read)
                 Using Original As Image = Image.FromStream(s)
@@ -119,8 +120,9 @@ Public Class PresupuestosFotos
             P.Image.Tag = PathArchivo
 
         Catch
-            Exit Sub
+            P.Image = Nothing
         End Try
+        If anterior IsNot Nothing Then anterior.Dispose()
 
     End Sub
 End Class
