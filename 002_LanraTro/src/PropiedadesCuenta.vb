@@ -163,7 +163,7 @@ Public Class PropiedadesCuenta
                     If mbAddNewFlag = False Then
                         ' This assumes the edit query returned a row. With none, Rows(0) throws
                         ' and the inner catch reports it.
-                        GridLookUpEditCUENTAS.EditValue = USR_SQL.DEVOLUCION_PRIMARIA("PLAN CUENTAS", "PLAN_NRO", "ID_PLAN", tbl.Rows(0).Item("PLAN_SUMA"), True)
+                        GridLookUpEditCUENTAS.EditValue = tbl.Rows(0).Item("PLAN_SUMA").ToString
                         ' The check boxes are not data-bound. They are set by hand here and
                         ' written back as 1/0 on save. A DBNull flag throws on the comparison.
                         If tbl.Rows(0).Item("RECIBE_B") = 0 Then chkRecibeMov.CheckState = CheckState.Unchecked Else chkRecibeMov.CheckState = CheckState.Checked
@@ -308,7 +308,10 @@ Public Class PropiedadesCuenta
             If m_guardar Then
                 ' A failed validation or save cancels the close, so the user stays on the form to
                 ' correct the data.
-                If ACTUALIZAR_REGISTRO() = False Then e.Cancel = True
+                If ACTUALIZAR_REGISTRO() = False Then
+                    e.Cancel = True
+                    m_confirmar = True
+                End If
             End If
         End If
     End Sub
@@ -498,9 +501,12 @@ Public Class PropiedadesCuenta
             sqlcomando.Parameters.AddWithValue("@moneda", GridLookUpEditMONEDAS.EditValue)
             If Not mbAddNewFlag Then sqlcomando.Parameters.AddWithValue("@id", If(USR_VariablesGlobalesProyecto.IdRegistroActual, ""))
             ' The statement runs through ExecuteReader. Closing the connection next also ends the
-            ' reader.
-            Dim DR As SqlClient.SqlDataReader = sqlcomando.ExecuteReader()
-            Conexion.Close()
+            ' reader, whether or not the statement fails.
+            Try
+                Dim DR As SqlClient.SqlDataReader = sqlcomando.ExecuteReader()
+            Finally
+                Conexion.Close()
+            End Try
             ' Only an insert publishes the new code through the global.
             If mbAddNewFlag Then USR_VariablesGlobalesProyecto.ValorNuevoSimple = txtCodigo.Text
             Return True
