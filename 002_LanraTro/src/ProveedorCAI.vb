@@ -235,13 +235,15 @@ Public Class ProveedorCAI
             Exit Sub
         End If
         'Si existe igual numero de cai para el mismo comprobante, tipo y letra..... => Alerta
-        Dim sql As String = "Select REFERENCIA,CAI from [ENTIDADES-CAI] where REFERENCIA='" & Replace(RefCompras, "'", "''") & "' and CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & "'"
+        Dim excluirFila As String = ""
+        If Not view.IsNewItemRow(e.RowHandle) Then excluirFila = " and ID_PC<>" & CInt(e.Row("ID_PC"))
+        Dim sql As String = "Select REFERENCIA,CAI from [ENTIDADES-CAI] where REFERENCIA='" & Replace(RefCompras, "'", "''") & "' and CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & "'" & excluirFila
         If CANTIDAD_REGISTROS(sql) > 0 Then
             If DevExpress.XtraEditors.XtraMessageBox.Show("El Número de C.A.I. se encuentra Repetido. Desea ingresarlo de todas maneras ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
                 'Si existe igual talonario para el mismo comprobante, tipo y letra y talonario..... hasta 8 digitos => Error
                 sql = "Select CAI,TIPO,TALONARIO,DESDE,HASTA from [ENTIDADES-CAI] where CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & _
-                    "' and TIPO='" & e.Row("TIPO").ToString & "' and TALONARIO='" & Replace(e.Row("TALONARIO").ToString, "'", "''") & "' and DESDE >=" & CInt(e.Row("DESDE").ToString) & " and HASTA <=" & CInt(e.Row("HASTA").ToString)
+                    "' and TIPO='" & e.Row("TIPO").ToString & "' and TALONARIO='" & Replace(e.Row("TALONARIO").ToString, "'", "''") & "' and DESDE >=" & CInt(e.Row("DESDE").ToString) & " and HASTA <=" & CInt(e.Row("HASTA").ToString) & excluirFila
                 ' This matches an existing row with the same CAI, TIPO and TALONARIO that lies
                 ' inside the new range. For example, a new range of 1 to 500 matches a stored
                 ' range of 100 to 200.
@@ -254,13 +256,18 @@ Public Class ProveedorCAI
 
                 'Si existe igual talonario para el mismo comprobante, tipo y letra y talonario..... hasta 8 digitos => Error
                 sql = "Select CAI,TIPO,TALONARIO,DESDE,HASTA from [ENTIDADES-CAI] where CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & _
-                    "' and TIPO='" & e.Row("TIPO").ToString & "' and TALONARIO='" & Replace(e.Row("TALONARIO").ToString, "'", "''") & "' and HASTA <=" & CInt(e.Row("HASTA").ToString) & " and DESDE >=" & CInt(e.Row("DESDE").ToString)
+                    "' and TIPO='" & e.Row("TIPO").ToString & "' and TALONARIO='" & Replace(e.Row("TALONARIO").ToString, "'", "''") & "' and DESDE <=" & CInt(e.Row("HASTA").ToString) & " and HASTA >=" & CInt(e.Row("DESDE").ToString) & excluirFila
                 If CANTIDAD_REGISTROS(sql) > 0 Then
                     e.ErrorText = "El Número de Comprobante Desde ingresado no es Válido."
                     e.Valid = False
                     view.SetColumnError(view.Columns("DESDE"), e.ErrorText)
                     Exit Sub
                 End If
+            Else
+                e.ErrorText = "El Número de C.A.I. se encuentra Repetido."
+                e.Valid = False
+                view.SetColumnError(view.Columns("CAI"), e.ErrorText)
+                Exit Sub
             End If
             'Si existe igual talonario para el mismo comprobante, tipo y letra .....hasta 4 digitos
             sql = "Select CAI,TIPO,TALONARIO,LETRA,DESDE,HASTA from [ENTIDADES-CAI] where CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & _
@@ -276,11 +283,12 @@ Public Class ProveedorCAI
             'New Record. Crear CAI.
             Try
                 If EJECUTAR_SQL("insert into [ENTIDADES-CAI] (CAI,DESDE,HASTA,TIPO,LETRA,TALONARIO,VENCIMIENTO,REFERENCIA) values ('" & Replace(e.Row("CAI").ToString, "'", "''") & "'," & CInt(e.Row("DESDE").ToString) & "," & CInt(e.Row("HASTA").ToString) & ",'" & e.Row("TIPO").ToString & "','" & e.Row("LETRA").ToString & "'," & CInt(e.Row("TALONARIO").ToString) & ",'" & FORMATO_FECHA(e.Row("VENCIMIENTO").ToString) & "','" & Replace(RefCompras, "'", "''") & "')") = False Then
-                    Stop
-
+                    e.ErrorText = "No se pudo guardar el C.A.I."
+                    e.Valid = False
+                    Exit Sub
                 End If
                 'Actualizar ID
-                e.Row("ID_PC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_PC from [ENTIDADES-CAI] ORDER BY ID_PC DESC", "ID_PC"))
+                e.Row("ID_PC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_PC from [ENTIDADES-CAI] where REFERENCIA='" & Replace(RefCompras, "'", "''") & "' and CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & "' ORDER BY ID_PC DESC", "ID_PC"))
 
             Catch exs As Exception
                 Throw New Exception("Insert error: " & exs.ToString)
@@ -297,8 +305,9 @@ Public Class ProveedorCAI
                 strSQL = "update [ENTIDADES-CAI] set CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & "',DESDE=" & CInt(e.Row("DESDE").ToString) & ",HASTA=" & CInt(e.Row("HASTA").ToString) & ",TIPO='" & e.Row("TIPO").ToString & "',LETRA='" & e.Row("LETRA").ToString & "',TALONARIO=" & CInt(e.Row("TALONARIO").ToString) & ",VENCIMIENTO='" & FORMATO_FECHA(e.Row("VENCIMIENTO").ToString) & "' WHERE ID_PC=" & e.Row("ID_PC").ToString
 
                 If EJECUTAR_SQL(strSQL) = False Then
-                    Stop
-
+                    e.ErrorText = "No se pudo guardar el C.A.I."
+                    e.Valid = False
+                    Exit Sub
                 End If
 
             Catch exs As Exception
