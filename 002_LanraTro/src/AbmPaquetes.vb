@@ -187,7 +187,7 @@ Public Class AbmPaquetes
 
                 ' A new package already has a [PAQ] row from GENERAR_ID_ACTUAL and may have item
                 ' rows saved by ValidateRow. Leaving without saving removes both.
-                If mbAddNewFlag Then
+                If mbAddNewFlag AndAlso Not e.Cancel Then
                     If ELIMINAR_REGISTRO_GENERAL("DELETE from [PAQ] where [ID_PAQ]=" & IdNexoItemLocal) = False Then
                         Stop
                     End If
@@ -268,6 +268,7 @@ Public Class AbmPaquetes
 
             ' Removes item rows left under the working id 0.
             EJECUTAR_SQL("Delete from [PAQ ITEMS] WHERE ID_PAQ=0")
+            tblItems.Rows.Clear()
             Dim CONTROL_CLAVE As String
 
             Me.Text = Me.Text & " - " & "NUEVO"
@@ -923,10 +924,10 @@ Public Class AbmPaquetes
                     e.Valid = False
                     Exit Sub
                 End If
-                ' Takes the highest ID_IC in the whole table as the id of the row just inserted.
+                ' Takes the newest ID_IC of this package and article as the id of the row just inserted.
                 ' It must be set before the grid commits the row, because the key column disallows
                 ' null.
-                e.Row.Item("ID_IC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [PAQ ITEMS] ORDER BY ID_IC DESC", "ID_IC"))
+                e.Row.Item("ID_IC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [PAQ ITEMS] where ID_PAQ=" & e.Row.Item("ID_PAQ") & " and ID_ARTICULO=" & e.Row.Item("ID_ARTICULO") & " ORDER BY ID_IC DESC", "ID_IC"))
 
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
