@@ -74,4 +74,29 @@ Public Class EntidadesTests
         Assert.Equal(1, Contacto.Rows.Count)
         Assert.Equal("agenda@example.com", Contacto.Rows(0)("EMAIL").ToString.ToLower)
     End Sub
+
+    ''' <summary>
+    ''' A supplier's stored C.A.I. (ProveedorCAI) with a new expiry date is saved at once: the row
+    ''' is not taken for a repeat of itself.
+    ''' </summary>
+    <Fact>
+    Public Sub UnCAIGuardadoDelProveedorSeModificaSinTomarseComoRepetido()
+        USR_VariablesGlobalesProyecto.RefCompras = "PO 00000099"
+        SesionDePrueba.Consultar("INSERT INTO [ENTIDADES-CAI] (CAI, DESDE, HASTA, TIPO, LETRA, TALONARIO, VENCIMIENTO, REFERENCIA) VALUES ('71234567890123', 1, 500, 'FC', 'A', 3, @p0, @p1)",
+                                 Today.AddMonths(6), USR_VariablesGlobalesProyecto.RefCompras)
+        Dim f As New ProveedorCAI()
+        Dim v = f.GridViewCAI
+        Using r As New RespuestasDeMensajes(DialogResult.Yes)
+            f.Show()
+            v.FocusedRowHandle = 0
+            v.FocusedColumn = v.Columns("VENCIMIENTO")
+            v.ShowEditor()
+            v.ActiveEditor.EditValue = Today.AddMonths(12)
+            Assert.True(v.CloseEditor())
+            Assert.True(v.UpdateCurrentRow())
+            Assert.Empty(r.Textos)
+        End Using
+        Assert.Equal(Today.AddMonths(12), CDate(SesionDePrueba.Consultar("SELECT VENCIMIENTO FROM [ENTIDADES-CAI] WHERE CAI='71234567890123'").Rows(0)(0)))
+        f.Dispose()
+    End Sub
 End Class
