@@ -224,14 +224,15 @@ Public Class SaldosCompensacion
             Return
         End If
 
-        ' The grid row handle is used as an index into tbl; this only holds while the view shows
-        ' rows in DataTable order, unsorted, unfiltered and ungrouped.
-        Dim referencia As String = tbl.Rows(GridView6.FocusedRowHandle).Item("REFERENCIA").ToString
+        ' The focused grid row is mapped to its DataRow, so sorting the view does not change
+        ' which row is checked.
+        Dim fila As DataRow = GridView6.GetDataRow(GridView6.FocusedRowHandle)
+        Dim referencia As String = fila.Item("REFERENCIA").ToString
         If (CompensacionComprobantes.txtTE.Text = "Cliente") Then '--COMPENSACIÓN PARA UN CLIENTE
             If (Not referencia.StartsWith("FCC") And Not referencia.StartsWith("ANC") And referencia.StartsWith("NDC") And Not referencia.StartsWith("ADC") And Not referencia.StartsWith("FCE") And Not referencia.StartsWith("NCE") And Not referencia.StartsWith("NDE") And Not referencia.StartsWith("ACC") And referencia.StartsWith("NCC")) Then
                 ControlTilde = True
                 e.Cancel = True
-            ElseIf (referencia.StartsWith("ANC") And Not (tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL").ToString.StartsWith("FCC") Or tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL").ToString.StartsWith("ACC") Or tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL").ToString.StartsWith("FCE") Or tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL").ToString.StartsWith("NDE") Or tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL").ToString.StartsWith("NDC"))) Then
+            ElseIf (referencia.StartsWith("ANC") And Not (fila.Item("CONTROL").ToString.StartsWith("FCC") Or fila.Item("CONTROL").ToString.StartsWith("ACC") Or fila.Item("CONTROL").ToString.StartsWith("FCE") Or fila.Item("CONTROL").ToString.StartsWith("NDE") Or fila.Item("CONTROL").ToString.StartsWith("NDC"))) Then
                 ControlTilde = False
                 ' e.NewValue is the value about to be set on the focused row; it is copied to
                 ' every row whose CONTROL equals this row's REFERENCIA, so linked items are ticked
@@ -253,7 +254,7 @@ Public Class SaldosCompensacion
             If (Not referencia.StartsWith("FCP") And Not referencia.StartsWith("ANP") And referencia.StartsWith("NDP") And referencia.StartsWith("ADP") And referencia.StartsWith("ACP") And referencia.StartsWith("NCP")) Then
                 ControlTilde = True
                 e.Cancel = True
-            ElseIf (referencia.StartsWith("ANP") And Not (tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL").ToString.StartsWith("FCP") Or tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL").ToString.StartsWith("ADP") Or tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL").ToString.StartsWith("NDP"))) Then
+            ElseIf (referencia.StartsWith("ANP") And Not (fila.Item("CONTROL").ToString.StartsWith("FCP") Or fila.Item("CONTROL").ToString.StartsWith("ADP") Or fila.Item("CONTROL").ToString.StartsWith("NDP"))) Then
                 ControlTilde = False
                 TILDADO_MASIVO(CBool(e.NewValue))
                 ControlTilde = True
@@ -274,11 +275,11 @@ Public Class SaldosCompensacion
     Private Sub TILDADO_MASIVO(ByVal valor As Boolean)
 
         'Tenemos que hacer match entre el campo CONTROL de la tabla CTACTE con el campo CONTROL de la misma tabla para hacer match
-        Dim referencia As String = tbl.Rows(GridView6.FocusedRowHandle).Item("REFERENCIA").ToString
+        Dim referencia As String = GridView6.GetDataRow(GridView6.FocusedRowHandle).Item("REFERENCIA").ToString
 
         For I As Integer = 0 To tbl.Rows.Count - 1
             If referencia = tbl.Rows(I).Item("CONTROL").ToString Then
-                GridView6.SetRowCellValue(I, "SELECCION_B", valor)
+                GridView6.SetRowCellValue(GridView6.GetRowHandle(I), "SELECCION_B", valor)
             End If
         Next
 
@@ -297,10 +298,9 @@ Public Class SaldosCompensacion
                 Dim referencia As String = grid.GetRowCellDisplayText(e.RowHandle, grid.Columns("REFERENCIA"))
                 If (referencia.StartsWith("FCC") Or referencia.StartsWith("NCC") Or referencia.StartsWith("NDC") Or referencia.StartsWith("FCE") Or referencia.StartsWith("NDE") Or referencia.StartsWith("NCE") Or referencia.StartsWith("ADC") Or referencia.StartsWith("ACC") Or referencia.StartsWith("ANC")) Then
                     If (referencia.StartsWith("ANC")) Then
-                        ' For REFERENCIA this handler reads the grid's display text, but for
-                        ' CONTROL it reads tbl at e.RowHandle, so it relies on the same rule that
-                        ' handle equals index.
-                        If Not (tbl.Rows(e.RowHandle).Item("CONTROL").ToString.StartsWith("FCC") Or tbl.Rows(e.RowHandle).Item("CONTROL").ToString.StartsWith("FCE") Or tbl.Rows(e.RowHandle).Item("CONTROL").ToString.StartsWith("NCE") Or tbl.Rows(e.RowHandle).Item("CONTROL").ToString.StartsWith("NCC")) Then
+                        ' CONTROL is read from the DataRow of e.RowHandle, so a sorted view
+                        ' paints each row by its own CONTROL.
+                        If Not (grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("FCC") Or grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("FCE") Or grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("NCE") Or grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("NCC")) Then
                             e.Appearance.BackColor = Color.Thistle
                             e.Appearance.ForeColor = Color.Black
                         Else
@@ -321,7 +321,7 @@ Public Class SaldosCompensacion
                 Dim referencia As String = grid.GetRowCellDisplayText(e.RowHandle, grid.Columns("REFERENCIA"))
                 If (referencia.StartsWith("FCP") Or referencia.StartsWith("NCP") Or referencia.StartsWith("NDP") Or referencia.StartsWith("ADP") Or referencia.StartsWith("ACP") Or referencia.StartsWith("ANP")) Then
                     If (referencia.StartsWith("ANP")) Then
-                        If Not (tbl.Rows(e.RowHandle).Item("CONTROL").ToString.StartsWith("FCP") Or tbl.Rows(e.RowHandle).Item("CONTROL").ToString.StartsWith("NCP")) Then
+                        If Not (grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("FCP") Or grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("NCP")) Then
                             e.Appearance.BackColor = Color.RoyalBlue
                             e.Appearance.ForeColor = Color.AntiqueWhite
                         Else
