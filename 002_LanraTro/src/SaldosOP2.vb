@@ -240,7 +240,8 @@ Public Class SaldosOP2
 
         If (GridView6.FocusedRowHandle) < 0 Then Exit Sub
 
-        Dim letras = (tbl.Rows(GridView6.FocusedRowHandle).Item("REFERENCIA")).ToString
+        Dim fila As DataRow = GridView6.GetDataRow(GridView6.FocusedRowHandle)
+        Dim letras = (fila.Item("REFERENCIA")).ToString
         If letras.StartsWith("FCP") = False And letras.StartsWith("ANP") = False And letras.StartsWith("NDP") And letras.StartsWith("ACP") And letras.StartsWith("ADP") And letras.StartsWith("NCP") Then
 
             ControlTilde = True
@@ -248,11 +249,11 @@ Public Class SaldosOP2
             Exit Sub
         End If
         'Antes de entrar a la opción anulación, controla ...
-        If (letras.StartsWith("ANP")) And ((tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL")).ToString.StartsWith("FCP") = False And (tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL")).ToString.StartsWith("ADP") = False And (tbl.Rows(GridView6.FocusedRowHandle).Item("CONTROL")).ToString.StartsWith("NDP") = False) Then
+        If (letras.StartsWith("ANP")) And ((fila.Item("CONTROL")).ToString.StartsWith("FCP") = False And (fila.Item("CONTROL")).ToString.StartsWith("ACP") = False And (fila.Item("CONTROL")).ToString.StartsWith("NCP") = False) Then
 
-            ' This ANP test checks CONTROL against FCP, ADP and NDP, a different list from the one
-            ' the totals use. ControlTilde is cleared so the cells set by TILDADO_MASIVO do not
-            ' re-enter these handlers.
+            ' This ANP test checks CONTROL against FCP, ACP and NCP, the same list the totals use.
+            ' ControlTilde is cleared so the cells set by TILDADO_MASIVO do not re-enter these
+            ' handlers.
             ControlTilde = False
             TILDADO_MASIVO(CBool(e.NewValue))
             ControlTilde = True
@@ -276,12 +277,12 @@ Public Class SaldosOP2
     End Sub
 
     ''' <summary>
-    ''' Ticks every row whose CONTROL equals the focused row's REFERENCIA exactly. The tbl row index
-    ''' is used as a grid row handle, which holds only while the grid shows rows in table order.
+    ''' Ticks every row whose CONTROL equals the focused row's REFERENCIA exactly. Each tbl row is
+    ''' set through its own grid row handle, whatever the grid's sort.
     ''' </summary>
     Private Sub TILDADO_MASIVO(ByVal valor As Boolean)
         ' PASO 1 BUSCO LA COLUMNA ctacte
-        Dim letras = (tbl.Rows(GridView6.FocusedRowHandle).Item("REFERENCIA")).ToString
+        Dim letras = (GridView6.GetDataRow(GridView6.FocusedRowHandle).Item("REFERENCIA")).ToString
         For contador = 0 To (tbl.Rows.Count - 1)
 
             Dim idC As String
@@ -289,7 +290,7 @@ Public Class SaldosOP2
             idC = tbl.Rows(contador).Item("CONTROL").ToString
 
             If letras = idC Then
-                GridView6.SetRowCellValue(contador, "SELECCION_B", valor)
+                GridView6.SetRowCellValue(GridView6.GetRowHandle(contador), "SELECCION_B", valor)
             End If
         Next
 
@@ -311,7 +312,7 @@ Public Class SaldosOP2
 
                 If categoryID.StartsWith("ANP") Then
 
-                    If (tbl.Rows(e.RowHandle).Item("CONTROL")).ToString.StartsWith("FCP") = False And (tbl.Rows(e.RowHandle).Item("CONTROL")).ToString.StartsWith("ACP") = False And (tbl.Rows(e.RowHandle).Item("CONTROL")).ToString.StartsWith("NCP") = False Then
+                    If (view.GetDataRow(e.RowHandle).Item("CONTROL")).ToString.StartsWith("FCP") = False And (view.GetDataRow(e.RowHandle).Item("CONTROL")).ToString.StartsWith("ACP") = False And (view.GetDataRow(e.RowHandle).Item("CONTROL")).ToString.StartsWith("NCP") = False Then
                         e.Appearance.BackColor = Color.RoyalBlue
                         e.Appearance.ForeColor = Color.AntiqueWhite
                     Else
