@@ -227,6 +227,8 @@ Public Class SaldosOP2
 
         Dim actualidad As DevExpress.XtraEditors.CheckEdit = CType(sender, DevExpress.XtraEditors.CheckEdit)
 
+        ' The tick is posted to tbl first, so the selected total includes it.
+        GridView6.PostEditor()
         ACTUALIZAR_TOTAL_SALDO_SELECCIONADO()
 
     End Sub
