@@ -214,6 +214,8 @@ Public Class SaldosCompensacion
         Dim checkEdit As CheckEdit = CType(sender, CheckEdit)
         If checkEdit.CheckState = CheckState.Checked Then
         End If
+        ' The tick is posted to tbl first, so the selected total includes it.
+        GridView6.PostEditor()
         ACTUALIZAR_TOTAL_SALDO_SELECCIONADO()
     End Sub
     Private Sub ControlChequeo(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs)
