@@ -215,26 +215,28 @@ Public Class SaldosRecibos2
         ' A negative handle is not a data row.
         If GridView6.FocusedRowHandle < 0 Then Exit Sub
         Dim check As DevExpress.XtraEditors.CheckEdit = CType(sender, DevExpress.XtraEditors.CheckEdit)
+        ' The tick is posted to tbl first, so the selected total includes it.
+        GridView6.PostEditor()
         ACTUALIZAR_TOTAL_SALDO_SELECCIONADO()
     End Sub
 
     ''' <summary>
-    ''' tbl.Rows is indexed by the grid row handle. This only holds while the grid shows rows in
-    ''' table order.
+    ''' The focused grid row is read through its own DataRow, so a sorted grid checks the right row.
     ''' </summary>
     Private Sub ControlChequeo(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs)
         If Not ControlTilde Then Exit Sub
         If GridView6.FocusedRowHandle < 0 Then Exit Sub
-        Dim REFERENCIA As String = tbl.Rows(GridView6.FocusedRowHandle)("REFERENCIA").ToString
+        Dim fila As DataRow = GridView6.GetDataRow(GridView6.FocusedRowHandle)
+        Dim REFERENCIA As String = fila("REFERENCIA").ToString
         If Not REFERENCIA.StartsWith("FCC") And Not REFERENCIA.StartsWith("ANC") And REFERENCIA.StartsWith("NDC") And Not REFERENCIA.StartsWith("FCE") And _
             Not REFERENCIA.StartsWith("NCE") And Not REFERENCIA.StartsWith("NDE") And REFERENCIA.StartsWith("ACC") _
             And REFERENCIA.StartsWith("ADC") And REFERENCIA.StartsWith("NCC") Then
             ControlTilde = True
             CType(e, System.ComponentModel.CancelEventArgs).Cancel = True
             Exit Sub
-        ElseIf REFERENCIA.StartsWith("ANC") And Not (tbl.Rows(GridView6.FocusedRowHandle)("CONTROL").ToString.StartsWith("FCC") Or _
-        tbl.Rows(GridView6.FocusedRowHandle)("CONTROL").ToString.StartsWith("ADC") Or tbl.Rows(GridView6.FocusedRowHandle)("CONTROL").ToString.StartsWith("FCE") Or _
-        tbl.Rows(GridView6.FocusedRowHandle)("CONTROL").ToString.StartsWith("NDE") Or tbl.Rows(GridView6.FocusedRowHandle)("CONTROL").ToString.StartsWith("NDC")) Then
+        ElseIf REFERENCIA.StartsWith("ANC") And Not (fila("CONTROL").ToString.StartsWith("FCC") Or _
+        fila("CONTROL").ToString.StartsWith("NCE") Or fila("CONTROL").ToString.StartsWith("FCE") Or _
+        fila("CONTROL").ToString.StartsWith("ACC") Or fila("CONTROL").ToString.StartsWith("NCC")) Then
             ControlTilde = False
             TILDADO_MASIVO(e.NewValue)
             ControlTilde = True
@@ -256,11 +258,11 @@ Public Class SaldosRecibos2
     ''' prefix.
     ''' </summary>
     Private Sub TILDADO_MASIVO(ByVal valor As Boolean)
-        Dim referencia_ As String = tbl.Rows(GridView6.FocusedRowHandle)("REFERENCIA").ToString
+        Dim referencia_ As String = GridView6.GetDataRow(GridView6.FocusedRowHandle)("REFERENCIA").ToString
         Dim i As Integer
         For i = 0 To tbl.Rows.Count - 1
             If referencia_ = tbl.Rows(i)("CONTROL").ToString Then
-                GridView6.SetRowCellValue(i, "SELECCION_B", valor)
+                GridView6.SetRowCellValue(GridView6.GetRowHandle(i), "SELECCION_B", valor)
             End If
         Next
         ' For ANC the focused row is also set explicitly, not only through the editor.
@@ -279,7 +281,7 @@ Public Class SaldosRecibos2
             If category.StartsWith("FCC") Or category.StartsWith("NCC") Or category.StartsWith("NDC") Or category.StartsWith("FCE") _
                         Or category.StartsWith("NCE") Or category.StartsWith("NDE") Or category.StartsWith("ACC") Or category.StartsWith("ADC") Or category.StartsWith("ANC") Then
                 If category.StartsWith("ANC") Then
-                    If Not tbl.Rows(e.RowHandle)("CONTROL").ToString.StartsWith("FCC") And Not tbl.Rows(e.RowHandle)("CONTROL").ToString.StartsWith("ACC") And Not tbl.Rows(e.RowHandle)("CONTROL").ToString.StartsWith("FCE") And Not tbl.Rows(e.RowHandle)("CONTROL").ToString.StartsWith("NCE") And Not tbl.Rows(e.RowHandle)("CONTROL").ToString.StartsWith("NCC") Then
+                    If Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("FCC") And Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("ACC") And Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("FCE") And Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("NCE") And Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("NCC") Then
                         e.Appearance.BackColor = Color.RoyalBlue
                         e.Appearance.ForeColor = Color.AntiqueWhite
                     Else
