@@ -185,6 +185,7 @@ Public Class SaldosPendientes
         End If
         Dim dsADO = New DataSet("consulta")
         Dim ante As String = "?"
+        Dim saltarEntidad As Boolean = False
 
         Try
 
@@ -202,13 +203,13 @@ Public Class SaldosPendientes
                     cnADO.Close()
                     For i = 0 To dsADO.Tables("consulta").Rows.Count - 1
                         ' Rows arrive ordered by ENTIDAD, so ante changes once per entity and the
-                        ' entity total is queried only on that entity's first row.
+                        ' entity total is queried only on that entity's first row; an entity with
+                        ' a zero total has all its rows skipped.
                         If ante <> dsADO.Tables(0).Rows(i).Item("ENTIDAD") Then
                             ante = dsADO.Tables(0).Rows(i).Item("ENTIDAD")
-                            If DEVOLVER_SALDO_ENTIDAD(dsADO.Tables(0).Rows(i).Item("ENTIDAD"), USR_VariablesGlobalesProyecto.EsProveedor) = 0 Then
-                                Continue For
-                            End If
+                            saltarEntidad = (DEVOLVER_SALDO_ENTIDAD(dsADO.Tables(0).Rows(i).Item("ENTIDAD"), USR_VariablesGlobalesProyecto.EsProveedor) = 0)
                         End If
+                        If saltarEntidad Then Continue For
                         SaldoActual = DEVOLVER_SALDO_ENTIDAD_COMPROBANTE(dsADO.Tables(0).Rows(i).Item("ENTIDAD"), dsADO.Tables(0).Rows(i).Item("REF_CTACTE"), USR_VariablesGlobalesProyecto.EsProveedor)
 
                         ' Balances that round to zero at two decimals are left out, so 0.004 is
@@ -345,7 +346,7 @@ Public Class SaldosPendientes
 
         Dim Entidades As Integer = GetGroupRowCount(Me.GridViewCOMPROBANTES)
 
-        For Entidad As Integer = Entidades To 0 Step -1
+        For Entidad As Integer = -1 To -Entidades Step -1
             If Me.GridViewCOMPROBANTES.GetChildRowHandle(Entidad, 0) = EntidadActual Then
                 Me.GridViewCOMPROBANTES.FocusedRowHandle = Entidad
             End If
