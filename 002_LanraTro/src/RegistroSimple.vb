@@ -168,7 +168,7 @@ Public Class RegistroSimple
                         Return (False)
                     End If
                 End If
-                If Not EJECUTAR_SQL("insert into [" & mRegistroSimple.frmNombreTabla & "] (" & mRegistroSimple.frmNombreRegistro & ") values ('" & ValorSQL & "')") Then Stop
+                If Not EJECUTAR_SQL("insert into [" & mRegistroSimple.frmNombreTabla & "] (" & mRegistroSimple.frmNombreRegistro & ") values ('" & ValorSQL & "')") Then Return False
             Else
                 'VERIFICA SI YA EXISTE EL REGISTRO
                 If (CANTIDAD_REGISTROS("Select * from [" & mRegistroSimple.frmNombreTabla & "] where " & mRegistroSimple.frmNombreRegistro & "='" & ValorSQL & "'") > 0) = True And DEVOLUCION_PRIMARIA_SQL("Select * from [" & mRegistroSimple.frmNombreTabla & "] where " & mRegistroSimple.frmNombreRegistro & "='" & ValorSQL & "'", mRegistroSimple.frmNombreIdRegistro) <> IdNexoItem.ToString Then
@@ -178,7 +178,7 @@ Public Class RegistroSimple
                         Return (False)
                     End If
                 End If
-                If Not EJECUTAR_SQL("update [" & mRegistroSimple.frmNombreTabla & "] set " & mRegistroSimple.frmNombreRegistro & "='" & ValorSQL & "' WHERE " & mRegistroSimple.frmNombreIdRegistro & "='" & IdNexoItem & "'") Then Stop
+                If Not EJECUTAR_SQL("update [" & mRegistroSimple.frmNombreTabla & "] set " & mRegistroSimple.frmNombreRegistro & "='" & ValorSQL & "' WHERE " & mRegistroSimple.frmNombreIdRegistro & "='" & IdNexoItem & "'") Then Return False
 
             End If
 
