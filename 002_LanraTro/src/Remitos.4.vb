@@ -249,15 +249,15 @@ Partial Public Class Remitos
             ElseIf mbAddNewFlag Then
                 ' With nothing to save, an unfinished new note is removed by its header id, both
                 ' the header and its item rows.
-                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [REM] where [ID_REM]=" & IdNexoItemLocal) Then Stop
-                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [REM ITEMS] where [ID_REM]=" & IdNexoItemLocal) Then Stop
+                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [REM] where [ID_REM]=" & IdNexoItemLocal) Then Exit Sub
+                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [REM ITEMS] where [ID_REM]=" & IdNexoItemLocal) Then Exit Sub
             End If
         Else
             ' Any close not started by the user also removes a new note, whether or not it has
             ' changes.
             If mbAddNewFlag Then
-                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [REM] where [ID_REM]=" & IdNexoItemLocal) Then Stop
-                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [REM ITEMS] where [ID_REM]=" & IdNexoItemLocal) Then Stop
+                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [REM] where [ID_REM]=" & IdNexoItemLocal) Then Exit Sub
+                If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [REM ITEMS] where [ID_REM]=" & IdNexoItemLocal) Then Exit Sub
             End If
         End If
     End Sub
