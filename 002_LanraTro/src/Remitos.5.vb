@@ -83,7 +83,11 @@ Partial Public Class Remitos
         If view.IsNewItemRow(e.RowHandle) = True Then
             Try
                 Q = "insert into [REM ITEMS] (ID_REM,ID_ARTICULO,CODIGO,DESCRIPCION,CANTIDAD) values (" & e.Row("ID_REM") & "," & e.Row("ID_ARTICULO") & ",'" & Replace(e.Row("CODIGO") & "", "'", "''") & "','" & Replace(e.Row("DESCRIPCION").ToString, "'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row("CANTIDAD").ToString) & " )"
-                If USR_SQL.EJECUTAR_SQL(Q) = False Then : Stop : End If
+                If USR_SQL.EJECUTAR_SQL(Q) = False Then
+                    e.ErrorText = "No se pudo guardar el item."
+                    e.Valid = False
+                    Exit Sub
+                End If
                 e.Row("ID_IC") = CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [REM ITEMS] where ID_REM=" & e.Row("ID_REM") & " and ID_ARTICULO=" & e.Row("ID_ARTICULO") & " ORDER BY ID_IC DESC", "ID_IC"))
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
@@ -91,7 +95,11 @@ Partial Public Class Remitos
         Else
             Try
                 Q = "update [REM ITEMS] set ID_ARTICULO=" & e.Row("ID_ARTICULO").ToString & ",CODIGO='" & Replace(e.Row("CODIGO").ToString, "'", "''") & "',DESCRIPCION='" & Replace(e.Row("DESCRIPCION").ToString, "'", "''") & "',CANTIDAD=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row("CANTIDAD").ToString) & " WHERE ID_IC=" & e.Row("ID_IC").ToString & " and ID_REM=" & IdNexoItemLocal
-                If USR_SQL.EJECUTAR_SQL(Q) = False Then : Stop : End If
+                If USR_SQL.EJECUTAR_SQL(Q) = False Then
+                    e.ErrorText = "No se pudo guardar el item."
+                    e.Valid = False
+                    Exit Sub
+                End If
             Catch ex As Exception
                 Throw New Exception("Update error :" & ex.ToString)
             End Try
@@ -112,7 +120,7 @@ Partial Public Class Remitos
             mID = CInt(CStr("0" & view.GetRowCellValue(view.FocusedRowHandle, "ID_IC"))).ToString()
             If DevExpress.XtraEditors.XtraMessageBox.Show("Desea borrar el registro ( " + CStr(view.GetRowCellValue(view.FocusedRowHandle, "DESCRIPCION")) + " ) ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 Try
-                    If USR_SQL.EJECUTAR_SQL("delete from [REM ITEMS] where ID_IC=" & mID) = False Then : Stop : End If
+                    If USR_SQL.EJECUTAR_SQL("delete from [REM ITEMS] where ID_IC=" & mID) = False Then Exit Sub
                     view.DeleteRow(view.FocusedRowHandle)
                 Catch ex As Exception
                     Throw New Exception("Delete error: " + ex.ToString)
