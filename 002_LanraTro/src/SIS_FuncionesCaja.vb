@@ -328,10 +328,10 @@ Module SIS_FuncionesCaja
     ''' </summary>
     Public Function DEVOLVER_SALDO_ACTUAL_A_FECHA_CAJA_CHICA(ByVal Fecha As String, Optional ByVal IdConcepto As String = "") As Double
 
+        Dim conn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
         Try
 
 
-            Dim conn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim command As New SqlClient.SqlCommand
             Dim dataReader As SqlClient.SqlDataReader
             Dim TotalIngreso As Double = 0
@@ -359,6 +359,7 @@ Module SIS_FuncionesCaja
 
         Catch ex As Exception
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_SALDO_ACTUAL_A_FECHA_CAJA_CHICA", Err.Number, Err.Description)
+            conn.Close()
             Err.Clear()
             Return -987654321
         End Try
