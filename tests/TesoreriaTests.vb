@@ -426,6 +426,21 @@ Public Class TesoreriaTests
     End Sub
 
     ''' <summary>
+    ''' A petty-cash movement (as ComprobantesConcepto and AjusteBancos post it) stores the running
+    ''' balance: the SALDO of the last row plus this movement, and its date as given (5 March).
+    ''' </summary>
+    <Fact>
+    Public Sub MovimientoDeCajaChicaGuardaElSaldoAcumulado()
+        Iniciar()
+        Assert.True(SIS_FuncionesCaja.INGRESAR_MOVIMIENTO_CAJA(True, "CAJA G6 UNO", 1, True, 1, New Date(2024, 3, 5), 1, 1.0, 123.45, "G6"))
+        Assert.True(SIS_FuncionesCaja.INGRESAR_MOVIMIENTO_CAJA(True, "CAJA G6 DOS", 1, True, 1, New Date(2024, 3, 5), 1, 1.0, 10.0, "G6"))
+        Dim Filas = SesionDePrueba.Consultar("SELECT SALDO, FECHA_MOV FROM [CAJA CHICA] WHERE CONCEPTO LIKE 'CAJA G6%' ORDER BY ID_CAJACHICA")
+        Assert.Equal(2, Filas.Rows.Count)
+        Assert.Equal(CDec(Filas.Rows(0)("SALDO")) + 10D, CDec(Filas.Rows(1)("SALDO")))
+        Assert.Equal(New Date(2024, 3, 5), CDate(Filas.Rows(1)("FECHA_MOV")).Date)
+    End Sub
+
+    ''' <summary>
     ''' Titular Banco Propio, F11 Cuentas Bancarias: a new account of the company, in a bank added
     ''' by the Banco column's "+" (AbmBancos). Gives the account's ID_BC.
     ''' </summary>
