@@ -438,13 +438,13 @@ Partial Public Class OrdenTrabajo
                         Else
                             ' Elimino Necesidades de Producto (NPD)
                             If Not USR_SQL.EJECUTAR_SQL("delete from [NPD] where ID_ARTICULO=" & DesID & " and REFERENCIA='" & Replace(DesOTLimpiaComplete, "'", "''") & "'") Then
-                                Debugger.Break()
+                                Exit Sub
                             End If
                             Threading.Thread.Sleep(50)
 
                             ' Elimino Maestro de Movimientos
                             If Not USR_SQL.EJECUTAR_SQL("delete from [MET] where ID_ARTICULO=" & DesID & " and REFERENCIA='" & Replace(DesOTLimpiaComplete, "'", "''") & "'") Then
-                                Debugger.Break()
+                                Exit Sub
                             End If
                             Threading.Thread.Sleep(50)
 
