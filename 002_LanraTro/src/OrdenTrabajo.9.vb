@@ -162,7 +162,7 @@ Partial Public Class OrdenTrabajo
                 If AUTORIZAR_PERMISO("VE_CLOSE_OT") = True Then
                     If DevExpress.XtraEditors.XtraMessageBox.Show("Desea cerrar la orden actual ?", "Cerrar Orden", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         If EJECUTAR_SQL("update [OT] set CERRADA_B=1 where ID_OT=" & tbl.Rows(0)("ID_OT")) = False Then
-                            Stop
+                            Exit Sub
                         End If
                         BOTONERA.Properties.Buttons(3).Visible = False
                         txtCerrada.Visible = True
@@ -179,7 +179,7 @@ Partial Public Class OrdenTrabajo
                     If DevExpress.XtraEditors.XtraMessageBox.Show("Desea reabrir la orden actual ?", "Reabrir orden", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         ' Reopening clears both the closed and voided flags.
                         If EJECUTAR_SQL("update [OT] set CERRADA_B=0,ANULADA_B=0 where ID_OT=" & tbl.Rows(0)("ID_OT")) = False Then
-                            Stop
+                            Exit Sub
                         End If
 
                         ' Discards a pending row edit before closing with the save flags, as
