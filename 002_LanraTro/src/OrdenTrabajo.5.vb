@@ -347,8 +347,8 @@ Partial Public Class OrdenTrabajo
                 ' A new order with no changes whose close goes ahead has its header and items deleted.
                 ' An existing order stays open.
                 If Me.mbAddNewFlag AndAlso Not e.Cancel Then
-                    If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT] where [ID_OT]=" & IdNexoItemLocal) Then Stop
-                    If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT ITEMS] where [ID_OT]=" & IdNexoItemLocal) Then Stop
+                    If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT] where [ID_OT]=" & IdNexoItemLocal) Then Exit Sub
+                    If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT ITEMS] where [ID_OT]=" & IdNexoItemLocal) Then Exit Sub
                 Else
                     e.Cancel = True
                 End If
@@ -358,8 +358,8 @@ Partial Public Class OrdenTrabajo
 
         ElseIf Me.mbAddNewFlag Then
             ' When the close was not started by the user, a new order is removed without asking.
-            If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT] where [ID_OT]=" & IdNexoItemLocal) Then Stop
-            If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT ITEMS] where [ID_OT]=" & IdNexoItemLocal) Then Stop
+            If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT] where [ID_OT]=" & IdNexoItemLocal) Then Exit Sub
+            If Not ELIMINAR_REGISTRO_GENERAL("DELETE from [OT ITEMS] where [ID_OT]=" & IdNexoItemLocal) Then Exit Sub
         End If
 
     End Sub
