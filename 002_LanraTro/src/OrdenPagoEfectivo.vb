@@ -366,13 +366,16 @@ Public Class OrdenPagoEfectivo
 
             End If
 
-            n_cn.Open()
+            Try
+                n_cn.Open()
 
-            n_comm.CommandText = n_cadena
-            n_comm.Connection = n_cn
-            Dim n_dr As SqlDataReader
-            n_dr = n_comm.ExecuteReader()
-            n_cn.Close()
+                n_comm.CommandText = n_cadena
+                n_comm.Connection = n_cn
+                Dim n_dr As SqlDataReader
+                n_dr = n_comm.ExecuteReader()
+            Finally
+                n_cn.Close()
+            End Try
 
             Return True
 
