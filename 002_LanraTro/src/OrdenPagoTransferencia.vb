@@ -173,7 +173,8 @@ Public Class OrdenPagoTransferencia
             Me.Text = Me.Text & " - MODIFICACION"
             'Banco desactivado para el modo EDITAR
             GridLookUpEditBANCOS.Enabled = False
-            GridLookUpEditBANCOS.EditValue = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "ID_BC", IdRegistroActual, False)
+            GridLookUpEditBANCOS.EditValue = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "ID_BP", IdRegistroActual, False)
+            GridLookUpEditBANCOSDESTINO.EditValue = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "ID_BC", IdRegistroActual, False)
             txtFecha.Text = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "FECHA", IdRegistroActual, False)
             txtImporte.Text = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "IMPORTE", IdRegistroActual, False)
             txtNumero.Text = DEVOLUCION_PRIMARIA("OP-VALORES", "ID_RV", "NRO_TRAN", IdRegistroActual, False)
@@ -283,21 +284,24 @@ Public Class OrdenPagoTransferencia
             Else
                 sqlquery = sqlquery & " WHERE ID_RV=@ID_RV"
             End If
-            sqlcon.Open()
-            cmd = New SqlCommand(sqlquery, sqlcon)
-            If mbAddNewFlag = True Then
-                cmd.Parameters.AddWithValue("@NRO_OP", OrdenDePago.txtNroOP.Text)
-                cmd.Parameters.AddWithValue("@ID_TPE", IdTPE)
-                cmd.Parameters.AddWithValue("@FECHA", txtFecha.Text)
-                cmd.Parameters.AddWithValue("@ID_BC", GridLookUpEditBANCOSDESTINO.EditValue)
-                cmd.Parameters.AddWithValue("@TITULAR", txtTitular.Text)
-                cmd.Parameters.AddWithValue("@ID_BP", GridLookUpEditBANCOS.EditValue)
-            Else
-                cmd.Parameters.AddWithValue("@ID_RV", IdRegistroActual)
-            End If
-            Dim rdr As SqlDataReader
-            rdr = cmd.ExecuteReader()
-            sqlcon.Close()
+            Try
+                sqlcon.Open()
+                cmd = New SqlCommand(sqlquery, sqlcon)
+                If mbAddNewFlag = True Then
+                    cmd.Parameters.AddWithValue("@NRO_OP", OrdenDePago.txtNroOP.Text)
+                    cmd.Parameters.AddWithValue("@ID_TPE", IdTPE)
+                    cmd.Parameters.AddWithValue("@FECHA", txtFecha.Text)
+                    cmd.Parameters.AddWithValue("@ID_BC", GridLookUpEditBANCOSDESTINO.EditValue)
+                    cmd.Parameters.AddWithValue("@TITULAR", txtTitular.Text)
+                    cmd.Parameters.AddWithValue("@ID_BP", GridLookUpEditBANCOS.EditValue)
+                Else
+                    cmd.Parameters.AddWithValue("@ID_RV", IdRegistroActual)
+                End If
+                Dim rdr As SqlDataReader
+                rdr = cmd.ExecuteReader()
+            Finally
+                sqlcon.Close()
+            End Try
             Return True
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString, "error", MessageBoxButtons.OK, MessageBoxIcon.Error)
