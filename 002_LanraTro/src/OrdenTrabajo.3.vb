@@ -424,7 +424,7 @@ Partial Public Class OrdenTrabajo
 
         If Refrescar = False Then
 
-            tblAcciones.Columns.Add("ID_ACCION", GetType(System.String))
+            tblAcciones.Columns.Add("ID_ACCION", GetType(System.Int32))
             tblAcciones.Columns.Add("ACCION", GetType(System.String))
 
         Else
