@@ -217,7 +217,7 @@ Public Class TallerTests
     ''' <summary>
     ''' Work orders' "Nuevo": customer, insurer, vehicle and a line; F11 (the button, then the key)
     ''' stores each order with its line under the next number of the series (its first is CONTROL
-    ''' CLAVE's NRO_OT, not 0).
+    ''' CLAVE's NRO_OT, not 0). Before the key, the title bar's X keeps the second order open and stored.
     ''' </summary>
     <Fact>
     Public Sub UnaOrdenNuevaSeGuardaConSuNumeroYSusLineas()
@@ -237,6 +237,11 @@ Public Class TallerTests
                 Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
                 Cargar(f.GridViewITEMS, "DESCRIPCION", "PARAGOLPES " & Orden)
                 Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+                If Orden = 2 Then
+                    f.Close()
+                    Assert.True(f.Visible)
+                    Assert.Empty(r.Textos)
+                End If
                 If Orden = 1 Then Pulsar(f.BOTONERA, "(F11) Confirmar y Cerrar") Else PulsarTecla(f, Keys.F11)
                 Assert.Equal({"Desea imprimir la orden solicitada ?"}, r.Textos)
                 f.Dispose()
