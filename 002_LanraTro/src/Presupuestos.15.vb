@@ -144,7 +144,7 @@ Partial Public Class Presupuestos
 
     Public Function CreateDataTableACCIONES(ByVal Refrescar As Boolean) As DataTable
         If Refrescar = False Then
-            tblAcciones.Columns.Add("ID_ACCION", GetType(System.String))
+            tblAcciones.Columns.Add("ID_ACCION", GetType(System.Int32))
             tblAcciones.Columns.Add("ACCION", GetType(System.String))
         Else
             tblAcciones.Rows.Clear()
