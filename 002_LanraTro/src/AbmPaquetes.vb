@@ -488,7 +488,7 @@ Public Class AbmPaquetes
     Public Function CreateDataTableACCIONES(ByVal Refrescar As Boolean) As DataTable
 
         If Refrescar = False Then
-            tblAcciones.Columns.Add("ID_ACCION", GetType(String))
+            tblAcciones.Columns.Add("ID_ACCION", GetType(Integer))
             tblAcciones.Columns.Add("ACCION", GetType(String))
         Else
             tblAcciones.Rows.Clear()
