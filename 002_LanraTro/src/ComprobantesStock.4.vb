@@ -95,8 +95,15 @@ Partial Public Class ComprobantesStock
                     Exit Sub
                 End If
 
-                'obtengo el ID del ultimo movimiento y lo asigno a la fila correspondiente
-                e.Row.Item("ID") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID from [CS ITEMS] ORDER BY ID DESC", "ID"))
+                'obtengo el ID del ultimo movimiento de este comprobante y artículo y lo asigno a la fila correspondiente
+                ' Only this form adds lines to its new voucher, so the newest one is this row even
+                ' when the same article is on an earlier line too.
+                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID from [CS ITEMS] where ID_CS=@ID_CS and ID_ARTICULO=@ID_ARTICULO ORDER BY ID DESC", cn)
+                    cmd.Parameters.AddWithValue("@ID_CS", e.Row.Item("ID_CS"))
+                    cmd.Parameters.AddWithValue("@ID_ARTICULO", e.Row.Item("ID_ARTICULO"))
+                    cn.Open()
+                    e.Row.Item("ID") = CInt(cmd.ExecuteScalar())
+                End Using
 
             Catch ex As Exception
                 ' The error is rethrown as a new exception, so it leaves the validation event
