@@ -345,16 +345,20 @@ Public Class OtCostos
                     cmd.Parameters.AddWithValue("@IVA", e.Row.Item("IVA"))
 
                     If Not EjecutarComando(cmd) Then
-
-                        Stop
-
+                        e.Valid = False
+                        Exit Sub
                     End If
                 End Using
 
 
                 ' ID_CO is written back to the grid row so later edits update this record and
-                ' Delete can target it; it is read as the highest ID_CO in the table.
-                e.Row.Item("ID_CO") = CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CO from [OT-COSTOS] ORDER BY ID_CO DESC", "ID_CO"))
+                ' Delete can target it; it is read as the highest ID_CO of this order and article.
+                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID_CO from [OT-COSTOS] where ID_OT=@ID_OT and ID_ARTICULO=@ID_ARTICULO ORDER BY ID_CO DESC", cn)
+                    cmd.Parameters.AddWithValue("@ID_OT", USR_VariablesGlobalesProyecto.mRefSuceso)
+                    cmd.Parameters.AddWithValue("@ID_ARTICULO", e.Row.Item("ID_ARTICULO"))
+                    cn.Open()
+                    e.Row.Item("ID_CO") = CInt(cmd.ExecuteScalar())
+                End Using
 
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
@@ -378,9 +382,8 @@ Public Class OtCostos
                     cmd.Parameters.AddWithValue("@ID_CO", e.Row.Item("ID_CO"))
 
                     If Not EjecutarComando(cmd) Then
-
-                        Stop
-
+                        e.Valid = False
+                        Exit Sub
                     End If
                 End Using
 
