@@ -300,7 +300,7 @@ Partial Public Class Presupuestos
                 If XtraMessageBox.Show("Desea reabrir el presupuesto actual ?", "Reabrir presupuesto", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' Reopening clears both the closed and the voided flag, then the form closes
                     ' with the same flags GUARDAR sets.
-                    If Not EJECUTAR_SQL("update [PRE] set CERRADO_B=0,ANULADA_B=0 where ID_PRE=" & IdNexoItemLocal) Then Stop
+                    If Not EJECUTAR_SQL("update [PRE] set CERRADO_B=0,ANULADA_B=0 where ID_PRE=" & IdNexoItemLocal) Then Exit Sub
 
                     ' Drops any pending grid row edit so it is not carried into the close.
                     GridViewITEMS.CancelUpdateCurrentRow()
