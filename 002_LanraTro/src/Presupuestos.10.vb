@@ -321,7 +321,7 @@ Partial Public Class Presupuestos
 
     Private Sub btnVerFacturas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVerFacturas.Click
 
-        USR_VariablesGlobalesProyecto.IdPreFacturas = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,NRO from [PRE] where NRO=" & CInt(txtNroComprobante.Text), "ID_PRE")
+        USR_VariablesGlobalesProyecto.IdPreFacturas = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO=" & CInt(txtNroComprobante.Text), "ID_PRE")
 
         PresupuestoFacturas.ShowDialog()
         PresupuestoFacturas.Dispose()
