@@ -74,7 +74,7 @@ Partial Public Class Presupuestos
                     IdProveedor = USR_SQL.DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "ID_PROVEEDOR", GridViewITEMS.GetRowCellValue(ii, "ID_ARTICULO"), False)
 
                     If USR_SQL.EJECUTAR_SQL("insert into [OT ITEMS] (ID_OT,ID_ARTICULO,DESCRIPCION,CANTIDAD,ASIGNADOA,FUERA_B,ID_ACCION,RECIBIDO_B) values (" & "" & IdOT & "," & CDbl(GridViewITEMS.GetRowCellValue(ii, "ID_ARTICULO")) & "," & "'" & Replace(GridViewITEMS.GetRowCellValue(ii, "DESCRIPCION") & "", "'", "''") & "'" & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(GridViewITEMS.GetRowCellValue(ii, "CANTIDAD"))) & ",'Pintor'" & ",0" & "," & CDbl(GridViewITEMS.GetRowCellValue(ii, "ID_ACCION")) & ",0" & ")") = False Then
-                        System.Diagnostics.Debugger.Break()
+                        Return False
                     End If
                     System.Threading.Thread.Sleep(50)
 
