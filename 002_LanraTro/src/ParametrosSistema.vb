@@ -400,7 +400,11 @@ Public Class ParametrosSistema
             ' Single quotes are doubled, so a'b is stored as a'b from the literal 'a''b'.
             Try
                 'SI ESTAN COMPLETOS Y ES UPDATE>
-                If Not EJECUTAR_SQL("update [PARAMETROS SISTEMA] set VALOR='" & Replace(e.Row.Item("VALOR").ToString, "'", "''") & "' WHERE ID=" & e.Row.Item("ID").ToString) Then Stop
+                If Not EJECUTAR_SQL("update [PARAMETROS SISTEMA] set VALOR='" & Replace(e.Row.Item("VALOR").ToString, "'", "''") & "' WHERE ID=" & e.Row.Item("ID").ToString) Then
+                    vw.SetColumnError(vw.Columns("VALOR"), "No se pudo guardar el valor.")
+                    e.Valid = False
+                    Exit Sub
+                End If
                 ' Once the editor has closed, this commits the row and simulates Enter so focus
                 ' leaves the cell.
                 If vw.ActiveEditor Is Nothing Then
