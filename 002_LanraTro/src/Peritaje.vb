@@ -311,7 +311,8 @@ Public Class Peritaje
             SQL_CMD = New System.Data.SqlClient.SqlCommand
             msSQL = "Select NRO_OT from [OT-PERITAJE] where NRO_OT=" & CInt(OrdenTrabajo.txtNroComprobante.Text)
 
-            If USR_SQL.CANTIDAD_REGISTROS(msSQL) < 1 Then
+            Dim bInsertar As Boolean = USR_SQL.CANTIDAD_REGISTROS(msSQL) < 1
+            If bInsertar Then
                 msSQL = "insert into [OT-PERITAJE] ("
                 msSQL &= Campos(1) & ","
                 msSQL &= Campos(2) & ","
@@ -449,9 +450,8 @@ Public Class Peritaje
                 End If
 
             End If
-            ' The WHERE clause follows mbAddNewFlag, not the insert/update choice made above.
-            ' mbAddNewFlag is set at load and cleared after each successful save.
-            If Not mbAddNewFlag Then
+            ' The WHERE clause follows the insert/update choice made above.
+            If Not bInsertar Then
                 msSQL &= " WHERE " & Campos(1) & "=@NRO_OT"
             End If
 
