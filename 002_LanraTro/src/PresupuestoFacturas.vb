@@ -134,10 +134,12 @@ Public Class PresupuestoFacturas
     End Function
 
     Private Sub GridControlCOMPROBANTES_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridControlCOMPROBANTES.DoubleClick
+        Dim IdCp As Object = GridViewCOMPROBANTES.GetFocusedRowCellValue("ID_CP")
+        If IdCp Is Nothing OrElse IsDBNull(IdCp) Then Exit Sub
         ModoAddSimple = False
         ' The caller's current record id is restored after the detail dialog closes.
         Dim viejoId As Integer = IdRegistroActual
-        IdRegistroActual = GridViewCOMPROBANTES.GetFocusedRowCellValue("ID_CP").ToString
+        IdRegistroActual = IdCp.ToString
         mbViaOT = False
         ComprobantesItem.ShowDialog()
         ComprobantesItem.Dispose()
