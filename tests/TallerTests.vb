@@ -281,6 +281,34 @@ Public Class TallerTests
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_OT FROM [OT] WHERE NRO=907").Rows.Count)
     End Sub
 
+    ''' <summary>
+    ''' An order's "Peritaje" opened while the order had none, whose row another session stores
+    ''' before F11: the save updates that order's row only, and another order's peritaje stays.
+    ''' </summary>
+    <Fact>
+    Public Sub ElPeritajeGuardadoTrasOtraSesionSoloCambiaSuOrden()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("DELETE FROM [OT-PERITAJE] WHERE NRO_OT IN (901, 902); INSERT INTO [OT-PERITAJE] (NRO_OT, OTROS, COMBUSTIBLE) VALUES (901, 'OTRA ORDEN', 3)")
+        Dim o = LanraTro.My.MyProject.Forms.OrdenTrabajo
+        o.txtNroComprobante.Text = "902"
+        Try
+            Using r As New RespuestasDeMensajes()
+                Dim f = LanraTro.My.MyProject.Forms.Peritaje
+                f.Show()
+                SesionDePrueba.Consultar("INSERT INTO [OT-PERITAJE] (NRO_OT, OTROS, COMBUSTIBLE) VALUES (902, '', 0)")
+                Pulsar(f.BOTONERA, "(F11) Guardar y Cerrar")
+                Assert.Empty(r.Textos)
+                f.Dispose()
+            End Using
+        Finally
+            o.Dispose()
+        End Try
+        Dim Otra = SesionDePrueba.Consultar("SELECT OTROS, COMBUSTIBLE FROM [OT-PERITAJE] WHERE NRO_OT=901").Rows(0)
+        SesionDePrueba.Consultar("DELETE FROM [OT-PERITAJE] WHERE NRO_OT IN (901, 902)")
+        Assert.Equal("OTRA ORDEN", Otra("OTROS"))
+        Assert.Equal(3, CInt(Otra("COMBUSTIBLE")))
+    End Sub
+
     ''' <summary>Repair packages' "Nuevo": the name and a line are stored; the package is in force.</summary>
     <Fact>
     Public Sub UnPaqueteNuevoGuardaSusLineas()
