@@ -100,7 +100,7 @@ Partial Public Class Presupuestos
 
     Private Sub DESASIGNAR_TURNO()
         'Elimina de la tabla Appointments ...
-        If Not EJECUTAR_SQL("Delete from [Appointments] where ID_PRE=" & IdNexoItemLocal) Then Stop
+        If Not EJECUTAR_SQL("Delete from [Appointments] where ID_PRE=" & IdNexoItemLocal) Then Exit Sub
         CONTROL_TURNOS()
 
         Dim KRN_FuncionesGenerales As New KRN_FuncionesGenerales.FuncionesGenerales
@@ -108,7 +108,7 @@ Partial Public Class Presupuestos
         Dim Ahora As Date = KRN_FuncionesGenerales.DEVOLVER_FECHA_SERVER(True)
         ' Stamps the TURNOS refresh time, taken from the server clock, both in REFRESCOS and in
         ' config.ini.
-        If Not EJECUTAR_SQL("update [REFRESCOS] set ULTIMO='" & Ahora & "' where NOMBRE='TURNOS'") Then Stop
+        If Not EJECUTAR_SQL("update [REFRESCOS] set ULTIMO='" & Ahora & "' where NOMBRE='TURNOS'") Then Exit Sub
         'ifNOEXISTEn  ERROR ESTO PORQUE LO USA EN CASI TODOS LADOS...
         'NO USAR MAS ESTO... EN LOS DEMAS SISTEMAS POR FAVOR!
         ini.WriteString("CLOCK", "ULTIMO", Ahora)
