@@ -38,8 +38,8 @@ Public Class SelectorFacturacion
     End Sub
 
     Private Sub FTODO_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FTODO.CheckedChanged
-        ' Checking "everything" clears the individual boxes. Each individual box clears FTODO in
-        ' turn.
+        ' Checking "everything" clears the individual boxes. Checking an individual box clears
+        ' FTODO in turn.
         If FTODO.CheckState = CheckState.Checked Then
             FRE.CheckState = CheckState.Unchecked
             FMEC.CheckState = CheckState.Unchecked
@@ -51,23 +51,23 @@ Public Class SelectorFacturacion
 
     Private Sub FRE_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FRE.CheckedChanged
         ' Fires on any change to this box, checked or unchecked.
-        FTODO.CheckState = CheckState.Unchecked
+        If FRE.CheckState = CheckState.Checked Then FTODO.CheckState = CheckState.Unchecked
     End Sub
 
     Private Sub FMO_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FMO.CheckedChanged
-        FTODO.CheckState = CheckState.Unchecked
+        If FMO.CheckState = CheckState.Checked Then FTODO.CheckState = CheckState.Unchecked
     End Sub
 
     Private Sub FMEC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FMEC.CheckedChanged
-        FTODO.CheckState = CheckState.Unchecked
+        If FMEC.CheckState = CheckState.Checked Then FTODO.CheckState = CheckState.Unchecked
     End Sub
 
     Private Sub FOTR_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FOTR.CheckedChanged
-        FTODO.CheckState = CheckState.Unchecked
+        If FOTR.CheckState = CheckState.Checked Then FTODO.CheckState = CheckState.Unchecked
     End Sub
 
     Private Sub FSER_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FSER.CheckedChanged
-        FTODO.CheckState = CheckState.Unchecked
+        If FSER.CheckState = CheckState.Checked Then FTODO.CheckState = CheckState.Unchecked
     End Sub
 
     Public Function CreateRow(ByVal Tabla As String, ByVal dr As DataRow) As Object()
@@ -166,7 +166,7 @@ Public Class SelectorFacturacion
         Dim sqlSelect As String = Nothing
 
         If USR_VariablesGlobalesProyecto.EsProveedor Then
-            sqlSelect = "Select ID_ENTIDAD,ENTIDAD_COMPLETA " & _
+            sqlSelect = "Select ID_ENTIDAD,ENTIDAD_COMPLETA,CLASE_ENTIDAD " & _
                         "from [VISTA ENTIDADES] " & _
                         "where TIPO_ENTIDAD='Proveedor' " & _
                         "and TP='Articulos' " & _
