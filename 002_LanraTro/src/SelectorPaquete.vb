@@ -590,8 +590,8 @@ Public Class SelectorPaquete
 
             Case 2 'BUTON GLYPH
 
-                ' A value starting with [ is the placeholder text, meaning no package is selected.
-                If GridLookUpEditPAQUETES.EditValue.ToString.StartsWith("[") Then
+                ' No value, or one starting with [ (the placeholder text), means no package is selected.
+                If IsNothing(GridLookUpEditPAQUETES.EditValue) OrElse GridLookUpEditPAQUETES.EditValue.ToString.StartsWith("[") Then
 
                     Exit Sub
 
@@ -754,8 +754,8 @@ Public Class SelectorPaquete
 
 
     ''' <summary>
-    ''' The copy runs from the first row to RowCount - 2, so the last row is never copied. An empty
-    ''' grid runs no pass and returns True.
+    ''' The copy runs from the first row to RowCount - 2; RowCount also counts the new-item row at
+    ''' the bottom, so every data row is copied. An empty grid runs no pass and returns True.
     ''' </summary>
     Private Function PASAR_PAQUETE_A_PRESUPUESTO() As Boolean
 
@@ -763,6 +763,7 @@ Public Class SelectorPaquete
 
             Dim sSQL As String
             Dim vFUERA_B As Integer
+            Dim sBorrar As String
 
             m_guardar = True
 
@@ -770,14 +771,17 @@ Public Class SelectorPaquete
 
             For i As Integer = 0 To GridViewITEMS.RowCount - 2
 
+                sBorrar = ""
+
                 'ELIMINAR EL ITEM DEL PRESUPUESTO SI YA EXISTE
 
                 If USR_SQL.CANTIDAD_REGISTROS("Select ID_PRE,ID_ARTICULO from [PRE ITEMS] WHERE ID_PRE=" & USR_VariablesGlobalesProyecto.IdPreRepuestos & " AND ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) = 1 Then
 
-                    ' Yes deletes the quote line and then inserts the package line. No or Cancel
-                    ' skip only this row, and the loop continues with the next one.
+                    ' Yes inserts the package line and then deletes the quote line, so a failed insert
+                    ' loses nothing. No or Cancel skip only this row, and the loop continues with the
+                    ' next one.
                     If DevExpress.XtraEditors.XtraMessageBox.Show("El item " & GridViewITEMS.GetRowCellValue(i, "DESCRIPCION") & " ya existe en el presupuesto en cuestión, ¿Desea eliminar el item del presupuesto y reemplazarlo por el del paquete?", "Validación", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
-                        If Not USR_SQL.EJECUTAR_SQL("Delete from [PRE ITEMS] where ID_PRE=" & USR_VariablesGlobalesProyecto.IdPreRepuestos & " AND ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) Then Return False
+                        sBorrar = "Delete from [PRE ITEMS] where ID_IC=" & CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_IC from [PRE ITEMS] WHERE ID_PRE=" & USR_VariablesGlobalesProyecto.IdPreRepuestos & " AND ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO"), "ID_IC"))
 
                         Threading.Thread.Sleep(150)
 
@@ -801,6 +805,7 @@ Public Class SelectorPaquete
                 sSQL = "insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & USR_VariablesGlobalesProyecto.IdPreRepuestos & "," & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO") & ",'" & Convert.ToString(GridViewITEMS.GetRowCellValue(i, "DESCRIPCION")).Replace("'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "PUNIT"), String)) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"), String)) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "PORC_IVA"), String)) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "IVA"), String)) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CType(GridViewITEMS.GetRowCellValue(i, "TOTAL"), String)) & "," & GridViewITEMS.GetRowCellValue(i, "ID_PH") & "," & vFUERA_B & "," & GridViewITEMS.GetRowCellValue(i, "ID_ACCION") & ")"
 
                 If Not USR_SQL.EJECUTAR_SQL(sSQL) Then Return False
+                If sBorrar <> "" AndAlso Not USR_SQL.EJECUTAR_SQL(sBorrar) Then Return False
 
 
             Next
