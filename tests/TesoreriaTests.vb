@@ -485,6 +485,27 @@ Public Class TesoreriaTests
         Assert.Equal(1, CInt(Fila("ID_ENTIDAD")))
     End Sub
 
+    ''' <summary>
+    ''' Titular Banco Propio: a stored company renamed to the name another company already has is
+    ''' refused, and the stored name stays.
+    ''' </summary>
+    <Fact>
+    Public Sub UnTitularRenombradoNoTomaElNombreDeOtro()
+        Iniciar()
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.TitularesBancoPropio
+            f.Show()
+            Dim v = f.GridViewTITULARES
+            v.FocusedRowHandle = v.LocateByValue("EMPRESA", "N/A")
+            Cargar(v, "EMPRESA", "EMPRESA DE PRUEBA S.A.")
+            Assert.False(v.UpdateCurrentRow())
+            Assert.Equal({"El registro ya se encuentra ingresado, debe verificar dicha información."}, r.Textos)
+            v.CancelUpdateCurrentRow()
+            Pulsar(f.BOTONERA, "(F12) Salir")
+        End Using
+        Assert.Equal("N/A", SesionDePrueba.Consultar("SELECT EMPRESA FROM [EMPRESAS] WHERE ID_EMPRESA=2").Rows(0)(0))
+    End Sub
+
     ''' <summary>A bank of the test database, as AbmBancos stores it.</summary>
     Private Shared Function NuevoBanco(ByVal Banco As String) As Integer
         SesionDePrueba.Consultar("INSERT INTO [BANCOS] (BANCO, ID_LOCALIDAD) VALUES (@p0, 1)", Banco)
