@@ -283,11 +283,17 @@ Public Class GrillaRecRep
                         New SqlClient.SqlParameter("@UBIC_FISICA", CObj(e.Row.Item("UBIC_FISICA").ToString)), _
                         New SqlClient.SqlParameter("@USUARIO", CObj(e.Row.Item("USUARIO").ToString)), _
                         New SqlClient.SqlParameter("@REFERENCIA", CObj(If(USR_VariablesGlobalesProyecto.mRefSuceso, "")))) Then
-                    Debugger.Break() 'Aca se produjo un error, se debe revisar...
+                    e.Valid = False
+                    Exit Sub
                 End If
-                ' The new row's ID is read as the highest ID in the table right after the insert;
-                ' later updates and the DELETE rely on this ID.
-                e.Row.Item("ID") = CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID from [RECEPCION REPUESTOS] ORDER BY ID DESC", "ID"))
+                ' The new row's ID is read as the highest ID of this reference and user right after
+                ' the insert; later updates and the DELETE rely on this ID.
+                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID from [RECEPCION REPUESTOS] where REFERENCIA=@REFERENCIA and USUARIO=@USUARIO ORDER BY ID DESC", cn)
+                    cmd.Parameters.AddWithValue("@REFERENCIA", CObj(If(USR_VariablesGlobalesProyecto.mRefSuceso, "")))
+                    cmd.Parameters.AddWithValue("@USUARIO", CObj(e.Row.Item("USUARIO").ToString))
+                    cn.Open()
+                    e.Row.Item("ID") = CInt(cmd.ExecuteScalar())
+                End Using
             Catch ex As Exception
                 Throw New System.Exception("system row: " + ex.ToString())
             End Try
@@ -302,7 +308,8 @@ Public Class GrillaRecRep
                 If Not EjecutarComando("update [RECEPCION REPUESTOS] set FECHA=GETDATE(),DESCRIPCION=@DESCRIPCION WHERE ID=@ID", _
                         New SqlClient.SqlParameter("@DESCRIPCION", CObj(e.Row.Item("DESCRIPCION").ToString)), _
                         New SqlClient.SqlParameter("@ID", e.Row.Item("ID"))) Then
-                    Debugger.Break() 'Aca se produjo un error, se debe revisar...
+                    e.Valid = False
+                    Exit Sub
                 End If
             Catch ex As Exception
                 Throw New System.Exception("Update error :" + ex.ToString())
