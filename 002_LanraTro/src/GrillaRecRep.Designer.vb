@@ -122,7 +122,7 @@ Partial Class GrillaRecRep
         Me.GridColumn1.DisplayFormat.FormatString = "G"
         Me.GridColumn1.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.GridColumn1.FieldName = "FECHA"
-        Me.GridColumn1.MaxWidth = 120
+        Me.GridColumn1.MaxWidth = 140
         Me.GridColumn1.MinWidth = 140
         Me.GridColumn1.Name = "GridColumn1"
         Me.GridColumn1.OptionsColumn.AllowShowHide = False
