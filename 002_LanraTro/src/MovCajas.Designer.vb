@@ -307,7 +307,7 @@ Partial Class MovCajas
         Me.GridColumn1.DisplayFormat.FormatString = "G"
         Me.GridColumn1.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
         Me.GridColumn1.FieldName = "FECHA"
-        Me.GridColumn1.MaxWidth = 120
+        Me.GridColumn1.MaxWidth = 140
         Me.GridColumn1.MinWidth = 140
         Me.GridColumn1.Name = "GridColumn1"
         Me.GridColumn1.OptionsColumn.AllowEdit = False
