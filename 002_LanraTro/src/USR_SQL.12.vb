@@ -347,6 +347,14 @@ Partial Module USR_SQL
     ''' result failing CInt, reach the caller.
     ''' </summary>
     Private Function CONTAR_REGISTROS_PARAMETROS(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
+        Return DEVOLUCION_PRIMARIA_PARAMETROS(SQL, Valores)
+    End Function
+
+    ''' <summary>
+    ''' The Integer the statement selects (a key read back, or an insert's own
+    ''' SCOPE_IDENTITY()), with the values bound as @p0, @p1...; errors reach the caller.
+    ''' </summary>
+    Friend Function DEVOLUCION_PRIMARIA_PARAMETROS(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
         Using vConn As New SqlConnection(CadenaConexionSQLWindows)
             Using vCmd As New SqlCommand(SQL, vConn)
                 For i As Integer = 0 To Valores.Length - 1
