@@ -189,11 +189,11 @@ Public Class AbmPaquetes
                 ' rows saved by ValidateRow. Leaving without saving removes both.
                 If mbAddNewFlag AndAlso Not e.Cancel Then
                     If ELIMINAR_REGISTRO_GENERAL("DELETE from [PAQ] where [ID_PAQ]=" & IdNexoItemLocal) = False Then
-                        Stop
+                        Exit Sub
                     End If
 
                     If ELIMINAR_REGISTRO_GENERAL("DELETE from [PAQ ITEMS] where [ID_PAQ]=" & IdNexoItemLocal) = False Then
-                        Stop
+                        Exit Sub
                     End If
 
                 End If
@@ -203,11 +203,11 @@ Public Class AbmPaquetes
             ' nothing is saved.
             If mbAddNewFlag Then
                 If ELIMINAR_REGISTRO_GENERAL("DELETE from [PAQ] where [ID_PAQ]=" & IdNexoItemLocal) = False Then
-                    Stop
+                    Exit Sub
                 End If
 
                 If ELIMINAR_REGISTRO_GENERAL("DELETE from [PAQ ITEMS] where [ID_PAQ]=" & IdNexoItemLocal) = False Then
-                    Stop
+                    Exit Sub
                 End If
             End If
         End If
@@ -927,7 +927,7 @@ Public Class AbmPaquetes
                 ' Takes the newest ID_IC of this package and article as the id of the row just inserted.
                 ' It must be set before the grid commits the row, because the key column disallows
                 ' null.
-                e.Row.Item("ID_IC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [PAQ ITEMS] where ID_PAQ=" & e.Row.Item("ID_PAQ") & " and ID_ARTICULO=" & e.Row.Item("ID_ARTICULO") & " ORDER BY ID_IC DESC", "ID_IC"))
+                e.Row.Item("ID_IC") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [PAQ ITEMS] where ID_PAQ=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", e.Row.Item("ID_PAQ"), e.Row.Item("ID_ARTICULO"))
 
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
