@@ -159,7 +159,7 @@ Partial Public Class ComprobantesItem
                     e.Valid = False
                     Exit Sub
                 End If
-                e.Row.Item("ID_IC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=" & e.Row.Item("ID_CP") & " and ID_ARTICULO=" & e.Row.Item("ID_ARTICULO") & " ORDER BY ID_IC DESC", "ID_IC"))
+                e.Row.Item("ID_IC") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", e.Row.Item("ID_CP"), e.Row.Item("ID_ARTICULO"))
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
             End Try
