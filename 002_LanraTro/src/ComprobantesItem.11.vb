@@ -538,7 +538,7 @@ Partial Public Class ComprobantesItem
                                     If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                     ' Capturamos el ID_IC
-                                    Object_IC = ID_IC_NUEVO(ID_AUXILIAR)
+                                    Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_AUXILIAR)
                                     .SetRowCellValue(i, "ID_IC", Object_IC)
                                 End If
 
@@ -635,7 +635,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = ID_IC_NUEVO(ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
@@ -684,7 +684,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = ID_IC_NUEVO(ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
@@ -732,7 +732,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = ID_IC_NUEVO(ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
@@ -780,7 +780,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = ID_IC_NUEVO(ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
@@ -828,7 +828,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = ID_IC_NUEVO(ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
@@ -861,7 +861,7 @@ SALTEAR_FILA:
                                    CInt(Presupuestos.txtKMS.Text) & ")"
 
 
-                    If Not (EJECUTAR_SQL(SQLAdd)) Then Stop
+                    If Not (EJECUTAR_SQL(SQLAdd)) Then Throw New Exception("No se pudieron grabar los datos adicionales del comprobante.")
 
                     ' Links the budget, found by its number, to the invoice, found by the negative
                     ' control number.
@@ -870,7 +870,7 @@ SALTEAR_FILA:
 
 
 
-                    If Not (EJECUTAR_SQL(SQLAdd)) Then Stop
+                    If Not (EJECUTAR_SQL(SQLAdd)) Then Throw New Exception("No se pudo vincular el presupuesto al comprobante.")
 
                     txtLETRA.Enabled = False
                     SETEAR_FECHA_VENCIMIENTO()
@@ -1026,19 +1026,6 @@ SalirID:
         ACTUALIZAR_COLOR_CABEZERA()
 
     End Sub
-
-    ''' <summary>
-    ''' Returns the newest ID_IC of the new voucher (found by its negative control number) for the
-    ''' article: the line just inserted, since only this form writes lines to that voucher.
-    ''' </summary>
-    Private Function ID_IC_NUEVO(ByVal idArticulo As Integer) As Integer
-        Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@ID_CP and ID_ARTICULO=@ID_ARTICULO ORDER BY ID_IC DESC", cn)
-            cmd.Parameters.AddWithValue("@ID_CP", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)))
-            cmd.Parameters.AddWithValue("@ID_ARTICULO", idArticulo)
-            cn.Open()
-            Return CInt(cmd.ExecuteScalar())
-        End Using
-    End Function
 
     ''' <summary>
     ''' Returns the integer in invariant form, or the literal NULL when the text is not a whole
