@@ -279,7 +279,7 @@ Public Class EmpresasCAI
                 End If
                 ' ID_PC is read back so later updates and deletes of this grid row target the
                 ' inserted record.
-                e.Row("ID_PC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_PC from [EMPRESAS-CAI] where REFERENCIA='" & TextoSQL(msCuitEmpresa) & "' and CAI='" & TextoSQL(e.Row("CAI")) & "' ORDER BY ID_PC DESC", "ID_PC"))
+                e.Row("ID_PC") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_PC from [EMPRESAS-CAI] where REFERENCIA=@p0 and CAI=@p1 ORDER BY ID_PC DESC", msCuitEmpresa & "", e.Row("CAI"))
             Catch ex As Exception
                 Throw New Exception("Insert error: " & ex.ToString)
             End Try
