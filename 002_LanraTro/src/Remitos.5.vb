@@ -88,7 +88,7 @@ Partial Public Class Remitos
                     e.Valid = False
                     Exit Sub
                 End If
-                e.Row("ID_IC") = CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [REM ITEMS] where ID_REM=" & e.Row("ID_REM") & " and ID_ARTICULO=" & e.Row("ID_ARTICULO") & " ORDER BY ID_IC DESC", "ID_IC"))
+                e.Row("ID_IC") = USR_SQL.DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [REM ITEMS] where ID_REM=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", e.Row("ID_REM"), e.Row("ID_ARTICULO"))
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
             End Try
