@@ -781,9 +781,7 @@ Public Class SelectorPaquete
                     ' loses nothing. No or Cancel skip only this row, and the loop continues with the
                     ' next one.
                     If DevExpress.XtraEditors.XtraMessageBox.Show("El item " & GridViewITEMS.GetRowCellValue(i, "DESCRIPCION") & " ya existe en el presupuesto en cuestión, ¿Desea eliminar el item del presupuesto y reemplazarlo por el del paquete?", "Validación", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
-                        sBorrar = "Delete from [PRE ITEMS] where ID_IC=" & CInt(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_IC from [PRE ITEMS] WHERE ID_PRE=" & USR_VariablesGlobalesProyecto.IdPreRepuestos & " AND ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO"), "ID_IC"))
-
-                        Threading.Thread.Sleep(150)
+                        sBorrar = "Delete from [PRE ITEMS] where ID_IC=" & USR_SQL.DEVOLUCION_PRIMARIA_PARAMETROS("Select ID_IC from [PRE ITEMS] WHERE ID_PRE=@p0 AND ID_ARTICULO=@p1", USR_VariablesGlobalesProyecto.IdPreRepuestos, GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO"))
 
                     Else
                         Continue For
