@@ -431,9 +431,9 @@ Partial Module USR_SQL
                Dim IdPRENumero As String = Long.Parse(IdPRE, NumberStyles.Integer, CultureInfo.InvariantCulture).ToString(CultureInfo.InvariantCulture)
                ' IVA is per unit: VALOR_UNI 100 gives 21. Doubled quotes keep the description
                ' inside its SQL string.
-               If EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPRENumero & "," & dr("ID_ARTICULO") & ",'" & Replace(dr("DESCRIPCION").ToString, "'", "''") & "'," & FORMATO_IMPORTE(dr("VALOR_UNI")) & "," & FORMATO_IMPORTE(dr("UNI_REAL")) & ",21" & "," & FORMATO_IMPORTE(CDbl(dr("VALOR_UNI")) * 0.21) & "," & FORMATO_IMPORTE(dr("IMPORTE")) & ",0" & ",0" & "," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "SEGUN OT", True) & ")") = False Then Stop
+               If EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPRENumero & "," & dr("ID_ARTICULO") & ",'" & Replace(dr("DESCRIPCION").ToString, "'", "''") & "'," & FORMATO_IMPORTE(dr("VALOR_UNI")) & "," & FORMATO_IMPORTE(dr("UNI_REAL")) & ",21" & "," & FORMATO_IMPORTE(CDbl(dr("VALOR_UNI")) * 0.21) & "," & FORMATO_IMPORTE(dr("IMPORTE")) & ",0" & ",0" & "," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "SEGUN OT", True) & ")") = False Then Return False
                ' The newest ID_IC of this quote and article is written to the last grid row.
-               Presupuestos.GridViewITEMS.SetRowCellValue(Presupuestos.GridViewITEMS.RowCount - 1, "ID_IC", CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [PRE ITEMS] where ID_PRE=" & IdPRENumero & " and ID_ARTICULO=" & dr("ID_ARTICULO") & " ORDER BY ID_IC DESC", "ID_IC")))
+               Presupuestos.GridViewITEMS.SetRowCellValue(Presupuestos.GridViewITEMS.RowCount - 1, "ID_IC", DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [PRE ITEMS] where ID_PRE=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", IdPRENumero, dr("ID_ARTICULO")))
             Catch ex As Exception
                ' Rethrown so the outer Catch reports it and returns False.
                Throw New Exception("system row: " + ex.ToString())
