@@ -131,11 +131,10 @@ Partial Public Class Presupuestos
                     FORMATO_IMPORTE(row.Item("CANTIDAD").ToString) & "," & _
                     FORMATO_IMPORTE(row.Item("PORC_IVA").ToString) & "," & _
                     FORMATO_IMPORTE(row.Item("IVA").ToString) & "," & _
-                    FORMATO_IMPORTE(row.Item("TOTAL").ToString) & ",0," & ifBASE & "," & CLng(row.Item("ID_ACCION")) & ")") Then Stop
+                    FORMATO_IMPORTE(row.Item("TOTAL").ToString) & ",0," & ifBASE & "," & CLng(row.Item("ID_ACCION")) & ")") Then e.Valid = False : Exit Sub
 
                 '*******************************************************************
-                row.Item("ID_IC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_IC from [PRE ITEMS] where ID_PRE=" & CLng(row.Item("ID_PRE")) & _
-                    " and ID_ARTICULO=" & CLng(row.Item("ID_ARTICULO")) & " ORDER BY ID_IC DESC", "ID_IC"))
+                row.Item("ID_IC") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [PRE ITEMS] where ID_PRE=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CLng(row.Item("ID_PRE")), CLng(row.Item("ID_ARTICULO")))
 
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
@@ -157,7 +156,7 @@ Partial Public Class Presupuestos
                    ",FUERA_B=" & ifBASE & "" & _
                    ",ID_ACCION=" & CLng(row.Item("ID_ACCION")).ToString & "" & _
                    " WHERE ID_IC=" & CLng(row.Item("ID_IC")).ToString & " and " & _
-                   "ID_PRE=" & IdNexoItemLocal) Then Stop
+                   "ID_PRE=" & IdNexoItemLocal) Then e.Valid = False : Exit Sub
 
             Catch ex As Exception
                 Throw New Exception("Update error :" & ex.ToString)
