@@ -236,9 +236,9 @@ Public Class ProveedorCAI
         End If
         'Si existe igual numero de cai para el mismo comprobante, tipo y letra..... => Alerta
         Dim excluirFila As String = ""
-        If Not view.IsNewItemRow(e.RowHandle) Then excluirFila = " and ID_PC<>" & CInt(e.Row("ID_PC"))
+        If Not view.IsNewItemRow(e.RowHandle) Then excluirFila = " and ID_PC<>@p0"
         Dim sql As String = "Select REFERENCIA,CAI from [ENTIDADES-CAI] where REFERENCIA='" & Replace(RefCompras, "'", "''") & "' and CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & "'" & excluirFila
-        If CANTIDAD_REGISTROS(sql) > 0 Then
+        If DEVOLUCION_PRIMARIA_PARAMETROS("Select COUNT(*) from (" & sql & ") t", e.Row("ID_PC")) > 0 Then
             If DevExpress.XtraEditors.XtraMessageBox.Show("El Número de C.A.I. se encuentra Repetido. Desea ingresarlo de todas maneras ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
                 'Si existe igual talonario para el mismo comprobante, tipo y letra y talonario..... hasta 8 digitos => Error
@@ -247,7 +247,7 @@ Public Class ProveedorCAI
                 ' This matches an existing row with the same CAI, TIPO and TALONARIO that lies
                 ' inside the new range. For example, a new range of 1 to 500 matches a stored
                 ' range of 100 to 200.
-                If CANTIDAD_REGISTROS(sql) > 0 Then
+                If DEVOLUCION_PRIMARIA_PARAMETROS("Select COUNT(*) from (" & sql & ") t", e.Row("ID_PC")) > 0 Then
                     e.ErrorText = "El Número de Comprobante Hasta ingresado no es Válido."
                     e.Valid = False
                     view.SetColumnError(view.Columns("HASTA"), e.ErrorText)
@@ -257,7 +257,7 @@ Public Class ProveedorCAI
                 'Si existe igual talonario para el mismo comprobante, tipo y letra y talonario..... hasta 8 digitos => Error
                 sql = "Select CAI,TIPO,TALONARIO,DESDE,HASTA from [ENTIDADES-CAI] where CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & _
                     "' and TIPO='" & e.Row("TIPO").ToString & "' and TALONARIO='" & Replace(e.Row("TALONARIO").ToString, "'", "''") & "' and DESDE <=" & CInt(e.Row("HASTA").ToString) & " and HASTA >=" & CInt(e.Row("DESDE").ToString) & excluirFila
-                If CANTIDAD_REGISTROS(sql) > 0 Then
+                If DEVOLUCION_PRIMARIA_PARAMETROS("Select COUNT(*) from (" & sql & ") t", e.Row("ID_PC")) > 0 Then
                     e.ErrorText = "El Número de Comprobante Desde ingresado no es Válido."
                     e.Valid = False
                     view.SetColumnError(view.Columns("DESDE"), e.ErrorText)
@@ -288,7 +288,7 @@ Public Class ProveedorCAI
                     Exit Sub
                 End If
                 'Actualizar ID
-                e.Row("ID_PC") = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_PC from [ENTIDADES-CAI] where REFERENCIA='" & Replace(RefCompras, "'", "''") & "' and CAI='" & Replace(e.Row("CAI").ToString, "'", "''") & "' ORDER BY ID_PC DESC", "ID_PC"))
+                e.Row("ID_PC") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_PC from [ENTIDADES-CAI] where REFERENCIA=@p0 and CAI=@p1 ORDER BY ID_PC DESC", RefCompras & "", e.Row("CAI").ToString)
 
             Catch exs As Exception
                 Throw New Exception("Insert error: " & exs.ToString)
