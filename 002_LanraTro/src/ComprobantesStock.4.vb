@@ -98,12 +98,7 @@ Partial Public Class ComprobantesStock
                 'obtengo el ID del ultimo movimiento de este comprobante y artículo y lo asigno a la fila correspondiente
                 ' Only this form adds lines to its new voucher, so the newest one is this row even
                 ' when the same article is on an earlier line too.
-                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID from [CS ITEMS] where ID_CS=@ID_CS and ID_ARTICULO=@ID_ARTICULO ORDER BY ID DESC", cn)
-                    cmd.Parameters.AddWithValue("@ID_CS", e.Row.Item("ID_CS"))
-                    cmd.Parameters.AddWithValue("@ID_ARTICULO", e.Row.Item("ID_ARTICULO"))
-                    cn.Open()
-                    e.Row.Item("ID") = CInt(cmd.ExecuteScalar())
-                End Using
+                e.Row.Item("ID") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID from [CS ITEMS] where ID_CS=@p0 and ID_ARTICULO=@p1 ORDER BY ID DESC", e.Row.Item("ID_CS"), e.Row.Item("ID_ARTICULO"))
 
             Catch ex As Exception
                 ' The error is rethrown as a new exception, so it leaves the validation event
