@@ -225,7 +225,6 @@ Public Class GrillaRecRep
 
         ' The database row is deleted first; the grid row is removed only if that succeeds.
         If Not USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [RECEPCION REPUESTOS] where ID=" & mGrid.GetRowCellValue(mGrid.FocusedRowHandle, "ID")) Then
-            Debugger.Break() 'Aca se produjo un error, se debe revisar...
             Exit Sub
         End If
 
@@ -288,12 +287,7 @@ Public Class GrillaRecRep
                 End If
                 ' The new row's ID is read as the highest ID of this reference and user right after
                 ' the insert; later updates and the DELETE rely on this ID.
-                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID from [RECEPCION REPUESTOS] where REFERENCIA=@REFERENCIA and USUARIO=@USUARIO ORDER BY ID DESC", cn)
-                    cmd.Parameters.AddWithValue("@REFERENCIA", CObj(If(USR_VariablesGlobalesProyecto.mRefSuceso, "")))
-                    cmd.Parameters.AddWithValue("@USUARIO", CObj(e.Row.Item("USUARIO").ToString))
-                    cn.Open()
-                    e.Row.Item("ID") = CInt(cmd.ExecuteScalar())
-                End Using
+                e.Row.Item("ID") = USR_SQL.DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID from [RECEPCION REPUESTOS] where REFERENCIA=@p0 and USUARIO=@p1 ORDER BY ID DESC", If(USR_VariablesGlobalesProyecto.mRefSuceso, ""), e.Row.Item("USUARIO").ToString)
             Catch ex As Exception
                 Throw New System.Exception("system row: " + ex.ToString())
             End Try
