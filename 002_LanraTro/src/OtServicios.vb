@@ -602,13 +602,7 @@ Public Class OtServicios
                 ' After the insert, the ID_OS of the row stored for this order, worker and service
                 ' is written back into the grid row. Later updates and Delete-key removals use this
                 ' ID_OS as their key.
-                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID_OS from [OT SERVICIOS] where ID_OT=@ID_OT and ID_OPERARIO=@ID_OPERARIO and ID_ARTICULO=@ID_ARTICULO ORDER BY ID_OS DESC", cn)
-                    cmd.Parameters.AddWithValue("@ID_OT", IdOTablaServicios)
-                    cmd.Parameters.AddWithValue("@ID_OPERARIO", e.Row.Item("ID_OPERARIO"))
-                    cmd.Parameters.AddWithValue("@ID_ARTICULO", e.Row.Item("ID_ARTICULO"))
-                    cn.Open()
-                    e.Row.Item("ID_OS") = CInt(cmd.ExecuteScalar())
-                End Using
+                e.Row.Item("ID_OS") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_OS from [OT SERVICIOS] where ID_OT=@p0 and ID_OPERARIO=@p1 and ID_ARTICULO=@p2 ORDER BY ID_OS DESC", IdOTablaServicios, e.Row.Item("ID_OPERARIO"), e.Row.Item("ID_ARTICULO"))
             Catch ex As System.Exception
                 Throw New System.Exception("system row: " & ex.ToString)
             End Try
