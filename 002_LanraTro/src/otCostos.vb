@@ -353,12 +353,7 @@ Public Class OtCostos
 
                 ' ID_CO is written back to the grid row so later edits update this record and
                 ' Delete can target it; it is read as the highest ID_CO of this order and article.
-                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID_CO from [OT-COSTOS] where ID_OT=@ID_OT and ID_ARTICULO=@ID_ARTICULO ORDER BY ID_CO DESC", cn)
-                    cmd.Parameters.AddWithValue("@ID_OT", USR_VariablesGlobalesProyecto.mRefSuceso)
-                    cmd.Parameters.AddWithValue("@ID_ARTICULO", e.Row.Item("ID_ARTICULO"))
-                    cn.Open()
-                    e.Row.Item("ID_CO") = CInt(cmd.ExecuteScalar())
-                End Using
+                e.Row.Item("ID_CO") = USR_SQL.DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_CO from [OT-COSTOS] where ID_OT=@p0 and ID_ARTICULO=@p1 ORDER BY ID_CO DESC", USR_VariablesGlobalesProyecto.mRefSuceso, e.Row.Item("ID_ARTICULO"))
 
             Catch ex As Exception
                 Throw New Exception("system row: " & ex.ToString)
