@@ -229,11 +229,14 @@ Partial Public Class OrdenTrabajo
 
 
                 ConectorSQL.Open()
-                ComandoSQL = New SqlCommand(SQL, ConectorSQL)
-                ComandoSQL.Parameters.AddWithValue("@CONTROL", "OTCLI-" & NroComprobante)
-                ComandoSQL.Parameters.AddWithValue("@REFERENCIA", "OTC-" & NroComprobante)
-                LectorSQL = ComandoSQL.ExecuteReader()
-                ConectorSQL.Close()
+                Try
+                    ComandoSQL = New SqlCommand(SQL, ConectorSQL)
+                    ComandoSQL.Parameters.AddWithValue("@CONTROL", "OTCLI-" & NroComprobante)
+                    ComandoSQL.Parameters.AddWithValue("@REFERENCIA", "OTC-" & NroComprobante)
+                    LectorSQL = ComandoSQL.ExecuteReader()
+                Finally
+                    ConectorSQL.Close()
+                End Try
 
             End If
 
@@ -469,7 +472,7 @@ Partial Public Class OrdenTrabajo
                                 Exit Sub
                             Else
                                 If Not USR_SQL.EJECUTAR_SQL("delete from [PRE ITEMS] where ID_PRE=" & ID_PRE & " and ID_ARTICULO=" & DesID) Then
-                                    Debugger.Break()
+                                    Exit Sub
                                 End If
                             End If
 
