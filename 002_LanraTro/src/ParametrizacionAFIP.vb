@@ -214,7 +214,6 @@ Public Class ParametrizacionAFIP
         If System.IO.File.Exists(sPath) Then
             ' 4. Copiar el archivo PFX a la nueva ubicación, sobreescribiendo si es necesario
             System.IO.File.Copy(sPath, pfxFilePath, True)
-            Console.WriteLine("Archivo copiado correctamente.")
 
             ' PATHPFX is saved right away, without GUARDAR. txtPFX is then refreshed from the
             ' file, so a later GUARDAR writes the same value.
