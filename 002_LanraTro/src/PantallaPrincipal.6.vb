@@ -71,7 +71,6 @@ Partial Public Class PantallaPrincipal
         End If
         If AUTORIZAR_PERMISO("CP_ADD_COMPR") Then
             If Not ULTIMO_PERIODO_IVA_ABIERTO() Then
-                DevExpress.XtraEditors.XtraMessageBox.Show("El último período de Iva no se encuentra abierto.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
 
