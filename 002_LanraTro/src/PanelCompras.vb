@@ -109,7 +109,6 @@ Public Class PanelCompras
         f = New KRN_FuncionesGenerales.FuncionesGenerales
 
         If USR_SQL.ULTIMO_PERIODO_IVA_ABIERTO = False Then
-            XtraMessageBox.Show("El último período de Iva no se encuentra abierto, no es posible cargar comprobantes.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
 
@@ -153,7 +152,6 @@ Public Class PanelCompras
         f = New KRN_FuncionesGenerales.FuncionesGenerales
 
         If USR_SQL.ULTIMO_PERIODO_IVA_ABIERTO = False Then
-            XtraMessageBox.Show("El último período de Iva no se encuentra abierto, no es posible cargar comprobantes.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
 
