@@ -256,28 +256,28 @@ Public Class PanelTurnos
         DXSchedulerConn.Open()
         Try
 
-        Me.AppointmentDataAdapter = New SqlDataAdapter(cadenaSql_Citas, DXSchedulerConn)
-        AddHandler Me.AppointmentDataAdapter.RowUpdated, AddressOf AppointmentDataAdapter_RowUpdated
+            Me.AppointmentDataAdapter = New SqlDataAdapter(cadenaSql_Citas, DXSchedulerConn)
+            AddHandler Me.AppointmentDataAdapter.RowUpdated, AddressOf AppointmentDataAdapter_RowUpdated
 
-        'Obtenemos el set de las citas desde la DB
-        Me.AppointmentDataAdapter.Fill(DXSchedulerDataset, "Appointments")
+            'Obtenemos el set de las citas desde la DB
+            Me.AppointmentDataAdapter.Fill(DXSchedulerDataset, "Appointments")
 
-        Me.ResourceDataAdapter = New SqlDataAdapter(cadenaSql_Horarios, DXSchedulerConn)
-        'Obtenemos el set de recursos desde la DB
-        Me.ResourceDataAdapter.Fill(DXSchedulerDataset, "Resources")
+            Me.ResourceDataAdapter = New SqlDataAdapter(cadenaSql_Horarios, DXSchedulerConn)
+            'Obtenemos el set de recursos desde la DB
+            Me.ResourceDataAdapter.Fill(DXSchedulerDataset, "Resources")
 
-        ' Referenciamos los datos de Citas del Calendario con la entidad asignada
-        Call MapAppointmentData()
-        Call MapResourceData()
+            ' Referenciamos los datos de Citas del Calendario con la entidad asignada
+            Call MapAppointmentData()
+            Call MapResourceData()
 
-        'Configuramos los Comandos para Insert|Update|Delete
-        Dim Bldr As SqlCommandBuilder = New SqlCommandBuilder(Me.AppointmentDataAdapter)
-        Me.AppointmentDataAdapter.InsertCommand = Bldr.GetInsertCommand
-        Me.AppointmentDataAdapter.DeleteCommand = Bldr.GetDeleteCommand
-        Me.AppointmentDataAdapter.UpdateCommand = Bldr.GetUpdateCommand
+            'Configuramos los Comandos para Insert|Update|Delete
+            Dim Bldr As SqlCommandBuilder = New SqlCommandBuilder(Me.AppointmentDataAdapter)
+            Me.AppointmentDataAdapter.InsertCommand = Bldr.GetInsertCommand
+            Me.AppointmentDataAdapter.DeleteCommand = Bldr.GetDeleteCommand
+            Me.AppointmentDataAdapter.UpdateCommand = Bldr.GetUpdateCommand
 
-        'Cerramos Conexión DB
-        'ESTAMOS CERRANDO LA CONEXION, SE ESTA EJECUTANDO LA DEVOLUCION DEL DATASOURCE A SEGUIDA + TABLE SIN ESTAR ABIERTA LA CONEXION
+            'Cerramos Conexión DB
+            'ESTAMOS CERRANDO LA CONEXION, SE ESTA EJECUTANDO LA DEVOLUCION DEL DATASOURCE A SEGUIDA + TABLE SIN ESTAR ABIERTA LA CONEXION
         Finally
             DXSchedulerConn.Close()
         End Try
@@ -367,7 +367,7 @@ Public Class PanelTurnos
         Dim ArchivoINI = New KRN_INI.ArchivosIni(PathPRG & "config.ini")
 
         Dim FechaSistema As Date = FuncionesGenerales.DEVOLVER_FECHA_SERVER(True)
-        If Not USR_SQL.EJECUTAR_SQL("update [REFRESCOS] set ULTIMO='" & FechaSistema & "' where NOMBRE='TURNOS'") Then MsgBox("SETEAR_ULTIMO_REFRESCO Error")
+        USR_SQL.EJECUTAR_SQL("update [REFRESCOS] set ULTIMO='" & FechaSistema & "' where NOMBRE='TURNOS'")
         ArchivoINI.WriteString("CLOCK", "ULTIMO", FechaSistema)
 
         FuncionesGenerales = Nothing
@@ -415,9 +415,6 @@ Public Class PanelTurnos
 #End Region
 
     Private Sub SchedulerStorage1_FilterAppointment(ByVal sender As Object, ByVal e As DevExpress.XtraScheduler.PersistentObjectCancelEventArgs) Handles SchedulerStorage1.FilterAppointment
-    End Sub
-
-    Private Sub SchedulerControl1_AllowAppointmentDelete(ByVal sender As System.Object, ByVal e As DevExpress.XtraScheduler.AppointmentOperationEventArgs) Handles SchedulerControl1.AllowAppointmentDelete
     End Sub
 
     Private Sub SchedulerStorage1_AppointmentDeleting(ByVal sender As Object, ByVal e As PersistentObjectCancelEventArgs) Handles SchedulerStorage1.AppointmentDeleting
