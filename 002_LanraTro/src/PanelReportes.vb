@@ -196,7 +196,6 @@ Public Class PanelReportes
 
                 'VACIAR LA TABLA RP05
                 If Not USR_SQL.EJECUTAR_SQL("delete from [RPT_05] where ID_USUARIO=" & ID_USUARIO) Then
-                    MessageBox.Show("No se pudo vaciar la tabla RPT_05.", USR_VariablesGlobalesProyecto.NombreReporte, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     RPT_FiltroFechas.Dispose() : Exit Sub
                 End If
                 ' Sleep blocks the UI thread, so the form does not repaint during these pauses.
