@@ -179,24 +179,24 @@ Public Class OrdenPagoRetencionGanancias
             End If
 
             Try
-            cn.Open()
-            cm = New SqlClient.SqlCommand(consulta, cn)
-            cm.Parameters.AddWithValue("@DESCRIPCION", Replace(txtDetalle.Text, "'", ""))
-            ' The date and order number come from the open OrdenDePago form, which ties the new
-            ' line to that order.
-            If mbAddNewFlag = True Then cm.Parameters.AddWithValue("@FECHA", OrdenDePago.txtFecha.Text)
-            If mbAddNewFlag = True Then
-                cm.Parameters.AddWithValue("@NRO_OP", OrdenDePago.txtNroOP.Text)
-                ' On insert CANTIDAD receives the same amount as IMPORTE.
-                cm.Parameters.AddWithValue("@CANTIDAD", SIS_FuncionesGenerales.FORMATO_IMPORTE(txtImporte.Text))
-                cm.Parameters.AddWithValue("@IMPORTE", SIS_FuncionesGenerales.FORMATO_IMPORTE(CStr(CDbl(txtImporte.Text))))
-            Else
-                cm.Parameters.AddWithValue("@IMPORTE", SIS_FuncionesGenerales.FORMATO_IMPORTE(txtImporte.Text))
-                cm.Parameters.AddWithValue("@ID_RV", USR_VariablesGlobalesProyecto.IdRegistroActual)
-            End If
-            Dim dr As SqlClient.SqlDataReader
-            dr = cm.ExecuteReader()
-            cn.Close()
+                cn.Open()
+                cm = New SqlClient.SqlCommand(consulta, cn)
+                cm.Parameters.AddWithValue("@DESCRIPCION", Replace(txtDetalle.Text, "'", ""))
+                ' The date and order number come from the open OrdenDePago form, which ties the new
+                ' line to that order.
+                If mbAddNewFlag = True Then cm.Parameters.AddWithValue("@FECHA", OrdenDePago.txtFecha.Text)
+                If mbAddNewFlag = True Then
+                    cm.Parameters.AddWithValue("@NRO_OP", OrdenDePago.txtNroOP.Text)
+                    ' On insert CANTIDAD receives the same amount as IMPORTE.
+                    cm.Parameters.AddWithValue("@CANTIDAD", SIS_FuncionesGenerales.FORMATO_IMPORTE(txtImporte.Text))
+                    cm.Parameters.AddWithValue("@IMPORTE", SIS_FuncionesGenerales.FORMATO_IMPORTE(CStr(CDbl(txtImporte.Text))))
+                Else
+                    cm.Parameters.AddWithValue("@IMPORTE", SIS_FuncionesGenerales.FORMATO_IMPORTE(txtImporte.Text))
+                    cm.Parameters.AddWithValue("@ID_RV", USR_VariablesGlobalesProyecto.IdRegistroActual)
+                End If
+                Dim dr As SqlClient.SqlDataReader
+                dr = cm.ExecuteReader()
+                cn.Close()
             Finally
                 cn.Dispose()
             End Try
