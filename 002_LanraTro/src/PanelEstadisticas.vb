@@ -51,28 +51,27 @@ Public Class PanelEstadisticas
             Dim COMANDOPRE As SqlCommand = New SqlCommand
 
             Using CONEXIONPRE
-            CONEXIONPRE.Open()
+                CONEXIONPRE.Open()
 
-            ' Rows are grouped by the exact FECHA value, giving one point per distinct value. If
-            ' DESDE is after HASTA, no rows come back.
-            COMANDOPRE = New SqlCommand("select FECHA,COUNT (FECHA) AS PRESUPUESTOS from [PRE] where FECHA >=@DESDE and FECHA <=@HASTA GROUP BY FECHA order by FECHA", CONEXIONPRE)
-            COMANDOPRE.Parameters.AddWithValue("@DESDE", DateControlDESDE.DateTime)
-            COMANDOPRE.Parameters.AddWithValue("@HASTA", DateControlHASTA.DateTime)
-            Dim RESULTADOSPRE As SqlDataReader
+                ' Rows are grouped by the exact FECHA value, giving one point per distinct value. If
+                ' DESDE is after HASTA, no rows come back.
+                COMANDOPRE = New SqlCommand("select FECHA,COUNT (FECHA) AS PRESUPUESTOS from [PRE] where FECHA >=@DESDE and FECHA <=@HASTA GROUP BY FECHA order by FECHA", CONEXIONPRE)
+                COMANDOPRE.Parameters.AddWithValue("@DESDE", DateControlDESDE.DateTime)
+                COMANDOPRE.Parameters.AddWithValue("@HASTA", DateControlHASTA.DateTime)
+                Dim RESULTADOSPRE As SqlDataReader
 
-            RESULTADOSPRE = COMANDOPRE.ExecuteReader()
+                RESULTADOSPRE = COMANDOPRE.ExecuteReader()
 
-            ' With no rows the chart is still replaced, now empty, and the function returns True.
-            If RESULTADOSPRE.HasRows Then
-                While RESULTADOSPRE.Read()
-                    ' The label keeps the first five characters of the short date, e.g.
-                    ' "14/03/2012" becomes "14/03". The year is dropped, so the same day in
-                    ' different years gets the same label.
-                    MISERIEPRE.Points.Add(New DevExpress.XtraCharts.SeriesPoint(Mid(Format(CDate(RESULTADOSPRE("FECHA")), "short date"), 1, 5), RESULTADOSPRE("PRESUPUESTOS")))
-                End While
-            End If
+                ' With no rows the chart is still replaced, now empty, and the function returns True.
+                If RESULTADOSPRE.HasRows Then
+                    While RESULTADOSPRE.Read()
+                        ' The label keeps the first five characters of the short date, e.g.
+                        ' "14/03/2012" becomes "14/03". The year is dropped, so the same day in
+                        ' different years gets the same label.
+                        MISERIEPRE.Points.Add(New DevExpress.XtraCharts.SeriesPoint(Mid(Format(CDate(RESULTADOSPRE("FECHA")), "short date"), 1, 5), RESULTADOSPRE("PRESUPUESTOS")))
+                    End While
+                End If
 
-            CONEXIONPRE.Close()
             End Using
 
             ChartControl1.Series.Clear()
@@ -104,22 +103,21 @@ Public Class PanelEstadisticas
             Dim COMANDOPRE As SqlCommand = New SqlCommand
 
             Using CONEXIONPRE
-            CONEXIONPRE.Open()
+                CONEXIONPRE.Open()
 
-            COMANDOPRE = New SqlCommand("select FECHA,COUNT (FECHA) AS OT from [OT] where FECHA >=@DESDE and FECHA <=@HASTA GROUP BY FECHA order by FECHA", CONEXIONPRE)
-            COMANDOPRE.Parameters.AddWithValue("@DESDE", DateControlDESDE.DateTime)
-            COMANDOPRE.Parameters.AddWithValue("@HASTA", DateControlHASTA.DateTime)
-            Dim RESULTADOSPRE As SqlDataReader
+                COMANDOPRE = New SqlCommand("select FECHA,COUNT (FECHA) AS OT from [OT] where FECHA >=@DESDE and FECHA <=@HASTA GROUP BY FECHA order by FECHA", CONEXIONPRE)
+                COMANDOPRE.Parameters.AddWithValue("@DESDE", DateControlDESDE.DateTime)
+                COMANDOPRE.Parameters.AddWithValue("@HASTA", DateControlHASTA.DateTime)
+                Dim RESULTADOSPRE As SqlDataReader
 
-            RESULTADOSPRE = COMANDOPRE.ExecuteReader()
+                RESULTADOSPRE = COMANDOPRE.ExecuteReader()
 
-            If RESULTADOSPRE.HasRows Then
-                While RESULTADOSPRE.Read()
-                    MISERIEPRE.Points.Add(New DevExpress.XtraCharts.SeriesPoint(Mid(Format(CDate(RESULTADOSPRE("FECHA")), "short date"), 1, 5), RESULTADOSPRE("OT")))
-                End While
-            End If
+                If RESULTADOSPRE.HasRows Then
+                    While RESULTADOSPRE.Read()
+                        MISERIEPRE.Points.Add(New DevExpress.XtraCharts.SeriesPoint(Mid(Format(CDate(RESULTADOSPRE("FECHA")), "short date"), 1, 5), RESULTADOSPRE("OT")))
+                    End While
+                End If
 
-            CONEXIONPRE.Close()
             End Using
 
             ChartControl2.Series.Clear()
