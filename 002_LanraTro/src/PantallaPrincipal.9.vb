@@ -236,26 +236,26 @@ Partial Public Class PantallaPrincipal
         con = New SqlConnection(CadenaConexionSQLWindows)
         cmd = New SqlCommand
         Try
-        con.Open()
+            con.Open()
 
-        ' Entities with ID_ENTIDAD of 0 or less are skipped. If no entity matches, the loop does
-        ' nothing and the report shows only rows already in [RPT SALDOS] for this user.
-        cmd = New SqlCommand("Select ID_ENTIDAD,TIPO_ENTIDAD,ENTIDAD from [ENTIDADES]  " & _
-                                 "where ID_ENTIDAD > 0 " & _
-                                 "AND TIPO_ENTIDAD='" & TipoEntidad & "' " & _
-                                 "order by ENTIDAD", con)
-        dr = cmd.ExecuteReader
+            ' Entities with ID_ENTIDAD of 0 or less are skipped. If no entity matches, the loop does
+            ' nothing and the report shows only rows already in [RPT SALDOS] for this user.
+            cmd = New SqlCommand("Select ID_ENTIDAD,TIPO_ENTIDAD,ENTIDAD from [ENTIDADES]  " & _
+                                     "where ID_ENTIDAD > 0 " & _
+                                     "AND TIPO_ENTIDAD='" & TipoEntidad & "' " & _
+                                     "order by ENTIDAD", con)
+            dr = cmd.ExecuteReader
 
-        With dr
-            If .HasRows Then
+            With dr
+                If .HasRows Then
 
-                While dr.Read
+                    While dr.Read
 
-                    ' Each entity gets the period dates exactly as typed in the filter, as text.
-                    SIS_FuncionesCtaCte.REGISTRAR_SALDOS_PERIODO(CStr(dr("ID_ENTIDAD")), DesdeSel, HastaSel)
-                End While
-            End If
-        End With
+                        ' Each entity gets the period dates exactly as typed in the filter, as text.
+                        SIS_FuncionesCtaCte.REGISTRAR_SALDOS_PERIODO(CStr(dr("ID_ENTIDAD")), DesdeSel, HastaSel)
+                    End While
+                End If
+            End With
 
         Finally
             If dr IsNot Nothing Then dr.Close()
