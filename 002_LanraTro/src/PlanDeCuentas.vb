@@ -37,7 +37,6 @@ Public Class PlanDeCuentas
                     Nuevo.Nodes.Item(myReader.Item("PLAN_NRO").ToString).Tag = myReader.Item("PLAN_NRO").ToString
                 End If
             End While
-            myConnection.Close()
 
             CARGAR_ARBOL = True
         Catch
