@@ -235,7 +235,7 @@ Public Class RPT_FiltroCaja
 
         OBSERVACION_TODOS = ""
 
-        If EstaAbierto(MovCajas) Then
+        If EstaAbierto(MovCajas) AndAlso MovCajas.txtFiltroConcepto.Text <> "" Then
             SELECT_TODOS += " AND {VISTA_MOV_CAJAS.CONCEPTO} LIKE ""*" & MovCajas.txtFiltroConcepto.Text.Replace("""", """""") & "*"""
         End If
 
