@@ -85,10 +85,7 @@ Public Class RPT_FiltroBancos
         Dim Usuario As String = DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", USR_VariablesGlobalesProyecto.msUsuarioActivo, True)
         ' This user's previous rows are removed before the report table is rebuilt, so the report
         ' shows only this run and other users' rows are left alone.
-        If EJECUTAR_SQL("Delete from [RPT CTACTE BANCOS] where ID_USUARIO=" & Usuario) = False Then
-            XtraMessageBox.Show("No se pudo preparar el reporte.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Exit Sub
-        End If
+        If EJECUTAR_SQL("Delete from [RPT CTACTE BANCOS] where ID_USUARIO=" & Usuario) = False Then Exit Sub
         GENERAR_RPT_CTACTE_BANCOS(NroCbu, txtDesde.Text, txtHasta.Text)
 
         Dim msConsultaSQL As String = ""
