@@ -180,15 +180,9 @@ Public Class RPT_SaldosVencidos
                 ' of RadioGroupModo and RadioGroupNEGRO must not change. Entity 0 stands for all
                 ' entities, and the boolean is True only for suppliers.
                 If RadioGroupENTIDAD.SelectedIndex = 0 Then
-                    If SIS_FuncionesCtaCte.GENERAR_RPT_SALDOS_ENTIDADES(0, campo_Fecha, txtDesde.Text, txtHasta.Text, IIf(RadioGroupTIPO.SelectedIndex = 0, True, False), RadioGroupModo.SelectedIndex, ID_Viajante, RadioGroupNEGRO.SelectedIndex) = False Then
-                        XtraMessageBox.Show("No se pudo generar el informe.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Exit Sub
-                    End If
+                    If SIS_FuncionesCtaCte.GENERAR_RPT_SALDOS_ENTIDADES(0, campo_Fecha, txtDesde.Text, txtHasta.Text, IIf(RadioGroupTIPO.SelectedIndex = 0, True, False), RadioGroupModo.SelectedIndex, ID_Viajante, RadioGroupNEGRO.SelectedIndex) = False Then Exit Sub
                 Else
-                    If SIS_FuncionesCtaCte.GENERAR_RPT_SALDOS_ENTIDADES(GridLookUpEditENTIDAD.EditValue, campo_Fecha, txtDesde.Text, txtHasta.Text, IIf(RadioGroupTIPO.SelectedIndex = 0, True, False), RadioGroupModo.SelectedIndex, ID_Viajante, RadioGroupNEGRO.SelectedIndex) = False Then
-                        XtraMessageBox.Show("No se pudo generar el informe.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        Exit Sub
-                    End If
+                    If SIS_FuncionesCtaCte.GENERAR_RPT_SALDOS_ENTIDADES(GridLookUpEditENTIDAD.EditValue, campo_Fecha, txtDesde.Text, txtHasta.Text, IIf(RadioGroupTIPO.SelectedIndex = 0, True, False), RadioGroupModo.SelectedIndex, ID_Viajante, RadioGroupNEGRO.SelectedIndex) = False Then Exit Sub
                 End If
 
                 ' The shared flag records which button closed the form: False after the report is
