@@ -144,7 +144,7 @@ Partial Module USR_SQL
                 Else
 
 
-                    Stop
+                    Return False
 
 
                 End If
@@ -378,7 +378,7 @@ Partial Module USR_SQL
                 Else
 
 
-                    Stop
+                    Return False
 
 
                 End If
@@ -439,8 +439,6 @@ Partial Module USR_SQL
 
             SQLConn.Close()
             End Using
-
-            Stop
 
             Dim formReporte As Reportes = My.Forms.Reportes
 
@@ -597,7 +595,7 @@ Partial Module USR_SQL
 
                 If EJECUTAR_SQL("update [OT] set COSTOS=" & FORMATO_IMPORTE(Costo) & " where ID_OT=" & SQLDr.Item("ID_OT")) = False Then
 
-                    Stop
+                    Exit Sub
 
                 End If
 
