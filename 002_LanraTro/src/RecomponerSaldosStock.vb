@@ -58,7 +58,6 @@ Public Class RecomponerSaldosStock
                         ' Each update runs on its own, so articles corrected before a later
                         ' failure stay corrected.
                         If Not USR_SQL.EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(CStr(saldoKardex)) & " where ID_ARTICULO=" & idArticulo) Then
-                            Debugger.Break()
                             conn.Close()
                             Throw New Exception("No se pudo actualizar la existencia del artículo " & idArticulo)
                         End If
