@@ -309,7 +309,7 @@ Public Class SelectorRepuestos
                         myCommand.Parameters.AddWithValue("@DESCRIPCION", GridViewCHEQUES.GetRowCellValue(lRow, "DESCRIPCION").ToString)
                         myCommand.Parameters.AddWithValue("@PUNIT", FORMATO_IMPORTE(GridViewCHEQUES.GetRowCellValue(lRow, "PRECIO_VENTA").ToString))
                         myCommand.Parameters.AddWithValue("@PORC_IVA", FORMATO_IMPORTE(Presupuestos.GridLookUpEditIVA.Text))
-                        myCommand.Parameters.AddWithValue("@IVA", FORMATO_IMPORTE(GridViewCHEQUES.GetRowCellValue(lRow, "PRECIO_VENTA") * (Presupuestos.GridLookUpEditIVA.Text / 100)))
+                        myCommand.Parameters.AddWithValue("@IVA", FORMATO_IMPORTE(GridViewCHEQUES.GetRowCellValue(lRow, "PRECIO_VENTA") * (Val(FORMATO_IMPORTE(Presupuestos.GridLookUpEditIVA.Text)) / 100)))
                         ' TOTAL takes the same price as PUNIT, matching the fixed quantity of 1.
                         myCommand.Parameters.AddWithValue("@TOTAL", FORMATO_IMPORTE(GridViewCHEQUES.GetRowCellValue(lRow, "PRECIO_VENTA").ToString))
                         myCommand.Parameters.AddWithValue("@ID_ACCION", USR_SQL.DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True))
