@@ -27,14 +27,14 @@ Module SIS_FuncionesCaja
             ' This three-way table choice must stay in step with the INSERT below, so the previous
             ' balance and the new row belong to the same ledger.
             If EsCajaChica = True Then
-                ' All rows are read in id order. Saldo is the SALDO of the last one,
-                ' or 0 when there are none.
-                Comando = "Select * from [CAJA CHICA] order by ID_CAJACHICA"
+                ' Only the row with the highest id is read. Saldo is its SALDO, or 0 when
+                ' there are none.
+                Comando = "Select TOP 1 SALDO from [CAJA CHICA] order by ID_CAJACHICA DESC"
             Else
                 If USR_VariablesGlobalesProyecto.EnNegro Then
-                    Comando = "Select * from [BOLSA] order by ID_CAJA"
+                    Comando = "Select TOP 1 SALDO from [BOLSA] order by ID_CAJA DESC"
                 Else
-                    Comando = "Select * from [CAJA] order by ID_CAJA"
+                    Comando = "Select TOP 1 SALDO from [CAJA] order by ID_CAJA DESC"
                 End If
 
             End If
@@ -188,8 +188,8 @@ Module SIS_FuncionesCaja
     Public Function DEVOLUCION_TOTAL_CAJA_DIARIA(ByVal TipoPago As String) As String
 
         Dim resultado As String
+        Dim conn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
         Try
-            Dim conn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim command As New SqlClient.SqlCommand
             Dim dataReader As SqlClient.SqlDataReader
             Dim TotalIngreso As Double = 0
@@ -215,6 +215,7 @@ Module SIS_FuncionesCaja
 
         Catch ex As Exception
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLUCION_TOTAL_CAJA_DIARIA", Err.Number, Err.Description)
+            conn.Close()
             Err.Clear()
             Return "-1"
         End Try
@@ -415,8 +416,8 @@ Module SIS_FuncionesCaja
     ''' with no text or connection, so ExecuteReader throws and the result is -1.
     ''' </summary>
     Public Function DEVOLVER_TOTAL_CAJA_DIARIA(ByVal TipoValor As String) As Double
+        Dim cnnConex As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
         Try
-            Dim cnnConex As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim cmdComando As New SqlClient.SqlCommand
             Dim drRemitosPendientes As SqlClient.SqlDataReader
             Dim Total As Double = 0
@@ -449,6 +450,7 @@ Module SIS_FuncionesCaja
 
         Catch ex As Exception
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_TOTAL_CAJA_DIARIA", Err.Number, Err.Description)
+            cnnConex.Close()
             Err.Clear()
             Return -1
         End Try
