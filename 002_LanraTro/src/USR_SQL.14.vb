@@ -55,13 +55,14 @@ Partial Module USR_SQL
                 ' For example, INGRESO 100 and EGRESO 0 give a Total of 100.
                 Total = SqlDatos("INGRESO") + SqlDatos("EGRESO")
                 Fecha = FORMATO_FECHA(SqlDatos("FECHA"))
-                If Concepto.StartsWith("Cobro Recibo") AndAlso NumeroReferenciadScrit <> CInt(Microsoft.VisualBasic.Mid(Microsoft.VisualBasic.Mid(Concepto, 14, 19), 11, 8)) Then
+                ' Characters 11 to 18 of the reference (24 to 31 of the concept) are the receipt
+                ' number. If they are not numeric, the conversion throws and the function returns
+                ' False.
+                If Concepto.StartsWith("Cobro Recibo") Then NumeroReferencia = Mid(Concepto, 24, 8)
+                If Concepto.StartsWith("Cobro Recibo") AndAlso NumeroReferenciadScrit <> NumeroReferencia Then
                     ' Mid is 1-based. "Cobro Recibo " is 13 characters, so the 19-character
                     ' reference starts at position 14.
                     Recibo_Banco = Microsoft.VisualBasic.Mid(Concepto, 14, 19)
-                    ' Characters 11 to 18 of the reference are the receipt number. If they are not
-                    ' numeric, the conversion throws and the function returns False.
-                    NumeroReferencia = Microsoft.VisualBasic.Mid(Recibo_Banco, 11, 8)
                     NumeroReferenciadScrit = NumeroReferencia
                     Entidad = DEVOLUCION_PRIMARIA_SQL("Select ENTIDAD,REFERENCIA FROM [VISTA REC] where REFERENCIA='" & Replace(Recibo_Banco, "'", "''") & "'", "ENTIDAD")
                     Concepto = Microsoft.VisualBasic.Mid(Concepto, 1, 31)
