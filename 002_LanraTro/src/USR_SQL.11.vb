@@ -266,7 +266,7 @@ Partial Module USR_SQL
                         End If
                         Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA(DateAdd(DateInterval.Day, -1, CDate(Desde))) & "','" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "','" & "Saldo Anterior" & "'," & FORMATO_IMPORTE(dblSaldoActual) & "," & intProveedorB & ")"
                         If EJECUTAR_SQL(Sql) = False Then
-                            Stop
+                            Throw New Exception("Error de insert en RPT_FLUJO_IE")
                         End If
                         dblSaldoActual = DEVOLVER_SALDO_ACTUAL(Rst.Item("ID_ENTIDAD"), "")
                         If intProveedorB = 1 Then
@@ -276,7 +276,7 @@ Partial Module USR_SQL
                         End If
                         Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA("01/01/2050") & "','" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "','" & "> Saldo Actual" & "'," & FORMATO_IMPORTE(dblSaldoActual * dblSigno) & "," & intProveedorB & ")"
                         If EJECUTAR_SQL(Sql) = False Then
-                            Stop
+                            Throw New Exception("Error de insert en RPT_FLUJO_IE")
                         End If
                     End If
                 End If
