@@ -54,7 +54,7 @@ Partial Module USR_SQL
                     ' they are set per branch.
                     SQL = "insert into [IMPRESORAS] (REPORTE,IMPRESORA,COPIAS,VIA_IMPRESION,ID_SUCURSAL) values ('" & Replace(dr("REPORTE").ToString, "'", "''") & "'," & "''," & "1," & "'Impresión por Pantalla'," & Sucursal & ")"
 
-                    If EJECUTAR_SQL(SQL) = False Then Stop
+                    If EJECUTAR_SQL(SQL) = False Then Throw New Exception("Error de insert en IMPRESORAS")
 
                 End If
 
@@ -473,7 +473,7 @@ Salida2:
                 ' Running this again gives the same value, because the new path ends with the same
                 ' 27 characters it took.
                 If EJECUTAR_SQL("update [FOTOS] set PATH_ARCHIVO=" & "'\\servidor.example\Compartido\LanraTro\Fotos\" & Replace(DR("REFERENCIA").ToString, "'", "''") & Replace(Right(DR("PATH_ARCHIVO").ToString, 27), "'", "''") & "'" & " where ID_FOTO=" & DR("ID_FOTO").ToString) = False Then
-                    Stop
+                    Throw New Exception("Error de update en FOTOS")
                 End If
 
             Loop
