@@ -279,7 +279,7 @@ Partial Module USR_SQL
             Do While SQlreader.Read
 
                 If Not EJECUTAR_SQL_PARAMETROS("update [MET] set CANT_RECIBIDA=" & CInt(SQlreader("CANT_RECIBIDA")) + Cantidad & " where ID_MET=@p0", SQlreader("ID_MET")) Then
-                    System.Diagnostics.Debugger.Break()
+                    Throw New Exception("Error de update en MET")
                 End If
                 Threading.Thread.Sleep(500)
 
@@ -291,11 +291,11 @@ Partial Module USR_SQL
                 Select Case xDiff
                     Case 0
                         If Not EJECUTAR_SQL_PARAMETROS("update [MET] set CUMPLIDO_B=1 where ID_MET=@p0", SQlreader("ID_MET")) Then
-                            System.Diagnostics.Debugger.Break()
+                            Throw New Exception("Error de update en MET")
                         End If
                         Try
                             If Not EJECUTAR_SQL_PARAMETROS("update [OT ITEMS] set RECIBIDO_B=1 where ID_OT=@p0 and ID_ARTICULO=@p1", IdOT, IdArticulo) Then
-                                System.Diagnostics.Debugger.Break()
+                                Throw New Exception("Error de update en OT ITEMS")
                             End If
                         Catch ex As Exception
                             ' Wraps the failure with its full text so the outer handler reports it
@@ -304,7 +304,7 @@ Partial Module USR_SQL
                         End Try
 
                     Case Is < 0
-                        System.Diagnostics.Debugger.Break()
+                        Throw New Exception("CANT_RECIBIDA supera CANT_PEDIDA en MET")
                     ' A remaining quantity above zero leaves the row open for later receipts.
                     Case Is > 0
 
