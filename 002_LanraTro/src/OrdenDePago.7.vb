@@ -133,8 +133,7 @@ Partial Class OrdenDePago
 
     Private Sub btnComponerObservaciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComponerObservaciones.Click
         COMPONER_OBSERVACIONES()
-        ' The length is measured after quotes are doubled. Text over 4000 characters is cut to
-        ' 3990, and text of exactly 4000 is kept whole.
+        ' Text over 4000 characters is cut to 3990, and text of exactly 4000 is kept whole.
         If Len(ObservacionesOP) > 4000 Then ObservacionesOP = ObservacionesOP.Substring(0, 3990)
         txtObservaciones.Text = ObservacionesOP
     End Sub
@@ -149,9 +148,6 @@ Partial Class OrdenDePago
         For Fila As Integer = 0 To GridViewSaldos.RowCount - 1 '-1 por ser resta en la sumatoria
             ObservacionesOP = ObservacionesOP & GridViewSaldos.GetRowCellValue(Fila, "CONCEPTO") & Chr(13)
         Next
-        ' Quotes are doubled so the text can go inside a SQL literal. The memo therefore also
-        ' shows them doubled.
-        ObservacionesOP = Replace(ObservacionesOP, "'", "''")
     End Sub
 
     Function CONTROL_CHEQUERAS(ByVal IdBP As String, ByVal NroCheque As String, ByVal Diferido As String) As Boolean
