@@ -300,7 +300,7 @@ Partial Public Class Recibos
                                              ",'01/01/1900'" & _
                                              ")"
 
-                                    If Not USR_SQL.EJECUTAR_SQL(vdtSQL) Then Debugger.Break()
+                                    If Not USR_SQL.EJECUTAR_SQL(vdtSQL) Then Throw New Exception("VDT insert error")
                                     '----------------------------------------------------------------------------------------------
 
                                     '-----------
