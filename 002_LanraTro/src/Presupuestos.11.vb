@@ -159,7 +159,7 @@ Partial Public Class Presupuestos
             Asunto &= " -> Paños: " & CInt(Me.txtNroPaños.Text).ToString()
 
             ' Quotes in the subject are doubled so the text stays inside its SQL literal.
-            If Not EJECUTAR_SQL("update [Appointments] set PAÑOS=" & CDbl(Me.txtNroPaños.Text) & " ,Subject='" & Asunto.Replace("'", "''") & "' where ID_PRE=" & tbl.Rows(0).Item("ID_PRE")) Then Stop
+            If Not EJECUTAR_SQL("update [Appointments] set PAÑOS=" & CDbl(Me.txtNroPaños.Text) & " ,Subject='" & Asunto.Replace("'", "''") & "' where ID_PRE=" & tbl.Rows(0).Item("ID_PRE")) Then Exit Sub
             PañosActual = Me.txtNroPaños.Text
         End If
     End Sub
@@ -193,7 +193,7 @@ Partial Public Class Presupuestos
         btnVerFacturas.Text = "(" & CantFac & ") Ver Factura/s"
 
         'Actualizo el estado del servicio en la tabla [PRE]
-        If CantFac > 0 Then If Not EJECUTAR_SQL("UPDATE [PRE] set FAC_B=1 where ID_PRE=" & IdNexoItemLocal) Then Stop
+        If CantFac > 0 Then If Not EJECUTAR_SQL("UPDATE [PRE] set FAC_B=1 where ID_PRE=" & IdNexoItemLocal) Then Exit Sub
 
     End Sub
 
