@@ -400,13 +400,13 @@ L0:
         If USR_SQL.CANTIDAD_REGISTROS("Select ID_PRE,PATENTE FROM [Appointments] where PATENTE='" & Replace(USR_SQL.DEVOLUCION_PRIMARIA("VISTA PRE", "NRO", "PATENTE", CType(txtNroComprobante.Text, Integer).ToString, False), "'", "''") & "' AND ID_PRE=" & IdNexoItemLocal) > 0 Then
             ' TURNO_B is kept in step with whether an appointment exists, and the three
             ' appointment buttons are shown or hidden together.
-            If USR_SQL.EJECUTAR_SQL("update [PRE] set TURNO_B=1 where ID_PRE=" & IdNexoItemLocal) = False Then Stop
+            If USR_SQL.EJECUTAR_SQL("update [PRE] set TURNO_B=1 where ID_PRE=" & IdNexoItemLocal) = False Then Exit Sub
             btnEliminTurnos.Visible = True
             btnEnviarTurno.Visible = True
             btnEnviarWP.Visible = True
 
         Else
-            If USR_SQL.EJECUTAR_SQL("update [PRE] set TURNO_B=0 where ID_PRE=" & IdNexoItemLocal) = False Then Stop
+            If USR_SQL.EJECUTAR_SQL("update [PRE] set TURNO_B=0 where ID_PRE=" & IdNexoItemLocal) = False Then Exit Sub
             btnEliminTurnos.Visible = False
             btnEnviarTurno.Visible = False
             btnEnviarWP.Visible = False
