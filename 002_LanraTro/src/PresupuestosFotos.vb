@@ -32,16 +32,14 @@ Public Class PresupuestosFotos
         I = 0
 
         Try
-            ' Subfolders are searched too. A missing folder ends the load silently and leaves the
-            ' label as "...".
-            For Each sPath In My.Computer.FileSystem.GetFiles(PARAMETRO_SISTEMA("P_IMG") & NroPropiedad & "\", FileIO.SearchOption.SearchAllSubDirectories, "*.*")
+            ' Subfolders are not searched, so files under adjuntos are not shown as photos. A
+            ' missing folder ends the load silently and leaves the label as "...".
+            For Each sPath In My.Computer.FileSystem.GetFiles(PARAMETRO_SISTEMA("P_IMG") & NroPropiedad & "\", FileIO.SearchOption.SearchTopLevelOnly, "*.*")
 
                 I = I + 1
 
                 VerFotosPre(I) = sPath
 
-                ' Only file names are compared, so if two subfolders hold the same name, the last
-                ' one found is shown.
                 If Path.GetFileName(sPath) = Path.GetFileName(ArchivoFotoPreSeleccionado) Then
                     Foto.Image = Image.FromFile(VerFotosPre(I))
                 End If
