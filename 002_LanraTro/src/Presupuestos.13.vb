@@ -195,14 +195,15 @@ Partial Public Class Presupuestos
 
                 If XtraMessageBox.Show("Desea cerrar el presupuesto actual ?", "Cerrar presupuesto", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' Closing the quote also closes every OT row with the same ID_PRE. The two
-                    ' updates run as separate statements.
-                    If Not EJECUTAR_SQL("update [PRE] set CERRADO_B=1 where ID_PRE=" & IdNexoItemLocal) Then
-                        XtraMessageBox.Show("No se pudo cerrar el presupuesto, inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        Exit Sub
-                    End If
+                    ' updates run as separate statements, so a failed OT update puts the quote's
+                    ' CERRADO_B back.
+                    If Not EJECUTAR_SQL("update [PRE] set CERRADO_B=1 where ID_PRE=" & IdNexoItemLocal) Then Exit Sub
                     If Not EJECUTAR_SQL("update [OT] set CERRADA_B=1 where ID_PRE=" & IdNexoItemLocal) Then
-                        EJECUTAR_SQL("update [PRE] set CERRADO_B=0 where ID_PRE=" & IdNexoItemLocal)
-                        XtraMessageBox.Show("No se pudo cerrar el presupuesto, inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Using Conexion As New SqlClient.SqlConnection(CadenaConexionSQLWindows), Comando As New SqlClient.SqlCommand("update [PRE] set CERRADO_B=0 where ID_PRE=@ID_PRE", Conexion)
+                            Comando.Parameters.AddWithValue("@ID_PRE", IdNexoItemLocal)
+                            Conexion.Open()
+                            Comando.ExecuteNonQuery()
+                        End Using
                         Exit Sub
                     End If
 
