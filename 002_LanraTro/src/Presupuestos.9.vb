@@ -40,7 +40,7 @@ Digo:
 
             Me.ActualizarImportes = True
             ACTUALIZAR_IMPORTES()
-            Me.Opacity = 100
+            Me.Opacity = 1
             Exit Sub
         End If
 
@@ -82,10 +82,7 @@ Digo:
                     End If
                 End If
 
-                If USR_SQL.EJECUTAR_SQL("UPDATE [PRE] set OT_B=1 where ID_PRE=" & Me.IdNexoItemLocal) = False Then
-                    XtraMessageBox.Show("No se pudo marcar el presupuesto con orden asociada, comuníquese con el administrador.", "Validación", _
-                                        MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                End If
+                USR_SQL.EJECUTAR_SQL("UPDATE [PRE] set OT_B=1 where ID_PRE=" & Me.IdNexoItemLocal)
 
                 If (XtraMessageBox.Show("Orden generada correctamente. Desea ir a dicha orden ahora ?",
                                         "Consulta", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then GoTo Digo
