@@ -45,6 +45,9 @@ Partial Public Class Presupuestos
                         Return False
                     End If
                 End If
+                ' The cause is shown only with "Tiene OR" checked; a hidden empty one gets N/A, as a
+                ' new quote does, instead of sending the user to a field they can't see.
+                If GridLookUpEditCAUSAS.Text = "" And Not GridLookUpEditCAUSAS.Visible Then GridLookUpEditCAUSAS.EditValue = DEVOLUCION_PRIMARIA("CAUSAS", "CAUSA", "ID_CAUSA", "N/A", True)
                 If GridLookUpEditCAUSAS.Text = "" Then
                     If XtraMessageBox.Show("Ingrese una causa.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
                         GridLookUpEditCAUSAS.Select()
