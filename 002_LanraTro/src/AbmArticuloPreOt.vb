@@ -267,18 +267,9 @@ Public Class AbmArticuloPreOt
 
     Function CONTROL_DUPLICADO() As Boolean
 
-        Dim Cantidad As Integer = 0
-
-        Using Conexion As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
-            ' Duplicates are counted per code and subcategory name, so the same code may exist
-            ' under a different subcategory.
-            Using Consulta As New SqlClient.SqlCommand("Select count(*) from [VISTA ARTICULOS] where CODIGO=@CODIGO AND SR=@SR", Conexion)
-                Consulta.Parameters.AddWithValue("@CODIGO", txtCodArticulo.Text)
-                Consulta.Parameters.AddWithValue("@SR", txtSubRubro.Text)
-                Conexion.Open()
-                Cantidad = CInt(Consulta.ExecuteScalar())
-            End Using
-        End Using
+        ' Duplicates are counted per code and subcategory name, so the same code may exist
+        ' under a different subcategory.
+        Dim Cantidad As Integer = DEVOLUCION_PRIMARIA_PARAMETROS("Select count(*) from [VISTA ARTICULOS] where CODIGO=@p0 AND SR=@p1", txtCodArticulo.Text, txtSubRubro.Text)
 
         If Cantidad > 0 Then
             If XtraMessageBox.Show("El registro ya fué ingresado en el sistema ...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then

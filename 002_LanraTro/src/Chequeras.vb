@@ -355,12 +355,7 @@ Public Class Chequeras
                 ' Reads back the ID_CH of the row just inserted, found by its bank and unique
                 ' description, and stores it in the grid row, so later edits of this row take the
                 ' update branch keyed on ID_CH.
-                Using cn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows), cmd As New SqlCommand("Select TOP 1 ID_CH from [CHEQUERAS] where ID_BC=@ID_BC and DESCRIPCION=@DESCRIPCION ORDER BY ID_CH DESC", cn)
-                    cmd.Parameters.AddWithValue("@ID_BC", e.Row().Item("ID_BC"))
-                    cmd.Parameters.AddWithValue("@DESCRIPCION", e.Row().Item("DESCRIPCION").ToString)
-                    cn.Open()
-                    e.Row().Item("ID_CH") = CType(cmd.ExecuteScalar(), Integer)
-                End Using
+                e.Row().Item("ID_CH") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_CH from [CHEQUERAS] where ID_BC=@p0 and DESCRIPCION=@p1 ORDER BY ID_CH DESC", e.Row().Item("ID_BC"), e.Row().Item("DESCRIPCION").ToString)
             Catch ex As Exception
                 Throw New Exception("Insert error: " & ex.ToString())
             End Try

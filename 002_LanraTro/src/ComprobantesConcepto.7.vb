@@ -87,12 +87,7 @@ Partial Public Class ComprobantesConcepto
         If mView.IsNewItemRow(e.RowHandle) Then
             Try
                 If Not EJECUTAR_SQL("insert into [CP ITEMS CONCEPTO] (ID_CP,ID_CC,DESCRIPCION,TOTAL) values (" & row.Item("ID_CP") & "," & row.Item("ID_CC") & ",'" & row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & FORMATO_IMPORTE(row.Item("TOTAL").ToString) & ")") Then e.Valid = False : mView.SetColumnError(mView.Columns("ID_CC"), "No se pudo grabar el concepto de compra.") : Exit Sub
-                Using cn As New SqlClient.SqlConnection(CadenaConexionSQLWindows), cmd As New SqlClient.SqlCommand("Select TOP 1 ID_IC from [CP ITEMS CONCEPTO] where ID_CP=@ID_CP and ID_CC=@ID_CC ORDER BY ID_IC DESC", cn)
-                    cmd.Parameters.AddWithValue("@ID_CP", row.Item("ID_CP"))
-                    cmd.Parameters.AddWithValue("@ID_CC", row.Item("ID_CC"))
-                    cn.Open()
-                    row.Item("ID_IC") = CInt(cmd.ExecuteScalar())
-                End Using
+                row.Item("ID_IC") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS CONCEPTO] where ID_CP=@p0 and ID_CC=@p1 ORDER BY ID_IC DESC", row.Item("ID_CP"), row.Item("ID_CC"))
             Catch ex As Exception
                 Throw New Exception("system row: " + ex.ToString)
             End Try

@@ -165,16 +165,9 @@ Public Class EntidadContactos
         ' have handles of 0 or more and are updated below, so only one branch runs per validation.
         If e.RowHandle < 0 Then
             Try
-                Using cn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
-                    Dim cm As New SqlClient.SqlCommand("insert into [ENTIDADES-CONTACTOS] (ID_ENTIDAD,CONTACTO,EMAIL) values (@ID_ENTIDAD,@CONTACTO,@EMAIL); SELECT CAST(SCOPE_IDENTITY() AS INT)", cn)
-                    cm.Parameters.AddWithValue("@ID_ENTIDAD", USR_VariablesGlobalesProyecto.IdRegistroActual)
-                    cm.Parameters.AddWithValue("@CONTACTO", e.Row.Item("CONTACTO").ToString)
-                    cm.Parameters.AddWithValue("@EMAIL", e.Row.Item("EMAIL").ToString.ToLower)
-                    cn.Open()
-                    ' The new ID is written back into the row so that later edits and deletes of this
-                    ' row find it by ID.
-                    e.Row.Item("ID") = CInt(cm.ExecuteScalar())
-                End Using
+                ' The new ID is written back into the row so that later edits and deletes of this
+                ' row find it by ID.
+                e.Row.Item("ID") = DEVOLUCION_PRIMARIA_PARAMETROS("insert into [ENTIDADES-CONTACTOS] (ID_ENTIDAD,CONTACTO,EMAIL) values (@p0,@p1,@p2); SELECT CAST(SCOPE_IDENTITY() AS INT)", USR_VariablesGlobalesProyecto.IdRegistroActual, e.Row.Item("CONTACTO").ToString, e.Row.Item("EMAIL").ToString.ToLower)
             Catch ex As Exception
                 Call PROCESAR_ERROR("GridViewITEMS_ValidateRow", Err.Number, ex.Message, True, False)
                 e.Valid = False
