@@ -29,18 +29,22 @@ Partial Module USR_SQL
     End Function
 
     Function AJUSTAR_FACTURAS_CONTADO()
+        Dim f As System.IO.StreamWriter = Nothing
+        Dim cn As SqlClient.SqlConnection = Nothing
+        Dim cn2 As SqlClient.SqlConnection = Nothing
+        Dim cn3 As SqlClient.SqlConnection = Nothing
         Try
             ' The StreamWriter overwrites any earlier log at this path, so each run leaves only
             ' its own adjustments.
-            Dim f As New System.IO.StreamWriter("C:\temp\ajustes_contado.txt")
+            f = New System.IO.StreamWriter("C:\temp\ajustes_contado.txt")
 
 
             ' cn keeps the reader dr open for the whole loop. The inserts need their own
             ' connections because a connection cannot run a second command while its reader is
             ' open, unless MARS is enabled.
-            Dim cn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
-            Dim cn2 As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
-            Dim cn3 As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cn2 = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cn3 = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cm3 As New SqlClient.SqlCommand
             Dim cm2 As New SqlClient.SqlCommand
             Dim cm As New SqlClient.SqlCommand
@@ -122,7 +126,7 @@ Partial Module USR_SQL
                                 ' The original is marked settled before the offsetting entries are
                                 ' written.
                                 If Not EJECUTAR_SQL("update [CTACTE] set SALDADO_B=1 where ID_CTACTE=" & dr("ID_CTACTE")) Then
-                                    Stop
+                                    Exit Function
                                 End If
                                 ' Credit notes get a debit adjustment (AD series, DEBITO_B = 1).
                                 ' Invoices and debit notes get a credit adjustment (AC series,
@@ -144,7 +148,7 @@ Partial Module USR_SQL
                                         NUEVO_IMPORTE = dr("HABER")
                                         DEBE_HABER = 0
                                     Else
-                                        Stop
+                                        Exit Function
                                     End If
                                 Else
                                     If dr("REFERENCIA").ToString.StartsWith("NCC") Or dr("REFERENCIA").ToString.StartsWith("NCE") Then
@@ -160,7 +164,7 @@ Partial Module USR_SQL
                                         NUEVO_IMPORTE = dr("DEBE")
                                         DEBE_HABER = 0
                                     Else
-                                        Stop
+                                        Exit Function
                                     End If
                                 End If
 
@@ -271,6 +275,12 @@ Partial Module USR_SQL
             PantallaPrincipal.Cursor = Cursors.Default
             PROCESAR_ERROR("AJUSTAR_FACTURAS_CONTADO", Err.Number, Err.Description, True, False)
             Err.Clear()
+        Finally
+            PantallaPrincipal.Cursor = Cursors.Default
+            If cn3 IsNot Nothing Then cn3.Close()
+            If cn2 IsNot Nothing Then cn2.Close()
+            If cn IsNot Nothing Then cn.Close()
+            If f IsNot Nothing Then f.Close()
         End Try
 
     End Function
@@ -284,9 +294,11 @@ Partial Module USR_SQL
         ' delete.
         msUsuarioActivo = "SUPERVISOR"
         Dim ID_USUARIO_AC As String = DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", msUsuarioActivo, True)
+        Dim cn As SqlClient.SqlConnection = Nothing
+        Dim archivo As System.IO.StreamWriter = Nothing
         Try
 
-            Dim cn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cm As New SqlClient.SqlCommand
             Dim dr As SqlDataReader
             Dim DEUDA As Double
@@ -302,12 +314,12 @@ Partial Module USR_SQL
             dr = cm.ExecuteReader
 
             ' The trace file is overwritten on every run.
-            Dim archivo As New System.IO.StreamWriter("C:\SistemasObrinia\LanraTro\trazactatces.txt")
+            archivo = New System.IO.StreamWriter("C:\SistemasObrinia\LanraTro\trazactatces.txt")
 
             Do While dr.Read
 
                 ' Runs once per supplier, before that supplier's control balance is computed.
-                If Not EJECUTAR_SQL("Delete from [RPT CTACTE] where ID_USUARIO=" & ID_USUARIO_AC) Then : Stop : End If
+                If Not EJECUTAR_SQL("Delete from [RPT CTACTE] where ID_USUARIO=" & ID_USUARIO_AC) Then Return -1
 
                 DEUDA = 0
                 TOTAL_DEUDA_SALDO_CTACTE = 0
@@ -344,6 +356,9 @@ Partial Module USR_SQL
             PROCESAR_ERROR("DEVOLVER_SALDO_ENTIDADES_CONTROL", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return -1
+        Finally
+            If cn IsNot Nothing Then cn.Close()
+            If archivo IsNot Nothing Then archivo.Close()
         End Try
     End Function
 
