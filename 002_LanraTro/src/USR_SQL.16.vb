@@ -3,10 +3,11 @@ Imports System.Math
 Partial Module USR_SQL
 
     Public Function DEVOLVER_SALDO_ENTIDAD_CONTROL_RPT_CTACTE(ByVal IdEntidad As Integer, ByVal EsProveedor As Boolean) As Double
+        Dim mConexion As SqlConnection = Nothing
         Try
             Dim Usuario As String
             Usuario = DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", msUsuarioActivo, True)
-            Dim mConexion As New SqlConnection(CadenaConexionSQLWindows)
+            mConexion = New SqlConnection(CadenaConexionSQLWindows)
             Dim mComando As New SqlCommand
             Dim mDrDatos As SqlDataReader
             Dim Saldo As Double = 0, Debe As Double = 0, Haber As Double = 0, SentenciaSQL As String
@@ -36,21 +37,21 @@ Partial Module USR_SQL
                     SentenciaSQL = "insert into [RPT CTACTE] (FECHA_COMPROBANTE,FECHA_VENCIMIENTO,REFERENCIA,CONCEPTO,DEBE,HABER,SALDO,ENTIDAD,DIRECCION,LOCALIDAD,CAT_IVA,CUIT,ID_USUARIO,CONTADO_B) values ('" & _
                     FORMATO_FECHA(mDrDatos.Item("FECHA_COMPROBANTE").ToString) & _
                     "','" & FORMATO_FECHA(mDrDatos.Item("FECHA_VENCIMIENTO").ToString) & _
-                    "','" & mDrDatos.Item("REF_CTACTE").ToString & _
+                    "','" & mDrDatos.Item("REF_CTACTE").ToString.Replace("'", "''") & _
                     "','" & Contado & _
-                    mDrDatos.Item("CONCEPTO").ToString & _
+                    mDrDatos.Item("CONCEPTO").ToString.Replace("'", "''") & _
                     "'," & FORMATO_IMPORTE(CStr(Debe)) & _
                     "," & FORMATO_IMPORTE(CStr(Haber)) & _
                     "," & FORMATO_IMPORTE(CStr(Saldo)) & _
-                    ",'" & USR_VariablesGlobalesProyecto.mEntidad.NombreEntidad & _
-                    "','" & USR_VariablesGlobalesProyecto.mEntidad.Direccion & _
-                    "','" & USR_VariablesGlobalesProyecto.mEntidad.Localidad & _
-                    "','" & USR_VariablesGlobalesProyecto.mEntidad.CatIva & _
-                    "','" & USR_VariablesGlobalesProyecto.mEntidad.Cuit & _
+                    ",'" & Replace(USR_VariablesGlobalesProyecto.mEntidad.NombreEntidad, "'", "''") & _
+                    "','" & Replace(USR_VariablesGlobalesProyecto.mEntidad.Direccion, "'", "''") & _
+                    "','" & Replace(USR_VariablesGlobalesProyecto.mEntidad.Localidad, "'", "''") & _
+                    "','" & Replace(USR_VariablesGlobalesProyecto.mEntidad.CatIva, "'", "''") & _
+                    "','" & Replace(USR_VariablesGlobalesProyecto.mEntidad.Cuit, "'", "''") & _
                     "'," & Usuario & _
                     "," & EsContado & _
                     ")"
-                    If Not EJECUTAR_SQL(SentenciaSQL) Then System.Diagnostics.Debugger.Break()
+                    If Not EJECUTAR_SQL(SentenciaSQL) Then mConexion.Close() : Exit Function
                 End While
                 mConexion.Close()
             Else
@@ -77,34 +78,36 @@ Partial Module USR_SQL
                     SentenciaSQL = "insert into [RPT CTACTE] (FECHA_COMPROBANTE,FECHA_VENCIMIENTO,REFERENCIA,CONCEPTO,DEBE,HABER,SALDO,ENTIDAD,DIRECCION,LOCALIDAD,CAT_IVA,CUIT,ID_USUARIO,CONTADO_B) values ('" & _
                     FORMATO_FECHA(mDrDatos.Item("FECHA_COMPROBANTE").ToString) & _
                     "','" & FORMATO_FECHA(mDrDatos.Item("FECHA_VENCIMIENTO").ToString) & _
-                    "','" & mDrDatos.Item("REF_CTACTE").ToString & _
+                    "','" & mDrDatos.Item("REF_CTACTE").ToString.Replace("'", "''") & _
                     "','" & Contado & _
-                    mDrDatos.Item("CONCEPTO").ToString & _
+                    mDrDatos.Item("CONCEPTO").ToString.Replace("'", "''") & _
                     "'," & FORMATO_IMPORTE(CStr(Debe)) & _
                     "," & FORMATO_IMPORTE(CStr(Haber)) & _
                     "," & FORMATO_IMPORTE(CStr(Saldo)) & _
-                    ",'" & USR_VariablesGlobalesProyecto.mEntidad.NombreEntidad & _
-                    "','" & USR_VariablesGlobalesProyecto.mEntidad.Direccion & _
-                    "','" & USR_VariablesGlobalesProyecto.mEntidad.Localidad & _
-                    "','" & USR_VariablesGlobalesProyecto.mEntidad.CatIva & _
-                    "','" & USR_VariablesGlobalesProyecto.mEntidad.Cuit & _
+                    ",'" & Replace(USR_VariablesGlobalesProyecto.mEntidad.NombreEntidad, "'", "''") & _
+                    "','" & Replace(USR_VariablesGlobalesProyecto.mEntidad.Direccion, "'", "''") & _
+                    "','" & Replace(USR_VariablesGlobalesProyecto.mEntidad.Localidad, "'", "''") & _
+                    "','" & Replace(USR_VariablesGlobalesProyecto.mEntidad.CatIva, "'", "''") & _
+                    "','" & Replace(USR_VariablesGlobalesProyecto.mEntidad.Cuit, "'", "''") & _
                     "'," & Usuario & _
                     "," & EsContado & _
                     ")"
-                    If Not EJECUTAR_SQL(SentenciaSQL) Then System.Diagnostics.Debugger.Break()
+                    If Not EJECUTAR_SQL(SentenciaSQL) Then mConexion.Close() : Exit Function
                 End While
                 mConexion.Close()
             End If
             DEVOLVER_SALDO_ENTIDAD_CONTROL_RPT_CTACTE = DEVOLVER_SALDO_RPT_CTACTE(Usuario)
         Catch ex As Exception
             PROCESAR_ERROR("DEVOLVER_SALDO_ENTIDAD_CONTROL_RPT_CTACTE", Err.Number, Err.Description, True, False)
+            If mConexion IsNot Nothing Then mConexion.Close()
             Err.Clear()
         End Try
     End Function
 
     Public Function DEVOLVER_SALDO_RPT_CTACTE(ByVal IdUsuario As Integer) As Double
+        Dim mConexion As SqlConnection = Nothing
         Try
-            Dim mConexion As New SqlConnection(CadenaConexionSQLWindows)
+            mConexion = New SqlConnection(CadenaConexionSQLWindows)
             Dim mComando As New SqlCommand
             Dim Debe As Double = 0, Haber As Double = 0
             Dim mDrDatos As SqlDataReader
@@ -121,6 +124,7 @@ Partial Module USR_SQL
             DEVOLVER_SALDO_RPT_CTACTE = SaldoFinal
         Catch
             PROCESAR_ERROR("DEVOLVER_SALDO_RPT_CTACTE", Err.Number, Err.Description, True, False)
+            If mConexion IsNot Nothing Then mConexion.Close()
             Err.Clear()
             Return -1
         End Try
@@ -147,8 +151,9 @@ Partial Module USR_SQL
     Public Function GENERAR_RPT05(ByVal IdUsuario As String, ByVal Desde As String, ByVal Hasta As String, ByVal TipoEntidad As String) As Boolean
 
         Dim SentenciaSQL As String
+        Dim mConexion As SqlConnection = Nothing
         Try
-            Dim mConexion As New SqlConnection(CadenaConexionSQLWindows)
+            mConexion = New SqlConnection(CadenaConexionSQLWindows)
             Dim mComando As New SqlCommand
             Dim mDrDatos As SqlDataReader
             mConexion.Open()
@@ -183,20 +188,20 @@ Partial Module USR_SQL
                     "'" & mDrDatos.Item("FECHA") & "'," & _
                     "'" & mDrDatos.Item("TC") & "'," & _
                     "'" & mDrDatos.Item("LETRA") & "'," & CInt(mDrDatos.Item("TALONARIO")) & "," & CInt(mDrDatos.Item("NRO")) & "," & _
-                    "'" & mDrDatos.Item("ENTIDAD") & "'," & _
-                    "'" & CVenta & "'," & CInt(Cotnroller) & "," & _
-                    "'" & "" & mDrDatos.Item("CODIGO") & "'," & FORMATO_IMPORTE(CStr(mDrDatos.Item("COSTO"))) & "," & _
-                    "'" & mDrDatos.Item("DETALLE") & "'," & FORMATO_IMPORTE(CStr(mDrDatos.Item("CANTIDAD"))) & "," & _
-                    FORMATO_IMPORTE(CStr(mDrDatos.Item("PRECIVA"))) & "," & FORMATO_IMPORTE(CStr(mDrDatos.Item("PRESIVA"))) & "," & "'" & mDrDatos.Item("CC") & "'" & ")"
+                    "'" & mDrDatos.Item("ENTIDAD").ToString.Replace("'", "''") & "'," & _
+                    "'" & CVenta.Replace("'", "''") & "'," & CInt(Cotnroller) & "," & _
+                    "'" & mDrDatos.Item("CODIGO").ToString.Replace("'", "''") & "'," & FORMATO_IMPORTE(CStr(mDrDatos.Item("COSTO"))) & "," & _
+                    "'" & mDrDatos.Item("DETALLE").ToString.Replace("'", "''") & "'," & FORMATO_IMPORTE(CStr(mDrDatos.Item("CANTIDAD"))) & "," & _
+                    FORMATO_IMPORTE(CStr(mDrDatos.Item("PRECIVA"))) & "," & FORMATO_IMPORTE(CStr(mDrDatos.Item("PRESIVA"))) & "," & "'" & mDrDatos.Item("CC").ToString.Replace("'", "''") & "'" & ")"
 
-                    If Not EJECUTAR_SQL(SentenciaSQL) Then System.Diagnostics.Debugger.Break()
+                    If Not EJECUTAR_SQL(SentenciaSQL) Then mConexion.Close() : Return False
                 End While
             End If
             mConexion.Close()
             Return True
         Catch
-            MsgBox(SentenciaSQL)
             PROCESAR_ERROR("GENERAR_RPT05", Err.Number, Err.Description, True, False)
+            If mConexion IsNot Nothing Then mConexion.Close()
             Err.Clear()
             Return False
         End Try
