@@ -53,6 +53,9 @@ Partial Module USR_SQL
                     If CANTIDAD_REGISTROS("Select TI from [VISTA CP] where TI=" & FORMATO_IMPORTE(Clave)) > 0 Then
                         Return False
                     End If
+                    If CANTIDAD_REGISTROS("Select TI from [VISTA ARTICULOS] where TI=" & FORMATO_IMPORTE(Clave)) > 0 Then
+                        Return False
+                    End If
                 Case "[CENTRO COSTO]"
                     If CANTIDAD_REGISTROS("Select ID_CC from [CP] where ID_CC=" & CLAVE_NUMERICA(Clave)) > 0 Then
                         Return False
@@ -253,10 +256,6 @@ Partial Module USR_SQL
                     If CANTIDAD_REGISTROS("Select UM from [VISTA ARTICULOS] where UM='" & ClaveTexto & "'") > 0 Then
                         Return False
                     End If
-                Case "[TASAS IVA]"
-                    If CANTIDAD_REGISTROS("Select TI from [VISTA ARTICULOS] where TI='" & ClaveTexto & "'") > 0 Then
-                        Return False
-                    End If
                 Case "[ESTADOS EQUIPOS]"
                     If CANTIDAD_REGISTROS("Select EE from [VISTA ARTICULOS] where EE='" & ClaveTexto & "'") > 0 Then
                         Return False
@@ -321,9 +320,9 @@ Partial Module USR_SQL
             FF = Nothing
             Select Case CANTIDAD_REGISTROS("Select * from [CIERRE_IVA] where MES=" & MM & " and AÑO=" & AA)
                 Case Is < 1
-                    ' Even if the insert fails, execution goes on to Return True.
+                    ' If the insert fails, False is returned.
                     If Not EJECUTAR_SQL("insert into [CIERRE_IVA] (MES,AÑO,CERRADO_B) values (" & MM & "," & AA & ",0" & ")") Then
-                        System.Diagnostics.Debugger.Break()
+                        Return False
                     End If
                     Return True
                 Case 1
@@ -396,8 +395,9 @@ Partial Module USR_SQL
     ''' numeric types it is the digit count, e.g. decimal(18,2) gives 18.
     ''' </summary>
     Public Function DEVOLVER_LONGITUD_CAMPO_SQL(ByVal Tabla As String, ByVal Campo As String) As Integer
+        Dim Conex As SqlClient.SqlConnection = Nothing
         Try
-            Dim Conex As SqlClient.SqlConnection = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            Conex = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim Cmd As SqlClient.SqlCommand = New SqlCommand
             Dim RDR_SQL As SqlClient.SqlDataReader
             Conex.Open()
@@ -420,6 +420,8 @@ Partial Module USR_SQL
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_LONGITUD_CAMPO_SQL", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return -1
+        Finally
+            If Conex IsNot Nothing Then Conex.Close()
         End Try
 
     End Function
