@@ -10,8 +10,9 @@ Partial Module USR_SQL
     Public Function DEVOLVER_CLIENTES_POR_CUIT( _
                             ByVal NroCuit As String,
                             ByVal NombreExcluido As String) As String
+        Dim mysqlConexion As SqlConnection = Nothing
         Try
-            Dim mysqlConexion As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            mysqlConexion = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim myCommand As SqlCommand
             Dim SQL As String
             Dim myReader As SqlDataReader
@@ -36,6 +37,7 @@ Partial Module USR_SQL
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_CLIENTES_POR_CUIT", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If mysqlConexion IsNot Nothing Then mysqlConexion.Close()
             DEVOLVER_CLIENTES_POR_CUIT = "?"
         End Try
     End Function
@@ -46,8 +48,9 @@ Partial Module USR_SQL
     Public Function DEVOLVER_PROVEEDORES_POR_CUIT( _
                             ByVal NroCuit As String,
                             ByVal NombreExcluido As String) As String
+        Dim mysqlConexion As SqlConnection = Nothing
         Try
-            Dim mysqlConexion As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            mysqlConexion = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim myCommand As SqlCommand
             Dim SQL As String
             Dim myReader As SqlDataReader
@@ -71,6 +74,7 @@ Partial Module USR_SQL
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_PROVEEDORES_POR_CUIT", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If mysqlConexion IsNot Nothing Then mysqlConexion.Close()
             DEVOLVER_PROVEEDORES_POR_CUIT = "?"
         End Try
     End Function
@@ -269,8 +273,8 @@ Partial Module USR_SQL
     End Function
 
     ''' <summary>
-    ''' Fills the global mEntidad from the row with this ID. When no row matches, mEntidad keeps its
-    ''' previous values and the function still returns True.
+    ''' Fills the global mEntidad from the row with this ID. When no row matches, mEntidad is
+    ''' cleared and the function returns False.
     ''' </summary>
     Public Function DEVOLUCION_DETALLE_ENTIDAD_CLIENTE(ByVal IdEntidad As String) As Boolean
         '---------------------------------------------------------------------------------------
@@ -305,6 +309,9 @@ Partial Module USR_SQL
                 USR_VariablesGlobalesProyecto.mEntidad.Provincia = miDT.Rows(0)("PROVINCIA").ToString
                 USR_VariablesGlobalesProyecto.mEntidad.ClaseEntidad = miDT.Rows(0)("CLASE_ENTIDAD").ToString
                 USR_VariablesGlobalesProyecto.mEntidad.IB = miDT.Rows(0)("IB").ToString
+            Else
+                USR_VariablesGlobalesProyecto.mEntidad = New USR_VariablesGlobalesProyecto.Entidad With {.NombreEntidad = "", .Direccion = "", .Localidad = "", .CatIva = "", .Cuit = "", .Dni = "", .TipoEntidad = "", .Provincia = "", .ClaseEntidad = "", .IB = ""}
+                Return False
             End If
 
             'destruyo
@@ -376,8 +383,9 @@ Partial Module USR_SQL
                                 ByVal IdEntidad As String, _
                                 ByVal Control As String, _
                                 ByVal Proveedor As Boolean) As Double
+        Dim mysqlConexion As SqlConnection = Nothing
         Try
-            Dim mysqlConexion As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            mysqlConexion = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim myCommand As SqlCommand
             Dim SQL As String
             Dim myReader As SqlDataReader
@@ -411,6 +419,7 @@ Partial Module USR_SQL
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_SALDO_ID_ENTIDAD_COMPROBANTE", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If mysqlConexion IsNot Nothing Then mysqlConexion.Close()
             DEVOLVER_SALDO_ID_ENTIDAD_COMPROBANTE = -1
         End Try
     End Function
@@ -423,12 +432,13 @@ Partial Module USR_SQL
     ''' </summary>
     Public Function CONTROL_CUIT_REPETIDO(ByVal CUIT As String, ByVal EntidadActual As String, _
                                                 ByVal EsCliente As Boolean) As String
+        Dim mysqlConexion As SqlConnection = Nothing
+        Dim myReader As SqlDataReader = Nothing
         Try
             Dim Respuesta As String
-            Dim mysqlConexion As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            mysqlConexion = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim myCommand As SqlCommand
             Dim SQL As String
-            Dim myReader As SqlDataReader
 
             Respuesta = vbCrLf & vbCrLf
             myCommand = New SqlCommand
@@ -472,6 +482,8 @@ Partial Module USR_SQL
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("CONTROL_CUIT_REPETIDO", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If myReader IsNot Nothing Then myReader.Close()
+            If mysqlConexion IsNot Nothing Then mysqlConexion.Close()
             CONTROL_CUIT_REPETIDO = "?"
         End Try
     End Function
@@ -484,6 +496,7 @@ Partial Module USR_SQL
         Dim idart As String
         Dim idAlquiler As String
         Dim idNA As String
+        Dim HuboFallo As Boolean = False
 
         Try
             myCommand = New SqlCommand
@@ -511,16 +524,18 @@ Partial Module USR_SQL
                     idart = myReader("ID_ARTICULO")
                 End If
                 ' A failed insert does not stop the loop. The remaining staged lines are still
-                ' copied, and the function still returns True.
-                If INSERTAR_ITEM_CC(IdCC, idart, myReader) = False Then System.Diagnostics.Debugger.Break()
+                ' copied, and the function then returns False.
+                If INSERTAR_ITEM_CC(IdCC, idart, myReader) = False Then HuboFallo = True
             Loop
 elfin:
             mysqlConexion.Close()
 
-            INGRESAR_ITEMS_FAC_DIRECTA = True
+            INGRESAR_ITEMS_FAC_DIRECTA = Not HuboFallo
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("INGRESAR_ITEMS_FAC_DIRECTA", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If myReader IsNot Nothing Then myReader.Close()
+            mysqlConexion.Close()
             INGRESAR_ITEMS_FAC_DIRECTA = False
         End Try
     End Function
