@@ -257,6 +257,7 @@ Partial Module USR_SQL
             DEVOLVER_SALDO_CTACTE = Saldo
 
         Catch ex As Exception
+            If Conn IsNot Nothing Then Conn.Close()
             Call PROCESAR_ERROR("DEVOLVER_SALDO_CTACTE", Err.Number, Err.Description, True, False)
             Err.Clear()
             ' -1 is returned after any error.
@@ -301,6 +302,7 @@ Partial Module USR_SQL
             DEVOLVER_SALDOS_CLIENTES_VENCIDOS = Saldo
 
         Catch ex As Exception
+            If Conn IsNot Nothing Then Conn.Close()
             Call PROCESAR_ERROR("DEVOLVER_SALDOS_CLIENTES_VENCIDOS", Err.Number, Err.Description, True, False)
             Err.Clear()
             DEVOLVER_SALDOS_CLIENTES_VENCIDOS = -1
@@ -325,8 +327,7 @@ Partial Module USR_SQL
 
             DT = DS.Tables(0)
 
-            ' When no row matches, mEntidad keeps whatever values it held before, yet the function
-            ' still returns True.
+            ' When no row matches, mEntidad is cleared and the function returns False.
             If DT.Rows.Count > 0 Then
                 mEntidad.NombreEntidad = DT.Rows(0).Item("ENTIDAD").ToString
                 mEntidad.Direccion = DT.Rows(0).Item("DIRECCION").ToString
@@ -335,6 +336,9 @@ Partial Module USR_SQL
                 mEntidad.Localidad = "( " & DT.Rows(0).Item("COD_POSTAL").ToString & ") " & DT.Rows(0).Item("LOCALIDAD").ToString & ", " & DT.Rows(0).Item("PROVINCIA").ToString
                 mEntidad.CatIva = DT.Rows(0).Item("COND_IVA").ToString
                 mEntidad.Cuit = DT.Rows(0).Item("CUIT").ToString
+            Else
+                mEntidad = New Entidad With {.NombreEntidad = "", .Direccion = "", .Localidad = "", .CatIva = "", .Cuit = "", .Dni = "", .TipoEntidad = "", .Provincia = "", .ClaseEntidad = "", .IB = ""}
+                Return False
             End If
 
             DT = Nothing
@@ -384,6 +388,10 @@ Partial Module USR_SQL
                 mEntidad.ClaseEntidad = DT.Rows(0).Item("CLASE_ENTIDAD").ToString
                 mEntidad.IB = DT.Rows(0).Item("IB").ToString
                 mEntidad.Dni = DT.Rows(0).Item("DNI").ToString
+            Else
+                ' No row matches: the previous entity's data is cleared, so no caller reuses it.
+                mEntidad = New Entidad With {.NombreEntidad = "", .Direccion = "", .Localidad = "", .CatIva = "", .Cuit = "", .Dni = "", .TipoEntidad = "", .Provincia = "", .ClaseEntidad = "", .IB = ""}
+                Return False
             End If
 
             DT = Nothing
