@@ -9,8 +9,8 @@ Partial Module USR_SQL
 #Region "BANCOS"
 
     Public Function GENERAR_RPT_CTACTE_BANCOS(ByVal NroCBU As String, ByVal Desde As String, ByVal Hasta As String) As Boolean
+        Dim MiCnn As SqlConnection = Nothing
         Try
-            Dim MiCnn As SqlConnection
             Dim MiCmd As SqlCommand
             Dim Funciones As New KRN_FuncionesGenerales.FuncionesGenerales
             MiCnn = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
@@ -22,12 +22,12 @@ Partial Module USR_SQL
             MiCmd.Parameters.AddWithValue("@Hasta", If(Hasta, ""))
             Dim MiResultado As SqlDataReader = MiCmd.ExecuteReader()
             Dim IdUsuario As String = DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", USR_VariablesGlobalesProyecto.msUsuarioActivo, True)
-            If Not EJECUTAR_SQL("DELETE FROM [RPT CTACTE BANCOS] WHERE ID_USUARIO=" & IdUsuario) Then Stop
+            If Not EJECUTAR_SQL("DELETE FROM [RPT CTACTE BANCOS] WHERE ID_USUARIO=" & IdUsuario) Then Return False
             Dim Sql As String
             If Not MiResultado.HasRows Then
                 DEVOLUCION_DETALLE_BANCOS_PROPIOS(NroCBU)
                 Sql = "insert into [RPT CTACTE BANCOS] (FECHA_MOV,BANCO,TCB,NRO_CBU,CONCEPTO,INGRESO,EGRESO,SALDO,MONEDA,COTIZACION,ID_USUARIO,ID_BANCO,OBSERVACIONES) values ('" & SIS_FuncionesGenerales.FORMATO_FECHA(Desde) & "','" & Replace(USR_VariablesGlobalesProyecto.mEntidadBancaria.Banco, "'", "''") & "','" & Replace(USR_VariablesGlobalesProyecto.mEntidadBancaria.TipoCuenta, "'", "''") & "','" & Replace(NroCBU, "'", "''") & "','(Sin Movimientos)'," & SIS_FuncionesGenerales.FORMATO_IMPORTE("0,00") & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE("0,00") & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE("0,00") & ",''," & SIS_FuncionesGenerales.FORMATO_IMPORTE("0,00") & "," & IdUsuario & "," & USR_VariablesGlobalesProyecto.mEntidadBancaria.IdBanco & ",'')"
-                If Not EJECUTAR_SQL(Sql) Then Stop
+                If Not EJECUTAR_SQL(Sql) Then Return False
             Else
                 Dim KSaldo As Double = 0
                 Dim Moneda As String
@@ -36,7 +36,7 @@ Partial Module USR_SQL
                     KSaldo = KSaldo - CDbl(MiResultado("EGRESO"))
                     Moneda = DEVOLUCION_PRIMARIA("MONEDAS", "ID_MONEDA", "NOMBRE", MiResultado("ID_MONEDA"), False)
                     Sql = "insert into [RPT CTACTE BANCOS] (FECHA_MOV,BANCO,TCB,NRO_CBU,CONCEPTO,INGRESO,EGRESO,SALDO,MONEDA,COTIZACION,ID_USUARIO,ID_BANCO,OBSERVACIONES) values ('" & SIS_FuncionesGenerales.FORMATO_FECHA(MiResultado("FECHA_MOV")) & "','" & Replace(MiResultado("BANCO").ToString, "'", "''") & " - " & Replace(MiResultado("LOCALIDAD_COMPLETA").ToString, "'", "''") & "','" & Replace(MiResultado("TCB").ToString, "'", "''") & "','" & Replace(NroCBU, "'", "''") & "','" & Replace(MiResultado("CONCEPTO").ToString, "'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(MiResultado("INGRESO")) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(MiResultado("EGRESO")) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(KSaldo) & ",'" & Replace(Moneda, "'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(MiResultado("COTIZACION")) & "," & IdUsuario & "," & MiResultado("ID_BANCO") & ",'" & Replace(MiResultado("OBSERVACIONES").ToString, "'", "''") & "')"
-                    If Not EJECUTAR_SQL(Sql) Then Stop
+                    If Not EJECUTAR_SQL(Sql) Then Return False
                 End While
             End If
             MiCnn.Close()
@@ -46,6 +46,8 @@ Partial Module USR_SQL
             KRN_ManejoDeErrores.PROCESAR_ERROR("GENERAR_RPT_CTACTE_BANCOS", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If MiCnn IsNot Nothing Then MiCnn.Close()
         End Try
     End Function
 
@@ -83,8 +85,9 @@ Partial Module USR_SQL
     End Function
 
     Public Function SINCRONIZAR_PERFIL(ByVal IdPerfil As String) As Boolean
+        Dim MiCnn As SqlConnection = Nothing
+        Dim MiCnnAux As SqlConnection = Nothing
         Try
-            Dim MiCnn As SqlConnection
             Dim MiCmd As SqlCommand
             Dim IdPerfilSupervisor As String = DEVOLUCION_PRIMARIA("PERFILES USUARIOS", "PERFIL", "ID_PERFIL", "SUPERVISOR", True)
             MiCnn = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
@@ -94,7 +97,7 @@ Partial Module USR_SQL
             MiCmd.Parameters.AddWithValue("@IdPerfilSupervisor", If(IdPerfilSupervisor, ""))
             Dim MiResultado As SqlDataReader = MiCmd.ExecuteReader()
             If MiResultado.HasRows Then
-                Dim MiCnnAux As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+                MiCnnAux = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
                 MiCnnAux.Open()
                 While MiResultado.Read
                     Dim Tag As String = MiResultado("TAG").ToString
@@ -116,12 +119,15 @@ Partial Module USR_SQL
             KRN_ManejoDeErrores.PROCESAR_ERROR("SINCRONIZAR_PERFIL", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If MiCnnAux IsNot Nothing Then MiCnnAux.Close()
+            If MiCnn IsNot Nothing Then MiCnn.Close()
         End Try
     End Function
 
     Public Function SINCRONIZAR_PERFILES() As Boolean
+        Dim MiCnn As SqlConnection = Nothing
         Try
-            Dim MiCnn As SqlConnection
             Dim MiCmd As SqlCommand
             Dim IdPerfilSupervisor As String = DEVOLUCION_PRIMARIA("PERFILES USUARIOS", "PERFIL", "ID_PERFIL", "SUPERVISOR", True)
             MiCnn = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
@@ -141,6 +147,8 @@ Partial Module USR_SQL
             KRN_ManejoDeErrores.PROCESAR_ERROR("SINCRONIZAR_PERFILES", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If MiCnn IsNot Nothing Then MiCnn.Close()
         End Try
     End Function
 #End Region
@@ -154,8 +162,8 @@ Partial Module USR_SQL
 
     Public Function CONTROL_CUIT_ENTIDAD_REPETIDO(ByVal CUIT As String, Optional ByVal IdEntidad As String = "") As String
 
+        Dim MiCnn As SqlConnection = Nothing
         Try
-            Dim MiCnn As SqlConnection
             Dim MiCmd As SqlCommand
             Dim Mc As String = vbCrLf & vbCrLf
             MiCnn = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
@@ -185,6 +193,8 @@ Partial Module USR_SQL
             KRN_ManejoDeErrores.PROCESAR_ERROR("CONTROL_CUIT_ENTIDAD_REPETIDO", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return "?"
+        Finally
+            If MiCnn IsNot Nothing Then MiCnn.Close()
         End Try
     End Function
 
@@ -200,9 +210,10 @@ Partial Module USR_SQL
         Return Importe
     End Function
     Public Function ACTUALIZAR_PRECIOS_VENTA_SEGUN_LISTA(ByVal IdLP As String) As Boolean
+        Dim MiCnn As SqlConnection = Nothing
         Try
             Dim MiCmd As SqlCommand
-            Dim MiCnn As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            MiCnn = New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             MiCmd = New SqlCommand
             MiCnn.Open()
             MiCmd = New SqlCommand("Select * from [ARTICULOS] where ID_LP=@IdLP", MiCnn)
@@ -219,6 +230,8 @@ Partial Module USR_SQL
             KRN_ManejoDeErrores.PROCESAR_ERROR("ACTUALIZAR_PRECIOS_VENTA_SEGUN_LISTA", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If MiCnn IsNot Nothing Then MiCnn.Close()
         End Try
     End Function
 
