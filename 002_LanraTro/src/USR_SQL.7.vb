@@ -15,8 +15,9 @@ Partial Module USR_SQL
     ''' -1 on an error.
     ''' </summary>
     Function CALCULO_CPP(ByVal IdArticulo As String) As Double
+        Dim cnn As SqlClient.SqlConnection = Nothing
         Try
-            Dim cnn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim rdo As SqlClient.SqlDataReader
             Dim TOT As Double = 0
@@ -39,6 +40,7 @@ Partial Module USR_SQL
             End If
 
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("CALCULO_CPP", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return -1
@@ -50,8 +52,9 @@ Partial Module USR_SQL
     ''' null, and -1 on an error.
     ''' </summary>
     Function CALCULO_CUC(ByVal IdArticulo As String) As Double
+        Dim cnn As SqlClient.SqlConnection = Nothing
         Try
-            Dim cnn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim rdo As SqlClient.SqlDataReader
             Dim TOT_COSTO As Double = 0
@@ -74,6 +77,7 @@ Partial Module USR_SQL
             Return TOT_COSTO
 
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("CALCULO_CUC", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return -1
@@ -321,6 +325,7 @@ Partial Module USR_SQL
     ''' of Fecha's year, so week 1 can start in the previous year. Fecha only supplies the year.
     ''' </summary>
     Function DEVOLUCION_NRO_PAÑOS_SIN_PRE_ACTUAL(ByVal Fecha As Date, ByVal NroSemana As Integer, ByVal IdPre As String) As Integer
+        Dim cnn As SqlClient.SqlConnection = Nothing
         Try
             Dim TMP As New KRN_FuncionesGenerales.FuncionesGenerales
             Dim primerDiaAno As Date = CDate("1 / 1 / " & Year(Fecha))
@@ -333,16 +338,16 @@ Partial Module USR_SQL
             Dim TMPHastaModulo As String = Format(fecha_hasta.ToString, "short date") & " 00:00:00"
 
 
-            Dim cnn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim rdo As SqlClient.SqlDataReader
             Dim Retorno As Double = 0
 
             cnn.Open()
-            ' Both ends are inclusive, so an appointment at exactly 00:00 on the next Sunday is
-            ' counted here and again in the following week. Appointments of IdPre itself are left
-            ' out.
-            cmd = New SqlClient.SqlCommand("SELECT * FROM [Appointments] where StartDate >= @DESDE AND StartDate <= @HASTA and ID_PRE <> @ID_PRE ORDER BY StartDate", cnn)
+            ' The start is inclusive and the end exclusive, so an appointment at exactly 00:00 on
+            ' the next Sunday is counted only in the following week. Appointments of IdPre itself
+            ' are left out.
+            cmd = New SqlClient.SqlCommand("SELECT * FROM [Appointments] where StartDate >= @DESDE AND StartDate < @HASTA and ID_PRE <> @ID_PRE ORDER BY StartDate", cnn)
             ' The bounds go in as text, so the server's date setting decides how they are read.
             cmd.Parameters.AddWithValue("@DESDE", TMPDesdeModulo)
             cmd.Parameters.AddWithValue("@HASTA", TMPHastaModulo)
@@ -360,6 +365,7 @@ Partial Module USR_SQL
             Return Retorno
 
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("DEVOLUCION_NRO_PAÑOS_SIN_PRE_ACTUAL", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return -1
@@ -372,8 +378,9 @@ Partial Module USR_SQL
     ''' or REFERENCIA equals Control. Returns -1 on an error.
     ''' </summary>
     Function DEVOLVER_SALDO_CTACTE_ANTICIPO(ByVal IdEntidad As String, ByVal Control As String, ByVal Proveedor As Boolean) As Double
+        Dim cnn As SqlClient.SqlConnection = Nothing
         Try
-            Dim cnn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim rdo As SqlClient.SqlDataReader
 
@@ -402,6 +409,7 @@ Partial Module USR_SQL
             Return SaldoDebe
 
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("DEVOLVER_SALDO_CTACTE_ANTICIPO", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return -1
@@ -413,8 +421,9 @@ Partial Module USR_SQL
     ''' one read wins. With none, mArticulo keeps its previous values.
     ''' </summary>
     Sub ACTUALIZAR_VALORES_COSTO_VENTA_POR_ANULACION(ByVal IdComprobante As String, ByVal IdArticulo As String, ByVal Referencia As String)
+        Dim cnn As SqlClient.SqlConnection = Nothing
         Try
-            Dim cnn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim rdo As SqlClient.SqlDataReader
             Dim TotItems As Double = 0
@@ -433,6 +442,7 @@ Partial Module USR_SQL
             cnn.Close()
 
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("ACTUALIZAR_VALORES_COSTO_VENTA_POR_ANULACION", Err.Number, Err.Description, True, False)
             Err.Clear()
 
@@ -476,8 +486,9 @@ Partial Module USR_SQL
 
     Function HABILITA_ANULACION_OP(ByVal NroOP As String) As Boolean
         Dim FLG_ANULA As Boolean = True
+        Dim cnn As SqlClient.SqlConnection = Nothing
         Try
-            Dim cnn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim rdo As SqlClient.SqlDataReader
 
@@ -496,6 +507,7 @@ Partial Module USR_SQL
                     Case "Cheque Propio"
                     Case "Debito Automático"
                     Case Else
+                        cnn.Close()
                         Return False
                 End Select
 
@@ -504,6 +516,7 @@ Partial Module USR_SQL
             cnn.Close()
             Return FLG_ANULA
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("HABILITA_ANULACION_OP", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
@@ -512,8 +525,9 @@ Partial Module USR_SQL
 
     Function HABILITA_ANULACION_CHEQUE(ByVal Entidad As String, ByVal IdCheque As String) As Boolean
         Dim FLG_ANULA As Boolean = True
+        Dim cnn As SqlClient.SqlConnection = Nothing
         Try
-            Dim cnn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim rdo As SqlClient.SqlDataReader
 
@@ -552,6 +566,7 @@ Partial Module USR_SQL
             cnn.Close()
             Return FLG_ANULA
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("HABILITA_ANULACION_CHEQUE", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
@@ -560,8 +575,9 @@ Partial Module USR_SQL
 
     Function HABILITA_ANULACION_CHEQUE_PROPIO(ByVal Referencia As String, ByVal NroCheque As String, ByVal IdBP As String) As Boolean
         Dim FLG_ANULA As Boolean = True
+        Dim cnn As SqlClient.SqlConnection = Nothing
         Try
-            Dim cnn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmd As New SqlClient.SqlCommand
             Dim rdo As SqlClient.SqlDataReader
 
@@ -578,6 +594,7 @@ Partial Module USR_SQL
             cnn.Close()
             Return FLG_ANULA
         Catch ex As Exception
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("HABILITA_ANULACION_CHEQUE_PROPIO", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
