@@ -54,14 +54,15 @@ SEGUIR:
     End Function
 
     Public Function EXISTE_TABLA_SQL(ByVal Tabla As String) As Boolean
+        Dim CnTablas As SqlClient.SqlConnection = Nothing
         Try
 
-            Dim CnTablas As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            CnTablas = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim cmCantidad As New SqlClient.SqlCommand
             CnTablas.Open()
-            ' The LIKE match is partial, so "KARDEX" also matches "VISTA KARDEX". The function
+            ' The name must match exactly, so "KARDEX" does not match "VISTA KARDEX". The function
             ' returns True on the first matching row.
-            cmCantidad = New SqlClient.SqlCommand("SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME LIKE '%' + @Tabla + '%'", CnTablas)
+            cmCantidad = New SqlClient.SqlCommand("SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = @Tabla", CnTablas)
             cmCantidad.Parameters.AddWithValue("@Tabla", If(Tabla, ""))
             Dim drCantidad As SqlClient.SqlDataReader = cmCantidad.ExecuteReader
             Do While drCantidad.Read
@@ -71,6 +72,7 @@ SEGUIR:
             CnTablas.Close()
             Return False
         Catch
+            If CnTablas IsNot Nothing Then CnTablas.Close()
             PROCESAR_ERROR("EJECUTAR_SQL", Err.Number, Err.Description, True, False)
             Err.Clear()
             ' A query failure is reported as "table does not exist".
@@ -158,9 +160,9 @@ SEGUIR:
                         Case "Asistencia Técnica"
                             ' The first query only proves a prior voucher exists. The number
                             ' itself comes from this second query, which filters DESCRIPCION by
-                            ' ComprobanteVenta rather than by TC. With a last NRO of 123,
-                            ' Siguiente becomes 124.
-                            Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='" & Replace(ComprobanteVenta, "'", "''") & "' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
+                            ' TC as the first one does. With a last NRO of 123, Siguiente becomes
+                            ' 124.
+                            Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='" & Replace(If(TC, ""), "'", "''") & "' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
                         Case "Factura"
                             Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='Débito Interno' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
                         Case "Nota de Crédito"
@@ -169,7 +171,7 @@ SEGUIR:
                             Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='Débito Interno' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
                     End Select
                 Else
-                    Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='" & Replace(ComprobanteVenta, "'", "''") & "' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
+                    Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='" & Replace(If(TC, ""), "'", "''") & "' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
                 End If
 
             Else
@@ -343,6 +345,7 @@ SEGUIR:
         Catch
             PROCESAR_ERROR("DEVOLVER_SALDO_A_FECHA", Err.Number, Err.Description, True, False)
             Err.Clear()
+            If Cn IsNot Nothing Then Cn.Close()
             ' -1 marks a failure to callers.
             DEVOLVER_SALDO_A_FECHA = -1
         End Try
