@@ -7,8 +7,9 @@ Module USR_Testing
     ''' exception is raised.
     ''' </summary>
     Function CONTROL_CP_ARTICULOS() As Boolean
+        Dim oCnnCp As SqlClient.SqlConnection = Nothing
         Try
-            Dim oCnnCp As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            oCnnCp = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim oCmdCp As New SqlClient.SqlCommand
 
             oCnnCp.Open()
@@ -40,12 +41,15 @@ Module USR_Testing
             PROCESAR_ERROR("CONTROL_CP_ARTICULOS", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If oCnnCp IsNot Nothing Then oCnnCp.Close()
         End Try
     End Function
 
     Function CONTROL_CP_CONCEPTO() As Boolean
+        Dim oCnnCp As SqlClient.SqlConnection = Nothing
         Try
-            Dim oCnnCp As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            oCnnCp = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim oCmdCp As New SqlClient.SqlCommand
 
             oCnnCp.Open()
@@ -70,6 +74,8 @@ Module USR_Testing
             PROCESAR_ERROR("CONTROL_CP_CONCEPTO", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If oCnnCp IsNot Nothing Then oCnnCp.Close()
         End Try
     End Function
 
@@ -93,8 +99,9 @@ Module USR_Testing
     End Function
 
     Function CONTROL_EXISTENCIA_REAL_VS_KARDEX() As Boolean
+        Dim oCnn As SqlClient.SqlConnection = Nothing
         Try
-            Dim oCnn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+            oCnn = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim oCmd As New SqlClient.SqlCommand
             oCnn.Open()
             oCmd = New SqlClient.SqlCommand("Select ID_ARTICULO,EXISTENCIA_REAL,KARDEX_B from [ARTICULOS] WHERE KARDEX_B=1 ORDER BY ID_ARTICULO", oCnn)
@@ -108,7 +115,7 @@ Module USR_Testing
                     existenciaReal = CDbl(dr.Item("EXISTENCIA_REAL"))
 
                     existenciaKardex = EXISTENCIA_KARDEX_TOTAL(CStr(dr.Item("ID_ARTICULO")))
-                    diferencia = existenciaReal - existenciaKardex
+                    diferencia = If(existenciaKardex = -9999, 0, existenciaReal - existenciaKardex)
                     Select Case diferencia
                         ' Exact comparison, so any nonzero difference, however small, posts a
                         ' movement.
@@ -131,6 +138,8 @@ Module USR_Testing
             PROCESAR_ERROR("CONTROL_EXISTENCIA_REAL_VS_KARDEX", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If oCnn IsNot Nothing Then oCnn.Close()
         End Try
     End Function
 
