@@ -549,7 +549,11 @@ Module USR_VariablesGlobalesProyecto
     Public regKeysRepuestosWeb As String = "DevExpress\Utils\Layouts\Appearance\LanraTro\regKeysRepuestosWeb"
     Public regKeysVencimientosOT As String = "DevExpress\Utils\Layouts\Appearance\LanraTro\regKeysVencimientosOT"
     Public regKeysOperarios As String = "DevExpress\Utils\Layouts\Appearance\LanraTro\regKeysOperarios"
-    Public regKeysFormPre As String = "DevExpress\Utils\Layouts\Appearance\LanraTro\" & IdUsuarioActivo & "\regKeysFormPre"
+    Public ReadOnly Property regKeysFormPre As String
+        Get
+            Return "DevExpress\Utils\Layouts\Appearance\LanraTro\" & IdUsuarioActivo & "\regKeysFormPre"
+        End Get
+    End Property
     Public regKeysFormOt As String = "DevExpress\Utils\Layouts\Appearance\LanraTro\regKeysFormOt"
     Public regKeysPaquetes As String = "DevExpress\Utils\Layouts\Appearance\LanraTro\regKeysPaquetes"
     Public regKeysRecibos As String = "DevExpress\Utils\Layouts\Appearance\LanraTro\regKeysRecibos"
