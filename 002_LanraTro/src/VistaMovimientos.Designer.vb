@@ -315,7 +315,6 @@ Partial Class VistaMovimientos
         Me.GridColumn11.AppearanceCell.Options.UseTextOptions = True
         Me.GridColumn11.AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
         Me.GridColumn11.Caption = "Cliente/Proveedor"
-        Me.GridColumn11.ColumnEdit = Me.RepositoryItemCalcEditFLOAT
         Me.GridColumn11.FieldName = "ENTIDAD"
         Me.GridColumn11.Name = "GridColumn11"
         Me.GridColumn11.OptionsColumn.AllowEdit = False
