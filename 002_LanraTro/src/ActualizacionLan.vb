@@ -1,6 +1,6 @@
 ''' <summary>
-''' Tells the user that the server of the local network has a newer version. WebUpdate has already
-''' removed the logged user and ends the program after this dialog: Actualizar leaves
+''' Tells the user that the server of the local network has a newer version. After this dialog
+''' WebUpdate removes the logged user and ends the program: Actualizar leaves
 ''' CerrarSistema cleared, so UpdateWeb.exe is started first; Salir del Sistema sets it, so the
 ''' program ends without updating.
 ''' </summary>

@@ -81,10 +81,6 @@ Public Class WebUpdate
 
                     Else
 
-                        Dim RPSR As New KRN_ProcedimientosAlmacenados.ProcedimientosAlmacenados
-                        RPSR.prELIMINAR_USUARIO_LOGUEADO()
-                        RPSR = Nothing
-
                         ' Cleared so that only the LAN dialog can decide to close the program.
                         CerrarSistema = False
 
@@ -92,6 +88,10 @@ Public Class WebUpdate
                             'Actualiza el Setup
                             ActualizacionLan.ShowDialog()
                             ActualizacionLan.Dispose()
+
+                            Dim RPSR As New KRN_ProcedimientosAlmacenados.ProcedimientosAlmacenados
+                            RPSR.prELIMINAR_USUARIO_LOGUEADO()
+                            RPSR = Nothing
 
                             'Cerrar el UpdateWeb
                             If CerrarSistema Then
