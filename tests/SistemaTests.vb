@@ -215,6 +215,28 @@ Public Class SistemaTests
         End Using
         Assert.Equal(0, Filas())
         f.Close()
+
+        ' A VAT rate that an article uses, and no voucher, is refused before the question.
+        SesionDePrueba.Consultar("INSERT INTO [TASAS IVA] (TI) VALUES (2.5)")
+        Dim Tasa As Integer = CInt(SesionDePrueba.Consultar("SELECT ID_TI FROM [TASAS IVA] WHERE TI=2.5").Rows(0)(0))
+        SesionDePrueba.Consultar("INSERT INTO [ARTICULOS] (CODIGO, ARTICULO, ID_TI) VALUES ('TASA G1', 'TASA G1', @p0)", Tasa)
+        USR_VariablesGlobalesProyecto.TablaSimple = "[TASAS IVA]"
+        USR_VariablesGlobalesProyecto.NombreColSimpleID = "ID_TI"
+        USR_VariablesGlobalesProyecto.NombreColSimple = "TI"
+        Dim t As New TablasSimples()
+        Try
+            Using r As New RespuestasDeMensajes(DialogResult.OK)
+                t.Show()
+                t.GridViewTABLA.FocusedRowHandle = Enumerable.Range(0, t.GridViewTABLA.RowCount).First(Function(i) CInt(t.GridViewTABLA.GetRowCellValue(i, "ID_TI")) = Tasa)
+                t.ELIMINAR_FILA_ACTUAL()
+                Assert.Equal({"El registro en cuestión se encuentra relacionado con otros registros, elimine dichos registros e intentelo nuevamente."}, r.Textos)
+            End Using
+            Assert.Equal(1, SesionDePrueba.Consultar("SELECT ID_TI FROM [TASAS IVA] WHERE ID_TI=@p0", Tasa).Rows.Count)
+        Finally
+            t.Close()
+            SesionDePrueba.Consultar("DELETE FROM [ARTICULOS] WHERE CODIGO='TASA G1'")
+            SesionDePrueba.Consultar("DELETE FROM [TASAS IVA] WHERE ID_TI=@p0", Tasa)
+        End Try
     End Sub
 
     ''' <summary>
