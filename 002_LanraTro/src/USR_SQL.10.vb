@@ -131,9 +131,10 @@ Salida:
     Public Function VERIFICACION_DOBLES_PRE() As Boolean
         Dim COMANDO As SqlCommand
         Dim DR As SqlDataReader
+        Dim cnn As SqlClient.SqlConnection = Nothing
 
         Try
-            Dim cnn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             COMANDO = New SqlClient.SqlCommand
 
             cnn.Open()
@@ -166,6 +167,7 @@ Salida:
 
             VERIFICACION_DOBLES_PRE = True
         Catch
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("VERIFICACION_DOBLES_PRE", Err.Number, Err.Description, True, False)
             Err.Clear()
             VERIFICACION_DOBLES_PRE = False
@@ -181,9 +183,10 @@ Salida:
     Public Function CERRAR_PRE_VENCIDOS(ByVal SQL As String) As Boolean
         Dim COMANDO As SqlCommand
         Dim DR As SqlDataReader
+        Dim cnn As SqlClient.SqlConnection = Nothing
 
         Try
-            Dim cnn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             COMANDO = New SqlClient.SqlCommand
 
             cnn.Open()
@@ -208,6 +211,7 @@ Salida:
 
             CERRAR_PRE_VENCIDOS = True
         Catch
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("CERRAR_PRE_VENCIDOS", Err.Number, Err.Description, True, False)
             Err.Clear()
             CERRAR_PRE_VENCIDOS = False
@@ -221,11 +225,12 @@ Salida:
     ''' Retorno:     True o False
     ''' ------------------------------------------------------------------------------------------------
     Public Function SETEAR_PRE_OT_FAC() As Boolean
+        Dim cnn As SqlClient.SqlConnection = Nothing
 
         Try
             Dim COMANDO As SqlCommand
             Dim DR As SqlDataReader
-            Dim cnn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             COMANDO = New SqlClient.SqlCommand
 
             cnn.Open()
@@ -293,6 +298,7 @@ SALIDA_OT:
             SETEAR_PRE_OT_FAC = True
 
         Catch
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("SETEAR_PRE_OT_FAC", Err.Number, Err.Description, True, False)
             Err.Clear()
             SETEAR_PRE_OT_FAC = False
@@ -373,9 +379,10 @@ SALIDA_OT:
     Public Function DEPURAR_ARTICULOS() As Boolean
         Dim COMANDO As SqlCommand
         Dim DR As SqlDataReader
+        Dim cnn As SqlClient.SqlConnection = Nothing
 
         Try
-            Dim cnn As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+            cnn = New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             COMANDO = New SqlClient.SqlCommand
             Dim CONTADOR As Integer = 0
 
@@ -433,6 +440,7 @@ Salida2:
 
         Catch
             My.Forms.PantallaPrincipal.Cursor = Cursors.Default
+            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("DEPURAR_ARTICULOS", Err.Number, Err.Description, True, False)
             Err.Clear()
             DEPURAR_ARTICULOS = False
