@@ -144,9 +144,10 @@ Partial Module USR_SQL
    ''' decimals. No rows or a null gives 0, and an error gives -1.
    ''' </summary>
    Function SUMAR_SQL(ByVal mSQL As String) As Double
+      Dim cn As SqlConnection = Nothing
       Try
 
-         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         cn = New SqlConnection(CadenaConexionSQLWindows)
          Dim cmd As New SqlCommand
          Dim Importe As Double
          Dim dr As SqlDataReader
@@ -166,6 +167,7 @@ Partial Module USR_SQL
 
          Return Importe
       Catch
+         If cn IsNot Nothing Then cn.Close()
          PROCESAR_ERROR("SUMAR_SQL", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return -1
