@@ -15,10 +15,11 @@ Partial Module USR_SQL
     ''' Returns False only when an exception reaches the Catch.
     ''' </summary>
     Function AJUSTAR_STOCK_POR_ANULACION(ByVal IdComprobante As String) As Boolean
+        Dim oCnn As SqlConnection = Nothing
         Try
             Dim sSignoCant As String
             Dim sTipoComprobante As String
-            Dim oCnn As New SqlConnection(CadenaConexionSQLWindows)
+            oCnn = New SqlConnection(CadenaConexionSQLWindows)
             Dim oRs As SqlDataReader
             Dim oCmd As New SqlCommand
 
@@ -86,6 +87,7 @@ Partial Module USR_SQL
             oCnn.Close()
             Return True
         Catch
+            If oCnn IsNot Nothing Then oCnn.Close()
             Call PROCESAR_ERROR("AJUSTAR_STOCK_POR_ANULACION", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
@@ -318,6 +320,7 @@ Partial Module USR_SQL
             func = Nothing
             Return True
         Catch
+            If oCnn IsNot Nothing Then oCnn.Close()
             Call PROCESAR_ERROR("MOVIMIENTO_KARDEX", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
@@ -403,6 +406,7 @@ Partial Module USR_SQL
             func = Nothing
             Return True
         Catch
+            If oCnn IsNot Nothing Then oCnn.Close()
             Call PROCESAR_ERROR("MOVIMIENTO_KARDEX2", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
