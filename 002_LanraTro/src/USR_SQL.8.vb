@@ -54,10 +54,11 @@ Partial Module USR_SQL
    Public Function HABILITA_ANULACION_REC(ByVal NroREC As String) As Boolean
 
       Dim HabilitarAnulacion As Boolean = True
+      Dim mCn As SqlConnection = Nothing
 
       Try
 
-         Dim mCn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         mCn = New SqlConnection(CadenaConexionSQLWindows)
          Dim cmd As New SqlCommand
 
          mCn.Open()
@@ -77,6 +78,7 @@ Partial Module USR_SQL
                Case "Tarjeta Crédito"
                Case "Transferencia"
                Case Else
+                  mCn.Close()
                   Return False
             End Select
 
@@ -86,6 +88,7 @@ Partial Module USR_SQL
 
          Return HabilitarAnulacion
       Catch
+         If mCn IsNot Nothing Then mCn.Close()
          PROCESAR_ERROR("HABILITA_ANULACION_REC", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return False
@@ -99,10 +102,11 @@ Partial Module USR_SQL
    ''' 70 for a customer and -70 for a supplier. Returns 0 when no row matches and -1 on error.
    ''' </summary>
    Public Function DEVOLVER_SALDO_ENTIDAD_COMPROBANTE(ByVal Entidad As String, ByVal Control As String, ByVal Proveedor As Boolean) As Double
+      Dim cn As SqlConnection = Nothing
 
       Try
 
-         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         cn = New SqlConnection(CadenaConexionSQLWindows)
          Dim cmd As New SqlCommand
          Dim SaldoEntidad As Double
          Dim dr As SqlDataReader
@@ -127,6 +131,7 @@ Partial Module USR_SQL
          Return SaldoEntidad
 
       Catch
+         If cn IsNot Nothing Then cn.Close()
          PROCESAR_ERROR("DEVOLVER_SALDO_ENTIDAD_COMPROBANTE", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return -1
@@ -138,10 +143,11 @@ Partial Module USR_SQL
    ''' entity.
    ''' </summary>
    Public Function DEVOLVER_SALDO_ENTIDAD(ByVal Entidad As String, ByVal Proveedor As Boolean) As Double
+      Dim cn As SqlConnection = Nothing
 
       Try
 
-         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         cn = New SqlConnection(CadenaConexionSQLWindows)
          Dim cmd As New SqlCommand
          Dim SaldoEntidad As Double
          Dim dr As SqlDataReader
@@ -164,6 +170,7 @@ Partial Module USR_SQL
          Return SaldoEntidad
 
       Catch
+         If cn IsNot Nothing Then cn.Close()
          PROCESAR_ERROR("DEVOLVER_SALDO_ENTIDAD", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return -1
@@ -246,6 +253,7 @@ Partial Module USR_SQL
    End Function
 
    Public Function DEVOLUCION_NRO_PAÑOS_bak(ByVal NroSemana As Integer, ByVal Año As Integer) As Integer
+      Dim cn As SqlConnection = Nothing
       Try
          Dim OPFUN As New KRN_FuncionesGenerales.FuncionesGenerales
          Dim FchInicioS As Date = GetFirstDayOfWeek(NroSemana, Año)
@@ -253,7 +261,7 @@ Partial Module USR_SQL
          Dim FchInicio As String = Format(FchInicioS.ToString, "short date") & " 00:00:00"
          Dim FchFin As String = Format(FchFinS.ToString, "short date") & " 00:00:00"
 
-         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         cn = New SqlConnection(CadenaConexionSQLWindows)
          Dim cmd As New SqlCommand
 
          Dim TotalPaños As Double = 0
@@ -278,6 +286,7 @@ Partial Module USR_SQL
 
          Return CInt(TotalPaños)
       Catch
+         If cn IsNot Nothing Then cn.Close()
          PROCESAR_ERROR("DEVOLUCION_NRO_PAÑOS", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return -1
@@ -285,6 +294,7 @@ Partial Module USR_SQL
    End Function
 
    Public Function DEVOLUCION_NRO_PAÑOS2(ByVal FechaAproximada As Date) As Double
+      Dim cn As SqlConnection = Nothing
       Try
 
          Dim OPFUN As New KRN_FuncionesGenerales.FuncionesGenerales
@@ -303,7 +313,7 @@ Partial Module USR_SQL
          FchInicio = Format(FchInicioS.ToString, "short date") & " 00:00:00"
          FchFin = Format(FchFinS.ToString, "short date") & " 00:00:00"
 
-         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         cn = New SqlConnection(CadenaConexionSQLWindows)
          Dim cmd As New SqlCommand
          Dim TotalPaños As Double = 0
 
@@ -333,6 +343,7 @@ Partial Module USR_SQL
 
          Return TotalPaños
       Catch
+         If cn IsNot Nothing Then cn.Close()
          PROCESAR_ERROR("DEVOLUCION_NRO_PAÑOS2", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return -1
@@ -344,10 +355,11 @@ Partial Module USR_SQL
    ''' wins.
    ''' </summary>
    Public Function LEER_VARIABLE(ByVal NombreVariable As String) As String
+      Dim cn As SqlConnection = Nothing
 
       Try
 
-         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         cn = New SqlConnection(CadenaConexionSQLWindows)
          Dim cmd As New SqlCommand
          Dim Valor As String = "?"
          Dim dr As SqlDataReader
@@ -366,6 +378,7 @@ Partial Module USR_SQL
 
          Return Valor
       Catch
+         If cn IsNot Nothing Then cn.Close()
          PROCESAR_ERROR("LEER_VARIABLE", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return "?E"
@@ -376,10 +389,11 @@ Partial Module USR_SQL
    ''' UPDATE only, so a missing key is not created and the function still returns True.
    ''' </summary>
    Public Function ESCRIBIR_VARIABLE(ByVal NombreVariable As String, ByVal Valor As String) As Boolean
+      Dim cn As SqlConnection = Nothing
 
       Try
 
-         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         cn = New SqlConnection(CadenaConexionSQLWindows)
          Dim cmd As New SqlCommand
          Dim dr As SqlDataReader
 
@@ -396,6 +410,7 @@ Partial Module USR_SQL
          cn.Close()
          Return True
       Catch
+         If cn IsNot Nothing Then cn.Close()
          PROCESAR_ERROR("ESCRIBIR_VARIABLE", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return False
@@ -411,10 +426,11 @@ Partial Module USR_SQL
    ''' False if any row fails.
    ''' </summary>
    Public Function TRANSFERIR_ITEMS_SERVICIOS_DETALLADO(ByVal IdPRE As String) As Boolean
+      Dim cn As SqlConnection = Nothing
 
       Try
 
-         Dim cn As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+         cn = New SqlConnection(CadenaConexionSQLWindows)
          Dim cmd As New SqlCommand
 
          cn.Open()
@@ -447,6 +463,8 @@ Partial Module USR_SQL
          PROCESAR_ERROR("TRANSFERIR_ITEMS_SERVICIOS_DETALLADO", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return False
+      Finally
+         If cn IsNot Nothing Then cn.Close()
       End Try
 
    End Function
