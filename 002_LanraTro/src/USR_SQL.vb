@@ -78,13 +78,15 @@ Partial Module USR_SQL
             Adapter.Dispose()
             Conectar = Nothing
         Catch
+            If Conectar IsNot Nothing Then Conectar.Close()
             PROCESAR_ERROR("INGRESAR_BLOQUEO", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
         End Try
     End Function
     Public Function BORRAR_BLOQUEO(ByVal Tabla As String, ByVal Clave As String) As Boolean
+        Dim Conectar As SqlConnection = Nothing
         Try
-            Dim Conectar As New SqlConnection(CadenaConexionSQLWindows)
+            Conectar = New SqlConnection(CadenaConexionSQLWindows)
             Dim Adapter As SqlDataAdapter
             Dim DataSet As DataSet
             Dim Tabla0 As DataTable
@@ -127,6 +129,7 @@ Partial Module USR_SQL
             BORRAR_BLOQUEO = RegistrosAfectados
 
         Catch
+            If Conectar IsNot Nothing Then Conectar.Close()
             PROCESAR_ERROR("BORRAR_BLOQUEO", CStr(Err.Number), Err.Description, True, False)
             If Err.Number = -2147467259 Then
                 Err.Clear()
@@ -186,8 +189,9 @@ Partial Module USR_SQL
     End Function
 
     Public Function MODIFICAR_REGISTRO_SIMPLE(ByVal mSQL As String) As Boolean
+        Dim Conexion As SqlConnection = Nothing
         Try
-            Dim Conexion As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+            Conexion = New SqlConnection(CadenaConexionSQLWindows)
             Dim Comando_Select As SqlCommand
             Comando_Select = New SqlCommand
             Conexion.Open()
@@ -198,6 +202,7 @@ Partial Module USR_SQL
             Conexion.Close()
             Return True
         Catch
+            If Conexion IsNot Nothing Then Conexion.Close()
             PROCESAR_ERROR("MODIFICAR_REGISTRO_SIMPLE", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
@@ -205,8 +210,9 @@ Partial Module USR_SQL
     End Function
 
     Public Function ELIMINAR_REGISTRO_GENERAL(ByVal mSQL As String) As Boolean
+        Dim Conexion As SqlConnection = Nothing
         Try
-            Dim Conexion As SqlConnection = New SqlConnection(CadenaConexionSQLWindows)
+            Conexion = New SqlConnection(CadenaConexionSQLWindows)
             Dim Comando_Select As SqlCommand
             Comando_Select = New SqlCommand
             Conexion.Open()
@@ -217,6 +223,7 @@ Partial Module USR_SQL
             Conexion.Close()
             Return True
         Catch
+            If Conexion IsNot Nothing Then Conexion.Close()
             PROCESAR_ERROR("ELIMINAR_REGISTRO_GENERAL", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Return False
@@ -317,6 +324,7 @@ Partial Module USR_SQL
             Funcion = Nothing
             Return True
         Catch
+            If Conectar IsNot Nothing Then Conectar.Close()
             PROCESAR_ERROR("BACKUP_RESTORE_SQL", CStr(Err.Number), Err.Description, True, False)
             Err.Clear()
             Funcion = Nothing
