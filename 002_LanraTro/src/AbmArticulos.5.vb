@@ -427,14 +427,7 @@ Partial Public Class AbmArticulos
             End Try
 
             If mbAddNewFlag Then
-                Using cnId As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
-                    Using cmId As New SqlClient.SqlCommand("Select ID_ARTICULO from [" & NombreTabla & "] where CODIGO=@CODIGO AND ID_SR=@ID_SR", cnId)
-                        cmId.Parameters.AddWithValue("@CODIGO", txtCodArticulo.Text)
-                        cmId.Parameters.AddWithValue("@ID_SR", GridLookUpEditSR.EditValue)
-                        cnId.Open()
-                        ValorNuevoSimple = Convert.ToString(cmId.ExecuteScalar())
-                    End Using
-                End Using
+                ValorNuevoSimple = DEVOLUCION_PRIMARIA_PARAMETROS("Select ID_ARTICULO from [" & NombreTabla & "] where CODIGO=@p0 AND ID_SR=@p1", txtCodArticulo.Text, GridLookUpEditSR.EditValue)
             End If
             Return True
         Catch ex As Exception

@@ -318,14 +318,7 @@ Public Class DepositoBancos
                      GridLookUpEditBP.EditValue & ",'" & Replace(txtComprobante.Text, "'", "''") & "','" & Replace(txtComentario.Text, "'", "''") & "','" & txtFecha.Text & "','" & txtFechaDeposito.Text & "'," & FORMATO_IMPORTE(txtImporte.Text) & "," & GridLookUpEditCC.EditValue & ")") = False Then
                 Return False
             End If
-            Using cnMov As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
-                Using cmMov As New SqlClient.SqlCommand("Select TOP 1 ID_MO from [MOV] WHERE ID_BP=@ID_BP AND COMPROBANTE=@COMPROBANTE ORDER BY ID_MO DESC", cnMov)
-                    cmMov.Parameters.AddWithValue("@ID_BP", GridLookUpEditBP.EditValue)
-                    cmMov.Parameters.AddWithValue("@COMPROBANTE", txtComprobante.Text)
-                    cnMov.Open()
-                    idmovimiento = Convert.ToString(cmMov.ExecuteScalar())
-                End Using
-            End Using
+            idmovimiento = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_MO from [MOV] WHERE ID_BP=@p0 AND COMPROBANTE=@p1 ORDER BY ID_MO DESC", GridLookUpEditBP.EditValue, txtComprobante.Text)
         Catch ex As Exception
             PROCESAR_ERROR("GENERAR_DEPOSITO", Err.Number, ex.Message, True, False)
             Return False
