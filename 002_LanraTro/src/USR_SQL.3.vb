@@ -310,7 +310,7 @@ Partial Module USR_SQL
                 USR_VariablesGlobalesProyecto.mEntidad.ClaseEntidad = miDT.Rows(0)("CLASE_ENTIDAD").ToString
                 USR_VariablesGlobalesProyecto.mEntidad.IB = miDT.Rows(0)("IB").ToString
             Else
-                USR_VariablesGlobalesProyecto.mEntidad = New USR_VariablesGlobalesProyecto.Entidad With {.NombreEntidad = "", .Direccion = "", .Localidad = "", .CatIva = "", .Cuit = "", .Dni = "", .TipoEntidad = "", .Provincia = "", .ClaseEntidad = "", .IB = ""}
+                USR_VariablesGlobalesProyecto.mEntidad = ENTIDAD_VACIA
                 Return False
             End If
 

@@ -309,6 +309,9 @@ Partial Module USR_SQL
         End Try
     End Function
 
+    ''' <summary>What the entity lookups leave in mEntidad when no row matches: every text empty.</summary>
+    Private ReadOnly ENTIDAD_VACIA As New Entidad With {.NombreEntidad = "", .Direccion = "", .Localidad = "", .CatIva = "", .Cuit = "", .Dni = "", .TipoEntidad = "", .Provincia = "", .ClaseEntidad = "", .IB = ""}
+
     ''' <summary>
     ''' Loads the entity's print details into the module-level mEntidad.
     ''' </summary>
@@ -337,7 +340,7 @@ Partial Module USR_SQL
                 mEntidad.CatIva = DT.Rows(0).Item("COND_IVA").ToString
                 mEntidad.Cuit = DT.Rows(0).Item("CUIT").ToString
             Else
-                mEntidad = New Entidad With {.NombreEntidad = "", .Direccion = "", .Localidad = "", .CatIva = "", .Cuit = "", .Dni = "", .TipoEntidad = "", .Provincia = "", .ClaseEntidad = "", .IB = ""}
+                mEntidad = ENTIDAD_VACIA
                 Return False
             End If
 
@@ -390,7 +393,7 @@ Partial Module USR_SQL
                 mEntidad.Dni = DT.Rows(0).Item("DNI").ToString
             Else
                 ' No row matches: the previous entity's data is cleared, so no caller reuses it.
-                mEntidad = New Entidad With {.NombreEntidad = "", .Direccion = "", .Localidad = "", .CatIva = "", .Cuit = "", .Dni = "", .TipoEntidad = "", .Provincia = "", .ClaseEntidad = "", .IB = ""}
+                mEntidad = ENTIDAD_VACIA
                 Return False
             End If
 
