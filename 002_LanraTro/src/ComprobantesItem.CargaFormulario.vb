@@ -6,7 +6,7 @@ Imports DevExpress.XtraGrid.Columns
 Partial Public Class ComprobantesItem
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub ComprobantesProveedores_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ComprobantesItem_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         '---------- PARAMETROS ------------------------------------------------------------------------------------------------------------------------------------------
@@ -422,7 +422,7 @@ Partial Public Class ComprobantesItem
                         ' priced from that category's adjusted subtotal.
                         If (Presupuestos.txtTotalAjustado.Text <= 0) Then
 
-                            Dim ID_AUXILIAR As Integer
+                            Dim IdArticulo As Integer
                             Dim GRABAR As Boolean
 
                             CheckEditDESCUENTO.Checked = Presupuestos.CheckEditDESCUENTO.Checked
@@ -436,11 +436,11 @@ Partial Public Class ComprobantesItem
                                 GRABAR = False
                                 ' The entity id is passed only when invoicing the customer.
                                 ' mItemVenta is read after this call.
-                                ID_AUXILIAR = Presupuestos.GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")
+                                IdArticulo = Presupuestos.GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")
                                 If FacturarA = "Cliente" Then
-                                    DEVOLUCION_DETALLE_ITEM_COMPROBANTES(GridLookUpEditEntidades.EditValue, ID_AUXILIAR, False)
+                                    DEVOLUCION_DETALLE_ITEM_COMPROBANTES(GridLookUpEditEntidades.EditValue, IdArticulo, False)
                                 Else
-                                    DEVOLUCION_DETALLE_ITEM_COMPROBANTES(0, ID_AUXILIAR, False)
+                                    DEVOLUCION_DETALLE_ITEM_COMPROBANTES(0, IdArticulo, False)
                                 End If
                                 If SelectorFacturacion.FTODO.CheckState = CheckState.Checked Then
                                     GRABAR = True
@@ -527,7 +527,7 @@ Partial Public Class ComprobantesItem
                                     ' detail call above, while PU was derived from the budget
                                     ' row's PORC_IVA.
                                     SQL = "insert into [CP ITEMS] (ID_CP,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH)" & _
-                                                " values (" & DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True) & "," & ID_AUXILIAR & ",'" & _
+                                                " values (" & DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True) & "," & IdArticulo & ",'" & _
                                                        Replace(Presupuestos.GridViewITEMS.GetRowCellValue(i, "DESCRIPCION") & "", "'", "''") & "'," & _
                                                        FORMATO_IMPORTE(PU) & "," & _
                                                        FORMATO_IMPORTE(Presupuestos.GridViewITEMS.GetRowCellValue(i, "CANTIDAD")) & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
@@ -538,7 +538,7 @@ Partial Public Class ComprobantesItem
                                     If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                     ' Capturamos el ID_IC
-                                    Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_AUXILIAR)
+                                    Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), IdArticulo)
                                     .SetRowCellValue(i, "ID_IC", Object_IC)
                                 End If
 

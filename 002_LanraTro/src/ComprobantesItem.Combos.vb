@@ -79,24 +79,24 @@ Partial Public Class ComprobantesItem
                 LLAMAR_BUSQUEDA()
 
             Case 3 'EDITAR
-                Dim Ind As Boolean
-                Dim mant As Integer
+                Dim ModoAddAnterior As Boolean
+                Dim IdRegistroAnterior As Integer
                 ' Skips the "N/A" placeholder and an empty selection, which have no record to
                 ' edit.
                 If GridLookUpEditEntidades.Text.StartsWith("N/A") Or GridLookUpEditEntidades.Text = "" Then Exit Sub
 
                 ' ModoAddSimple and IdRegistroActual are shared globals, so their values are saved
                 ' here and restored after the dialog.
-                Ind = ModoAddSimple
-                mant = IdRegistroActual
+                ModoAddAnterior = ModoAddSimple
+                IdRegistroAnterior = IdRegistroActual
                 ModoAddSimple = False
                 IdRegistroActual = GridLookUpEditEntidades.EditValue
                 ' The record is locked before the edit dialog opens and unlocked after it closes.
                 ' If another user holds the lock, the dialog is not shown at all.
                 If REGISTRO_BLOQUEADO("Entidades", IdRegistroActual) Then
                     XtraMessageBox.Show("El registro actual se encuentra bloqueado por otro usuario, inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    ModoAddSimple = Ind
-                    IdRegistroActual = mant
+                    ModoAddSimple = ModoAddAnterior
+                    IdRegistroActual = IdRegistroAnterior
                     Exit Sub
                 Else
                     INGRESAR_BLOQUEO("Entidades", IdRegistroActual)
@@ -106,8 +106,8 @@ Partial Public Class ComprobantesItem
                 AbmEntidades.Dispose()
                 BORRAR_BLOQUEO("Entidades", IdRegistroActual)
                 CreateDataTableENTIDADES(True, "", "-1")
-                ModoAddSimple = Ind
-                IdRegistroActual = mant
+                ModoAddSimple = ModoAddAnterior
+                IdRegistroActual = IdRegistroAnterior
                 ' Editing does not change EditValue, so the change handler is called by hand to
                 ' refresh what depends on the entity.
                 GridLookUpEditEntidades_EditValueChanged(GridLookUpEditEntidades, Nothing)

@@ -62,7 +62,7 @@ Salto:
 
 #End Region
 
-#Region "merde"
+#Region "Habilitación del formulario"
 
     ''' <summary>
     ''' Keep this list matched with DESHABILITAR_FORM so every editing area toggles together.

@@ -152,10 +152,10 @@ Partial Public Class ComprobantesItem
     End Sub
 
     Private Function CONTROL_NUMERACION() As Boolean
-        Dim TOTAL_ID_CP As Integer
-        Dim RET_CUIT As String
+        Dim NRO_ESPERADO As Integer
+        Dim NRO_LEIDO As String
 
-        TOTAL_ID_CP = 0
+        NRO_ESPERADO = 0
         ' Manual invoicing and supplier vouchers skip the sequence check.
         If USR_VariablesGlobalesProyecto.mbFacManual = True Or USR_VariablesGlobalesProyecto.EsProveedor = True Then
             Return True
@@ -205,22 +205,22 @@ Partial Public Class ComprobantesItem
             sqlCommand.Parameters.AddWithValue("@TALONARIO", CInt(Me.txtNroTalonario.Text))
             sqlReader = sqlCommand.ExecuteReader()
             While sqlReader.Read()
-                RET_CUIT = sqlReader("NRO").ToString
+                NRO_LEIDO = sqlReader("NRO").ToString
                 ' The first row only sets the baseline, and each later row must be exactly one
                 ' more. Rows are ordered by NRO and then ID_CP, so a repeated number also fails.
                 ' With 15, 16, 18 the third row expects 17 and the check fails.
-                If TOTAL_ID_CP = 0 Then
-                    TOTAL_ID_CP = RET_CUIT
+                If NRO_ESPERADO = 0 Then
+                    NRO_ESPERADO = NRO_LEIDO
                 Else
-                    TOTAL_ID_CP = TOTAL_ID_CP + 1
+                    NRO_ESPERADO = NRO_ESPERADO + 1
                 End If
-                If TOTAL_ID_CP <> RET_CUIT Then
+                If NRO_ESPERADO <> NRO_LEIDO Then
                     ' The connection is closed before the modal message so it is not held open
                     ' while the user reads it.
                     connection.Close()
-                    ' TOTAL_ID_CP has already moved past the last good number, so one is taken
+                    ' NRO_ESPERADO has already moved past the last good number, so one is taken
                     ' off. In the 15, 16, 18 case the message reports 16.
-                    XtraMessageBox.Show("La continuidad de numeración es incorrecta, último registrado " & TOTAL_ID_CP - 1 & " , Comunicarse con el administrador del sistema.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    XtraMessageBox.Show("La continuidad de numeración es incorrecta, último registrado " & NRO_ESPERADO - 1 & " , Comunicarse con el administrador del sistema.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
                 End If
             End While

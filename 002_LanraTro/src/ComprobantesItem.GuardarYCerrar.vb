@@ -4,7 +4,7 @@ Partial Public Class ComprobantesItem
     Inherits XtraForm
 
 
-    Private Sub ComprobantesProveedores_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub ComprobantesItem_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If BOTONERA.Enabled = False Then
             e.Cancel = True
             Exit Sub
@@ -388,12 +388,12 @@ Partial Public Class ComprobantesItem
 
                                             End If
 
-                                            Dim XMsXControl As String = msTipoFC & "-" & txtLETRA.Text & "-" & txtTalonarioRef.Text & "-" & txtNumeroRef.Text
-                                            Dim XCantidadCTVR As Integer = CANTIDAD_REGISTROS("Select * from [VISTA CTACTE] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue & " AND SALDADO_B =0 AND REFERENCIA='" & Replace(XMsXControl, "'", "''") & "'")
+                                            Dim ReferenciaAsociada As String = msTipoFC & "-" & txtLETRA.Text & "-" & txtTalonarioRef.Text & "-" & txtNumeroRef.Text
+                                            Dim CantidadPendientes As Integer = CANTIDAD_REGISTROS("Select * from [VISTA CTACTE] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue & " AND SALDADO_B =0 AND REFERENCIA='" & Replace(ReferenciaAsociada, "'", "''") & "'")
 
-                                            If CDbl(txtTotal.Text) = DEVOLVER_SALDO_CTACTE(GridLookUpEditEntidades.EditValue, XMsXControl, False) And XCantidadCTVR = 1 Then
+                                            If CDbl(txtTotal.Text) = DEVOLVER_SALDO_CTACTE(GridLookUpEditEntidades.EditValue, ReferenciaAsociada, False) And CantidadPendientes = 1 Then
 
-                                                If EJECUTAR_SQL_PARAMETROS("update [CTACTE] set SALDADO_B=1 where ID_ENTIDAD=@p0 and CONTROL=@p1", GridLookUpEditEntidades.EditValue, XMsXControl) = False Then
+                                                If EJECUTAR_SQL_PARAMETROS("update [CTACTE] set SALDADO_B=1 where ID_ENTIDAD=@p0 and CONTROL=@p1", GridLookUpEditEntidades.EditValue, ReferenciaAsociada) = False Then
                                                     XtraMessageBox.Show("COD 0007", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                                     Stop
                                                 End If

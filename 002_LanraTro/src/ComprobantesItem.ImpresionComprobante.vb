@@ -27,48 +27,48 @@ Partial Public Class ComprobantesItem
 
         Else
             If FacturacionElectronica = True Then
-                Dim tcnnnn As String
+                Dim TipoYLetra As String
                 ' Type and letter together pick the numeric document code, e.g. "Nota de Crédito"
                 ' & " " & "B" gives "Nota de Crédito B", which maps to 8. Any unmatched text gives
                 ' 0.
-                tcnnnn = txtTC.Text & " " & txtLETRA.Text
+                TipoYLetra = txtTC.Text & " " & txtLETRA.Text
 
-                If tcnnnn = "Factura A" Then
+                If TipoYLetra = "Factura A" Then
                     iTipoComprobante = 1
-                ElseIf tcnnnn = "Nota de Débito A" Then
+                ElseIf TipoYLetra = "Nota de Débito A" Then
                     iTipoComprobante = 2
-                ElseIf tcnnnn = "Nota de Crédito A" Then
+                ElseIf TipoYLetra = "Nota de Crédito A" Then
                     iTipoComprobante = 3
-                ElseIf tcnnnn = "Factura B" Then
+                ElseIf TipoYLetra = "Factura B" Then
                     iTipoComprobante = 6
-                ElseIf tcnnnn = "Nota de Débito B" Then
+                ElseIf TipoYLetra = "Nota de Débito B" Then
                     iTipoComprobante = 7
-                ElseIf tcnnnn = "Nota de Crédito B" Then
+                ElseIf TipoYLetra = "Nota de Crédito B" Then
                     iTipoComprobante = 8
-                ElseIf tcnnnn = "Factura C" Then
+                ElseIf TipoYLetra = "Factura C" Then
                     iTipoComprobante = 11
-                ElseIf tcnnnn = "Nota de Débito C" Then
+                ElseIf TipoYLetra = "Nota de Débito C" Then
                     iTipoComprobante = 12
-                ElseIf tcnnnn = "Nota de Crédito C" Then
+                ElseIf TipoYLetra = "Nota de Crédito C" Then
                     iTipoComprobante = 13
                     'fce
-                ElseIf tcnnnn = "FCE Factura A" Then
+                ElseIf TipoYLetra = "FCE Factura A" Then
                     iTipoComprobante = 201
-                ElseIf tcnnnn = "FCE Nota de Débito A" Then
+                ElseIf TipoYLetra = "FCE Nota de Débito A" Then
                     iTipoComprobante = 202
-                ElseIf tcnnnn = "FCE Nota de Crédito A" Then
+                ElseIf TipoYLetra = "FCE Nota de Crédito A" Then
                     iTipoComprobante = 203
-                ElseIf tcnnnn = "FCE Factura B" Then
+                ElseIf TipoYLetra = "FCE Factura B" Then
                     iTipoComprobante = 206
-                ElseIf tcnnnn = "FCE Nota de Débito B" Then
+                ElseIf TipoYLetra = "FCE Nota de Débito B" Then
                     iTipoComprobante = 207
-                ElseIf tcnnnn = "FCE Nota de Crédito B" Then
+                ElseIf TipoYLetra = "FCE Nota de Crédito B" Then
                     iTipoComprobante = 208
-                ElseIf tcnnnn = "FCE Factura C" Then
+                ElseIf TipoYLetra = "FCE Factura C" Then
                     iTipoComprobante = 211
-                ElseIf tcnnnn = "FCE Nota de Débito C" Then
+                ElseIf TipoYLetra = "FCE Nota de Débito C" Then
                     iTipoComprobante = 212
-                ElseIf tcnnnn = "FCE Nota de Crédito C" Then
+                ElseIf TipoYLetra = "FCE Nota de Crédito C" Then
                     iTipoComprobante = 213
                 Else
                     iTipoComprobante = 0

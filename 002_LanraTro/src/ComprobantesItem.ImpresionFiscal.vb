@@ -25,30 +25,30 @@ Partial Public Class ComprobantesItem
             letraFiscal = txtLETRA.Text
             TotalFiscal = CDbl(txtTotal.Text)
             Dim Usuario, Obs As String
-            Dim semirremolque As String
+            Dim LeyendaVehiculo As String
             Usuario = USR_VariablesGlobalesProyecto.msUsuarioActivo
             Obs = txtObservaciones.Text
 
             If USR_VariablesGlobalesProyecto.mbViaOT Then
                 ' The "0" prefix turns an empty id into "0", while "15" becomes "015".
-                semirremolque = USR_SQL.DEVOLUCION_DETALLE_VEHICULO("0" & USR_VariablesGlobalesProyecto.IdVehiculoViaPre)
+                LeyendaVehiculo = USR_SQL.DEVOLUCION_DETALLE_VEHICULO("0" & USR_VariablesGlobalesProyecto.IdVehiculoViaPre)
             Else
                 Dim IdSemiremolque As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,ID_VEHICULO from [CP ADICIONALES] WHERE ID_CP=" & IdNexoItemLocal, "ID_VEHICULO")
                 ' "..." is what the lookup returns when no trailer is found, so the line then
                 ' holds only a space.
                 If IdSemiremolque = "..." Then
-                    semirremolque = " "
+                    LeyendaVehiculo = " "
                 Else
-                    semirremolque = USR_SQL.DEVOLUCION_DETALLE_VEHICULO("0" & IdSemiremolque)
+                    LeyendaVehiculo = USR_SQL.DEVOLUCION_DETALLE_VEHICULO("0" & IdSemiremolque)
                 End If
             End If
 
             '# SINIESTRO
-            semirremolque = semirremolque & " Stro:" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,NRO_SINIESTRO from [CP ADICIONALES] WHERE ID_CP=" & IdNexoItemLocal, "NRO_SINIESTRO")
+            LeyendaVehiculo = LeyendaVehiculo & " Stro:" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,NRO_SINIESTRO from [CP ADICIONALES] WHERE ID_CP=" & IdNexoItemLocal, "NRO_SINIESTRO")
             '# PERITO
-            semirremolque = semirremolque & " Insp:" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,PERITO from [VISTA CP ADICIONALES] WHERE ID_CP=" & IdNexoItemLocal, "PERITO")
+            LeyendaVehiculo = LeyendaVehiculo & " Insp:" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,PERITO from [VISTA CP ADICIONALES] WHERE ID_CP=" & IdNexoItemLocal, "PERITO")
             '# TITU
-            semirremolque = semirremolque & " Tit:" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,ENTREGADOA from [VISTA CP ADICIONALES] WHERE ID_CP=" & IdNexoItemLocal, "ENTREGADOA")
+            LeyendaVehiculo = LeyendaVehiculo & " Tit:" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,ENTREGADOA from [VISTA CP ADICIONALES] WHERE ID_CP=" & IdNexoItemLocal, "ENTREGADOA")
 
             EntidadIVA = USR_VariablesGlobalesProyecto.mEntidad.CatIva
 
@@ -81,14 +81,14 @@ Partial Public Class ComprobantesItem
 
             ' The cut to 120 characters happens before quotes are doubled. One apostrophe
             ' therefore makes 121 characters.
-            If Len(semirremolque) > 120 Then
-                semirremolque = semirremolque.Substring(0, 120)
+            If Len(LeyendaVehiculo) > 120 Then
+                LeyendaVehiculo = LeyendaVehiculo.Substring(0, 120)
             End If
 
             ' Each ' becomes ''.
-            semirremolque = Replace(semirremolque, "'", "''")
+            LeyendaVehiculo = Replace(LeyendaVehiculo, "'", "''")
 
-            AxHASAR1.Encabezado(12) = semirremolque
+            AxHASAR1.Encabezado(12) = LeyendaVehiculo
             AxHASAR1.Encabezado(13) = ""
 
             Dim MensajeFisco As String = USR_SQL.PARAMETRO_SISTEMA("LEYENDAFISC")

@@ -78,15 +78,15 @@ Partial Public Class ComprobantesItem
             Case "A", "M"
                 GridLookUpEditIVA.Text = DEVOLUCION_PRIMARIA_SQL("select * from [TASAS IVA] WHERE TI='21'", "ID_TI")
                 If EsProveedor Then
-                    Dim bool As Boolean = False
+                    Dim TasaEnUso As Boolean = False
                     ' The preset rate stays selectable only if some line already carries it. An
                     ' empty grid leaves the lookup disabled.
                     For I As Integer = 0 To GridViewITEMS.RowCount - 1
                         If Not IsNothing(GridViewITEMS.GetRowCellValue(I, "PORC_IVA")) Then
-                            If CDbl(GridViewITEMS.GetRowCellValue(I, "PORC_IVA")) = CDbl(GridLookUpEditIVA.Text) Then bool = True : Exit For
+                            If CDbl(GridViewITEMS.GetRowCellValue(I, "PORC_IVA")) = CDbl(GridLookUpEditIVA.Text) Then TasaEnUso = True : Exit For
                         End If
                     Next
-                    GridLookUpEditIVA.Enabled = bool
+                    GridLookUpEditIVA.Enabled = TasaEnUso
                 Else
                     If GridLookUpEditIVA.Text <> "99" Then GridLookUpEditIVA.Enabled = True
                 End If
@@ -104,13 +104,13 @@ Partial Public Class ComprobantesItem
                 CheckIva.CheckState = CheckState.Unchecked
                 CheckIva.Enabled = False
             Else
-                Dim bool As Boolean = False
+                Dim TasaEnUso As Boolean = False
                 For I As Integer = 0 To GridViewITEMS.RowCount - 1
                     If Not IsNothing(GridViewITEMS.GetRowCellValue(I, "PORC_IVA")) Then
-                        If CDbl(GridViewITEMS.GetRowCellValue(I, "PORC_IVA")) = CDbl(GridLookUpEditIVA.Text) Then bool = True : Exit For
+                        If CDbl(GridViewITEMS.GetRowCellValue(I, "PORC_IVA")) = CDbl(GridLookUpEditIVA.Text) Then TasaEnUso = True : Exit For
                     End If
                 Next
-                If bool Then
+                If TasaEnUso Then
                     GridLookUpEditIVA.Enabled = True
                 Else
                     GridLookUpEditIVA.Enabled = False

@@ -98,12 +98,12 @@ Partial Public Class ComprobantesItem
 
         ' Remitos reads the global IdRegistroActual. The caller's value is kept and put back after
         ' the dialog closes.
-        Dim seguro As String = USR_VariablesGlobalesProyecto.IdRegistroActual
+        Dim IdRegistroAnterior As String = USR_VariablesGlobalesProyecto.IdRegistroActual
         USR_VariablesGlobalesProyecto.IdRegistroActual = mIdRegistroActual
 
         Remitos.ShowDialog()
         Remitos.Dispose()
-        USR_VariablesGlobalesProyecto.IdRegistroActual = seguro
+        USR_VariablesGlobalesProyecto.IdRegistroActual = IdRegistroAnterior
 
 
     End Sub
@@ -305,16 +305,16 @@ Partial Public Class ComprobantesItem
     ''' </summary>
     Public Function CALCULO_IVAS() As Double
 
-        Dim ValueIva, ModIva As Double
+        Dim FraccionIva, ImporteFila As Double
 
         Dim Total_IVA As Double = 0
 
         For i As Integer = 0 To GridViewITEMS.RowCount - 1
 
-            ModIva = CDbl(GridViewITEMS.GetRowCellValue(i, "PUNIT")) * CDbl(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"))
-            ValueIva = CDbl(GridViewITEMS.GetRowCellValue(i, "PORC_IVA")) / 100
+            ImporteFila = CDbl(GridViewITEMS.GetRowCellValue(i, "PUNIT")) * CDbl(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"))
+            FraccionIva = CDbl(GridViewITEMS.GetRowCellValue(i, "PORC_IVA")) / 100
 
-            Total_IVA = Total_IVA + (ModIva * ValueIva)
+            Total_IVA = Total_IVA + (ImporteFila * FraccionIva)
 
         Next
 
