@@ -25,10 +25,10 @@ Partial Public Class CanjeValores
             tblTipoEgresos.Rows.Clear()
         End If
 
-        Dim DBSql3 As String
-        DBSql3 = "Select * from [TIPOS CANJE] WHERE INGRESO_B <> 1 ORDER BY TC"
+        Dim sSql As String
+        sSql = "Select * from [TIPOS CANJE] WHERE INGRESO_B <> 1 ORDER BY TC"
         Dim MyConnSQLServer As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
-        Dim MyDataAdapterSQLServer As New SqlDataAdapter(DBSql3, MyConnSQLServer)
+        Dim MyDataAdapterSQLServer As New SqlDataAdapter(sSql, MyConnSQLServer)
         Dim MyDataSetSQLServer As New DataSet("consulta")
         Try
             Try
@@ -150,20 +150,20 @@ Partial Public Class CanjeValores
             tblEgresos.Rows.Clear()
         End If
 
-        Dim DBSql3 As String
+        Dim sSql As String
 
         ' In both modes every egress line of the movement is loaded. CInt runs before the Try,
         ' so a non-numeric movement number throws to the caller.
         If mbAddNewFlag = True Then
             ' Converting through CInt means only an integer's digits are concatenated into the SQL
             ' text.
-            DBSql3 = "Select * from [VISTA MOVIMIENTOS-VALORES] WHERE INGRESO_B <> 1 AND NRO_MOV=" & CInt(txtNroMovimiento.Text).ToString
+            sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] WHERE INGRESO_B <> 1 AND NRO_MOV=" & CInt(txtNroMovimiento.Text).ToString
         Else
-            DBSql3 = "Select * from [VISTA MOVIMIENTOS-VALORES] where INGRESO_B <> 1 AND NRO_MOV=@NRO_MOV"
+            sSql = "Select * from [VISTA MOVIMIENTOS-VALORES] where INGRESO_B <> 1 AND NRO_MOV=@NRO_MOV"
         End If
 
         Dim MyConnSQLServer As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
-        Dim MyDataAdapterSQLServer As New SqlDataAdapter(DBSql3, MyConnSQLServer)
+        Dim MyDataAdapterSQLServer As New SqlDataAdapter(sSql, MyConnSQLServer)
         If mbAddNewFlag = False Then
             MyDataAdapterSQLServer.SelectCommand.Parameters.AddWithValue("@NRO_MOV", CInt(txtNroMovimiento.Text))
         End If
@@ -273,11 +273,11 @@ Partial Public Class CanjeValores
         ' literal. INGRESO_B = 1 keeps an ingress type from matching an egress type of the same
         ' name.
         USR_VariablesGlobalesProyecto.IdTipoIngreso = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select * FROM [TIPOS CANJE] where TC='" & GLE.Text.Replace("'", "''") & "' and INGRESO_B = 1", "ID_TC")
-        Dim Sbd As String = GLE.Text
+        Dim TipoCanje As String = GLE.Text
 
         ' Dispatch is on the caption text, so these literals must equal the TC values exactly.
         ' Other types only set IdTipoIngreso and open nothing.
-        Select Case Sbd
+        Select Case TipoCanje
             Case "Efectivo"
                 ' The new-item row makes the dialog add a record. Any other row makes it edit the
                 ' focused ID_RV.
@@ -333,11 +333,11 @@ Partial Public Class CanjeValores
         ' Same lookup as for ingress, but restricted to INGRESO_B not 1, so the egress row for a
         ' shared name is chosen.
         USR_VariablesGlobalesProyecto.IdTipoEgreso = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select * FROM [TIPOS CANJE] where TC='" & GLE.Text.Replace("'", "''") & "' and INGRESO_B <> 1", "ID_TC")
-        Dim Sbd As String = GLE.Text
+        Dim TipoCanje As String = GLE.Text
 
         ' Egress offers "Cheque Tercero" where ingress offers "Cheque", and each opens a different
         ' dialog.
-        Select Case Sbd
+        Select Case TipoCanje
             Case "Efectivo"
                 If GridViewEgresos.IsNewItemRow(GridViewEgresos.FocusedRowHandle) = True Then
                     USR_VariablesGlobalesProyecto.ModoAddSimple = True
