@@ -325,7 +325,7 @@ Partial Public Class AbmItemsInventario
         End Try
     End Function
     '#####################################################################################################################
-    Private Sub AbmManoDeObra_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AbmItemsInventario_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If ModoAddSimple = True Then
             mbAddNewFlag = True
         End If

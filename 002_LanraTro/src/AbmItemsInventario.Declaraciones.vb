@@ -94,7 +94,7 @@ Partial Public Class AbmItemsInventario
     ''' Only user-initiated closes are handled here, which includes Close() called from CERRAR and
     ''' GUARDAR. Those methods set the flags first so this handler knows which path to take.
     ''' </summary>
-    Private Sub AbmManoDeObra_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AbmItemsInventario_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         If e.CloseReason = CloseReason.UserClosing Then
 
@@ -142,7 +142,7 @@ Partial Public Class AbmItemsInventario
     ''' These keys mirror the two BOTONERA buttons, so both routes set the same flags before
     ''' closing.
     ''' </summary>
-    Private Sub AbmManoDeObra_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub AbmItemsInventario_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         Select Case e.KeyCode
             Case Windows.Forms.Keys.F12 : CERRAR()
@@ -157,7 +157,7 @@ Partial Public Class AbmItemsInventario
     ''' </summary>
     Public Function CONTROL_DUPLICADO() As Boolean
 
-        Dim VParam As String = USR_SQL.DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "CAMBIAR", True)
+        Dim IdSubrubroCambiar As String = USR_SQL.DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "CAMBIAR", True)
 
         If mbAddNewFlag = True Then
             ' An empty code is replaced by "?" in the text box itself, so the check and anything
@@ -167,7 +167,7 @@ Partial Public Class AbmItemsInventario
             ' Quotes are doubled so a code containing an apostrophe stays inside the SQL string
             ' literal.
             If USR_SQL.CANTIDAD_REGISTROS("Select CODIGO,ID_SR from [ARTICULOS]" & _
-                                        " where CODIGO='" & txtCodArticulo.Text.Replace("'", "''") & "' AND ID_SR=" & VParam) > 0 Then
+                                        " where CODIGO='" & txtCodArticulo.Text.Replace("'", "''") & "' AND ID_SR=" & IdSubrubroCambiar) > 0 Then
 
                 If DevExpress.XtraEditors.XtraMessageBox.Show("El registro ya fué ingresado en el sistema ...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
                     txtCodArticulo.Select()
@@ -180,9 +180,9 @@ Partial Public Class AbmItemsInventario
             ' When editing, a match counts as a duplicate only if its ID_ARTICULO differs from
             ' IdRegistroActual. This lets the record being edited keep its own code.
             If USR_SQL.CANTIDAD_REGISTROS("Select CODIGO,ID_SR from [ARTICULOS]" & _
-                                          " where CODIGO='" & txtCodArticulo.Text.Replace("'", "''") & "' AND ID_SR=" & VParam) > 0 And _
+                                          " where CODIGO='" & txtCodArticulo.Text.Replace("'", "''") & "' AND ID_SR=" & IdSubrubroCambiar) > 0 And _
                                          USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,CODIGO,ID_SR from [ARTICULOS]" & _
-                                         " where CODIGO='" & txtCodArticulo.Text.Replace("'", "''") & "' AND ID_SR=" & VParam, "ID_ARTICULO") <> USR_VariablesGlobalesProyecto.IdRegistroActual.ToString Then
+                                         " where CODIGO='" & txtCodArticulo.Text.Replace("'", "''") & "' AND ID_SR=" & IdSubrubroCambiar, "ID_ARTICULO") <> USR_VariablesGlobalesProyecto.IdRegistroActual.ToString Then
 
 
                 If DevExpress.XtraEditors.XtraMessageBox.Show("El registro ya fué ingresado en el sistema ...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
