@@ -125,7 +125,7 @@ Partial Public Class MovCajas
         End If
     End Sub
 
-    Private Sub GUARDAR()
+    Private Sub GENERAR_REPORTE()
         btnConsultar_Click(Nothing, Nothing)
 
         Application.DoEvents()
@@ -152,18 +152,18 @@ Partial Public Class MovCajas
         Dim SQLRPT As String
         SQLRPT = "{VISTA_MOV_CAJAS.FECHA} in Date(" & DesdeA & "," & DesdeM & "," & DesdeD & " ) to Date(" & HastaA & "," & HastaM & "," & HastaD & ") "
 
-        Dim TextoSQL As String
+        Dim Subtitulo As String
 
-        TextoSQL = ""
+        Subtitulo = ""
 
-        TextoSQL = TextoSQL & "Fecha desde ( " & txtDesde.Text & " hasta " & txtHasta.Text & ";"
+        Subtitulo = Subtitulo & "Fecha desde ( " & txtDesde.Text & " hasta " & txtHasta.Text & ";"
 
         If CheckBoxUSUARIO.Checked = True Then
 
         Else
             If GridLookUpEditUSUARIOS.Text.StartsWith("[") = False Then
                 SQLRPT = SQLRPT & " AND {VISTA_MOV_CAJAS.ID_USUARIO}=" & GridLookUpEditUSUARIOS.EditValue
-                TextoSQL = TextoSQL & "(Usuario " & GridLookUpEditUSUARIOS.Text & ");"
+                Subtitulo = Subtitulo & "(Usuario " & GridLookUpEditUSUARIOS.Text & ");"
             Else
                 If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                     GridLookUpEditUSUARIOS.Focus()
@@ -177,7 +177,7 @@ Partial Public Class MovCajas
         Else
             If GridLookUpEditCC_FILTRO.Text.StartsWith("[") = False Then
                 SQLRPT = SQLRPT & " AND {VISTA_MOV_CAJAS.ID_CC}=" & GridLookUpEditCC_FILTRO.EditValue
-                TextoSQL = TextoSQL & "(Cuenta " & GridLookUpEditCC_FILTRO.Text & ");"
+                Subtitulo = Subtitulo & "(Cuenta " & GridLookUpEditCC_FILTRO.Text & ");"
             Else
                 If XtraMessageBox.Show("Faltan datos...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                     GridLookUpEditCC_FILTRO.Focus()
@@ -188,17 +188,17 @@ Partial Public Class MovCajas
 
         If Not txtFiltroConcepto.Text = "" Then
             SQLRPT = SQLRPT & " AND {VISTA_MOV_CAJAS.CONCEPTO} LIKE '*" & Replace(txtFiltroConcepto.Text, "'", "''") & "*'"
-            TextoSQL = TextoSQL & "Concepto contiene " & txtFiltroConcepto.Text & ";"
+            Subtitulo = Subtitulo & "Concepto contiene " & txtFiltroConcepto.Text & ";"
         End If
 
-        TextoSQL = "(" & TextoSQL & ")"
+        Subtitulo = "(" & Subtitulo & ")"
 
         Cursor = Cursors.WaitCursor
 
         With Reportes
             .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Caja.rpt"
             .RPT_FiltroSQL = SQLRPT
-            .RPT_Parametros = "EMPRESA=" & USR_VariablesGlobalesProyecto.msEmpresa & "&TITULO_EMPRESA=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&TITULO=Planilla de Caja&SUBTITULO=" & TextoSQL & "&SaldoInicialEF=" & Format(KRN_Cajas.SaldoInicialEF, "##,##0.00") & "&SaldoInicialCH=" & Format(KRN_Cajas.SaldoInicialCH, "##,##0.00") & "&SaldoInicialTR=" & Format(KRN_Cajas.SaldoInicialTR, "##,##0.00")
+            .RPT_Parametros = "EMPRESA=" & USR_VariablesGlobalesProyecto.msEmpresa & "&TITULO_EMPRESA=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&TITULO=Planilla de Caja&SUBTITULO=" & Subtitulo & "&SaldoInicialEF=" & Format(KRN_Cajas.SaldoInicialEF, "##,##0.00") & "&SaldoInicialCH=" & Format(KRN_Cajas.SaldoInicialCH, "##,##0.00") & "&SaldoInicialTR=" & Format(KRN_Cajas.SaldoInicialTR, "##,##0.00")
             .RPT_ModoImpresion = 1
             .RPT_CopiasImpresion = 1
 

@@ -325,13 +325,13 @@ Partial Public Class MovCajas
         ' and F12 in MovCajas_KeyDown run the same actions.
         Select Case e.Button.Caption
             Case "(F12) Salir" : CERRAR()
-            Case "(F11) Generar Reporte" : GUARDAR()
+            Case "(F11) Generar Reporte" : GENERAR_REPORTE()
         End Select
     End Sub
 
     Private Sub MovCajas_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
-            Case Keys.F11 : GUARDAR()
+            Case Keys.F11 : GENERAR_REPORTE()
             Case Keys.F12 : CERRAR()
         End Select
     End Sub
