@@ -16,7 +16,7 @@ Partial Public Class EsquemaCalbeDor
             Dim Cnxx As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
             Dim cmx As New SqlCommand
             Dim rdx As SqlDataReader
-            Dim Item As String
+            Dim Instruccion As String
 
             If Not USR_VariablesGlobalesProyecto.mItemEsquema.Descripcion = "..." Then
 
@@ -25,93 +25,93 @@ Partial Public Class EsquemaCalbeDor
 
             End If
 
-            Item = "insert into [ARTICULOS] ("
-            Item = Item & Campos(1) & ","
-            Item = Item & Campos(2) & ","
-            Item = Item & Campos(3) & ","
-            Item = Item & Campos(4) & ","
-            Item = Item & Campos(5) & ","
-            Item = Item & Campos(6) & ","
-            Item = Item & Campos(7) & ","
-            Item = Item & Campos(8) & ","
-            Item = Item & Campos(9) & ","
-            Item = Item & Campos(10) & ","
-            Item = Item & Campos(11) & ","
-            Item = Item & Campos(12) & ","
-            Item = Item & Campos(13) & ","
-            Item = Item & Campos(14) & ","
-            Item = Item & Campos(15) & ","
-            Item = Item & Campos(16) & ","
-            Item = Item & Campos(17) & ","
-            Item = Item & Campos(18) & ","
-            Item = Item & Campos(19) & ","
-            Item = Item & Campos(20) & ","
-            Item = Item & Campos(21) & ","
-            Item = Item & Campos(22) & ","
-            Item = Item & Campos(23) & ","
-            Item = Item & Campos(24) & ","
-            Item = Item & Campos(25) & ","
-            Item = Item & Campos(26) & ","
-            Item = Item & Campos(27) & ","
-            Item = Item & Campos(28) & ","
-            Item = Item & Campos(29) & ","
-            Item = Item & Campos(30) & ","
-            Item = Item & Campos(31) & ","
-            Item = Item & Campos(32) & ","
-            Item = Item & Campos(33) & ","
-            Item = Item & Campos(34) & ","
-            Item = Item & Campos(35) & ","
-            Item = Item & Campos(36) & ","
-            Item = Item & Campos(37) & ","
-            Item = Item & Campos(38)
-            Item = Item & ") values ("
+            Instruccion = "insert into [ARTICULOS] ("
+            Instruccion = Instruccion & Campos(1) & ","
+            Instruccion = Instruccion & Campos(2) & ","
+            Instruccion = Instruccion & Campos(3) & ","
+            Instruccion = Instruccion & Campos(4) & ","
+            Instruccion = Instruccion & Campos(5) & ","
+            Instruccion = Instruccion & Campos(6) & ","
+            Instruccion = Instruccion & Campos(7) & ","
+            Instruccion = Instruccion & Campos(8) & ","
+            Instruccion = Instruccion & Campos(9) & ","
+            Instruccion = Instruccion & Campos(10) & ","
+            Instruccion = Instruccion & Campos(11) & ","
+            Instruccion = Instruccion & Campos(12) & ","
+            Instruccion = Instruccion & Campos(13) & ","
+            Instruccion = Instruccion & Campos(14) & ","
+            Instruccion = Instruccion & Campos(15) & ","
+            Instruccion = Instruccion & Campos(16) & ","
+            Instruccion = Instruccion & Campos(17) & ","
+            Instruccion = Instruccion & Campos(18) & ","
+            Instruccion = Instruccion & Campos(19) & ","
+            Instruccion = Instruccion & Campos(20) & ","
+            Instruccion = Instruccion & Campos(21) & ","
+            Instruccion = Instruccion & Campos(22) & ","
+            Instruccion = Instruccion & Campos(23) & ","
+            Instruccion = Instruccion & Campos(24) & ","
+            Instruccion = Instruccion & Campos(25) & ","
+            Instruccion = Instruccion & Campos(26) & ","
+            Instruccion = Instruccion & Campos(27) & ","
+            Instruccion = Instruccion & Campos(28) & ","
+            Instruccion = Instruccion & Campos(29) & ","
+            Instruccion = Instruccion & Campos(30) & ","
+            Instruccion = Instruccion & Campos(31) & ","
+            Instruccion = Instruccion & Campos(32) & ","
+            Instruccion = Instruccion & Campos(33) & ","
+            Instruccion = Instruccion & Campos(34) & ","
+            Instruccion = Instruccion & Campos(35) & ","
+            Instruccion = Instruccion & Campos(36) & ","
+            Instruccion = Instruccion & Campos(37) & ","
+            Instruccion = Instruccion & Campos(38)
+            Instruccion = Instruccion & ") values ("
 
-            Item = Item & "'" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "',"
-            Item = Item & "'" & Nexo & "-X" & Indice & "',"
-            Item = Item & "'" & Nexo & "-" & Replace(Mid(USR_VariablesGlobalesProyecto.mItemEsquema.Descripcion, 3, Len(USR_VariablesGlobalesProyecto.mItemEsquema.Descripcion)), "'", "''") & "',"
-            Item = Item & "'" & Replace(Mid(USR_VariablesGlobalesProyecto.mItemEsquema.Descripcion, 3, Len(USR_VariablesGlobalesProyecto.mItemEsquema.Descripcion)), "'", "''") & "',"
-            Item = Item & DEVOLUCION_PRIMARIA("RUBROS", "RUBRO", "ID_RUBRO", USR_VariablesGlobalesProyecto.mItemEsquema.Rubro, True) & ","
-            Item = Item & DEVOLUCION_PRIMARIA("MARCAS", "MARCA", "ID_MARCA", "N/A", True) & ","
-            Item = Item & DEVOLUCION_PRIMARIA("MODELOS", "MODELO", "ID_MODELO", "N/A", True) & ","
-            Item = Item & DEVOLUCION_PRIMARIA("MONEDAS", "NOMBRE", "ID_MONEDA", "1-Pesos", True) & ","
-            Item = Item & DEVOLUCION_PRIMARIA("UNIDADES MEDIDA", "UM", "ID_UM", "N/A", True) & ","
-            Item = Item & DEVOLUCION_PRIMARIA("TASAS IVA", "TI", "ID_TI", "21", True) & ","
-            Item = Item & DEVOLUCION_PRIMARIA("VISTA ENTIDADES PROVEEDOR", "ENTIDAD_COMPLETA", "ID_ENTIDAD", "N/A (00-00000000-0)", True) & ","
-            Item = Item & "'',"
-            Item = Item & "'',"
-            Item = Item & "0,"
-            Item = Item & "0,"
-            Item = Item & "0,"
-            Item = Item & "0,"
-            Item = Item & "0,"
-            Item = Item & "'01/01/1900',"
-            Item = Item & "'01/01/1900',"
-            Item = Item & "0,"
-            Item = Item & "0,"
-            Item = Item & "0,"
-            Item = Item & "'',"
+            Instruccion = Instruccion & "'" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "',"
+            Instruccion = Instruccion & "'" & Nexo & "-X" & Indice & "',"
+            Instruccion = Instruccion & "'" & Nexo & "-" & Replace(Mid(USR_VariablesGlobalesProyecto.mItemEsquema.Descripcion, 3, Len(USR_VariablesGlobalesProyecto.mItemEsquema.Descripcion)), "'", "''") & "',"
+            Instruccion = Instruccion & "'" & Replace(Mid(USR_VariablesGlobalesProyecto.mItemEsquema.Descripcion, 3, Len(USR_VariablesGlobalesProyecto.mItemEsquema.Descripcion)), "'", "''") & "',"
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("RUBROS", "RUBRO", "ID_RUBRO", USR_VariablesGlobalesProyecto.mItemEsquema.Rubro, True) & ","
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("MARCAS", "MARCA", "ID_MARCA", "N/A", True) & ","
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("MODELOS", "MODELO", "ID_MODELO", "N/A", True) & ","
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("MONEDAS", "NOMBRE", "ID_MONEDA", "1-Pesos", True) & ","
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("UNIDADES MEDIDA", "UM", "ID_UM", "N/A", True) & ","
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("TASAS IVA", "TI", "ID_TI", "21", True) & ","
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("VISTA ENTIDADES PROVEEDOR", "ENTIDAD_COMPLETA", "ID_ENTIDAD", "N/A (00-00000000-0)", True) & ","
+            Instruccion = Instruccion & "'',"
+            Instruccion = Instruccion & "'',"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "'01/01/1900',"
+            Instruccion = Instruccion & "'01/01/1900',"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "'',"
             If Nexo = "C" Then
-                Item = Item & DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "CAMBIAR", True) & ","
+                Instruccion = Instruccion & DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "CAMBIAR", True) & ","
             Else
-                Item = Item & DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "REPARAR", True) & ","
+                Instruccion = Instruccion & DEVOLUCION_PRIMARIA("SUBRUBROS", "SR", "ID_SR", "REPARAR", True) & ","
             End If
-            Item = Item & "0,"
-            Item = Item & "'01/01/1900',"
-            Item = Item & "'',"
-            Item = Item & "0,"
-            Item = Item & "0,"
-            Item = Item & "'',"
-            Item = Item & "0,"
-            Item = Item & DEVOLUCION_PRIMARIA("UNIDADES TIEMPO", "UT", "ID_UT", "N/A", True) & ","
-            Item = Item & "0,"
-            Item = Item & "0,"
-            Item = Item & "0,"
-            Item = Item & DEVOLUCION_PRIMARIA("CENTRO COSTO", "CC", "ID_CC", "N/A", True) & ","
-            Item = Item & DEVOLUCION_PRIMARIA("CCC", "CCC", "ID_CCC", "N/A", True)
-            Item = Item & ")"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "'01/01/1900',"
+            Instruccion = Instruccion & "'',"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "'',"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("UNIDADES TIEMPO", "UT", "ID_UT", "N/A", True) & ","
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & "0,"
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("CENTRO COSTO", "CC", "ID_CC", "N/A", True) & ","
+            Instruccion = Instruccion & DEVOLUCION_PRIMARIA("CCC", "CCC", "ID_CCC", "N/A", True)
+            Instruccion = Instruccion & ")"
             Cnxx.Open()
             Try
-                cmx = New SqlCommand(Item, Cnxx)
+                cmx = New SqlCommand(Instruccion, Cnxx)
                 rdx = cmx.ExecuteReader
             Finally
                 Cnxx.Close()
@@ -191,18 +191,18 @@ Partial Public Class EsquemaCalbeDor
     End Sub
     Private Sub ASIGNAR_ITEMS()
 
-        Dim MONO_OBRA_INCLUIDA As Boolean
+        Dim MANO_OBRA_INCLUIDA As Boolean
 
         If Not PARAMETRO_SISTEMA("PRE_MOCR") = "S" Then
 
             If XtraMessageBox.Show("En los casos de items C- (Cambio) desea pasar la Mano de Obra incluída como otro item adicional ?", "Confirmación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                MONO_OBRA_INCLUIDA = False
+                MANO_OBRA_INCLUIDA = False
             Else
-                MONO_OBRA_INCLUIDA = True
+                MANO_OBRA_INCLUIDA = True
             End If
 
         Else
-            MONO_OBRA_INCLUIDA = True
+            MANO_OBRA_INCLUIDA = True
         End If
 
         'recorremos la tabla donde se almacenan la solapas 
@@ -214,24 +214,24 @@ Partial Public Class EsquemaCalbeDor
 
                 If TypeOf (Items) Is CheckEdit Then
 
-                    Dim SE As CheckEdit
-                    SE = Items
-                    Select Case SE.Properties.ImageIndexChecked
+                    Dim Casilla As CheckEdit
+                    Casilla = Items
+                    Select Case Casilla.Properties.ImageIndexChecked
                         Case "5" 'SOLO CAMBIAR
                             Daño = "N/A"
-                            USR_SQL.DEVOLUCION_ITEM_ESQUEMA(USR_SQL.DEVOLUCION_PRIMARIA("CARGA RAPIDA", "CODIGO", "ITEM", SE.Tag, True))
+                            USR_SQL.DEVOLUCION_ITEM_ESQUEMA(USR_SQL.DEVOLUCION_PRIMARIA("CARGA RAPIDA", "CODIGO", "ITEM", Casilla.Tag, True))
                             Nexo = "C"
                             Accion = "REPUESTO"
-                            ENVIA_ITEM_A_PRESUPUESTO(SE, SE.Tag)
-                            If MONO_OBRA_INCLUIDA = False Then
+                            ENVIA_ITEM_A_PRESUPUESTO(Casilla, Casilla.Tag)
+                            If MANO_OBRA_INCLUIDA = False Then
                                 Nexo = "R"
                                 Accion = "CAMBIAR Y PINTAR"
-                                ENVIA_ITEM_A_PRESUPUESTO(SE, SE.Tag)
+                                ENVIA_ITEM_A_PRESUPUESTO(Casilla, Casilla.Tag)
                             End If
 
                         Case "4" 'SOLO REPARAR
                             Nexo = "C"
-                            IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", Nexo & "-X" & SE.Tag, True)
+                            IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", Nexo & "-X" & Casilla.Tag, True)
 
                             If Not IdArticuloSeleccionado = "..." Then
                                 If EXISTE_ITEM_PRESUPUESTO() Then
@@ -239,11 +239,11 @@ Partial Public Class EsquemaCalbeDor
                                 End If
                             End If
 
-                            USR_SQL.DEVOLUCION_ITEM_ESQUEMA(USR_SQL.DEVOLUCION_PRIMARIA("CARGA RAPIDA", "CODIGO", "ITEM", SE.Tag, True))
+                            USR_SQL.DEVOLUCION_ITEM_ESQUEMA(USR_SQL.DEVOLUCION_PRIMARIA("CARGA RAPIDA", "CODIGO", "ITEM", Casilla.Tag, True))
                             Nexo = "R"
                             Accion = "REPARAR Y PINTAR"
                             Daño = "N/A"
-                            ENVIA_ITEM_A_PRESUPUESTO(SE, SE.Tag)
+                            ENVIA_ITEM_A_PRESUPUESTO(Casilla, Casilla.Tag)
 
                         Case "6" 'TERMINADO
                             If Debugger.IsAttached Then Debugger.Break()
@@ -251,14 +251,14 @@ Partial Public Class EsquemaCalbeDor
                         Case "1", "3" 'OK - X
                             Daño = "N/A"
                             Nexo = "C"
-                            IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", Nexo & "-X" & SE.Tag, True)
+                            IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", Nexo & "-X" & Casilla.Tag, True)
                             If Not IdArticuloSeleccionado = "..." Then
                                 If EXISTE_ITEM_PRESUPUESTO() Then
                                     ELIMINAR_ITEM_PRESUPUESTO(IdArticuloSeleccionado)
                                 End If
                             End If
                             Nexo = "R"
-                            IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", Nexo & "-X" & SE.Tag, True)
+                            IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", Nexo & "-X" & Casilla.Tag, True)
                             If Not IdArticuloSeleccionado = "..." Then
                                 If EXISTE_ITEM_PRESUPUESTO() Then
                                     ELIMINAR_ITEM_PRESUPUESTO(IdArticuloSeleccionado)
@@ -288,33 +288,33 @@ Partial Public Class EsquemaCalbeDor
 
                 If TypeOf (Items) Is CheckEdit Then
 
-                    Dim SE As CheckEdit
-                    SE = Items
+                    Dim Casilla As CheckEdit
+                    Casilla = Items
 
-                    If SE.Tag = Tag And Not NombreSolapaUltimoITEM = SOLAPA.Name Then
+                    If Casilla.Tag = Tag And Not NombreSolapaUltimoITEM = SOLAPA.Name Then
 
-                        SE.Checked = Marcar
+                        Casilla.Checked = Marcar
 
                         Select Case USR_VariablesGlobalesProyecto.SeleccionItemEsquema
 
                             Case "C"
 
                                 If Not NombreSolapaUltimoITEM = SOLAPA.Name Then
-                                    SE.Properties.ImageIndexChecked = 5
-                                    SE.BackColor = Color.Cyan
+                                    Casilla.Properties.ImageIndexChecked = 5
+                                    Casilla.BackColor = Color.Cyan
                                 End If
 
                             Case "R"
-                                SE.Properties.ImageIndexChecked = 4
-                                SE.BackColor = Color.Cyan
+                                Casilla.Properties.ImageIndexChecked = 4
+                                Casilla.BackColor = Color.Cyan
 
                             Case "T"
-                                SE.Properties.ImageIndexChecked = 6
-                                SE.BackColor = Color.Cyan
+                                Casilla.Properties.ImageIndexChecked = 6
+                                Casilla.BackColor = Color.Cyan
 
                             Case "X"
-                                SE.Properties.ImageIndexChecked = 3
-                                SE.BackColor = Color.Transparent
+                                Casilla.Properties.ImageIndexChecked = 3
+                                Casilla.BackColor = Color.Transparent
 
                         End Select
 
@@ -334,8 +334,8 @@ Partial Public Class EsquemaCalbeDor
 
     Sub CARGAR_ITEMS_DEL_PRESUPUESTO()
 
-        Dim IDARTICULO As String
-        Dim Accion As String
+        Dim CodigoArticulo As String
+        Dim TagParte As String
         Dim Nexo As String
         Dim Largo As Integer
 
@@ -348,48 +348,48 @@ Partial Public Class EsquemaCalbeDor
         For I = 0 To Largo
 
             If EstaAbierto(AbmPaquetes) Then
-                IDARTICULO = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", AbmPaquetes.GridViewITEMS.GetRowCellValue(I, "ID_ARTICULO"), False)
+                CodigoArticulo = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", AbmPaquetes.GridViewITEMS.GetRowCellValue(I, "ID_ARTICULO"), False)
             Else
-                IDARTICULO = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", Presupuestos.GridViewITEMS.GetRowCellValue(I, "ID_ARTICULO"), False)
+                CodigoArticulo = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", Presupuestos.GridViewITEMS.GetRowCellValue(I, "ID_ARTICULO"), False)
             End If
 
-            Nexo = Mid(IDARTICULO, 1, 1)
+            Nexo = Mid(CodigoArticulo, 1, 1)
 
-            Accion = Mid(IDARTICULO, 4, Len(IDARTICULO) - 3)
+            TagParte = Mid(CodigoArticulo, 4, Len(CodigoArticulo) - 3)
 
             For Each SOLAPA As DevExpress.XtraTab.XtraTabPage In SOLAPAS_ESQUEMA.TabPages
                 For Each Items In SOLAPA.Controls
                     If TypeOf (Items) Is CheckEdit Then
-                        Dim SE As CheckEdit
-                        SE = Items
-                        If Accion = SE.Tag Then
-                            Select Case SE.Properties.ImageIndexChecked
+                        Dim Casilla As CheckEdit
+                        Casilla = Items
+                        If TagParte = Casilla.Tag Then
+                            Select Case Casilla.Properties.ImageIndexChecked
                                 Case 1 'OK
                                     Select Case Nexo
                                         Case "C"
-                                            SE.Checked = True
-                                            SETEAR_ITEM(SE.Tag, 5)
-                                            SE.BackColor = Color.Cyan
+                                            Casilla.Checked = True
+                                            SETEAR_ITEM(Casilla.Tag, 5)
+                                            Casilla.BackColor = Color.Cyan
                                         Case "R"
-                                            SE.Checked = True
-                                            SETEAR_ITEM(SE.Tag, 4)
-                                            SE.BackColor = Color.Cyan
+                                            Casilla.Checked = True
+                                            SETEAR_ITEM(Casilla.Tag, 4)
+                                            Casilla.BackColor = Color.Cyan
                                     End Select
                                 Case 4 'S/REPARAR
                                     Select Case Nexo
                                         Case "R"
-                                            SE.Checked = True
-                                            SETEAR_ITEM(SE.Tag, 4)
-                                            SE.BackColor = Color.Cyan
+                                            Casilla.Checked = True
+                                            SETEAR_ITEM(Casilla.Tag, 4)
+                                            Casilla.BackColor = Color.Cyan
                                         Case "C"
-                                            SE.Checked = True
-                                            SETEAR_ITEM(SE.Tag, 5)
-                                            SE.BackColor = Color.Cyan
+                                            Casilla.Checked = True
+                                            SETEAR_ITEM(Casilla.Tag, 5)
+                                            Casilla.BackColor = Color.Cyan
                                     End Select
                                 Case 5 'REMP/CAMBIAR
-                                    SE.Checked = True
-                                    SETEAR_ITEM(SE.Tag, 5)
-                                    SE.BackColor = Color.Cyan
+                                    Casilla.Checked = True
+                                    SETEAR_ITEM(Casilla.Tag, 5)
+                                    Casilla.BackColor = Color.Cyan
                             End Select
                         End If
                     End If
@@ -450,12 +450,12 @@ Partial Public Class EsquemaCalbeDor
 
                 If TypeOf (Items) Is CheckEdit Then
 
-                    Dim SE As CheckEdit
-                    SE = Items
+                    Dim Casilla As CheckEdit
+                    Casilla = Items
 
-                    If SE.Tag = Tag Then
+                    If Casilla.Tag = Tag Then
 
-                        SE.Properties.ImageIndexChecked = Icono
+                        Casilla.Properties.ImageIndexChecked = Icono
 
                     End If
 
