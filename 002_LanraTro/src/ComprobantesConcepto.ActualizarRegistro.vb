@@ -239,10 +239,10 @@ Partial Public Class ComprobantesConcepto
             StrSql = StrSql & "[DESCUENTO]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(txtBonificacion.Text) * lSigno) & ","
             StrSql = StrSql & "[SUBTOTAL]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(Subtotal * lSigno) & ","
 
-            Dim siii21 As Double = 0.0#
-            Dim siii27 As Double = 0.0#
-            Dim siii105 As Double = 0.0#
-            Dim siiIvaOtros As Double = 0.0#
+            Dim IvaAcumulado21 As Double = 0.0#
+            Dim IvaAcumulado27 As Double = 0.0#
+            Dim IvaAcumulado105 As Double = 0.0#
+            Dim IvaAcumuladoOtros As Double = 0.0#
 
             If USR_VariablesGlobalesProyecto.EsProveedor Then
                 If txtLETRA.Text = "C" Or USR_VariablesGlobalesProyecto.EnNegro Then
@@ -252,21 +252,21 @@ Partial Public Class ComprobantesConcepto
                     StrSql = StrSql & "[IVA105]=0,"
                     StrSql = StrSql & "[IVA_OTROS]=0,"
                 Else
-                    siii21 = 0
-                    siii27 = 0
-                    siii105 = 0
-                    siiIvaOtros = 0
+                    IvaAcumulado21 = 0
+                    IvaAcumulado27 = 0
+                    IvaAcumulado105 = 0
+                    IvaAcumuladoOtros = 0
                     Dim mBonificacion As Double = txtBonificacion.Text
                     For iI = 0 To GridViewITEMS.RowCount - 1
                         Select Case CDbl(GridViewITEMS.GetRowCellValue(iI, "PORC_IVA"))
                             Case 21
-                                siii21 = siii21 + CDbl(GridViewITEMS.GetRowCellValue(iI, "IVA")) * CDbl(GridViewITEMS.GetRowCellValue(iI, "CANTIDAD"))
+                                IvaAcumulado21 = IvaAcumulado21 + CDbl(GridViewITEMS.GetRowCellValue(iI, "IVA")) * CDbl(GridViewITEMS.GetRowCellValue(iI, "CANTIDAD"))
                             Case 10.5
-                                siii105 = siii105 + CDbl(GridViewITEMS.GetRowCellValue(iI, "IVA")) * CDbl(GridViewITEMS.GetRowCellValue(iI, "CANTIDAD"))
+                                IvaAcumulado105 = IvaAcumulado105 + CDbl(GridViewITEMS.GetRowCellValue(iI, "IVA")) * CDbl(GridViewITEMS.GetRowCellValue(iI, "CANTIDAD"))
                             Case 27
-                                siii27 = siii27 + CDbl(GridViewITEMS.GetRowCellValue(iI, "IVA")) * CDbl(GridViewITEMS.GetRowCellValue(iI, "CANTIDAD"))
+                                IvaAcumulado27 = IvaAcumulado27 + CDbl(GridViewITEMS.GetRowCellValue(iI, "IVA")) * CDbl(GridViewITEMS.GetRowCellValue(iI, "CANTIDAD"))
                             Case Else
-                                siiIvaOtros = siiIvaOtros + CDbl(GridViewITEMS.GetRowCellValue(iI, "IVA")) * CDbl(GridViewITEMS.GetRowCellValue(iI, "CANTIDAD"))
+                                IvaAcumuladoOtros = IvaAcumuladoOtros + CDbl(GridViewITEMS.GetRowCellValue(iI, "IVA")) * CDbl(GridViewITEMS.GetRowCellValue(iI, "CANTIDAD"))
                         End Select
 
                         If mBonificacion > 0 AndAlso EsUltimaFilaDelGrupoIva(iI) Then
@@ -274,27 +274,27 @@ Partial Public Class ComprobantesConcepto
                             Select Case CDbl(GridViewITEMS.GetRowCellValue(iI, "PORC_IVA"))
                                 Case 21
                                     If CheckEditDESCUENTO.CheckState = CheckState.Checked Then
-                                        siii21 = siii21 - ((mBonificacion * siii21) / 100)
+                                        IvaAcumulado21 = IvaAcumulado21 - ((mBonificacion * IvaAcumulado21) / 100)
                                     Else
-                                        siii21 = siii21 - ((siii21 - mBonificacion) * 0.21)
+                                        IvaAcumulado21 = IvaAcumulado21 - ((IvaAcumulado21 - mBonificacion) * 0.21)
                                     End If
                                 Case 10.5
                                     If CheckEditDESCUENTO.CheckState = CheckState.Checked Then
-                                        siii105 = siii105 - ((mBonificacion * siii105) / 100)
+                                        IvaAcumulado105 = IvaAcumulado105 - ((mBonificacion * IvaAcumulado105) / 100)
                                     Else
-                                        siii105 = siii105 - ((siii105 - mBonificacion) * 0.105)
+                                        IvaAcumulado105 = IvaAcumulado105 - ((IvaAcumulado105 - mBonificacion) * 0.105)
                                     End If
                                 Case 27
                                     If CheckEditDESCUENTO.CheckState = CheckState.Checked Then
-                                        siii27 = siii27 - ((mBonificacion * siii27) / 100)
+                                        IvaAcumulado27 = IvaAcumulado27 - ((mBonificacion * IvaAcumulado27) / 100)
                                     Else
-                                        siii27 = siii27 - ((siii27 - mBonificacion) * 0.27)
+                                        IvaAcumulado27 = IvaAcumulado27 - ((IvaAcumulado27 - mBonificacion) * 0.27)
                                     End If
                                 Case Else
                                     If CheckEditDESCUENTO.CheckState = CheckState.Checked Then
-                                        siiIvaOtros = siiIvaOtros - ((mBonificacion * siiIvaOtros) / 100)
+                                        IvaAcumuladoOtros = IvaAcumuladoOtros - ((mBonificacion * IvaAcumuladoOtros) / 100)
                                     Else
-                                        siiIvaOtros = siiIvaOtros - ((siiIvaOtros - mBonificacion) * (CDbl(GridViewITEMS.GetRowCellValue(iI, "PORC_IVA")) / 100))
+                                        IvaAcumuladoOtros = IvaAcumuladoOtros - ((IvaAcumuladoOtros - mBonificacion) * (CDbl(GridViewITEMS.GetRowCellValue(iI, "PORC_IVA")) / 100))
                                     End If
 
                             End Select
@@ -330,14 +330,14 @@ Partial Public Class ComprobantesConcepto
                             StrSql = StrSql & "[IVA105]=0,"
                             StrSql = StrSql & "[IVA_OTROS]=0,"
                         Case 99
-                            StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii21 * lSigno) & ","
-                            StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii27 * lSigno) & ","
-                            StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii105 * lSigno) & ","
+                            StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado21 * lSigno) & ","
+                            StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado27 * lSigno) & ","
+                            StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado105 * lSigno) & ","
                             StrSql = StrSql & "[IVA_OTROS]=0,"
                         Case Else
-                            StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii21 * lSigno) & ","
-                            StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii27 * lSigno) & ","
-                            StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii105 * lSigno) & ","
+                            StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado21 * lSigno) & ","
+                            StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado27 * lSigno) & ","
+                            StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado105 * lSigno) & ","
                             StrSql = StrSql & "[IVA_OTROS]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(txtIVA.Text) * lSigno) & ","
 
                     End Select
@@ -383,40 +383,40 @@ Partial Public Class ComprobantesConcepto
 
 
                 If txtLETRA.Text = "B" Then
-                    siii21 = 0
-                    siii27 = 0
-                    siii105 = 0
+                    IvaAcumulado21 = 0
+                    IvaAcumulado27 = 0
+                    IvaAcumulado105 = 0
 
                     For iI = 0 To GridViewITEMS.RowCount - 1
                         Select Case CDbl(GridViewITEMS.GetRowCellValue(iI, "PORC_IVA"))
                             Case 0, 21
-                                siii21 = siii21 + (CDbl(GridViewITEMS.GetRowCellValue(iI, "TOTAL")) / 1.21) * 0.21
+                                IvaAcumulado21 = IvaAcumulado21 + (CDbl(GridViewITEMS.GetRowCellValue(iI, "TOTAL")) / 1.21) * 0.21
                             Case 10.5
-                                siii105 = siii105 + (CDbl(GridViewITEMS.GetRowCellValue(iI, "TOTAL")) / 1.105) * 0.105
+                                IvaAcumulado105 = IvaAcumulado105 + (CDbl(GridViewITEMS.GetRowCellValue(iI, "TOTAL")) / 1.105) * 0.105
                             Case 27
-                                siii27 = siii27 + (CDbl(GridViewITEMS.GetRowCellValue(iI, "TOTAL")) / 1.27) * 0.27
+                                IvaAcumulado27 = IvaAcumulado27 + (CDbl(GridViewITEMS.GetRowCellValue(iI, "TOTAL")) / 1.27) * 0.27
                         End Select
 
                     Next
 
                     If CDbl(txtBonificacion.Text) <> 0 Then
                         If CheckEditDESCUENTO.Checked Then
-                            If siii21 > 0 Then siii21 = siii21 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.21) * 0.21
-                            If siii105 > 0 Then siii105 = siii105 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.105) * 0.105
-                            If siii27 > 0 Then siii27 = siii27 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.27) * 0.27
+                            If IvaAcumulado21 > 0 Then IvaAcumulado21 = IvaAcumulado21 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.21) * 0.21
+                            If IvaAcumulado105 > 0 Then IvaAcumulado105 = IvaAcumulado105 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.105) * 0.105
+                            If IvaAcumulado27 > 0 Then IvaAcumulado27 = IvaAcumulado27 - CDbl(txtSubtotal.Text) * (CDbl(txtBonificacion.Text) / 100 / 1.27) * 0.27
                         Else
-                            If siii21 > 0 Then siii21 = siii21 - ((CDbl(txtBonificacion.Text) / 1.21) * 0.21)
-                            If siii105 > 0 Then siii105 = siii105 - ((CDbl(txtBonificacion.Text) / 1.21) * 0.21)
-                            If siii27 > 0 Then siii27 = siii27 - ((CDbl(txtBonificacion.Text) / 1.21) * 0.21)
+                            If IvaAcumulado21 > 0 Then IvaAcumulado21 = IvaAcumulado21 - ((CDbl(txtBonificacion.Text) / 1.21) * 0.21)
+                            If IvaAcumulado105 > 0 Then IvaAcumulado105 = IvaAcumulado105 - ((CDbl(txtBonificacion.Text) / 1.21) * 0.21)
+                            If IvaAcumulado27 > 0 Then IvaAcumulado27 = IvaAcumulado27 - ((CDbl(txtBonificacion.Text) / 1.21) * 0.21)
                         End If
 
-                        StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii21 * lSigno) & ","
-                        StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii27 * lSigno) & ","
-                        StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii105 * lSigno) & ","
+                        StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado21 * lSigno) & ","
+                        StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado27 * lSigno) & ","
+                        StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado105 * lSigno) & ","
                     Else
-                        StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii21 * lSigno) & ","
-                        StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii27 * lSigno) & ","
-                        StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii105 * lSigno) & ","
+                        StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado21 * lSigno) & ","
+                        StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado27 * lSigno) & ","
+                        StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado105 * lSigno) & ","
 
                     End If
 
@@ -424,11 +424,11 @@ Partial Public Class ComprobantesConcepto
                     Dim IVAAux As Double = CDbl(txtGravado.Text) * (CDbl(GridLookUpEditIVA.Text) / 100)
                     Select Case GridLookUpEditIVA.Text
                         Case "21"
-                            siii21 = IVAAux
+                            IvaAcumulado21 = IVAAux
                         Case "10,5"
-                            siii105 = IVAAux
+                            IvaAcumulado105 = IVAAux
                         Case "27"
-                            siii27 = IVAAux
+                            IvaAcumulado27 = IVAAux
                         Case "99"
                     End Select
                 End If
@@ -448,13 +448,13 @@ Partial Public Class ComprobantesConcepto
                             StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(txtIVA.Text) * lSigno) & ","
                             StrSql = StrSql & "[IVA105]=0,"
                         Case 99
-                            StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii21 * lSigno) & ","
-                            StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii27 * lSigno) & ","
-                            StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii105 * lSigno) & ","
+                            StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado21 * lSigno) & ","
+                            StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado27 * lSigno) & ","
+                            StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado105 * lSigno) & ","
                         Case 0
-                            StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii21 * lSigno) & ","
-                            StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii27 * lSigno) & ","
-                            StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(siii105 * lSigno) & ","
+                            StrSql = StrSql & "[IVA21]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado21 * lSigno) & ","
+                            StrSql = StrSql & "[IVA27]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado27 * lSigno) & ","
+                            StrSql = StrSql & "[IVA105]=" & SIS_FuncionesGenerales.FORMATO_IMPORTE(IvaAcumulado105 * lSigno) & ","
                     End Select
                 End If
             End If
@@ -470,16 +470,16 @@ Partial Public Class ComprobantesConcepto
                     ElseIf txtLETRA.Text = "B" Then
                         Select Case CDbl(GridLookUpEditIVA.Text)
                             Case 10.5
-                                pGravado = (pGravado - siii105) * lSigno
+                                pGravado = (pGravado - IvaAcumulado105) * lSigno
                             Case 21
-                                pGravado = (pGravado - siii21) * lSigno
+                                pGravado = (pGravado - IvaAcumulado21) * lSigno
                             Case 27
-                                pGravado = (pGravado - siii27) * lSigno
+                                pGravado = (pGravado - IvaAcumulado27) * lSigno
                             Case 99
                                 pGravado = pGravado * lSigno
                                 GoTo continuar
                             Case 0
-                                pGravado = (pGravado - (siii21 + siii27 + siii105)) * lSigno
+                                pGravado = (pGravado - (IvaAcumulado21 + IvaAcumulado27 + IvaAcumulado105)) * lSigno
 
                         End Select
 continuar:

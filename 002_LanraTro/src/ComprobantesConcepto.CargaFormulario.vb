@@ -150,7 +150,7 @@ Partial Public Class ComprobantesConcepto
         Return tblItemConceptos
     End Function
 
-    Private Sub ComprobantesProveedores_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub ComprobantesConcepto_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Must run before the lookups are built, because CreateDataTableENTIDADES and the
         ' CARGAR_COMBOBOX calls read mbAddNewFlag.

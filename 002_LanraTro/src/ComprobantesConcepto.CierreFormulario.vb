@@ -46,7 +46,7 @@ Partial Public Class ComprobantesConcepto
         DevExpress.Skins.SkinManager.EnableFormSkins()
     End Sub
 
-    Private Sub ComprobantesProveedores_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub ComprobantesConcepto_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' The cash settlement runs only when the form recorded changes. Without changes, only the
         ' receipt or payment-order dialogs below can still open.

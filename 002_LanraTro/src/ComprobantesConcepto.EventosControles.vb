@@ -103,7 +103,7 @@ Partial Public Class ComprobantesConcepto
         ACTUALIZAR_IMPORTES()
     End Sub
 
-    Private Sub ComprobantesProveedores_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub ComprobantesConcepto_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If e.CloseReason = CloseReason.UserClosing Then
             If m_cambios = True Then
                 If m_confirmar Then
@@ -254,11 +254,11 @@ Partial Public Class ComprobantesConcepto
                     XtraMessageBox.Show("La entidad no tiene indicada la responsabilidad ante el I.V.A., asigne una responsabilidad e inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit Sub
                 End If
-                Dim Ant_CTDO As String
-                Ant_CTDO = DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,PAGO_CONTADO_B from [ENTIDADES] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue, "PAGO_CONTADO_B")
+                Dim PagoContado As String
+                PagoContado = DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,PAGO_CONTADO_B from [ENTIDADES] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue, "PAGO_CONTADO_B")
                 'AQUI CONTROLA SI HA PAGADO AL CONTADO ANTICIPADO'''
 
-                If Ant_CTDO = "True" Or Ant_CTDO = "Verdadero" Then
+                If PagoContado = "True" Or PagoContado = "Verdadero" Then
                     RadioGroupFormaImputacion.SelectedIndex = 0
                 Else
                     RadioGroupFormaImputacion.SelectedIndex = 1

@@ -313,27 +313,27 @@ Partial Public Class ComprobantesConcepto
         Return CLng(valor).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
     Private Sub CONTROL_CAI()
-        Dim bControlError As Boolean = True
+        Dim DatosCompletos As Boolean = True
 
         If GridLookUpEditEntidades.Text = "N/A (00-00000000-0)" Or GridLookUpEditEntidades.Text = "[Elija un Item]" Then
-            bControlError = False
+            DatosCompletos = False
         End If
         If txtTC.Text = "" Then
-            bControlError = False
+            DatosCompletos = False
         End If
         If txtLETRA.Text = "" Then
-            bControlError = False
+            DatosCompletos = False
         End If
         If txtNroTalonario.Text = "" Then
-            bControlError = False
+            DatosCompletos = False
         End If
         If txtNroComprobante.Text = "" Then
-            bControlError = False
+            DatosCompletos = False
         End If
 
         ' If any key field is missing, or the entity is the N/A entry or the placeholder, the CAI
         ' is set to "0" without querying.
-        If Not bControlError Then
+        If Not DatosCompletos Then
             txtNroCAI.Text = "0"
             Exit Sub
         End If
@@ -375,11 +375,11 @@ Partial Public Class ComprobantesConcepto
     Private Function AgregarComprobanteCtaCteEntidad(ByVal Referencia As String, ByVal Debitar As Boolean) As Boolean
         Dim HABER_IN As Double
         Dim DEBE_IN As Double
-        Dim AlgunError As Boolean = False
+        Dim Agregado As Boolean = False
         Dim FG As KRN_FuncionesGenerales.FuncionesGenerales
         Dim NROCUIT As String
         Dim PROVEEDOR_B As Integer
-        Dim strTabla As String
+        Dim strSQL As String
 
         Try
             ' The insert lists DEBE before HABER but passes HABER_IN first, so with Debitar True
@@ -422,7 +422,7 @@ Partial Public Class ComprobantesConcepto
 
             ' Referencia fills CONCEPTO (followed by the voucher type), REFERENCIA, CONTROL and
             ' REF_CTACTE. FECHA_PAGO takes the server date, and SALDADO_B starts at 0.
-            strTabla = "insert into [CTACTE] (NRO_CUIT,FECHA_PAGO,FECHA_COMPROBANTE,CONCEPTO,DEBE,HABER,REFERENCIA,CONTROL,PROVEEDOR_B,ID_ENTIDAD,SALDADO_B,FECHA_VENCIMIENTO,REF_CTACTE) values ('" & TextoSql(NROCUIT) & "'," _
+            strSQL = "insert into [CTACTE] (NRO_CUIT,FECHA_PAGO,FECHA_COMPROBANTE,CONCEPTO,DEBE,HABER,REFERENCIA,CONTROL,PROVEEDOR_B,ID_ENTIDAD,SALDADO_B,FECHA_VENCIMIENTO,REF_CTACTE) values ('" & TextoSql(NROCUIT) & "'," _
             & "'" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(True)) & "'," _
             & "'" & FORMATO_FECHA(txtFechaComprobante.Text) & "'," _
             & "'" & Referencia.Replace("'", "''") & " " & ComprobanteVenta.Replace("'", "''") & "'," _
@@ -436,14 +436,14 @@ Partial Public Class ComprobantesConcepto
             & "'" & Referencia.Replace("'", "''") & "'" _
             & ")"
 
-            If Not EJECUTAR_SQL(strTabla) Then
+            If Not EJECUTAR_SQL(strSQL) Then
                 System.Diagnostics.Debugger.Break()
                 Exit Function
             End If
             FG = Nothing
             ' The result is True on every path that reaches here, after EJECUTAR_SQL succeeded.
-            AlgunError = True
-            AgregarComprobanteCtaCteEntidad = AlgunError
+            Agregado = True
+            AgregarComprobanteCtaCteEntidad = Agregado
         Catch ex As Exception
             Throw New Exception("AgregarComprobanteCtaCte Insert error: " & ex.ToString)
         End Try
@@ -470,14 +470,14 @@ Partial Public Class ComprobantesConcepto
     End Sub
 
     Private Sub GridLookUpEditIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditIVA.GotFocus
-        HABILITAR_IVA2()
+        HABILITAR_IVA_CLIENTE()
     End Sub
 
     ''' <summary>
     ''' The IVA selector is enabled only for customers with at most one item row. Once there are
     ''' more rows it is locked, unless the text is "0", which leaves it untouched.
     ''' </summary>
-    Private Sub HABILITAR_IVA2()
+    Private Sub HABILITAR_IVA_CLIENTE()
         If EsProveedor Or GridLookUpEditIVA.Text = "0" Then Exit Sub
         If GridViewITEMS.RowCount <= 1 Then
             If EsProveedor = False Then
