@@ -353,9 +353,9 @@ Partial Public Class OrdenTrabajo
 
             If PathIMGFOTOS.ToUpper.StartsWith("C:") = False Then
 
-                Dim sDR As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,PATH_ARCHIVO from FOTOS where REFERENCIA='" & Replace("OTC-X-" + txtNroTalonario.Text + "-" + txtNroComprobante.Text, "'", "''") + "'", "PATH_ARCHIVO")
+                Dim RutaFoto As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,PATH_ARCHIVO from FOTOS where REFERENCIA='" & Replace("OTC-X-" + txtNroTalonario.Text + "-" + txtNroComprobante.Text, "'", "''") + "'", "PATH_ARCHIVO")
 
-                If sDR.ToUpper.StartsWith("C:") = False Then
+                If RutaFoto.ToUpper.StartsWith("C:") = False Then
 
                     If System.IO.Directory.Exists(PathIMGFOTOS) = False Then
                         If XtraMessageBox.Show("Se detectó problemas con el directorio " & PathIMGFOTOS.ToUpper & " , verifique la conexión de red y la ruta de acceso a los archivos.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
@@ -403,21 +403,21 @@ Partial Public Class OrdenTrabajo
                 Dim Identificacion As Integer
                 Identificacion = CInt("0" & GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_IC")).ToString
 
-                Dim DesID As String = GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_ARTICULO")
-                Dim DesOTLimpiaComplete As String = "OTC-X-" + txtNroTalonario.Text + "-" + txtNroComprobante.Text
+                Dim IdArticulo As String = GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_ARTICULO")
+                Dim ReferenciaOT As String = "OTC-X-" + txtNroTalonario.Text + "-" + txtNroComprobante.Text
 
                 '  Repuestos
 
                 Dim REPUESTOS_ID_OR As String
 
                 If USR_SQL.PARAMETRO_SISTEMA("OT_SEGREP") = "S" Then
-                    If USR_SQL.CANTIDAD_REGISTROS("Select NRO_OT,ID_ARTICULO from [VISTA OT-REPUESTOS-SEG] where ID_ARTICULO=" & DesID & " and NRO_OT=" & CInt(txtNroComprobante.Text)) > 0 Then
+                    If USR_SQL.CANTIDAD_REGISTROS("Select NRO_OT,ID_ARTICULO from [VISTA OT-REPUESTOS-SEG] where ID_ARTICULO=" & IdArticulo & " and NRO_OT=" & CInt(txtNroComprobante.Text)) > 0 Then
                         ' Consulto al usuario
                         If XtraMessageBox.Show("El repuesto que desea eliminar posee al menos un movimiento de seguimiento de repuestos, desea eliminar el repuesto y su seguimiento ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.No Then
                             Exit Sub
                         Else
                             ' Obtener el ID del repuesto usado en la OT
-                            REPUESTOS_ID_OR = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select NRO_OT,ID_ARTICULO,ID_OR from [VISTA OT-REPUESTOS] where NRO_OT = " & CInt(txtNroComprobante.Text) & " and ID_ARTICULO=" & DesID, "ID_OR")
+                            REPUESTOS_ID_OR = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select NRO_OT,ID_ARTICULO,ID_OR from [VISTA OT-REPUESTOS] where NRO_OT = " & CInt(txtNroComprobante.Text) & " and ID_ARTICULO=" & IdArticulo, "ID_OR")
                             If Not USR_SQL.EJECUTAR_SQL("delete from [OT-REPUESTOS] where ID_OR=" & REPUESTOS_ID_OR) Then
                                 Exit Sub
                             End If
@@ -431,7 +431,7 @@ Partial Public Class OrdenTrabajo
                 End If
 
                 If USR_SQL.PARAMETRO_SISTEMA("OT_SEG_AVANZ") = "S" Then
-                    Dim sDesARTICULO As String = USR_SQL.DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "ARTICULO", DesID, False)
+                    Dim sDesARTICULO As String = USR_SQL.DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "ARTICULO", IdArticulo, False)
 
                     ' Si es un circuito de Repuestos Circuitos
                     If sDesARTICULO.StartsWith("C-", StringComparison.Ordinal) Then
@@ -440,13 +440,13 @@ Partial Public Class OrdenTrabajo
                             Exit Sub
                         Else
                             ' Elimino Necesidades de Producto (NPD)
-                            If Not USR_SQL.EJECUTAR_SQL("delete from [NPD] where ID_ARTICULO=" & DesID & " and REFERENCIA='" & Replace(DesOTLimpiaComplete, "'", "''") & "'") Then
+                            If Not USR_SQL.EJECUTAR_SQL("delete from [NPD] where ID_ARTICULO=" & IdArticulo & " and REFERENCIA='" & Replace(ReferenciaOT, "'", "''") & "'") Then
                                 Exit Sub
                             End If
                             Threading.Thread.Sleep(50)
 
                             ' Elimino Maestro de Movimientos
-                            If Not USR_SQL.EJECUTAR_SQL("delete from [MET] where ID_ARTICULO=" & DesID & " and REFERENCIA='" & Replace(DesOTLimpiaComplete, "'", "''") & "'") Then
+                            If Not USR_SQL.EJECUTAR_SQL("delete from [MET] where ID_ARTICULO=" & IdArticulo & " and REFERENCIA='" & Replace(ReferenciaOT, "'", "''") & "'") Then
                                 Exit Sub
                             End If
                             Threading.Thread.Sleep(50)
@@ -471,7 +471,7 @@ Partial Public Class OrdenTrabajo
                             If XtraMessageBox.Show("Desea borrar el registro eliminado del presupuesto " & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_OT,CONTROL_PRE from [VISTA OT] where ID_OT=" & tbl.Rows(0)(0), "CONTROL_PRE") & " asociado ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then
                                 Exit Sub
                             Else
-                                If Not USR_SQL.EJECUTAR_SQL("delete from [PRE ITEMS] where ID_PRE=" & ID_PRE & " and ID_ARTICULO=" & DesID) Then
+                                If Not USR_SQL.EJECUTAR_SQL("delete from [PRE ITEMS] where ID_PRE=" & ID_PRE & " and ID_ARTICULO=" & IdArticulo) Then
                                     Exit Sub
                                 End If
                             End If

@@ -318,23 +318,23 @@ Partial Public Class OrdenTrabajo
         If telefono = "" Then DevExpress.XtraEditors.XtraMessageBox.Show("Debe ingresar un número de celular válido para enviar por WhatsApp.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub
 
         Dim Ini As Object = New KRN_INI.ArchivosIni(PathPRG & "config.ini")
-        Dim pc9 As String
+        Dim PrefijoNueve As String
         ' The config.ini key IDE/TUR_WP9 decides whether "9" goes between the fixed "54" prefix
         ' and the stored number; any value other than "S", including a missing key, adds nothing.
         If Ini.GetString("IDE", "TUR_WP9", "?") = "S" Then
-            pc9 = "9"
+            PrefijoNueve = "9"
         Else
-            pc9 = ""
+            PrefijoNueve = ""
         End If
         Ini = Nothing
 
-        Dim Ws As String
-        Ws = "https://api.whatsapp.com/send?phone=54" & pc9 & telefono & "&text=" & mensaje
-        Ws = Replace(Ws, " ", "%20")
+        Dim UrlWhatsApp As String
+        UrlWhatsApp = "https://api.whatsapp.com/send?phone=54" & PrefijoNueve & telefono & "&text=" & mensaje
+        UrlWhatsApp = Replace(UrlWhatsApp, " ", "%20")
 
         ' Process.Start with a URL opens it in the default handler; nothing is sent from this
         ' form.
-        Process.Start(Ws)
+        Process.Start(UrlWhatsApp)
 
     End Sub
 

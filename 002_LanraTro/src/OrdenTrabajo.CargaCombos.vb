@@ -45,7 +45,7 @@ Partial Public Class OrdenTrabajo
             End If
             ' NroEntidad keeps the chosen customer's number for use elsewhere on the form.
             NroEntidad = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,NRO_ENTIDAD from [ENTIDADES] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue, "NRO_ENTIDAD")
-            Dim PC As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,PAGO_CONTADO_B from [ENTIDADES] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue, "PAGO_CONTADO_B")
+            Dim PagoContado As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,PAGO_CONTADO_B from [ENTIDADES] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue, "PAGO_CONTADO_B")
             lblDetalleEntidad.Text = USR_SQL.DEVOLUCION_DETALLE_ENTIDAD(GridLookUpEditEntidades.Text, False, -1)
             Dim Activo As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,ACTIVO_B from [ENTIDADES] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue, "ACTIVO_B")
             ' The flag comes back as text, so both the English and the Spanish spelling of false

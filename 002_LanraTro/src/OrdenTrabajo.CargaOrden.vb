@@ -15,7 +15,7 @@ Partial Public Class OrdenTrabajo
 
     Function CreateDataTable() As DataTable
         'LLENAR EL DATAVIEW DE DETALLE - SI ADD_NEW O EDIT
-        Dim CADENA As SqlClient.SqlConnection
+        Dim Conexion As SqlClient.SqlConnection
         Dim da As SqlClient.SqlDataAdapter
         Dim ds As DataSet
         Dim nMaxIndex, i As Integer
@@ -62,24 +62,24 @@ Partial Public Class OrdenTrabajo
         ' IdNexoItemLocal is an Integer, so only digits reach the query text.
         Sql = "Select * from [OT] where ID_OT=" & IdNexoItemLocal
 
-        CADENA = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
-        da = New SqlClient.SqlDataAdapter(Sql, CADENA)
+        Conexion = New SqlClient.SqlConnection(CadenaConexionSQLWindows)
+        da = New SqlClient.SqlDataAdapter(Sql, Conexion)
         ds = New DataSet("consulta")
         Try
             Try
                 ' A failed open is reported. The State check then skips both loading and defaults,
                 ' and tbl is returned unchanged.
-                CADENA.Open()
+                Conexion.Open()
             Catch ex As Exception
                 PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
             End Try
 
-            If CADENA.State = ConnectionState.Open Then
+            If Conexion.State = ConnectionState.Open Then
                 Try
                     da.Fill(ds, "consulta")
                     ' Fill has already copied the rows into ds, so the connection is closed before
                     ' they are processed.
-                    CADENA.Close()
+                    Conexion.Close()
                     ' Rows are appended and never cleared, so every read below uses Rows(0), the
                     ' first row ever loaded into tbl.
                     For i = 0 To ds.Tables("consulta").Rows.Count - 1
@@ -173,7 +173,7 @@ Partial Public Class OrdenTrabajo
                     PROCESAR_ERROR("CreateDataTable", Err.Number, ex.Message, True, False)
                 End Try
             End If
-            CADENA.Dispose()
+            Conexion.Dispose()
         Catch
             PROCESAR_ERROR("CreateDataTable", Err.Number, Err.Description, True, False)
             Err.Clear()
