@@ -20,7 +20,7 @@ Partial Public Class PanelOT
     Public Function CARGAR_CUSTOMIZACION() As Boolean
         Dim CNX As SqlConnection = Nothing
         Try
-            Dim NUMBER As Integer
+            Dim CantidadOT As Integer
             ' The connection string comes from the shared project variables. The connection is
             ' opened just below and closed on the success path or released in the Catch block.
             CNX = New SqlConnection(CadenaConexionSQLWindows)
@@ -46,7 +46,7 @@ Partial Public Class PanelOT
                     ' including an empty string, is treated as a real status and gets a count and
                     ' colour.
                     Dim EO As String = DEVOLUCION_PRIMARIA("ESTADOS OT", "ID_EO", "EO", dr("ID_EO"), False)
-                    NUMBER = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                    CantidadOT = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
                     ' A NULL RGB gives the tile no colour, as for "N/A".
                     Dim ColorEO As Color = Color.Transparent
                     If Not IsDBNull(dr("RGB")) Then ColorEO = Color.FromArgb(dr("RGB"))
