@@ -381,16 +381,16 @@ GridControl1.RepositoryItems.Add("ImageComboBoxEdit"), RepositoryItemImageComboB
 
 
         'OK
-        Dim RI_ENTGIDAD_SALIENTE As RepositoryItemImageComboBox = CType( _
+        Dim RI_ENTIDAD_SALIENTE As RepositoryItemImageComboBox = CType( _
 GridControl1.RepositoryItems.Add("ImageComboBoxEdit"), RepositoryItemImageComboBox)
-        RI_ENTGIDAD_SALIENTE.SmallImages = imageList3
+        RI_ENTIDAD_SALIENTE.SmallImages = imageList3
         ' Compared with RI_ACTIVO, False maps to image 2 and True to image 6. It is used for the
         ' "C" column of Presupuestos, so the same Boolean looks different there than in the "C"
         ' column of Ot.
-        RI_ENTGIDAD_SALIENTE.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("0", False, 2))
-        RI_ENTGIDAD_SALIENTE.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("1", True, 6))
-        RI_ENTGIDAD_SALIENTE.Sorted = True
-        RI_ENTGIDAD_SALIENTE.GlyphAlignment = DevExpress.Utils.HorzAlignment.Center
+        RI_ENTIDAD_SALIENTE.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("0", False, 2))
+        RI_ENTIDAD_SALIENTE.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("1", True, 6))
+        RI_ENTIDAD_SALIENTE.Sorted = True
+        RI_ENTIDAD_SALIENTE.GlyphAlignment = DevExpress.Utils.HorzAlignment.Center
 
 
         'OK
@@ -459,15 +459,15 @@ GridControl1.RepositoryItems.Add("ImageComboBoxEdit"), RepositoryItemImageComboB
         RI_USUARIO_PRINCIPAL.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("3", 3, 3))
         RI_USUARIO_PRINCIPAL.GlyphAlignment = DevExpress.Utils.HorzAlignment.Center
 
-        Dim RI_CHEQUE_ACREDDITADO As RepositoryItemImageComboBox = CType( _
+        Dim RI_CHEQUE_ACREDITADO As RepositoryItemImageComboBox = CType( _
 GridControl1.RepositoryItems.Add("ImageComboBoxEdit"), RepositoryItemImageComboBox)
-        RI_CHEQUE_ACREDDITADO.SmallImages = imageList3
+        RI_CHEQUE_ACREDITADO.SmallImages = imageList3
 
         ' Same mapping as RI_USUARIO_SU but without Sorted: True shows image 1, and False shows
         ' image 3. It is used for the Web column of Articulos.
-        RI_CHEQUE_ACREDDITADO.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("0", False, 3))
-        RI_CHEQUE_ACREDDITADO.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("1", True, 1))
-        RI_CHEQUE_ACREDDITADO.GlyphAlignment = DevExpress.Utils.HorzAlignment.Center
+        RI_CHEQUE_ACREDITADO.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("0", False, 3))
+        RI_CHEQUE_ACREDITADO.Items.Add(New DevExpress.XtraEditors.Controls.ImageComboBoxItem("1", True, 1))
+        RI_CHEQUE_ACREDITADO.GlyphAlignment = DevExpress.Utils.HorzAlignment.Center
 
         Dim RI_USUARIO_SU As RepositoryItemImageComboBox = CType( _
 GridControl1.RepositoryItems.Add("ImageComboBoxEdit"), RepositoryItemImageComboBox)
@@ -1276,7 +1276,7 @@ GridControl1.RepositoryItems.Add("ImageComboBoxEdit"), RepositoryItemImageComboB
                 GC_WEB.OptionsColumn.AllowEdit = False
                 GC_WEB.OptionsColumn.FixedWidth = False
                 GC_WEB.OptionsColumn.AllowSize = False
-                GC_WEB.ColumnEdit = RI_CHEQUE_ACREDDITADO
+                GC_WEB.ColumnEdit = RI_CHEQUE_ACREDITADO
                 GC_WEB.ImageIndex = 3
                 GC_WEB.Caption = "Web"
                 GC_WEB.Visible = True
@@ -2132,7 +2132,7 @@ GridControl1.RepositoryItems.Add("ImageComboBoxEdit"), RepositoryItemImageComboB
                 GC_CERRADO.OptionsColumn.AllowEdit = False
                 GC_CERRADO.OptionsColumn.FixedWidth = False
                 GC_CERRADO.OptionsColumn.AllowSize = False
-                GC_CERRADO.ColumnEdit = RI_ENTGIDAD_SALIENTE
+                GC_CERRADO.ColumnEdit = RI_ENTIDAD_SALIENTE
                 GC_CERRADO.ImageIndex = 3
 
                 GC_CERRADO.Caption = "C"

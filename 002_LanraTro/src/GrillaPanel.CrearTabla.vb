@@ -601,9 +601,9 @@ Partial Public Class GrillaPanel
 
         ' VistaSQL is used as the whole command text of the adapter. ACTUALIZA_CONTADOR_REGISTROS
         ' reads it again for the record count, so it must be set before either of them runs.
-        Dim TablaTablock As String = USR_VariablesGlobalesProyecto.VistaSQL
+        Dim ConsultaSQL As String = USR_VariablesGlobalesProyecto.VistaSQL
         Dim connection As New SqlClient.SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
-        Dim adapter As New SqlClient.SqlDataAdapter(TablaTablock, connection)
+        Dim adapter As New SqlClient.SqlDataAdapter(ConsultaSQL, connection)
         Dim ds As New DataSet("consulta")
         Try
             ' A failed open is reported through PROCESAR_ERROR, the state check below skips the

@@ -136,10 +136,10 @@ Partial Public Class GrillaPanel
 
 
                             If NombreTablaGrillaPanel = "Presupuestos" Then
-                                Dim ESTADO As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PRE from [PRE-CP] where ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "ID_PRE")
+                                Dim IdPreCp As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PRE from [PRE-CP] where ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "ID_PRE")
                                 ' "..." is taken as no [PRE-CP] row. Any other value blocks the
                                 ' deletion before anything has been removed.
-                                If ESTADO <> "..." Then
+                                If IdPreCp <> "..." Then
                                     DevExpress.XtraEditors.XtraMessageBox.Show("El presupuesto en cuestión posee comprobantes asociados, no se puede eliminar dicho presupuesto.", "Eliminación", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                     BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual)
                                     Exit Sub

@@ -422,10 +422,10 @@ Partial Public Class GrillaPanel
 
         ModoAddSimple = False ' Indica que se está trabajando en un registro existente
 
-        Dim IdRegActivo1 As Integer
+        Dim IdRegActivo As Integer
         Dim POSGRID As Integer
 
-        IdRegActivo1 = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))
+        IdRegActivo = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))
         ' Stored in a field because FOCALIZAR_FILA expands only this group after the refresh.
         groupRowHandle = GridView1.GetParentRowHandle(GridView1.FocusedRowHandle)
         ' The top visible row is kept so the scroll position can be restored after the refresh.
@@ -438,7 +438,7 @@ Partial Public Class GrillaPanel
         GridView1.FocusedRowHandle = groupRowHandle
         ' Finds the row by the displayed text of the first column, so it depends on the key being
         ' shown in that column.
-        GridView1.FocusedRowHandle = GridView1.LocateByDisplayText(0, GridView1.Columns(0), IdRegActivo1)
+        GridView1.FocusedRowHandle = GridView1.LocateByDisplayText(0, GridView1.Columns(0), IdRegActivo)
         GridView1.TopRowIndex = POSGRID
 
     End Sub
