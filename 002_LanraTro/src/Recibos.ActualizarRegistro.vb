@@ -100,7 +100,7 @@ Partial Public Class Recibos
 
             Dim SQLConn As New SqlClient.SqlConnection(CadenaConexionSQLWindows)
             Dim SqlCmd As New SqlClient.SqlCommand
-            Dim S As String
+            Dim SqlRecibo As String
 
             ' //////////////////////////////////////////////////////////////////////////////////////
             ' Construyendo la cadena SQL segun el modo de edicion
@@ -109,55 +109,55 @@ Partial Public Class Recibos
             If mbAddNewFlag Then
                 ' Campos(1) to Campos(10) must stay in the order of @p1 to @p10. Column 9 has no
                 ' parameter and gets a literal 1 or 0 from EnNegro.
-                S = "insert into [" & NombreTabla & "] ("
-                S = S & Campos(1) & ","
-                S = S & Campos(2) & ","
-                S = S & Campos(3) & ","
-                S = S & Campos(4) & ","
-                S = S & Campos(5) & ","
-                S = S & Campos(6) & ","
-                S = S & Campos(7) & ","
-                S = S & Campos(8) & ","
-                S = S & Campos(9) & ","
-                S = S & Campos(10)
-                S = S & ") values ("
+                SqlRecibo = "insert into [" & NombreTabla & "] ("
+                SqlRecibo = SqlRecibo & Campos(1) & ","
+                SqlRecibo = SqlRecibo & Campos(2) & ","
+                SqlRecibo = SqlRecibo & Campos(3) & ","
+                SqlRecibo = SqlRecibo & Campos(4) & ","
+                SqlRecibo = SqlRecibo & Campos(5) & ","
+                SqlRecibo = SqlRecibo & Campos(6) & ","
+                SqlRecibo = SqlRecibo & Campos(7) & ","
+                SqlRecibo = SqlRecibo & Campos(8) & ","
+                SqlRecibo = SqlRecibo & Campos(9) & ","
+                SqlRecibo = SqlRecibo & Campos(10)
+                SqlRecibo = SqlRecibo & ") values ("
                 ' ACTUALIZACION DE CONTROLES
                 ' ////////////////
                 ' CAMPOS
-                S = S & "@p1,"
-                S = S & "@p2,"
-                S = S & "@p3,"
-                S = S & "@p4,"
-                S = S & "@p5,"
-                S = S & "@p6,"
-                S = S & "@p7,"
-                S = S & "@p8,"
+                SqlRecibo = SqlRecibo & "@p1,"
+                SqlRecibo = SqlRecibo & "@p2,"
+                SqlRecibo = SqlRecibo & "@p3,"
+                SqlRecibo = SqlRecibo & "@p4,"
+                SqlRecibo = SqlRecibo & "@p5,"
+                SqlRecibo = SqlRecibo & "@p6,"
+                SqlRecibo = SqlRecibo & "@p7,"
+                SqlRecibo = SqlRecibo & "@p8,"
                 If EnNegro Then
-                    S = S & "1,"
+                    SqlRecibo = SqlRecibo & "1,"
                 Else
-                    S = S & "0,"
+                    SqlRecibo = SqlRecibo & "0,"
                 End If
-                S = S & "@p10"
+                SqlRecibo = SqlRecibo & "@p10"
 
-                S = S & ")"
+                SqlRecibo = SqlRecibo & ")"
 
             Else
-                S = "update [" & NombreTabla & "] SET "
-                S = S & "[" & Campos(1) & "]=@p1,"
-                S = S & "[" & Campos(2) & "]=@p2,"
-                S = S & "[" & Campos(3) & "]=@p3,"
-                S = S & "[" & Campos(4) & "]=@p4,"
-                S = S & "[" & Campos(5) & "]=@p5,"
-                S = S & "[" & Campos(6) & "]=@p6,"
-                S = S & "[" & Campos(7) & "]=@p7,"
-                S = S & "[" & Campos(8) & "]=@p8,"
+                SqlRecibo = "update [" & NombreTabla & "] SET "
+                SqlRecibo = SqlRecibo & "[" & Campos(1) & "]=@p1,"
+                SqlRecibo = SqlRecibo & "[" & Campos(2) & "]=@p2,"
+                SqlRecibo = SqlRecibo & "[" & Campos(3) & "]=@p3,"
+                SqlRecibo = SqlRecibo & "[" & Campos(4) & "]=@p4,"
+                SqlRecibo = SqlRecibo & "[" & Campos(5) & "]=@p5,"
+                SqlRecibo = SqlRecibo & "[" & Campos(6) & "]=@p6,"
+                SqlRecibo = SqlRecibo & "[" & Campos(7) & "]=@p7,"
+                SqlRecibo = SqlRecibo & "[" & Campos(8) & "]=@p8,"
                 If EnNegro Then
-                    S = S & "[" & Campos(9) & "]=1,"
+                    SqlRecibo = SqlRecibo & "[" & Campos(9) & "]=1,"
                 Else
-                    S = S & "[" & Campos(9) & "]=0,"
+                    SqlRecibo = SqlRecibo & "[" & Campos(9) & "]=0,"
                 End If
 
-                S = S & "[" & Campos(10) & "]=@p10"
+                SqlRecibo = SqlRecibo & "[" & Campos(10) & "]=@p10"
             End If
 
             ' //////////////////////////////////////////////////////////////////////////////////////
@@ -165,12 +165,12 @@ Partial Public Class Recibos
             If mbAddNewFlag Then
             Else
                 ' Only updates use Campos(0) as the key, matched against IdRegistroActual.
-                S = S & " WHERE " & Campos(0) & "=@id"
+                SqlRecibo = SqlRecibo & " WHERE " & Campos(0) & "=@id"
             End If
 
             SQLConn.Open()
             Try
-            SqlCmd = New SqlClient.SqlCommand(S, SQLConn)
+            SqlCmd = New SqlClient.SqlCommand(SqlRecibo, SQLConn)
             SqlCmd.Parameters.AddWithValue("@p1", FORMATO_FECHA(txtFecha.Text))
             ' CInt drops the zero padding, so "00000123" is stored as 123. Text that is not
             ' numeric throws here, and the outer Catch returns False.
@@ -226,7 +226,7 @@ Partial Public Class Recibos
     End Sub
 
 
-    Private Sub btnVerInteresado_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComponerObservaciones.Click
+    Private Sub btnComponerObservaciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnComponerObservaciones.Click
         COMPONER_OBSERVACIONES()
         ' Remarks longer than 4000 characters are cut to their first 3990.
         If Len(ObservacionesRecibo) > 4000 Then

@@ -17,7 +17,7 @@ Partial Public Class Recibos
 
         If mbAddNewFlag Then
 
-            Dim sMensaje_ As String
+            Dim TipoPago_ As String
 
             If e.CloseReason = CloseReason.UserClosing Then
 
@@ -50,7 +50,7 @@ Partial Public Class Recibos
                         Dim fila As Integer
 
                         For fila = 0 To GridViewSaldos.RowCount - 2
-                            sMensaje_ = USR_SQL.DEVOLUCION_PRIMARIA("TIPOS PAGO ENTIDAD", "ID_TPE", "TPE", GridViewValores.GetRowCellValue(fila, "ID_TPE"), False)
+                            TipoPago_ = USR_SQL.DEVOLUCION_PRIMARIA("TIPOS PAGO ENTIDAD", "ID_TPE", "TPE", GridViewValores.GetRowCellValue(fila, "ID_TPE"), False)
                             '---------------------
                             If GridViewSaldos.GetRowCellValue(fila, "SALDO") > 0 Then
                                 AgregarComprobanteCtaCte(fila, txtNroRecibo.Text, GridViewSaldos.GetRowCellValue(fila, "ID_CTACTE"))
@@ -126,10 +126,10 @@ Partial Public Class Recibos
                         ' PROCESO LA TABLA "VALORES"
                         '------------------------------------------
                         For fila = 0 To GridViewValores.RowCount - 2
-                            sMensaje_ = USR_SQL.DEVOLUCION_PRIMARIA("TIPOS PAGO ENTIDAD", "ID_TPE", "TPE", GridViewValores.GetRowCellValue(fila, "ID_TPE"), False).ToUpper
+                            TipoPago_ = USR_SQL.DEVOLUCION_PRIMARIA("TIPOS PAGO ENTIDAD", "ID_TPE", "TPE", GridViewValores.GetRowCellValue(fila, "ID_TPE"), False).ToUpper
 
                             '-------------
-                            If sMensaje_ = "EFECTIVO" Then
+                            If TipoPago_ = "EFECTIVO" Then
                                 Dim sTextoMC_, sObservaciones_ As String
                                 Dim bMostrarFecha_ As Boolean
 
@@ -154,7 +154,7 @@ Partial Public Class Recibos
                                 End If
 
                                 '-------------
-                            ElseIf sMensaje_ = "TRANSFERENCIA" Then
+                            ElseIf TipoPago_ = "TRANSFERENCIA" Then
 
                                 Dim id_bp As String = GridViewValores.GetRowCellValue(fila, "ID_BP")
                                 Dim idbc As String = USR_SQL.DEVOLUCION_PRIMARIA("VISTA RECIBOS-VALORES", "ID_BP", "ID_TCB", id_bp, False)
@@ -165,7 +165,7 @@ Partial Public Class Recibos
                                                                                  GridViewValores.GetRowCellValue(fila, "CANTIDAD"), GridLookUpEditENTIDADES.Text) Then Debugger.Break()
 
                                 '-------------
-                            ElseIf sMensaje_ = "TARJETA CRÉDITO" Then
+                            ElseIf TipoPago_ = "TARJETA CRÉDITO" Then
 
                                 Try
                                     '-----------------
@@ -225,7 +225,7 @@ Partial Public Class Recibos
                                 End Try
 
                                 '-------------
-                            ElseIf sMensaje_ = "RETENCIÓN" Then
+                            ElseIf TipoPago_ = "RETENCIÓN" Then
                                 Try
                                     COMPONER_OBSERVACIONES()
 
@@ -255,7 +255,7 @@ Partial Public Class Recibos
                                 End Try
 
                                 '-------------
-                            ElseIf sMensaje_ = "CHEQUE" Then
+                            ElseIf TipoPago_ = "CHEQUE" Then
 
                                 ' '----------------------------------------------------------------------------------------------
                                 ' '              GRABO EN LA TABLA "VDT"
@@ -263,9 +263,9 @@ Partial Public Class Recibos
 
                                 Dim diff_ As Integer
                                 Dim control_ As String
-                                Dim aaa_ As String = GridViewValores.GetRowCellValue(fila, "CHQ_DIFERIDO_B")
+                                Dim ChqDiferido_ As String = GridViewValores.GetRowCellValue(fila, "CHQ_DIFERIDO_B")
 
-                                Select Case aaa_
+                                Select Case ChqDiferido_
                                     Case "True", "Verdadero"
                                         diff_ = 1
                                     Case Else
@@ -357,15 +357,15 @@ Partial Public Class Recibos
                         Dim tmpCheques = "Cheque/s: "
                         For fila = 0 To GridViewValores.RowCount - 1
 
-                            sMensaje_ = USR_SQL.DEVOLUCION_PRIMARIA("TIPOS PAGO ENTIDAD", "ID_TPE", "TPE", GridViewValores.GetRowCellValue(fila, "ID_TPE"), False)
+                            TipoPago_ = USR_SQL.DEVOLUCION_PRIMARIA("TIPOS PAGO ENTIDAD", "ID_TPE", "TPE", GridViewValores.GetRowCellValue(fila, "ID_TPE"), False)
 
-                            If sMensaje_ = "Efectivo" Then
+                            If TipoPago_ = "Efectivo" Then
                                 TotalEfectivo += GridViewValores.GetRowCellValue(fila, "IMPORTE")
-                            ElseIf sMensaje_ = "Transferencia" Then
+                            ElseIf TipoPago_ = "Transferencia" Then
                                 TotalTransferencia += GridViewValores.GetRowCellValue(fila, "IMPORTE")
-                            ElseIf sMensaje_ = "Tarjeta Crédito" Then
+                            ElseIf TipoPago_ = "Tarjeta Crédito" Then
                                 TotalTarjeta += GridViewValores.GetRowCellValue(fila, "IMPORTE")
-                            ElseIf sMensaje_ = "Retención" Then
+                            ElseIf TipoPago_ = "Retención" Then
 
                                 If GridViewValores.GetRowCellValue(fila, "DESCRIPCION").ToString.StartsWith("IVA RETENCIONES") Then
                                     TotalRetencionIva += GridViewValores.GetRowCellValue(fila, "IMPORTE")
@@ -382,7 +382,7 @@ Partial Public Class Recibos
                                 If GridViewValores.GetRowCellValue(fila, "DESCRIPCION").ToString.StartsWith("RETENCIONES ING.BRUTOS (Buenos Aires)") Then
                                     TotalRetencionIvaIB += GridViewValores.GetRowCellValue(fila, "IMPORTE")
                                 End If
-                            ElseIf sMensaje_ = "Cheque" Then
+                            ElseIf TipoPago_ = "Cheque" Then
                                 TotalCheques += GridViewValores.GetRowCellValue(fila, "IMPORTE")
                                 tmpCheques += GridViewValores.GetRowCellValue(fila, "DESCRIPCION") & " Importe: " & Format(GridViewValores.GetRowCellValue(fila, "IMPORTE"), "N2") & ControlChars.CrLf & ControlChars.CrLf
                             End If

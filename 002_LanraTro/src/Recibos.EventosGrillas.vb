@@ -407,7 +407,7 @@ Partial Public Class Recibos
 
     End Sub
 
-    Private Sub GridLookUpEditCLIENTES_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditENTIDADES.GotFocus
+    Private Sub GridLookUpEditENTIDADES_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditENTIDADES.GotFocus
         ' Once the grid holds two or more rows, the entity picker is disabled, so one receipt
         ' cannot mix entities.
         If GridViewSaldos.RowCount - 1 > 0 Then

@@ -306,7 +306,7 @@ Partial Public Class Recibos
             IdTPE = DEVOLUCION_PRIMARIA_SQL("Select * FROM [TIPOS PAGO ENTIDAD] where TPE='Efectivo' and RECIBO_B = 1", "ID_TPE")
         End If
         ' With IdRegistroActual -6 and IdTPE 1, the cash dialog always opens in add mode, whatever
-        ' the combo text is. Values and totals reload, btnVerInteresado_Click runs, and the method
+        ' the combo text is. Values and totals reload, btnComponerObservaciones_Click runs, and the method
         ' returns before the Select.
         If IdRegistroActual = -6 And IdTPE = 1 Then
             ModoAddSimple = True
@@ -314,7 +314,7 @@ Partial Public Class Recibos
             ReciboEfectivo.Dispose()
             Me.CreateDataTableVALORES(True)
             Me.ACTUALIZAR_SALDO_VALORES()
-            Me.btnVerInteresado_Click(Nothing, Nothing)
+            Me.btnComponerObservaciones_Click(Nothing, Nothing)
             Exit Sub
         End If
         ' Dispatch is on the displayed text, so each case must match a TPE name exactly. VB Select
