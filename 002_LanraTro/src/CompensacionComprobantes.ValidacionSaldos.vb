@@ -186,7 +186,7 @@ Partial Public Class CompensacionComprobantes
 
     End Sub
 
-    Private Sub GridLookUpEditCLIENTES_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditENTIDADES.GotFocus
+    Private Sub GridLookUpEditENTIDADES_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditENTIDADES.GotFocus
         ' With two or more rows (RowCount - 1 > 0), the entity can no longer change, because the
         ' rows belong to it. A single row leaves it enabled.
         If CType(GridViewSaldos.RowCount - 1, Integer) > 0 Then
