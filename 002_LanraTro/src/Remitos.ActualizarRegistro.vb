@@ -52,11 +52,11 @@ Partial Public Class Remitos
             e.Valid = False
             Return
         End If
-        Dim Q1 As String
+        Dim SqlExiste As String
         Dim nroRegistros As Integer
 
-        Q1 = "Select ID_REM,ID_ARTICULO from [REM ITEMS] where ID_REM=" & IdNexoItemLocal & " and ID_ARTICULO=" & e.Row("ID_ARTICULO")
-        nroRegistros = USR_SQL.CANTIDAD_REGISTROS(Q1)
+        SqlExiste = "Select ID_REM,ID_ARTICULO from [REM ITEMS] where ID_REM=" & IdNexoItemLocal & " and ID_ARTICULO=" & e.Row("ID_ARTICULO")
+        nroRegistros = USR_SQL.CANTIDAD_REGISTROS(SqlExiste)
 
         If view.IsNewItemRow(e.RowHandle) = True Then
             If nroRegistros > 0 Then
@@ -206,9 +206,9 @@ Partial Public Class Remitos
             comm.Parameters.AddWithValue("@BULTOS", CInt(Me.txtBultos.Text))
             comm.Parameters.AddWithValue("@ID_DEPOSITO", Me.GridLookUpEditDEP_ORIG.EditValue)
             comm.Parameters.AddWithValue("@ID_REM", IdNexoItemLocal)
-            Dim res1 As SqlClient.SqlDataReader
-            res1 = comm.ExecuteReader()
-            res1.Close()
+            Dim Lector As SqlClient.SqlDataReader
+            Lector = comm.ExecuteReader()
+            Lector.Close()
             Dim ID_ARTICULO As Integer
             Dim EXISTENCIA_REAL As Double
             Dim EXISTENCI As Double
