@@ -505,8 +505,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim c = GridColumnIndexOf(FocusedColumn)
             If r < 0 OrElse c < 0 Then Return
             mGrid.FirstDisplayedCell = If(mGrid.Rows(r).Cells(c).Displayed, mGrid.FirstDisplayedCell, mGrid.Rows(r).Cells(c))
-            Dim rect = mGrid.GetCellDisplayRectangle(c, r, False)
-            editor.Bounds = rect
+            editor.Bounds = mGrid.GetCellDisplayRectangle(c, r, False)
             If editor.Parent IsNot mGrid Then mGrid.Controls.Add(editor)
             editor.Visible = True
             editor.BringToFront()

@@ -502,9 +502,8 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Adds a shown column for each field of the data source.</summary>
         Public Sub PopulateColumns()
-            Dim names = ListHelper.GetFieldNames(mList)
             Dim i = 0
-            For Each n In names
+            For Each n In ListHelper.GetFieldNames(mList)
                 If Columns.ColumnByFieldName(n) Is Nothing Then
                     Dim c = Columns.AddField(n)
                     c.VisibleIndex = i
@@ -695,8 +694,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If item Is Nothing OrElse column Is Nothing Then Return Nothing
             Dim field = column.FieldName
             If IsBoundField(field) Then
-                Dim v = ListHelper.GetValue(item, field)
-                Return v
+                Return ListHelper.GetValue(item, field)
             End If
             Dim d As Dictionary(Of String, Object) = Nothing
             If mUnbound.TryGetValue(item, d) Then
@@ -1364,12 +1362,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             ' A value typed in the new item row starts the new row (InitNewRow) before it is validated.
             Dim h = mEditorRowHandle
             If h = NewItemHandle AndAlso mNewRow Is Nothing Then
-                Dim editorRef = ed
                 mActiveEditor = Nothing
                 AddNewRow()
                 h = FocusedRowHandle
                 mEditorRowHandle = h
-                mActiveEditor = editorRef
+                mActiveEditor = ed
             End If
             Dim ve As New BaseContainerValidateEditorEventArgs(ed.EditValue)
             RaiseEvent ValidatingEditor(Me, ve)

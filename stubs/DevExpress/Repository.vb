@@ -216,8 +216,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Overrides Function GetDisplayText(value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
             If DisplayFormat.FormatType = FormatType.None AndAlso Mask.UseMaskAsDisplayFormat AndAlso Mask.MaskType = MaskType.Numeric Then
-                Dim f As New FormatInfo With {.FormatType = FormatType.Numeric, .FormatString = Mask.EditMask}
-                Return f.GetDisplayText(value)
+                Return New FormatInfo With {.FormatType = FormatType.Numeric, .FormatString = Mask.EditMask}.GetDisplayText(value)
             End If
             Return MyBase.GetDisplayText(value)
         End Function

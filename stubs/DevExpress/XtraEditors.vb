@@ -734,9 +734,7 @@ Namespace DevExpress.XtraEditors
 
         ''' <summary>The user changed the text: the value follows it as it is typed.</summary>
         Protected Overridable Sub OnUserTextChanged()
-            Dim text = mBox.Text
-            Dim value = ParseText(text)
-            If Not SetEditValue(value, False) Then Return
+            If Not SetEditValue(ParseText(mBox.Text), False) Then Return
         End Sub
 
         Protected Overrides Sub OnInnerGotFocus()

@@ -1176,8 +1176,7 @@ Namespace DevExpress.XtraScheduler
                     Dim lw = (dw - 8) \ laneCount
                     Dim r As New Rectangle(RulerWidth + d * dw + 6 + lanes(a) * lw, y1 + 1, lw - 2, Math.Max(12, y2 - y1 - 2))
                     Dim info As New AppointmentViewInfo(a)
-                    Dim lbl = If(a.LabelId >= 0 AndAlso a.LabelId < mStorage.Appointments.Labels.Count, mStorage.Appointments.Labels(a.LabelId).Color, Color.White)
-                    info.Appearance.BackColor = lbl
+                    info.Appearance.BackColor = If(a.LabelId >= 0 AndAlso a.LabelId < mStorage.Appointments.Labels.Count, mStorage.Appointments.Labels(a.LabelId).Color, Color.White)
                     info.Appearance.Options.UseBackColor = False
                     RaiseEvent AppointmentViewInfoCustomizing(Me, New AppointmentViewInfoCustomizingEventArgs(info))
                     Dim back = If(info.Appearance.BackColor.IsEmpty OrElse info.Appearance.BackColor.A = 0, Color.White, info.Appearance.BackColor)
