@@ -244,8 +244,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 If tabla.Columns.Count = 0 Then Continue For
                 If tabla.Columns.Count > ContenidoReporte.COLUMNAS_GRILLA Then
                     For Each fila As DataRow In tabla.Rows
-                        Dim f As DataRow = fila
-                        parrafo(String.Join("   ", tabla.Columns.Cast(Of DataColumn).Select(Function(col) col.ColumnName & ": " & ContenidoReporte.Texto(f(col)))), fTexto, True)
+                        parrafo(String.Join("   ", tabla.Columns.Cast(Of DataColumn).Select(Function(col) col.ColumnName & ": " & ContenidoReporte.Texto(fila(col)))), fTexto, True)
                     Next
                     Continue For
                 End If
