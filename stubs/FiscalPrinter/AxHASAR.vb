@@ -255,8 +255,7 @@ Namespace AxFiscalPrinterLib
         ''' <summary>The documents printed since the last Z, by kind, without closing the day.</summary>
         Public Sub ReporteX()
             RequiereSinDocumento("ReporteX")
-            Dim memoria = LeerMemoria()
-            ImprimirLineas(New String() {New String("-"c, 40), "INFORME X  " & Now.ToString("dd/MM/yyyy HH:mm", inv)}.Concat(Jornada(memoria)))
+            ImprimirLineas(New String() {New String("-"c, 40), "INFORME X  " & Now.ToString("dd/MM/yyyy HH:mm", inv)}.Concat(Jornada(LeerMemoria())))
         End Sub
 
         ''' <summary>Closes the day: prints the documents since the last Z and starts a new day.</summary>
