@@ -97,15 +97,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
             MyBase.Attach(grid)
             mGrid = New ViewGrid(Me)
             mFind = New Controls.FindControl With {.Dock = DockStyle.Top, .Visible = False}
-            Dim mFindBox = mFind.FindEdit
+            Dim findEdit = mFind.FindEdit
             mFooter = New FooterPanel(Me) With {.Dock = DockStyle.Bottom, .Height = 20, .Visible = False}
-            AddHandler mFindBox.TextChanged, Sub() ApplyFindFilter(mFindBox.Text)
-            AddHandler mFindBox.KeyDown, Sub(s, e)
+            AddHandler findEdit.TextChanged, Sub() ApplyFindFilter(findEdit.Text)
+            AddHandler findEdit.KeyDown, Sub(s, e)
                                              If e.KeyCode = Keys.Down OrElse e.KeyCode = Keys.Enter Then
                                                  mGrid.Focus()
                                                  e.Handled = True
                                              ElseIf e.KeyCode = Keys.Escape Then
-                                                 mFindBox.Text = ""
+                                                 findEdit.Text = ""
                                              End If
                                          End Sub
             grid.Controls.Add(mGrid)
@@ -447,7 +447,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim col = ColumnOfGridColumn(e.ColumnIndex)
             If col Is Nothing OrElse GetRow(h) Is Nothing Then Return
             Dim a As New AppearanceObject
-            If mRowStyleHandlers Then RaiseEvent RowStyle(Me, New RowStyleEventArgs(h, a))
+            If HasRowStyleHandlers Then RaiseEvent RowStyle(Me, New RowStyleEventArgs(h, a))
             RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(h, col, a, GetRowCellValue(h, col)))
             If Not a.BackColor.IsEmpty Then
                 e.CellStyle.BackColor = a.BackColor
@@ -462,7 +462,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If err <> "" Then e.CellStyle.BackColor = Color.MistyRose
         End Sub
 
-        Private ReadOnly Property mRowStyleHandlers As Boolean
+        Private ReadOnly Property HasRowStyleHandlers As Boolean
             Get
                 Return RowStyleEvent IsNot Nothing
             End Get
