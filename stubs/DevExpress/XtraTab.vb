@@ -39,12 +39,12 @@ Namespace DevExpress.XtraTab
             Set(value As DefaultBoolean)
                 mShowTabHeader = value
                 If value = DefaultBoolean.False Then
-                    Appearance_HideTabs()
+                    HideTabs()
                 End If
             End Set
         End Property
 
-        Private Sub Appearance_HideTabs()
+        Private Sub HideTabs()
             SizeMode = TabSizeMode.Fixed
             ItemSize = New Size(0, 1)
         End Sub
