@@ -219,7 +219,7 @@ Public Class SistemaTests
         ' A VAT rate that an article uses, and no voucher, is refused before the question.
         SesionDePrueba.Consultar("INSERT INTO [TASAS IVA] (TI) VALUES (2.5)")
         Dim Tasa As Integer = CInt(SesionDePrueba.Consultar("SELECT ID_TI FROM [TASAS IVA] WHERE TI=2.5").Rows(0)(0))
-        SesionDePrueba.Consultar("INSERT INTO [ARTICULOS] (CODIGO, ARTICULO, ID_TI) VALUES ('TASA G1', 'TASA G1', @p0)", Tasa)
+        SesionDePrueba.Consultar("INSERT INTO [ARTICULOS] (CODIGO, ARTICULO, ID_TI) VALUES ('TASA USADA', 'TASA USADA', @p0)", Tasa)
         USR_VariablesGlobalesProyecto.TablaSimple = "[TASAS IVA]"
         USR_VariablesGlobalesProyecto.NombreColSimpleID = "ID_TI"
         USR_VariablesGlobalesProyecto.NombreColSimple = "TI"
@@ -234,7 +234,7 @@ Public Class SistemaTests
             Assert.Equal(1, SesionDePrueba.Consultar("SELECT ID_TI FROM [TASAS IVA] WHERE ID_TI=@p0", Tasa).Rows.Count)
         Finally
             t.Close()
-            SesionDePrueba.Consultar("DELETE FROM [ARTICULOS] WHERE CODIGO='TASA G1'")
+            SesionDePrueba.Consultar("DELETE FROM [ARTICULOS] WHERE CODIGO='TASA USADA'")
             SesionDePrueba.Consultar("DELETE FROM [TASAS IVA] WHERE ID_TI=@p0", Tasa)
         End Try
     End Sub
@@ -248,7 +248,7 @@ Public Class SistemaTests
     Public Sub UnaTablaSimpleDelPrincipalAvisaUnaVezLaFilaRepetidaYEscapeLaDescarta()
         SesionDePrueba.Iniciar()
         SesionDePrueba.ServidorDeLicencias()
-        SesionDePrueba.Consultar("INSERT INTO [COLORES] (COLOR) VALUES ('VERDE G1')")
+        SesionDePrueba.Consultar("INSERT INTO [COLORES] (COLOR) VALUES ('VERDE REPETIDO')")
         USR_VariablesGlobalesProyecto.PathBKP = carpeta & "/"
         ' As on a desktop, a window manager (run.sh's openbox) activates the main window when a box closes.
         Dim Gestor = Process.Start(New ProcessStartInfo("openbox") With {.UseShellExecute = False})
@@ -263,7 +263,7 @@ Public Class SistemaTests
             Dim v = LanraTro.My.MyProject.Forms.TablasSimples.GridViewTABLA
             v.GridControl.Focus()
             v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
-            Cargar(v, "COLOR", "VERDE G1")
+            Cargar(v, "COLOR", "VERDE REPETIDO")
             Using r As New RespuestasDeMensajes()
                 Assert.False(v.UpdateCurrentRow())
                 ComprobantesTests.Esperar(300)
@@ -278,15 +278,15 @@ Public Class SistemaTests
             pp.Hide()
             Process.Start("openbox", "--exit").WaitForExit()
             Gestor.WaitForExit(5000)
-            SesionDePrueba.Consultar("DELETE FROM [COLORES] WHERE COLOR='VERDE G1'")
+            SesionDePrueba.Consultar("DELETE FROM [COLORES] WHERE COLOR='VERDE REPETIDO'")
         End Try
     End Sub
 
     <Fact>
     Public Sub SetearCostoOtSumaLosCostosDeCadaOrden()
         SesionDePrueba.Iniciar()
-        SesionDePrueba.Consultar("INSERT INTO [OT] (OBSERVACIONES, COSTOS) VALUES ('COSTOS G1', 0)")
-        Dim Ot As Integer = CInt(SesionDePrueba.Consultar("SELECT ID_OT FROM [OT] WHERE OBSERVACIONES='COSTOS G1'").Rows(0)(0))
+        SesionDePrueba.Consultar("INSERT INTO [OT] (OBSERVACIONES, COSTOS) VALUES ('COSTOS SUMADOS', 0)")
+        Dim Ot As Integer = CInt(SesionDePrueba.Consultar("SELECT ID_OT FROM [OT] WHERE OBSERVACIONES='COSTOS SUMADOS'").Rows(0)(0))
         SesionDePrueba.Consultar("INSERT INTO [OT-COSTOS] (ID_OT, DESCRIPCION, IMPORTE) VALUES (@p0, 'PINTURA', 1234.5), (@p0, 'MASILLA', 10.25)", Ot)
 
         Using r As New RespuestasDeMensajes()

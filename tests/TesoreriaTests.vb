@@ -403,24 +403,24 @@ Public Class TesoreriaTests
             f.Show()
             Dim Cuenta = CInt(SesionDePrueba.Consultar("SELECT ID_CC FROM [CUENTAS CAJA] WHERE CC='Recibo'").Rows(0)(0))
             f.GridLookUpEditCC_ADD.EditValue = Cuenta
-            f.txtConceptoADD.Text = "CAJA G3 APORTE"
+            f.txtConceptoADD.Text = "CAJA MANUAL APORTE"
             f.txtIngresoADD.EditValue = 800D
             f.btnAgregar.PerformClick()
             f.GridLookUpEditCC_ADD.EditValue = Cuenta
-            f.txtConceptoADD.Text = "CAJA G3 LUZ"
+            f.txtConceptoADD.Text = "CAJA MANUAL LUZ"
             f.txtEgresoADD.EditValue = 300D
             f.btnAgregar.PerformClick()
             Assert.Equal({"Registro en caja EFECTIVO generado correctamente.", "Registro en caja EFECTIVO generado correctamente."}, r.Textos)
 
-            f.txtFiltroConcepto.Text = "CAJA G3"
+            f.txtFiltroConcepto.Text = "CAJA MANUAL"
             f.btnConsultar.PerformClick()
-            Assert.Equal({"CAJA G3 APORTE", "CAJA G3 LUZ"}, Enumerable.Range(0, f.GridViewITEMS.RowCount).Select(Function(i) CStr(f.GridViewITEMS.GetRowCellValue(i, "CONCEPTO"))))
+            Assert.Equal({"CAJA MANUAL APORTE", "CAJA MANUAL LUZ"}, Enumerable.Range(0, f.GridViewITEMS.RowCount).Select(Function(i) CStr(f.GridViewITEMS.GetRowCellValue(i, "CONCEPTO"))))
             Assert.Equal("800,00", f.txtFinalIngresos.Text)
             Assert.Equal("300,00", f.txtFinalEgresos.Text)
             Assert.Equal("500,00", f.txtSaldoFinal.Text)
             f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(1))
         End Using
-        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO, TP, OBSERVACIONES FROM [MOV CAJAS] WHERE CONCEPTO='CAJA G3 LUZ'")
+        Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO, TP, OBSERVACIONES FROM [MOV CAJAS] WHERE CONCEPTO='CAJA MANUAL LUZ'")
         Assert.Equal(300D, CDec(Caja.Rows(0)("EGRESO")))
         Assert.Equal("Ajuste Manual", Caja.Rows(0)("OBSERVACIONES"))
     End Sub
@@ -432,9 +432,9 @@ Public Class TesoreriaTests
     <Fact>
     Public Sub MovimientoDeCajaChicaGuardaElSaldoAcumulado()
         Iniciar()
-        Assert.True(SIS_FuncionesCaja.INGRESAR_MOVIMIENTO_CAJA(True, "CAJA G6 UNO", 1, True, 1, New Date(2024, 3, 5), 1, 1.0, 123.45, "G6"))
-        Assert.True(SIS_FuncionesCaja.INGRESAR_MOVIMIENTO_CAJA(True, "CAJA G6 DOS", 1, True, 1, New Date(2024, 3, 5), 1, 1.0, 10.0, "G6"))
-        Dim Filas = SesionDePrueba.Consultar("SELECT SALDO, FECHA_MOV FROM [CAJA CHICA] WHERE CONCEPTO LIKE 'CAJA G6%' ORDER BY ID_CAJACHICA")
+        Assert.True(SIS_FuncionesCaja.INGRESAR_MOVIMIENTO_CAJA(True, "CAJA CHICA UNO", 1, True, 1, New Date(2024, 3, 5), 1, 1.0, 123.45, "PRUEBA"))
+        Assert.True(SIS_FuncionesCaja.INGRESAR_MOVIMIENTO_CAJA(True, "CAJA CHICA DOS", 1, True, 1, New Date(2024, 3, 5), 1, 1.0, 10.0, "PRUEBA"))
+        Dim Filas = SesionDePrueba.Consultar("SELECT SALDO, FECHA_MOV FROM [CAJA CHICA] WHERE CONCEPTO LIKE 'CAJA CHICA %' ORDER BY ID_CAJACHICA")
         Assert.Equal(2, Filas.Rows.Count)
         Assert.Equal(CDec(Filas.Rows(0)("SALDO")) + 10D, CDec(Filas.Rows(1)("SALDO")))
         Assert.Equal(New Date(2024, 3, 5), CDate(Filas.Rows(1)("FECHA_MOV")).Date)
