@@ -148,7 +148,7 @@ Public Class ReportesTests
     ''' </summary>
     Private Shared Function Administracion(ByVal Reporte As String, ByVal Filtrar As Action(Of ReportesInformes)) As Pedido
         If Not USR_VariablesGlobalesProyecto.PathPRG.EndsWith(Path.DirectorySeparatorChar) Then USR_VariablesGlobalesProyecto.PathPRG &= Path.DirectorySeparatorChar
-        Dim Reportes = USR_VariablesGlobalesProyecto.PathRPT
+        Dim PathAnterior = USR_VariablesGlobalesProyecto.PathRPT
         USR_VariablesGlobalesProyecto.PathRPT = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Reportes") & Path.DirectorySeparatorChar
         Dim Pedidos As New List(Of Pedido)
         Try
@@ -165,7 +165,7 @@ Public Class ReportesTests
                 Assert.Equal(New String() {}, r.Textos.ToArray())
             End Using
         Finally
-            USR_VariablesGlobalesProyecto.PathRPT = Reportes
+            USR_VariablesGlobalesProyecto.PathRPT = PathAnterior
         End Try
         Dim p = Assert.Single(Pedidos)
         Assert.Equal(Reporte & ".rpt", p.Archivo)

@@ -31,21 +31,21 @@ Module Padron
                 Dim Campos As Specialized.NameValueCollection = Web.HttpUtility.ParseQueryString(Cuerpo)
                 Dim Cuit As String = Campos("cuit") & ""
                 Dim Desde As String = Campos("fechaDesde") & "", Hasta As String = Campos("fechaHasta") & ""
-                Dim Respuesta_ As XElement
+                Dim RespuestaXml As XElement
                 Dim Registro As XElement = Contribuyente(Cuit)
                 If Campos("user") & "" = "" OrElse Campos("password") & "" = "" Then
-                    Respuesta_ = ErrorArba("1", "Usuario o clave invalidos.")
+                    RespuestaXml = ErrorArba("1", "Usuario o clave invalidos.")
                 ElseIf Desde.Length <> 8 OrElse Hasta.Length <> 8 OrElse Desde > Hasta Then
-                    Respuesta_ = ErrorArba("2", "El periodo de consulta no es valido.")
+                    RespuestaXml = ErrorArba("2", "El periodo de consulta no es valido.")
                 ElseIf Registro Is Nothing Then
-                    Respuesta_ = ErrorArba("3", "El contribuyente " & Cuit & " no se encuentra en el padron.")
+                    RespuestaXml = ErrorArba("3", "El contribuyente " & Cuit & " no se encuentra en el padron.")
                 Else
-                    Respuesta_ = New XElement("DFEServicioConsultaAlicuota", New XElement("fechaDesde", Desde), New XElement("fechaHasta", Hasta),
+                    RespuestaXml = New XElement("DFEServicioConsultaAlicuota", New XElement("fechaDesde", Desde), New XElement("fechaHasta", Hasta),
                         New XElement("contribuyentes", New XElement("contribuyente", New XElement("cuitContribuyente", Cuit),
                             New XElement("alicuotaPercepcion", CStr(Registro.Attribute("alicuotaPercepcion"))), New XElement("alicuotaRetencion", CStr(Registro.Attribute("alicuotaRetencion"))),
                             New XElement("grupoPercepcion", CStr(Registro.Attribute("grupoPercepcion"))), New XElement("grupoRetencion", CStr(Registro.Attribute("grupoRetencion"))))))
                 End If
-                Respuesta = Encoding.UTF8.GetBytes(Respuesta_.ToString(SaveOptions.DisableFormatting))
+                Respuesta = Encoding.UTF8.GetBytes(RespuestaXml.ToString(SaveOptions.DisableFormatting))
                 Tipo = "text/xml; charset=utf-8"
                 Return True
             Case "/padron/constancia"
