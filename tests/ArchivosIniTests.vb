@@ -37,8 +37,7 @@ Public Class ArchivosIniTests
 
         Assert.Equal("42", lanratro.GetString("FE", "CMD2", ""))
         Assert.Equal("FCC-A-3-0", lanratro.GetString("FE", "CMD1", "?"))
-        Dim lineas = File.ReadAllLines(archivo)
-        Assert.Equal(New String() {"[FE]", "CMD=5", "CMD1=FCC-A-3-0", "CMD2=42"}, lineas)
+        Assert.Equal(New String() {"[FE]", "CMD=5", "CMD1=FCC-A-3-0", "CMD2=42"}, File.ReadAllLines(archivo))
     End Sub
 
     <Fact>

@@ -93,8 +93,7 @@ Public Class FacturacionElectronicaTests
         Dim f As New SolicitarCAE()
         Using r As New RespuestasDeMensajes(DialogResult.Yes)
             f.Show()
-            Dim Fila As Integer = Enumerable.Range(0, f.GridViewCP.RowCount).First(Function(i) f.GridViewCP.GetRowCellValue(i, "ID_CP").ToString() = IdCp)
-            f.GridViewCP.FocusedRowHandle = Fila
+            f.GridViewCP.FocusedRowHandle = Enumerable.Range(0, f.GridViewCP.RowCount).First(Function(i) f.GridViewCP.GetRowCellValue(i, "ID_CP").ToString() = IdCp)
             Pulsar(f.BOTONERA, "(F11) Solicitar CAE")
 
             Dim Cp As DataRow = Consultar("Select CAE, ERROR_FE, REFERENCIA from [CP] where ID_CP=@p0", IdCp).Rows(0)
