@@ -1,7 +1,7 @@
 Imports System.Globalization
 
-' The date format that VELNEVEX (001) also calls: moved here from SIS_FuncionesGenerales.vb so that
-' 001 can build this file as a linked item.
+' The date format that VELNEVEX (001) also calls, in a file of its own so that 001 can build this
+' file as a linked item.
 Partial Module SIS_FuncionesGenerales
 
     ''' <summary>
