@@ -20,8 +20,7 @@ Module SIS_FuncionesGenerales
     ''' doscientos treinta y cuatro con 50/100".
     ''' </summary>
     Public Function Numeros2Letras(ByVal Importe As Object, ByVal Moneda As String) As String
-        Dim FG As New KRN_FuncionesGenerales.FuncionesGenerales
-        Return Moneda & " " & FG.letras(Importe)
+        Return Moneda & " " & New KRN_FuncionesGenerales.FuncionesGenerales().letras(Importe)
     End Function
 
     ''' <summary>
