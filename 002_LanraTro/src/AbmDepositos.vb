@@ -45,7 +45,7 @@ Public Class AbmDepositos
     ''' is bound to it. ModoAddSimple is read here, so a caller must set it before showing this
     ''' form.
     ''' </summary>
-    Private Sub AbmLocalidades_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AbmDepositos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If USR_VariablesGlobalesProyecto.ModoAddSimple = True Then
             mbAddNewFlag = True
@@ -61,7 +61,7 @@ Public Class AbmDepositos
     ''' <summary>
     ''' This only fires from inside the editors because KeyPreview is set in the designer.
     ''' </summary>
-    Private Sub AbmLocalidades_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub AbmDepositos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F12
                 CERRAR()

@@ -49,7 +49,7 @@ Public Class AbmItemsManoDeObra
     ''' Decides whether closing saves, asks the user, or is refused, based on the flags set by
     ''' GUARDAR and CERRAR.
     ''' </summary>
-    Private Sub AbmManoDeObra_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AbmItemsManoDeObra_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Form.Close() called from CERRAR and GUARDAR also arrives as UserClosing, so those paths
         ' go through this branch too.
@@ -89,7 +89,7 @@ Public Class AbmItemsManoDeObra
     End Sub
 
 
-    Private Sub AbmManoDeObra_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub AbmItemsManoDeObra_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so F11 and F12 reach the form whichever control has focus.
         Select Case e.KeyCode
             Case Windows.Forms.Keys.F12
@@ -498,7 +498,7 @@ Public Class AbmItemsManoDeObra
 
     End Function
 
-    Private Sub AbmManoDeObra_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AbmItemsManoDeObra_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If USR_VariablesGlobalesProyecto.ModoAddSimple = True Then
             mbAddNewFlag = True
         End If

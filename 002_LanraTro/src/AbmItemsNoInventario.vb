@@ -21,7 +21,7 @@ Public Class AbmItemsNoInventario
     ''' question is asked and the record is saved. F12 sets m_cancelar with nothing pending, so the
     ''' form closes unsaved.
     ''' </summary>
-    Private Sub AbmManoDeObra_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub AbmItemsNoInventario_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         If e.CloseReason = CloseReason.UserClosing Then
             If m_cambios Then
@@ -62,7 +62,7 @@ Public Class AbmItemsNoInventario
     ''' KeyPreview is set in the designer, so F11 and F12 reach this handler from any focused
     ''' control.
     ''' </summary>
-    Private Sub AbmManoDeObra_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub AbmItemsNoInventario_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.F12
                 CERRAR()
@@ -401,7 +401,7 @@ Public Class AbmItemsNoInventario
 
     End Function
 
-    Private Sub AbmManoDeObra_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AbmItemsNoInventario_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Add mode comes only from the shared ModoAddSimple flag. Otherwise the form edits
         ' IdRegistroActual.

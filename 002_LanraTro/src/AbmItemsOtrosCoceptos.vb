@@ -39,7 +39,7 @@ Public Class AbmItemsOtrosCoceptos
     ''' and m_cancelar was not set by CERRAR, the close is cancelled, so the title-bar close button
     ''' alone does not dismiss the form.
     ''' </summary>
-    Private Sub AbmManoDeObra_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub AbmItemsOtrosCoceptos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         If e.CloseReason = CloseReason.UserClosing Then
             If m_cambios = True Then
@@ -77,7 +77,7 @@ Public Class AbmItemsOtrosCoceptos
     ''' The form's KeyPreview is True, so F11 and F12 reach this handler even while an editor has
     ''' focus.
     ''' </summary>
-    Private Sub AbmManoDeObra_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub AbmItemsOtrosCoceptos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.F12
                 Call CERRAR()
@@ -385,7 +385,7 @@ Public Class AbmItemsOtrosCoceptos
     ''' their default IDs. ModoAddSimple selects add mode; otherwise the record comes from
     ''' IdRegistroActual.
     ''' </summary>
-    Private Sub AbmManoDeObra_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AbmItemsOtrosCoceptos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If ModoAddSimple = True Then
             Me.mbAddNewFlag = True
         End If

@@ -24,7 +24,7 @@ Public Class AnularAvisosDebitoCredito
             Case Keys.F11 : GUARDAR()
         End Select
     End Sub
-    Private Sub AnularComprobante_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AnularAvisosDebitoCredito_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         EnNegro = False
 
         txtCircuito.Text = ValorNuevoSimple

@@ -19,7 +19,7 @@ Public Class AsignarTurno
     ''' The form refuses a user close unless m_cancelar is set, so the title-bar close button does
     ''' nothing and only CERRAR or GUARDAR can close it.
     ''' </summary>
-    Private Sub CustomAppointmentForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AsignarTurno_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
             e.Cancel = True
         ElseIf Not m_cancelar Then
@@ -27,7 +27,7 @@ Public Class AsignarTurno
         End If
     End Sub
 
-    Private Sub CustomAppointmentForm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub AsignarTurno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.F11
                 GUARDAR()
@@ -36,7 +36,7 @@ Public Class AsignarTurno
         End Select
     End Sub
 
-    Private Sub CustomAppointmentForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AsignarTurno_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The first call adds the table and grid columns. If it throws, the retry with True only
         ' clears and reloads rows, so no column is added twice.
         Try

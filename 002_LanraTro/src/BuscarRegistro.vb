@@ -57,7 +57,7 @@ Public Class BuscarRegistro
 
     End Sub
 
-    Private Sub BusquedaRegistros_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BuscarRegistro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' -1 means no record was chosen; callers read it after the form closes.
         IdBuscar = -1

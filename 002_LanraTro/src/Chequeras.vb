@@ -33,7 +33,7 @@ Public Class Chequeras
         If e.KeyCode = Keys.F12 Then Me.CERRAR()
     End Sub
 
-    Private Sub ParametrosSistema_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Chequeras_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The lookup source is loaded before the grid is bound, so the ID_BC cells can show bank
         ' names.
         Me.RepositoryItemGridLookUpEditBP.DataSource = Me.CreateDataTableBP(False)

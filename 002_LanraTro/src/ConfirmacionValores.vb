@@ -28,7 +28,7 @@ Public Class ConfirmacionValores
                 CERRAR()
         End Select
     End Sub
-    Private Sub ChequesTercerosPorAcreditar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ConfirmacionValores_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Campos must be filled before CreateDataTable, which names its columns from it.
         Campos = CreateCampos()
         GridControlCHEQUES.DataSource = CreateDataTable(False)

@@ -34,7 +34,7 @@ Public Class ConsultaCheque
 
     End Sub
 
-    Private Sub AbmCheques_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ConsultaCheque_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call CreateDataTable()
 

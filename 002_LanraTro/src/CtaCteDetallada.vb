@@ -19,7 +19,7 @@ Public Class CtaCteDetallada
     ''' </summary>
     Dim m_cancelar As Boolean = False
 
-    Private Sub CtaCte_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub CtaCteDetallada_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
     End Sub
 
@@ -35,14 +35,14 @@ Public Class CtaCteDetallada
     ''' <summary>
     ''' This fires from any focused control because KeyPreview is set on the form.
     ''' </summary>
-    Private Sub CtaCte_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub CtaCteDetallada_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F12
                 CERRAR()
         End Select
     End Sub
 
-    Private Sub CtaCte_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub CtaCteDetallada_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Must run before CreateDataTable, which builds its columns from Campos.
         Campos = CreateCampos()

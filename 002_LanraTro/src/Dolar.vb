@@ -10,7 +10,7 @@ Public Class Dolar
     Private m_guardar As Boolean = False
     Private tbl As New DataTable("TABLA")
 
-    Private Sub RegistroSimple_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Dolar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         USR_SQL.LEER_COT_DOLAR()
         txtCotDolar.Text = cdValorDolar.ToString()
@@ -50,7 +50,7 @@ Public Class Dolar
             Return False
         End Try
     End Function
-    Private Sub RegistroSimple_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Dolar_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' m_cambios is set only by the button, so closing with the window box never saves an
         ' edited rate.

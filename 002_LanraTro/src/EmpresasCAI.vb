@@ -24,13 +24,13 @@ Public Class EmpresasCAI
     End Sub
 
 
-    Private Sub ProveedorCAI_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub EmpresasCAI_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         FG = Nothing
 
     End Sub
 
-    Private Sub ProveedorCAI_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub EmpresasCAI_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         Select Case e.KeyCode
             Case Keys.F12
@@ -39,7 +39,7 @@ Public Class EmpresasCAI
 
     End Sub
 
-    Private Sub ProveedorCAI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub EmpresasCAI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' The first call must pass False because the columns don't exist yet.
         GridControlCAI.DataSource = CreateDataTableCAI(False)

@@ -103,7 +103,7 @@ Public Class FiltroGrillaOrdenes
     ''' <summary>
     ''' Defaults are set while Armar is False, then a single query is built.
     ''' </summary>
-    Private Sub FiltroGrillaPresupuestos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FiltroGrillaOrdenes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.RadioGroup1.SelectedIndex = 0
         Me.RadioGroup2.SelectedIndex = 0

@@ -56,7 +56,7 @@ Public Class FiltroGrillaSeguimientos
         GrillaPanel.Text = TituloVentana
     End Sub
 
-    Private Sub FiltroVencOt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FiltroGrillaSeguimientos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting the index can fire SelectedIndexChanged, which already builds the query. The
         ' call below covers the case where the index was already 1.
         RadioGroup1.SelectedIndex = 1

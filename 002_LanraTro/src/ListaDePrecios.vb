@@ -25,7 +25,7 @@ Public Class ListaDePrecios
         End Select
     End Sub
 
-    Private Sub ParametrosSistema_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ListaDePrecios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         GridControlPARAMETROS.DataSource = CreateDataTableTABLA(False)
         Dim TMP As DataTable = CreateDataTableTABLA(True)
     End Sub

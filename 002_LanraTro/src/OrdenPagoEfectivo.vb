@@ -207,7 +207,7 @@ Public Class OrdenPagoEfectivo
     ''' decide the outcome. With no pending changes, the form closes only if CERRAR set m_cancelar;
     ''' any other user close is cancelled.
     ''' </summary>
-    Private Sub ReciboEfectivo_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub OrdenPagoEfectivo_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         If e.CloseReason = CloseReason.UserClosing Then
             If m_cambios Then

@@ -480,7 +480,7 @@ Public Class PanelTurnos
         e.Allow = False
     End Sub
 
-    Private Sub Turnos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub PanelTurnos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SegundosRefresco = USR_SQL.PARAMETRO_SISTEMA("REF_TUR")
         USR_VariablesGlobalesProyecto.PañosPermitidos = USR_SQL.PARAMETRO_SISTEMA("PAÑOS")
 

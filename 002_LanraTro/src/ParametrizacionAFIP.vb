@@ -7,7 +7,7 @@ Imports KRN_INI
 Public Class ParametrizacionAFIP
     Private m_cancelar As Boolean = False
     Dim ArchivoINI = New KRN_INI.ArchivosIni(PathPRG & "config.ini")
-    Private Sub ParametrizacionFE_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub ParametrizacionAFIP_FormClosed(sender As System.Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Resto las variables
         ArchivoINI = Nothing
     End Sub
@@ -25,7 +25,7 @@ Public Class ParametrizacionAFIP
                 CERRAR()
         End Select
     End Sub
-    Private Sub ParametrizacionFE_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub ParametrizacionAFIP_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         txtCUIT.Text = USR_SQL.PARAMETRO_SISTEMA("CUIT")
         txtCRT.Text = ArchivoINI.GetString("FE", "PATHCRT", "?")
         txtKEY.Text = ArchivoINI.GetString("FE", "PATHKEY", "?")

@@ -27,7 +27,7 @@ Public Class RPT_ComprasVentasRG3685
 #End Region
 
 #Region "INICIO"
-    Private Sub CitiVentas_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub RPT_ComprasVentasRG3685_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         USR_SQL.ULTIMO_PERIODO_IVA_ABIERTO()
         txtMes.EditValue = USR_VariablesGlobalesProyecto.MesIvaCompra
         txtAño.EditValue = USR_VariablesGlobalesProyecto.AñoIvaCompra

@@ -45,7 +45,7 @@ Public Class RPT_FiltroArticulos
         End Select
     End Sub
 
-    Private Sub RPT_Articulos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub RPT_FiltroArticulos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         CreateDataTableRubros(False)
 

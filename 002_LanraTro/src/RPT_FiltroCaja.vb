@@ -32,7 +32,7 @@ Public Class RPT_FiltroCaja
         End Select
     End Sub
 
-    Private Sub RPT_FiltroStock_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RPT_FiltroCaja_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call INICIO_FILTROS()
     End Sub
 

@@ -4,7 +4,7 @@ Public Class RPT_SaldosVencidos
     Dim tbl As New Data.DataTable("ENTIDADES")
     Dim tblViajantes As New Data.DataTable("VIAJANTES")
 
-    Private Sub RPT_SaldosPendientes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RPT_SaldosVencidos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The first load uses whatever EsProveedor held on entry. The flag is then forced to True,
         ' so the refresh below reloads the supplier view.

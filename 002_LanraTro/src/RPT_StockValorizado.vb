@@ -35,7 +35,7 @@ Public Class RPT_StockValorizado
 #Region "Formularios"
 
 
-    Private Sub RPT_Kardex_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RPT_StockValorizado_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CreateDataTableRubros(False)
         GridLookUpEditRUBROS.EditValue = "1"
         GridLookUpEditRUBROS.Select()

@@ -14,7 +14,7 @@ Public Class ReportesFiscales
     ''' These form-level keys work even while a child control has focus, because KeyPreview is True
     ''' in the designer.
     ''' </summary>
-    Private Sub CierreZ_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub ReportesFiscales_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F11 'GUARDAR
                 EMITIR()

@@ -35,7 +35,7 @@ Public Class SaldosOP2
         End Select
     End Sub
 
-    Private Sub SaldosRecibos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SaldosOP2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.txtNombreEntidad.Text = "Entidad: " + OrdenDePago.GridLookUpEditENTIDADES.Text
         Me.GridControlSALDOS.DataSource = CreateDataTable()
         AddHandler RepositoryItemCheckEditSELECCION.CheckStateChanged, AddressOf Me.ControlSaldos
