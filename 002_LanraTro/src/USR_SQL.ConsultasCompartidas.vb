@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 
-' The SQL helpers that VELNEVEX (001) also calls: moved here from USR_SQL.vb, USR_SQL.6.vb and
-' USR_SQL.8.vb so that 001 can build this file as a linked item.
+' The SQL helpers that VELNEVEX (001) also calls; 001 builds this file as a linked item.
 Partial Module USR_SQL
 
     Public Function DEVOLUCION_PRIMARIA(ByVal Tabla As String, ByVal CampoBusqueda As String, ByVal CampoDevuelto As String, _
