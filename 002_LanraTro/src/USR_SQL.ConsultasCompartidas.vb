@@ -80,7 +80,6 @@ Partial Module USR_SQL
         Try
             Conexion = New SqlConnection(CadenaConexionSQLWindows)
             Dim Comando_Select As SqlCommand
-            Comando_Select = New SqlCommand
             Conexion.Open()
             Comando_Select = New SqlCommand(mSQL, Conexion)
             Dim Dr_Select As SqlDataReader = Comando_Select.ExecuteReader()
@@ -110,12 +109,9 @@ Partial Module USR_SQL
     Function PARAMETRO_SISTEMA(ByVal CODIGO As String) As String
         Dim oCnn As New SqlConnection(CadenaConexionSQLWindows)
         Dim oDs As DataSet = New DataSet
-        Dim sSQL As String
-        Dim sParam As String
         Dim sVal As String = "?"
         Try
-            sSQL = "Select * from [PARAMETROS SISTEMA] where CODIGO=@CODIGO"
-            Dim oDA As SqlDataAdapter = New SqlDataAdapter(sSQL, oCnn)
+            Dim oDA As SqlDataAdapter = New SqlDataAdapter("Select * from [PARAMETROS SISTEMA] where CODIGO=@CODIGO", oCnn)
             ' A Nothing code is sent as an empty string instead of being left unset.
             oDA.SelectCommand.Parameters.AddWithValue("@CODIGO", If(CODIGO, ""))
             oDA.Fill(oDs)
@@ -147,7 +143,7 @@ Partial Module USR_SQL
       Try
 
          cn = New SqlConnection(CadenaConexionSQLWindows)
-         Dim cmd As New SqlCommand
+         Dim cmd As SqlCommand
          Dim Importe As Double
          Dim dr As SqlDataReader
 
