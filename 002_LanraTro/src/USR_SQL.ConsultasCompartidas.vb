@@ -96,11 +96,11 @@ Partial Module USR_SQL
     End Function
 
     Public Function MASCARA_CEROS(ByVal txt As String, ByVal LONGITUD As Integer) As String
-        Dim maK As String = ""
-        For maJ As Integer = 1 To LONGITUD - Len(txt)
-            maK += "0"
+        Dim Ceros As String = ""
+        For i As Integer = 1 To LONGITUD - Len(txt)
+            Ceros += "0"
         Next
-        Return maK + txt
+        Return Ceros + txt
     End Function
 
     ''' <summary>

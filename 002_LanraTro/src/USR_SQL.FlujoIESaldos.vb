@@ -20,9 +20,9 @@ Partial Module USR_SQL
             Dim Cmd As SqlCommand
             Dim Rst As SqlDataReader
             Dim intProveedorB As Integer
-            Dim dblSigno As Integer
+            Dim Signo As Integer
             Dim dblEgreso, dblIngreso As Double
-            Dim EntidadID, EntidadNombre As String
+            Dim EntidadActual, EntidadNombre As String
             Dim dblSaldoActual As Double
             Dim Func As New KRN_FuncionesGenerales.FuncionesGenerales
             Dim Sql As String
@@ -42,7 +42,7 @@ Partial Module USR_SQL
             Rst = Cmd.ExecuteReader
             ' A sentinel that matches no partner name, so the first row always triggers the
             ' balance rows.
-            EntidadID = "xxx"
+            EntidadActual = "xxx"
             EntidadNombre = FORMATO_FECHA(Func.DEVOLVER_FECHA_SERVER(False))
             Do While Rst.Read
                 ' Both spellings of true are accepted. Any other text, including a null, counts as
@@ -56,21 +56,21 @@ Partial Module USR_SQL
                 End If
                 If intProveedorB = 1 Then
                     If Rst.Item("TC") = "NC" Then
-                        dblSigno = -1
+                        Signo = -1
                     Else
-                        dblSigno = -1
+                        Signo = -1
                     End If
                 Else
                     If Rst.Item("TC") = "NC" Then
-                        dblSigno = -1
+                        Signo = -1
                     Else
-                        dblSigno = 1
+                        Signo = 1
                     End If
                 End If
                 ' The rows come ordered by ID_ENTIDAD, so each partner's rows are contiguous. The
                 ' balance rows are written once when the partner name changes; the check compares
                 ' names, not IDs.
-                If EntidadID <> Rst.Item("ENTIDAD") Then
+                If EntidadActual <> Rst.Item("ENTIDAD") Then
                     ' The opening balance is taken as of the day before Desde. For example, Desde
                     ' 01/03 gives the balance at the close of the last day of February. CDate
                     ' parses Desde with the current culture.
@@ -83,22 +83,22 @@ Partial Module USR_SQL
                     If EJECUTAR_SQL(Sql) = False Then
                         Stop
                     End If
-                    EntidadID = Rst.Item("ENTIDAD")
+                    EntidadActual = Rst.Item("ENTIDAD")
                     dblSaldoActual = DEVOLVER_SALDO_ACTUAL(Rst.Item("ID_ENTIDAD"), "")
                     If intProveedorB = 1 Then
-                        dblSigno = -1
+                        Signo = -1
                     Else
-                        dblSigno = 1
+                        Signo = 1
                     End If
                     ' The text "> Saldo Actual" must match the check in the last partner pass. A
                     ' 2050 date keeps this row after the dated rows when the table is sorted by
                     ' date.
-                    Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA("01/01/2050") & "','" & EntidadID.Replace("'", "''") & "','" & "> Saldo Actual" & "'," & FORMATO_IMPORTE(dblSaldoActual * dblSigno) & "," & intProveedorB & ")"
+                    Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA("01/01/2050") & "','" & EntidadActual.Replace("'", "''") & "','" & "> Saldo Actual" & "'," & FORMATO_IMPORTE(dblSaldoActual * Signo) & "," & intProveedorB & ")"
                     If EJECUTAR_SQL(Sql) = False Then
                         Stop
                     End If
                 End If
-                Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA(Rst.Item("FECHA")) & "','" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "','" & Rst.Item("REFERENCIA").ToString.Replace("'", "''") & "'," & FORMATO_IMPORTE(Rst.Item("TOTAL") * dblSigno) & "," & intProveedorB & ")"
+                Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA(Rst.Item("FECHA")) & "','" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "','" & Rst.Item("REFERENCIA").ToString.Replace("'", "''") & "'," & FORMATO_IMPORTE(Rst.Item("TOTAL") * Signo) & "," & intProveedorB & ")"
                 If EJECUTAR_SQL(Sql) = False Then
                     Stop
                 End If
@@ -218,18 +218,18 @@ Partial Module USR_SQL
                 End If
                 If intProveedorB = 1 Then
                     If Rst.Item("REFERENCIA").ToString.StartsWith("ADP") Then
-                        dblSigno = -1
+                        Signo = -1
                     Else
-                        dblSigno = 1
+                        Signo = 1
                     End If
                 Else
                     If Rst.Item("REFERENCIA").ToString.StartsWith("ACC") Then
-                        dblSigno = -1
+                        Signo = -1
                     Else
-                        dblSigno = 1
+                        Signo = 1
                     End If
                 End If
-                Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA(Rst.Item("FECHA")) & "','" & CStr(DEVOLUCION_PRIMARIA("ENTIDADES", "ID_ENTIDAD", "ENTIDAD", Rst.Item("ID_ENTIDAD"), True)).Replace("'", "''") & "','" & Rst.Item("REFERENCIA").ToString.Replace("'", "''") & "'," & FORMATO_IMPORTE(Rst.Item("IMPORTE") * dblSigno) & "," & intProveedorB & ")"
+                Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA(Rst.Item("FECHA")) & "','" & CStr(DEVOLUCION_PRIMARIA("ENTIDADES", "ID_ENTIDAD", "ENTIDAD", Rst.Item("ID_ENTIDAD"), True)).Replace("'", "''") & "','" & Rst.Item("REFERENCIA").ToString.Replace("'", "''") & "'," & FORMATO_IMPORTE(Rst.Item("IMPORTE") * Signo) & "," & intProveedorB & ")"
                 If EJECUTAR_SQL(Sql) = False Then
                     Stop
                 End If
@@ -270,11 +270,11 @@ Partial Module USR_SQL
                         End If
                         dblSaldoActual = DEVOLVER_SALDO_ACTUAL(Rst.Item("ID_ENTIDAD"), "")
                         If intProveedorB = 1 Then
-                            dblSigno = -1
+                            Signo = -1
                         Else
-                            dblSigno = 1
+                            Signo = 1
                         End If
-                        Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA("01/01/2050") & "','" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "','" & "> Saldo Actual" & "'," & FORMATO_IMPORTE(dblSaldoActual * dblSigno) & "," & intProveedorB & ")"
+                        Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA("01/01/2050") & "','" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "','" & "> Saldo Actual" & "'," & FORMATO_IMPORTE(dblSaldoActual * Signo) & "," & intProveedorB & ")"
                         If EJECUTAR_SQL(Sql) = False Then
                             Throw New Exception("Error de insert en RPT_FLUJO_IE")
                         End If
