@@ -47,7 +47,7 @@ Partial Public Class AbmEntidades
         End If
     End Sub
 
-    Private Sub AbmProveedores_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AbmEntidades_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         SETEAR_CONTROLES_ENTIDAD()
@@ -287,7 +287,7 @@ Partial Public Class AbmEntidades
         DevExpress.Skins.SkinManager.EnableFormSkins()
     End Sub
 
-    Private Sub AbmProveedores_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub AbmEntidades_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.F11
                 GUARDAR()

@@ -426,7 +426,7 @@ Partial Public Class AbmEntidades
         Return CARGAR_COMBOBOX(tblRG, GridLookUpEditRG, "RET GAN", "ID_RG", "RG", "Retención", mbAddNewFlag, Refrescar)
     End Function
 
-    Private Sub AbmProveedores_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AbmEntidades_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only closes started by the user are checked. Other close reasons skip both confirmation
         ' and saving.
         If e.CloseReason = CloseReason.UserClosing Then
