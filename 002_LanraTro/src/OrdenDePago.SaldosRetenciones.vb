@@ -78,7 +78,7 @@ Partial Class OrdenDePago
     End Sub
 
 
-    Private Sub GridLookUpEditCLIENTES_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditENTIDADES.GotFocus
+    Private Sub GridLookUpEditENTIDADES_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditENTIDADES.GotFocus
         ' The entity is locked once the balances grid has more than one row.
         If GridViewSaldos.RowCount - 1 > 0 Then GridLookUpEditENTIDADES.Enabled = False
     End Sub
