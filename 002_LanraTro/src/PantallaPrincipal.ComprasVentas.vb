@@ -74,9 +74,7 @@ Partial Public Class PantallaPrincipal
     ''' Keeps the window's size (read back by LEER_SETEOS_FORM) and the menu panel's width.
     ''' </summary>
     Private Sub GUARDAR_IDE()
-        Dim _R As New KRN_Registro
-        _R.GUARDAR_SETEOS_FORM("LanraTro", Name, Width, Height)
-        _R = Nothing
+        Call New KRN_Registro().GUARDAR_SETEOS_FORM("LanraTro", Name, Width, Height)
         Dim ArchivoINI As New KRN_INI.ArchivosIni(PathPRG & "config.ini")
         ArchivoINI.WriteString("IDE", "MENU", navBarControl1.Width.ToString)
     End Sub
@@ -119,9 +117,7 @@ Partial Public Class PantallaPrincipal
         If SegundosTAS < RefreshTAS * 60 Then Exit Sub
         SegundosTAS = 0
         X3.prSETEAR_TAS(IDPC, My.Application.Info.AssemblyName, NroGUID)
-        Dim TS As New KRN_TS.TerminalServer
-        TS.LIMPIAR_CONEXIONES_BASURA()
-        TS = Nothing
+        Call New KRN_TS.TerminalServer().LIMPIAR_CONEXIONES_BASURA()
     End Sub
 
     ''' <summary>
@@ -155,9 +151,8 @@ Partial Public Class PantallaPrincipal
 
     Private Sub AccionesBancos_ListItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ListItemClickEventArgs) Handles AccionesBancos.ListItemClick
         Dim lItem As DevExpress.XtraBars.BarListItem = TryCast(e.Item, DevExpress.XtraBars.BarListItem)
-        Dim lsOpcion As String = lItem.Strings(e.Index)
 
-        Select Case lsOpcion
+        Select Case lItem.Strings(e.Index)
             Case "Ajustes Movimientos Bancarios"
                 AjusteBancos.ShowDialog()
                 AjusteBancos.Dispose()
@@ -211,7 +206,7 @@ Partial Public Class PantallaPrincipal
                 .RPT_Name = PathRPT & "IvaCompras.rpt"
                 lsSubtitulo = RPT_FiltroIva.txtSubtitulo.Text
                 .RPT_FiltroSQL = RPT_FiltroIva.txtFiltro.Text
-                .RPT_ModoImpresion = 1
+                .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 .RPT_CopiasImpresion = 1
 
                 S(13) = S(1) + S(4) + S(7) + S(10)
