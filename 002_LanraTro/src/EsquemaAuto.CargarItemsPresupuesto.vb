@@ -10,8 +10,8 @@ Partial Public Class EsquemaAuto
     Public Sub CARGAR_ITEMS_DEL_PRESUPUESTO()
 
         Dim TIPO_TRABAJADO As String
-        Dim CODE As String
-        Dim CANT As Integer
+        Dim CODIGO As String
+        Dim ULTIMA_FILA As Integer
 
         ' The package editor wins whenever it is open, even if the quote form is open too. The
         ' loop and the item removal below use the same test, so both work on the same grid.
@@ -19,36 +19,36 @@ Partial Public Class EsquemaAuto
             ' The loop below runs from 0 to RowCount - 2, so it reads every row except the last.
             ' For example, RowCount 5 gives rows 0 to 3. A RowCount of 0 or 1 makes the bound
             ' negative, and no row is read.
-            CANT = AbmPaquetes.GridViewITEMS.RowCount - 2
+            ULTIMA_FILA = AbmPaquetes.GridViewITEMS.RowCount - 2
         Else
-            CANT = Presupuestos.GridViewITEMS.RowCount - 2
+            ULTIMA_FILA = Presupuestos.GridViewITEMS.RowCount - 2
         End If
 
 
-        For ITEMS = 0 To CANT
+        For FILA = 0 To ULTIMA_FILA
 
             ' This repeats the test used for the count, so the rows read come from the same grid
             ' that was counted.
             If EstaAbierto(AbmPaquetes) Then
-                CODE = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", AbmPaquetes.GridViewITEMS.GetRowCellValue(ITEMS, "ID_ARTICULO"), False)
+                CODIGO = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", AbmPaquetes.GridViewITEMS.GetRowCellValue(FILA, "ID_ARTICULO"), False)
             Else
-                CODE = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", Presupuestos.GridViewITEMS.GetRowCellValue(ITEMS, "ID_ARTICULO"), False)
+                CODIGO = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", Presupuestos.GridViewITEMS.GetRowCellValue(FILA, "ID_ARTICULO"), False)
             End If
 
             ' The first character of the code picks the work type. "C" selects the C box of the
             ' part, and any other first character selects the R box. For example, "C-XCAPO" checks
             ' CCAPO, while "R-XCAPO" checks RCAPO.
-            TIPO_TRABAJADO = Mid(CODE, 1, 1)
+            TIPO_TRABAJADO = Mid(CODIGO, 1, 1)
             ' This drops the first character and keeps the rest, so "C-XCAPO" becomes "-XCAPO". An
             ' empty code makes the length -1 here, and Mid throws an ArgumentException for a
             ' negative length.
-            CODE = Mid(CODE, 2, Len(CODE) - 1)
+            CODIGO = Mid(CODIGO, 2, Len(CODIGO) - 1)
 
 
             ' The match is against the whole remaining code. A code that has no Case here checks
             ' nothing and is skipped without any error, so items that are not diagram parts pass
             ' through with no effect.
-            Select Case CODE
+            Select Case CODIGO
                 ' Each Case pairs one C box with one R box for the same part. Adding a part needs
                 ' a new Case here plus both controls on the form. If one quote holds both a C item
                 ' and an R item for the same part, both boxes end up checked.

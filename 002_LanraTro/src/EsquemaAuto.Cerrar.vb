@@ -11,12 +11,12 @@ Partial Public Class EsquemaAuto
     Private Sub CERRAR()
 
         'Variable
-        Dim linea As String
-        ' Holds Len(linea). Mid needs it to take everything after the first character.
+        Dim Codigo As String
+        ' Holds Len(Codigo). Mid needs it to take everything after the first character.
         Dim largo As Integer
         ' The last row index the loop visits. It is fixed once before the loop starts, so removing
         ' rows inside the loop does not lower it.
-        Dim N_Linea As Integer
+        Dim UltimaFila As Integer
 
         'Variable Prar borrar del Grid de Items
         Dim renglon As Integer
@@ -31,18 +31,18 @@ Partial Public Class EsquemaAuto
             ' RowCount minus 2 is the highest index visited. With RowCount 5 the bound is 3, so
             ' rows 0 to 3 are checked and row 4 never is. With RowCount 1 the bound is -1 and the
             ' loop does not run.
-            N_Linea = AbmPaquetes.GridViewITEMS.RowCount - 2
+            UltimaFila = AbmPaquetes.GridViewITEMS.RowCount - 2
         Else
             ' Same bound rule as for packages, applied to the quote grid's RowCount.
-            N_Linea = Presupuestos.GridViewITEMS.RowCount - 2
+            UltimaFila = Presupuestos.GridViewITEMS.RowCount - 2
         End If
 
 
         ' Visible row index, starting at the top of the grid.
         Dim k As Integer = 0
 
-        ' The bound is inclusive, so with N_Linea 3 the rows 0, 1, 2 and 3 are visited.
-        While k <= N_Linea
+        ' The bound is inclusive, so with UltimaFila 3 the rows 0, 1, 2 and 3 are visited.
+        While k <= UltimaFila
 
             'VERIFICO SI UN ITEM ELIMINADO DE PAQUETES
             If EstaAbierto(AbmPaquetes) Then
@@ -51,24 +51,24 @@ Partial Public Class EsquemaAuto
                 renglon = k
                 ' Maps the row's ID_ARTICULO to the CODIGO of that article. If the cell holds
                 ' DBNull, CStr throws InvalidCastException before the lookup is made.
-                linea = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", CStr(AbmPaquetes.GridViewITEMS.GetRowCellValue(k, "ID_ARTICULO")), False)
+                Codigo = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", CStr(AbmPaquetes.GridViewITEMS.GetRowCellValue(k, "ID_ARTICULO")), False)
             Else
                 ' Same row handle as k, this time for the quote grid.
                 renglon = k
                 ' Same lookup as for packages, reading ID_ARTICULO from the quote grid row k.
-                linea = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", CStr(Presupuestos.GridViewITEMS.GetRowCellValue(k, "ID_ARTICULO")), False)
+                Codigo = DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "CODIGO", CStr(Presupuestos.GridViewITEMS.GetRowCellValue(k, "ID_ARTICULO")), False)
             End If
             '---------------------------------
 
-            largo = Len(linea)
+            largo = Len(Codigo)
 
             ' The first character chooses the tab. "C" means tab 0 and the C-prefixed checkboxes.
             ' Any other character, not only "R", means tab 1 and the R-prefixed checkboxes.
-            Primera_Letra = Mid(linea, 1, 1)
+            Primera_Letra = Mid(Codigo, 1, 1)
             ' Everything after the first character. For "C-XCAPO", largo is 7, Primera_Letra is
-            ' "C" and Nombre_Esquema is "-XCAPO". An empty linea gives a length of -1 here, and
+            ' "C" and Nombre_Esquema is "-XCAPO". An empty Codigo gives a length of -1 here, and
             ' Mid raises ArgumentException.
-            Nombre_Esquema = Mid(linea, 2, largo - 1)
+            Nombre_Esquema = Mid(Codigo, 2, largo - 1)
 
             'Nra 1
             If Nombre_Esquema = "-XRFAD" Then
@@ -1390,7 +1390,7 @@ Partial Public Class EsquemaAuto
 
         ' Set together with mbCerrar before Close, for the same reason.
         m_cancelar = True
-        ' The form closes only after every row up to N_Linea has been processed.
+        ' The form closes only after every row up to UltimaFila has been processed.
         Me.Close()
 
     End Sub

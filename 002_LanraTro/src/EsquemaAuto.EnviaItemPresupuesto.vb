@@ -35,17 +35,17 @@ Partial Public Class EsquemaAuto
     End Sub
 
     Private Sub ENVIA_ITEM_A_PRESUPUESTO(ByVal sender As Object, ByVal Indice As Integer)
-        Dim Letras As String = ""
-        ' The article code is the first letter of the control name, then "-X", then the caption. A
-        ' control named "D..." with caption "12" gives "D-12" with the X: "D-X12".
-        Letras = Mid(sender.NAME, 1, 1)
+        Dim ClaseArticulo As String = ""
+        ' The first letter of the control name is the article class, C or R. The article code is
+        ' that letter, then "-X", then the caption: a control "C..." with caption "12" gives "C-X12".
+        ClaseArticulo = Mid(sender.NAME, 1, 1)
         If sender.checked Then
-            If CANTIDAD_REGISTROS("Select CODIGO from [ARTICULOS] where CODIGO='" & Replace(Letras & "-X" & sender.TEXT, "'", "''") & "'") <= 0 Then
+            If CANTIDAD_REGISTROS("Select CODIGO from [ARTICULOS] where CODIGO='" & Replace(ClaseArticulo & "-X" & sender.TEXT, "'", "''") & "'") <= 0 Then
                 AGREGA_NUEVO_ITEM_A_TABLA(sender, Indice)
                 Threading.Thread.Sleep(100)
             End If
         Else
-            IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", Letras & "-X" & sender.TEXT, True)
+            IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", ClaseArticulo & "-X" & sender.TEXT, True)
             If EstaAbierto(AbmPaquetes) Then
                 ' Deletes only when exactly one row matches. With zero or several rows nothing is
                 ' deleted, and flow continues below without inserting.
@@ -67,7 +67,7 @@ Partial Public Class EsquemaAuto
             End If
         End If
 
-        IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", Letras & "-X" & sender.TEXT, True)
+        IdArticuloSeleccionado = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", ClaseArticulo & "-X" & sender.TEXT, True)
         ' "..." is the value this check treats as a failed lookup; nothing is written after it.
         If IdArticuloSeleccionado = "..." Then
             If XtraMessageBox.Show("Hubo error al intentar obtener el id de artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
@@ -83,20 +83,20 @@ Partial Public Class EsquemaAuto
                 ' With CRPR = "S" the sale price includes 21% VAT, so 100 becomes 121. Otherwise
                 ' the unit price is stored as 0.
                 If PARAMETRO_SISTEMA("CRPR") = "S" Then
-                    Precio = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "PRECIO_VENTA", Letras & "-X" & sender.TEXT, True) * 1.21
+                    Precio = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "PRECIO_VENTA", ClaseArticulo & "-X" & sender.TEXT, True) * 1.21
                 Else
                     Precio = 0.00
                 End If
                 Try
                     If EstaAbierto(AbmPaquetes) Then
-                        ' PORC_IVA is always 21, while IVA and TOTAL are stored as 0. item(Indice)
+                        ' PORC_IVA is always 21, while IVA and TOTAL are stored as 0. NombreAutoparte(Indice)
                         ' supplies the description.
-                        If Not EJECUTAR_SQL("insert into [PAQ ITEMS] (ID_PAQ,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(item(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")") Then
+                        If Not EJECUTAR_SQL("insert into [PAQ ITEMS] (ID_PAQ,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(NombreAutoparte(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")") Then
                             XtraMessageBox.Show("Hubo error al intentar agregar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             Exit Sub
                         End If
                     Else
-                        If Not EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(item(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")") Then
+                        If Not EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(NombreAutoparte(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")") Then
                             XtraMessageBox.Show("Hubo error al intentar agregar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         End If
                     End If

@@ -27,7 +27,7 @@ Partial Public Class EsquemaAuto
         CAMBIAR_COLOR(sender)
         ENVIA_ITEM_A_PRESUPUESTO(sender, 45)
     End Sub
-#Region " Reparaciones Alineacion "
+#Region " Reparar "
     Private Sub RTRTI_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RTRTI.CheckedChanged
         CAMBIAR_COLOR(sender)
         ENVIA_ITEM_A_PRESUPUESTO(sender, 46)
@@ -229,15 +229,15 @@ Partial Public Class EsquemaAuto
         ' ProgressBar.Value cannot exceed Maximum, the reader must return no more rows than this
         ' count.
         Dim TotalRegistros As Integer = KRN_MySQLLanratro.CANTIDAD_REGISTROS_MYSQL_LANRATRO("Select COUNT(*) from `ITEMS`")
-        Dim ConexionContact As New MySqlConnection(KRN_MySQLLanratro.CadenaConexionMySQLLanraTro)
-        Dim readerContact As MySqlDataReader = Nothing
+        Dim ConexionCatalogo As New MySqlConnection(KRN_MySQLLanratro.CadenaConexionMySQLLanraTro)
+        Dim LectorCatalogo As MySqlDataReader = Nothing
         Try
-            Dim CommContact As New MySqlCommand
-            ConexionContact.Open()
+            Dim ComandoCatalogo As New MySqlCommand
+            ConexionCatalogo.Open()
             'tomo los items del lanratro para su insercion
-            CommContact = New MySqlCommand("Select ID,TIPO,CODIGO,ARTICULO,DESCRIPCION from `ITEMS`", ConexionContact)
-            readerContact = CommContact.ExecuteReader()
-            If readerContact.HasRows Then
+            ComandoCatalogo = New MySqlCommand("Select ID,TIPO,CODIGO,ARTICULO,DESCRIPCION from `ITEMS`", ConexionCatalogo)
+            LectorCatalogo = ComandoCatalogo.ExecuteReader()
+            If LectorCatalogo.HasRows Then
                 ' The progress bar and cancel button are shown only when rows exist. With an empty
                 ' catalogue ItemsNuevos stays 0 and the caller reports that no new items were
                 ' found.
@@ -262,11 +262,11 @@ Partial Public Class EsquemaAuto
                 Dim VarUnidadTiempo As String = USR_SQL.DEVOLUCION_PRIMARIA("UNIDADES TIEMPO", "UT", "ID_UT", "N/A", True)
 
                 'traigo todos los items para su verificacion de existencia
-                While readerContact.Read And Not cancelar
+                While LectorCatalogo.Read And Not cancelar
                     ' A catalogue row counts as already present when an article exists whose code
                     ' is TIPO trimmed, then "-X", then CODIGO trimmed, with single quotes doubled so they
                     ' stay inside the SQL literal. Rows found here are left untouched.
-                    If USR_SQL.CANTIDAD_REGISTROS("Select CODIGO from [ARTICULOS] where CODIGO='" & readerContact("TIPO").ToString.Trim.Replace("'", "''") & "-X" & readerContact("CODIGO").ToString.Trim.Replace("'", "''") & "'") > 0 Then
+                    If USR_SQL.CANTIDAD_REGISTROS("Select CODIGO from [ARTICULOS] where CODIGO='" & LectorCatalogo("TIPO").ToString.Trim.Replace("'", "''") & "-X" & LectorCatalogo("CODIGO").ToString.Trim.Replace("'", "''") & "'") > 0 Then
                         Try
                         Catch exip As Exception
                             Throw New Exception("Update error :" & exip.ToString)
@@ -371,11 +371,11 @@ Partial Public Class EsquemaAuto
                             ' This key must match the one tested above, for example TIPO "P" and
                             ' CODIGO "12" give "P-X12". If the two formats drift apart, every run
                             ' inserts the same items again.
-                            CmdIns.Parameters.AddWithValue("@CODIGO", readerContact("TIPO").ToString.Trim & "-X" & readerContact("CODIGO").ToString.Trim)
+                            CmdIns.Parameters.AddWithValue("@CODIGO", LectorCatalogo("TIPO").ToString.Trim & "-X" & LectorCatalogo("CODIGO").ToString.Trim)
                             ' The article name takes the same TIPO prefix, joined with a plain "-"
                             ' and no "X", for example "P-Bumper".
-                            CmdIns.Parameters.AddWithValue("@ARTICULO", readerContact("TIPO").ToString.Trim & "-" & readerContact("ARTICULO").ToString.Trim)
-                            CmdIns.Parameters.AddWithValue("@DESCRIPCION", readerContact("DESCRIPCION").ToString.Trim)
+                            CmdIns.Parameters.AddWithValue("@ARTICULO", LectorCatalogo("TIPO").ToString.Trim & "-" & LectorCatalogo("ARTICULO").ToString.Trim)
+                            CmdIns.Parameters.AddWithValue("@DESCRIPCION", LectorCatalogo("DESCRIPCION").ToString.Trim)
                             readerIns = CmdIns.ExecuteReader()
                             Finally
                                 ConexionIns.Close()
@@ -401,7 +401,7 @@ Partial Public Class EsquemaAuto
             End If
 
             'cierro las conexiones
-            ConexionContact.Close()
+            ConexionCatalogo.Close()
         Catch exmy As MySqlException
             ' Only MySQL errors are handled here. Insert failures on SQL Server are caught per row
             ' inside the loop.
@@ -413,8 +413,8 @@ Partial Public Class EsquemaAuto
             txtEstado.Text = "..."
             btnBajada2.Enabled = True
         Finally
-            If readerContact IsNot Nothing Then readerContact.Close()
-            ConexionContact.Close()
+            If LectorCatalogo IsNot Nothing Then LectorCatalogo.Close()
+            ConexionCatalogo.Close()
         End Try
 
     End Sub

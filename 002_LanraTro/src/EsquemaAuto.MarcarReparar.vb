@@ -5,11 +5,11 @@ Imports System.IO.File
 Partial Public Class EsquemaAuto
     Inherits DevExpress.XtraEditors.XtraForm
 
-#Region "Upgrades"
+#Region "Cambiar"
 
     ''' <summary>
     ''' CheckedChanged fires on unticking as well as ticking, so both calls run in either direction.
-    ''' The number is the part's position in item(); keep it equal to the number used by the
+    ''' The number is the part's position in NombreAutoparte(); keep it equal to the number used by the
     ''' matching R checkbox where one exists.
     ''' </summary>
     Private Sub CZD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CZD.CheckedChanged
@@ -175,7 +175,7 @@ Partial Public Class EsquemaAuto
     ''' <summary>
     ''' Inserts one new ARTICULOS row for the part at Indice. The class comes from the selected tab,
     ''' and every other column gets either a fixed default or a lookup result. It reads
-    ''' item(Indice), Campos(1) to Campos(36) and sender.Text, so all three must be set before the
+    ''' NombreAutoparte(Indice), Campos(1) to Campos(36) and sender.Text, so all three must be set before the
     ''' call.
     ''' </summary>
     Private Sub AGREGA_NUEVO_ITEM_A_TABLA(ByVal sender As Object, ByVal Indice As Integer)
@@ -315,13 +315,13 @@ Partial Public Class EsquemaAuto
             ' sender is typed Object, so .Text is resolved at run time and the sender must expose
             ' a Text property. For class "C" and a checkbox whose text is "ABC" this stores
             ' "C-XABC".
-            comando.Parameters.AddWithValue("@TEXTO_CONTROL", CStr(CLASE_ARTICULO & "-X" & sender.Text))
-            ' With class "R" and item(Indice) = "XYZ" the code is "R-XYZ"; a Nothing entry gives
+            comando.Parameters.AddWithValue("@TEXTO_CONTROL", CLASE_ARTICULO & "-X" & sender.Text)
+            ' With class "R" and NombreAutoparte(Indice) = "XYZ" the code is "R-XYZ"; a Nothing entry gives
             ' just "R-".
-            comando.Parameters.AddWithValue("@CODIGO_ITEM", CLASE_ARTICULO & "-" & item(Indice))
+            comando.Parameters.AddWithValue("@CODIGO_ITEM", CLASE_ARTICULO & "-" & NombreAutoparte(Indice))
             ' If() turns a Nothing entry into an empty string, so this parameter always carries a
             ' string.
-            comando.Parameters.AddWithValue("@DESCRIPCION_ITEM", If(item(Indice), ""))
+            comando.Parameters.AddWithValue("@DESCRIPCION_ITEM", If(NombreAutoparte(Indice), ""))
             resultado = comando.ExecuteReader()
             connect.Close()
             End Using
@@ -340,7 +340,7 @@ Partial Public Class EsquemaAuto
     ''' <summary>
     ''' Handlers with the R prefix pass 1 to 42, those with the C prefix pass 34 to 66. Where both
     ''' show the same part the number is shared (RZD and CZD both pass 34, RVPTD and CVPTD both 42),
-    ''' so item() holds one entry per part, not one per tab.
+    ''' so NombreAutoparte() holds one entry per part, not one per tab.
     ''' </summary>
     Private Sub RRFAD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RRFAD.CheckedChanged
         CAMBIAR_COLOR(sender)

@@ -47,10 +47,10 @@ Partial Public Class EsquemaAuto
     ''' </summary>
     Dim IdArticuloSeleccionado As String
     ''' <summary>
-    ''' Declared with an upper bound of 71, so item holds 72 slots, indices 0 through 71. Every slot
+    ''' Declared with an upper bound of 71, so NombreAutoparte holds 72 slots, indices 0 through 71. Every slot
     ''' starts as Nothing, not as an empty string.
     ''' </summary>
-    Dim item(71) As String
+    Dim NombreAutoparte(71) As String
     ''' <summary>
     ''' Campos holds 37 column names at fixed positions 0 through 36, so "ID_ARTICULO" is Campos(0)
     ''' and "KARDEX_B" is Campos(36). Inserting or reordering a name shifts the index of every later
