@@ -485,7 +485,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Stock Valorizado2"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 ' DoEvents lets pending paint and input messages run before the modal filter
@@ -520,9 +520,9 @@ Partial Public Class PantallaPrincipal
                     ' The filter dialog is read after it closes and is disposed only at the end of
                     ' this case. Its txtSubtitulo and txtFiltro must therefore be read before
                     ' RPT_FiltroStock.Dispose, or a new empty instance would be read instead.
-                    i = RPT_FiltroStock.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroStock.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroStock.txtFiltro.Text
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock Valorizado" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock Valorizado" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
 
@@ -538,7 +538,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Stock Sin Detallar"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -558,11 +558,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "StockValorizadoSinDetallar.rpt"
-                    i = RPT_FiltroStock.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroStock.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroStock.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock Valorizado Sin Detallar" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock Valorizado Sin Detallar" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -575,7 +575,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Artículos en PPM"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -586,11 +586,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Articulos02.rpt"
-                    i = "(Todos)"
+                    Subtitulo = "(Todos)"
                     .RPT_FiltroSQL = ""
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Stock en Punto de Pedido Mínimo" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Stock en Punto de Pedido Mínimo" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -663,7 +663,7 @@ Partial Public Class PantallaPrincipal
                 ARMA_RPT_FLUJO_IE()
 
             Case "Cheques Rechazados"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -688,11 +688,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesRechazados.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques Rechazados de Terceros" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques Rechazados de Terceros" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -706,7 +706,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Cheques Depositados pendientes de acreditar"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -727,11 +727,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesDepPendAcred.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques depositados pendientes de acreditar" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques depositados pendientes de acreditar" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -744,7 +744,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Cheques Acreditados"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -766,11 +766,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesAcreditados.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques acreditados" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques acreditados" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -782,7 +782,7 @@ Partial Public Class PantallaPrincipal
                 RPT_FiltroFechas.Dispose()
 
             Case "Cheques Endosados"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -804,11 +804,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesEndosados.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques endosados" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques endosados" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -821,7 +821,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Lista de Precios agrupado por Rubro"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -841,10 +841,10 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ArticulosPorRubro.rpt"
-                    i = RPT_FiltroArticulos.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroArticulos.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroArticulos.txtFiltro.Text
 
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Precios Agrupado por Rubro" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Precios Agrupado por Rubro" & "&" & "SUBTITULO" & "=" & Subtitulo
 
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
@@ -860,7 +860,7 @@ Partial Public Class PantallaPrincipal
                 RPT_FiltroArticulos.Dispose()
 
             Case "Cheques en Cartera"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -871,7 +871,7 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesEnCartera.rpt"
-                    i = ""
+                    Subtitulo = ""
                     ' Crystal selection formula: fields in braces, dates between #. Only rows of
                     ' type 'C' whose egress and rejection dates both equal 01/01/1900 are listed.
                     ' A row holding any other value in either column is left out.
@@ -880,7 +880,7 @@ Partial Public Class PantallaPrincipal
 "{VDT.FECHA_RECHAZO}=#01/01/1900#"
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques en Cartera" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques en Cartera" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -892,7 +892,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Stock Valorizado"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -912,10 +912,10 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "StockValorizado.rpt"
-                    i = RPT_StockValorizado.txtSubtitulo.Text
+                    Subtitulo = RPT_StockValorizado.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_StockValorizado.txtFiltro.Text
 
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock Valorizado" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock Valorizado" & "&" & "SUBTITULO" & "=" & Subtitulo
 
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
@@ -932,7 +932,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Kardex"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -946,9 +946,9 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Kardex.rpt"
                     ' Kardex runs with an empty subtitle and an empty selection formula, without a
                     ' filter dialog.
-                    i = ""
+                    Subtitulo = ""
                     .RPT_FiltroSQL = ""
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Kardex" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Kardex" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
 
@@ -962,7 +962,7 @@ Partial Public Class PantallaPrincipal
                 POSICIONAR_NODO(Nodo)
 
             Case "Cheques Canjeados"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -984,11 +984,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesCanjeados.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques canjeados" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques canjeados" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -1000,7 +1000,7 @@ Partial Public Class PantallaPrincipal
                 RPT_FiltroFechas.Dispose()
 
             Case "Canje de Valores"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -1022,11 +1022,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "CanjeValores.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Canje de Valores" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Canje de Valores" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -1039,7 +1039,7 @@ Partial Public Class PantallaPrincipal
                 RPT_FiltroFechas.Dispose()
 
             Case "Cheques Rechazados Propios"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -1061,11 +1061,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesRechazadosPropios.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques Rechazados Propios" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques Rechazados Propios" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -1078,7 +1078,7 @@ Partial Public Class PantallaPrincipal
                 RPT_FiltroFechas.Dispose()
 
             Case "Cheques Emitidos"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -1100,11 +1100,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesEmitidosPropios.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques Emitidos Propios" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques Emitidos Propios" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -1309,7 +1309,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Paños por Pintor"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -1335,11 +1335,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "PanosPorPintor.rpt"
-                    i = RPT_FiltroOT.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroOT.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroOT.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Ordenes Cerradas Agrupadas por Pintor" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Ordenes Cerradas Agrupadas por Pintor" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -1350,7 +1350,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Repuestos con Existencia"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -1365,11 +1365,11 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "RepEnExistencia.rpt"
                     ' No filter dialog is shown. The subtitle is fixed text and no selection
                     ' formula is passed from here.
-                    i = "Sólo con existencia mayor de cero"
+                    Subtitulo = "Sólo con existencia mayor de cero"
                     .RPT_FiltroSQL = ""
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Repuestos Disponibles" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Repuestos Disponibles" & "&" & "SUBTITULO" & "=" & Subtitulo
 
                     .ShowDialog()
                     .Dispose()
@@ -1382,7 +1382,7 @@ Partial Public Class PantallaPrincipal
                 POSICIONAR_NODO(Nodo)
 
             Case "Días Taltedex por Chapista"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
                 Application.DoEvents()
                 ' Same dialog as Paños por Pintor, with its own NombreReporte value.
@@ -1405,11 +1405,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "DiasTaltedexPorChapista.rpt"
-                    i = RPT_FiltroOT.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroOT.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroOT.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Ordenes Cerradas Agrupadas por Chapista" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Ordenes Cerradas Agrupadas por Chapista" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -1560,7 +1560,7 @@ Partial Public Class PantallaPrincipal
                 ACTUALIZAR_GRILLA_PANEL(USR_VariablesGlobalesProyecto.NombreTablaGrillaPanel)
 
             Case "Productividad por Operario"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
                 Application.DoEvents()
                 ' NombreReporte is set before RPT_ProdOperarios opens.
@@ -1583,11 +1583,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ProdOperarios.rpt"
-                    i = RPT_ProdOperarios.txtSubtitulo.Text
+                    Subtitulo = RPT_ProdOperarios.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_ProdOperarios.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Productividad por Operario" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Productividad por Operario" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -1693,7 +1693,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Ventas Repuestos / Servicios" 'OK
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -1714,11 +1714,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "VentasServiciosRepuestos.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Ventas Repuestos (C-) y Servicios (S-)" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Ventas Repuestos (C-) y Servicios (S-)" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -1822,7 +1822,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Movimientos Stock"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -1856,16 +1856,16 @@ Partial Public Class PantallaPrincipal
                             .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "KardexDepositos.rpt"
                         End If
                     End If
-                    i = RPT_FiltroMovStock.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroMovStock.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroMovStock.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
 
 
                     If RPT_FiltroMovStock.RadioGroupDETALLE.SelectedIndex = 0 Then
-                        .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Movimientos detallado por Artículo" & "&" & "SUBTITULO" & "=" & i
+                        .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Movimientos detallado por Artículo" & "&" & "SUBTITULO" & "=" & Subtitulo
                     Else
-                        .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Movimientos detallado por Depósito" & "&" & "SUBTITULO" & "=" & i
+                        .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Movimientos detallado por Depósito" & "&" & "SUBTITULO" & "=" & Subtitulo
                     End If
 
                     .ShowDialog()
@@ -1882,7 +1882,7 @@ Partial Public Class PantallaPrincipal
                 ' NombreReporte is set before the shared RPT_FiltroStock opens, as Stock Faltante
                 ' also does.
                 USR_VariablesGlobalesProyecto.NombreReporte = "ListaArticulos"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -1902,9 +1902,9 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Articulos01.rpt"
-                    i = RPT_FiltroStock.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroStock.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroStock.txtFiltro.Text
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
 
@@ -1919,7 +1919,7 @@ Partial Public Class PantallaPrincipal
                 RPT_FiltroStock.Dispose()
 
             Case "Listado de Comprobantes Anulados"
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
 
                 Application.DoEvents()
@@ -1941,11 +1941,11 @@ Partial Public Class PantallaPrincipal
                 oRPT = Reportes
                 With oRPT
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "CompStockAnul.rpt"
-                    i = RPT_FiltroFechas.txtSubtitulo.Text
+                    Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
                     .RPT_ModoImpresion = 1
                     .RPT_CopiasImpresion = 1
-                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Comprobantes de Movimientos Anulados" & "&" & "SUBTITULO" & "=" & i
+                    .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Comprobantes de Movimientos Anulados" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
                     .Dispose()
                 End With
@@ -1971,7 +1971,7 @@ Partial Public Class PantallaPrincipal
 
             Case "Stock Faltante"
 
-                Dim i As String
+                Dim Subtitulo As String
                 Dim oRPT As Reportes
                 ' NombreReporte is set before RPT_FiltroStock opens. The Stock Valorizado2 and
                 ' Stock Sin Detallar entries open the same dialog without setting it.
@@ -1991,7 +1991,7 @@ Partial Public Class PantallaPrincipal
 
                 POSICIONAR_NODO(Nodo)
                 ' The subtitle is read before the report is set up; both branches below use it.
-                i = RPT_FiltroStock.txtSubtitulo.Text
+                Subtitulo = RPT_FiltroStock.txtSubtitulo.Text
 
                 oRPT = Reportes
                 With oRPT
@@ -2000,10 +2000,10 @@ Partial Public Class PantallaPrincipal
                     ' Articulos03.rpt.
                     If RPT_FiltroStock.RadioGroupStock.SelectedIndex = 0 Then
                         .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Articulos02.rpt"
-                        .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Stock Faltante (Items C-)" & "&" & "SUBTITULO" & "=" & i
+                        .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Stock Faltante (Items C-)" & "&" & "SUBTITULO" & "=" & Subtitulo
                     Else
                         .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Articulos03.rpt"
-                        .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Stock Faltante" & "&" & "SUBTITULO" & "=" & i
+                        .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Stock Faltante" & "&" & "SUBTITULO" & "=" & Subtitulo
                     End If
                     .RPT_FiltroSQL = RPT_FiltroStock.txtFiltro.Text
                     .RPT_ModoImpresion = 1
@@ -2092,22 +2092,22 @@ Partial Public Class PantallaPrincipal
                     .Dispose()
                 End With
             Case "Anular Avisos de Crédito / Débito Compras" 'OK
-                Dim B As Boolean
+                Dim EsProveedorPrevio As Boolean
                 ' EsProveedor is saved before the dialog and restored after it. Any change the
                 ' dialog makes to the flag therefore does not carry over to the Clientes and
                 ' Proveedores grids, which also depend on it.
-                B = USR_VariablesGlobalesProyecto.EsProveedor
+                EsProveedorPrevio = USR_VariablesGlobalesProyecto.EsProveedor
                 USR_VariablesGlobalesProyecto.ValorNuevoSimple = "Compras"
                 With AnularAvisosDebitoCredito
                     .ShowDialog()
                     .Dispose()
                 End With
                 USR_VariablesGlobalesProyecto.ValorNuevoSimple = ""
-                USR_VariablesGlobalesProyecto.EsProveedor = B
+                USR_VariablesGlobalesProyecto.EsProveedor = EsProveedorPrevio
 
             Case "Anular Avisos de Crédito / Débito Ventas"
-                Dim B As Boolean
-                B = USR_VariablesGlobalesProyecto.EsProveedor
+                Dim EsProveedorPrevio As Boolean
+                EsProveedorPrevio = USR_VariablesGlobalesProyecto.EsProveedor
                 ' Ventas counterpart of the entry above, with the same save and restore of
                 ' EsProveedor.
                 USR_VariablesGlobalesProyecto.ValorNuevoSimple = "Ventas"
@@ -2116,7 +2116,7 @@ Partial Public Class PantallaPrincipal
                     .Dispose()
                 End With
                 USR_VariablesGlobalesProyecto.ValorNuevoSimple = ""
-                USR_VariablesGlobalesProyecto.EsProveedor = B
+                USR_VariablesGlobalesProyecto.EsProveedor = EsProveedorPrevio
 
             Case "Carga de Mercadería"
                 USR_VariablesGlobalesProyecto.TextoNexo = "?"

@@ -4,7 +4,7 @@ Partial Public Class PantallaPrincipal
     Inherits DevExpress.XtraEditors.XtraForm
 
     Dim FG As New KRN_FuncionesGenerales.FuncionesGenerales
-    Dim X3 As New KRN_ProcedimientosAlmacenados.ProcedimientosAlmacenados 'Iniciamos los procedimientos almacenados para eliminar los registros TMP
+    Dim ProcAlmacenados As New KRN_ProcedimientosAlmacenados.ProcedimientosAlmacenados 'Iniciamos los procedimientos almacenados para eliminar los registros TMP
 
     Private Sub PantallaPrincipal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -40,9 +40,7 @@ Partial Public Class PantallaPrincipal
 
         EXISTE_VARIABLE_CREAR("WS_SIN", "0")
 
-        Dim _R As New KRN_Registro
-        _R.CREAR_NODO_BASE("LanraTro")
-        _R = Nothing
+        Call New KRN_Registro().CREAR_NODO_BASE("LanraTro")
 
         If CONTROL_REGISTRO_IVA() = False Then
             XtraMessageBox.Show("Error en la registración del cierre de iva ...", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -78,9 +76,7 @@ Partial Public Class PantallaPrincipal
         PuntoVenta = IniFiscal.GetString("FISCAL", "PUNTOVENTA", "0")
         mbFiscal = (ModeloFiscal <> "")
 
-        Dim _RR As New KRN_Registro
-        _RR.LEER_SETEOS_FORM("LanraTro", Name, Me)
-        _RR = Nothing
+        Call New KRN_Registro().LEER_SETEOS_FORM("LanraTro", Name, Me)
 
         Centrar(Me)
         'TRAEMOS LOS DATOS DE LA EMPRESA 
@@ -240,10 +236,10 @@ Partial Public Class PantallaPrincipal
     Private Sub PantallaPrincipal_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         FG.DESCARGA_FORMULARIO(Me)
         ' These run before End, because End ends the process and nothing after it executes.
-        X3.prSETEAR_ESTADO_CIERRE_SISTEMA(True)
-        X3.prELIMINAR_USUARIO_LOGUEADO() 'Eliminamos el registro de conexion
-        If X3 IsNot Nothing Then
-            X3 = Nothing
+        ProcAlmacenados.prSETEAR_ESTADO_CIERRE_SISTEMA(True)
+        ProcAlmacenados.prELIMINAR_USUARIO_LOGUEADO() 'Eliminamos el registro de conexion
+        If ProcAlmacenados IsNot Nothing Then
+            ProcAlmacenados = Nothing
         End If
         FG = Nothing
         LOG = Nothing

@@ -53,9 +53,9 @@ Partial Public Class PantallaPrincipal
     ''' </summary>
     Public Sub POSICIONAR_NODO(ByVal NombreNodo As String)
         ARBOL_MENU.SelectedNode = Nothing
-        Dim footerNodes() As TreeNode
-        footerNodes = ARBOL_MENU.Nodes.Find(NombreNodo, True)
-        If footerNodes.Length > 0 Then ARBOL_MENU.SelectedNode = footerNodes(0)
+        Dim Nodos() As TreeNode
+        Nodos = ARBOL_MENU.Nodes.Find(NombreNodo, True)
+        If Nodos.Length > 0 Then ARBOL_MENU.SelectedNode = Nodos(0)
         ARBOL_MENU.Focus()
     End Sub
 #End Region
@@ -116,7 +116,7 @@ Partial Public Class PantallaPrincipal
         SegundosTAS += 1
         If SegundosTAS < RefreshTAS * 60 Then Exit Sub
         SegundosTAS = 0
-        X3.prSETEAR_TAS(IDPC, My.Application.Info.AssemblyName, NroGUID)
+        ProcAlmacenados.prSETEAR_TAS(IDPC, My.Application.Info.AssemblyName, NroGUID)
         Call New KRN_TS.TerminalServer().LIMPIAR_CONEXIONES_BASURA()
     End Sub
 

@@ -59,27 +59,27 @@ Partial Public Class PantallaPrincipal
 
         'habilito o deshabilito el acceso a la facturacion electronica
         If Not KRN_FacturacionElectronica.FacturacionElectronica Then
-            Dim nodos4() As TreeNode = ARBOL_MENU.Nodes.Find("Facturación Electrónica", True)
+            Dim nodosFE() As TreeNode = ARBOL_MENU.Nodes.Find("Facturación Electrónica", True)
             On Error Resume Next
-            nodos4(0).Remove()
+            nodosFE(0).Remove()
         End If
 
         'OCULTO QUE TODAVIA NO SE DE DE ALTA EL LIBRO 
-        Dim nodos() As TreeNode = ARBOL_MENU.Nodes.Find("Plan de Cuentas", True)
+        Dim nodosPlanCuentas() As TreeNode = ARBOL_MENU.Nodes.Find("Plan de Cuentas", True)
         On Error Resume Next
         ' Only the first activation finds the node; later ones get an empty array and the index
         ' error is skipped.
-        nodos(0).Remove()
+        nodosPlanCuentas(0).Remove()
 
 
-        Dim nodos2() As TreeNode = ARBOL_MENU.Nodes.Find("Anular Comprobante Ventas", True)
+        Dim nodosAnularVentas() As TreeNode = ARBOL_MENU.Nodes.Find("Anular Comprobante Ventas", True)
         On Error Resume Next
-        nodos2(0).Remove()
+        nodosAnularVentas(0).Remove()
 
         'NO ACTIVADA JULIO 2009
-        Dim nodos3() As TreeNode = ARBOL_MENU.Nodes.Find("Subrubros", True)
+        Dim nodosSubrubros() As TreeNode = ARBOL_MENU.Nodes.Find("Subrubros", True)
         On Error Resume Next
-        nodos3(0).Remove()
+        nodosSubrubros(0).Remove()
         ARBOL_MENU.EndUpdate()
 
         'quito manejo de alarmas si no está habilitado

@@ -290,7 +290,7 @@ Partial Public Class PantallaPrincipal
 
 #End Region
 
-#Region "_idTemp"
+#Region "Importar Padrón"
     Private Sub btnImportarPadron_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnImportarPadron.ItemClick
     End Sub
 
