@@ -7,7 +7,7 @@ Imports System.Data.SqlClient
 ''' so it only hides itself while PantallaPrincipal is open (PantallaPrincipal closes it).
 ''' </summary>
 Public Class LoginForm
-    Private X3 As New KRN_ProcedimientosAlmacenados.ProcedimientosAlmacenados
+    Private ProcAlmacenados As New KRN_ProcedimientosAlmacenados.ProcedimientosAlmacenados
 
     Private Sub LoginForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' LoginAccess shows this form and closes itself when its checks pass; on an error it stays
@@ -29,7 +29,7 @@ Public Class LoginForm
             Exit Sub
         End If
         'Registro de la conexion (PantallaPrincipal la elimina al cerrar)
-        X3.prINGRESAR_USUARIO_LOGUEADO()
+        ProcAlmacenados.prINGRESAR_USUARIO_LOGUEADO()
         Me.Hide()
         PantallaPrincipal.Show()
     End Sub
