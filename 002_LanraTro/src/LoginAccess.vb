@@ -1,7 +1,7 @@
 Imports KRN_Ping
 
 Partial Public NotInheritable Class LoginAccess
-    Private X3 As New KRN_ProcedimientosAlmacenados.ProcedimientosAlmacenados
+    Private ProcAlmacenados As New KRN_ProcedimientosAlmacenados.ProcedimientosAlmacenados
     Private ArchivoINI = New KRN_INI.ArchivosIni(PathPRG & "config.ini")
     Private ArchivoINIRpt = New KRN_INI.ArchivosIni(PathPRG & "config2K5.dsn")
     Private FG As New KRN_FuncionesGenerales.FuncionesGenerales
