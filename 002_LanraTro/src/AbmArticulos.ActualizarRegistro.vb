@@ -10,7 +10,7 @@ Partial Public Class AbmArticulos
 
 #Region "ACTUALIZAR REGISTROS"
     Private Function ACTUALIZAR_REGISTRO() As Boolean
-        Dim oFun As New KRN_FuncionesGenerales.FuncionesGenerales
+        Dim Funciones As New KRN_FuncionesGenerales.FuncionesGenerales
         Try
             m_guardar = True
             Dim cmActualizar As SqlClient.SqlCommand
@@ -32,7 +32,7 @@ Partial Public Class AbmArticulos
             txtArticulo.Text = Trim(txtArticulo.Text).ToUpper
 
             If txtFechaAlta.Text = "" Then
-                txtFechaAlta.Text = FORMATO_FECHA(oFun.DEVOLVER_FECHA_SERVER(False))
+                txtFechaAlta.Text = FORMATO_FECHA(Funciones.DEVOLVER_FECHA_SERVER(False))
             End If
 
             If txtArticulo.Text = "" Then
@@ -146,19 +146,19 @@ Partial Public Class AbmArticulos
                     txtPrecioCosto.Text = "0,00"
                 End If
                 If txtUltFechaCosto.Text = "" Then
-                    txtUltFechaCosto.Text = FORMATO_FECHA(oFun.DEVOLVER_FECHA_SERVER(False))
+                    txtUltFechaCosto.Text = FORMATO_FECHA(Funciones.DEVOLVER_FECHA_SERVER(False))
                 End If
                 If txtPrecioCosto.Text = "0,00" Then
-                    txtUltFechaCosto.Text = FORMATO_FECHA(oFun.DEVOLVER_FECHA_SERVER(False))
+                    txtUltFechaCosto.Text = FORMATO_FECHA(Funciones.DEVOLVER_FECHA_SERVER(False))
                 End If
             Else
                 If PrecioCosto <> CDbl(txtPrecioCosto.Text) Then
-                    txtUltFechaCosto.Text = FORMATO_FECHA(oFun.DEVOLVER_FECHA_SERVER(False))
+                    txtUltFechaCosto.Text = FORMATO_FECHA(Funciones.DEVOLVER_FECHA_SERVER(False))
                 End If
             End If
 
             If txtUltFechaVenta.Text = "" Then
-                txtUltFechaVenta.Text = FORMATO_FECHA(oFun.DEVOLVER_FECHA_SERVER(False))
+                txtUltFechaVenta.Text = FORMATO_FECHA(Funciones.DEVOLVER_FECHA_SERVER(False))
             End If
 
             If txtExistenciaMinima.Text = "" Then
@@ -291,7 +291,7 @@ Partial Public Class AbmArticulos
                 SQL = SQL & "@PrecioCostoReposicion,"
 
                 If CheckEditPUBLICAR.CheckState = CheckState.Checked Then
-                    SQL = SQL & "'" & FORMATO_FECHA(oFun.DEVOLVER_FECHA_SERVER(False)) & "',"
+                    SQL = SQL & "'" & FORMATO_FECHA(Funciones.DEVOLVER_FECHA_SERVER(False)) & "',"
                     SQL = SQL & "'" & Replace(txtInfoWeb.Text, "'", "''") & "',"
                     SQL = SQL & "@ValorWeb,"
                     SQL = SQL & "1,"

@@ -39,13 +39,13 @@ Partial Public Class AbmArticulos
         If mbAddNewFlag Then
             Me.Text = Me.Text & " - " & "NUEVO"
 
-            Dim objX As New KRN_FuncionesGenerales.FuncionesGenerales
+            Dim Funciones As New KRN_FuncionesGenerales.FuncionesGenerales
 
             ' Dates come from the server, not the local clock, so all stations stamp new articles
             ' the same way.
-            txtFechaAlta.Text = FORMATO_FECHA(objX.DEVOLVER_FECHA_SERVER(False))
-            txtUltFechaCosto.Text = FORMATO_FECHA(objX.DEVOLVER_FECHA_SERVER(False))
-            txtUltFechaVenta.Text = FORMATO_FECHA(objX.DEVOLVER_FECHA_SERVER(False))
+            txtFechaAlta.Text = FORMATO_FECHA(Funciones.DEVOLVER_FECHA_SERVER(False))
+            txtUltFechaCosto.Text = FORMATO_FECHA(Funciones.DEVOLVER_FECHA_SERVER(False))
+            txtUltFechaVenta.Text = FORMATO_FECHA(Funciones.DEVOLVER_FECHA_SERVER(False))
 
             txtCodArticulo.Select()
 

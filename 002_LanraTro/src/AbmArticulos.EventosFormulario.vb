@@ -208,18 +208,18 @@ Partial Public Class AbmArticulos
             ' existing item whose date reads 01/01/1900 gets a new date and GUID but keeps its web
             ' price.
             If mbAddNewFlag = True Then
-                Dim x As New KRN_FuncionesGenerales.FuncionesGenerales
-                txtFechaPublicacion.Text = x.DEVOLVER_FECHA_SERVER(False)
-                x = Nothing
+                Dim Funciones As New KRN_FuncionesGenerales.FuncionesGenerales
+                txtFechaPublicacion.Text = Funciones.DEVOLVER_FECHA_SERVER(False)
+                Funciones = Nothing
 
                 txtValorWeb.Text = Me.txtPrecioVenta.Text
                 txtGUID.Text = System.Guid.NewGuid.ToString()
                 txtInfoWeb.SelectAll()
             ElseIf txtFechaPublicacion.Text = "01/01/1900" Then
-                Dim x As New KRN_FuncionesGenerales.FuncionesGenerales
-                txtFechaPublicacion.Text = x.DEVOLVER_FECHA_SERVER(False)
+                Dim Funciones As New KRN_FuncionesGenerales.FuncionesGenerales
+                txtFechaPublicacion.Text = Funciones.DEVOLVER_FECHA_SERVER(False)
                 txtGUID.Text = System.Guid.NewGuid.ToString()
-                x = Nothing
+                Funciones = Nothing
             End If
 
         Else
