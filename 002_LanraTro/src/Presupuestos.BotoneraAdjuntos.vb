@@ -456,13 +456,13 @@ Partial Public Class Presupuestos
             PathIMGFOTOS = USR_SQL.PARAMETRO_SISTEMA("P_IMG")
             CREO_CARPETA_FOTOS(PathIMGFOTOS & NroPropiedad)
 
-            Dim armo_vector As String
+            Dim Archivo As String
             Dim i As Integer = 0
 
             ' Subfolders are not included, so files under adjuntos are not counted among the photos. Slots
             ' fill from index 0 and VerNroFotoMaxPre ends as the file count.
-            For Each armo_vector In My.Computer.FileSystem.GetFiles(USR_SQL.PARAMETRO_SISTEMA("P_IMG") & NroPropiedad & "\", FileIO.SearchOption.SearchTopLevelOnly, "*.*")
-                VerFotosPre(i) = armo_vector
+            For Each Archivo In My.Computer.FileSystem.GetFiles(USR_SQL.PARAMETRO_SISTEMA("P_IMG") & NroPropiedad & "\", FileIO.SearchOption.SearchTopLevelOnly, "*.*")
+                VerFotosPre(i) = Archivo
                 i += 1
             Next
 

@@ -14,29 +14,29 @@ Partial Public Class Presupuestos
     Private Sub btnGenerarOT_Click(sender As Object, e As EventArgs) Handles btnGenerarOT.Click
         If btnGenerarOT.Text = "Ver OT Asociada" Then
 
-Digo:
-            Dim lID As Integer
-            lID = USR_SQL.DEVOLUCION_PRIMARIA("OT", "CONTROL", "ID_OT", "PRC-X-" & txtNroTalonario.Text & "-" & _
+VerOTAsociada:
+            Dim IdOT As Integer
+            IdOT = USR_SQL.DEVOLUCION_PRIMARIA("OT", "CONTROL", "ID_OT", "PRC-X-" & txtNroTalonario.Text & "-" & _
                                                    txtNroComprobante.Text, True)
-            If USR_SQL.REGISTRO_BLOQUEADO("OT", lID) Then
+            If USR_SQL.REGISTRO_BLOQUEADO("OT", IdOT) Then
                 XtraMessageBox.Show("El registro actual se encuentra bloqueado por otro usuario, inténtelo nuevamente.", _
                                     "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             Else
-                USR_SQL.INGRESAR_BLOQUEO("OT", lID)
+                USR_SQL.INGRESAR_BLOQUEO("OT", IdOT)
             End If
 
             USR_VariablesGlobalesProyecto.mbModoConsulta = False
             USR_VariablesGlobalesProyecto.EsProveedor = False
             USR_VariablesGlobalesProyecto.ModoAddSimple = False
-            USR_VariablesGlobalesProyecto.IdRegistroActual = lID
+            USR_VariablesGlobalesProyecto.IdRegistroActual = IdOT
 
             Me.Opacity = 0.5
             OrdenTrabajo.Dispose()
             OrdenTrabajo.ShowDialog()
             OrdenTrabajo.Dispose()
 
-            USR_SQL.BORRAR_BLOQUEO("OT", lID)
+            USR_SQL.BORRAR_BLOQUEO("OT", IdOT)
 
             Me.ActualizarImportes = True
             ACTUALIZAR_IMPORTES()
@@ -85,7 +85,7 @@ Digo:
                 USR_SQL.EJECUTAR_SQL("UPDATE [PRE] set OT_B=1 where ID_PRE=" & Me.IdNexoItemLocal)
 
                 If (XtraMessageBox.Show("Orden generada correctamente. Desea ir a dicha orden ahora ?",
-                                        "Consulta", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then GoTo Digo
+                                        "Consulta", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then GoTo VerOTAsociada
 
             Else
                 XtraMessageBox.Show("Hubo errores al generar la orden, comuníquese con el administrador .", "Validación", _

@@ -46,16 +46,16 @@ Partial Public Class Presupuestos
                    Me.GridLookUpEditSEGUROS.Text = "" Then Exit Sub
                 ' The shared ModoAddSimple and IdRegistroActual are saved here and restored after
                 ' the insurer dialog.
-                Dim mModoAddSimpl As Boolean = ModoAddSimple
-                Dim miID As Integer = IdRegistroActual
+                Dim ModoAddSimpleAnterior As Boolean = ModoAddSimple
+                Dim IdRegistroAnterior As Integer = IdRegistroActual
                 ModoAddSimple = False
                 IdRegistroActual = Me.GridLookUpEditSEGUROS.EditValue
                 ' The insurer record is locked while it is edited and unlocked once the dialog
                 ' closes.
                 If REGISTRO_BLOQUEADO("Entidades", IdRegistroActual) Then
                     XtraMessageBox.Show("El registro actual se encuentra bloqueado por otro usuario, inténtelo nuevamente.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    ModoAddSimple = mModoAddSimpl
-                    IdRegistroActual = miID
+                    ModoAddSimple = ModoAddSimpleAnterior
+                    IdRegistroActual = IdRegistroAnterior
                     Exit Sub
                 Else
                     INGRESAR_BLOQUEO("Entidades", IdRegistroActual)
@@ -69,8 +69,8 @@ Partial Public Class Presupuestos
                 ' The list is reloaded and the inactive check is rerun, since the dialog may have
                 ' changed the insurer.
                 CreateDataTableSEGUROS(True)
-                ModoAddSimple = mModoAddSimpl
-                IdRegistroActual = miID
+                ModoAddSimple = ModoAddSimpleAnterior
+                IdRegistroActual = IdRegistroAnterior
                 GridLookUpEditSEGUROS_EditValueChanged(Me.GridLookUpEditSEGUROS, Nothing)
         End Select
     End Sub
@@ -103,9 +103,9 @@ Partial Public Class Presupuestos
         If Not EJECUTAR_SQL("Delete from [Appointments] where ID_PRE=" & IdNexoItemLocal) Then Exit Sub
         CONTROL_TURNOS()
 
-        Dim KRN_FuncionesGenerales As New KRN_FuncionesGenerales.FuncionesGenerales
+        Dim Funciones As New KRN_FuncionesGenerales.FuncionesGenerales
         Dim ini As Object = New KRN_INI.ArchivosIni(PathPRG & "config.ini")
-        Dim Ahora As Date = KRN_FuncionesGenerales.DEVOLVER_FECHA_SERVER(True)
+        Dim Ahora As Date = Funciones.DEVOLVER_FECHA_SERVER(True)
         ' Stamps the TURNOS refresh time, taken from the server clock, both in REFRESCOS and in
         ' config.ini.
         If Not EJECUTAR_SQL("update [REFRESCOS] set ULTIMO='" & Ahora & "' where NOMBRE='TURNOS'") Then Exit Sub
@@ -113,7 +113,7 @@ Partial Public Class Presupuestos
         'NO USAR MAS ESTO... EN LOS DEMAS SISTEMAS POR FAVOR!
         ini.WriteString("CLOCK", "ULTIMO", Ahora)
 
-        KRN_FuncionesGenerales = Nothing
+        Funciones = Nothing
         ini = Nothing
     End Sub
 
@@ -165,7 +165,7 @@ Partial Public Class Presupuestos
     End Sub
 
     'SE UTILIZA ESTE EVENTO PARA CONSULTAR SI SE FACTURA C/CON IVA O S/IVA
-    Private Sub RepositoryItemCalcEdit2_ButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RepositoryItemCalcEditPUNIT.ButtonPressed
+    Private Sub RepositoryItemCalcEditPUNIT_ButtonPressed(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RepositoryItemCalcEditPUNIT.ButtonPressed
         'EFACTURACION
         ConIvaSinIva.ShowDialog() 'Manejo todo desde ahi....
         ConIvaSinIva.Dispose()
@@ -182,7 +182,7 @@ Partial Public Class Presupuestos
     Private Sub RepositoryItemCalcEditPUNIT_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RepositoryItemCalcEditPUNIT.KeyDown
         If e.KeyCode = Keys.Insert Then
             ' Insert opens the same VAT dialog as the editor button.
-            Me.RepositoryItemCalcEdit2_ButtonPressed(Nothing, Nothing)
+            Me.RepositoryItemCalcEditPUNIT_ButtonPressed(Nothing, Nothing)
             e.Handled = True
         End If
     End Sub
@@ -251,8 +251,8 @@ Partial Public Class Presupuestos
                     ' start with R-, S-, C-, M- or O- adds to Subtotal only.
                     If CDbl(GridViewITEMS.GetRowCellValue(Fila, "TOTAL")) > 0 Then
                         'Recupero el valor de manera visible para controlar si es R,S,C,O,M
-                        Dim mValor As String = GridViewITEMS.GetRowCellDisplayText(Fila, "ID_ARTICULO")
-                        Dim TipoItem As String = If(mValor.Length >= 2, mValor.Substring(0, 2), mValor)
+                        Dim TextoArticulo As String = GridViewITEMS.GetRowCellDisplayText(Fila, "ID_ARTICULO")
+                        Dim TipoItem As String = If(TextoArticulo.Length >= 2, TextoArticulo.Substring(0, 2), TextoArticulo)
                         Select Case TipoItem
                             Case "R-"
                                 SubtotalR = SubtotalR + CDbl(GridViewITEMS.GetRowCellValue(Fila, "TOTAL"))

@@ -159,12 +159,12 @@ Partial Public Class Presupuestos
             ' The next number is padded to 8 digits and moved up one at a time until CONTROL_NUM
             ' accepts it. For example, 125 gives "00000125", and if that is refused it tries
             ' "00000126". The loop has no upper bound.
-            Dim Nc As String = MASCARA_CEROS(DEVOLUCION_PROXIMO_PRESUPUESTO(), 8)
-            While CONTROL_NUM("PRE", Nc) = False
-                Nc = MASCARA_CEROS(CInt(Nc) + 1, 8)
+            Dim NroControl As String = MASCARA_CEROS(DEVOLUCION_PROXIMO_PRESUPUESTO(), 8)
+            While CONTROL_NUM("PRE", NroControl) = False
+                NroControl = MASCARA_CEROS(CInt(NroControl) + 1, 8)
             End While
-            txtCONTROL.Text = Nc
-            txtNroComprobante.Text = Nc
+            txtCONTROL.Text = NroControl
+            txtNroComprobante.Text = NroControl
             IdNexoItemLocal = GENERAR_ID_ACTUAL()
             ' This must come after the number is written to txtNroComprobante. For example,
             ' talonario "0001" with number "00000125" gives "PRC-X-0001-00000125".
@@ -472,7 +472,7 @@ Partial Public Class Presupuestos
     ''' flag is set in Load.
     ''' </summary>
     Function CreateDataTableIVA(ByVal Refrescar As Boolean) As DataTable
-        CreateDataTableIVA = CARGAR_COMBOBOX(tblTC, GridLookUpEditIVA, "TASAS IVA", "ID_TI", "TI", "Tasa de IVA", mbAddNewFlag, Refrescar)
+        CreateDataTableIVA = CARGAR_COMBOBOX(tblTasasIva, GridLookUpEditIVA, "TASAS IVA", "ID_TI", "TI", "Tasa de IVA", mbAddNewFlag, Refrescar)
     End Function
 
     Function CreateDataTableMONEDAS(ByVal Refrescar As Boolean) As DataTable

@@ -107,13 +107,13 @@ Partial Public Class Presupuestos
         '*******************************************************************
         '*******************************************************************
         '*******************************************************************
-        Dim ifBASE As Integer
+        Dim FueraBase As Integer
         ' The check cell's text can read "True" or "Verdadero", so both map to 1 for FUERA_B;
         ' anything else stores 0.
         If row.item("FUERA_B").ToString = "True" Or row.item("FUERA_B").ToString = "Verdadero" Then
-            ifBASE = 1
+            FueraBase = 1
         Else
-            ifBASE = 0
+            FueraBase = 0
         End If
         '*******************************************************************
         If VIEW.IsNewItemRow(e.RowHandle) Then
@@ -131,7 +131,7 @@ Partial Public Class Presupuestos
                     FORMATO_IMPORTE(row.Item("CANTIDAD").ToString) & "," & _
                     FORMATO_IMPORTE(row.Item("PORC_IVA").ToString) & "," & _
                     FORMATO_IMPORTE(row.Item("IVA").ToString) & "," & _
-                    FORMATO_IMPORTE(row.Item("TOTAL").ToString) & ",0," & ifBASE & "," & CLng(row.Item("ID_ACCION")) & ")") Then e.Valid = False : Exit Sub
+                    FORMATO_IMPORTE(row.Item("TOTAL").ToString) & ",0," & FueraBase & "," & CLng(row.Item("ID_ACCION")) & ")") Then e.Valid = False : Exit Sub
 
                 '*******************************************************************
                 row.Item("ID_IC") = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [PRE ITEMS] where ID_PRE=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CLng(row.Item("ID_PRE")), CLng(row.Item("ID_ARTICULO")))
@@ -153,7 +153,7 @@ Partial Public Class Presupuestos
                    ",PORC_IVA=" & FORMATO_IMPORTE(row.Item("PORC_IVA").ToString) & "" & _
                    ",IVA=" & FORMATO_IMPORTE(row.Item("IVA").ToString) & "" & _
                    ",TOTAL=" & FORMATO_IMPORTE(row.Item("TOTAL").ToString) & "" & _
-                   ",FUERA_B=" & ifBASE & "" & _
+                   ",FUERA_B=" & FueraBase & "" & _
                    ",ID_ACCION=" & CLng(row.Item("ID_ACCION")).ToString & "" & _
                    " WHERE ID_IC=" & CLng(row.Item("ID_IC")).ToString & " and " & _
                    "ID_PRE=" & IdNexoItemLocal) Then e.Valid = False : Exit Sub

@@ -181,8 +181,8 @@ Partial Public Class Presupuestos
             '**************************************************************
             'SELECCIONO EL DUPLICADO PARA OBTENER EL ID
             '**************************************************************
-            Dim sPre As Integer
-            sPre = USR_SQL.DEVOLUCION_PRIMARIA("PRE", "REFERENCIA", "ID_PRE", sRef, True)
+            Dim IdDuplicado As Integer
+            IdDuplicado = USR_SQL.DEVOLUCION_PRIMARIA("PRE", "REFERENCIA", "ID_PRE", sRef, True)
 
             '**************************************************************
             'PROCESO ITEMS
@@ -211,7 +211,7 @@ Partial Public Class Presupuestos
                     pSql = "insert into [PRE ITEMS] " & _
                     "(ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) " & _
                     "values " & _
-                    "(" & sPre & "," & _
+                    "(" & IdDuplicado & "," & _
                     CDbl(GridViewITEMS.GetRowCellValue(irow, "ID_ARTICULO")) & ",'" & _
                     Replace(Convert.ToString(GridViewITEMS.GetRowCellValue(irow, "DESCRIPCION")), "'", "''") & "'," & _
                     SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(GridViewITEMS.GetRowCellValue(irow, "PUNIT"))) & "," & _
@@ -246,12 +246,12 @@ Partial Public Class Presupuestos
             My.Computer.FileSystem.CopyDirectory(USR_VariablesGlobalesProyecto.PathIMGFOTOS & "PRC-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text, USR_VariablesGlobalesProyecto.PathIMGFOTOS & sRef, True)
             System.Threading.Thread.Sleep(150)
 
-            For Each br As String In My.Computer.FileSystem.GetFiles(USR_VariablesGlobalesProyecto.PathIMGFOTOS & sRef)
-                Dim nombrefotoarray() As String = br.Split(".")
+            For Each Archivo As String In My.Computer.FileSystem.GetFiles(USR_VariablesGlobalesProyecto.PathIMGFOTOS & sRef)
+                Dim nombrefotoarray() As String = Archivo.Split(".")
                 Dim nombrefoto As String
 
                 nombrefoto = sRef & Mid(nombrefotoarray(0), Len(nombrefotoarray(0)) - 2, 3) & ".jpg"
-                My.Computer.FileSystem.RenameFile(br, nombrefoto)
+                My.Computer.FileSystem.RenameFile(Archivo, nombrefoto)
 
                 INGRESAR_FOTO_PROPIEDAD_DUPLICADO(sRef, USR_VariablesGlobalesProyecto.PathIMGFOTOS & sRef & "\" & nombrefoto, nombrefoto, CInt(Mid(nombrefoto, Len(nombrefoto) - 5, 2)), "")
 
@@ -264,7 +264,7 @@ Partial Public Class Presupuestos
                 m_confirmar = False
                 m_guardar = False
 
-                USR_VariablesGlobalesProyecto.IdPreDuplicado = sPre
+                USR_VariablesGlobalesProyecto.IdPreDuplicado = IdDuplicado
 
                 mbCerrar = True
 

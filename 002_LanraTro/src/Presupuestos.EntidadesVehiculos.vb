@@ -28,7 +28,7 @@ Partial Public Class Presupuestos
 
 
     Dim tbl As New DataTable("COMPROBANTE")
-    Dim tblTC As New DataTable("TC")
+    Dim tblTasasIva As New DataTable("TC")
     Dim tblENTIDADES As New DataTable("ENTIDADES")
     Dim tblMonedas As New DataTable("MONEDAS")
     Dim tblIVA As New DataTable("IVA")
@@ -80,10 +80,10 @@ Partial Public Class Presupuestos
                 ACTUALIZAR_ENTIDAD()
 
                 ' CONTROLA SI EL INTERESADO ESTA ACTIVO
-                Dim A As String = DEVOLUCION_PRIMARIA_SQL(("Select ID_ENTIDAD,ACTIVO_B from [ENTIDADES] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue), "ACTIVO_B")
+                Dim Activo As String = DEVOLUCION_PRIMARIA_SQL(("Select ID_ENTIDAD,ACTIVO_B from [ENTIDADES] where ID_ENTIDAD=" & GridLookUpEditEntidades.EditValue), "ACTIVO_B")
                 ' The flag is compared as text, and both the English and the Spanish word for
                 ' false count as inactive.
-                If A = "False" Or A = "Falso" Then
+                If Activo = "False" Or Activo = "Falso" Then
                     ' This is only a warning. The inactive customer stays selected and the form
                     ' carries on.
                     If XtraMessageBox.Show("Tenga en cuenta que el interesado seleccionado se encuenta INACTIVO.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = DialogResult.OK Then
@@ -101,8 +101,8 @@ Partial Public Class Presupuestos
     ''' one.
     ''' </summary>
     Private Sub GridLookUpEditEntidades_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles GridLookUpEditEntidades.ButtonClick
-        Dim k As Boolean
-        Dim id As String
+        Dim ModoAddSimpleAnterior As Boolean
+        Dim IdRegistroAnterior As String
 
         Select Case e.Button.Index
             Case 0
@@ -113,8 +113,8 @@ Partial Public Class Presupuestos
                 LLAMAR_BUSQUEDA()
             Case 3
                 If GridLookUpEditEntidades.Text.StartsWith("N/A") Or GridLookUpEditEntidades.Text.StartsWith("[") Or GridLookUpEditEntidades.Text = "" Then Exit Sub
-                k = ModoAddSimple
-                id = IdRegistroActual
+                ModoAddSimpleAnterior = ModoAddSimple
+                IdRegistroAnterior = IdRegistroActual
 
                 ModoAddSimple = False
                 IdRegistroActual = GridLookUpEditEntidades.EditValue
@@ -128,8 +128,8 @@ Partial Public Class Presupuestos
                     BORRAR_BLOQUEO("Entidades", IdRegistroActual)
                     CreateDataTableENTIDADES(True, IdRegistroActual)
 
-                    ModoAddSimple = k
-                    IdRegistroActual = id
+                    ModoAddSimple = ModoAddSimpleAnterior
+                    IdRegistroActual = IdRegistroAnterior
 
                     GridLookUpEditEntidades_EditValueChanged(GridLookUpEditEntidades, Nothing)
                 End If
@@ -297,10 +297,10 @@ Partial Public Class Presupuestos
                         colPATENTE.Width = 100
 
                         ' COLUMNAS PARA EL COMBO
-                        Dim cols2 As GridColumn = GridLookUpEditVEHICULOS.Properties.View.Columns.AddField("VEHICULO")
-                        cols2.VisibleIndex = 1
-                        cols2.Caption = "Vehículo"
-                        cols2.Width = 300
+                        Dim colVEHICULO As GridColumn = GridLookUpEditVEHICULOS.Properties.View.Columns.AddField("VEHICULO")
+                        colVEHICULO.VisibleIndex = 1
+                        colVEHICULO.Caption = "Vehículo"
+                        colVEHICULO.Width = 300
 
                     End If
 
@@ -396,8 +396,8 @@ Partial Public Class Presupuestos
     ''' selected one.
     ''' </summary>
     Private Sub GridLookUpEditVEHICULOS_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles GridLookUpEditVEHICULOS.ButtonClick
-        Dim k As Boolean
-        Dim id As Integer
+        Dim ModoAddSimpleAnterior As Boolean
+        Dim IdRegistroAnterior As Integer
 
         Select Case e.Button.Index
             Case 0
@@ -413,8 +413,8 @@ Partial Public Class Presupuestos
                     Exit Sub
                 End If
                 ' SELECCIONADO FILTRADO POR ID
-                k = ModoAddSimple
-                id = CInt(IdRegistroActual)
+                ModoAddSimpleAnterior = ModoAddSimple
+                IdRegistroAnterior = CInt(IdRegistroActual)
 
                 ModoAddSimple = False
                 IdRegistroActual = GridLookUpEditVEHICULOS.EditValue
@@ -432,8 +432,8 @@ Partial Public Class Presupuestos
                     CreateDataTableVEHICULOS(True)
 
 
-                    ModoAddSimple = k
-                    IdRegistroActual = id
+                    ModoAddSimple = ModoAddSimpleAnterior
+                    IdRegistroActual = IdRegistroAnterior
 
                     ' RESTABLECE INTERESADO EN GRILLA
                     GridLookUpEditVEHICULOS_EditValueChanged(GridLookUpEditVEHICULOS, Nothing)

@@ -20,28 +20,28 @@ Partial Public Class Presupuestos
 
 
             Dim NRO As String = USR_SQL.MASCARA_CEROS(USR_SQL.DEVOLUCION_PROXIMO_OT(), 8)
-            Dim NROINT As String
+            Dim NRO_OT As String
 
 
-            Dim EXT As String
-            Dim IDNEX As String
+            Dim REFERENCIA_OT As String
+            Dim TALONARIO_OT As String
             ' The loop moves up from the next suggested number until CONTROL_NUM accepts it. It
             ' keeps eight digits, so 00000041 becomes 00000042.
             While (Sis_ControlNum.CONTROL_NUM("OT", NRO) = False)
                 NRO = USR_SQL.MASCARA_CEROS(CInt(NRO) + 1, 8)
             End While
 
-            ' NROINT keeps the bare order number before NRO is reused for the quote reference
+            ' NRO_OT keeps the bare order number before NRO is reused for the quote reference
             ' below.
-            NROINT = NRO
-            EXT = ""
-            IDNEX = USR_SQL.MASCARA_CEROS(CInt(USR_SQL.CONTROL_CLAVE("TAL_OT", "N")), 4)
-            ' For example, IDNEX 0003 and NRO 00000042 give "OTC-X-0003-00000042". This is stored
+            NRO_OT = NRO
+            REFERENCIA_OT = ""
+            TALONARIO_OT = USR_SQL.MASCARA_CEROS(CInt(USR_SQL.CONTROL_CLAVE("TAL_OT", "N")), 4)
+            ' For example, TALONARIO_OT 0003 and NRO 00000042 give "OTC-X-0003-00000042". This is stored
             ' as REFERENCIA and later used to find the new ID_OT, so it must identify one order.
-            EXT = "OTC-X-" & IDNEX & "-" & NRO
+            REFERENCIA_OT = "OTC-X-" & TALONARIO_OT & "-" & NRO
 
             ' NRO now holds the quote reference and is stored in CONTROL. The number itself was
-            ' already kept in NROINT.
+            ' already kept in NRO_OT.
             NRO = "PRC-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text
 
             Dim TieneOR As Integer
@@ -53,7 +53,7 @@ Partial Public Class Presupuestos
 
             ' FECHA, FECHA_VENC and FECHA_ENTREGA all take the server date. ANULADA_B and
             ' CERRADA_B start at 0. ID_PRE is looked up by the quote's talonario and number.
-            SQL = "insert into [OT] (FECHA,ID_ENTIDAD,ID_TC,LETRA,TALONARIO,NRO,CONTROL,FECHA_VENC,REFERENCIA,CONCEPTO_B,PROVEEDOR_B,ID_VEHICULO,TIENE_OR_B,ID_CAUSA,ID_SEGURO,ID_USUARIO,NRO_PAÑOS,ID_CHAPISTA,ID_PINTOR,OBSERVACIONES,ANULADA_B,CERRADA_B,ID_PRE,REP_SEGURO_B,ID_EO,DIAS_TALTEDEX,DIAS_DM,KMS,FECHA_ENTREGA) values (" & "'" & SIS_FuncionesGenerales.FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'," & GridLookUpEditEntidades.EditValue & "," & IDTIPOCOMPTE & "," & "'X'," & CInt(IDNEX) & "," & CInt(NROINT) & ",'" & Replace(NRO, "'", "''") & "','" & SIS_FuncionesGenerales.FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "','" & Replace(EXT, "'", "''") & "',0,0," & GridLookUpEditVEHICULOS.EditValue & "," & TieneOR & "," & GridLookUpEditCAUSAS.EditValue & "," & GridLookUpEditSEGUROS.EditValue & "," & GridLookUpEditUSUARIOS.EditValue & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(txtNroPaños.Text) & "," & IDCHAPISTA & "," & IDPINTOR & ",'" & Replace(txtObservaciones.Text, "'", "''") & "',0,0," & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_PRE") & "," & 0 & "," & IDESTADO & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(txtDiasTaltedex.Text) & "," & 0 & "," & CInt(CInt(txtKMS.Text)) & ",'" & SIS_FuncionesGenerales.FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'" & ")"
+            SQL = "insert into [OT] (FECHA,ID_ENTIDAD,ID_TC,LETRA,TALONARIO,NRO,CONTROL,FECHA_VENC,REFERENCIA,CONCEPTO_B,PROVEEDOR_B,ID_VEHICULO,TIENE_OR_B,ID_CAUSA,ID_SEGURO,ID_USUARIO,NRO_PAÑOS,ID_CHAPISTA,ID_PINTOR,OBSERVACIONES,ANULADA_B,CERRADA_B,ID_PRE,REP_SEGURO_B,ID_EO,DIAS_TALTEDEX,DIAS_DM,KMS,FECHA_ENTREGA) values (" & "'" & SIS_FuncionesGenerales.FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'," & GridLookUpEditEntidades.EditValue & "," & IDTIPOCOMPTE & "," & "'X'," & CInt(TALONARIO_OT) & "," & CInt(NRO_OT) & ",'" & Replace(NRO, "'", "''") & "','" & SIS_FuncionesGenerales.FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "','" & Replace(REFERENCIA_OT, "'", "''") & "',0,0," & GridLookUpEditVEHICULOS.EditValue & "," & TieneOR & "," & GridLookUpEditCAUSAS.EditValue & "," & GridLookUpEditSEGUROS.EditValue & "," & GridLookUpEditUSUARIOS.EditValue & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(txtNroPaños.Text) & "," & IDCHAPISTA & "," & IDPINTOR & ",'" & Replace(txtObservaciones.Text, "'", "''") & "',0,0," & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_PRE") & "," & 0 & "," & IDESTADO & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(txtDiasTaltedex.Text) & "," & 0 & "," & CInt(CInt(txtKMS.Text)) & ",'" & SIS_FuncionesGenerales.FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'" & ")"
 
             If USR_SQL.EJECUTAR_SQL(SQL) = False Then
                 Return False
@@ -61,7 +61,7 @@ Partial Public Class Presupuestos
 
             ' The order just inserted is found again by its REFERENCIA text, not by a returned
             ' key.
-            Dim IdOT As Integer = USR_SQL.DEVOLUCION_PRIMARIA("OT", "REFERENCIA", "ID_OT", EXT, True)
+            Dim IdOT As Integer = USR_SQL.DEVOLUCION_PRIMARIA("OT", "REFERENCIA", "ID_OT", REFERENCIA_OT, True)
             Dim IdProveedor As String
 
             ' The loop stops one short of RowCount, so the grid's last row is never copied to the
@@ -82,7 +82,7 @@ Partial Public Class Presupuestos
                     ' with "C-", and only when OT_SEG_AVANZ is "S". A failure here only warns, and
                     ' the loop goes on.
                     If USR_SQL.PARAMETRO_SISTEMA("OT_SEG_AVANZ") = "S" AndAlso GridViewITEMS.GetRowCellDisplayText(ii, "ID_ARTICULO").StartsWith("C-") Then
-                        If USR_SQL.INGRESAR_NPD(GridViewITEMS.GetRowCellValue(ii, "ID_ARTICULO"), GridViewITEMS.GetRowCellValue(ii, "CANTIDAD"), EXT, IdProveedor) = False Then
+                        If USR_SQL.INGRESAR_NPD(GridViewITEMS.GetRowCellValue(ii, "ID_ARTICULO"), GridViewITEMS.GetRowCellValue(ii, "CANTIDAD"), REFERENCIA_OT, IdProveedor) = False Then
                             DevExpress.XtraEditors.XtraMessageBox.Show("Hubo un error al ingresar un artículo a la nota de pedido diario de la orden.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         End If
                     End If
@@ -153,7 +153,7 @@ Partial Public Class Presupuestos
         Mensaje = "*Recordatorio%20de%20Turno* %0D%0A%0D%0A"
         Mensaje = Mensaje & "*" & Replace(USR_SQL.PARAMETRO_SISTEMA("TITULOEMPRESA"), " ", "%20") & "*%20le%20recuerda%20los%20datos%20de%20su%20reserva.%0D%0A%0D%0A"
 
-        Dim NRO_PRE As Integer
+        Dim ID_PRE_LEIDO As Integer
         Dim Fecha As String
         Dim Datos() As String
         Dim DatosReserva As String
@@ -161,12 +161,12 @@ Partial Public Class Presupuestos
         Dim Phone As String
         Dim Link As String
 
-        ' NRO_PRE holds the quote's ID_PRE, found by its TALONARIO and NRO. It is the key for the appointment
+        ' ID_PRE_LEIDO holds the quote's ID_PRE, found by its TALONARIO and NRO. It is the key for the appointment
         ' and reference lookups below.
-        NRO_PRE = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_PRE")
-        Fecha = USR_SQL.DEVOLUCION_PRIMARIA("Appointments", "ID_PRE", "StartDate", NRO_PRE, False)
-        DatosReserva = USR_SQL.DEVOLUCION_PRIMARIA("Appointments", "ID_PRE", "Subject", NRO_PRE, False)
-        Observaciones = USR_SQL.DEVOLUCION_PRIMARIA("PRE", "ID_PRE", "REFERENCIA", NRO_PRE, False)
+        ID_PRE_LEIDO = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_PRE")
+        Fecha = USR_SQL.DEVOLUCION_PRIMARIA("Appointments", "ID_PRE", "StartDate", ID_PRE_LEIDO, False)
+        DatosReserva = USR_SQL.DEVOLUCION_PRIMARIA("Appointments", "ID_PRE", "Subject", ID_PRE_LEIDO, False)
+        Observaciones = USR_SQL.DEVOLUCION_PRIMARIA("PRE", "ID_PRE", "REFERENCIA", ID_PRE_LEIDO, False)
 
         Dim Dia As String
         Dim Hora As String
@@ -198,20 +198,20 @@ Partial Public Class Presupuestos
         End If
 
         Dim ArchivoVariablesLocal As Object
-        Dim _9 As String
+        Dim PrefijoCelular As String
         ArchivoVariablesLocal = New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")
         With ArchivoVariablesLocal
             ' When TUR_WP9 is "S", a 9 is put between the country code 54 and the phone number,
             ' giving "549" followed by the number.
             If .GetString("IDE", "TUR_WP9", "?") = "S" Then
-                _9 = "9"
+                PrefijoCelular = "9"
             Else
-                _9 = ""
+                PrefijoCelular = ""
             End If
         End With
 
 
-        Link = "https://api.whatsapp.com/send?phone=54" & _9 & Phone & "&text=" & Mensaje
+        Link = "https://api.whatsapp.com/send?phone=54" & PrefijoCelular & Phone & "&text=" & Mensaje
 
         ' Spaces that are still raw, from the phone or the looked-up texts, are encoded before the
         ' link is opened.
