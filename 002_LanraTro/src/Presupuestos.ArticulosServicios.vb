@@ -301,7 +301,7 @@ L0:
                     If GridViewITEMS.GetRowCellDisplayText(IndFor, "ID_ARTICULO").ToString.StartsWith("S-") Then
                         ' Prefixing "0" turns a null or empty ID_IC into 0 ("" gives "0"), and a
                         ' value such as "12" becomes "012", which is still 12.
-                        Dim IdItem As Integer = CType(CType("0" & GridViewITEMS.GetRowCellValue(IndFor, "ID_IC"), String), Integer).ToString
+                        Dim IdItem As Integer = CType(CType("0" & GridViewITEMS.GetRowCellValue(IndFor, "ID_IC"), String), Integer)
 
                         ' The database row is deleted before the grid row, so a failed delete
                         ' leaves the grid line in place.
@@ -365,7 +365,7 @@ L0:
                     ' IVA. Example: services summing 1000.00 give IVA 210.00 and TOTAL 1000.00,
                     ' since IVA is not added into TOTAL.
                     Dim TotalLocal As Double = USR_SQL.SUMAR_SQL("Select sum(IMPORTE) from [VISTA OT SERVICIOS] where ID_PRE=" & IdNexoItemLocal)
-                    Dim IvaLocal As Double = TotalLocal * CType(0.21, Double)
+                    Dim IvaLocal As Double = TotalLocal * 0.21
                     If USR_SQL.EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdNexoItemLocal & "," & USR_SQL.DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "SV", True) & ",'SERVICIOS SEGUN " & Replace(USR_SQL.DEVOLUCION_PRIMARIA("OT", "ID_PRE", "REFERENCIA", CType(IdNexoItemLocal, String), False), "'", "''") & "'," & FORMATO_IMPORTE(TotalLocal.ToString) & ",1" & ",21," & FORMATO_IMPORTE(IvaLocal.ToString) & "," & FORMATO_IMPORTE(TotalLocal.ToString) & ",0,0," & USR_SQL.DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "SEGUN OT", True) & ")") = False Then Exit Sub
 
                     ' The newest ID_IC in the whole table is taken as the inserted row's id and
@@ -493,12 +493,12 @@ L0:
     Private Sub GridLookUpEditEntidades_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridLookUpEditEntidades.Popup
 
         ' The filter panel is hidden each time the list opens.
-        CType(CType(Me.GridLookUpEditEntidades.Properties.View.OptionsView, DevExpress.XtraGrid.Views.Base.ColumnViewOptionsView), DevExpress.XtraGrid.Views.Base.ColumnViewOptionsView).ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        CType(Me.GridLookUpEditEntidades.Properties.View.OptionsView, DevExpress.XtraGrid.Views.Base.ColumnViewOptionsView).ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
 
     End Sub
 
     Private Sub GridLookUpEditSEGUROS_Popup(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditSEGUROS.Popup
-        CType(CType(Me.GridLookUpEditSEGUROS.Properties.View.OptionsView, DevExpress.XtraGrid.Views.Base.ColumnViewOptionsView), DevExpress.XtraGrid.Views.Base.ColumnViewOptionsView).ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
+        CType(Me.GridLookUpEditSEGUROS.Properties.View.OptionsView, DevExpress.XtraGrid.Views.Base.ColumnViewOptionsView).ShowFilterPanelMode = DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode.Never
 
 
     End Sub

@@ -93,7 +93,7 @@ Partial Public Class Presupuestos
                 ' On an existing line, the article only counts as a repeat when the stored line
                 ' holding it has a different ID_IC, so saving a line again with its own article
                 ' passes.
-                If CStr(row.Item("ID_IC").ToString & "") <> _
+                If row.Item("ID_IC").ToString & "" <> _
                     DEVOLUCION_PRIMARIA_SQL("Select ID_IC,ID_PRE,ID_ARTICULO from [PRE ITEMS] where ID_PRE=" & IdNexoItemLocal & _
                    " and ID_ARTICULO=" & CLng(row.Item("ID_ARTICULO")), "ID_IC") Then
                     e.ErrorText = "El artículo ya fué ingresado en este comprobante."
@@ -179,7 +179,7 @@ Partial Public Class Presupuestos
 
             ' Prefixing "0" turns an empty ID_IC into 0 instead of failing the conversion, and
             ' "15" becomes "015", which is still 15.
-            Dim IdItem As Integer = CInt("0" & VIEW.GetRowCellValue(VIEW.FocusedRowHandle, "ID_IC")).ToString
+            Dim IdItem As Integer = CInt("0" & VIEW.GetRowCellValue(VIEW.FocusedRowHandle, "ID_IC"))
             If XtraMessageBox.Show("Desea borrar el registro ( " & CStr(VIEW.GetRowCellValue(VIEW.FocusedRowHandle, "DESCRIPCION")) & " ) ?", _
                                 "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) _
                 = Windows.Forms.DialogResult.Yes Then

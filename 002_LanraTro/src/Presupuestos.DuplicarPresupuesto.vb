@@ -331,7 +331,7 @@ Partial Public Class Presupuestos
     Private Sub GridControlITEMS_EditorKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridControlITEMS.EditorKeyDown
         If Not GridViewITEMS.Editable Then Exit Sub
         Select Case (e.KeyValue)
-            Case Is = 45
+            Case Is = Keys.Insert
                 LLAMAR_FILTRO()
         End Select
     End Sub
@@ -339,7 +339,7 @@ Partial Public Class Presupuestos
     Private Sub GridControlITEMS_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridControlITEMS.KeyDown
         If Not GridViewITEMS.Editable Then Exit Sub
         Select Case (e.KeyValue)
-            Case Is = 45
+            Case Is = Keys.Insert
                 LLAMAR_FILTRO()
         End Select
     End Sub
