@@ -41,7 +41,7 @@ Partial Public Class ComprobantesConcepto
                 ' filtered to the row IdNexoItemLocal.
                 .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "CC" & txtLETRA.Text & ".rpt"
                 .RPT_FiltroSQL = "{VISTA_CP.ID_CP}=" & IdNexoItemLocal
-                .RPT_ModoImpresion = 1
+                .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 .RPT_CopiasImpresion = 1
                 ' The amount in words is padded with '-' to 88 characters. Leyenda is only set by
                 ' "Reimprimir".
@@ -58,10 +58,10 @@ Partial Public Class ComprobantesConcepto
                 .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "CC" & txtLETRA.Text & ".rpt"
                 .RPT_FiltroSQL = "{VISTA_CP.ID_CP}=" & IdNexoItemLocal
                 If mbAddNewFlag Then
-                    .RPT_ModoImpresion = 3
+                    .RPT_ModoImpresion = ModoImpresion.ImpresionRPT
                     .RPT_CopiasImpresion = 2
                 Else
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                 End If
                 .RPT_Parametros = "IMPORTE_LETRAS=" & Numeros2Letras(txtTotal.Text, "Pesos").PadRight(88, "-"c) & "&LEYENDA_COPIA_FIEL=" & Leyenda

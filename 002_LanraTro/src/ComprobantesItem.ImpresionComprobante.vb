@@ -310,7 +310,7 @@ Partial Public Class ComprobantesItem
 
                     .RPT_FiltroSQL = "{VISTA_CP.ID_CP}=" & IdNexoItemLocal
                     ' The fiscal layout prints in mode 1 without going through a PDF.
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_ViaPDF = False
                     .RPT_PathPDF = ""
                     .RPT_CopiasImpresion = 1

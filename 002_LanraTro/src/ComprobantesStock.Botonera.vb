@@ -31,7 +31,7 @@ Partial Public Class ComprobantesStock
         Dim frmR As Reportes = My.Forms.Reportes
         frmR.RPT_Name = PathRPT & "ComprobanteStock.rpt"
         frmR.RPT_FiltroSQL = "{VISTA_CS.ID_CS}=" & IdNexoItemLocal
-        frmR.RPT_ModoImpresion = 1  'Impresora
+        frmR.RPT_ModoImpresion = ModoDeImpresion.Dialogo  'Impresora
         frmR.RPT_CopiasImpresion = 1
         frmR.RPT_Parametros = "EMPRESA=" & msEmpresa & "&NRO_REM=" & lblEtiqueta.Text & " " & txtNroTalonario.Text & " - " & txtNroComprobante.Text & "&EMPRESA_DETALLE=" & msLinea1 & vbCrLf & msLinea2 & vbCrLf & msLinea3
         frmR.ShowDialog()

@@ -689,7 +689,7 @@ Public Class CtaCte
     With Reportes
       .RPT_Name = PathRPT + "CtaCteEntidad2.rpt"
       .RPT_FiltroSQL = "{RPT_CTACTE.ID_USUARIO}=" & sID_USUARIO & " and " & sRango
-      .RPT_ModoImpresion = 1
+      .RPT_ModoImpresion = ModoDeImpresion.Dialogo
       .RPT_CopiasImpresion = 1
       .RPT_Parametros = "ESPROVEEDOR=" & IIf(EsProveedor, "T", "F").ToString & "&DETALLADO=V&EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=Resumen de Cuenta&SUBTITULO=(Fecha de pago desde el " & txtDesde.Text & " al " & txtHasta.Text & ")&SALDO_INICIAL=" & sRangoSaldoInicial & "&TOTAL_SALDO=" & Format(Pos, "c2")
       .ShowDialog()

@@ -758,7 +758,7 @@ Public Class CtaCteDetallada
             .RPT_Name = PathRPT & "CtaCteEntidad2.rpt"
             .RPT_FiltroSQL = "{RPT_CTACTE.ID_USUARIO}=" & strUsuario & " and " & junto
 
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
 
             ' TOTAL_SALDO is the full-grid running balance, which already includes the movements

@@ -261,7 +261,7 @@ Public Class FiltroCtaCtes
         With Reportes
             .RPT_Name = PathRPT & "CtaCteEntidad3.rpt"
             .RPT_FiltroSQL = "{RPT_CTACTE.ID_USUARIO}=" & msUsuario & " and " & sWhere2
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             ' The two branches differ only in DETALLADO: F for the summary, V for the detailed
             ' report.

@@ -199,7 +199,7 @@ Partial Public Class MovCajas
             .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Caja.rpt"
             .RPT_FiltroSQL = SQLRPT
             .RPT_Parametros = "EMPRESA=" & USR_VariablesGlobalesProyecto.msEmpresa & "&TITULO_EMPRESA=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&TITULO=Planilla de Caja&SUBTITULO=" & Subtitulo & "&SaldoInicialEF=" & Format(KRN_Cajas.SaldoInicialEF, "##,##0.00") & "&SaldoInicialCH=" & Format(KRN_Cajas.SaldoInicialCH, "##,##0.00") & "&SaldoInicialTR=" & Format(KRN_Cajas.SaldoInicialTR, "##,##0.00")
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
 
             .ShowDialog()

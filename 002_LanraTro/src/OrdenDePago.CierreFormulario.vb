@@ -359,7 +359,7 @@ Partial Public Class OrdenDePago
                         If USR_VariablesGlobalesProyecto.EnNegro Then
                             With Reportes
                                 .RPT_FiltroSQL = "{VISTA_OP.ID_OP}=" & USR_VariablesGlobalesProyecto.ValorNuevoSimple
-                                .RPT_ModoImpresion = 3
+                                .RPT_ModoImpresion = ModoImpresion.ImpresionRPT
                                 .RPT_CopiasImpresion = 1
                                 .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Np.rpt"
                                 .RPT_Parametros = "EMPRESA=" & USR_VariablesGlobalesProyecto.msEmpresa & _

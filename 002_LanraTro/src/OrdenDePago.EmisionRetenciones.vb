@@ -19,7 +19,7 @@ Partial Public Class OrdenDePago
                                   "CUIT=" & msCuitEmpresa & "&" & _
                                   "DOMICILIO=" & msDomicilioEmpresa
                 .RPT_FiltroSQL = "{VISTA_RETENCIONES_EMITIDAS.NRO}=" & NroRet
-                .RPT_ModoImpresion = 1
+                .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 .RPT_CopiasImpresion = 1
                 .ShowDialog()
                 .Dispose()
@@ -99,7 +99,7 @@ Partial Public Class OrdenDePago
                                   "CUIT=" & msCuitEmpresa & "&" & _
                                   "DOMICILIO=" & msDomicilioEmpresa
                 .RPT_FiltroSQL = "{VISTA_RETENCION_GANANCIAS_EMITIDAS.NRO}=" & NroRet
-                .RPT_ModoImpresion = 1
+                .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 .RPT_CopiasImpresion = 1
                 .ShowDialog()
                 .Dispose()

@@ -323,7 +323,7 @@ Public Class OrdenLegal
                     ' The report is filtered by the ID_OT of the OT row matching both talonario
                     ' and number.
                     .RPT_FiltroSQL = "{VISTA_OT.ID_OT}=" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_OT,TALONARIO,NRO from [OT] where TALONARIO='" & CInt(OrdenTrabajo.txtNroTalonario.Text) & "' and NRO='" & CInt(OrdenTrabajo.txtNroComprobante.Text) & "'", "ID_OT")
-                    .RPT_ModoImpresion = 1 'Sirve para cuando se envia a la impresora
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo 'Sirve para cuando se envia a la impresora
                     .RPT_CopiasImpresion = 1
                     ' CDbl throws if the amount text is not numeric. Single quotes are removed
                     ' from the street before it is passed to the report.

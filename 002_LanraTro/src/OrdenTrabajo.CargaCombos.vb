@@ -75,7 +75,7 @@ Partial Public Class OrdenTrabajo
                 ' The report filter resolves ID_OT from the talonario and the number. CInt throws
                 ' if either text box is empty or not an integer.
                 .RPT_FiltroSQL = "{VISTA_OT.ID_OT}=" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_OT,TALONARIO,NRO from [OT] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_OT")
-                .RPT_ModoImpresion = 1
+                .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 .RPT_CopiasImpresion = 1
                 ' Parameters are name=value pairs joined by "&". The company detail spans three
                 ' lines separated by CrLf.

@@ -78,7 +78,7 @@ Public Class PanelReportes
                     ' after it would reach a new, blank instance.
                     SUBTITULO = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     ' Parameters are NAME=value pairs joined with "&". The subtitle is inserted as
                     ' the user's filter text left it.
@@ -105,7 +105,7 @@ Public Class PanelReportes
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "OtEstados.rpt"
                     SUBTITULO = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA=" & USR_VariablesGlobalesProyecto.msEmpresa & _
                                       "&TITULO_EMPRESA=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & _
@@ -126,7 +126,7 @@ Public Class PanelReportes
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "OtCerradas.rpt"
                     SUBTITULO = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA=" & USR_VariablesGlobalesProyecto.msEmpresa & _
                                       "&TITULO_EMPRESA=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & _
@@ -148,7 +148,7 @@ Public Class PanelReportes
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "PreEstados.rpt"
                     SUBTITULO_PRE = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA=" & USR_VariablesGlobalesProyecto.msEmpresa & _
                                       "&TITULO_EMPRESA=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & _
@@ -169,7 +169,7 @@ Public Class PanelReportes
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "PreEstadosOtCierre.rpt"
                     SUBTITULO_PRE_OT = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA=" & USR_VariablesGlobalesProyecto.msEmpresa & _
                                       "&TITULO_EMPRESA=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & _

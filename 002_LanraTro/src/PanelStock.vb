@@ -81,7 +81,7 @@ Public Class PanelStock
             .RPT_FiltroSQL = RPT_FiltroMovStock.txtFiltro.Text
 
             ' tipo de salida del informe
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
 
             ' cantidad de copias a imprimir
             .RPT_CopiasImpresion = 1

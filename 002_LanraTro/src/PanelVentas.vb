@@ -157,7 +157,7 @@ Public Class PanelVentas
             With Reportes
                 .RPT_Name = PathRPT & "Ganancias.rpt"
                 .RPT_FiltroSQL = RPT_FiltroGanancias.txtFiltro.Text
-                .RPT_ModoImpresion = 1
+                .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 .RPT_CopiasImpresion = 1
                 .RPT_Parametros = "EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=RetencionesRecibidas&SUBTITULO=" & Incluir & "&DETALLADO=V&ESPROVEEDOR=V&SALDO_INICIAL=0"
                 .ShowDialog()

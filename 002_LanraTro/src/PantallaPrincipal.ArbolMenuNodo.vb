@@ -523,7 +523,7 @@ Partial Public Class PantallaPrincipal
                     Subtitulo = RPT_FiltroStock.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroStock.txtFiltro.Text
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock Valorizado" & "&" & "SUBTITULO" & "=" & Subtitulo
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
 
                     .ShowDialog()
@@ -560,7 +560,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "StockValorizadoSinDetallar.rpt"
                     Subtitulo = RPT_FiltroStock.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroStock.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock Valorizado Sin Detallar" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -588,7 +588,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Articulos02.rpt"
                     Subtitulo = "(Todos)"
                     .RPT_FiltroSQL = ""
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Stock en Punto de Pedido Mínimo" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -690,7 +690,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesRechazados.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques Rechazados de Terceros" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -729,7 +729,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesDepPendAcred.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques depositados pendientes de acreditar" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -768,7 +768,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesAcreditados.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques acreditados" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -806,7 +806,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesEndosados.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques endosados" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -846,7 +846,7 @@ Partial Public Class PantallaPrincipal
 
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Precios Agrupado por Rubro" & "&" & "SUBTITULO" & "=" & Subtitulo
 
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
 
                     .ShowDialog()
@@ -878,7 +878,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_FiltroSQL = "{VDT.TIPO}='C' and " & _
 "{VDT.FECHA_EGRESO}=#01/01/1900# and " & _
 "{VDT.FECHA_RECHAZO}=#01/01/1900#"
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques en Cartera" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -917,7 +917,7 @@ Partial Public Class PantallaPrincipal
 
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock Valorizado" & "&" & "SUBTITULO" & "=" & Subtitulo
 
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
 
                     .ShowDialog()
@@ -949,7 +949,7 @@ Partial Public Class PantallaPrincipal
                     Subtitulo = ""
                     .RPT_FiltroSQL = ""
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Kardex" & "&" & "SUBTITULO" & "=" & Subtitulo
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
 
                     .ShowDialog()
@@ -986,7 +986,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesCanjeados.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques canjeados" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -1024,7 +1024,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "CanjeValores.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Canje de Valores" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -1063,7 +1063,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesRechazadosPropios.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques Rechazados Propios" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -1102,7 +1102,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ChequesEmitidosPropios.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Cheques Emitidos Propios" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -1337,7 +1337,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "PanosPorPintor.rpt"
                     Subtitulo = RPT_FiltroOT.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroOT.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Ordenes Cerradas Agrupadas por Pintor" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -1367,7 +1367,7 @@ Partial Public Class PantallaPrincipal
                     ' formula is passed from here.
                     Subtitulo = "Sólo con existencia mayor de cero"
                     .RPT_FiltroSQL = ""
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Repuestos Disponibles" & "&" & "SUBTITULO" & "=" & Subtitulo
 
@@ -1407,7 +1407,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "DiasTaltedexPorChapista.rpt"
                     Subtitulo = RPT_FiltroOT.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroOT.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Ordenes Cerradas Agrupadas por Chapista" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -1585,7 +1585,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "ProdOperarios.rpt"
                     Subtitulo = RPT_ProdOperarios.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_ProdOperarios.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Productividad por Operario" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -1661,7 +1661,7 @@ Partial Public Class PantallaPrincipal
                 With Reportes
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT + "CtaCteBancos.rpt"
                     .RPT_FiltroSQL = RPT_FiltroBancos.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
 
                     ' The two balances are formatted with "C2", which uses the current culture's
@@ -1716,7 +1716,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "VentasServiciosRepuestos.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Ventas Repuestos (C-) y Servicios (S-)" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -1858,7 +1858,7 @@ Partial Public Class PantallaPrincipal
                     End If
                     Subtitulo = RPT_FiltroMovStock.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroMovStock.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
 
 
@@ -1905,7 +1905,7 @@ Partial Public Class PantallaPrincipal
                     Subtitulo = RPT_FiltroStock.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroStock.txtFiltro.Text
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Stock" & "&" & "SUBTITULO" & "=" & Subtitulo
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
 
                     .ShowDialog()
@@ -1943,7 +1943,7 @@ Partial Public Class PantallaPrincipal
                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "CompStockAnul.rpt"
                     Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
                     .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Listado de Comprobantes de Movimientos Anulados" & "&" & "SUBTITULO" & "=" & Subtitulo
                     .ShowDialog()
@@ -2006,7 +2006,7 @@ Partial Public Class PantallaPrincipal
                         .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Stock Faltante" & "&" & "SUBTITULO" & "=" & Subtitulo
                     End If
                     .RPT_FiltroSQL = RPT_FiltroStock.txtFiltro.Text
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
 
                     .ShowDialog()
@@ -2063,7 +2063,7 @@ Partial Public Class PantallaPrincipal
                     ' text.
                     .RPT_Parametros = "EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msEmpresa & "&" & "TITULO_EMPRESA" & "=" & USR_VariablesGlobalesProyecto.msTituloEmpresa & "&" & "TITULO" & "=" & "Stock Valorizado Simple" & "&" & "SUBTITULO" & "=" & "Todos los artículos del subrubro 'C-'"
                     .RPT_FiltroSQL = ""
-                    .RPT_ModoImpresion = 1
+                    .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                     .RPT_CopiasImpresion = 1
 
                     .ShowDialog()

@@ -22,7 +22,7 @@ Partial Public Class PantallaPrincipal
                 .RPT_Name = PathRPT & "IvaVentas.rpt"
                 lsSubtitulo = RPT_FiltroIva.txtSubtitulo.Text
                 .RPT_FiltroSQL = RPT_FiltroIva.txtFiltro.Text
-                .RPT_ModoImpresion = 1
+                .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 .RPT_CopiasImpresion = 1
 
                 S(13) = S(1) + S(4) + S(7) + S(10)
@@ -235,7 +235,7 @@ Partial Public Class PantallaPrincipal
                     With Reportes
                         .RPT_Name = PathRPT & "RetEmit.rpt"
                         .RPT_FiltroSQL = RPT_FiltroRetenciones.txtFiltro.Text
-                        .RPT_ModoImpresion = 1
+                        .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                         .RPT_CopiasImpresion = 1
                         .RPT_Parametros = "EMPRESA=" & msEmpresa _
                         & "&TITULO_EMPRESA=" & msTituloEmpresa _
@@ -312,7 +312,7 @@ Partial Public Class PantallaPrincipal
                     With Reportes
                         .RPT_Name = PathRPT & "CtaCteBancos.rpt"
                         .RPT_FiltroSQL = RPT_FiltroBancos.txtFiltro.Text
-                        .RPT_ModoImpresion = 1
+                        .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                         .RPT_CopiasImpresion = 1
                         .RPT_Parametros = "EMPRESA=" & msEmpresa _
                         & "&TITULO_EMPRESA=" & msTituloEmpresa _
@@ -363,7 +363,7 @@ Partial Public Class PantallaPrincipal
             lsUsuario = DEVOLUCION_PRIMARIA("USUARIOS", "ALIAS", "ID_USUARIO", msUsuarioActivo, True)
 
             .RPT_FiltroSQL = "{RPT_SALDOS_ENTIDADES.ID_USUARIO}=" & lsUsuario
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
 
             .RPT_Parametros = "EMPRESA=" & msEmpresa _

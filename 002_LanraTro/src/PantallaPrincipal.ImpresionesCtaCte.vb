@@ -23,7 +23,7 @@ Partial Public Class PantallaPrincipal
             ' is disposed only after the report closes.
             Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
             .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             ' Parameters are NAME=value pairs joined with "&".
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&" & "TITULO_EMPRESA=" & msTituloEmpresa & "&" & "TITULO=" & "Agenda de Turnos" & "&SUBTITULO=" & Subtitulo
@@ -53,7 +53,7 @@ Partial Public Class PantallaPrincipal
             .RPT_Name = PathRPT & "OtPendientes.rpt"
             Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
             .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&" & "TITULO_EMPRESA=" & msTituloEmpresa & "&" & "TITULO=" & "Ordenes Pendientes" & "&SUBTITULO=" & Subtitulo
             .ShowDialog()
@@ -71,7 +71,7 @@ Partial Public Class PantallaPrincipal
         With Reportes
             .RPT_Name = PathRPT & "PeritajeBlanco.rpt"
             .RPT_FiltroSQL = ""
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             ' The detail value spans three lines joined by vbCrLf. The empty filter prints the
             ' blank form with no record selection.
@@ -91,7 +91,7 @@ Partial Public Class PantallaPrincipal
         With Reportes
             .RPT_Name = PathRPT & "ProformaBlanco.rpt"
             .RPT_FiltroSQL = ""
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&" & "EMPRESA_DETALLE=" & msLinea1 & vbCrLf & msLinea2 & vbCrLf & msLinea3
             .ShowDialog()
@@ -270,7 +270,7 @@ Partial Public Class PantallaPrincipal
         With Reportes
             .RPT_Name = PathRPT & "SaldosPeriodo.rpt"
             .RPT_FiltroSQL = "{RPT_SALDOS.ID_USUARIO}=" & IdUsuarioActivo
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
 
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&" & "TITULO_EMPRESA=" & msTituloEmpresa & "&" & _

@@ -144,7 +144,7 @@ Partial Public Class PantallaPrincipal
             Dim Subtitulo As String
             Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
             .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             ' Parameters are name=value pairs joined by "&"; the subtitle goes in as typed.
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=Retenciones Ingresos Brutos Emitidas&SUBTITULO=" & Subtitulo
@@ -173,7 +173,7 @@ Partial Public Class PantallaPrincipal
             Dim Subtitulo As String
             Subtitulo = RPT_FiltroFechas.txtSubtitulo.Text
             .RPT_FiltroSQL = RPT_FiltroFechas.txtFiltro.Text
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=Percepciones por Compras&SUBTITULO=" & Subtitulo
             .ShowDialog()
@@ -208,7 +208,7 @@ Partial Public Class PantallaPrincipal
             ' The added clause starts with "and", so the date filter text must already hold a
             ' condition for the formula to be valid.
             .RPT_FiltroSQL = .RPT_FiltroSQL & " and {VISTA_CP.PROVEEDOR_B} = false and {VISTA_CP.PER_IB_PCIA} <> 0"
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=Percepciones por Ventas&SUBTITULO=" & Subtitulo
             .ShowDialog()
@@ -235,7 +235,7 @@ Partial Public Class PantallaPrincipal
             Dim Subtitulo As String
             Subtitulo = RPT_FiltroRetenciones.txtSubtitulo.Text
             .RPT_FiltroSQL = RPT_FiltroRetenciones.txtFiltro.Text
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=Retenciones Ingresos Brutos Recibidas&SUBTITULO=" & Subtitulo
             .ShowDialog()
@@ -303,7 +303,7 @@ Partial Public Class PantallaPrincipal
 
             End If
 
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=Composición de Saldos&SUBTITULO=" & Subtitulo
             .ShowDialog()
@@ -364,7 +364,7 @@ Partial Public Class PantallaPrincipal
                 .RPT_FiltroSQL = "{RPT_FLUJO_IE.PROVEEDOR_B} = FALSE"
             End If
 
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&TITULO_EMPRESA=" & msTituloEmpresa & "&TITULO=Flujo Ingresos/Egresos&SUBTITULO=" & Subtitulo
             .ShowDialog()

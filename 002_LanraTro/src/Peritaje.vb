@@ -516,7 +516,7 @@ Public Class Peritaje
                 RPT.RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Peritaje" & ".rpt"
                 ' The filter uses IdRegistroActual, not the order number shown on this form.
                 RPT.RPT_FiltroSQL = "{VISTA_OT_PERITAJE.ID_OT}=" & USR_VariablesGlobalesProyecto.IdRegistroActual
-                RPT.RPT_ModoImpresion = 1
+                RPT.RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 RPT.RPT_CopiasImpresion = 2
                 ' Parameters are name=value pairs joined by "&". The company detail is three lines
                 ' joined by newlines.
@@ -542,7 +542,7 @@ Public Class Peritaje
                 'Conectar la variable del formulario a la del reporte
                 RPT.RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "PeritajeOtBlanco" & ".rpt"
                 RPT.RPT_FiltroSQL = "{VISTA_OT_PERITAJE.ID_OT}=" & USR_VariablesGlobalesProyecto.IdRegistroActual
-                RPT.RPT_ModoImpresion = 1
+                RPT.RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 RPT.RPT_CopiasImpresion = 2
                 RPT.RPT_Parametros = "EMPRESA=" & USR_VariablesGlobalesProyecto.msEmpresa & _
                                      "&EMPRESA_DETALLE=" & USR_VariablesGlobalesProyecto.msLinea1 & _

@@ -281,7 +281,7 @@ Partial Public Class Presupuestos
         With Reportes
             .RPT_Name = PathRPT & "PreAjustado.rpt"
             .RPT_FiltroSQL = "{VISTA_PRE.ID_PRE}=" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(Me.txtNroTalonario.Text) & "' and NRO='" & CInt(Me.txtNroComprobante.Text) & "'", "ID_PRE")
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .RPT_Parametros = "EMPRESA=" & msEmpresa & "&NRO_PRE=" & Me.txtNroTalonario.Text & " - " & txtNroComprobante.Text & "&EMPRESA_DETALLE=" & USR_VariablesGlobalesProyecto.msLinea1 & vbNewLine & USR_VariablesGlobalesProyecto.msLinea2 & vbNewLine & USR_VariablesGlobalesProyecto.msLinea3 & "&DIAS_PRE=" & DateDiff(DateInterval.Day, txtFechaComprobante.DateTime, txtFechaVencimiento.DateTime)
             .ShowDialog()

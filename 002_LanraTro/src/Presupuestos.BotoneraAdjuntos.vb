@@ -35,7 +35,7 @@ Partial Public Class Presupuestos
             ' text that is not a number.
             .RPT_FiltroSQL = "{VISTA_PRE.ID_PRE}=" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_PRE")
 
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 3
             ' Parameters are name=value pairs joined by "&". DIAS_PRE is whole days from issue to
             ' expiry, e.g. 1st to 15th gives 14, and it is negative if expiry comes first.

@@ -196,7 +196,7 @@ Partial Public Class Presupuestos
             ' The quote is found again by booklet and number, so it must already be stored in PRE
             ' under those values. CInt throws on non-numeric text and drops leading zeros.
             .RPT_FiltroSQL = "{VISTA_PRE.ID_PRE}=" & DEVOLUCION_PRIMARIA_SQL(("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'"), "ID_PRE")
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             ' Parameters are key=value pairs joined by "&", so no value may contain "&". DIAS_PRE
             ' is the day count from issue date to due date: a due date 15 days after issue gives

@@ -124,7 +124,7 @@ Partial Public Class Presupuestos
             ' Only the current quote is printed. Its ID_PRE is found from the talonario and number
             ' on screen.
             .RPT_FiltroSQL = "{VISTA_PRE.ID_PRE}=" & USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_PRE")
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 3
             ' Parameters are joined with "&". DIAS_PRE is the whole days from the document date to
             ' the due date, so a due date 15 days later prints 15.

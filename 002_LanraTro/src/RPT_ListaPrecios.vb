@@ -101,7 +101,7 @@ Public Class RPT_ListaPrecios
                                 "&CO9=" & DEVOLUCION_PRIMARIA("LISTA PRECIOS", "NRO", "DESCUENTO", "9", True) & _
                                 "&NRO_LISTA=" & lnEmpresa
 
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .ShowDialog()
             .Close() : .Dispose()

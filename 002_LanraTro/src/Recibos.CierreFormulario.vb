@@ -407,7 +407,7 @@ Partial Public Class Recibos
                                 With Reportes
 
                                     .RPT_FiltroSQL = "{VISTA_REC.ID_REC}=" & USR_VariablesGlobalesProyecto.ValorNuevoSimple
-                                    .RPT_ModoImpresion = 3
+                                    .RPT_ModoImpresion = ModoImpresion.ImpresionRPT
 
                                     .RPT_CopiasImpresion = 2
                                     .RPT_Name = USR_VariablesGlobalesProyecto.PathRPT & "Sp.rpt"

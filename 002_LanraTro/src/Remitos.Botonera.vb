@@ -68,7 +68,7 @@ Partial Public Class Remitos
         With My.Forms.Reportes            ' emito el comprobante 
             .RPT_Name = PathRPT & "RemitoInterno.rpt"
             .RPT_FiltroSQL = "{VISTA_REM.ID_REM}=" & IdNexoItemLocal
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             ' Reportes splits these on "&" and "=", so none of the values may contain "&". NRO_REM
             ' joins both numbers, e.g. "0001" and "00001234" give "0001 - 00001234".

@@ -621,7 +621,7 @@ Public Class ReportesInformes
                     End If
             End Select
             .RPT_Parametros &= "&TITULO=" & Me.TituloReporte & "&SUBTITULO=" & Me.SubTituloReporte
-            .RPT_ModoImpresion = 1
+            .RPT_ModoImpresion = ModoDeImpresion.Dialogo
             .RPT_CopiasImpresion = 1
             .ShowDialog()
             .Dispose()

@@ -222,7 +222,7 @@ Partial Module USR_SQL
                 .RPT_Name = PathRPT & "F931.rpt"
                 .RPT_FiltroSQL = ""
                 .RPT_Parametros = ""
-                .RPT_ModoImpresion = 1
+                .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 .RPT_CopiasImpresion = 1
 
                 .ShowDialog()
@@ -446,7 +446,7 @@ Partial Module USR_SQL
                 .RPT_Name = PathRPT & "F931.rpt"
                 .RPT_FiltroSQL = ""
                 .RPT_Parametros = ""
-                .RPT_ModoImpresion = 1
+                .RPT_ModoImpresion = ModoDeImpresion.Dialogo
                 .RPT_CopiasImpresion = 1
 
                 .ShowDialog()
