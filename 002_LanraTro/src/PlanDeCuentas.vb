@@ -179,9 +179,9 @@ Public Class PlanDeCuentas
     ''' </summary>
     Public Sub POSICIONAR_NODO(ByVal NombreNodo As String)
         ARBOL.SelectedNode = Nothing
-        Dim footerNodes() As TreeNode
-        footerNodes = ARBOL.Nodes.Find(NombreNodo, True)
-        If footerNodes.Length > 0 Then ARBOL.SelectedNode = footerNodes(0)
+        Dim Nodos() As TreeNode
+        Nodos = ARBOL.Nodes.Find(NombreNodo, True)
+        If Nodos.Length > 0 Then ARBOL.SelectedNode = Nodos(0)
         ARBOL.Focus()
     End Sub
 
