@@ -729,11 +729,11 @@ Partial Class EsquemaAuto
         Me.CLLTI.Properties.Appearance.Options.UseBackColor = True
         Me.CLLTI.Properties.Appearance.Options.UseFont = True
         Me.CLLTI.Properties.Appearance.Options.UseForeColor = True
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
-        InitializeComponentPart6()
-        InitializeComponentPart7()
+        InitializeComponentCambiarPuertasRuedas()
+        InitializeComponentCambiarFrenteCola()
+        InitializeComponentSolapaReparar()
+        InitializeComponentRepararPuertasRuedas()
+        InitializeComponentSolapaAdicionales()
+        InitializeComponentFinInicializacion()
     End Sub
 End Class

@@ -5,7 +5,7 @@ Partial Class EsquemaAuto
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart7()
+    Private Sub InitializeComponentFinInicializacion()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(EsquemaAuto))
         Me.BOTONERA.Size = New System.Drawing.Size(953, 40)
         Me.BOTONERA.TabIndex = 90

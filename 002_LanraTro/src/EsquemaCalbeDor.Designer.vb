@@ -766,10 +766,10 @@ Partial Class EsquemaCalbeDor
         'CheckEdit68
         '
         Me.CheckEdit68.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
-        InitializeComponentPart6()
+        InitializeComponentVistaIzquierda()
+        InitializeComponentVistaDerecha()
+        InitializeComponentVistaFrontal()
+        InitializeComponentVistaTrasera()
+        InitializeComponentVistaSuperior()
     End Sub
 End Class

@@ -5,7 +5,7 @@ Partial Class PantallaPrincipal
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializeComponentBotonesRibbon()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PantallaPrincipal))
         Me.ARBOL_MENU.SelectedImageIndex = 0
         Me.ARBOL_MENU.Size = New System.Drawing.Size(241, 305)

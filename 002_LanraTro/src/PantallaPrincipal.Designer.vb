@@ -1386,9 +1386,9 @@ Partial Class PantallaPrincipal
         NodoSalir.SelectedImageIndex = 24
         NodoSalir.Text = "Salir"
         Me.ARBOL_MENU.Nodes.AddRange(New System.Windows.Forms.TreeNode() {NodoMenuPrincipal, NodoAdministracionGeneral, NodoGestionTaller, NodoReportesInformes, NodoSistema, NodoSalir})
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
+        InitializeComponentBotonesRibbon()
+        InitializeComponentPaginasRibbon()
+        InitializeComponentPaginasInicioAyuda()
 
 End Sub
 End Class

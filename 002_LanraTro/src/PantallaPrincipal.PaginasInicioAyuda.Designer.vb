@@ -5,7 +5,7 @@ Partial Class PantallaPrincipal
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeComponentPaginasInicioAyuda()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(PantallaPrincipal))
         Me.RibbonPage6.Text = "Estadísticas"
         Me.RibbonPage6.Visible = False

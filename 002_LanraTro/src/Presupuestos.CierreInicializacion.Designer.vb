@@ -5,7 +5,7 @@ Partial Class Presupuestos
     'Se puede modificar usando el Diseñador de Windows Forms.  
     'No lo modifique con el editor de código.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializeComponentCierreInicializacion()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Presupuestos))
         Me.txtPIVA.EditValue = New Decimal(New Integer() {1, 0, 0, 196608})
         Me.txtPIVA.Location = New System.Drawing.Point(5, 223)

@@ -5,7 +5,7 @@ Partial Class Presupuestos
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializeComponentEncabezadoGrilla()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Presupuestos))
         Me.GridLookUpEditSEGUROS.Properties.View = Me.GridView3
         Me.GridLookUpEditSEGUROS.Size = New System.Drawing.Size(366, 20)

@@ -673,10 +673,10 @@ Partial Class Presupuestos
         Me.GridLookUpEditSEGUROS.Properties.Appearance.Options.UseForeColor = True
         Me.GridLookUpEditSEGUROS.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Redo), New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Ellipsis)})
         Me.GridLookUpEditSEGUROS.Properties.PopupFormSize = New System.Drawing.Size(500, 350)
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
+        InitializeComponentEncabezadoGrilla()
+        InitializeComponentAccionesAjustes()
+        InitializeComponentImportes()
+        InitializeComponentCierreInicializacion()
     End Sub
 
 End Class
