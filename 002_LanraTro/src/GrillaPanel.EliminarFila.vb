@@ -112,154 +112,155 @@ Partial Public Class GrillaPanel
                         BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual)
                         Exit Sub
                     Else
-                        ' The lock taken above is held through the referential check and the
-                        ' deletes below, and released once they finish.
+                        Try
+                            ' The lock taken above is held through the referential check and the
+                            ' deletes below, and released once they finish.
 
-                        ' When the check fails nothing is deleted. Only a critical error is shown
-                        ' on the Campos(1) column.
-                        If INTEGRIDAD_REFERENCIAL("[" & NombreTablaGrillaPanel & "]", IdRegistroActual) = False Then
-                            GridView1.SetColumnError(GridView1.Columns(Campos(1)), "El registro en cuestión se encuentra relacionado con otros registros, elimine dichos registros e intentelo nuevamente.", DevExpress.XtraEditors.DXErrorProvider.ErrorType.Critical)
-                        Else
-                            'GUARDO NRO_CLIENTE PROXIMO A BORRAR, PARA LUEGO ELIMINAR REGISTROS EN [CLIENTES-IB]
-                            If NombreTablaGrillaPanel = "Clientes" Then
-                                ' Dependent rows here are deleted and the deletion is logged
-                                ' before the main DELETE. They stay deleted even if the main
-                                ' DELETE fails.
-                                Dim NRO_CLIENTE_BORRADO As String = DEVOLUCION_PRIMARIA_SQL("Select ID_CLIENTE,NRO_CLIENTE from [CLIENTES] where ID_CLIENTE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "NRO_CLIENTE")
-                                If EJECUTAR_SQL("delete from [CLIENTES-IB] WHERE NRO_CLIENTE='" & Replace(NRO_CLIENTE_BORRADO, "'", "''") & "'") = False Then
-                                    ' A failed dependent delete releases the lock and stops
-                                    ' before the main DELETE.
-                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
-                                End If
-                                INGRESAR_REGISTRO_ELIMINACION("CLIENTES", NRO_CLIENTE_BORRADO)
-                            End If 'chequeo nombretabla clientes
-
-
-                            If NombreTablaGrillaPanel = "Presupuestos" Then
-                                Dim IdPreCp As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PRE from [PRE-CP] where ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "ID_PRE")
-                                ' "..." is taken as no [PRE-CP] row. Any other value blocks the
-                                ' deletion before anything has been removed.
-                                If IdPreCp <> "..." Then
-                                    DevExpress.XtraEditors.XtraMessageBox.Show("El presupuesto en cuestión posee comprobantes asociados, no se puede eliminar dicho presupuesto.", "Eliminación", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual)
-                                    Exit Sub
-                                Else
-                                    Dim REFERENCIA_BORRADA As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,REFERENCIA from [PRE] where ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "REFERENCIA")
-                                    ' Photos and events are keyed by the quote's REFERENCIA, so it
-                                    ' is read before [PRE] is deleted.
-                                    If EJECUTAR_SQL("delete from [FOTOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA, "'", "''") & "'") = False Then
-                                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
+                            ' When the check fails nothing is deleted. Only a critical error is shown
+                            ' on the Campos(1) column.
+                            If INTEGRIDAD_REFERENCIAL("[" & NombreTablaGrillaPanel & "]", IdRegistroActual) = False Then
+                                GridView1.SetColumnError(GridView1.Columns(Campos(1)), "El registro en cuestión se encuentra relacionado con otros registros, elimine dichos registros e intentelo nuevamente.", DevExpress.XtraEditors.DXErrorProvider.ErrorType.Critical)
+                            Else
+                                'GUARDO NRO_CLIENTE PROXIMO A BORRAR, PARA LUEGO ELIMINAR REGISTROS EN [CLIENTES-IB]
+                                If NombreTablaGrillaPanel = "Clientes" Then
+                                    ' Dependent rows here are deleted and the deletion is logged
+                                    ' before the main DELETE. They stay deleted even if the main
+                                    ' DELETE fails.
+                                    Dim NRO_CLIENTE_BORRADO As String = DEVOLUCION_PRIMARIA_SQL("Select ID_CLIENTE,NRO_CLIENTE from [CLIENTES] where ID_CLIENTE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "NRO_CLIENTE")
+                                    If EJECUTAR_SQL("delete from [CLIENTES-IB] WHERE NRO_CLIENTE='" & Replace(NRO_CLIENTE_BORRADO, "'", "''") & "'") = False Then
+                                        ' A failed dependent delete releases the lock and stops
+                                        ' before the main DELETE.
+                                        Exit Sub
                                     End If
-                                    If EJECUTAR_SQL("delete from [PRE ITEMS] WHERE ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
-                                    End If
-                                    If EJECUTAR_SQL("delete from [Appointments] WHERE ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
-                                    End If
-                                    'BORRADO TEXTOS SUCESOS
-                                    If EJECUTAR_SQL("delete from [SUCESOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA, "'", "''") & "'") = False Then
-                                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
-                                    End If
+                                    INGRESAR_REGISTRO_ELIMINACION("CLIENTES", NRO_CLIENTE_BORRADO)
+                                End If 'chequeo nombretabla clientes
 
-                                    'SACO DE LA CARPETA DE IMAGENES LAS FOTOS ASOCIADAS AL PRESUPUESTO
-                                    If Directory.Exists(USR_VariablesGlobalesProyecto.PathIMGFOTOS + REFERENCIA_BORRADA + "\adjuntos") = True Then
-                                        ' The existence check is on the "\adjuntos" subfolder, but
-                                        ' the whole reference folder is renamed, not deleted.
-                                        ' RenameDirectory takes only the new name, not a path. The
-                                        ' suffix is unpadded seconds then milliseconds, e.g. 7 s
-                                        ' 45 ms gives "_BAK745".
-                                        My.Computer.FileSystem.RenameDirectory(USR_VariablesGlobalesProyecto.PathIMGFOTOS + REFERENCIA_BORRADA, REFERENCIA_BORRADA + "_BAK" + Now.Second.ToString + Now.Millisecond.ToString)
+
+                                If NombreTablaGrillaPanel = "Presupuestos" Then
+                                    Dim IdPreCp As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PRE from [PRE-CP] where ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "ID_PRE")
+                                    ' "..." is taken as no [PRE-CP] row. Any other value blocks the
+                                    ' deletion before anything has been removed.
+                                    If IdPreCp <> "..." Then
+                                        DevExpress.XtraEditors.XtraMessageBox.Show("El presupuesto en cuestión posee comprobantes asociados, no se puede eliminar dicho presupuesto.", "Eliminación", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                        Exit Sub
+                                    Else
+                                        Dim REFERENCIA_BORRADA As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,REFERENCIA from [PRE] where ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "REFERENCIA")
+                                        ' Photos and events are keyed by the quote's REFERENCIA, so it
+                                        ' is read before [PRE] is deleted.
+                                        If EJECUTAR_SQL("delete from [FOTOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA, "'", "''") & "'") = False Then
+                                            Exit Sub
+                                        End If
+                                        If EJECUTAR_SQL("delete from [PRE ITEMS] WHERE ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
+                                            Exit Sub
+                                        End If
+                                        If EJECUTAR_SQL("delete from [Appointments] WHERE ID_PRE=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
+                                            Exit Sub
+                                        End If
+                                        'BORRADO TEXTOS SUCESOS
+                                        If EJECUTAR_SQL("delete from [SUCESOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA, "'", "''") & "'") = False Then
+                                            Exit Sub
+                                        End If
+
+                                        'SACO DE LA CARPETA DE IMAGENES LAS FOTOS ASOCIADAS AL PRESUPUESTO
+                                        If Directory.Exists(USR_VariablesGlobalesProyecto.PathIMGFOTOS + REFERENCIA_BORRADA + "\adjuntos") = True Then
+                                            ' The existence check is on the "\adjuntos" subfolder, but
+                                            ' the whole reference folder is renamed, not deleted.
+                                            ' RenameDirectory takes only the new name, not a path. The
+                                            ' suffix is unpadded seconds then milliseconds, e.g. 7 s
+                                            ' 45 ms gives "_BAK745".
+                                            My.Computer.FileSystem.RenameDirectory(USR_VariablesGlobalesProyecto.PathIMGFOTOS + REFERENCIA_BORRADA, REFERENCIA_BORRADA + "_BAK" + Now.Second.ToString + Now.Millisecond.ToString)
+                                        End If
                                     End If
                                 End If
-                            End If
 
-                            If NombreTablaGrillaPanel = "Ot" Then
-                                'BORRADO DE FOTOS
-                                Dim REFERENCIA_BORRADA_OT As String = DEVOLUCION_PRIMARIA_SQL("Select ID_OT,REFERENCIA from [OT] where ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "REFERENCIA")
-                                ' Photos are matched by REFERENCIA, so the reference is read from
-                                ' [OT] while the row still exists.
-                                If EJECUTAR_SQL("delete from [FOTOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA_OT, "'", "''") & "'") = False Then BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
+                                If NombreTablaGrillaPanel = "Ot" Then
+                                    'BORRADO DE FOTOS
+                                    Dim REFERENCIA_BORRADA_OT As String = DEVOLUCION_PRIMARIA_SQL("Select ID_OT,REFERENCIA from [OT] where ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "REFERENCIA")
+                                    ' Photos are matched by REFERENCIA, so the reference is read from
+                                    ' [OT] while the row still exists.
+                                    If EJECUTAR_SQL("delete from [FOTOS] WHERE REFERENCIA='" & Replace(REFERENCIA_BORRADA_OT, "'", "''") & "'") = False Then Exit Sub
 
-                                Dim ID_PRE_DE_LA_OT As String = DEVOLUCION_PRIMARIA_SQL("Select ID_OT,ID_PRE from [OT] where ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "ID_PRE")
-                                ' This clears OT_B on the quote the work order came from. CInt
-                                ' throws if ID_PRE is not numeric.
-                                If EJECUTAR_SQL("UPDATE [PRE] set OT_B=0 where ID_PRE=" & CInt(ID_PRE_DE_LA_OT)) = False Then BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
+                                    Dim ID_PRE_DE_LA_OT As String = DEVOLUCION_PRIMARIA_SQL("Select ID_OT,ID_PRE from [OT] where ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "ID_PRE")
+                                    ' This clears OT_B on the quote the work order came from. CInt
+                                    ' throws if ID_PRE is not numeric.
+                                    If EJECUTAR_SQL("UPDATE [PRE] set OT_B=0 where ID_PRE=" & CInt(ID_PRE_DE_LA_OT)) = False Then Exit Sub
 
-                                If EJECUTAR_SQL("delete from [OT ITEMS] WHERE ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
-                            End If
-
-
-                            If NombreTablaGrillaPanel = "Vehículos" Then
-                                If EJECUTAR_SQL("delete from [Appointments] WHERE ID_VEHICULO=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
+                                    If EJECUTAR_SQL("delete from [OT ITEMS] WHERE ID_OT=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then Exit Sub
                                 End If
-                            End If
 
-                            If NombreTablaGrillaPanel = "Paquetes" Then
-                                If EJECUTAR_SQL("delete from [PAQ ITEMS] WHERE ID_PAQ=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
-                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
+
+                                If NombreTablaGrillaPanel = "Vehículos" Then
+                                    If EJECUTAR_SQL("delete from [Appointments] WHERE ID_VEHICULO=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
+                                        Exit Sub
+                                    End If
                                 End If
-                            End If
 
-                            'GUARDO NRO_PROVEEDOR PROXIMO A BORRAR, PARA LUEGO ELIMINAR REGISTROS EN [PROVEEDORES-IB]
-                            If NombreTablaGrillaPanel = "Proveedores" Then
-                                Dim NRO_PROVEEDOR_BORRADO As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PROVEEDOR,NRO_PROVEEDOR from [PROVEEDORES] where ID_PROVEEDOR=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "NRO_PROVEEDOR")
-                                If EJECUTAR_SQL("delete from [PROVEEDORES-IB] WHERE NRO_PROVEEDOR='" & Replace(NRO_PROVEEDOR_BORRADO, "'", "''") & "'") = False Then
-                                    BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual) : Exit Sub
+                                If NombreTablaGrillaPanel = "Paquetes" Then
+                                    If EJECUTAR_SQL("delete from [PAQ ITEMS] WHERE ID_PAQ=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) = False Then
+                                        Exit Sub
+                                    End If
                                 End If
+
+                                'GUARDO NRO_PROVEEDOR PROXIMO A BORRAR, PARA LUEGO ELIMINAR REGISTROS EN [PROVEEDORES-IB]
+                                If NombreTablaGrillaPanel = "Proveedores" Then
+                                    Dim NRO_PROVEEDOR_BORRADO As String = DEVOLUCION_PRIMARIA_SQL("Select ID_PROVEEDOR,NRO_PROVEEDOR from [PROVEEDORES] where ID_PROVEEDOR=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "NRO_PROVEEDOR")
+                                    If EJECUTAR_SQL("delete from [PROVEEDORES-IB] WHERE NRO_PROVEEDOR='" & Replace(NRO_PROVEEDOR_BORRADO, "'", "''") & "'") = False Then
+                                        Exit Sub
+                                    End If
+                                End If
+
+                                If NombreTablaGrillaPanel = "Entidades" Then
+                                    Dim NRO_ENTIDAD_BORRADO As String = DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,NRO_ENTIDAD from [ENTIDADES] where ID_ENTIDAD=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "NRO_ENTIDAD")
+                                End If
+
+                                ' ELIMINO REGISTRO
+                                If NombreTablaGrillaPanel = "Presupuestos" Then NombreTablaGrillaPanel = "Pre"
+                                If NombreTablaGrillaPanel = "Vehículos" Then NombreTablaGrillaPanel = "Vehiculos"
+                                If NombreTablaGrillaPanel = "Tarjetas de Crédito" Then NombreTablaGrillaPanel = "TARJETAS CREDITO"
+                                If NombreTablaGrillaPanel = "Paquetes" Then NombreTablaGrillaPanel = "PAQ"
+                                If NombreTablaGrillaPanel = "EP" Then NombreTablaGrillaPanel = "ESTADOS PRE"
+                                If NombreTablaGrillaPanel = "Depósitos" Then NombreTablaGrillaPanel = "DEPOSITOS"
+
+                                ' NombreTablaGrillaPanel now holds the physical table name, so this
+                                ' DELETE targets it. The name is global, so the renames are mapped
+                                ' back to display names after the delete.
+                                If ELIMINAR_REGISTRO_GENERAL("DELETE from [" & NombreTablaGrillaPanel & "] where [" & Campos(0) & "]=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) Then
+                                    Dim Elemento As String
+                                    ' This matches on the renamed name "Pre", not "Presupuestos".
+                                    Select Case NombreTablaGrillaPanel
+                                        Case "Pre"
+                                            ' Quotes are logged by three columns joined with " / ".
+                                            ' For example, 15, AB123 and 2 give "15 / AB123 / 2".
+                                            Elemento = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(3)) & " / " & _
+                                                GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(4)) & " / " & _
+                                                GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(6))
+                                        Case Else
+                                            Elemento = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(1))
+                                    End Select
+                                    ' The log entry uses the physical table name, e.g. "Pre" or "PAQ".
+                                    INGRESAR_REGISTRO_ELIMINACION(NombreTablaGrillaPanel, Elemento)
+                                    'SACO FILA DE GRILLADE LA GRILLA
+                                    GridView1.DeleteRow(GridView1.FocusedRowHandle)
+                                    ' This forces the grid to redraw after the row is removed from its
+                                    ' data source.
+                                    GridView1.LayoutChanged()
+                                    ' ACTUALIZA CONTADOR
+                                    ACTUALIZA_CONTADOR_REGISTROS()
+
+                                End If
+
+                                'VARIABLE GLOBAL NOMBRE TABLA
+                                If NombreTablaGrillaPanel = "Pre" Then NombreTablaGrillaPanel = "Presupuestos"
+                                If NombreTablaGrillaPanel = "Vehiculos" Then NombreTablaGrillaPanel = "Vehículos"
+                                If NombreTablaGrillaPanel = "TARJETAS CREDITO" Then NombreTablaGrillaPanel = "Tarjetas de Crédito"
+                                If NombreTablaGrillaPanel = "PAQ" Then NombreTablaGrillaPanel = "Paquetes"
+                                If NombreTablaGrillaPanel = "ESTADOS PRE" Then NombreTablaGrillaPanel = "EP"
+                                If NombreTablaGrillaPanel = "DEPOSITOS" Then NombreTablaGrillaPanel = "Depósitos"
+
                             End If
-
-                            If NombreTablaGrillaPanel = "Entidades" Then
-                                Dim NRO_ENTIDAD_BORRADO As String = DEVOLUCION_PRIMARIA_SQL("Select ID_ENTIDAD,NRO_ENTIDAD from [ENTIDADES] where ID_ENTIDAD=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0)), "NRO_ENTIDAD")
-                            End If
-
-                            ' ELIMINO REGISTRO
-                            If NombreTablaGrillaPanel = "Presupuestos" Then NombreTablaGrillaPanel = "Pre"
-                            If NombreTablaGrillaPanel = "Vehículos" Then NombreTablaGrillaPanel = "Vehiculos"
-                            If NombreTablaGrillaPanel = "Tarjetas de Crédito" Then NombreTablaGrillaPanel = "TARJETAS CREDITO"
-                            If NombreTablaGrillaPanel = "Paquetes" Then NombreTablaGrillaPanel = "PAQ"
-                            If NombreTablaGrillaPanel = "EP" Then NombreTablaGrillaPanel = "ESTADOS PRE"
-                            If NombreTablaGrillaPanel = "Depósitos" Then NombreTablaGrillaPanel = "DEPOSITOS"
-
-                            ' NombreTablaGrillaPanel now holds the physical table name, so this
-                            ' DELETE targets it. The name is global, so the renames are mapped
-                            ' back to display names after the delete.
-                            If ELIMINAR_REGISTRO_GENERAL("DELETE from [" & NombreTablaGrillaPanel & "] where [" & Campos(0) & "]=" & GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(0))) Then
-                                Dim Elemento As String
-                                ' This matches on the renamed name "Pre", not "Presupuestos".
-                                Select Case NombreTablaGrillaPanel
-                                    Case "Pre"
-                                        ' Quotes are logged by three columns joined with " / ".
-                                        ' For example, 15, AB123 and 2 give "15 / AB123 / 2".
-                                        Elemento = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(3)) & " / " & _
-                                            GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(4)) & " / " & _
-                                            GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(6))
-                                    Case Else
-                                        Elemento = GridView1.GetRowCellValue(GridView1.FocusedRowHandle, Campos(1))
-                                End Select
-                                ' The log entry uses the physical table name, e.g. "Pre" or "PAQ".
-                                INGRESAR_REGISTRO_ELIMINACION(NombreTablaGrillaPanel, Elemento)
-                                'SACO FILA DE GRILLADE LA GRILLA
-                                GridView1.DeleteRow(GridView1.FocusedRowHandle)
-                                ' This forces the grid to redraw after the row is removed from its
-                                ' data source.
-                                GridView1.LayoutChanged()
-                                ' ACTUALIZA CONTADOR
-                                ACTUALIZA_CONTADOR_REGISTROS()
-
-                            End If
-
-                            'VARIABLE GLOBAL NOMBRE TABLA
-                            If NombreTablaGrillaPanel = "Pre" Then NombreTablaGrillaPanel = "Presupuestos"
-                            If NombreTablaGrillaPanel = "Vehiculos" Then NombreTablaGrillaPanel = "Vehículos"
-                            If NombreTablaGrillaPanel = "TARJETAS CREDITO" Then NombreTablaGrillaPanel = "Tarjetas de Crédito"
-                            If NombreTablaGrillaPanel = "PAQ" Then NombreTablaGrillaPanel = "Paquetes"
-                            If NombreTablaGrillaPanel = "ESTADOS PRE" Then NombreTablaGrillaPanel = "EP"
-                            If NombreTablaGrillaPanel = "DEPOSITOS" Then NombreTablaGrillaPanel = "Depósitos"
-
-                        End If
-
-                        BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual)
+                        Finally
+                            BORRAR_BLOQUEO(NombreTablaGrillaPanel, IdRegistroActual)
+                        End Try
 
                         ' This runs after any confirmed deletion attempt, including one stopped by
                         ' the referential check.
