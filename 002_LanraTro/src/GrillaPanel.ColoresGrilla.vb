@@ -176,21 +176,18 @@ Partial Public Class GrillaPanel
                 Dim OT_B As String
                 OT_B = Convert.ToString(View.GetRowCellValue(e.RowHandle, View.Columns("OT_B")))
 
-                If Not IsNothing(OT_B) Then
+                ' Only codes starting with an uppercase F are checked. The date is parsed only
+                ' then, so other rows may have an empty due date.
+                If OT_B.StartsWith("F") Then
 
-                    ' Only codes starting with an uppercase F are checked. The date is parsed only
-                    ' then, so other rows may have an empty due date.
-                    If OT_B.StartsWith("F") Then
+                    Dim V As DateTime
+                    V = CDate(Value)
 
-                        Dim V As DateTime
-                        V = CDate(Value)
-
-                        ' Strictly past dates only; a row due today keeps its other colours.
-                        If V < FechaActual Then
-                            e.Appearance.ForeColor = Color.White
-                            e.Appearance.BackColor = Color.FromArgb(209, 40, 45)
-                            e.Appearance.BackColor2 = Color.FromArgb(209, 40, 45)
-                        End If
+                    ' Strictly past dates only; a row due today keeps its other colours.
+                    If V < FechaActual Then
+                        e.Appearance.ForeColor = Color.White
+                        e.Appearance.BackColor = Color.FromArgb(209, 40, 45)
+                        e.Appearance.BackColor2 = Color.FromArgb(209, 40, 45)
                     End If
                 End If
 
