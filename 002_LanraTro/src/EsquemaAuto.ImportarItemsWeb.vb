@@ -399,9 +399,6 @@ Partial Public Class EsquemaAuto
                 End While
                 Fg = Nothing
             End If
-
-            'cierro las conexiones
-            ConexionCatalogo.Close()
         Catch exmy As MySqlException
             ' Only MySQL errors are handled here. Insert failures on SQL Server are caught per row
             ' inside the loop.

@@ -323,7 +323,6 @@ Partial Public Class EsquemaAuto
             ' string.
             comando.Parameters.AddWithValue("@DESCRIPCION_ITEM", If(NombreAutoparte(Indice), ""))
             resultado = comando.ExecuteReader()
-            connect.Close()
             End Using
 
             Funciones = Nothing
