@@ -50,18 +50,12 @@ Partial Public Class EsquemaAuto
                 ' Deletes only when exactly one row matches. With zero or several rows nothing is
                 ' deleted, and flow continues below without inserting.
                 If CANTIDAD_REGISTROS("Select ID_PAQ,ID_ARTICULO from [PAQ ITEMS] WHERE ID_PAQ=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado) = 1 Then
-                    If Not EJECUTAR_SQL("Delete from [PAQ ITEMS] where ID_PAQ=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado) Then
-                        XtraMessageBox.Show("Hubo error al intentar eliminar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        Exit Sub
-                    End If
+                    EJECUTAR_SQL("Delete from [PAQ ITEMS] where ID_PAQ=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado)
                     Exit Sub
                 End If
             Else
                 If CANTIDAD_REGISTROS("Select ID_PRE,ID_ARTICULO from [PRE ITEMS] WHERE ID_PRE=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado) = 1 Then
-                    If Not EJECUTAR_SQL("Delete from [PRE ITEMS] where ID_PRE=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado) Then
-                        XtraMessageBox.Show("Hubo error al intentar eliminar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        Exit Sub
-                    End If
+                    EJECUTAR_SQL("Delete from [PRE ITEMS] where ID_PRE=" & IdPreRepuestos & " AND ID_ARTICULO=" & IdArticuloSeleccionado)
                     Exit Sub
                 End If
             End If
@@ -91,14 +85,9 @@ Partial Public Class EsquemaAuto
                     If EstaAbierto(AbmPaquetes) Then
                         ' PORC_IVA is always 21, while IVA and TOTAL are stored as 0. NombreAutoparte(Indice)
                         ' supplies the description.
-                        If Not EJECUTAR_SQL("insert into [PAQ ITEMS] (ID_PAQ,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(NombreAutoparte(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")") Then
-                            XtraMessageBox.Show("Hubo error al intentar agregar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Exit Sub
-                        End If
+                        EJECUTAR_SQL("insert into [PAQ ITEMS] (ID_PAQ,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(NombreAutoparte(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")")
                     Else
-                        If Not EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(NombreAutoparte(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")") Then
-                            XtraMessageBox.Show("Hubo error al intentar agregar el artículo, por favor comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        End If
+                        EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & IdPreRepuestos & "," & IdArticuloSeleccionado & ",'" & Replace(NombreAutoparte(Indice), "'", "''") & "'," & FORMATO_IMPORTE(Precio) & ",1,21,0,0,0,0," & DEVOLUCION_PRIMARIA("ACCIONES", "ACCION", "ID_ACCION", "N/A", True) & ")")
                     End If
                 Catch ex As Exception
                     Throw New Exception("system row: " & ex.ToString)
