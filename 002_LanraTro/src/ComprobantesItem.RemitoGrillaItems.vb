@@ -432,7 +432,7 @@ Partial Public Class ComprobantesItem
                 ActualizarImportes = True
                 ACTUALIZAR_IMPORTES()
 
-                HABILITAR_IVA2()
+                HABILITAR_IVA_CLIENTE()
 
                 If CONTROL_IVAS() = True Then
 

@@ -381,14 +381,14 @@ Partial Public Class ComprobantesItem
     End Sub
 
     Private Sub GridLookUpEditIVA_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridLookUpEditIVA.GotFocus
-        HABILITAR_IVA2()
+        HABILITAR_IVA_CLIENTE()
     End Sub
 
     ''' <summary>
     ''' The rate lookup stays editable for sales only while the grid has at most one row. Once more
     ''' rows exist the rate is locked. A rate of "0" is left untouched.
     ''' </summary>
-    Private Sub HABILITAR_IVA2()
+    Private Sub HABILITAR_IVA_CLIENTE()
         If USR_VariablesGlobalesProyecto.EsProveedor Or Me.GridLookUpEditIVA.Text = "0" Then Exit Sub
         If Me.GridViewITEMS.RowCount <= 1 Then
             If Not USR_VariablesGlobalesProyecto.EsProveedor Then Me.GridLookUpEditIVA.Enabled = True
