@@ -96,7 +96,7 @@ Partial Public Class ComprobantesConcepto
         ActualizarImportes = False
         txtSubtotal.Text = Subtotal
 
-        Dim Descuento As Double
+        Dim DescuentoRecargo As Double
 
         ' SUBTOTAL - DESCUENTO - GRAVADO - EXENTO - PERCIBIDO IB - PERCIBIDO IVA - IVA
         Select Case CDbl(txtBonificacion.Text)
@@ -104,13 +104,13 @@ Partial Public Class ComprobantesConcepto
                 If CheckEditDESCUENTO.Checked Then
                     LabelControl17.Text = "Descuento %"
                     LabelControl17.Refresh()
-                    ' Example: subtotal 1000 and -10 % give Descuento = -100. Unchecked, Descuento is the typed
-                    ' amount itself.
-                    Descuento = Subtotal * CDbl(txtBonificacion.Text) / 100
+                    ' Example: subtotal 1000 and -10 % give DescuentoRecargo = -100. Unchecked,
+                    ' DescuentoRecargo is the typed amount itself.
+                    DescuentoRecargo = Subtotal * CDbl(txtBonificacion.Text) / 100
                 Else
                     LabelControl17.Text = "Descuento $"
                     LabelControl17.Refresh()
-                    Descuento = CDbl(txtBonificacion.Text)
+                    DescuentoRecargo = CDbl(txtBonificacion.Text)
                 End If
             Case 0
                 LabelControl17.Text = "Desc./Rec. %"
@@ -119,31 +119,31 @@ Partial Public Class ComprobantesConcepto
                 If CheckEditDESCUENTO.Checked Then
                     LabelControl17.Text = "Recargo %"
                     LabelControl17.Refresh()
-                    Descuento = Subtotal * CDbl(txtBonificacion.Text) / 100
+                    DescuentoRecargo = Subtotal * CDbl(txtBonificacion.Text) / 100
                 Else
                     LabelControl17.Text = "Recargo $"
                     LabelControl17.Refresh()
-                    Descuento = CDbl(txtBonificacion.Text)
+                    DescuentoRecargo = CDbl(txtBonificacion.Text)
                 End If
         End Select
 
         ' In this mode taxable and exempt are zeroed, no tax is computed, and the total is
-        ' Subtotal + Descuento.
+        ' Subtotal + DescuentoRecargo.
         If USR_VariablesGlobalesProyecto.EnNegro Then
             ActualizarImportes = False
             Balancear = False
             txtGravado.Text = "0,00"
             txtExento.Text = "0,00"
             Balancear = True
-            txtTotal.Text = Subtotal + Descuento
+            txtTotal.Text = Subtotal + DescuentoRecargo
             ActualizarImportes = True
             Exit Sub
         End If
 
         ActualizarImportes = False
         Balancear = False
-        ' Example: subtotal 1000, exempt 200 and Descuento -80 give taxable 720.
-        txtGravado.Text = Subtotal - CDbl(txtExento.Text) + Descuento
+        ' Example: subtotal 1000, exempt 200 and DescuentoRecargo -80 give taxable 720.
+        txtGravado.Text = Subtotal - CDbl(txtExento.Text) + DescuentoRecargo
         Balancear = True
         ActualizarImportes = True
 
@@ -201,13 +201,13 @@ Partial Public Class ComprobantesConcepto
         ' Left False on exit. Only LostFocus of txtGravado or txtExento sets it True again.
         ActualizarImportes = False
 
-        ' A and M add up each component. B, X and C take subtotal plus Descuento plus provincial
+        ' A and M add up each component. B, X and C take subtotal plus DescuentoRecargo plus provincial
         ' perception. Any other letter leaves the total as it was.
         Select Case txtLETRA.Text
             Case "A", "M"
                 txtTotal.Text = CDbl(txtExento.Text) + CDbl(txtGravado.Text) + CDbl(txtIVA.Text) + CDbl(txtPIVA.Text) + CDbl(txtPIB.Text) + CDbl(txtPIBPROV.Text) + CDbl(CDbl(txtII.Text).ToString)
             Case "B", "X", "C"
-                txtTotal.Text = Subtotal + Descuento + CDbl(txtPIBPROV.Text)
+                txtTotal.Text = Subtotal + DescuentoRecargo + CDbl(txtPIBPROV.Text)
         End Select
 
     End Sub
