@@ -46,6 +46,10 @@ Partial Public Class PanelOT
                     ' including an empty string, is treated as a real status and gets a count and
                     ' colour.
                     Dim EO As String = DEVOLUCION_PRIMARIA("ESTADOS OT", "ID_EO", "EO", dr("ID_EO"), False)
+                    ' The count is the number of OT rows with this ID_EO whose CERRADA_B and
+                    ' ANULADA_B are both non-zero. The id is pasted into the SQL text, so for
+                    ' ID_EO = 5 the query ends "where ID_EO=5 AND CERRADA_B <> 0 AND ANULADA_B <> 0".
+                    ' It is shown on the row's button unless the status is "N/A".
                     CantidadOT = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
                     ' A NULL RGB gives the tile no colour, as for "N/A".
                     Dim ColorEO As Color = Color.Transparent
@@ -70,12 +74,9 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit01.Visible = False
                                 Else
-                                    ' The count is the number of OT rows with this ID_EO whose
-                                    ' CERRADA_B and ANULADA_B are both non-zero. The id is pasted
-                                    ' into the SQL text, so for ID_EO = 5 the query ends "where
-                                    ' ID_EO=5 AND CERRADA_B <> 0 AND ANULADA_B <> 0". The returned
-                                    ' number is converted to text for the button.
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    ' The count read above for this row is converted to text for
+                                    ' the button.
+                                    .Text = CantidadOT
                                     ' Color.FromArgb(Integer) reads the stored value as 32-bit
                                     ' ARGB, with alpha in the high byte. For example, 16711680
                                     ' (0x00FF0000) gives red with alpha 0, which draws fully
@@ -89,7 +90,7 @@ Partial Public Class PanelOT
                                 End If
                             End With
                         ' Cases 2 to 28 repeat case 1 exactly, each with its own titNN/btnNN pair
-                        ' and the same query and colour rules. A change to how a tile is filled
+                        ' and the same count and colour rules. A change to how a tile is filled
                         ' must be made in all 28 cases, or the slots will start to behave
                         ' differently.
                         Case 2
@@ -100,7 +101,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit02.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit02.Visible = True
@@ -114,7 +115,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit03.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit03.Visible = True
@@ -128,7 +129,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit04.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit04.Visible = True
@@ -142,7 +143,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit05.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit05.Visible = True
@@ -156,7 +157,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit06.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit06.Visible = True
@@ -170,7 +171,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit07.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit07.Visible = True
@@ -184,7 +185,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit08.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit08.Visible = True
@@ -198,7 +199,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit09.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit09.Visible = True
@@ -212,7 +213,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit10.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit10.Visible = True
@@ -226,7 +227,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit11.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit11.Visible = True
@@ -240,7 +241,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit12.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit12.Visible = True
@@ -254,7 +255,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit13.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit13.Visible = True
@@ -268,7 +269,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit14.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit14.Visible = True
@@ -282,7 +283,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit15.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit15.Visible = True
@@ -296,7 +297,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit16.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit16.Visible = True
@@ -310,7 +311,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit17.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit17.Visible = True
@@ -324,7 +325,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit18.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit18.Visible = True
@@ -338,7 +339,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit19.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit19.Visible = True
@@ -352,7 +353,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit20.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit20.Visible = True
@@ -366,7 +367,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit21.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit21.Visible = True
@@ -380,7 +381,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit22.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit22.Visible = True
@@ -394,7 +395,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit23.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit23.Visible = True
@@ -408,7 +409,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit24.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit24.Visible = True
@@ -422,7 +423,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit25.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit25.Visible = True
@@ -436,7 +437,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit26.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit26.Visible = True
@@ -450,7 +451,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit27.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit27.Visible = True
@@ -464,7 +465,7 @@ Partial Public Class PanelOT
                                     .Appearance.BorderColor = Color.Transparent
                                     Me.tit28.Visible = False
                                 Else
-                                    .Text = CANTIDAD_REGISTROS("Select ID_EO,CERRADA_B,ANULADA_B from [OT] where ID_EO=" & dr("ID_EO") & " AND CERRADA_B <> 0 AND ANULADA_B <> 0")
+                                    .Text = CantidadOT
                                     .Appearance.BackColor = ColorEO
                                     .Appearance.BorderColor = ColorEO
                                     Me.tit28.Visible = True
