@@ -199,11 +199,7 @@ Partial Public Class Presupuestos
                     ' CERRADO_B back.
                     If Not EJECUTAR_SQL("update [PRE] set CERRADO_B=1 where ID_PRE=" & IdNexoItemLocal) Then Exit Sub
                     If Not EJECUTAR_SQL("update [OT] set CERRADA_B=1 where ID_PRE=" & IdNexoItemLocal) Then
-                        Using Conexion As New SqlClient.SqlConnection(CadenaConexionSQLWindows), Comando As New SqlClient.SqlCommand("update [PRE] set CERRADO_B=0 where ID_PRE=@ID_PRE", Conexion)
-                            Comando.Parameters.AddWithValue("@ID_PRE", IdNexoItemLocal)
-                            Conexion.Open()
-                            Comando.ExecuteNonQuery()
-                        End Using
+                        EJECUTAR_SQL("update [PRE] set CERRADO_B=0 where ID_PRE=" & IdNexoItemLocal)
                         Exit Sub
                     End If
 
