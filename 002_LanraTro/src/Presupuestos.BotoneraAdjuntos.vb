@@ -392,8 +392,9 @@ Partial Public Class Presupuestos
 
             If txtCerrado.Visible Or txtAnulada.Visible Then CONTROL_DESHABILITAR()
 
-            ' This lookup filters on TALONARIO and NRO, like the one in EMITIR_REMITO.
-            IdPreFacturas = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO=" & CInt(txtNroComprobante.Text), "ID_PRE")
+            ' ACTUALIZAR_REGISTRO has just written this TALONARIO and NRO to the [PRE] row whose
+            ' ID_PRE is IdNexoItemLocal, so that is the quote's id.
+            IdPreFacturas = IdNexoItemLocal
 
             ' The entity picker is locked once any PRE-CP row references this quote.
             If CANTIDAD_REGISTROS("Select ID_PRE from [PRE-CP] where ID_PRE=" & IdPreFacturas) > 0 Then  'SE HABILITA SI NO EXISTEN CHEQUES CARGADOS.

@@ -321,7 +321,9 @@ Partial Public Class Presupuestos
 
     Private Sub btnVerFacturas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVerFacturas.Click
 
-        USR_VariablesGlobalesProyecto.IdPreFacturas = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO=" & CInt(txtNroComprobante.Text), "ID_PRE")
+        ' The button is only reachable once the quote is loaded or saved, when IdNexoItemLocal is
+        ' the ID_PRE of the quote on screen.
+        USR_VariablesGlobalesProyecto.IdPreFacturas = IdNexoItemLocal
 
         PresupuestoFacturas.ShowDialog()
         PresupuestoFacturas.Dispose()

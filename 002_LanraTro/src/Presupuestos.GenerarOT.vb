@@ -161,9 +161,10 @@ Partial Public Class Presupuestos
         Dim Phone As String
         Dim Link As String
 
-        ' ID_PRE_LEIDO holds the quote's ID_PRE, found by its TALONARIO and NRO. It is the key for the appointment
-        ' and reference lookups below.
-        ID_PRE_LEIDO = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_PRE,TALONARIO,NRO from [PRE] where TALONARIO='" & CInt(txtNroTalonario.Text) & "' and NRO='" & CInt(txtNroComprobante.Text) & "'", "ID_PRE")
+        ' ID_PRE_LEIDO holds the quote's ID_PRE (IdNexoItemLocal, the appointment's ID_PRE that
+        ' CONTROL_TURNOS found to show this button). It is the key for the appointment and
+        ' reference lookups below.
+        ID_PRE_LEIDO = IdNexoItemLocal
         Fecha = USR_SQL.DEVOLUCION_PRIMARIA("Appointments", "ID_PRE", "StartDate", ID_PRE_LEIDO, False)
         DatosReserva = USR_SQL.DEVOLUCION_PRIMARIA("Appointments", "ID_PRE", "Subject", ID_PRE_LEIDO, False)
         Observaciones = USR_SQL.DEVOLUCION_PRIMARIA("PRE", "ID_PRE", "REFERENCIA", ID_PRE_LEIDO, False)
