@@ -523,11 +523,12 @@ Partial Public Class ComprobantesItem
                                     ' quantity.
                                     ImporteBase = PU * (CDbl(Presupuestos.GridViewITEMS.GetRowCellValue(i, "PORC_IVA")) / 100)
 
+                                    Dim IdComprobante As String = DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)
                                     ' PORC_IVA is written from mItemVenta.PorcIva, as left by the
                                     ' detail call above, while PU was derived from the budget
                                     ' row's PORC_IVA.
                                     SQL = "insert into [CP ITEMS] (ID_CP,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH)" & _
-                                                " values (" & DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True) & "," & IdArticulo & ",'" & _
+                                                " values (" & IdComprobante & "," & IdArticulo & ",'" & _
                                                        Replace(Presupuestos.GridViewITEMS.GetRowCellValue(i, "DESCRIPCION") & "", "'", "''") & "'," & _
                                                        FORMATO_IMPORTE(PU) & "," & _
                                                        FORMATO_IMPORTE(Presupuestos.GridViewITEMS.GetRowCellValue(i, "CANTIDAD")) & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
@@ -538,7 +539,7 @@ Partial Public Class ComprobantesItem
                                     If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                     ' Capturamos el ID_IC
-                                    Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), IdArticulo)
+                                    Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(IdComprobante), IdArticulo)
                                     .SetRowCellValue(i, "ID_IC", Object_IC)
                                 End If
 
@@ -624,8 +625,9 @@ SALTEAR_FILA:
                                 ID_RAJ = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "RAJ", True)
                                 DEVOLUCION_DETALLE_ITEM_COMPROBANTES(0, ID_RAJ, False)
 
+                                Dim IdComprobante As String = DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)
                                 SQL = "insert into [CP ITEMS] (ID_CP,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH) values (" & _
-                                                                                                  DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True) & "," & ID_RAJ & ",'" & _
+                                                                                                  IdComprobante & "," & ID_RAJ & ",'" & _
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "RAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
@@ -635,7 +637,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(IdComprobante), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
@@ -671,8 +673,9 @@ SALTEAR_FILA:
                                 ID_RAJ = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "CAJ", True)
                                 DEVOLUCION_DETALLE_ITEM_COMPROBANTES(0, ID_RAJ, False)
 
+                                Dim IdComprobante As String = DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)
                                 SQL = "insert into [CP ITEMS] (ID_CP,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH) values (" & _
-                                                                                                  DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True) & "," & DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "CAJ", True) & ",'" & _
+                                                                                                  IdComprobante & "," & DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "CAJ", True) & ",'" & _
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "CAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
@@ -684,7 +687,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(IdComprobante), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
@@ -719,8 +722,9 @@ SALTEAR_FILA:
                                 ID_RAJ = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "MAJ", True)
                                 DEVOLUCION_DETALLE_ITEM_COMPROBANTES(0, ID_RAJ, False)
 
+                                Dim IdComprobante As String = DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)
                                 SQL = "insert into [CP ITEMS] (ID_CP,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH) values (" & _
-                                                                                                  DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True) & "," & DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "MAJ", True) & ",'" & _
+                                                                                                  IdComprobante & "," & DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "MAJ", True) & ",'" & _
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "MAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
@@ -732,7 +736,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(IdComprobante), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
@@ -767,8 +771,9 @@ SALTEAR_FILA:
                                 ID_RAJ = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "OAJ", True)
                                 DEVOLUCION_DETALLE_ITEM_COMPROBANTES(0, ID_RAJ, False)
 
+                                Dim IdComprobante As String = DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)
                                 SQL = "insert into [CP ITEMS] (ID_CP,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH) values (" & _
-                                                                                                  DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True) & "," & DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "OAJ", True) & ",'" & _
+                                                                                                  IdComprobante & "," & DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "OAJ", True) & ",'" & _
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "OAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
@@ -780,7 +785,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(IdComprobante), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
@@ -815,8 +820,9 @@ SALTEAR_FILA:
                                 ID_RAJ = DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "SAJ", True)
                                 DEVOLUCION_DETALLE_ITEM_COMPROBANTES(0, ID_RAJ, False)
 
+                                Dim IdComprobante As String = DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)
                                 SQL = "insert into [CP ITEMS] (ID_CP,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH) values (" & _
-                                                                                                  DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True) & "," & DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "SAJ", True) & ",'" & _
+                                                                                                  IdComprobante & "," & DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "ID_ARTICULO", "SAJ", True) & ",'" & _
                                                                                                          Replace(DEVOLUCION_PRIMARIA("ARTICULOS", "CODIGO", "DESCRIPCION", "SAJ", True), "'", "''") & "'," & _
                                                                                                 FORMATO_IMPORTE(PU) & "," & _
                                                                                                 FORMATO_IMPORTE("1,00") & "," & FORMATO_IMPORTE(mItemVenta.PorcIva) & "," & _
@@ -828,7 +834,7 @@ SALTEAR_FILA:
                                 If Not (EJECUTAR_SQL(SQL)) Then Throw New Exception("No se pudo grabar el item del comprobante.")
 
                                 ' Capturamos el ID_IC
-                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(DEVOLUCION_PRIMARIA("CP", "NRO", "ID_CP", "-" & txtCONTROL.Text, True)), ID_RAJ)
+                                Object_IC = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [CP ITEMS] where ID_CP=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", CInt(IdComprobante), ID_RAJ)
                                 .SetRowCellValue(i, "ID_IC", Object_IC)
                             End If
 
