@@ -155,24 +155,10 @@ SEGUIR:
                     Stop
                 End If
 
-                If EnNegro Then
-                    Select Case ComprobanteVenta
-                        Case "Asistencia Técnica"
-                            ' The first query only proves a prior voucher exists. The number
-                            ' itself comes from this second query, which filters DESCRIPCION by
-                            ' TC as the first one does. With a last NRO of 123, Siguiente becomes
-                            ' 124.
-                            Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='" & Replace(If(TC, ""), "'", "''") & "' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
-                        Case "Factura"
-                            Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='Débito Interno' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
-                        Case "Nota de Crédito"
-                            Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='Crédito Interno' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
-                        Case "Nota de Débito"
-                            Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='Débito Interno' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
-                    End Select
-                Else
-                    Siguiente = CInt(DEVOLUCION_PRIMARIA_SQL("Select TOP 1 ID_CP,DESCRIPCION,LETRA,TALONARIO,NRO,PROVEEDOR_B from [VISTA CP] where PROVEEDOR_B <> 1 AND DESCRIPCION='" & Replace(If(TC, ""), "'", "''") & "' and LETRA='" & Replace(Letra, "'", "''") & "' and TALONARIO=" & CInt(Talonario) & " ORDER BY ID_CP DESC", "NRO")) + 1
-                End If
+                ' The query above already read the last voucher of this series (same
+                ' DESCRIPCION, LETRA and TALONARIO, newest first), so its NRO gives the next
+                ' number. With a last NRO of 123, Siguiente becomes 124.
+                Siguiente = CInt(dt.Rows(0).Item("NRO")) + 1
 
             Else
                 ' With no prior voucher in this series, the number comes from a CONTROL_CLAVE key.
