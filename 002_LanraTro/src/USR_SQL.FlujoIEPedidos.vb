@@ -63,7 +63,7 @@ Partial Module USR_SQL
                         ' A cash purchase is reported only when [VISTA CTACTE] has a row whose
                         ' REFERENCIA and CONTROL equal the purchase reference and whose CONCEPTO
                         ' starts with it. The single value @p0 fills all three places.
-                        If CONTAR_REGISTROS_PARAMETROS("Select COUNT(*) from [VISTA CTACTE] where CONCEPTO LIKE (@p0 + '%') and REFERENCIA=@p0 and CONTROL=@p0", SQlReader("REFERENCIA").ToString) > 0 Then
+                        If DEVOLUCION_PRIMARIA_PARAMETROS("Select COUNT(*) from [VISTA CTACTE] where CONCEPTO LIKE (@p0 + '%') and REFERENCIA=@p0 and CONTROL=@p0", SQlReader("REFERENCIA").ToString) > 0 Then
 
                             ' Supplier rows set PROVEEDOR_B=1, EGRESO to the amount and INGRESO=0.
                             ' The amount is formatted by FORMATO_IMPORTE and written into the SQL
@@ -340,14 +340,6 @@ Partial Module USR_SQL
             Err.Clear()
             Return False
         End Try
-    End Function
-
-    ''' <summary>
-    ''' Binds values like EJECUTAR_SQL_PARAMETROS but has no handler, so errors, including a NULL
-    ''' result failing CInt, reach the caller.
-    ''' </summary>
-    Private Function CONTAR_REGISTROS_PARAMETROS(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Integer
-        Return DEVOLUCION_PRIMARIA_PARAMETROS(SQL, Valores)
     End Function
 
     ''' <summary>
