@@ -265,10 +265,6 @@ Partial Module USR_SQL
                 Loop
 
             End If
-            cn.Close()
-            f.Close()
-
-            PantallaPrincipal.Cursor = Cursors.Default
 
         Catch ex As Exception
             ' The cursor is restored on both the success and error paths.

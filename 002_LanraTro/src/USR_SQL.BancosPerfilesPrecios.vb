@@ -39,7 +39,6 @@ Partial Module USR_SQL
                     If Not EJECUTAR_SQL(Sql) Then Return False
                 End While
             End If
-            MiCnn.Close()
             Funciones = Nothing
             Return True
         Catch
@@ -111,9 +110,7 @@ Partial Module USR_SQL
                         CmdAlta.ExecuteNonQuery()
                     End If
                 End While
-                MiCnnAux.Close()
             End If
-            MiCnn.Close()
             Return True
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("SINCRONIZAR_PERFIL", Err.Number, Err.Description, True, False)
@@ -141,7 +138,6 @@ Partial Module USR_SQL
                     SINCRONIZAR_PERFIL(MiResultado("ID_PERFIL"))
                 End While
             End If
-            MiCnn.Close()
             Return True
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("SINCRONIZAR_PERFILES", Err.Number, Err.Description, True, False)
@@ -186,7 +182,6 @@ Partial Module USR_SQL
                 End If
             End While
             MiResultado.Close()
-            MiCnn.Close()
             Mc = Mc & vbCrLf
             Return Mc
         Catch
@@ -224,7 +219,6 @@ Partial Module USR_SQL
                     If Not EJECUTAR_SQL("update [ARTICULOS] set PRECIO_VENTA='" & SIS_FuncionesGenerales.FORMATO_IMPORTE(CALCULAR_PRECIO_SUGERIDO(MiResultado("ID_ARTICULO"))) & "' WHERE ID_ARTICULO=" & MiResultado("ID_ARTICULO")) Then Return False
                 End While
             End If
-            MiCnn.Close()
             Return True
         Catch
             KRN_ManejoDeErrores.PROCESAR_ERROR("ACTUALIZAR_PRECIOS_VENTA_SEGUN_LISTA", Err.Number, Err.Description, True, False)

@@ -211,7 +211,6 @@ Partial Module USR_SQL
 
             End While
 
-            SQLConn.Close()
             End Using
 
             ' The report opens only after every row is inserted and the reader's connection is
@@ -437,7 +436,6 @@ Partial Module USR_SQL
 
             End While
 
-            SQLConn.Close()
             End Using
 
             Dim formReporte As Reportes = My.Forms.Reportes
@@ -549,8 +547,6 @@ Partial Module USR_SQL
 
                 End Using
 
-                SQLConn.Close()
-
             End Using
 
             Return True
@@ -601,7 +597,6 @@ Partial Module USR_SQL
 
             End While
 
-            SQLConn.Close()
             End Using
 
         Catch ex As Exception

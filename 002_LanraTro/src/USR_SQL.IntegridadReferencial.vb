@@ -414,7 +414,6 @@ Partial Module USR_SQL
                 ' to Integer throws, so the Catch returns -1.
                 Return RDR_SQL.Item(0)
             End While
-            Conex.Close()
             Return -1
         Catch ex As Exception
             KRN_ManejoDeErrores.PROCESAR_ERROR("DEVOLVER_LONGITUD_CAMPO_SQL", Err.Number, Err.Description, True, False)

@@ -456,8 +456,6 @@ Partial Module USR_SQL
             End Try
          Loop
 
-         cn.Close()
-
          Return True
       Catch
          PROCESAR_ERROR("TRANSFERIR_ITEMS_SERVICIOS_DETALLADO", Err.Number, Err.Description, True, False)
