@@ -507,19 +507,18 @@ Partial Module USR_SQL
                     Case "Cheque Propio"
                     Case "Debito Automático"
                     Case Else
-                        cnn.Close()
                         Return False
                 End Select
 
 
             Loop
-            cnn.Close()
             Return FLG_ANULA
         Catch ex As Exception
-            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("HABILITA_ANULACION_OP", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
     End Function
 

@@ -409,7 +409,6 @@ SALIDA_OT:
                     ' The first failed delete returns False at once. Rows already deleted stay
                     ' deleted, and no count is shown.
                     If EJECUTAR_SQL("delete from [ARTICULOS] where ID_ARTICULO=" & CInt(DR("ID_ARTICULO"))) = False Then
-                        cnn.Close()
                         My.Forms.PantallaPrincipal.Cursor = Cursors.Default
                         DEPURAR_ARTICULOS = False
                         Exit Function
@@ -423,8 +422,6 @@ SIGCICLO:
             Loop
 
 SALIDA:
-            cnn.Close()
-
             My.Forms.PantallaPrincipal.Cursor = Cursors.Default
 
             ' CONTADOR counts only successful deletes.
@@ -440,10 +437,11 @@ Salida2:
 
         Catch
             My.Forms.PantallaPrincipal.Cursor = Cursors.Default
-            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("DEPURAR_ARTICULOS", Err.Number, Err.Description, True, False)
             Err.Clear()
             DEPURAR_ARTICULOS = False
+        Finally
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
 
     End Function

@@ -78,20 +78,18 @@ Partial Module USR_SQL
                Case "Tarjeta Crédito"
                Case "Transferencia"
                Case Else
-                  mCn.Close()
                   Return False
             End Select
 
          Loop
 
-         mCn.Close()
-
          Return HabilitarAnulacion
       Catch
-         If mCn IsNot Nothing Then mCn.Close()
          PROCESAR_ERROR("HABILITA_ANULACION_REC", Err.Number, Err.Description, True, False)
          Err.Clear()
          Return False
+      Finally
+         If mCn IsNot Nothing Then mCn.Close()
       End Try
 
    End Function

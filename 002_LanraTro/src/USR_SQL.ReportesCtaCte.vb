@@ -51,9 +51,8 @@ Partial Module USR_SQL
                     "'," & Usuario & _
                     "," & EsContado & _
                     ")"
-                    If Not EJECUTAR_SQL(SentenciaSQL) Then mConexion.Close() : Exit Function
+                    If Not EJECUTAR_SQL(SentenciaSQL) Then Exit Function
                 End While
-                mConexion.Close()
             Else
                 DEVOLUCION_DETALLE_ENTIDAD_CLIENTE(IdEntidad)
                 Contado = ""
@@ -92,15 +91,15 @@ Partial Module USR_SQL
                     "'," & Usuario & _
                     "," & EsContado & _
                     ")"
-                    If Not EJECUTAR_SQL(SentenciaSQL) Then mConexion.Close() : Exit Function
+                    If Not EJECUTAR_SQL(SentenciaSQL) Then Exit Function
                 End While
-                mConexion.Close()
             End If
             DEVOLVER_SALDO_ENTIDAD_CONTROL_RPT_CTACTE = DEVOLVER_SALDO_RPT_CTACTE(Usuario)
         Catch ex As Exception
             PROCESAR_ERROR("DEVOLVER_SALDO_ENTIDAD_CONTROL_RPT_CTACTE", Err.Number, Err.Description, True, False)
-            If mConexion IsNot Nothing Then mConexion.Close()
             Err.Clear()
+        Finally
+            If mConexion IsNot Nothing Then mConexion.Close()
         End Try
     End Function
 
@@ -194,16 +193,16 @@ Partial Module USR_SQL
                     "'" & mDrDatos.Item("DETALLE").ToString.Replace("'", "''") & "'," & FORMATO_IMPORTE(CStr(mDrDatos.Item("CANTIDAD"))) & "," & _
                     FORMATO_IMPORTE(CStr(mDrDatos.Item("PRECIVA"))) & "," & FORMATO_IMPORTE(CStr(mDrDatos.Item("PRESIVA"))) & "," & "'" & mDrDatos.Item("CC").ToString.Replace("'", "''") & "'" & ")"
 
-                    If Not EJECUTAR_SQL(SentenciaSQL) Then mConexion.Close() : Return False
+                    If Not EJECUTAR_SQL(SentenciaSQL) Then Return False
                 End While
             End If
-            mConexion.Close()
             Return True
         Catch
             PROCESAR_ERROR("GENERAR_RPT05", Err.Number, Err.Description, True, False)
-            If mConexion IsNot Nothing Then mConexion.Close()
             Err.Clear()
             Return False
+        Finally
+            If mConexion IsNot Nothing Then mConexion.Close()
         End Try
     End Function
 
