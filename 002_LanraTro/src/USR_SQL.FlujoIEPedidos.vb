@@ -279,7 +279,7 @@ Partial Module USR_SQL
             Do While SQlreader.Read
 
                 If Not EJECUTAR_SQL_PARAMETROS("update [MET] set CANT_RECIBIDA=" & CInt(SQlreader("CANT_RECIBIDA")) + Cantidad & " where ID_MET=@p0", SQlreader("ID_MET")) Then
-                    Throw New Exception("Error de update en MET")
+                    Return False
                 End If
                 Threading.Thread.Sleep(500)
 
@@ -291,11 +291,11 @@ Partial Module USR_SQL
                 Select Case xDiff
                     Case 0
                         If Not EJECUTAR_SQL_PARAMETROS("update [MET] set CUMPLIDO_B=1 where ID_MET=@p0", SQlreader("ID_MET")) Then
-                            Throw New Exception("Error de update en MET")
+                            Return False
                         End If
                         Try
                             If Not EJECUTAR_SQL_PARAMETROS("update [OT ITEMS] set RECIBIDO_B=1 where ID_OT=@p0 and ID_ARTICULO=@p1", IdOT, IdArticulo) Then
-                                Throw New Exception("Error de update en OT ITEMS")
+                                Return False
                             End If
                         Catch ex As Exception
                             ' Wraps the failure with its full text so the outer handler reports it
@@ -311,14 +311,13 @@ Partial Module USR_SQL
                 End Select
             Loop
 
-            vConn.Close()
-
             Return True
         Catch ex As Exception
-            If vConn IsNot Nothing Then vConn.Close()
             PROCESAR_ERROR("DESCONTAR_MET", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If vConn IsNot Nothing Then vConn.Close()
         End Try
 
     End Function

@@ -4,8 +4,8 @@ Partial Module USR_SQL
 
     ''' <summary>
     ''' Rebuilds RPT_FLUJO_IE for the range Desde..Hasta, then fills EGRESO and INGRESO on every
-    ''' row. Returns True when all steps finish, and False after any exception, which is passed to
-    ''' PROCESAR_ERROR.
+    ''' row. Returns True when all steps finish, and False after a failed balance insert (already
+    ''' reported by EJECUTAR_SQL) or any exception, which is passed to PROCESAR_ERROR.
     ''' </summary>
     Public Function GENERAR_RPT_FLUJO_IE_2(ByVal Desde As String, ByVal Hasta As String, ByVal IdEntidad As String) As Boolean
         Dim Cnx As SqlConnection = Nothing
@@ -266,7 +266,7 @@ Partial Module USR_SQL
                         End If
                         Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA(DateAdd(DateInterval.Day, -1, CDate(Desde))) & "','" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "','" & "Saldo Anterior" & "'," & FORMATO_IMPORTE(dblSaldoActual) & "," & intProveedorB & ")"
                         If EJECUTAR_SQL(Sql) = False Then
-                            Throw New Exception("Error de insert en RPT_FLUJO_IE")
+                            Return False
                         End If
                         dblSaldoActual = DEVOLVER_SALDO_ACTUAL(Rst.Item("ID_ENTIDAD"), "")
                         If intProveedorB = 1 Then
@@ -276,7 +276,7 @@ Partial Module USR_SQL
                         End If
                         Sql = "insert into [RPT_FLUJO_IE] (FECHA,ENTIDAD,REFERENCIA,IMPORTE,PROVEEDOR_B) values ('" & FORMATO_FECHA("01/01/2050") & "','" & Rst.Item("ENTIDAD").ToString.Replace("'", "''") & "','" & "> Saldo Actual" & "'," & FORMATO_IMPORTE(dblSaldoActual * Signo) & "," & intProveedorB & ")"
                         If EJECUTAR_SQL(Sql) = False Then
-                            Throw New Exception("Error de insert en RPT_FLUJO_IE")
+                            Return False
                         End If
                     End If
                 End If
@@ -383,7 +383,6 @@ Partial Module USR_SQL
                     Stop
                 End If
             Loop
-            Cnx.Close()
 
             Func = Nothing
             Return True
@@ -392,8 +391,9 @@ Partial Module USR_SQL
             ' sees False.
             PROCESAR_ERROR("GENERAR_RPT_FLUJO_IE_2", Err.Number, Err.Description, True, False)
             Err.Clear()
-            If Cnx IsNot Nothing Then Cnx.Close()
             Return False
+        Finally
+            If Cnx IsNot Nothing Then Cnx.Close()
         End Try
     End Function
 

@@ -75,7 +75,7 @@ Partial Module USR_SQL
                                             FORMATO_IMPORTE(Total) & "," & FORMATO_IMPORTE(0) & "," & FORMATO_IMPORTE(Total) & "," & _
                                             IdUsuarioActivo & ")") Then
                         Else
-                            Throw New Exception("Error de insert en RPT_INGEGR")
+                            Return False
                         End If
                     Catch ex As Exception
                         MsgBox("Error de insert transf " & Err.Description)
@@ -111,7 +111,7 @@ Partial Module USR_SQL
                                                         FORMATO_IMPORTE(Total) & "," & FORMATO_IMPORTE(0) & "," & FORMATO_IMPORTE(Total) & "," & _
                                                         IdUsuarioActivo & ")") Then
                                     Else
-                                        Throw New Exception("Error de insert en RPT_INGEGR")
+                                        Return False
                                     End If
                                 Catch ex As Exception
                                     MsgBox("Error de insert transf " & Err.Description)
@@ -128,7 +128,7 @@ Partial Module USR_SQL
                                             FORMATO_IMPORTE(SqlDatos("INGRESO")) & "," & FORMATO_IMPORTE(SqlDatos("EGRESO")) & "," & FORMATO_IMPORTE(SqlDatos("IMPORTE")) & "," & _
                                             IdUsuarioActivo & ")") Then
                         Else
-                            Throw New Exception("Error de insert en RPT_INGEGR")
+                            Return False
 
                         End If
 
@@ -139,15 +139,15 @@ Partial Module USR_SQL
                 End If
 
             End While
-            SqlConex.Close()
 
             Return True
         Catch
-            If SqlConex2 IsNot Nothing Then SqlConex2.Close()
-            If SqlConex IsNot Nothing Then SqlConex.Close()
             PROCESAR_ERROR("RPT_INGRESOS_EGRESOS", Err.Number, Err.Description, True, False)
             Err.Clear()
             Return False
+        Finally
+            If SqlConex2 IsNot Nothing Then SqlConex2.Close()
+            If SqlConex IsNot Nothing Then SqlConex.Close()
         End Try
     End Function
 

@@ -54,22 +54,21 @@ Partial Module USR_SQL
                     ' they are set per branch.
                     SQL = "insert into [IMPRESORAS] (REPORTE,IMPRESORA,COPIAS,VIA_IMPRESION,ID_SUCURSAL) values ('" & Replace(dr("REPORTE").ToString, "'", "''") & "'," & "''," & "1," & "'Impresión por Pantalla'," & Sucursal & ")"
 
-                    If EJECUTAR_SQL(SQL) = False Then Throw New Exception("Error de insert en IMPRESORAS")
+                    If EJECUTAR_SQL(SQL) = False Then Return False
 
                 End If
 
             Loop
 
 Salida:
-            cnn.Close()
-
             SINCRONIZAR_IMPRESORAS = True
 
         Catch
-            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("SINCRONIZAR_IMPRESORAS", Err.Number, Err.Description, True, False)
             Err.Clear()
             SINCRONIZAR_IMPRESORAS = False
+        Finally
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
 
     End Function
@@ -479,21 +478,21 @@ Salida2:
                 ' Running this again gives the same value, because the new path ends with the same
                 ' 27 characters it took.
                 If EJECUTAR_SQL("update [FOTOS] set PATH_ARCHIVO=" & "'\\servidor.example\Compartido\LanraTro\Fotos\" & Replace(DR("REFERENCIA").ToString, "'", "''") & Replace(Right(DR("PATH_ARCHIVO").ToString, 27), "'", "''") & "'" & " where ID_FOTO=" & DR("ID_FOTO").ToString) = False Then
-                    Throw New Exception("Error de update en FOTOS")
+                    My.Forms.PantallaPrincipal.Cursor = Cursors.Default
+                    Exit Sub
                 End If
 
             Loop
 
 SALIDA:
-            cnn.Close()
-
             My.Forms.PantallaPrincipal.Cursor = Cursors.Default
 
         Catch
             My.Forms.PantallaPrincipal.Cursor = Cursors.Default
-            If cnn IsNot Nothing Then cnn.Close()
             PROCESAR_ERROR("SETEO_FOTOS_IMPEESA", Err.Number, Err.Description, True, False)
             Err.Clear()
+        Finally
+            If cnn IsNot Nothing Then cnn.Close()
         End Try
 
     End Sub
