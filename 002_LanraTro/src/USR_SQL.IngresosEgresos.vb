@@ -55,11 +55,12 @@ Partial Module USR_SQL
                 ' For example, INGRESO 100 and EGRESO 0 give a Total of 100.
                 Total = SqlDatos("INGRESO") + SqlDatos("EGRESO")
                 Fecha = FORMATO_FECHA(SqlDatos("FECHA"))
+                Dim EsCobroRecibo As Boolean = Concepto.StartsWith("Cobro Recibo")
                 ' Characters 11 to 18 of the reference (24 to 31 of the concept) are the receipt
                 ' number. If they are not numeric, the conversion throws and the function returns
                 ' False.
-                If Concepto.StartsWith("Cobro Recibo") Then NumeroReferencia = Mid(Concepto, 24, 8)
-                If Concepto.StartsWith("Cobro Recibo") AndAlso NumeroReferenciadScrit <> NumeroReferencia Then
+                If EsCobroRecibo Then NumeroReferencia = Mid(Concepto, 24, 8)
+                If EsCobroRecibo AndAlso NumeroReferenciadScrit <> NumeroReferencia Then
                     ' Mid is 1-based. "Cobro Recibo " is 13 characters, so the 19-character
                     ' reference starts at position 14.
                     Recibo_Banco = Microsoft.VisualBasic.Mid(Concepto, 14, 19)
@@ -123,7 +124,7 @@ Partial Module USR_SQL
                 Else
                     Try
                         If EJECUTAR_SQL("insert into [RPT_INGEGR] (FECHA,ENTIDAD,CONCEPTO,CC,TP,INGRESO,EGRESO,TOTAL,ID_USUARIO) values ('" & FORMATO_FECHA(SqlDatos("FECHA")) & "','" & _
-                                            Replace(If(Concepto.StartsWith("Cobro Recibo"), Entidad, ""), "'", "''") & "','" & Replace(SqlDatos("CONCEPTO").ToString, "'", "''") & "','" & SqlDatos("CC") & "','" & _
+                                            Replace(If(EsCobroRecibo, Entidad, ""), "'", "''") & "','" & Replace(SqlDatos("CONCEPTO").ToString, "'", "''") & "','" & SqlDatos("CC") & "','" & _
                                             Mid(SqlDatos("TP"), 1, 2) & "'," & _
                                             FORMATO_IMPORTE(SqlDatos("INGRESO")) & "," & FORMATO_IMPORTE(SqlDatos("EGRESO")) & "," & FORMATO_IMPORTE(SqlDatos("IMPORTE")) & "," & _
                                             IdUsuarioActivo & ")") Then
