@@ -185,9 +185,7 @@ Partial Public Class Recibos
             If Not mbAddNewFlag Then
                 SqlCmd.Parameters.AddWithValue("@id", IdRegistroActual)
             End If
-            Dim DBReader As SqlClient.SqlDataReader
-            DBReader = SqlCmd.ExecuteReader()
-            DBReader.Close()
+            SqlCmd.ExecuteNonQuery()
             Finally
                 SqlCmd.Dispose()
                 SQLConn.Close()

@@ -206,9 +206,9 @@ Partial Public Class Remitos
             comm.Parameters.AddWithValue("@BULTOS", CInt(Me.txtBultos.Text))
             comm.Parameters.AddWithValue("@ID_DEPOSITO", Me.GridLookUpEditDEP_ORIG.EditValue)
             comm.Parameters.AddWithValue("@ID_REM", IdNexoItemLocal)
-            Dim Lector As SqlClient.SqlDataReader
-            Lector = comm.ExecuteReader()
-            Lector.Close()
+            comm.ExecuteNonQuery()
+            ' The stock loop below goes through USR_SQL's own connections, not con.
+            con.Close()
             Dim ID_ARTICULO As Integer
             Dim EXISTENCIA_REAL As Double
             Dim EXISTENCI As Double
