@@ -208,7 +208,7 @@ Partial Public Class OrdenDePago
                                        "set FECHA_EGRESO='" + txtFecha.Text + "', " + _
                                        "FECHA_OP='" + txtFecha.Text + "', " + _
                                        "NRO_OP='" + "OP-X-" + txtNroTalonario.Text + "-" + txtNroOP.Text + "', " + _
-                                       "ENTREGADOA='" + GridLookUpEditENTIDADES.Text.Replace("'", "''") + "'" + _
+                                       "ENTREGADOA='" + TextoSQL(GridLookUpEditENTIDADES.Text) + "'" + _
                                        " where ID=" & GridViewValores.GetRowCellValue(i, "CHQ_ID")
 
                                 If USR_SQL.EJECUTAR_SQL(Sql) = False Then
@@ -265,10 +265,10 @@ Partial Public Class OrdenDePago
                                               & "values ( 'C'," & GridViewValores.GetRowCellValue(i, "CHQ_NRO") & _
                                                          ",'" & FORMATO_FECHA(GridViewValores.GetRowCellValue(i, "CHQ_EMISION")) & _
                                                          "','" & FORMATO_FECHA(GridViewValores.GetRowCellValue(i, "CHQ_VTO")) & _
-                                                         "','" & Convert.ToString(GridViewValores.GetRowCellValue(i, "CHQ_ENTREGADOA")).Replace("'", "''") & "'," & _
+                                                         "','" & TextoSql(GridViewValores.GetRowCellValue(i, "CHQ_ENTREGADOA")) & "'," & _
                                                           FORMATO_IMPORTE(GridViewValores.GetRowCellValue(i, "IMPORTE")) & "," & _
                                                           GridViewValores.GetRowCellValue(i, "ID_BP") & ",'" & _
-                                                          Convert.ToString(ObservacionesOP).Replace("'", "''") & "',0" & _
+                                                          TextoSQL(ObservacionesOP) & "',0" & _
                                                           ",'01/01/1900'," & "'" & "OP-X-" & txtNroTalonario.Text & "-" & txtNroOP.Text.Trim & "','01/01/1900" & "'," & _
                                                           _Diferido & "," & GridViewValores.GetRowCellValue(i, "ID_CH") & ")"
 
@@ -472,7 +472,7 @@ Partial Public Class OrdenDePago
                                         sQl = "insert into [RETENCIONES EMITIDAS] (FECHA,TIPO,BENEFICIARIO,NRO,IMP_BASE,IMP_ALICUOTA,IMP_RETENC,COMPROBANTES,ANULADA,REFERENCIA,CONTROL,OP) " & _
                                                                  "values ( '" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'," & _
                                                                             "'B" & _
-                                                                            "','" & GridLookUpEditENTIDADES.Text.Replace("'", "''") & _
+                                                                            "','" & TextoSQL(GridLookUpEditENTIDADES.Text) & _
                                                                             "'," & CInt(vRetNumBase) & _
                                                                             "," & FORMATO_IMPORTE(DEVOLUCION_PRIMARIA_SQL("Select * from [VISTA OP-CP] where CONTROL='" & GridViewSaldos.GetDataRow(j)("CONTROL") & "'", "GRAVADO")) & _
                                                                            "," & FORMATO_IMPORTE((KRN_PadronWeb.CoefRetIB / 100).ToString) & _
@@ -524,7 +524,7 @@ Partial Public Class OrdenDePago
                         '*********************************************************************************************************************
                         sQl = "insert into [RET GANANCIAS] (FECHA,ID_ENTIDAD,ENTIDAD,NRO,IMP_BASE,ALICUOTA,IMP_RETENC,COMPROBANTES,ANULADA,REFERENCIA,CONTROL,OP,MENSUAL_ACUMULADO,MINIMO,REGIMEN) " & _
                               "values ( '" & FORMATO_FECHA(FG.DEVOLVER_FECHA_SERVER(False)) & "'," & _
-                                         GridLookUpEditENTIDADES.EditValue & ",'" & GridLookUpEditENTIDADES.Text.Replace("'", "''") & "'," & _
+                                         GridLookUpEditENTIDADES.EditValue & ",'" & TextoSQL(GridLookUpEditENTIDADES.Text) & "'," & _
                                          CInt(txtNroOP.Text) & "," & _
                                          FORMATO_IMPORTE(KRN_Ganancias.DEVOLVER_GRAVADO_OP(CInt(txtNroOP.Text))) & "," & _
                                          FORMATO_IMPORTE(KRN_Ganancias.Gan_Alicuota * 100) & "," & _
