@@ -36,17 +36,14 @@ Partial Public Class OrdenDePago
                     ' Items go before the invoice header so no item rows are left pointing at a
                     ' removed header.
                     If IdCp <> "..." AndAlso Not USR_SQL.EJECUTAR_SQL("delete from [CP ITEMS] where ID_CP=" & IdCp) Then
-                        ' A failed delete shows a message and stops. The remaining deletes
-                        ' do not run and the form stays open.
-                        XtraMessageBox.Show("No se pudo eliminar la factura asociada.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        ' A failed delete, already reported by EJECUTAR_SQL, stops here. The
+                        ' remaining deletes do not run and the form stays open.
                         Exit Sub
                     End If
                     If IdCp <> "..." AndAlso Not USR_SQL.EJECUTAR_SQL("delete from [CP] where ID_CP=" & IdCp) Then
-                        XtraMessageBox.Show("No se pudo eliminar la factura asociada.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
                     If Not USR_SQL.EJECUTAR_SQL("delete from [CTACTE] where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA='" & Replace(Ref, "'", "''") & "' AND CONTROL='" & Replace(Ref, "'", "''") & "'") Then
-                        XtraMessageBox.Show("No se pudo eliminar la cuenta corriente asociada.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
 
@@ -183,11 +180,9 @@ Partial Public Class OrdenDePago
             ' The key joins the book number as an integer with the order number text. Example:
             ' "0003" and "125" give "3125". A non-numeric book number throws here.
             If Not USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-SALDOS] where [NRO_OP]='" & CInt(txtNroTalonario.Text) & txtNroOP.Text & "'") Then
-                XtraMessageBox.Show("No se pudieron eliminar los saldos de la orden de pago.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
             If Not USR_SQL.ELIMINAR_REGISTRO_GENERAL("DELETE from [OP-VALORES] where [NRO_OP]='" & CInt(txtNroTalonario.Text) & txtNroOP.Text & "'") Then
-                XtraMessageBox.Show("No se pudieron eliminar los valores de la orden de pago.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
         End If

@@ -84,9 +84,8 @@ Partial Public Class OrdenTrabajo
                             Dim ValorIva As Double = ValorPesos + USR_VariablesGlobalesProyecto.mArticulo.Precio
                             Dim ValorTotal As Double = ValorIva * e.Row.Item("CANTIDAD").ToString
 
-                            If USR_SQL.EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & ID_PRE & "," & e.Row.Item("ID_ARTICULO") & ",'" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(USR_VariablesGlobalesProyecto.mArticulo.Precio * (1 + (USR_VariablesGlobalesProyecto.mArticulo.Piva / 100))) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(USR_VariablesGlobalesProyecto.mArticulo.Piva) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorPesos) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorTotal) & ",0" & ",1" & "," & e.Row.Item("ID_ACCION") & ")") = False Then
-                                DevExpress.XtraEditors.XtraMessageBox.Show("Hubo un error al ingresar el artículo en el presupuesto de la orden.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                            End If
+                            ' A failed insert is reported by EJECUTAR_SQL; the OT item stays saved.
+                            USR_SQL.EJECUTAR_SQL("insert into [PRE ITEMS] (ID_PRE,ID_ARTICULO,DESCRIPCION,PUNIT,CANTIDAD,PORC_IVA,IVA,TOTAL,ID_PH,FUERA_B,ID_ACCION) values (" & ID_PRE & "," & e.Row.Item("ID_ARTICULO") & ",'" & e.Row.Item("DESCRIPCION").ToString.Replace("'", "''") & "'," & SIS_FuncionesGenerales.FORMATO_IMPORTE(USR_VariablesGlobalesProyecto.mArticulo.Precio * (1 + (USR_VariablesGlobalesProyecto.mArticulo.Piva / 100))) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(e.Row.Item("CANTIDAD").ToString) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(USR_VariablesGlobalesProyecto.mArticulo.Piva) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorPesos) & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ValorTotal) & ",0" & ",1" & "," & e.Row.Item("ID_ACCION") & ")")
                             If EstaAbierto(Presupuestos) Then
                                 Presupuestos.CreateDataTableCC_ITEMS(True)
                             End If

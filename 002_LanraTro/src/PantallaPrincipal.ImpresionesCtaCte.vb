@@ -214,7 +214,6 @@ Partial Public Class PantallaPrincipal
         RPT_FiltroGanancias.Dispose()
 
         If Not EJECUTAR_SQL("Delete from [RPT SALDOS] where ID_USUARIO=" & IdUsuarioActivo) Then
-            DevExpress.XtraEditors.XtraMessageBox.Show("No se pudieron eliminar los datos anteriores del reporte.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
 
