@@ -35,13 +35,15 @@ Partial Public Class OrdenDePago
                     Dim IdCp As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_CP,REFERENCIA from [CP] where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA='" & Replace(Ref, "'", "''") & "'", "ID_CP")
                     ' Items go before the invoice header so no item rows are left pointing at a
                     ' removed header.
-                    If IdCp <> "..." AndAlso Not USR_SQL.EJECUTAR_SQL("delete from [CP ITEMS] where ID_CP=" & IdCp) Then
+                    If IdCp <> "..." Then
                         ' A failed delete, already reported by EJECUTAR_SQL, stops here. The
                         ' remaining deletes do not run and the form stays open.
-                        Exit Sub
-                    End If
-                    If IdCp <> "..." AndAlso Not USR_SQL.EJECUTAR_SQL("delete from [CP] where ID_CP=" & IdCp) Then
-                        Exit Sub
+                        If Not USR_SQL.EJECUTAR_SQL("delete from [CP ITEMS] where ID_CP=" & IdCp) Then
+                            Exit Sub
+                        End If
+                        If Not USR_SQL.EJECUTAR_SQL("delete from [CP] where ID_CP=" & IdCp) Then
+                            Exit Sub
+                        End If
                     End If
                     If Not USR_SQL.EJECUTAR_SQL("delete from [CTACTE] where ID_ENTIDAD=" & GridLookUpEditENTIDADES.EditValue & " AND REFERENCIA='" & Replace(Ref, "'", "''") & "' AND CONTROL='" & Replace(Ref, "'", "''") & "'") Then
                         Exit Sub
