@@ -71,7 +71,7 @@ Partial Public Class OrdenTrabajo
                     e.Valid = False
                     Exit Sub
                 End If
-                e.Row.Item("ID_IC") = USR_SQL.DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [OT ITEMS] where ID_OT=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", IdNexoItemLocal, e.Row.Item("ID_ARTICULO"))
+                e.Row.Item("ID_IC") = USR_SQL.DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_IC from [OT ITEMS] where ID_OT=@p0 and ID_ARTICULO=@p1 ORDER BY ID_IC DESC", e.Row.Item("ID_OT"), e.Row.Item("ID_ARTICULO"))
 
                 If USR_SQL.PARAMETRO_SISTEMA("OT2PRE") = "S" Then
                     Dim ID_PRE As String = USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select ID_OT,ID_PRE from [OT] where ID_OT=" & IdNexoItemLocal, "ID_PRE")
