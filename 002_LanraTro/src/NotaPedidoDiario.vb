@@ -408,16 +408,7 @@ Public Class NotaPedidoDiario
 
             If Not INGRESAR_MET(idarticulo, CInt(num), 10, GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "REFERENCIA")) Then
                 ' With no MET entry the line is not ordered, so its flag goes back and it stays listed.
-                Try
-                    Using cn As New SqlConnection(CadenaConexionSQLWindows)
-                        Dim cm As New SqlCommand("update [NPD] set PEDIR_B=0 where ID_NPD=@ID_NPD", cn)
-                        cm.Parameters.AddWithValue("@ID_NPD", GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_NPD"))
-                        cn.Open()
-                        cm.ExecuteNonQuery()
-                    End Using
-                Catch ex As Exception
-                    KRN_ManejoDeErrores.PROCESAR_ERROR("ControlPedir", Err.Number, ex.Message, True, False)
-                End Try
+                EJECUTAR_SQL("update [NPD] set PEDIR_B=0 where ID_NPD=" & GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_NPD"))
                 XtraMessageBox.Show("Hubo un error en ingreso marca MET, comuníquese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Else
 
