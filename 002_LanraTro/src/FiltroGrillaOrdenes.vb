@@ -68,15 +68,15 @@ Public Class FiltroGrillaOrdenes
         Select Case Me.RadioGroupFECHAS.SelectedIndex
             Case 0
                 TituloVentana += ",(Alta desde " & txtDesde.Text & " hasta " & txtHasta.Text & " )"
-                ' Both bounds are inclusive, and the dates go into the query as yyyyMMdd,
-                ' independent of the client's regional format.
-                VistaSQL += " AND (FECHA >= '" & txtDesde.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FECHA <= '" & txtHasta.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "') "
+                ' Both bounds are inclusive, and the dates go into the query as FORMATO_FECHA
+                ' writes them, independent of the client's regional format.
+                VistaSQL += " AND (FECHA >= '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND FECHA <= '" & FORMATO_FECHA(txtHasta.DateTime) & "') "
             Case 1
                 TituloVentana += ",(Entrega desde " & txtDesde.Text & " hasta " & txtHasta.Text & " )"
-                VistaSQL += " AND (FECHA_ENTREGA >= '" & txtDesde.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FECHA_ENTREGA <= '" & txtHasta.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "') "
+                VistaSQL += " AND (FECHA_ENTREGA >= '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND FECHA_ENTREGA <= '" & FORMATO_FECHA(txtHasta.DateTime) & "') "
             Case 2
                 TituloVentana += ",(Vencimiento desde " & txtDesde.Text & " hasta " & txtHasta.Text & " )"
-                VistaSQL += " AND (FECHA_VENC >= '" & txtDesde.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' AND FECHA_VENC <= '" & txtHasta.DateTime.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "') "
+                VistaSQL += " AND (FECHA_VENC >= '" & FORMATO_FECHA(txtDesde.DateTime) & "' AND FECHA_VENC <= '" & FORMATO_FECHA(txtHasta.DateTime) & "') "
             ' "Ninguna" adds no date condition, even though the date boxes were filled above.
             Case 3
         End Select
