@@ -718,7 +718,6 @@ Public Class ConsultaComprobantes2
 
             '//////////////////////////////////////////////////////////////////////
 
-            ConexionSQL.Close()
             Return True
 
 

@@ -245,8 +245,6 @@ Public Class MovEfectivo
                 Comando.Connection = Conexion
                 Dim dr As SqlClient.SqlDataReader
                 dr = Comando.ExecuteReader
-
-                Conexion.Close()
             Finally
                 Comando.Dispose()
                 Conexion.Dispose()
