@@ -437,7 +437,6 @@ Public Class ConsultarCAE
                                     ' "C.A.E. N° 123 - C.A.E. Vto. X". Single quotes in each value
                                     ' are doubled for the SQL literal.
                                     If Not USR_SQL.EJECUTAR_SQL("update [CP] set CAE='" & Replace(Numero_CAE, "'", "''") & "',FECHA_CAE='" & Replace(Vto_CAE, "'", "''") & "',STATUS_FE='" & Replace(Nota_Fiscal, "'", "''") & "',ERROR_FE='" & CAEESTADO & "' WHERE ID_CP=" & ID_CP) Then
-                                        MsgBox("Error al actualizar el ASIGNAR CAE")
                                         Exit Sub
                                     End If
                                 Catch ex As Exception
