@@ -32,7 +32,7 @@ Public Class FiltroGrillaVencOt
         GrillaPanel.Text = TituloVentana
     End Sub
 
-    Private Sub FiltroVencOt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FiltroGrillaVencOt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' If no option is selected, Case Else applies, so no date filter is added and TituloVentana
         ' shows the title for all orders.
