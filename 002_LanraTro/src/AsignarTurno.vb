@@ -20,10 +20,8 @@ Public Class AsignarTurno
     ''' nothing and only CERRAR or GUARDAR can close it.
     ''' </summary>
     Private Sub AsignarTurno_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If Not m_cancelar AndAlso e.CloseReason = CloseReason.UserClosing Then
-            e.Cancel = True
-        ElseIf Not m_cancelar Then
-            CancelaCambiosTurno = True
+        If Not m_cancelar Then
+            If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True Else CancelaCambiosTurno = True
         End If
     End Sub
 
