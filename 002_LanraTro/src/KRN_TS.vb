@@ -566,7 +566,8 @@ Module KRN_TS
                 Dim MyDataTable As DataTable = MyDataSet.Tables(0)
 
                 If MyDataTable.Rows.Count <= 0 Then
-                    Return Date.ParseExact(Now.AddDays(-10).ToString("M/d/yyyy H:mm", System.Globalization.CultureInfo.InvariantCulture), "M/d/yyyy H:mm", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim d As Date = Now.AddDays(-10)
+                    Return New Date(d.Year, d.Month, d.Day, d.Hour, d.Minute, 0)
                 End If
 
                 If MyDataTable.Rows(0).Item("TAS").ToString = "" Then
