@@ -96,7 +96,7 @@ Public Class GestorFotos
             Application.DoEvents()
 
             DatosArchivo = tblFotos.Rows(J).Item("PATH_ARCHIVO").ToString
-            Imagenes(J) = AsignarImagenItem(Imagenes(J), DatosArchivo)
+            Imagenes(J) = AsignarImagenItem(DatosArchivo)
 
             If Imagenes(J) IsNot Nothing Then
                 ' The path kept in Tag is how ItemClick and the Eliminar branch find the file and
@@ -486,16 +486,10 @@ Public Class GestorFotos
     ''' Returns Nothing when the file is missing or unreadable, which leaves the gallery item
     ''' without an image.
     ''' </summary>
-    Private Function AsignarImagenItem(ByVal P As Image, ByVal PathArchivo As String) As Image
+    Private Function AsignarImagenItem(ByVal PathArchivo As String) As Image
         Try
 
-            Using W As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, FileAccess.Read)
-                Using Original As Image = System.Drawing.Image.FromStream(W)
-                    P = New Bitmap(Original)
-                End Using
-            End Using
-
-            Return P
+            Return CARGAR_IMAGEN(PathArchivo)
 
         Catch
 

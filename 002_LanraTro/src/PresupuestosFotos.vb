@@ -110,11 +110,7 @@ Public Class PresupuestosFotos
     Public Sub AsignarImagenPictureBox(ByVal P As DevExpress.XtraEditors.PictureEdit, ByVal PathArchivo As String)
         Dim anterior As Image = P.Image
         Try
-            Using s As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, IO.FileAccess.Read)
-                Using Original As Image = Image.FromStream(s)
-                    P.Image = New Bitmap(Original)
-                End Using
-            End Using
+            P.Image = CARGAR_IMAGEN(PathArchivo)
             P.Image.Tag = PathArchivo
 
         Catch

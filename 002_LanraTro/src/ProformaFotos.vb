@@ -85,11 +85,7 @@ Public Class ProformaFotos
         Dim anterior As Image = P.Image
         Try
 
-            Using fs As New System.IO.FileStream(PathArchivo, IO.FileMode.Open, IO.FileAccess.Read)
-                Using Original As Image = System.Drawing.Image.FromStream(fs)
-                    P.Image = New Bitmap(Original)
-                End Using
-            End Using
+            P.Image = CARGAR_IMAGEN(PathArchivo)
             P.Image.Tag = PathArchivo
 
         Catch

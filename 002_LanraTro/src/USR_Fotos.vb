@@ -174,4 +174,16 @@ Module USR_Fotos
         Return newImage
     End Function
 
+    ''' <summary>
+    ''' Reads the file into a Bitmap that does not keep the file open. Errors opening or decoding
+    ''' the file are not caught here: each caller decides what a missing picture means.
+    ''' </summary>
+    Function CARGAR_IMAGEN(ByVal PathArchivo As String) As Image
+        Using fs As New System.IO.FileStream(PathArchivo, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            Using Original As Image = System.Drawing.Image.FromStream(fs)
+                Return New Bitmap(Original)
+            End Using
+        End Using
+    End Function
+
 End Module
