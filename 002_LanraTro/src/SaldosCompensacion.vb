@@ -302,7 +302,8 @@ Public Class SaldosCompensacion
                     If (referencia.StartsWith("ANC")) Then
                         ' CONTROL is read from the DataRow of e.RowHandle, so a sorted view
                         ' paints each row by its own CONTROL.
-                        If Not (grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("FCC") Or grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("FCE") Or grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("NCE") Or grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("NCC")) Then
+                        Dim controlFila As String = grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString
+                        If Not (controlFila.StartsWith("FCC") Or controlFila.StartsWith("FCE") Or controlFila.StartsWith("NCE") Or controlFila.StartsWith("NCC")) Then
                             e.Appearance.BackColor = Color.Thistle
                             e.Appearance.ForeColor = Color.Black
                         Else
@@ -323,7 +324,8 @@ Public Class SaldosCompensacion
                 Dim referencia As String = grid.GetRowCellDisplayText(e.RowHandle, grid.Columns("REFERENCIA"))
                 If (referencia.StartsWith("FCP") Or referencia.StartsWith("NCP") Or referencia.StartsWith("NDP") Or referencia.StartsWith("ADP") Or referencia.StartsWith("ACP") Or referencia.StartsWith("ANP")) Then
                     If (referencia.StartsWith("ANP")) Then
-                        If Not (grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("FCP") Or grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString.StartsWith("NCP")) Then
+                        Dim controlFila As String = grid.GetDataRow(e.RowHandle).Item("CONTROL").ToString
+                        If Not (controlFila.StartsWith("FCP") Or controlFila.StartsWith("NCP")) Then
                             e.Appearance.BackColor = Color.RoyalBlue
                             e.Appearance.ForeColor = Color.AntiqueWhite
                         Else

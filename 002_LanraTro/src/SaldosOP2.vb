@@ -314,7 +314,8 @@ Public Class SaldosOP2
 
                 If categoryID.StartsWith("ANP") Then
 
-                    If (view.GetDataRow(e.RowHandle).Item("CONTROL")).ToString.StartsWith("FCP") = False And (view.GetDataRow(e.RowHandle).Item("CONTROL")).ToString.StartsWith("ACP") = False And (view.GetDataRow(e.RowHandle).Item("CONTROL")).ToString.StartsWith("NCP") = False Then
+                    Dim controlFila As String = view.GetDataRow(e.RowHandle).Item("CONTROL").ToString
+                    If controlFila.StartsWith("FCP") = False And controlFila.StartsWith("ACP") = False And controlFila.StartsWith("NCP") = False Then
                         e.Appearance.BackColor = Color.RoyalBlue
                         e.Appearance.ForeColor = Color.AntiqueWhite
                     Else

@@ -281,7 +281,8 @@ Public Class SaldosRecibos2
             If category.StartsWith("FCC") Or category.StartsWith("NCC") Or category.StartsWith("NDC") Or category.StartsWith("FCE") _
                         Or category.StartsWith("NCE") Or category.StartsWith("NDE") Or category.StartsWith("ACC") Or category.StartsWith("ADC") Or category.StartsWith("ANC") Then
                 If category.StartsWith("ANC") Then
-                    If Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("FCC") And Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("ACC") And Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("FCE") And Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("NCE") And Not View.GetDataRow(e.RowHandle)("CONTROL").ToString.StartsWith("NCC") Then
+                    Dim controlFila As String = View.GetDataRow(e.RowHandle)("CONTROL").ToString
+                    If Not controlFila.StartsWith("FCC") And Not controlFila.StartsWith("ACC") And Not controlFila.StartsWith("FCE") And Not controlFila.StartsWith("NCE") And Not controlFila.StartsWith("NCC") Then
                         e.Appearance.BackColor = Color.RoyalBlue
                         e.Appearance.ForeColor = Color.AntiqueWhite
                     Else
