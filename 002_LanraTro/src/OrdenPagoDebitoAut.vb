@@ -239,9 +239,6 @@ Public Class OrdenPagoDebitoAut
 
             ' Execute query. 
             dr = Cmd.ExecuteReader
-            ' The statement has already run during ExecuteReader, so closing the connection here
-            ' does not undo it.
-            oCon.Close()
 
             Return True
 

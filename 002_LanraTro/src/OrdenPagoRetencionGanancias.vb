@@ -196,7 +196,6 @@ Public Class OrdenPagoRetencionGanancias
                 End If
                 Dim dr As SqlClient.SqlDataReader
                 dr = cm.ExecuteReader()
-                cn.Close()
             Finally
                 cn.Dispose()
             End Try

@@ -243,7 +243,6 @@ Public Class OrdenPagoRetencionIva
             End If
             ' Executing the reader runs the insert or update; no rows are read from it.
             dr = sCmd.ExecuteReader
-            sCnn.Close()
             Return True
 
         Catch ex As Exception

@@ -284,7 +284,6 @@ Public Class ReciboEfectivo
             cmmEFECTIVO.CommandText = sSQL
             cmmEFECTIVO.Connection = cnnEFECTIVO
             Dim rdr As SqlDataReader = cmmEFECTIVO.ExecuteReader
-            cnnEFECTIVO.Close()
             End Using
 
             Return True

@@ -360,8 +360,6 @@ Public Class ReciboTarjeta
 
             reader = cmd.ExecuteReader()
 
-            sqlConnection.Close()
-
             Return True
 
         Catch ex As Exception

@@ -320,7 +320,6 @@ Public Class ReciboTransferencia
             End If
             Dim lector As SqlClient.SqlDataReader
             lector = cmd.ExecuteReader()
-            cnn.Close()
             End Using
 
             Return True
