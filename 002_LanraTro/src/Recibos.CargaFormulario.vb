@@ -147,7 +147,7 @@ Partial Public Class Recibos
                     ' in DETALLE has its single quotes doubled.
                     Dim InsertSQL As String = "insert into [RECIBOS-SALDOS] (NRO_REC,ID_CTACTE,SALDO,CONCEPTO,DETALLE,CONTROL,N_B) values (" & USR_SQL.MASCARA_CEROS(txtNroRecibo.Text, 8) & "," & 0 & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(ComprobantesItem.txtTotal.Text) & ",'" & "Anticipo Clientes" & "','" & (ComprobantesItem.txtTC.Text & " " & ComprobantesItem.txtLETRA.Text & " " & ComprobantesItem.txtNroTalonario.Text & "-" & ComprobantesItem.txtNroComprobante.Text).Replace("'", "''") & "','" & "RC-X-" & txtNroTalonario.Text & "-" & txtNroRecibo.Text & "'," & 0 & ")"
 
-                    If Not USR_SQL.EJECUTAR_SQL(InsertSQL) Then Throw New Exception("EJECUTAR_SQL devolvió False")
+                    USR_SQL.EJECUTAR_SQL(InsertSQL)
 
                 Catch ex As Exception
                     ' The grid update is ended here too, so a failed insert does not leave the
