@@ -186,14 +186,15 @@ Public Class ConfirmacionValores
                 Dim ID_TIPO_C_BANCO As String = DEVOLUCION_PRIMARIA("BANCO-CUENTA", "ID_BC", "ID_TCB", Me.GridViewCHEQUES.GetRowCellValue(i, "ID_BC").ToString, False)
                 If INGRESAR_MOVIMIENTO_BANCOS(FORMATO_FECHA(varDate.DEVOLVER_FECHA_SERVER(False)), Me.GridViewCHEQUES.GetRowCellValue(i, "ID_BC").ToString, ID_TIPO_C_BANCO, cuentaBanco,
                      "Acreditación Ch N°: " & Me.GridViewCHEQUES.GetRowCellValue(i, "NRO_COMPROBANTE").ToString & " - " & Me.GridViewCHEQUES.GetRowCellValue(i, "BANCO").ToString, True,
-                     CInt(CDbl(DEVOLUCION_PRIMARIA("MONEDAS", "NOMBRE", "ID_MONEDA", "1-Pesos", True))), 1, Me.GridViewCHEQUES.GetRowCellValue(i, "IMPORTE"), "(Sin Detallar)") = False Then Stop
+                     CInt(CDbl(DEVOLUCION_PRIMARIA("MONEDAS", "NOMBRE", "ID_MONEDA", "1-Pesos", True))), 1, Me.GridViewCHEQUES.GetRowCellValue(i, "IMPORTE"), "(Sin Detallar)") = False Then Return False
                 ' The cheque is stamped only after its bank movement is recorded; once
                 ' FECHA_ACREDITACION leaves '01/01/1900', the listing query no longer returns it.
-                If EJECUTAR_SQL("update [VDT] set FECHA_ACREDITACION='" & varDate.DEVOLVER_FECHA_SERVER(False) & "' where ID=" & Me.GridViewCHEQUES.GetRowCellValue(i, "ID").ToString) = False Then Stop
+                If EJECUTAR_SQL("update [VDT] set FECHA_ACREDITACION='" & varDate.DEVOLVER_FECHA_SERVER(False) & "' where ID=" & Me.GridViewCHEQUES.GetRowCellValue(i, "ID").ToString) = False Then Return False
                 varDate = Nothing
             End If
         Next
-        ' This always returns True, so GUARDAR closes the form after the loop.
+        ' A failed movement or stamp (already reported) returns False above, so GUARDAR keeps the
+        ' form open; rows confirmed before it keep their movement and stamp.
         Return True
     End Function
     Private Sub BOTONERA_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles BOTONERA.ButtonClick
