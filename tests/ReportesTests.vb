@@ -75,6 +75,34 @@ Public Class ReportesTests
         Assert.Equal("(Sin Filtrar Entidad ;Período 12 / 2026)", p.Parametros("SUBTITULO"))
     End Sub
 
+    ''' <summary>
+    ''' The VAT sales book by dates: its header totals add up the invoices the report lists, the
+    ''' ones of the end date included (the formula's "in Date(..) to Date(..)").
+    ''' </summary>
+    <Fact>
+    Public Sub LibroIvaVentasPorFechasSumaLasFacturasDelRangoConElUltimoDia()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ENTIDAD, TIPO_ENTIDAD, CUIT, ID_COND_IVA, ID_LOCALIDAD, ACTIVO_B) VALUES ('CLIENTE IVA RANGO', 'Cliente', '20-12345678-6', 1, 1, 1)")
+        Dim Cliente = CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD='CLIENTE IVA RANGO'").Rows(0)(0))
+        For Each Factura In {New With {.Nro = 1, .Fecha = New Date(2031, 5, 10), .Gravado = 100D}, New With {.Nro = 2, .Fecha = New Date(2031, 5, 31), .Gravado = 1000D}}
+            SesionDePrueba.Consultar("INSERT INTO [CP] (ID_ENTIDAD, ID_TC, CONTROL, REFERENCIA, FECHA, GRAVADO, IVA, TOTAL, LETRA, NRO, TALONARIO, PROVEEDOR_B) " &
+                                     "VALUES (@p0, 1, CONCAT('FCC-A-0009-', @p1), CONCAT('FCC-A-0009-', @p1), @p2, @p3, 0, @p3, 'A', @p1, 9, 0)", Cliente, Factura.Nro, Factura.Fecha, Factura.Gravado)
+        Next
+        Dim Pedidos As New List(Of Pedido)
+        Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of RPT_FiltroIva)(
+                Sub(f)
+                    f.GRUPO.SelectedIndex = 0
+                    f.txtDesde.EditValue = New Date(2031, 5, 1)
+                    f.txtHasta.EditValue = New Date(2031, 5, 31)
+                    f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+                End Sub), Reporte = Capturar(Pedidos)
+            Formularios.PantallaPrincipal.btnIVAVENTAS_ItemClick(Nothing, Nothing)
+        End Using
+        Dim p = Assert.Single(Pedidos)
+        Assert.Contains("{VISTA_CP.FECHA} in Date(2031,5,1 ) to Date(2031,5,31)", p.Formula)
+        Assert.Equal({1100D, 1100D}, {CDec(p.Parametros("S1")), CDec(p.Parametros("S3"))})
+    End Sub
+
     ''' <summary>A key the user presses: it goes to the window that has the focus (with none it is
     ''' lost), and the form's KeyPreview sees it first.</summary>
     Private Shared Sub Tecla(ByVal Destino As Control, ByVal Pulsada As Keys)

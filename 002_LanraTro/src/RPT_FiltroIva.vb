@@ -229,11 +229,11 @@ Public Class RPT_FiltroIva
         'Facturas
         If GRUPO.SelectedIndex = 0 Then
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(1) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(1) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Monto Gravado ND
-            USR_VariablesGlobalesProyecto.S(1) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(1) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Monto Gravado NC
-            USR_VariablesGlobalesProyecto.S(1) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(1) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(1) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
@@ -242,11 +242,11 @@ Public Class RPT_FiltroIva
         'iva
         If GRUPO.SelectedIndex = 0 Then
             'Iva
-            USR_VariablesGlobalesProyecto.S(2) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(2) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Iva
-            USR_VariablesGlobalesProyecto.S(2) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(2) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Iva
-            USR_VariablesGlobalesProyecto.S(2) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(2) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(2) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA21+IVA27+IVA105) from [VISTA CP] WHERE (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
@@ -255,11 +255,11 @@ Public Class RPT_FiltroIva
         'total
         If GRUPO.SelectedIndex = 0 Then
             'Total
-            USR_VariablesGlobalesProyecto.S(3) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(3) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Total
-            USR_VariablesGlobalesProyecto.S(3) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(3) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Total
-            USR_VariablesGlobalesProyecto.S(3) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(3) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(3) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
@@ -268,11 +268,11 @@ Public Class RPT_FiltroIva
         ''FACTURA B
         If GRUPO.SelectedIndex = 0 Then
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(4) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(4) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(4) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(4) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(4) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(4) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(4) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
@@ -281,11 +281,11 @@ Public Class RPT_FiltroIva
         'iva
         If GRUPO.SelectedIndex = 0 Then
             'Iva
-            USR_VariablesGlobalesProyecto.S(5) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(5) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Iva
-            USR_VariablesGlobalesProyecto.S(5) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(5) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Iva
-            USR_VariablesGlobalesProyecto.S(5) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(5) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(5) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA21+IVA27+IVA105) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
@@ -294,11 +294,11 @@ Public Class RPT_FiltroIva
         'total
         If GRUPO.SelectedIndex = 0 Then
             'Total Total
-            USR_VariablesGlobalesProyecto.S(6) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(6) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Total Total
-            USR_VariablesGlobalesProyecto.S(6) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(6) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Total Total
-            USR_VariablesGlobalesProyecto.S(6) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(6) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(6) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
@@ -308,18 +308,18 @@ Public Class RPT_FiltroIva
         If GRUPO.SelectedIndex = 0 Then
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             Else
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             End If
         Else
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
@@ -333,18 +333,18 @@ Public Class RPT_FiltroIva
         If GRUPO.SelectedIndex = 0 Then
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             Else
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             End If
         Else
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
@@ -358,18 +358,18 @@ Public Class RPT_FiltroIva
         If GRUPO.SelectedIndex = 0 Then
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             Else
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             End If
         Else
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
@@ -383,7 +383,7 @@ Public Class RPT_FiltroIva
         ''FACTURA B
         If GRUPO.SelectedIndex = 0 Then
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
@@ -391,11 +391,11 @@ Public Class RPT_FiltroIva
         'iva
         If GRUPO.SelectedIndex = 0 Then
             'Iva
-            USR_VariablesGlobalesProyecto.S(11) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(11) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Iva
-            USR_VariablesGlobalesProyecto.S(11) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(11) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Iva
-            USR_VariablesGlobalesProyecto.S(11) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(11) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(11) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA21+IVA27+IVA105) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
@@ -403,11 +403,11 @@ Public Class RPT_FiltroIva
         'total
         If GRUPO.SelectedIndex = 0 Then
             'Total Total
-            USR_VariablesGlobalesProyecto.S(12) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(12) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Total Total
-            USR_VariablesGlobalesProyecto.S(12) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(12) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
             'Total Total
-            USR_VariablesGlobalesProyecto.S(12) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA < '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(12) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(12) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
