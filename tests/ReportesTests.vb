@@ -103,6 +103,33 @@ Public Class ReportesTests
         Assert.Equal({1100D, 1100D}, {CDec(p.Parametros("S1")), CDec(p.Parametros("S3"))})
     End Sub
 
+    ''' <summary>
+    ''' The account statement of every customer (FiltroCtaCtes, "Todas las Entidades"): the header's
+    ''' balances are those of all the customers it lists, not of the hidden lookup's entity.
+    ''' </summary>
+    <Fact>
+    Public Sub LaCuentaCorrienteDeTodosLosClientesLlevaElSaldoDeTodos()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ENTIDAD, TIPO_ENTIDAD, CUIT, ID_COND_IVA, ID_LOCALIDAD, ACTIVO_B) VALUES ('CLIENTE CTACTE TODOS', 'Cliente', '20-12345678-6', 1, 1, 1)")
+        Dim Cliente = CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD='CLIENTE CTACTE TODOS'").Rows(0)(0))
+        SesionDePrueba.Consultar("INSERT INTO [CTACTE] (NRO_CUIT, FECHA_PAGO, FECHA_COMPROBANTE, CONCEPTO, DEBE, HABER, REFERENCIA, CONTROL, PROVEEDOR_B, ID_ENTIDAD, SALDADO_B, FECHA_VENCIMIENTO, REF_CTACTE) " &
+                                 "VALUES ('', @p1, @p1, 'FCC-A-0008-00000001 Factura', 1210, 0, 'FCC-A-0008-00000001', 'FCC-A-0008-00000001', 0, @p0, 0, @p1, 'FCC-A-0008-00000001')", Cliente, New Date(2031, 6, 2))
+        USR_VariablesGlobalesProyecto.EsProveedor = False
+        Dim Pedidos As New List(Of Pedido)
+        Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of FiltroCtaCtes)(
+                Sub(f)
+                    f.txtDesde.EditValue = New Date(2031, 6, 1)
+                    f.txtHasta.EditValue = New Date(2031, 6, 30)
+                    f.RadioGroupENTIDAD.SelectedIndex = 0
+                    f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F11) Guardar y Cerrar"))
+                End Sub), Reporte = Capturar(Pedidos)
+            Formularios.FiltroCtaCtes.ShowDialog()
+        End Using
+        ' Each customer's rows carry its own balance at the end date.
+        Dim Saldos = SesionDePrueba.Consultar("SELECT ENTIDAD, MAX(SALDO_TOTAL) FROM [RPT CTACTE] WHERE ID_USUARIO=@p0 GROUP BY ENTIDAD", USR_VariablesGlobalesProyecto.IdUsuarioActivo)
+        Assert.Equal(Saldos.Rows.Cast(Of DataRow).Sum(Function(x) CDec(x(1))).ToString("C2"), Assert.Single(Pedidos).Parametros("TOTAL_SALDO"))
+    End Sub
+
     ''' <summary>A key the user presses: it goes to the window that has the focus (with none it is
     ''' lost), and the form's KeyPreview sees it first.</summary>
     Private Shared Sub Tecla(ByVal Destino As Control, ByVal Pulsada As Keys)

@@ -119,6 +119,7 @@ Public Class FiltroCtaCtes
         ' filters on the same ID_USUARIO.
         If EJECUTAR_SQL("Delete from [RPT CTACTE] where ID_USUARIO=" & msUsuario) = False Then Exit Function
         Dim msEntidad As String = CStr(GridLookUpEditENTIDAD.EditValue)
+        If RadioGroupENTIDAD.SelectedIndex = 0 Then msEntidad = "0"
         Dim lectordar As SqlDataReader
         Dim lectordar2 As SqlDataReader
         Dim cn As New SqlConnection(CadenaConexionSQLWindows)
@@ -253,8 +254,8 @@ Public Class FiltroCtaCtes
         sWhere2 = "{RPT_CTACTE.FECHA_COMPROBANTE} in Date(" & msFechaDesde & "," & msMesDesde & "," & msDiaDesde & " ) to Date(" & msFechaHasta & "," & msMesHasta & "," & msDiaHasta & ") "
 
         Cursor = Cursors.WaitCursor
-        ' msEntidad is the lookup value, which is used for the report balances even when all
-        ' entities are selected.
+        ' msEntidad is the lookup value, or 0 when all entities are selected, which gives the
+        ' balances of every entity of the type.
         dSaldoInicial = DEVOLVER_SALDO_INICIAL(msEntidad, CStr(DateAdd(DateInterval.Day, -1, CDate(txtDesde.Text))))
         Cursor = Cursors.Default
 
