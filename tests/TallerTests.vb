@@ -518,6 +518,31 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' With the search mode (SISBUS "S") the budget's vehicle lookup holds only its own vehicle;
+    ''' editing it (the lookup's button 3) and leaving the vehicle screen keeps it listed and shown.
+    ''' </summary>
+    <Fact>
+    Public Sub ConElBuscadorElVehiculoEditadoSigueEnElPresupuesto()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(4, 1D)
+        SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='S' WHERE CODIGO='SISBUS'")
+        Try
+            Using r As New RespuestasDeMensajes()
+                Dim f = AbrirPresupuesto(Id)
+                Using d As New EnDialogo(Of AbmVehiculos)(Sub(v) Pulsar(v.BOTONERA, "(F12) Salir"))
+                    f.GridLookUpEditVEHICULOS.PerformClick(f.GridLookUpEditVEHICULOS.Properties.Buttons(3))
+                End Using
+                Dim Lista = CType(f.GridLookUpEditVEHICULOS.Properties.DataSource, DataTable)
+                Assert.Equal({"AAA111"}, Lista.Rows.Cast(Of DataRow).Select(Function(x) CStr(x("PATENTE"))).ToArray())
+                Assert.Empty(r.Textos)
+                f.Dispose()
+            End Using
+        Finally
+            SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='N' WHERE CODIGO='SISBUS'")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A budget's appointment with the subject the panel gives it ("plate - Paño/s: n", four
     ''' words): "Enviar Turno" opens the reminder email, which names the plate.
     ''' </summary>

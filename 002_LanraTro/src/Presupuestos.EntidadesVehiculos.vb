@@ -429,7 +429,7 @@ Partial Public Class Presupuestos
                     AbmVehiculos.Dispose()
                     BORRAR_BLOQUEO("Vehículos", IdRegistroActual)
                     ' The list is reloaded so a changed plate or description shows in the lookup.
-                    CreateDataTableVEHICULOS(True)
+                    CreateDataTableVEHICULOS(True, IdRegistroActual)
 
 
                     ModoAddSimple = ModoAddSimpleAnterior
