@@ -324,6 +324,22 @@ Public Class SistemaTests
         Assert.Equal(500, CInt(Cai.Rows(0)("HASTA")))
         Assert.Equal(2, CInt(Cai.Rows(0)("TALONARIO")))
         Assert.Equal(USR_VariablesGlobalesProyecto.msCuitEmpresa, Cai.Rows(0)("REFERENCIA").ToString)
+
+        ' The same CAI again, on another range: the question comes, and No refuses the row.
+        Using r As New RespuestasDeMensajes(DialogResult.No)
+            v.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(v, "CAI", "61234567890123")
+            Cargar(v, "TIPO", "FC")
+            Cargar(v, "LETRA", "A")
+            Cargar(v, "TALONARIO", "0002")
+            Cargar(v, "DESDE", "00000600")
+            Cargar(v, "HASTA", "00000700")
+            Cargar(v, "VENCIMIENTO", Today.AddMonths(6))
+            Assert.False(v.UpdateCurrentRow())
+            Assert.Contains(r.Textos, Function(t) t.Contains("Repetido"))
+            v.CancelUpdateCurrentRow()
+        End Using
+        Assert.Equal(1, SesionDePrueba.Consultar("SELECT ID_PC FROM [EMPRESAS-CAI] WHERE CAI='61234567890123'").Rows.Count)
         f.Close()
     End Sub
 End Class

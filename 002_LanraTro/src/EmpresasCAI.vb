@@ -244,24 +244,30 @@ Public Class EmpresasCAI
             Exit Sub
         End If
 
-        ' Either answer to this question lets the row continue to be saved. Yes also runs the
+        ' A CAI the company already holds (other than this row itself) is refused on No. Yes runs the
         ' range checks below, which reject a new range that contains or overlaps a stored one with
         ' the same CAI, TIPO and TALONARIO (new 1..100 against stored 10..50 or 90..150 is refused).
-        If CANTIDAD_REGISTROS("Select REFERENCIA,CAI from [EMPRESAS-CAI] where REFERENCIA='" & TextoSQL(MASCARA_CEROS(ComprobantesConcepto.txtCONTROL.Text, 8)) & "' and CAI='" & TextoSQL(e.Row("CAI")) & "'") > 0 Then
+        Dim excluirFila As String = If(view.IsNewItemRow(e.RowHandle), "", " and ID_PC<>" & CInt("0" & e.Row("ID_PC").ToString))
+        If CANTIDAD_REGISTROS("Select REFERENCIA,CAI from [EMPRESAS-CAI] where REFERENCIA='" & TextoSQL(msCuitEmpresa) & "' and CAI='" & TextoSQL(e.Row("CAI")) & "'" & excluirFila) > 0 Then
             If XtraMessageBox.Show("El Número de C.A.I. se encuentra Repetido. Desea ingresarlo de todas maneras ?", "Validación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                If CANTIDAD_REGISTROS("Select CAI,TIPO,TALONARIO,DESDE,HASTA from [EMPRESAS-CAI] where CAI='" & TextoSQL(e.Row("CAI")) & "' and TIPO='" & TextoSQL(e.Row("TIPO")) & "' and TALONARIO='" & TextoSQL(e.Row("TALONARIO")) & "' and DESDE >=" & CInt(e.Row("DESDE").ToString) & " and HASTA <=" & CInt(e.Row("HASTA").ToString)) > 0 Then
+                If CANTIDAD_REGISTROS("Select CAI,TIPO,TALONARIO,DESDE,HASTA from [EMPRESAS-CAI] where CAI='" & TextoSQL(e.Row("CAI")) & "' and TIPO='" & TextoSQL(e.Row("TIPO")) & "' and TALONARIO='" & TextoSQL(e.Row("TALONARIO")) & "' and DESDE >=" & CInt(e.Row("DESDE").ToString) & " and HASTA <=" & CInt(e.Row("HASTA").ToString) & excluirFila) > 0 Then
                     e.ErrorText = "El Número de Comprobante Hasta ingresado no es Válido."
                     e.Valid = False
                     view.SetColumnError(view.Columns("HASTA"), e.ErrorText)
                     Exit Sub
                 End If
 
-                If CANTIDAD_REGISTROS("Select CAI,TIPO,TALONARIO,DESDE,HASTA from [EMPRESAS-CAI] where CAI='" & TextoSQL(e.Row("CAI")) & "' and TIPO='" & TextoSQL(e.Row("TIPO")) & "' and TALONARIO='" & TextoSQL(e.Row("TALONARIO")) & "' and DESDE <=" & CInt(e.Row("HASTA").ToString) & " and HASTA >=" & CInt(e.Row("DESDE").ToString)) > 0 Then
+                If CANTIDAD_REGISTROS("Select CAI,TIPO,TALONARIO,DESDE,HASTA from [EMPRESAS-CAI] where CAI='" & TextoSQL(e.Row("CAI")) & "' and TIPO='" & TextoSQL(e.Row("TIPO")) & "' and TALONARIO='" & TextoSQL(e.Row("TALONARIO")) & "' and DESDE <=" & CInt(e.Row("HASTA").ToString) & " and HASTA >=" & CInt(e.Row("DESDE").ToString) & excluirFila) > 0 Then
                     e.ErrorText = "El Número de Comprobante Desde ingresado no es Válido."
                     e.Valid = False
                     view.SetColumnError(view.Columns("DESDE"), e.ErrorText)
                     Exit Sub
                 End If
+            Else
+                e.ErrorText = "El Número de C.A.I. se encuentra Repetido."
+                e.Valid = False
+                view.SetColumnError(view.Columns("CAI"), e.ErrorText)
+                Exit Sub
             End If
         End If
 
