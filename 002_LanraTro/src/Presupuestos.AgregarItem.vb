@@ -46,7 +46,7 @@ Partial Public Class Presupuestos
                 AbmVehiculos.Dispose()
                 ModoAddSimple = False
                 If ValorNuevoSimple <> "" Then
-                    CreateDataTableVEHICULOS(True)
+                    CreateDataTableVEHICULOS(True, ValorNuevoSimple)
                     GridLookUpEditVEHICULOS.EditValue = ValorNuevoSimple
                     ValorNuevoSimple = ""
                 End If
