@@ -591,6 +591,24 @@ Public Class StockTests
         Assert.Equal(25D, CDec(a(2)))
     End Sub
 
+    ''' <summary>An item published on the web opens (AbmItemsInventario and AbmArticulos) with its stored web text.</summary>
+    <Fact>
+    Public Sub UnArticuloPublicadoAbreConSuTextoWeb()
+        SesionDePrueba.Iniciar()
+        Dim Art = NuevoRepuesto("WEB1", 10D)
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET PUBLICAR_B=1, INFO_WEB='FILTRO ORIGINAL', FECHA_PUBLICACION='2024-01-02' WHERE ID_ARTICULO=@p0", Art)
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        USR_VariablesGlobalesProyecto.IdRegistroActual = Art.ToString()
+        Using r As New RespuestasDeMensajes()
+            For Each f In New Form() {Formularios.AbmItemsInventario, Formularios.AbmArticulos}
+                f.Show()
+                Assert.Equal("FILTRO ORIGINAL", f.Controls.Find("txtInfoWeb", True)(0).Text)
+                f.Dispose()
+            Next
+            Assert.Empty(r.Textos)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub AjusteDePreciosAumentaElCostoDeLosArticulosACambiarYRehaceLaVentaConSuMargen()
         SesionDePrueba.Iniciar()

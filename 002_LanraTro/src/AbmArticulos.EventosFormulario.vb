@@ -201,8 +201,8 @@ Partial Public Class AbmArticulos
             txtInfoWeb.Visible = True
             txtValorWeb.Visible = True
 
-            ' The web description is always reset to the article name when the box is ticked.
-            txtInfoWeb.Text = txtArticulo.Text
+            ' An empty web description takes the article name when the box is ticked.
+            If txtInfoWeb.Text = "" Then txtInfoWeb.Text = txtArticulo.Text
 
             ' A new item gets the server date, the current sale price and a fresh GUID. An
             ' existing item whose date reads 01/01/1900 gets a new date and GUID but keeps its web

@@ -345,8 +345,7 @@ Partial Public Class AbmItemsInventario
 #Region "WEB"
 
     ''' <summary>
-    ''' Shows or hides the web fields. When checked, the web text is overwritten with the item name
-    ''' each time.
+    ''' Shows or hides the web fields. When checked, an empty web text takes the item name.
     ''' </summary>
     Private Sub CheckEditPUBLICAR_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckEditPUBLICAR.CheckedChanged
         If CheckEditPUBLICAR.CheckState = CheckState.Checked Then
@@ -356,7 +355,7 @@ Partial Public Class AbmItemsInventario
             lblValorWeb.Visible = True
             txtInfoWeb.Visible = True
             txtValorWeb.Visible = True
-            txtInfoWeb.Text = txtArticulo.Text
+            If txtInfoWeb.Text = "" Then txtInfoWeb.Text = txtArticulo.Text
             ' A new item starts its web data from the server date and the sale price, with a new
             ' GUID.
             If mbAddNewFlag Then
