@@ -591,6 +591,30 @@ Public Class StockTests
         Assert.Equal(25D, CDec(a(2)))
     End Sub
 
+    ''' <summary>
+    ''' The sale price typed in the list's grid: the real grid still holds the old price in the row
+    ''' while it validates the editor's value, so the margin must come from the value typed.
+    ''' </summary>
+    <Fact>
+    Public Sub AjusteDeArticulosEnListaCalculaElMargenConLaVentaTecleada()
+        SesionDePrueba.Iniciar()
+        Dim Art = NuevoRepuesto("TOR62", 10D)
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.AjusteStockLista
+            Try
+                f.Show()
+                Dim v = f.GridViewPARAMETROS
+                v.FocusedRowHandle = v.LocateByValue("ID_ARTICULO", Art)
+                v.FocusedColumn = v.Columns("PRECIO_VENTA")
+                f.GetType().GetMethod("GridViewPARAMETROS_ValidatingEditor", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {v, New DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs(12.5)})
+                Assert.Equal(25D, CDec(v.GetRowCellValue(v.FocusedRowHandle, "MARGEN_UTILIDAD")))
+            Finally
+                f.Dispose()
+            End Try
+            Assert.Empty(r.Textos)
+        End Using
+    End Sub
+
     ''' <summary>An item published on the web opens (AbmItemsInventario and AbmArticulos) with its stored web text.</summary>
     <Fact>
     Public Sub UnArticuloPublicadoAbreConSuTextoWeb()

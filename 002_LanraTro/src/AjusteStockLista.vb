@@ -147,7 +147,7 @@ Public Class AjusteStockLista
                 View.SetRowCellValue(View.FocusedRowHandle, "ULT_FECHA_COSTO", FORMATO_FECHA(FC.DEVOLVER_FECHA_SERVER(False)))
                 FC = Nothing
                 Dim PCOSTO As Double = View.GetRowCellValue(View.FocusedRowHandle, "PRECIO_COSTO")
-                Dim PVENTA As Double = View.GetRowCellValue(View.FocusedRowHandle, "PRECIO_VENTA")
+                Dim PVENTA As Double = e.Value
                 Dim MargenUtilidad As Double = View.GetRowCellValue(View.FocusedRowHandle, "MARGEN_UTILIDAD")
                 ' Margin is a markup on cost: cost 80 and sale 100 give (100 - 80) / 80 * 100 =
                 ' 25.00. A cost of zero gives Infinity, or NaN when the sale is also zero, and no
