@@ -489,6 +489,8 @@ Public Class StockTests
                 f.txtReferencia.Text = "REMITO 77"
                 f.CheckEditTocaStock.Checked = True
                 Tecla(f, "CargaDeMercaderia_KeyDown", Keys.F10)
+                ' F10 again, with no code entered since: nothing is printed or stocked.
+                Tecla(f, "CargaDeMercaderia_KeyDown", Keys.F10)
                 f.Dispose()
                 Assert.Empty(r.Textos)
             End Using

@@ -62,9 +62,9 @@ Public Class CargaDeMercaderia
 
     Private Sub EMITIR()
         Dim lBuffer, lTextoFecha As String
-        ' "..." is left by txtCodArticulo_LostFocus when the code was not found, so nothing is
-        ' printed or stocked.
-        If lblDetalleArticulo.Text="..." Then 
+        ' "..." is left by txtCodArticulo_LostFocus when the code was not found, and "" by REINICIAR
+        ' before a code is read, so nothing is printed or stocked.
+        If lblDetalleArticulo.Text="..." Or lblDetalleArticulo.Text="" Then 
             Exit Sub
         End If
 
@@ -92,7 +92,7 @@ Public Class CargaDeMercaderia
     End Sub
 
     Private Sub EMITIR_CYLEBEX()
-        If lblDetalleArticulo.Text="..." Then 
+        If lblDetalleArticulo.Text="..." Or lblDetalleArticulo.Text="" Then 
             Exit Sub
         End If
 
