@@ -194,13 +194,22 @@ Public Class FacturacionElectronicaTests
         ' The company's key and certificate, and the folder openssl runs in, as run.sh leaves them.
         Afip.Certificado("generado", Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""), "otra")
         Directory.CreateDirectory(Path.Combine(Carpeta, "C:", "OpenSSL-Win32", "bin"))
+        ' An openssl first on PATH that notes its arguments: the PFX password is not among them.
+        Dim Notas As String = Path.Combine(Carpeta, "openssl.txt")
+        File.WriteAllText(Path.Combine(Carpeta, "openssl"), "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & Notas & "'" & vbLf & "exec /usr/bin/openssl ""$@""" & vbLf)
+        ServidorAfip.Ejecutar("chmod", "+x openssl", Carpeta)
+        Dim PathSistema As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Carpeta & ":" & PathSistema)
         Dim f As New ParametrizacionAFIP()
         Using r As New RespuestasDeMensajes(DialogResult.Yes)
             f.Show()
             f.txtCRT.Text = Path.Combine(Afip.Carpeta, "generado.crt")
             f.txtKEY.Text = Path.Combine(Afip.Carpeta, "generado.key")
             Pulsar(f.BOTONERA, "Generar PFX")
+            Environment.SetEnvironmentVariable("PATH", PathSistema)
             Assert.Equal("Archivo PFX generado correctamente.", r.Textos.Last())
+            Assert.Contains("pkcs12 -export", File.ReadAllText(Notas))
+            Assert.DoesNotContain("CLAVE_PFX_PLACEHOLDER", File.ReadAllText(Notas))
             Assert.StartsWith(USR_VariablesGlobalesProyecto.PathPRG & "Certificados", f.txtPFX.Text)
 
             Pulsar(f.BOTONERA, "Probar Conexión")

@@ -144,8 +144,9 @@ Public Class ParametrizacionAFIP
         sPathDeOpenSSL = RUTA_LOCAL(sPathDeOpenSSL)
         ' Only bare file names are passed, because the inputs are copied into the OpenSSL bin
         ' folder and the process runs there. The "set ... &&" applies OPENSSL_CONF to this child
-        ' shell only.
-        sComando = "set OPENSSL_CONF=C:\OpenSSL-Win32\bin\openssl.cfg && openssl pkcs12 -export -out """ & sFecha & ".pfx"" -inkey """ & keyFileName & """ -in """ & crtFileName & """ -passout pass:CLAVE_PFX_PLACEHOLDER"
+        ' shell only. The PFX password (VELNEVEX's ClavePFX) reaches openssl in its environment,
+        ' CLAVE_PFX below, not on its command line, which any process list shows.
+        sComando = "set OPENSSL_CONF=C:\OpenSSL-Win32\bin\openssl.cfg && openssl pkcs12 -export -out """ & sFecha & ".pfx"" -inkey """ & keyFileName & """ -in """ & crtFileName & """ -passout env:CLAVE_PFX"
 
         Dim carpetaBase As String
         Dim subCarpeta As String
@@ -177,6 +178,7 @@ Public Class ParametrizacionAFIP
         ' Without cmd.exe (Mono on Linux) sh runs the same line: there "set ..." only sets its
         ' arguments, and Debian's openssl uses its own configuration.
         If Environment.OSVersion.Platform = PlatformID.Unix Then startInfo = New System.Diagnostics.ProcessStartInfo("sh", "-c '" & sComando & "'")
+        startInfo.EnvironmentVariables("CLAVE_PFX") = "CLAVE_PFX_PLACEHOLDER"
         startInfo.WorkingDirectory = sPathDeOpenSSL ' Importante: Establecer el directorio de trabajo
         startInfo.RedirectStandardOutput = True
         startInfo.RedirectStandardError = True
