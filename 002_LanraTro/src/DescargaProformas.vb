@@ -88,8 +88,9 @@ Public Class DescargaProformas
                                     'DESCARGAR FOTOS DE LA PROFORMAS:
                                     Application.DoEvents()
 
-                                    ' Photos are fetched only after the local insert succeeded.
-                                    listarFTP_FOTOS_PRO(Patente, Referencia, "ftp://ftp.talleres.example/public_html/app/server/php/files/", "ftpusuario", "<FTP_PASSWORD>")
+                                    ' Photos are fetched only after the local insert succeeded, with the FTP login of config.ini [FTP].
+                                    Dim ArchivoINI As New KRN_INI.ArchivosIni(PathPRG & "config.ini")
+                                    listarFTP_FOTOS_PRO(Patente, Referencia, "ftp://ftp.talleres.example/public_html/app/server/php/files/", ArchivoINI.GetString("FTP", "PRO_USUARIO", ""), ArchivoINI.GetString("FTP", "PRO_CLAVE", ""))
                                 End If
 
                                 Application.DoEvents()

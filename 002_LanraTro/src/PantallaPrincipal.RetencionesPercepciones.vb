@@ -256,8 +256,9 @@ Partial Public Class PantallaPrincipal
 
     Private Sub btnRptPersonales_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnRptPersonales.ItemClick
         Me.Cursor = Cursors.WaitCursor
-        ' The folder name is the RPT_PERSONAL parameter in lower case.
-        listarFTP_PERSONAL("ftp://updates.example/updates/lanratro/rpt/" & PARAMETRO_SISTEMA("RPT_PERSONAL").ToLower & "/", "usuario", "<FTP_PASSWORD>")
+        ' The folder name is the RPT_PERSONAL parameter in lower case; the FTP login is config.ini [FTP]'s.
+        Dim ArchivoINI As New KRN_INI.ArchivosIni(PathPRG & "config.ini")
+        listarFTP_PERSONAL("ftp://updates.example/updates/lanratro/rpt/" & PARAMETRO_SISTEMA("RPT_PERSONAL").ToLower & "/", ArchivoINI.GetString("FTP", "RPT_USUARIO", ""), ArchivoINI.GetString("FTP", "RPT_CLAVE", ""))
         Me.Cursor = Cursors.Default
     End Sub
 
