@@ -64,8 +64,8 @@ for f in "$velnevex"/*.dll; do [ -e "$bin/${f##*/}" ] || cp "$f" "$bin/"; done
 mkdir -p "$afip"
 if [ ! -f "$afip/LanraTro.pfx" ]; then
     vars="$here/src/USR_VariablesGlobalesProyecto.vb"
-    cuit="$(mariadb -N -u "$(sed -n 's/.*Const UserSQL As String = "\(.*\)".*/\1/p' "$vars")" \
-        -p"$(sed -n 's/.*Const PasswordSQL As String = "\(.*\)".*/\1/p' "$vars")" LanraTro \
+    cuit="$(mariadb -N -u "$(sed -n 's/.*Public UserSQL As String = "\(.*\)".*/\1/p' "$vars")" \
+        -p"$(sed -n 's/.*Public PasswordSQL As String = "\(.*\)".*/\1/p' "$vars")" LanraTro \
         -e "SELECT REPLACE(VALOR, '-', '') FROM \`PARAMETROS SISTEMA\` WHERE CODIGO = 'CUIT'")"
     clave="$(sed -n 's/.*ClavePFX = "\(.*\)".*/\1/p' "$root/001_VELNEVEX/src/KRN_FacturacionElectronica.vb" | head -1)"
     openssl req -x509 -newkey rsa:2048 -nodes -keyout "$afip/LanraTro.key" -out "$afip/LanraTro.crt" -days 730 \

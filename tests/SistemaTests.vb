@@ -47,6 +47,28 @@ Public Class SistemaTests
     End Sub
 
     <Fact>
+    Public Sub ElLoginSqlDeConfigIniTomaElLugarDelPropio()
+        ' A site whose SQL login is another names it in config.ini [CONFIG], which LoginAccess reads at the start.
+        Dim Usuario As String = USR_VariablesGlobalesProyecto.UserSQL, Clave As String = USR_VariablesGlobalesProyecto.PasswordSQL
+        Dim PathAnterior As String = USR_VariablesGlobalesProyecto.PathPRG
+        Dim Leer = Sub(Claves As String)
+                       File.WriteAllText(Path.Combine(carpeta, "config.ini"), "[CONFIG]" & vbLf & "IP SERVER=127.0.0.1" & vbLf & "UID=PRUEBA" & vbLf & Claves)
+                       GetType(LoginAccess).GetMethod("LEER_CONFIGURACION", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(New LoginAccess(), Nothing)
+                   End Sub
+        USR_VariablesGlobalesProyecto.PathPRG = carpeta & "/"
+        Try
+            Leer("USER SQL=otro" & vbLf & "PASSWORD SQL=otra" & vbLf)
+            Assert.Contains(";Uid=otro;Pwd=otra;", USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+        Finally
+            Leer("USER SQL=" & Usuario & vbLf & "PASSWORD SQL=" & Clave & vbLf)
+        End Try
+        ' Without them, the program's own.
+        Leer("")
+        USR_VariablesGlobalesProyecto.PathPRG = PathAnterior
+        Assert.Contains(";Uid=" & Usuario & ";Pwd=" & Clave & ";", USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
+    End Sub
+
+    <Fact>
     Public Sub LaActivacionSinServidorDeLicenciasSeRechazaYElProgramaSigueSinLicencia()
         SesionDePrueba.Iniciar()
         SesionDePrueba.ServidorDeLicencias()

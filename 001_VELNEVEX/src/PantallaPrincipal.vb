@@ -277,9 +277,11 @@ FIN_APLICACION:
 
             USR_VariablesGlobalesProyecto.msServidorIP = ArchivoINI.GetString("CONFIG", "IP SERVER", "192.168.0.0")
 
-            ' The database and the SQL user both take the system name.
+            ' The database takes the system name, and so does the SQL user unless config.ini [CONFIG]
+            ' USER SQL names another; PASSWORD SQL there takes the built-in password's place.
             USR_VariablesGlobalesProyecto.NombreBaseNucleoSQL = USR_VariablesGlobalesProyecto.msSistema
-            USR_VariablesGlobalesProyecto.UserSQL = USR_VariablesGlobalesProyecto.msSistema
+            USR_VariablesGlobalesProyecto.UserSQL = ArchivoINI.GetString("CONFIG", "USER SQL", USR_VariablesGlobalesProyecto.msSistema)
+            USR_VariablesGlobalesProyecto.PasswordSQL = ArchivoINI.GetString("CONFIG", "PASSWORD SQL", USR_VariablesGlobalesProyecto.PasswordSQL)
             ' The instance is appended to the server as "SERVER\SQLEXPRESS". "NONE" drops the
             ' suffix so the default instance is used.
             USR_VariablesGlobalesProyecto.msInstanciaSQL = "\" & ArchivoINI.GetString("CONFIG", "INSTANCIA", "SQLEXPRESS")

@@ -7,7 +7,8 @@ Module USR_VariablesGlobalesProyecto
     ''' </summary>
     Public PathPRG As String = "C:\SistemasObrinia\" & msSistema & "\"
     Public mbPiracy As Boolean = True
-    Public Const PasswordSQL As String = "<SQL_PASSWORD>"
+    ''' <summary>The SQL login's password; config.ini [CONFIG] PASSWORD SQL is taken instead where it is set.</summary>
+    Public PasswordSQL As String = "<SQL_PASSWORD>"
     ''' <summary>
     ''' Copies msSistema at module initialization; later changes to msSistema leave this and UserSQL
     ''' unchanged.

@@ -202,7 +202,8 @@ Partial Public NotInheritable Class LoginAccess
 
     ''' <summary>
     ''' The connection settings of config.ini [CONFIG], as VELNEVEX reads them: IP SERVER and
-    ''' INSTANCIA (SQLEXPRESS when missing, NONE for the default instance) give the SQL Server; a
+    ''' INSTANCIA (SQLEXPRESS when missing, NONE for the default instance) give the SQL Server, and
+    ''' USER SQL and PASSWORD SQL its login (the program's own when missing); a
     ''' server in a private network is LAN, any other WAN. UID (made once and kept) identifies this
     ''' workstation, BKP is the server's backup folder. The licence server is KRN_MySQL's own (SitioMySQL).
     ''' </summary>
@@ -211,6 +212,8 @@ Partial Public NotInheritable Class LoginAccess
         Dim Instancia As String = "\" & ArchivoINI.GetString("CONFIG", "INSTANCIA", "SQLEXPRESS")
         If Instancia = "\NONE" Then Instancia = ""
         msNombreServidorSQL = msServidorIP & Instancia
+        UserSQL = ArchivoINI.GetString("CONFIG", "USER SQL", UserSQL)
+        PasswordSQL = ArchivoINI.GetString("CONFIG", "PASSWORD SQL", PasswordSQL)
         CadenaConexionSQLWindows = "Database=" & NombreBaseNucleoSQL & ";Uid=" & UserSQL & ";Pwd=" & PasswordSQL & ";Data Source=" & msNombreServidorSQL & ";Persist Security Info=TRUE;"
         mbIntranet = System.Text.RegularExpressions.Regex.IsMatch(msServidorIP, "^(10|127)\.|^192\.168\.|^172\.(1[6-9]|2[0-9]|3[01])\.")
 

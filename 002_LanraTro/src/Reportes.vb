@@ -95,7 +95,7 @@ Public Class Reportes : Inherits DevExpress.XtraEditors.XtraForm
                     End If
                 Next
             End If
-            mLogon.ConnectionInfo.UserID = "LanraTro"
+            mLogon.ConnectionInfo.UserID = USR_VariablesGlobalesProyecto.UserSQL
             mLogon.ConnectionInfo.Password = USR_VariablesGlobalesProyecto.PasswordSQL
             ' ServerName is the path of a DSN file, not a host name; PathPRG "C:\App\" gives
             ' "C:\App\config2K5.dsn", so PathPRG must end with a separator.

@@ -38,11 +38,11 @@ Module USR_VariablesGlobalesProyecto
     '06-11-014
     Public Const NombreBaseNucleoSQL As String = "LanraTro"
     ''' <summary>
-    ''' Constants are copied into the code that uses them when it is compiled, so changing these
-    ''' values needs a rebuild of every assembly that reads them.
+    ''' The program's own SQL login; LoginAccess takes config.ini [CONFIG] USER SQL and PASSWORD SQL
+    ''' instead where they are set.
     ''' </summary>
-    Public Const UserSQL As String = "LanraTro"
-    Public Const PasswordSQL As String = "<SQL_PASSWORD>"
+    Public UserSQL As String = "LanraTro"
+    Public PasswordSQL As String = "<SQL_PASSWORD>"
     '08-11-014
     Public msNombreServidorSQL As String
     ''' <summary>

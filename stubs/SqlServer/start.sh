@@ -61,8 +61,8 @@ $sudo mariadb-admin -u root ping >/dev/null
 
 # The program's login.
 vars="$root/002_LanraTro/src/USR_VariablesGlobalesProyecto.vb"
-user="$(sed -n 's/.*Const UserSQL As String = "\(.*\)".*/\1/p' "$vars")"
-password="$(sed -n 's/.*Const PasswordSQL As String = "\(.*\)".*/\1/p' "$vars")"
+user="$(sed -n 's/.*Public UserSQL As String = "\(.*\)".*/\1/p' "$vars")"
+password="$(sed -n 's/.*Public PasswordSQL As String = "\(.*\)".*/\1/p' "$vars")"
 quote() { printf "'%s'" "$(printf '%s' "$1" | sed "s/'/''/g")"; }
 for host in localhost 127.0.0.1; do
     db -e "CREATE USER IF NOT EXISTS $(quote "$user")@'$host' IDENTIFIED BY $(quote "$password");
