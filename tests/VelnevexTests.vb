@@ -108,6 +108,28 @@ Public Class VelnevexTests
     End Sub
 
     <Fact>
+    Public Sub Cmd1ConDescuentoEnFacturaBInformaLaBaseNetaDelIva()
+        If Consultar("Select VALOR from [PARAMETROS SISTEMA] where CODIGO=@p0", "LIMITE_CF").Rows.Count = 0 Then
+            Consultar("insert into [PARAMETROS SISTEMA] (SISTEMA, CODIGO, PARAMETRO, TIPO, VALOR, LISTA) values ('FISC', @p0, 'Facturas -> Límite Cons. Final Resol 2019-4444', 'N', '10000000', 'EDITABLE')", "LIMITE_CF")
+        End If
+        Dim Cliente As String = "CLIENTE VELNEVEX " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Consultar("insert into [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, CUIT, DNI, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) values (@p0, '99', 'Cliente', 'N/A', '20-12345678-6', '12345678', 1, 4, 1)", Cliente)
+        IdEntidad = CInt(Consultar("Select ID_ENTIDAD from [ENTIDADES] where ENTIDAD=@p0", Cliente).Rows(0)(0))
+        ' Two items at 121 with VAT, half off: 121 total, of which IVA21 (the VAT, as ComprobantesItem saves it) is 21.
+        Dim Referencia As String = "FCC-B-0008-00000000"
+        Consultar("insert into [CP] (ID_ENTIDAD, ID_TC, ID_TI, ID_MONEDA, LETRA, TALONARIO, NRO, REFERENCIA, FECHA, FECHA_VENC, TOTAL, SUBTOTAL, GRAVADO, IVA, IVA21, EXENTO, PER_IB_PCIA, DESCUENTO, OBSERVACIONES, PROVEEDOR_B) " &
+                  "values (@p0, 1, 1, 1, 'B', 8, 0, @p1, @p2, @p3, 121, 242, 100, 21, 21, 0, 0, 121, '', 0)", IdEntidad, Referencia, Date.Today, Date.Today.AddDays(30))
+        Dim IdCp As String = Consultar("Select max(ID_CP) from [CP] where ID_ENTIDAD=@p0", IdEntidad).Rows(0)(0).ToString()
+        Consultar("insert into [CP ITEMS] (ID_CP, CANTIDAD, DESCRIPCION, IVA, PORC_IVA, PUNIT, TOTAL) values (@p0, 2, 'ITEM', 25.41, 21, 121, 242)", IdCp)
+        Consultar("insert into [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE, FECHA_PAGO, FECHA_COMPROBANTE, FECHA_VENCIMIENTO) values (@p0, @p1, @p2, @p2, @p2, 121, @p3, @p3, @p4)", IdEntidad, "Factura " & Referencia, Referencia, Date.Today, Date.Today.AddDays(30))
+
+        ' AFIP takes the voucher only if net 100 plus the VAT lines (base 100, VAT 21) make the 121.
+        Assert.Matches("^\d{14}$", Velnevex("CMD=1", "IDCP=" & IdCp).GetString("FE", "CAE", ""))
+        Dim Iva As Xml.Linq.XElement = Xml.Linq.XDocument.Load(Path.Combine(Afip.Carpeta, "datos.xml")).Descendants().Last(Function(x) x.Name.LocalName = "AlicIva")
+        Assert.Equal({"5", "100", "21"}, Iva.Elements().Select(Function(x) x.Value))
+    End Sub
+
+    <Fact>
     Public Sub Cmd5DaElUltimoNumeroAutorizadoDelTalonario()
         Dim ws As New BIWSFEV1 With {.CUIT = CDbl(Cuit), .URL = Afip.Url("/wsfev1/service.asmx")}
         Assert.True(ws.login(Path.Combine(Afip.Carpeta, "velnevex.pfx"), "CLAVE_PFX_PLACEHOLDER", Afip.Url("/ws/services/LoginCms")), ws.ErrorDesc)

@@ -780,10 +780,11 @@ Public Class KRN_FacturacionElectronica
                     Iva0 = Math.Round(Iva105, 2)
                 End If
                 Select Case TipoComprobante
-                    ' For B vouchers, the base is treated as VAT-inclusive and split again. For
-                    ' example, 110.50 / 1.105 = 100.00 base, and 100.00 * 0.105 = 10.50 VAT.
+                    ' For B vouchers without a discount, the item total includes VAT and is split.
+                    ' For example, 110.50 / 1.105 = 100.00 base, and 100.00 * 0.105 = 10.50 VAT.
+                    ' The base rebuilt from IVA105 (the VAT itself) is already net.
                     Case "FCB", "NCB", "NDB", "FCEB", "NCEB", "NDEB" 'IIBB B
-                        ImporteNetoIva = Math.Round(ImporteNetoIva / 1.105, 2)
+                        If Descuento = 0 Then ImporteNetoIva = Math.Round(ImporteNetoIva / 1.105, 2)
                         Iva0 = Math.Round(ImporteNetoIva * 0.105, 2)
                 End Select
                 ' A rate line is sent only when its VAT is positive. Code 4 is used with the 10.5%
@@ -804,10 +805,10 @@ Public Class KRN_FacturacionElectronica
                     Iva0 = Math.Round(Iva21, 2)
                 End If
                 Select Case TipoComprobante
-                    ' For B vouchers: 121.00 / 1.21 = 100.00 base and 21.00 VAT. Code 5 is used
-                    ' with the 21% amounts.
+                    ' For B vouchers without a discount: 121.00 / 1.21 = 100.00 base and 21.00
+                    ' VAT. Code 5 is used with the 21% amounts.
                     Case "FCB", "NCB", "NDB", "FCEB", "NCEB", "NDEB" 'IIBB B
-                        ImporteNetoIva = Math.Round(ImporteNetoIva / 1.21, 2)
+                        If Descuento = 0 Then ImporteNetoIva = Math.Round(ImporteNetoIva / 1.21, 2)
                         Iva0 = Math.Round(ImporteNetoIva * 0.21, 2)
                 End Select
                 If Iva0 > 0 Then
