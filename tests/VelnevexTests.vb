@@ -130,6 +130,11 @@ Public Class VelnevexTests
     End Sub
 
     <Fact>
+    Public Sub Cmd2SinReferenciaContestaQueNoLaRecibio()
+        Assert.Equal("?10", Velnevex("CMD=2").GetString("FE", "CAE", ""))
+    End Sub
+
+    <Fact>
     Public Sub Cmd5DaElUltimoNumeroAutorizadoDelTalonario()
         Dim ws As New BIWSFEV1 With {.CUIT = CDbl(Cuit), .URL = Afip.Url("/wsfev1/service.asmx")}
         Assert.True(ws.login(Path.Combine(Afip.Carpeta, "velnevex.pfx"), "CLAVE_PFX_PLACEHOLDER", Afip.Url("/ws/services/LoginCms")), ws.ErrorDesc)

@@ -88,7 +88,7 @@ Public Class PantallaPrincipal
                 '-------------------------------------------------------------------------------------------
             Case 2  ' genera PDF Factura Electronica
                 '-------------------------------------------------------------------------------------------
-                If USR_VariablesGlobalesProyecto.IdComprobante = "?" Then
+                If ArchivoINI.GetString("FE", "REF", "?") = "?" Then
                     ArchivoINI.WriteString("FE", "CAE", "?10")
                     ArchivoINI.WriteString("FE", "FCAE", "?10")
                     GoTo FIN_APLICACION
