@@ -130,6 +130,31 @@ Public Class ReportesTests
         Assert.Equal(Saldos.Rows.Cast(Of DataRow).Sum(Function(x) CDec(x(1))).ToString("C2"), Assert.Single(Pedidos).Parametros("TOTAL_SALDO"))
     End Sub
 
+    ''' <summary>The purchases' voucher codes written for the withholdings (KRN_RetencionGanancias): a
+    ''' type with no code, such as an internal debit, gets none, not the code of the row before it.</summary>
+    <Fact>
+    Public Sub LasRetencionesDeComprasNoDanAUnTipoSinCodigoElDeLaFilaAnterior()
+        SesionDePrueba.Iniciar()
+        Dim PathAnterior = USR_VariablesGlobalesProyecto.PathPRG
+        USR_VariablesGlobalesProyecto.PathPRG = Path.Combine(Path.GetTempPath(), "ret-" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Dim Ids As New List(Of Integer)
+        Try
+            For Each Tc In {1, 7} ' FC A, then DI A (Débito Interno)
+                SesionDePrueba.Consultar("INSERT INTO [CP] (ID_TC, LETRA, PROVEEDOR_B) VALUES (@p0, 'A', 1)", Tc)
+                Ids.Add(CInt(SesionDePrueba.Consultar("SELECT MAX(ID_CP) FROM [CP]").Rows(0)(0)))
+            Next
+            Assert.True(KRN_RetencionGanancias.GENERAR_PERIODO_RETENCIONES_COMPRAS("RETENCIONES"))
+            Dim Lineas = File.ReadAllLines(Path.Combine(USR_VariablesGlobalesProyecto.PathPRG, "Afip", "RETENCIONES.txt"))
+            Assert.Equal(SesionDePrueba.Consultar("SELECT ID_CP FROM [CP] WHERE PROVEEDOR_B = 1").Rows.Count, Lineas.Length)
+            Assert.Equal({"01", ""}, Lineas.Skip(Lineas.Length - 2))
+        Finally
+            USR_VariablesGlobalesProyecto.PathPRG = PathAnterior
+            For Each Id In Ids
+                SesionDePrueba.Consultar("DELETE FROM [CP] WHERE ID_CP=@p0", Id)
+            Next
+        End Try
+    End Sub
+
     ''' <summary>A key the user presses: it goes to the window that has the focus (with none it is
     ''' lost), and the form's KeyPreview sees it first.</summary>
     Private Shared Sub Tecla(ByVal Destino As Control, ByVal Pulsada As Keys)

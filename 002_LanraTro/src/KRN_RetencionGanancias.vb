@@ -42,6 +42,7 @@ Module KRN_RetencionGanancias
             Vector = ""
             While registros.Read
                 Vector = ""
+                Punto = ""
                 Select Case registros.Item("TC") & registros.Item("LETRA")
 
                     Case "FCA"
