@@ -130,6 +130,28 @@ Public Class VelnevexTests
     End Sub
 
     <Fact>
+    Public Sub Cmd1EnFacturaBAl105InformaElNetoSinElIva()
+        If Consultar("Select VALOR from [PARAMETROS SISTEMA] where CODIGO=@p0", "LIMITE_CF").Rows.Count = 0 Then
+            Consultar("insert into [PARAMETROS SISTEMA] (SISTEMA, CODIGO, PARAMETRO, TIPO, VALOR, LISTA) values ('FISC', @p0, 'Facturas -> Límite Cons. Final Resol 2019-4444', 'N', '10000000', 'EDITABLE')", "LIMITE_CF")
+        End If
+        Dim Cliente As String = "CLIENTE VELNEVEX " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Consultar("insert into [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, CUIT, DNI, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) values (@p0, '99', 'Cliente', 'N/A', '20-12345678-6', '12345678', 1, 4, 1)", Cliente)
+        IdEntidad = CInt(Consultar("Select ID_ENTIDAD from [ENTIDADES] where ENTIDAD=@p0", Cliente).Rows(0)(0))
+        ' One item at 110.50 with VAT at 10.5%, no discount: IVA and IVA105 (the VAT) are 10.50.
+        Dim Referencia As String = "FCC-B-0009-00000000"
+        Consultar("insert into [CP] (ID_ENTIDAD, ID_TC, ID_TI, ID_MONEDA, LETRA, TALONARIO, NRO, REFERENCIA, FECHA, FECHA_VENC, TOTAL, SUBTOTAL, GRAVADO, IVA, IVA105, EXENTO, PER_IB_PCIA, DESCUENTO, OBSERVACIONES, PROVEEDOR_B) " &
+                  "values (@p0, 1, 1, 1, 'B', 9, 0, @p1, @p2, @p3, 110.5, 110.5, 100, 10.5, 10.5, 0, 0, 0, '', 0)", IdEntidad, Referencia, Date.Today, Date.Today.AddDays(30))
+        Dim IdCp As String = Consultar("Select max(ID_CP) from [CP] where ID_ENTIDAD=@p0", IdEntidad).Rows(0)(0).ToString()
+        Consultar("insert into [CP ITEMS] (ID_CP, CANTIDAD, DESCRIPCION, IVA, PORC_IVA, PUNIT, TOTAL) values (@p0, 1, 'ITEM', 11.6, 10.5, 110.5, 110.5)", IdCp)
+        Consultar("insert into [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE, FECHA_PAGO, FECHA_COMPROBANTE, FECHA_VENCIMIENTO) values (@p0, @p1, @p2, @p2, @p2, 110.5, @p3, @p3, @p4)", IdEntidad, "Factura " & Referencia, Referencia, Date.Today, Date.Today.AddDays(30))
+
+        ' AFIP takes the voucher only if net 100 plus the VAT line (base 100, VAT 10.50) make the 110.50.
+        Assert.Matches("^\d{14}$", Velnevex("CMD=1", "IDCP=" & IdCp).GetString("FE", "CAE", ""))
+        Dim Iva As Xml.Linq.XElement = Xml.Linq.XDocument.Load(Path.Combine(Afip.Carpeta, "datos.xml")).Descendants().Last(Function(x) x.Name.LocalName = "AlicIva")
+        Assert.Equal({"4", "100", "10.5"}, Iva.Elements().Select(Function(x) x.Value))
+    End Sub
+
+    <Fact>
     Public Sub Cmd2SinReferenciaContestaQueNoLaRecibio()
         Assert.Equal("?10", Velnevex("CMD=2").GetString("FE", "CAE", ""))
     End Sub

@@ -580,13 +580,12 @@ Public Class KRN_FacturacionElectronica
         ' ASIGNO IVA/ NTO SEGUN TIPO DE letra
         '--------------------------------------------------------------------------------------------
         Select Case TipoComprobante
-            ' B letters treat ImporteTotal as VAT-inclusive at 21%. For example, 121.00 gives a
-            ' net of 100.00 and VAT of 21.00, overriding the values passed in. C letters send the
-            ' whole total as net. Other letters keep the arguments.
+            ' On B letters the total includes VAT, so the net is what remains. For example, total
+            ' 110.50, exempt 0 and VAT 10.50 (CP's IVA, at any rate) give a net of 100.00. C letters
+            ' send the whole total as net. Other letters keep the arguments.
             Case "FCB", "NCB", "NDB"
                 TasaIva = 21
-                ImporteNeto = Math.Round(ImporteTotal / 1.21, 2)
-                ImporteIva = Math.Round(ImporteNeto * 0.21, 2)
+                ImporteNeto = Math.Round(ImporteTotal - ImporteExento - ImporteIva, 2)
             Case "FCC", "NCC", "NDC" 'IIBB C
                 ImporteNeto = Math.Round(ImporteTotal, 2)
         End Select
