@@ -29,6 +29,9 @@ Friend Module SesionDePrueba
 
     Friend Sub Iniciar()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-AR")
+        ' The pointer waits in the screen's corner, off VELNEVEX's centred window: Mono's pointer query
+        ' (a message box's CenterToScreen) loops for ever on BadWindow if that window closes under it.
+        System.Windows.Forms.Cursor.Position = System.Drawing.Point.Empty
         USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = CadenaDePrueba
         Assert.True(LoginForm.VALIDAR_USUARIO("SUPERVISOR", "supervisor"))
         USR_VariablesGlobalesProyecto.msEntidad = USR_SQL.DEVOLUCION_PRIMARIA("VISTA SUCURSALES", "SUCURSAL", "EMPRESA", USR_VariablesGlobalesProyecto.msSucursalUsuario, True)
