@@ -74,8 +74,13 @@ Public Class VelnevexTests
         Return New LanraTro.KRN_INI.ArchivosIni(Ini)
     End Function
 
-    <Fact>
-    Public Sub Cmd1PideElCaeDelComprobanteYLoGuardaEnLaBase()
+    ''' <summary>
+    ''' A new customer (IdEntidad) with a letter B invoice at point of sale Talonario, not yet authorised, as
+    ''' ComprobantesItem saves it: CP with its VAT (in IVA21 or IVA105, by the rate), one item row of Cantidad
+    ''' at Punit and its account entry. Gives ID_CP.
+    ''' </summary>
+    Private Function NuevaFacturaB(ByVal Talonario As Integer, ByVal Total As Decimal, ByVal Iva As Decimal, ByVal PorcIva As Decimal, ByVal Descuento As Decimal,
+                                   ByVal Cantidad As Integer, ByVal Punit As Decimal, ByVal IvaItem As Decimal) As String
         If Consultar("Select VALOR from [PARAMETROS SISTEMA] where CODIGO=@p0", "LIMITE_CF").Rows.Count = 0 Then
             ' As PantallaPrincipal_Load creates it.
             Consultar("insert into [PARAMETROS SISTEMA] (SISTEMA, CODIGO, PARAMETRO, TIPO, VALOR, LISTA) values ('FISC', @p0, 'Facturas -> Límite Cons. Final Resol 2019-4444', 'N', '10000000', 'EDITABLE')", "LIMITE_CF")
@@ -83,12 +88,18 @@ Public Class VelnevexTests
         Dim Cliente As String = "CLIENTE VELNEVEX " & Guid.NewGuid().ToString("N").Substring(0, 8)
         Consultar("insert into [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, CUIT, DNI, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) values (@p0, '99', 'Cliente', 'N/A', '20-12345678-6', '12345678', 1, 4, 1)", Cliente)
         IdEntidad = CInt(Consultar("Select ID_ENTIDAD from [ENTIDADES] where ENTIDAD=@p0", Cliente).Rows(0)(0))
-        Dim Referencia As String = "FCC-B-0007-00000000"
-        Consultar("insert into [CP] (ID_ENTIDAD, ID_TC, ID_TI, ID_MONEDA, LETRA, TALONARIO, NRO, REFERENCIA, FECHA, FECHA_VENC, TOTAL, SUBTOTAL, GRAVADO, IVA, IVA21, EXENTO, PER_IB_PCIA, DESCUENTO, OBSERVACIONES, PROVEEDOR_B) " &
-                  "values (@p0, 1, 1, 1, 'B', 7, 0, @p1, @p2, @p3, 121, 121, 100, 21, 21, 0, 0, 0, '', 0)", IdEntidad, Referencia, Date.Today, Date.Today.AddDays(30))
+        Dim Referencia As String = "FCC-B-000" & Talonario & "-00000000"
+        Consultar("insert into [CP] (ID_ENTIDAD, ID_TC, ID_TI, ID_MONEDA, LETRA, TALONARIO, NRO, REFERENCIA, FECHA, FECHA_VENC, TOTAL, SUBTOTAL, GRAVADO, IVA, " & If(PorcIva = 21, "IVA21", "IVA105") & ", EXENTO, PER_IB_PCIA, DESCUENTO, OBSERVACIONES, PROVEEDOR_B) " &
+                  "values (@p0, 1, 1, 1, 'B', @p4, 0, @p1, @p2, @p3, @p5, @p6, 100, @p7, @p7, 0, 0, @p8, '', 0)", IdEntidad, Referencia, Date.Today, Date.Today.AddDays(30), Talonario, Total, Cantidad * Punit, Iva, Descuento)
         Dim IdCp As String = Consultar("Select max(ID_CP) from [CP] where ID_ENTIDAD=@p0", IdEntidad).Rows(0)(0).ToString()
-        Consultar("insert into [CP ITEMS] (ID_CP, CANTIDAD, DESCRIPCION, IVA, PORC_IVA, PUNIT, TOTAL) values (@p0, 1, 'ITEM', 21, 21, 121, 121)", IdCp)
-        Consultar("insert into [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE, FECHA_PAGO, FECHA_COMPROBANTE, FECHA_VENCIMIENTO) values (@p0, @p1, @p2, @p2, @p2, 121, @p3, @p3, @p4)", IdEntidad, "Factura " & Referencia, Referencia, Date.Today, Date.Today.AddDays(30))
+        Consultar("insert into [CP ITEMS] (ID_CP, CANTIDAD, DESCRIPCION, IVA, PORC_IVA, PUNIT, TOTAL) values (@p0, @p1, 'ITEM', @p2, @p3, @p4, @p5)", IdCp, Cantidad, IvaItem, PorcIva, Punit, Cantidad * Punit)
+        Consultar("insert into [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE, FECHA_PAGO, FECHA_COMPROBANTE, FECHA_VENCIMIENTO) values (@p0, @p1, @p2, @p2, @p2, @p5, @p3, @p3, @p4)", IdEntidad, "Factura " & Referencia, Referencia, Date.Today, Date.Today.AddDays(30), Total)
+        Return IdCp
+    End Function
+
+    <Fact>
+    Public Sub Cmd1PideElCaeDelComprobanteYLoGuardaEnLaBase()
+        Dim IdCp As String = NuevaFacturaB(7, 121D, 21D, 21D, 0D, 1, 121D, 21D)
 
         Dim Respuesta As LanraTro.KRN_INI.ArchivosIni = Velnevex("CMD=1", "IDCP=" & IdCp)
         Dim Cae As String = Respuesta.GetString("FE", "CAE", "")
@@ -109,19 +120,8 @@ Public Class VelnevexTests
 
     <Fact>
     Public Sub Cmd1ConDescuentoEnFacturaBInformaLaBaseNetaDelIva()
-        If Consultar("Select VALOR from [PARAMETROS SISTEMA] where CODIGO=@p0", "LIMITE_CF").Rows.Count = 0 Then
-            Consultar("insert into [PARAMETROS SISTEMA] (SISTEMA, CODIGO, PARAMETRO, TIPO, VALOR, LISTA) values ('FISC', @p0, 'Facturas -> Límite Cons. Final Resol 2019-4444', 'N', '10000000', 'EDITABLE')", "LIMITE_CF")
-        End If
-        Dim Cliente As String = "CLIENTE VELNEVEX " & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Consultar("insert into [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, CUIT, DNI, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) values (@p0, '99', 'Cliente', 'N/A', '20-12345678-6', '12345678', 1, 4, 1)", Cliente)
-        IdEntidad = CInt(Consultar("Select ID_ENTIDAD from [ENTIDADES] where ENTIDAD=@p0", Cliente).Rows(0)(0))
         ' Two items at 121 with VAT, half off: 121 total, of which IVA21 (the VAT, as ComprobantesItem saves it) is 21.
-        Dim Referencia As String = "FCC-B-0008-00000000"
-        Consultar("insert into [CP] (ID_ENTIDAD, ID_TC, ID_TI, ID_MONEDA, LETRA, TALONARIO, NRO, REFERENCIA, FECHA, FECHA_VENC, TOTAL, SUBTOTAL, GRAVADO, IVA, IVA21, EXENTO, PER_IB_PCIA, DESCUENTO, OBSERVACIONES, PROVEEDOR_B) " &
-                  "values (@p0, 1, 1, 1, 'B', 8, 0, @p1, @p2, @p3, 121, 242, 100, 21, 21, 0, 0, 121, '', 0)", IdEntidad, Referencia, Date.Today, Date.Today.AddDays(30))
-        Dim IdCp As String = Consultar("Select max(ID_CP) from [CP] where ID_ENTIDAD=@p0", IdEntidad).Rows(0)(0).ToString()
-        Consultar("insert into [CP ITEMS] (ID_CP, CANTIDAD, DESCRIPCION, IVA, PORC_IVA, PUNIT, TOTAL) values (@p0, 2, 'ITEM', 25.41, 21, 121, 242)", IdCp)
-        Consultar("insert into [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE, FECHA_PAGO, FECHA_COMPROBANTE, FECHA_VENCIMIENTO) values (@p0, @p1, @p2, @p2, @p2, 121, @p3, @p3, @p4)", IdEntidad, "Factura " & Referencia, Referencia, Date.Today, Date.Today.AddDays(30))
+        Dim IdCp As String = NuevaFacturaB(8, 121D, 21D, 21D, 121D, 2, 121D, 25.41D)
 
         ' AFIP takes the voucher only if net 100 plus the VAT lines (base 100, VAT 21) make the 121.
         Assert.Matches("^\d{14}$", Velnevex("CMD=1", "IDCP=" & IdCp).GetString("FE", "CAE", ""))
@@ -131,19 +131,8 @@ Public Class VelnevexTests
 
     <Fact>
     Public Sub Cmd1EnFacturaBAl105InformaElNetoSinElIva()
-        If Consultar("Select VALOR from [PARAMETROS SISTEMA] where CODIGO=@p0", "LIMITE_CF").Rows.Count = 0 Then
-            Consultar("insert into [PARAMETROS SISTEMA] (SISTEMA, CODIGO, PARAMETRO, TIPO, VALOR, LISTA) values ('FISC', @p0, 'Facturas -> Límite Cons. Final Resol 2019-4444', 'N', '10000000', 'EDITABLE')", "LIMITE_CF")
-        End If
-        Dim Cliente As String = "CLIENTE VELNEVEX " & Guid.NewGuid().ToString("N").Substring(0, 8)
-        Consultar("insert into [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, CUIT, DNI, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) values (@p0, '99', 'Cliente', 'N/A', '20-12345678-6', '12345678', 1, 4, 1)", Cliente)
-        IdEntidad = CInt(Consultar("Select ID_ENTIDAD from [ENTIDADES] where ENTIDAD=@p0", Cliente).Rows(0)(0))
         ' One item at 110.50 with VAT at 10.5%, no discount: IVA and IVA105 (the VAT) are 10.50.
-        Dim Referencia As String = "FCC-B-0009-00000000"
-        Consultar("insert into [CP] (ID_ENTIDAD, ID_TC, ID_TI, ID_MONEDA, LETRA, TALONARIO, NRO, REFERENCIA, FECHA, FECHA_VENC, TOTAL, SUBTOTAL, GRAVADO, IVA, IVA105, EXENTO, PER_IB_PCIA, DESCUENTO, OBSERVACIONES, PROVEEDOR_B) " &
-                  "values (@p0, 1, 1, 1, 'B', 9, 0, @p1, @p2, @p3, 110.5, 110.5, 100, 10.5, 10.5, 0, 0, 0, '', 0)", IdEntidad, Referencia, Date.Today, Date.Today.AddDays(30))
-        Dim IdCp As String = Consultar("Select max(ID_CP) from [CP] where ID_ENTIDAD=@p0", IdEntidad).Rows(0)(0).ToString()
-        Consultar("insert into [CP ITEMS] (ID_CP, CANTIDAD, DESCRIPCION, IVA, PORC_IVA, PUNIT, TOTAL) values (@p0, 1, 'ITEM', 11.6, 10.5, 110.5, 110.5)", IdCp)
-        Consultar("insert into [CTACTE] (ID_ENTIDAD, CONCEPTO, CONTROL, REFERENCIA, REF_CTACTE, DEBE, FECHA_PAGO, FECHA_COMPROBANTE, FECHA_VENCIMIENTO) values (@p0, @p1, @p2, @p2, @p2, 110.5, @p3, @p3, @p4)", IdEntidad, "Factura " & Referencia, Referencia, Date.Today, Date.Today.AddDays(30))
+        Dim IdCp As String = NuevaFacturaB(9, 110.5D, 10.5D, 10.5D, 0D, 1, 110.5D, 11.6D)
 
         ' AFIP takes the voucher only if net 100 plus the VAT line (base 100, VAT 10.50) make the 110.50.
         Assert.Matches("^\d{14}$", Velnevex("CMD=1", "IDCP=" & IdCp).GetString("FE", "CAE", ""))
