@@ -114,20 +114,25 @@ Public Class ReportesTests
         Dim Cliente = CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD='CLIENTE CTACTE TODOS'").Rows(0)(0))
         SesionDePrueba.Consultar("INSERT INTO [CTACTE] (NRO_CUIT, FECHA_PAGO, FECHA_COMPROBANTE, CONCEPTO, DEBE, HABER, REFERENCIA, CONTROL, PROVEEDOR_B, ID_ENTIDAD, SALDADO_B, FECHA_VENCIMIENTO, REF_CTACTE) " &
                                  "VALUES ('', @p1, @p1, 'FCC-A-0008-00000001 Factura', 1210, 0, 'FCC-A-0008-00000001', 'FCC-A-0008-00000001', 0, @p0, 0, @p1, 'FCC-A-0008-00000001')", Cliente, New Date(2031, 6, 2))
-        USR_VariablesGlobalesProyecto.EsProveedor = False
-        Dim Pedidos As New List(Of Pedido)
-        Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of FiltroCtaCtes)(
-                Sub(f)
-                    f.txtDesde.EditValue = New Date(2031, 6, 1)
-                    f.txtHasta.EditValue = New Date(2031, 6, 30)
-                    f.RadioGroupENTIDAD.SelectedIndex = 0
-                    f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F11) Guardar y Cerrar"))
-                End Sub), Reporte = Capturar(Pedidos)
-            Formularios.FiltroCtaCtes.ShowDialog()
-        End Using
-        ' Each customer's rows carry its own balance at the end date.
-        Dim Saldos = SesionDePrueba.Consultar("SELECT ENTIDAD, MAX(SALDO_TOTAL) FROM [RPT CTACTE] WHERE ID_USUARIO=@p0 GROUP BY ENTIDAD", USR_VariablesGlobalesProyecto.IdUsuarioActivo)
-        Assert.Equal(Saldos.Rows.Cast(Of DataRow).Sum(Function(x) CDec(x(1))).ToString("C2"), Assert.Single(Pedidos).Parametros("TOTAL_SALDO"))
+        ' The entry stands alone, with no voucher of its own, so it goes when the test ends.
+        Try
+            USR_VariablesGlobalesProyecto.EsProveedor = False
+            Dim Pedidos As New List(Of Pedido)
+            Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of FiltroCtaCtes)(
+                    Sub(f)
+                        f.txtDesde.EditValue = New Date(2031, 6, 1)
+                        f.txtHasta.EditValue = New Date(2031, 6, 30)
+                        f.RadioGroupENTIDAD.SelectedIndex = 0
+                        f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons.Cast(Of DevExpress.XtraEditors.Controls.EditorButton).First(Function(b) b.Caption = "(F11) Guardar y Cerrar"))
+                    End Sub), Reporte = Capturar(Pedidos)
+                Formularios.FiltroCtaCtes.ShowDialog()
+            End Using
+            ' Each customer's rows carry its own balance at the end date.
+            Dim Saldos = SesionDePrueba.Consultar("SELECT ENTIDAD, MAX(SALDO_TOTAL) FROM [RPT CTACTE] WHERE ID_USUARIO=@p0 GROUP BY ENTIDAD", USR_VariablesGlobalesProyecto.IdUsuarioActivo)
+            Assert.Equal(Saldos.Rows.Cast(Of DataRow).Sum(Function(x) CDec(x(1))).ToString("C2"), Assert.Single(Pedidos).Parametros("TOTAL_SALDO"))
+        Finally
+            SesionDePrueba.Consultar("DELETE FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Cliente)
+        End Try
     End Sub
 
     ''' <summary>The purchases' voucher codes written for the withholdings (KRN_RetencionGanancias): a
