@@ -333,6 +333,32 @@ Public Class TallerTests
         Assert.Equal(5000D, CDec(p.Rows(0)("PUNIT")))
     End Sub
 
+    ''' <summary>
+    ''' Repair packages' "Nuevo": after F11 is refused (no name), the close box tries the save again
+    ''' and stays open, and F12 then drops the new package and its stored line.
+    ''' </summary>
+    <Fact>
+    Public Sub UnPaqueteNuevoSinNombreNoQuedaAlCerrarlo()
+        SesionDePrueba.Iniciar()
+        Dim Id As Integer
+        Using r As New RespuestasDeMensajes()
+            USR_VariablesGlobalesProyecto.ModoAddSimple = True
+            Dim f = LanraTro.My.MyProject.Forms.AbmPaquetes
+            f.Show()
+            Id = CInt(SesionDePrueba.Consultar("SELECT ID_PAQ FROM [PAQ] WHERE NRO=@p0", "-" & f.txtCONTROL.Text).Rows(0)(0))
+            Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+            Cargar(f.GridViewITEMS, "PUNIT", 5000D)
+            Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+            Pulsar(f.BOTONERA, "(F11) Guardar y Salir")
+            f.Close()
+            Assert.False(f.IsDisposed)
+            Pulsar(f.BOTONERA, "(F12) Salir")
+            Assert.Equal({"Falta ingresar el nombre del paquete.", "Falta ingresar el nombre del paquete."}, r.Textos)
+        End Using
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_PAQ FROM [PAQ] WHERE ID_PAQ=@p0 UNION ALL SELECT ID_PAQ FROM [PAQ ITEMS] WHERE ID_PAQ=@p0", Id).Rows.Count)
+    End Sub
+
     ''' <summary>Runs once, on the test's thread, what a modal dialog of type T asks when it shows.</summary>
     Private Class EnDialogo(Of T As Form)
         Implements IDisposable
