@@ -160,6 +160,30 @@ Public Class ReportesTests
         End Try
     End Sub
 
+    ''' <summary>F931 and ATP_CYLEBEX code each voucher by the type and letter of its reference (FCC-A-...
+    ''' is FCCA): a debit note B, a letter C invoice and an electronic credit note A get their AFIP
+    ''' codes too. Their input tables are given here the columns the two read.</summary>
+    <Fact>
+    Public Sub F931YAtpDanSuCodigoAfipALasNotasYALaLetraC()
+        SesionDePrueba.Iniciar()
+        For Each Tabla In {"RPT_F931", "ZZZ_ATP"}
+            For Each Columna In {"ID", "A", "B", "C", "D", "E", "F"}
+                SesionDePrueba.Consultar("ALTER TABLE [" & Tabla & "] ADD COLUMN IF NOT EXISTS [" & Columna & "] VARCHAR(255)")
+            Next
+            SesionDePrueba.Consultar("DELETE FROM [" & Tabla & "]")
+            For Each Fila In {New With {.Id = 1, .B = "NDC-B-0001-00000007"}, New With {.Id = 2, .B = "FCC-C-0001-00000008"}, New With {.Id = 3, .B = "NCE-A-0001-00000009"}}
+                SesionDePrueba.Consultar("INSERT INTO [" & Tabla & "] (ID, A, B, C, D, E, F) VALUES (@p0, @p1, @p2, '100', '21', '0', '121')", Fila.Id, "15/12/2026", Fila.B)
+            Next
+            Dim Pedidos As New List(Of Pedido)
+            Using r As New RespuestasDeMensajes(), Reporte = Capturar(Pedidos)
+                Assert.True(If(Tabla = "RPT_F931", USR_SQL.F931(), USR_SQL.ATP_CYLEBEX()))
+                Assert.Empty(r.Textos)
+            End Using
+            Dim Salida = SesionDePrueba.Consultar("SELECT B FROM [" & If(Tabla = "RPT_F931", "RPT_F931_SAL", "RPT_ATP_CYLEBEX_SAL") & "] ORDER BY ID")
+            Assert.Equal({"7", "11", "203"}, Salida.Rows.Cast(Of DataRow).Select(Function(x) CStr(x(0))))
+        Next
+    End Sub
+
     ''' <summary>A key the user presses: it goes to the window that has the focus (with none it is
     ''' lost), and the form's KeyPreview sees it first.</summary>
     Private Shared Sub Tecla(ByVal Destino As Control, ByVal Pulsada As Keys)

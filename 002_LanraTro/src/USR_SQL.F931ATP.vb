@@ -73,7 +73,7 @@ Partial Module USR_SQL
 
                     ComprobanteAFIP = "6"
 
-                ElseIf Cte = "NOTA DE DÉBITO B" Then
+                ElseIf Cte = "NDCB" Then
 
                     ComprobanteAFIP = "7"
 
@@ -81,27 +81,27 @@ Partial Module USR_SQL
 
                     ComprobanteAFIP = "8"
 
-                ElseIf Cte = "FACTURA C" Then
+                ElseIf Cte = "FCCC" Then
 
                     ComprobanteAFIP = "11"
 
-                ElseIf Cte = "NOTA DE DÉBITO C" Then
+                ElseIf Cte = "NDCC" Then
 
                     ComprobanteAFIP = "12"
 
-                ElseIf Cte = "NOTA DE CRÉDITO C" Then
+                ElseIf Cte = "NCCC" Then
 
                     ComprobanteAFIP = "13"
 
-                ElseIf Cte = "FACTURA M" Then
+                ElseIf Cte = "FCCM" Then
 
                     ComprobanteAFIP = "51"
 
-                ElseIf Cte = "NOTA DE DÉBITO M" Then
+                ElseIf Cte = "NDCM" Then
 
                     ComprobanteAFIP = "52"
 
-                ElseIf Cte = "NOTA DE CRÉDITO M" Then
+                ElseIf Cte = "NCCM" Then
 
                     ComprobanteAFIP = "53"
 
@@ -117,27 +117,27 @@ Partial Module USR_SQL
 
                     ComprobanteAFIP = "211"
 
-                ElseIf Cte = "FCE NOTA DE DÉBITO A" Then
+                ElseIf Cte = "NDEA" Then
 
                     ComprobanteAFIP = "202"
 
-                ElseIf Cte = "FCE NOTA DE DÉBITO B" Then
+                ElseIf Cte = "NDEB" Then
 
                     ComprobanteAFIP = "207"
 
-                ElseIf Cte = "FCE NOTA DE DÉBITO C" Then
+                ElseIf Cte = "NDEC" Then
 
                     ComprobanteAFIP = "212"
 
-                ElseIf Cte = "FCE NOTA DE CRÉDITO A" Then
+                ElseIf Cte = "NCEA" Then
 
                     ComprobanteAFIP = "203"
 
-                ElseIf Cte = "FCE NOTA DE CRÉDITO B" Then
+                ElseIf Cte = "NCEB" Then
 
                     ComprobanteAFIP = "208"
 
-                ElseIf Cte = "FCE NOTA DE CRÉDITO C" Then
+                ElseIf Cte = "NCEC" Then
 
                     ComprobanteAFIP = "213"
 
@@ -306,7 +306,7 @@ Partial Module USR_SQL
 
                     ComprobanteAFIP = "6"
 
-                ElseIf Cte = "NOTA DE DÉBITO B" Then
+                ElseIf Cte = "NDCB" Then
 
                     ComprobanteAFIP = "7"
 
@@ -314,27 +314,27 @@ Partial Module USR_SQL
 
                     ComprobanteAFIP = "8"
 
-                ElseIf Cte = "FACTURA C" Then
+                ElseIf Cte = "FCCC" Then
 
                     ComprobanteAFIP = "11"
 
-                ElseIf Cte = "NOTA DE DÉBITO C" Then
+                ElseIf Cte = "NDCC" Then
 
                     ComprobanteAFIP = "12"
 
-                ElseIf Cte = "NOTA DE CRÉDITO C" Then
+                ElseIf Cte = "NCCC" Then
 
                     ComprobanteAFIP = "13"
 
-                ElseIf Cte = "FACTURA M" Then
+                ElseIf Cte = "FCCM" Then
 
                     ComprobanteAFIP = "51"
 
-                ElseIf Cte = "NOTA DE DÉBITO M" Then
+                ElseIf Cte = "NDCM" Then
 
                     ComprobanteAFIP = "52"
 
-                ElseIf Cte = "NOTA DE CRÉDITO M" Then
+                ElseIf Cte = "NCCM" Then
 
                     ComprobanteAFIP = "53"
 
@@ -350,27 +350,27 @@ Partial Module USR_SQL
 
                     ComprobanteAFIP = "211"
 
-                ElseIf Cte = "FCE NOTA DE DÉBITO A" Then
+                ElseIf Cte = "NDEA" Then
 
                     ComprobanteAFIP = "202"
 
-                ElseIf Cte = "FCE NOTA DE DÉBITO B" Then
+                ElseIf Cte = "NDEB" Then
 
                     ComprobanteAFIP = "207"
 
-                ElseIf Cte = "FCE NOTA DE DÉBITO C" Then
+                ElseIf Cte = "NDEC" Then
 
                     ComprobanteAFIP = "212"
 
-                ElseIf Cte = "FCE NOTA DE CRÉDITO A" Then
+                ElseIf Cte = "NCEA" Then
 
                     ComprobanteAFIP = "203"
 
-                ElseIf Cte = "FCE NOTA DE CRÉDITO B" Then
+                ElseIf Cte = "NCEB" Then
 
                     ComprobanteAFIP = "208"
 
-                ElseIf Cte = "FCE NOTA DE CRÉDITO C" Then
+                ElseIf Cte = "NCEC" Then
 
                     ComprobanteAFIP = "213"
 
