@@ -69,15 +69,15 @@ Partial Module USR_SQL
                         If (Referencia.StartsWith("NC") Or Referencia.StartsWith("CI")) Then
                             ' Egreso must match the sign used above: True wherever the quantity
                             ' was subtracted, False wherever it was added.
-                            MOVIMIENTO_KARDEX(oRs("ID_ARTICULO"), CDbl(oRs("CANTIDAD").ToString), Referencia, True, "Ajuste por Anulación", True, CInt(IdComprobante), 0, IdEntidad)
+                            MOVIMIENTO_KARDEX(oRs("ID_ARTICULO"), CDbl(oRs("CANTIDAD").ToString), Referencia, True, "Ajuste por Anulación", True, CInt(IdComprobante), 0, "", 0, IdEntidad)
                         Else
-                            MOVIMIENTO_KARDEX(oRs("ID_ARTICULO"), CDbl(oRs("CANTIDAD").ToString), Referencia, False, "Ajuste por Anulación", True, CInt(IdComprobante), 0, IdEntidad)
+                            MOVIMIENTO_KARDEX(oRs("ID_ARTICULO"), CDbl(oRs("CANTIDAD").ToString), Referencia, False, "Ajuste por Anulación", True, CInt(IdComprobante), 0, "", 0, IdEntidad)
                         End If
                     Else
                         If (Referencia.StartsWith("NC") Or Referencia.StartsWith("CI")) Then
-                            MOVIMIENTO_KARDEX(oRs("ID_ARTICULO"), CDbl(oRs("CANTIDAD").ToString), Referencia, False, "Ajuste por Anulación", True, CInt(IdComprobante), 0, IdEntidad)
+                            MOVIMIENTO_KARDEX(oRs("ID_ARTICULO"), CDbl(oRs("CANTIDAD").ToString), Referencia, False, "Ajuste por Anulación", True, CInt(IdComprobante), 0, "", 0, IdEntidad)
                         Else
-                            MOVIMIENTO_KARDEX(oRs("ID_ARTICULO"), CDbl(oRs("CANTIDAD").ToString), Referencia, True, "Ajuste por Anulación", True, CInt(IdComprobante), 0, IdEntidad)
+                            MOVIMIENTO_KARDEX(oRs("ID_ARTICULO"), CDbl(oRs("CANTIDAD").ToString), Referencia, True, "Ajuste por Anulación", True, CInt(IdComprobante), 0, "", 0, IdEntidad)
                         End If
                     End If
 
