@@ -89,7 +89,30 @@ Public Class PerfilPermisos
 
     End Sub
 
-    Private Sub RecorrerNodosGrabar(ByVal treeNode As System.Windows.Forms.TreeNode, ByVal IDPerfil As String)
+    ''' <summary>
+    ''' The save's transaction: GUARDAR_ARBOL_COMPLETO's delete and inserts run in it.
+    ''' </summary>
+    Dim Transaccion As SqlTransaction
+
+    ''' <summary>
+    ''' Runs a statement of the save in Transaccion; a failure is reported and gives False.
+    ''' </summary>
+    Private Function EJECUTAR_EN_TRANSACCION(ByVal mSQL As String) As Boolean
+        Try
+            Dim Comando As New SqlCommand(mSQL, Transaccion.Connection, Transaccion)
+            Comando.ExecuteNonQuery()
+            Return True
+        Catch
+            KRN_ManejoDeErrores.PROCESAR_ERROR("GUARDAR_ARBOL_COMPLETO", Err.Number, Err.Description, True, False)
+            Err.Clear()
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Returns False at the first failed insert, or error, and the walk stops there.
+    ''' </summary>
+    Private Function RecorrerNodosGrabar(ByVal treeNode As System.Windows.Forms.TreeNode, ByVal IDPerfil As String) As Boolean
         Try
             For Each tn As TreeNode In treeNode.Nodes
 
@@ -97,37 +120,52 @@ Public Class PerfilPermisos
                     ' Index 9 is saved as 0. Anything else, including the load default 8, is saved
                     ' as 1.
                     If tn.ImageIndex = 9 Then
-                        If USR_SQL.EJECUTAR_SQL("insert into [ARBOL PERMISOS] (ID_PERFIL,TAG,CHECK_B) values (" + IDPerfil & ",'" & Replace(tn.Tag, "'", "''") & "',0)") = False Then
-                            Stop
+                        If EJECUTAR_EN_TRANSACCION("insert into [ARBOL PERMISOS] (ID_PERFIL,TAG,CHECK_B) values (" + IDPerfil & ",'" & Replace(tn.Tag, "'", "''") & "',0)") = False Then
+                            Return False
                         End If
                     Else
-                        If USR_SQL.EJECUTAR_SQL("insert into [ARBOL PERMISOS] (ID_PERFIL,TAG,CHECK_B) values (" + IDPerfil & ",'" & Replace(tn.Tag, "'", "''") & "',1)") = False Then
-                            Stop
+                        If EJECUTAR_EN_TRANSACCION("insert into [ARBOL PERMISOS] (ID_PERFIL,TAG,CHECK_B) values (" + IDPerfil & ",'" & Replace(tn.Tag, "'", "''") & "',1)") = False Then
+                            Return False
                         End If
                     End If
                 End If
 
-                RecorrerNodosGrabar(tn, IDPerfil)
+                If RecorrerNodosGrabar(tn, IDPerfil) = False Then Return False
             Next
+            Return True
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+            Return False
         End Try
-    End Sub
+    End Function
 
-    Public Function GUARDAR_ARBOL_COMPLETO(ByVal ARBOL As System.Windows.Forms.TreeView, ByVal IDPerfil As String)
+    ''' <summary>
+    ''' Returns True once the whole tree is stored. On a failure (already shown) nothing is
+    ''' committed, so the profile keeps the rows it had.
+    ''' </summary>
+    Public Function GUARDAR_ARBOL_COMPLETO(ByVal ARBOL As System.Windows.Forms.TreeView, ByVal IDPerfil As String) As Boolean
+        Dim Conexion As New SqlConnection(USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows)
         Try
+            Conexion.Open()
+            Transaccion = Conexion.BeginTransaction()
             ' All rows of the profile are deleted first, then one row is inserted per tagged node.
-            ' Tags no longer in the tree are therefore dropped.
-            If USR_SQL.EJECUTAR_SQL("delete from [ARBOL PERMISOS] WHERE ID_PERFIL=" & IDPerfil) = False Then
-                Stop
+            ' Tags no longer in the tree are therefore dropped. All of it is one transaction,
+            ' committed only when every statement went through.
+            If EJECUTAR_EN_TRANSACCION("delete from [ARBOL PERMISOS] WHERE ID_PERFIL=" & IDPerfil) = False Then
+                Transaccion.Rollback() : Return False
             End If
 
             For Each tn As TreeNode In ARBOL.Nodes
-                RecorrerNodosGrabar(tn, IDPerfil)
+                If RecorrerNodosGrabar(tn, IDPerfil) = False Then Transaccion.Rollback() : Return False
             Next
-
+            Transaccion.Commit()
+            Return True
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
+            Return False
+        Finally
+            ' Closing without a commit also rolls back what was left open.
+            Conexion.Close()
         End Try
     End Function
 
@@ -203,10 +241,10 @@ Public Class PerfilPermisos
     End Sub
 
     ''' <summary>
-    ''' Errors caught during the save are shown, but the form still closes.
+    ''' A failed save (shown, and rolled back) keeps the form open, with the tree as edited.
     ''' </summary>
     Private Sub GUARDAR()
-        GUARDAR_ARBOL_COMPLETO(ARBOL, USR_VariablesGlobalesProyecto.IdPerfilUsuario)
+        If GUARDAR_ARBOL_COMPLETO(ARBOL, USR_VariablesGlobalesProyecto.IdPerfilUsuario) = False Then Exit Sub
         m_cancelar = True
         Me.Close()
     End Sub
