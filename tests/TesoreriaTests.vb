@@ -789,6 +789,25 @@ Public Class TesoreriaTests
         Dim Mov = SesionDePrueba.Consultar("SELECT INGRESO, EGRESO FROM [CTACTE BANCOS] WHERE ID_BC=@p0 AND OBSERVACIONES='AJUSTE F11'", Cuenta)
         Assert.Equal(250D, CDec(Assert.Single(Mov.Rows)("INGRESO")))
     End Sub
+
+    ''' <summary>After "Realiza Ajuste y Nuevo" the title bar's close posts nothing more, as before the save.</summary>
+    <Fact>
+    Public Sub TrasAjustarYNuevoLaCruzNoRepiteElAjuste()
+        Iniciar()
+        Dim Cuenta = NuevaCuentaPropia("BANCO AJUSTE NUEVO", "0110000000000000000052")
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.AjusteBancos
+            f.Show()
+            f.GridLookUpEditTITULARES.EditValue = Cuenta
+            f.txtImporte.EditValue = 250D
+            Pulsar(f.BOTONERA, "Realiza Ajuste y Nuevo")
+            f.Close()
+            Assert.Equal({"Ajuste realizado correctamente."}, r.Textos)
+            Assert.True(f.Visible)
+            f.Dispose()
+        End Using
+        Assert.Equal(1, SesionDePrueba.Consultar("SELECT INGRESO FROM [CTACTE BANCOS] WHERE ID_BC=@p0", Cuenta).Rows.Count)
+    End Sub
 End Class
 
 ''' <summary>

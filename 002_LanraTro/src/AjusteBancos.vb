@@ -163,7 +163,9 @@ Public Class AjusteBancos
                                 CreateDataTableConceptos(True)
                                 GridLookUpEditTITULARES.Select()
                                 ' Cancelling the close keeps the dialog open for the next
-                                ' adjustment after the number, amount and lookups are reset.
+                                ' adjustment after the number, amount, lookups and save request
+                                ' are reset.
+                                m_cambios = False
                                 e.Cancel = True
                             End If
                     End Select
