@@ -617,6 +617,27 @@ Public Class StockTests
         End Using
     End Sub
 
+    ''' <summary>The sale price typed for an article of cost zero is saved, its margin (no markup on nothing) left as it was.</summary>
+    <Fact>
+    Public Sub AjusteDeArticulosEnListaGuardaLaVentaDeUnArticuloSinCosto()
+        SesionDePrueba.Iniciar()
+        Dim Art = NuevoRepuesto("TOR63", 0D)
+        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET ULT_FECHA_COSTO='2024-01-02', MARGEN_UTILIDAD=0 WHERE ID_ARTICULO=@p0", Art)
+        Using r As New RespuestasDeMensajes()
+            Dim f = Formularios.AjusteStockLista
+            f.Show()
+            Dim v = f.GridViewPARAMETROS
+            v.FocusedRowHandle = v.LocateByValue("ID_ARTICULO", Art)
+            Cargar(v, "PRECIO_VENTA", 12.5)
+            Assert.True(v.UpdateCurrentRow())
+            f.Dispose()
+            Assert.Empty(r.Textos)
+        End Using
+        Dim a = SesionDePrueba.Consultar("SELECT PRECIO_VENTA, MARGEN_UTILIDAD FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Art).Rows(0)
+        Assert.Equal(12.5D, CDec(a(0)))
+        Assert.Equal(0D, CDec(a(1)))
+    End Sub
+
     ''' <summary>An item published on the web opens (AbmItemsInventario and AbmArticulos) with its stored web text.</summary>
     <Fact>
     Public Sub UnArticuloPublicadoAbreConSuTextoWeb()

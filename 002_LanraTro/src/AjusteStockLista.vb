@@ -150,8 +150,9 @@ Public Class AjusteStockLista
                 Dim PVENTA As Double = e.Value
                 Dim MargenUtilidad As Double = View.GetRowCellValue(View.FocusedRowHandle, "MARGEN_UTILIDAD")
                 ' Margin is a markup on cost: cost 80 and sale 100 give (100 - 80) / 80 * 100 =
-                ' 25.00. A cost of zero gives Infinity, or NaN when the sale is also zero, and no
-                ' exception is raised because these are Doubles.
+                ' 25.00. A cost of zero has no markup (the division would give Infinity or NaN),
+                ' so the margin is left as it was, as the item screens do.
+                If PCOSTO = 0 Then Exit Sub
                 MargenUtilidad = Math.Round(((PVENTA - PCOSTO) / PCOSTO) * 100, 2)
                 View.SetRowCellValue(View.FocusedRowHandle, "MARGEN_UTILIDAD", MargenUtilidad)
             Case "ULT_FECHA_COSTO"
