@@ -137,11 +137,11 @@ Public Class AbmSucursales
 
             'Crea Las Columnas manuales Para que trabaje con la base de datos
             tbl.Columns.Add(Campos(iCampo), GetType(System.Int32)) : iCampo += 1
-            tbl.Columns.Add(Campos(iCampo), GetType(System.Int32)) : iCampo += 1
             tbl.Columns.Add(Campos(iCampo), GetType(System.String)) : iCampo += 1
             tbl.Columns.Add(Campos(iCampo), GetType(System.String)) : iCampo += 1
             tbl.Columns.Add(Campos(iCampo), GetType(System.String)) : iCampo += 1
-            tbl.Columns.Add(Campos(iCampo), GetType(System.Int32)) : iCampo += 1
+            tbl.Columns.Add(Campos(iCampo), GetType(System.String)) : iCampo += 1
+            tbl.Columns.Add(Campos(iCampo), GetType(System.String)) : iCampo += 1
             tbl.Columns.Add(Campos(iCampo), GetType(System.Int32)) : iCampo += 1
             tbl.Columns.Add(Campos(iCampo), GetType(System.Int32))
 
