@@ -515,6 +515,31 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' Appointments from a budget ("Turnos"): a new one for a budget with more paños than the week
+    ''' allows (PAÑOS 10) is refused with one warning, and no appointment is made.
+    ''' </summary>
+    <Fact>
+    Public Sub UnTurnoDeUnPresupuestoConDemasiadosPanosSeAvisaUnaVez()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(5, 1D)
+        SesionDePrueba.Consultar("UPDATE [PRE] SET NRO_PAÑOS=12 WHERE ID_PRE=@p0", Id)
+        Dim Horario = Date.Today.AddDays(1).AddHours(11)
+        Using r As New RespuestasDeMensajes()
+            Dim p = AbrirPresupuesto(Id)
+            USR_VariablesGlobalesProyecto.TurnosViaPre = True
+            Dim f = LanraTro.My.MyProject.Forms.Turnos
+            f.Show()
+            f.SchedulerControl1.SelectedInterval = New DevExpress.XtraScheduler.TimeInterval(Horario, Horario.AddMinutes(30))
+            f.SchedulerControl1.CreateAppointment()
+            Assert.Equal({"El número de paños por semana es superado, cambie la cantidad de paños y reintente la operación."}, r.Textos)
+            Assert.Equal(0, f.SchedulerStorage1.Appointments.Count)
+            f.Dispose()
+            p.Dispose()
+        End Using
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT UniqueID FROM [Appointments]").Rows.Count)
+    End Sub
+
+    ''' <summary>
     ''' Appointments: a panel whose refresh timer sees a change another workstation marked in
     ''' [REFRESCOS] after the panel's last reload reloads, and leaves that shared mark as it was,
     ''' so the other panels do not reload in turn (and so on without end).

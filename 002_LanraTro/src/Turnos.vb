@@ -24,8 +24,6 @@ Public Class Turnos
         AddHandler SchedulerStorage1.AppointmentsChanged, AddressOf OnApptChangedInsertedDeleted
         AddHandler SchedulerStorage1.AppointmentsDeleted, AddressOf OnApptChangedInsertedDeleted
 
-        AddHandler SchedulerControl1.EditAppointmentFormShowing, AddressOf SchedulerControl1_EditAppointmentFormShowing
-
     End Sub
 
     Private Sub Turnos_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -550,7 +548,8 @@ Public Class Turnos
         If CANTIDAD_REGISTROS("Select ID_PRE from [Appointments] where ID_PRE=" & IdPre) > 0 Then
             DevExpress.XtraEditors.XtraMessageBox.Show("El presupuesto ya fué asignado a un turno en el calendario, el mismo se eliminará para asignar el nuevo turno.", "Validación", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
             EJECUTAR_SQL("Delete from [Appointments] where ID_PRE=" & IdPre)
-            CancelaCambiosTurno = True
+            ' The new appointment is still assigned: the assign form opens next.
+            CancelaCambiosTurno = False
 
             Exit Sub
 
