@@ -540,6 +540,30 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' Appointments from a budget ("Turnos") that another workstation deleted after it was opened:
+    ''' a new appointment finds no budget, so none is made, and the screen goes on.
+    ''' </summary>
+    <Fact>
+    Public Sub UnTurnoDeUnPresupuestoBorradoNoSeAsigna()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(6, 1D)
+        Dim Horario = Date.Today.AddDays(1).AddHours(12)
+        Using r As New RespuestasDeMensajes()
+            Dim p = AbrirPresupuesto(Id)
+            SesionDePrueba.Consultar("DELETE FROM [PRE ITEMS] WHERE ID_PRE=@p0; DELETE FROM [PRE] WHERE ID_PRE=@p0", Id)
+            Dim f = LanraTro.My.MyProject.Forms.Turnos
+            f.Show()
+            f.SchedulerControl1.SelectedInterval = New DevExpress.XtraScheduler.TimeInterval(Horario, Horario.AddMinutes(30))
+            f.SchedulerControl1.CreateAppointment()
+            Assert.Empty(r.Textos)
+            Assert.Equal(0, f.SchedulerStorage1.Appointments.Count)
+            f.Dispose()
+            p.Dispose()
+        End Using
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT UniqueID FROM [Appointments]").Rows.Count)
+    End Sub
+
+    ''' <summary>
     ''' Appointments: a panel whose refresh timer sees a change another workstation marked in
     ''' [REFRESCOS] after the panel's last reload reloads, and leaves that shared mark as it was,
     ''' so the other panels do not reload in turn (and so on without end).

@@ -544,6 +544,8 @@ Public Class Turnos
         End If
 
         IdPre = BUSCAR_ID_PRE(Presupuestos.txtNroTalonario.Text, Presupuestos.txtNroComprobante.Text)
+        ' A budget that is not found (deleted meanwhile, or a failed lookup: "...") gets no appointment.
+        If IdPre = "..." Then CancelaCambiosTurno = True : Exit Sub
 
         If CANTIDAD_REGISTROS("Select ID_PRE from [Appointments] where ID_PRE=" & IdPre) > 0 Then
             DevExpress.XtraEditors.XtraMessageBox.Show("El presupuesto ya fué asignado a un turno en el calendario, el mismo se eliminará para asignar el nuevo turno.", "Validación", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
@@ -567,7 +569,7 @@ Public Class Turnos
 
         Dim f As AsignarTurno
 
-        If CancelaCambiosTurno Or Not CONTROL_PAÑOS(Presupuestos.txtNroPaños.Text) Then
+        If CancelaCambiosTurno OrElse Not CONTROL_PAÑOS(Presupuestos.txtNroPaños.Text) Then
             e.Handled = True
             AsignarTurno.Dispose()
             CancelaCambiosTurno = False
