@@ -23,6 +23,7 @@ Partial Public Class Presupuestos
         Dim pId As String
         Dim pSql As String
 
+        ErrorDuplicarFotos = False
         Try
             '**************************************************************
             'Buscar un numerdo disponible para el nuevo numero de presupuesto
@@ -231,7 +232,8 @@ Partial Public Class Presupuestos
                 End Try
             Next
 
-            ErrorDuplicarFotos = False
+            ' The budget and its items are duplicated: from here on a failure is in the photos' copy.
+            ErrorDuplicarFotos = True
 
 
             If Directory.Exists(USR_VariablesGlobalesProyecto.PathIMGFOTOS & sRef) Then
@@ -256,6 +258,7 @@ Partial Public Class Presupuestos
                 INGRESAR_FOTO_PROPIEDAD_DUPLICADO(sRef, USR_VariablesGlobalesProyecto.PathIMGFOTOS & sRef & "\" & nombrefoto, nombrefoto, CInt(Mid(nombrefoto, Len(nombrefoto) - 5, 2)), "")
 
             Next
+            ErrorDuplicarFotos = False
 
             If DevExpress.XtraEditors.XtraMessageBox.Show("Desea ir al presupuesto duplicado ?", "Confirmación", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 GridViewITEMS.CancelUpdateCurrentRow()
@@ -282,7 +285,6 @@ Partial Public Class Presupuestos
 
         Catch ex As Exception
 
-            ErrorDuplicarFotos = True
             Return False
 
         End Try
