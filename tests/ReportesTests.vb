@@ -104,6 +104,34 @@ Public Class ReportesTests
     End Sub
 
     ''' <summary>
+    ''' The VAT sales book by fiscal period: a credit note of the month takes off its amounts, as in
+    ''' the book by dates.
+    ''' </summary>
+    <Fact>
+    Public Sub LibroIvaVentasPorPeriodoFiscalRestaLasNotasDeCredito()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ENTIDAD, TIPO_ENTIDAD, CUIT, ID_COND_IVA, ID_LOCALIDAD, ACTIVO_B) VALUES ('CLIENTE IVA PERIODO', 'Cliente', '20-12345678-6', 1, 1, 1)")
+        Dim Cliente = CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD='CLIENTE IVA PERIODO'").Rows(0)(0))
+        ' An invoice A of 1000 + 210 and a credit note A of 100 + 21 against it, both of period 7/2031.
+        For Each c In {New With {.Tc = 1, .Ref = "FCC-A-0009-00000011", .Gravado = 1000D}, New With {.Tc = 2, .Ref = "NCC-A-0009-00000011", .Gravado = 100D}}
+            SesionDePrueba.Consultar("INSERT INTO [CP] (ID_ENTIDAD, ID_TC, CONTROL, REFERENCIA, FECHA, MES_FISCAL, AÑO_FISCAL, GRAVADO, IVA, IVA21, TOTAL, LETRA, NRO, TALONARIO, PROVEEDOR_B) " &
+                                     "VALUES (@p0, @p1, @p2, @p2, @p3, 7, 2031, @p4, @p5, @p5, @p6, 'A', 11, 9, 0)", Cliente, c.Tc, c.Ref, New Date(2031, 7, 10), c.Gravado, c.Gravado * 0.21D, c.Gravado * 1.21D)
+        Next
+        Dim Pedidos As New List(Of Pedido)
+        Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of RPT_FiltroIva)(
+                Sub(f)
+                    f.GRUPO.SelectedIndex = 1
+                    f.txtMesFiscal.EditValue = 7
+                    f.txtAñoFiscal.EditValue = 2031
+                    f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+                End Sub), Reporte = Capturar(Pedidos)
+            Formularios.PantallaPrincipal.btnIVAVENTAS_ItemClick(Nothing, Nothing)
+        End Using
+        Dim p = Assert.Single(Pedidos)
+        Assert.Equal({900D, 189D, 1089D}, {CDec(p.Parametros("S1")), CDec(p.Parametros("S2")), CDec(p.Parametros("S3"))})
+    End Sub
+
+    ''' <summary>
     ''' The account statement of every customer (FiltroCtaCtes, "Todas las Entidades"): the header's
     ''' balances are those of all the customers it lists, not of the hidden lookup's entity.
     ''' </summary>

@@ -235,7 +235,7 @@ Public Class RPT_FiltroIva
             'Monto Gravado NC
             USR_VariablesGlobalesProyecto.S(1) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
-            USR_VariablesGlobalesProyecto.S(1) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(1) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
 
 
@@ -248,7 +248,7 @@ Public Class RPT_FiltroIva
             'Iva
             USR_VariablesGlobalesProyecto.S(2) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
-            USR_VariablesGlobalesProyecto.S(2) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA21+IVA27+IVA105) from [VISTA CP] WHERE (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(2) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
 
 
@@ -261,7 +261,7 @@ Public Class RPT_FiltroIva
             'Total
             USR_VariablesGlobalesProyecto.S(3) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
-            USR_VariablesGlobalesProyecto.S(3) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(3) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
 
 
@@ -274,7 +274,7 @@ Public Class RPT_FiltroIva
             'Monto Gravado
             USR_VariablesGlobalesProyecto.S(4) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
-            USR_VariablesGlobalesProyecto.S(4) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(4) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
 
 
@@ -287,7 +287,7 @@ Public Class RPT_FiltroIva
             'Iva
             USR_VariablesGlobalesProyecto.S(5) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
-            USR_VariablesGlobalesProyecto.S(5) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA21+IVA27+IVA105) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(5) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
 
 
@@ -300,7 +300,7 @@ Public Class RPT_FiltroIva
             'Total Total
             USR_VariablesGlobalesProyecto.S(6) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
-            USR_VariablesGlobalesProyecto.S(6) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(6) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
 
 
@@ -323,9 +323,9 @@ Public Class RPT_FiltroIva
             End If
         Else
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
-                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
             Else
-                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
             End If
         End If
 
@@ -348,9 +348,9 @@ Public Class RPT_FiltroIva
             End If
         Else
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
-                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA21+IVA27+IVA105) from [VISTA CP] WHERE LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
             Else
-                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA21+IVA27+IVA105) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
             End If
         End If
 
@@ -373,9 +373,9 @@ Public Class RPT_FiltroIva
             End If
         Else
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
-                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
             Else
-                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
             End If
         End If
 
@@ -385,7 +385,7 @@ Public Class RPT_FiltroIva
             'Monto Gravado
             USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
-            USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
 
         'iva
@@ -397,7 +397,7 @@ Public Class RPT_FiltroIva
             'Iva
             USR_VariablesGlobalesProyecto.S(11) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
-            USR_VariablesGlobalesProyecto.S(11) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA21+IVA27+IVA105) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(11) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
 
         'total
@@ -409,7 +409,7 @@ Public Class RPT_FiltroIva
             'Total Total
             USR_VariablesGlobalesProyecto.S(12) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
-            USR_VariablesGlobalesProyecto.S(12) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(12) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
 
         txtFiltro.Text = where
