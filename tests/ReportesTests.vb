@@ -132,6 +132,34 @@ Public Class ReportesTests
     End Sub
 
     ''' <summary>
+    ''' The VAT sales book by dates: an exempt customer's credit note takes off its taxed amount (S10),
+    ''' as it does its VAT and total.
+    ''' </summary>
+    <Fact>
+    Public Sub LibroIvaVentasPorFechasRestaLaNotaDeCreditoDelExentoDeSuGravado()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ENTIDAD, TIPO_ENTIDAD, CUIT, ID_COND_IVA, ID_LOCALIDAD, ACTIVO_B) VALUES ('CLIENTE IVA EXENTO', 'Cliente', '30-71111111-1', 3, 1, 1)")
+        Dim Cliente = CInt(SesionDePrueba.Consultar("SELECT ID_ENTIDAD FROM [ENTIDADES] WHERE ENTIDAD='CLIENTE IVA EXENTO'").Rows(0)(0))
+        ' An invoice B of 1000 + 210 and a credit note B of 100 + 21 against it, of 8/2031.
+        For Each c In {New With {.Tc = 1, .Ref = "FCC-B-0009-00000012", .Gravado = 1000D}, New With {.Tc = 2, .Ref = "NCC-B-0009-00000012", .Gravado = 100D}}
+            SesionDePrueba.Consultar("INSERT INTO [CP] (ID_ENTIDAD, ID_TC, CONTROL, REFERENCIA, FECHA, GRAVADO, IVA, TOTAL, LETRA, NRO, TALONARIO, PROVEEDOR_B) " &
+                                     "VALUES (@p0, @p1, @p2, @p2, @p3, @p4, @p5, @p6, 'B', 12, 9, 0)", Cliente, c.Tc, c.Ref, New Date(2031, 8, 10), c.Gravado, c.Gravado * 0.21D, c.Gravado * 1.21D)
+        Next
+        Dim Pedidos As New List(Of Pedido)
+        Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of RPT_FiltroIva)(
+                Sub(f)
+                    f.GRUPO.SelectedIndex = 0
+                    f.txtDesde.EditValue = New Date(2031, 8, 1)
+                    f.txtHasta.EditValue = New Date(2031, 8, 31)
+                    f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+                End Sub), Reporte = Capturar(Pedidos)
+            Formularios.PantallaPrincipal.btnIVAVENTAS_ItemClick(Nothing, Nothing)
+        End Using
+        Dim p = Assert.Single(Pedidos)
+        Assert.Equal({900D, 189D, 1089D}, {CDec(p.Parametros("S10")), CDec(p.Parametros("S11")), CDec(p.Parametros("S12"))})
+    End Sub
+
+    ''' <summary>
     ''' The account statement of every customer (FiltroCtaCtes, "Todas las Entidades"): the header's
     ''' balances are those of all the customers it lists, not of the hidden lookup's entity.
     ''' </summary>

@@ -384,6 +384,10 @@ Public Class RPT_FiltroIva
         If GRUPO.SelectedIndex = 0 Then
             'Monto Gravado
             USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            'Monto Gravado
+            USR_VariablesGlobalesProyecto.S(10) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            'Monto Gravado
+            USR_VariablesGlobalesProyecto.S(10) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
         Else
             USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
         End If
