@@ -402,7 +402,7 @@ FIN_APLICACION:
                     ' Turns the yyyyMMdd expiry into dd/MM/yyyy before FORMATO_FECHA formats it.
                     Dim FCAE As String = FE.feVencimientoCAE.Substring(6, 2) & "/" & FE.feVencimientoCAE.Substring(4, 2) & "/" & FE.feVencimientoCAE.Substring(0, 4)
                     If Not USR_SQL.EJECUTAR_SQL("update [CP] set CAE=" & FE.feCAE & ",FECHA_CAE='" & SIS_FuncionesGenerales.FORMATO_FECHA(FCAE) & "',STATUS_FE='C.A.E. N° " & FE.feCAE & " - C.A.E. Vto. " & SIS_FuncionesGenerales.FORMATO_FECHA(FCAE) & "',ERROR_FE='Aprobado' WHERE ID_CP='" & Replace(USR_VariablesGlobalesProyecto.IdComprobante, "'", "''") & "'") Then
-                        Stop
+                        Return "?6"
                     End If
                     Flag1 = True
                 Catch ExpUP As Exception
@@ -415,7 +415,7 @@ FIN_APLICACION:
                 Try
                     ' Apostrophes become spaces in STATUS_FE and are doubled in ERROR_FE.
                     If Not USR_SQL.EJECUTAR_SQL("update [CP] set STATUS_FE='" & Replace(FE.StatusFE, "'", " ") & "',ERROR_FE='" & Replace(FE.ErrorFE, "'", "''") & "' WHERE ID_CP='" & Replace(USR_VariablesGlobalesProyecto.IdComprobante, "'", "''") & "'") Then
-                        Stop
+                        Return "?7"
                     End If
                 Catch ExpUP2 As Exception
                     Throw New Exception("Update error 2 :" & ExpUP2.ToString)
