@@ -221,6 +221,37 @@ Public Class FacturacionElectronicaTests
     End Sub
 
     <Fact>
+    Public Sub ElQrDeUnaFacturaAConsumidorFinalSobreElLimiteLlevaSuDni()
+        ' A final consumer's invoice B above LIMITE_CF (10000000), which VELNEVEX sends AFIP with the DNI.
+        Dim Cliente As String = "CLIENTE QR " & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Consultar("insert into [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, CUIT, DNI, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) values (@p0, '97', 'Cliente', 'N/A', '00-00000000-0', '12345678', 1, 4, 1)", Cliente)
+        Clientes.Add(CInt(Consultar("Select ID_ENTIDAD from [ENTIDADES] where ENTIDAD=@p0", Cliente).Rows(0)(0)))
+        If Not File.Exists(Path.Combine(Programa, "qr2.exe")) Then
+            For Each Archivo In {"qr2.exe", "zxing.dll"}
+                File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Archivo), Path.Combine(Programa, Archivo))
+            Next
+        End If
+        ' GENERAR_QR reads the invoice from ComprobantesItem's default form, as its print leaves it.
+        Dim f = LanraTro.My.MyProject.Forms.ComprobantesItem
+        f.GridLookUpEditEntidades.EditValue = Clientes.Last()
+        f.txtFechaComprobante.Text = Date.Today.ToString("dd/MM/yyyy")
+        f.txtTC.EditValue = "Factura"
+        f.txtLETRA.EditValue = "B"
+        f.txtNroTalonario.Text = "1"
+        f.txtNroComprobante.Text = "5"
+        f.txtTotal.Text = "12100000"
+        Using r As New RespuestasDeMensajes()
+            Assert.True(KRN_FacturacionElectronica.GENERAR_QR(Path.Combine(Carpeta, "qr"), "12345678901234"), String.Join(" | ", r.Textos))
+        End Using
+        f.Dispose()
+
+        ' The QR address as qr2 reads it (longer than ArchivosIni's 255 characters).
+        Dim Qr As String = File.ReadAllLines(USR_VariablesGlobalesProyecto.PathPRG & "config.ini").First(Function(l) l.StartsWith("QRSEC="))
+        Dim Datos As String = Text.Encoding.UTF8.GetString(Convert.FromBase64String(Qr.Substring(Qr.IndexOf("?p=") + 3)))
+        Assert.Contains("""tipoDocRec"":96,""nroDocRec"":12345678,", Datos)
+    End Sub
+
+    <Fact>
     Public Sub LaFacturaManualNoPasaDelUltimoNumeroQueAfipAutorizo()
         ' Two invoices A authorised at point of sale 9.
         Dim Ini As New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")

@@ -1561,6 +1561,7 @@ SortieProc:
                 If CDbl(LanraTro.ComprobantesItem.txtTotal.Text) > CInt(PARAMETRO_SISTEMA("LIMITE_CF")) Then
                     'NO PASA EL NRO DE OCUMENTO EN LOS COMP. PARA CONSUMIDOR FINAL - SOLO EN LOS DE FACTURA A MAYORES A 1000
                     TipoDocRecepor = "DNI"
+                    CuitReceptor = DEVOLUCION_PRIMARIA("VISTA ENTIDADES", "ID_ENTIDAD", "DNI", CType(LanraTro.ComprobantesItem.GridLookUpEditEntidades.EditValue, String), False)
                 Else
                     TipoDocRecepor = "DNI"
                     CuitReceptor = "99"
