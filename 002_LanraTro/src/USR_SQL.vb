@@ -316,7 +316,9 @@ Partial Module USR_SQL
             If Accion.ToLower = "backup" Then
                 Command = New SqlCommand("backup database LanraTro to disk='" & USR_VariablesGlobalesProyecto.PathBKP & UCase("LanraTro") & "_" & Format$(Funcion.DEVOLVER_FECHA_SERVER(True), "dd") & Format$(Funcion.DEVOLVER_FECHA_SERVER(True), "MM") & Format$(Funcion.DEVOLVER_FECHA_SERVER(True), "yy") & Hour(Funcion.DEVOLVER_FECHA_SERVER(True)) & Minute(Funcion.DEVOLVER_FECHA_SERVER(True)) & ".bak'", Conectar)
             Else
-                Command = New SqlCommand("restore database LanraTro from disk='" & USR_VariablesGlobalesProyecto.PathBKP & UCase("LanraTro") & "_" & Format$(Funcion.DEVOLVER_FECHA_SERVER(True), "dd") & Format$(Funcion.DEVOLVER_FECHA_SERVER(True), "MM") & Format$(Funcion.DEVOLVER_FECHA_SERVER(True), "yy") & Hour(Funcion.DEVOLVER_FECHA_SERVER(True)) & Minute(Funcion.DEVOLVER_FECHA_SERVER(True)) & ".bak'", Conectar)
+                ' The last backup taken: the newest LANRATRO_*.bak in PathBKP (the backup names its file by the minute it starts in).
+                Dim UltimoBackup As String = IO.Directory.GetFiles(RUTA_LOCAL(USR_VariablesGlobalesProyecto.PathBKP), UCase("LanraTro") & "_*.bak").OrderByDescending(Function(a) IO.File.GetLastWriteTime(a)).First()
+                Command = New SqlCommand("restore database LanraTro from disk='" & USR_VariablesGlobalesProyecto.PathBKP & IO.Path.GetFileName(UltimoBackup) & "'", Conectar)
             End If
 
             Command.ExecuteNonQuery()
