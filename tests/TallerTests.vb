@@ -437,6 +437,43 @@ Public Class TallerTests
         Assert.Equal(1, CInt(SesionDePrueba.Consultar("SELECT PRESUPUESTADA FROM [PROFORMAS] WHERE ID_PRO=77").Rows(0)(0)))
     End Sub
 
+    ''' <summary>
+    ''' Online proformas: refreshing the pending list asks CloudConnect (PathPRG CloudConnect\, from the
+    ''' working folder) for a sync and reads the list once it has answered (WS_PRO back to 0). The
+    ''' stand-in works on the program's own database LanraTro, so the session here works there too.
+    ''' </summary>
+    <Fact>
+    Public Sub ElRefrescoDeLasProformasPendientesLeeLaListaTrasLaSincronizacion()
+        SesionDePrueba.Iniciar()
+        USR_VariablesGlobalesProyecto.CadenaConexionSQLWindows = SesionDePrueba.CadenaDePrueba.Replace("Database=" & SesionDePrueba.BaseDePrueba & ";", "Database=LanraTro;")
+        ' The request's variable, as a site with online proformas has it (the seed has none).
+        Dim Crear As Boolean = USR_SQL.CANTIDAD_REGISTROS("SELECT ID_CLAVE FROM [VARIABLES] WHERE ID_CLAVE='WS_PRO'") = 0
+        If Crear Then Assert.True(USR_SQL.EJECUTAR_SQL("INSERT INTO [VARIABLES] (ID_CLAVE, VALOR) VALUES ('WS_PRO', '0')"))
+        Dim Carpeta = Path.Combine(Path.GetTempPath(), "cloud" & Guid.NewGuid().ToString("N"))
+        Dim Programa = Path.Combine(Carpeta, "C:", "SistemasObrinia", "LanraTro")
+        Directory.CreateDirectory(Path.Combine(Programa, "CloudConnect"))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "CloudConnect", "CloudConnect.exe"), Path.Combine(Programa, "CloudConnect", "CloudConnect.exe"))
+        File.WriteAllText(Path.Combine(Programa, "config.ini"), "[CONFIG]" & vbLf & "IP SERVER=127.0.0.1" & vbLf & "INSTANCIA=SQLEXPRESS" & vbLf)
+        Dim CarpetaAnterior = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Carpeta
+        USR_VariablesGlobalesProyecto.VistaSQL = "SELECT * FROM [PROFORMAS] WHERE PRESUPUESTADA = 0 ORDER BY REFERENCIA DESC"
+        USR_VariablesGlobalesProyecto.ModoAddSimple = False
+        USR_VariablesGlobalesProyecto.FiltrosGrilla = False
+        USR_VariablesGlobalesProyecto.NombreTablaGrillaPanel = "PROFORMAS"
+        Dim g = LanraTro.My.MyProject.Forms.GrillaPanel
+        Try
+            g.Show()
+            LanraTro.My.MyProject.Forms.FiltroGrillaProformas.RadioGroup1.SelectedIndex = 0
+            g.Refrescar.PerformClick()
+            Assert.Equal("0", USR_SQL.LEER_VARIABLE("WS_PRO"))
+        Finally
+            g.Dispose()
+            Environment.CurrentDirectory = CarpetaAnterior
+            Directory.Delete(Carpeta, True)
+            If Crear Then USR_SQL.EJECUTAR_SQL("DELETE FROM [VARIABLES] WHERE ID_CLAVE='WS_PRO'")
+        End Try
+    End Sub
+
     ''' <summary>Parts follow-up: merchandise in transit opens on the pending parts (its first option).</summary>
     <Fact>
     Public Sub LaMercaderiaEnTransitoMuestraLosRepuestosPendientes()

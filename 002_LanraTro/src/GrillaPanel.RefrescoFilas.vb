@@ -47,9 +47,9 @@ Partial Public Class GrillaPanel
                 i.UseShellExecute = True
                 i.FileName = "C:\SistemasObrinia\LanraTro\CloudConnect\CloudConnect.exe"
                 i.FileName = RUTA_LOCAL(i.FileName)
-                ' Process.Start does not wait for the tool to finish, so the notice is closed as
-                ' soon as the tool is launched and the list is read immediately after.
-                Process.Start(i)
+                ' The tool is waited for, so the notice stays up while it syncs and the list is
+                ' read after it has finished.
+                Process.Start(i).WaitForExit()
                 i = Nothing
 
                 With AvisoWebService
@@ -74,7 +74,7 @@ Partial Public Class GrillaPanel
                 i.UseShellExecute = True
                 i.FileName = "C:\SistemasObrinia\LanraTro\CloudConnect\CloudConnect.exe"
                 i.FileName = RUTA_LOCAL(i.FileName)
-                Process.Start(i)
+                Process.Start(i).WaitForExit()
                 i = Nothing
 
                 With AvisoWebService
