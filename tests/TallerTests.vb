@@ -438,6 +438,43 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' Online proformas: the download's timer (DescargaProformas, on the web database, here the test
+    ''' database through MariaDB) meets a request it cannot store, with no date, then with no plate:
+    ''' the error is shown once, the request stays pending online and the window closes.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaProformaOnlineQueNoSeGuardaQuedaPendienteYLaDescargaTermina()
+        SesionDePrueba.Iniciar()
+        Dim Web = "Server=127.0.0.1;Port=3306;Database=" & SesionDePrueba.BaseDePrueba & ";Uid=" & USR_VariablesGlobalesProyecto.UserSQL & ";Pwd=" & USR_VariablesGlobalesProyecto.PasswordSQL & ";"
+        Dim WebAnterior = {KRN_MySQLWS.CadenaConexionMySQLWS, KRN_MySQLLanratro.CadenaConexionMySQLLanraTro}
+        KRN_MySQLWS.CadenaConexionMySQLWS = Web
+        KRN_MySQLLanratro.CadenaConexionMySQLLanraTro = Web
+        ' The web tables go straight to MariaDB: through the SQL Server stand-in [proformas] is the local [PROFORMAS].
+        Assert.True(KRN_MySQLLanratro.MODIFICAR_DATOS_LANRATRO("CREATE TABLE seguros (ID_SEGURO INT, SEGURO VARCHAR(50)); INSERT INTO seguros VALUES (1, 'SEGURO WEB'); " &
+            "CREATE TABLE proformas (ID_PRO INT, DESCARGADA INT, FECHA_PRO DATETIME NULL, ID_SEGURO INT, PATENTE VARCHAR(20), INTERESADO VARCHAR(50), TELEFONOS VARCHAR(50), EMAIL VARCHAR(50), " &
+            "CODTALLER VARCHAR(20), ASESOR VARCHAR(50), COBERTURA VARCHAR(50), MONTOFRANQUICIA DECIMAL(18,2), MARCA VARCHAR(50), MODELO VARCHAR(50), ANIO VARCHAR(10)); " &
+            "INSERT INTO proformas VALUES (501, 0, NULL, 1, 'AB123CD', 'PEREZ JUAN', '', '', '" & USR_SQL.LEER_VARIABLE("WS") & "', '', '', 0, 'FIAT', 'PALIO', '2020')"))
+        Try
+            For Each Cambio In {"", "UPDATE proformas SET FECHA_PRO=NOW(), PATENTE=NULL"}
+                If Cambio <> "" Then Assert.True(KRN_MySQLLanratro.MODIFICAR_DATOS_LANRATRO(Cambio))
+                Dim f As New DescargaProformas()
+                f.TimerDESCARGA.Enabled = False
+                Using r As New RespuestasDeMensajes()
+                    f.GetType().GetMethod("TimerDESCARGA_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+                    Assert.Single(r.Textos)
+                End Using
+                Assert.True(f.IsDisposed)
+                Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_PRO FROM [PROFORMAS] WHERE ID_PRO=501").Rows.Count)
+                Assert.Equal(1L, KRN_MySQLLanratro.CANTIDAD_REGISTROS_MYSQL_LANRATRO("SELECT COUNT(*) FROM proformas WHERE ID_PRO=501 AND DESCARGADA=0"))
+            Next
+        Finally
+            KRN_MySQLLanratro.MODIFICAR_DATOS_LANRATRO("DROP TABLE proformas, seguros")
+            KRN_MySQLWS.CadenaConexionMySQLWS = WebAnterior(0)
+            KRN_MySQLLanratro.CadenaConexionMySQLLanraTro = WebAnterior(1)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Online proformas: refreshing the pending list asks CloudConnect (PathPRG CloudConnect\, from the
     ''' working folder) for a sync and reads the list once it has answered (WS_PRO back to 0). The
     ''' stand-in works on the program's own database LanraTro, so the session here works there too.

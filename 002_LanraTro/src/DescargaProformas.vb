@@ -96,11 +96,10 @@ Public Class DescargaProformas
                                 Application.DoEvents()
                             Catch ex As Exception
                                 MsgBox(ex.Message)
-                                ' Rethrowing as a plain Exception lets the error skip the
-                                ' MySqlException handler below and leave the function. The online
-                                ' row is then never set to DESCARGADA=1, so the request stays
-                                ' pending for the next run.
-                                Throw New Exception("Insert Proforma error: " & ex.ToString)
+                                ' The error ends the download here. The online row is then never
+                                ' set to DESCARGADA=1, so the request stays pending for the next
+                                ' run.
+                                Return False
                             End Try
 
                             Application.DoEvents()
@@ -134,6 +133,9 @@ Public Class DescargaProformas
                 MessageBox.Show("Error " & myerror.Number & " has occurred: " &
                 myerror.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Err.Clear()
+                Return False
+            Catch ex As Exception
+                MsgBox(ex.Message)
                 Return False
             End Try
         End If
