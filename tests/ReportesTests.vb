@@ -28,6 +28,19 @@ Public Class ReportesTests
             End Sub)
     End Function
 
+    ''' <summary>The VAT sales book (the main window's button), with the filter Filtrar sets accepted.</summary>
+    Private Shared Function LibroIvaVentas(ByVal Filtrar As Action(Of RPT_FiltroIva)) As Pedido
+        Dim Pedidos As New List(Of Pedido)
+        Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of RPT_FiltroIva)(
+                Sub(f)
+                    Filtrar(f)
+                    f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+                End Sub), Reporte = Capturar(Pedidos)
+            Formularios.PantallaPrincipal.btnIVAVENTAS_ItemClick(Nothing, Nothing)
+        End Using
+        Return Assert.Single(Pedidos)
+    End Function
+
     ''' <summary>Runs a node of the main window's menu tree, as a click on it does.</summary>
     Private Shared Sub Nodo(ByVal Texto As String)
         GetType(PantallaPrincipal).GetMethod("ARBOL_MENU_ACTUALIZA_NODO", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Formularios.PantallaPrincipal, {Texto})
@@ -88,17 +101,11 @@ Public Class ReportesTests
             SesionDePrueba.Consultar("INSERT INTO [CP] (ID_ENTIDAD, ID_TC, CONTROL, REFERENCIA, FECHA, GRAVADO, IVA, TOTAL, LETRA, NRO, TALONARIO, PROVEEDOR_B) " &
                                      "VALUES (@p0, 1, CONCAT('FCC-A-0009-', @p1), CONCAT('FCC-A-0009-', @p1), @p2, @p3, 0, @p3, 'A', @p1, 9, 0)", Cliente, Factura.Nro, Factura.Fecha, Factura.Gravado)
         Next
-        Dim Pedidos As New List(Of Pedido)
-        Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of RPT_FiltroIva)(
-                Sub(f)
-                    f.GRUPO.SelectedIndex = 0
-                    f.txtDesde.EditValue = New Date(2031, 5, 1)
-                    f.txtHasta.EditValue = New Date(2031, 5, 31)
-                    f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
-                End Sub), Reporte = Capturar(Pedidos)
-            Formularios.PantallaPrincipal.btnIVAVENTAS_ItemClick(Nothing, Nothing)
-        End Using
-        Dim p = Assert.Single(Pedidos)
+        Dim p = LibroIvaVentas(Sub(f)
+                                   f.GRUPO.SelectedIndex = 0
+                                   f.txtDesde.EditValue = New Date(2031, 5, 1)
+                                   f.txtHasta.EditValue = New Date(2031, 5, 31)
+                               End Sub)
         Assert.Contains("{VISTA_CP.FECHA} in Date(2031,5,1 ) to Date(2031,5,31)", p.Formula)
         Assert.Equal({1100D, 1100D}, {CDec(p.Parametros("S1")), CDec(p.Parametros("S3"))})
     End Sub
@@ -117,17 +124,11 @@ Public Class ReportesTests
             SesionDePrueba.Consultar("INSERT INTO [CP] (ID_ENTIDAD, ID_TC, CONTROL, REFERENCIA, FECHA, MES_FISCAL, AÑO_FISCAL, GRAVADO, IVA, IVA21, TOTAL, LETRA, NRO, TALONARIO, PROVEEDOR_B) " &
                                      "VALUES (@p0, @p1, @p2, @p2, @p3, 7, 2031, @p4, @p5, @p5, @p6, 'A', 11, 9, 0)", Cliente, c.Tc, c.Ref, New Date(2031, 7, 10), c.Gravado, c.Gravado * 0.21D, c.Gravado * 1.21D)
         Next
-        Dim Pedidos As New List(Of Pedido)
-        Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of RPT_FiltroIva)(
-                Sub(f)
-                    f.GRUPO.SelectedIndex = 1
-                    f.txtMesFiscal.EditValue = 7
-                    f.txtAñoFiscal.EditValue = 2031
-                    f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
-                End Sub), Reporte = Capturar(Pedidos)
-            Formularios.PantallaPrincipal.btnIVAVENTAS_ItemClick(Nothing, Nothing)
-        End Using
-        Dim p = Assert.Single(Pedidos)
+        Dim p = LibroIvaVentas(Sub(f)
+                                   f.GRUPO.SelectedIndex = 1
+                                   f.txtMesFiscal.EditValue = 7
+                                   f.txtAñoFiscal.EditValue = 2031
+                               End Sub)
         Assert.Equal({900D, 189D, 1089D}, {CDec(p.Parametros("S1")), CDec(p.Parametros("S2")), CDec(p.Parametros("S3"))})
     End Sub
 
@@ -145,17 +146,11 @@ Public Class ReportesTests
             SesionDePrueba.Consultar("INSERT INTO [CP] (ID_ENTIDAD, ID_TC, CONTROL, REFERENCIA, FECHA, GRAVADO, IVA, TOTAL, LETRA, NRO, TALONARIO, PROVEEDOR_B) " &
                                      "VALUES (@p0, @p1, @p2, @p2, @p3, @p4, @p5, @p6, 'B', 12, 9, 0)", Cliente, c.Tc, c.Ref, New Date(2031, 8, 10), c.Gravado, c.Gravado * 0.21D, c.Gravado * 1.21D)
         Next
-        Dim Pedidos As New List(Of Pedido)
-        Using r As New RespuestasDeMensajes(), Filtro As New AlAbrirse(Of RPT_FiltroIva)(
-                Sub(f)
-                    f.GRUPO.SelectedIndex = 0
-                    f.txtDesde.EditValue = New Date(2031, 8, 1)
-                    f.txtHasta.EditValue = New Date(2031, 8, 31)
-                    f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
-                End Sub), Reporte = Capturar(Pedidos)
-            Formularios.PantallaPrincipal.btnIVAVENTAS_ItemClick(Nothing, Nothing)
-        End Using
-        Dim p = Assert.Single(Pedidos)
+        Dim p = LibroIvaVentas(Sub(f)
+                                   f.GRUPO.SelectedIndex = 0
+                                   f.txtDesde.EditValue = New Date(2031, 8, 1)
+                                   f.txtHasta.EditValue = New Date(2031, 8, 31)
+                               End Sub)
         Assert.Equal({900D, 189D, 1089D}, {CDec(p.Parametros("S10")), CDec(p.Parametros("S11")), CDec(p.Parametros("S12"))})
     End Sub
 

@@ -571,26 +571,33 @@ Public Class StockTests
         Assert.Equal({"I", "3", "13"}, {CStr(k(0)), CDec(k(1)).ToString("0"), CDec(k(2)).ToString("0")})
     End Sub
 
+    ''' <summary>Rows edited in the list are saved; an article of cost zero keeps its margin (no markup on nothing).</summary>
     <Fact>
     Public Sub AjusteDeArticulosEnListaGuardaLaFilaEditada()
         SesionDePrueba.Iniciar()
-        Dim Art = NuevoRepuesto("TOR61", 10D)
-        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET ULT_FECHA_COSTO='2024-01-02', MARGEN_UTILIDAD=0 WHERE ID_ARTICULO=@p0", Art)
+        Dim Articulos = {New With {.Id = NuevoRepuesto("TOR61", 10D), .Margen = 25D}, New With {.Id = NuevoRepuesto("TOR63", 0D), .Margen = 0D}}
+        For Each Art In Articulos
+            SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET ULT_FECHA_COSTO='2024-01-02', MARGEN_UTILIDAD=0 WHERE ID_ARTICULO=@p0", Art.Id)
+        Next
         Using r As New RespuestasDeMensajes()
             Dim f = Formularios.AjusteStockLista
             f.Show()
             Dim v = f.GridViewPARAMETROS
-            v.FocusedRowHandle = v.LocateByValue("ID_ARTICULO", Art)
-            Cargar(v, "EXISTENCIA_REAL", 7)
-            Cargar(v, "PRECIO_VENTA", 12.5)
-            Assert.True(v.UpdateCurrentRow())
+            For Each Art In Articulos
+                v.FocusedRowHandle = v.LocateByValue("ID_ARTICULO", Art.Id)
+                Cargar(v, "EXISTENCIA_REAL", 7)
+                Cargar(v, "PRECIO_VENTA", 12.5)
+                Assert.True(v.UpdateCurrentRow())
+            Next
             f.Dispose()
             Assert.Empty(r.Textos)
         End Using
-        Dim a = SesionDePrueba.Consultar("SELECT EXISTENCIA_REAL, PRECIO_VENTA, MARGEN_UTILIDAD FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Art).Rows(0)
-        Assert.Equal(7D, CDec(a(0)))
-        Assert.Equal(12.5D, CDec(a(1)))
-        Assert.Equal(25D, CDec(a(2)))
+        For Each Art In Articulos
+            Dim a = SesionDePrueba.Consultar("SELECT EXISTENCIA_REAL, PRECIO_VENTA, MARGEN_UTILIDAD FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Art.Id).Rows(0)
+            Assert.Equal(7D, CDec(a(0)))
+            Assert.Equal(12.5D, CDec(a(1)))
+            Assert.Equal(Art.Margen, CDec(a(2)))
+        Next
     End Sub
 
     ''' <summary>
@@ -615,27 +622,6 @@ Public Class StockTests
             End Try
             Assert.Empty(r.Textos)
         End Using
-    End Sub
-
-    ''' <summary>The sale price typed for an article of cost zero is saved, its margin (no markup on nothing) left as it was.</summary>
-    <Fact>
-    Public Sub AjusteDeArticulosEnListaGuardaLaVentaDeUnArticuloSinCosto()
-        SesionDePrueba.Iniciar()
-        Dim Art = NuevoRepuesto("TOR63", 0D)
-        SesionDePrueba.Consultar("UPDATE [ARTICULOS] SET ULT_FECHA_COSTO='2024-01-02', MARGEN_UTILIDAD=0 WHERE ID_ARTICULO=@p0", Art)
-        Using r As New RespuestasDeMensajes()
-            Dim f = Formularios.AjusteStockLista
-            f.Show()
-            Dim v = f.GridViewPARAMETROS
-            v.FocusedRowHandle = v.LocateByValue("ID_ARTICULO", Art)
-            Cargar(v, "PRECIO_VENTA", 12.5)
-            Assert.True(v.UpdateCurrentRow())
-            f.Dispose()
-            Assert.Empty(r.Textos)
-        End Using
-        Dim a = SesionDePrueba.Consultar("SELECT PRECIO_VENTA, MARGEN_UTILIDAD FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Art).Rows(0)
-        Assert.Equal(12.5D, CDec(a(0)))
-        Assert.Equal(0D, CDec(a(1)))
     End Sub
 
     ''' <summary>An item published on the web opens (AbmItemsInventario and AbmArticulos) with its stored web text.</summary>

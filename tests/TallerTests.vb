@@ -589,6 +589,30 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' Appointments from a budget ("Turnos", over budget Id): Cambio runs once the budget is open, then a
+    ''' new appointment is asked for at Hora tomorrow, as a click on that slot does. None may be made, in
+    ''' the calendar or the table; gives the messages shown.
+    ''' </summary>
+    Private Shared Function TurnoDelPresupuesto(ByVal Id As Integer, ByVal Hora As Integer, ByVal Cambio As Action) As List(Of String)
+        Dim Horario = Date.Today.AddDays(1).AddHours(Hora)
+        Dim Textos As List(Of String)
+        Using r As New RespuestasDeMensajes()
+            Dim p = AbrirPresupuesto(Id)
+            Cambio()
+            Dim f = LanraTro.My.MyProject.Forms.Turnos
+            f.Show()
+            f.SchedulerControl1.SelectedInterval = New DevExpress.XtraScheduler.TimeInterval(Horario, Horario.AddMinutes(30))
+            f.SchedulerControl1.CreateAppointment()
+            Assert.Equal(0, f.SchedulerStorage1.Appointments.Count)
+            f.Dispose()
+            p.Dispose()
+            Textos = r.Textos
+        End Using
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT UniqueID FROM [Appointments]").Rows.Count)
+        Return Textos
+    End Function
+
+    ''' <summary>
     ''' Appointments from a budget ("Turnos"): a new one for a budget with more paños than the week
     ''' allows (PAÑOS 10) is refused with one warning, and no appointment is made.
     ''' </summary>
@@ -597,20 +621,7 @@ Public Class TallerTests
         SesionDePrueba.Iniciar()
         Dim Id = NuevoPresupuesto(5, 1D)
         SesionDePrueba.Consultar("UPDATE [PRE] SET NRO_PAÑOS=12 WHERE ID_PRE=@p0", Id)
-        Dim Horario = Date.Today.AddDays(1).AddHours(11)
-        Using r As New RespuestasDeMensajes()
-            Dim p = AbrirPresupuesto(Id)
-            USR_VariablesGlobalesProyecto.TurnosViaPre = True
-            Dim f = LanraTro.My.MyProject.Forms.Turnos
-            f.Show()
-            f.SchedulerControl1.SelectedInterval = New DevExpress.XtraScheduler.TimeInterval(Horario, Horario.AddMinutes(30))
-            f.SchedulerControl1.CreateAppointment()
-            Assert.Equal({"El número de paños por semana es superado, cambie la cantidad de paños y reintente la operación."}, r.Textos)
-            Assert.Equal(0, f.SchedulerStorage1.Appointments.Count)
-            f.Dispose()
-            p.Dispose()
-        End Using
-        Assert.Equal(0, SesionDePrueba.Consultar("SELECT UniqueID FROM [Appointments]").Rows.Count)
+        Assert.Equal({"El número de paños por semana es superado, cambie la cantidad de paños y reintente la operación."}, TurnoDelPresupuesto(Id, 11, Sub() Return))
     End Sub
 
     ''' <summary>
@@ -621,20 +632,7 @@ Public Class TallerTests
     Public Sub UnTurnoDeUnPresupuestoBorradoNoSeAsigna()
         SesionDePrueba.Iniciar()
         Dim Id = NuevoPresupuesto(6, 1D)
-        Dim Horario = Date.Today.AddDays(1).AddHours(12)
-        Using r As New RespuestasDeMensajes()
-            Dim p = AbrirPresupuesto(Id)
-            SesionDePrueba.Consultar("DELETE FROM [PRE ITEMS] WHERE ID_PRE=@p0; DELETE FROM [PRE] WHERE ID_PRE=@p0", Id)
-            Dim f = LanraTro.My.MyProject.Forms.Turnos
-            f.Show()
-            f.SchedulerControl1.SelectedInterval = New DevExpress.XtraScheduler.TimeInterval(Horario, Horario.AddMinutes(30))
-            f.SchedulerControl1.CreateAppointment()
-            Assert.Empty(r.Textos)
-            Assert.Equal(0, f.SchedulerStorage1.Appointments.Count)
-            f.Dispose()
-            p.Dispose()
-        End Using
-        Assert.Equal(0, SesionDePrueba.Consultar("SELECT UniqueID FROM [Appointments]").Rows.Count)
+        Assert.Empty(TurnoDelPresupuesto(Id, 12, Sub() SesionDePrueba.Consultar("DELETE FROM [PRE ITEMS] WHERE ID_PRE=@p0; DELETE FROM [PRE] WHERE ID_PRE=@p0", Id)))
     End Sub
 
     ''' <summary>

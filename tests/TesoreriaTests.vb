@@ -338,11 +338,15 @@ Public Class TesoreriaTests
         Return Id
     End Function
 
+    ''' <summary>Cancelling a purchase deletes it with its account entry, and takes its items' stock
+    ''' back with a kardex row that carries the supplier (AJUSTAR_STOCK_POR_ANULACION).</summary>
     <Fact>
     Public Sub AnularComprobanteDeCompraLoBorraConSuCuentaCorriente()
         Iniciar()
         Dim Proveedor = NuevaEntidad("PROVEEDOR FACTURA ANULADA", "Proveedor")
-        NuevaFacturaCompra(Proveedor, "FCP-A-0001-00000001", 1210D)
+        Dim Art = ComprobantesTests.NuevoArticulo("ANU1", 10D, 20D, 5D)
+        Dim Id = NuevaFacturaCompra(Proveedor, "FCP-A-0001-00000001", 1210D)
+        SesionDePrueba.Consultar("INSERT INTO [CP ITEMS] (ID_CP, ID_ARTICULO, CANTIDAD) VALUES (@p0, @p1, 2)", Id, Art)
 
         USR_VariablesGlobalesProyecto.ValorNuevoSimple = "Compras"
         USR_VariablesGlobalesProyecto.EsProveedor = True
@@ -366,36 +370,6 @@ Public Class TesoreriaTests
 
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CP] WHERE ID_ENTIDAD=@p0", Proveedor).Rows.Count)
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Proveedor).Rows.Count)
-    End Sub
-
-    ''' <summary>Cancelling a voucher with items takes its stock back, and the kardex row of that
-    ''' adjustment carries the voucher's entity (AJUSTAR_STOCK_POR_ANULACION).</summary>
-    <Fact>
-    Public Sub AnularUnaCompraConItemsAsientaElAjusteDelStockConSuProveedor()
-        Iniciar()
-        Dim Proveedor = NuevaEntidad("PROVEEDOR ITEMS ANULADA", "Proveedor")
-        Dim Art = ComprobantesTests.NuevoArticulo("ANU1", 10D, 20D, 5D)
-        Dim Id = NuevaFacturaCompra(Proveedor, "FCP-A-0001-00000002", 20D)
-        SesionDePrueba.Consultar("INSERT INTO [CP ITEMS] (ID_CP, ID_ARTICULO, CANTIDAD) VALUES (@p0, @p1, 2)", Id, Art)
-
-        USR_VariablesGlobalesProyecto.ValorNuevoSimple = "Compras"
-        USR_VariablesGlobalesProyecto.EsProveedor = True
-        Using r As New RespuestasDeMensajes(DialogResult.Yes, DialogResult.OK), d As New DialogosDePrueba()
-            d.AlValidar()
-            Dim f = LanraTro.My.MyProject.Forms.AnularComprobante
-            f.Show()
-            f.GridLookUpEditENTIDADES.EditValue = CStr(Proveedor)
-            f.txtTC.Text = "Factura"
-            f.txtLETRA.Text = "A"
-            f.txtNroTalonario.Text = "1"
-            Salir(f.txtNroTalonario)
-            f.txtNroComprobante.Text = "2"
-            Salir(f.txtNroComprobante)
-            f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
-            Assert.Equal({"Confirma ANULAR el comprobante ?, este proceso NO se puede revertir.", "Anulación realizada correctamente."}, r.Textos)
-        End Using
-        USR_VariablesGlobalesProyecto.ValorNuevoSimple = ""
-
         Dim k = SesionDePrueba.Consultar("SELECT TIPO, EXISTENCIA, ID_ENTIDAD, DEPOSITO_COMPLETO FROM [KARDEX] WHERE ID_ARTICULO=@p0", Art).Rows
         Assert.Equal(1, k.Count)
         Assert.Equal({"E", "3", CStr(Proveedor), ""}, {CStr(k(0)(0)), CDec(k(0)(1)).ToString("0"), CStr(k(0)(2)), CStr(k(0)(3))})
