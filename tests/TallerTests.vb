@@ -309,7 +309,10 @@ Public Class TallerTests
         Assert.Equal(3, CInt(Otra("COMBUSTIBLE")))
     End Sub
 
-    ''' <summary>Repair packages' "Nuevo": the name and a line are stored; the package is in force.</summary>
+    ''' <summary>
+    ''' Repair packages' "Nuevo": the name and a line are stored; the package is in force. A second
+    ''' line, removed with Delete in its item cell, is not stored.
+    ''' </summary>
     <Fact>
     Public Sub UnPaqueteNuevoGuardaSusLineas()
         SesionDePrueba.Iniciar()
@@ -322,8 +325,15 @@ Public Class TallerTests
             Cargar(f.GridViewITEMS, "DESCRIPCION", "CHAPA PUERTA")
             Cargar(f.GridViewITEMS, "PUNIT", 5000D)
             Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+            f.GridViewITEMS.AddNewRow()
+            Cargar(f.GridViewITEMS, "ID_ARTICULO", "4")
+            Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+            f.GridViewITEMS.FocusedRowHandle = 1
+            f.GridViewITEMS.FocusedColumn = f.GridViewITEMS.Columns("ID_ARTICULO")
+            f.GridViewITEMS.ShowEditor()
+            TeclaEnEditor(f.GridViewITEMS, Keys.Delete)
             Pulsar(f.BOTONERA, "(F11) Guardar y Salir")
-            Assert.Empty(r.Textos)
+            Assert.Equal({"Desea eliminar el registro ?"}, r.Textos)
             f.Dispose()
         End Using
         USR_VariablesGlobalesProyecto.ModoAddSimple = False

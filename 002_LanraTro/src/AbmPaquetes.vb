@@ -1066,14 +1066,17 @@ Public Class AbmPaquetes
 
     Private Sub DEL_ROW()
 
-        ' This path only removes the row from the grid, never from the database, and is allowed
-        ' only in add mode.
+        ' This path is allowed only in add mode.
         If mbAddNewFlag = False Then Exit Sub
 
         If GridViewITEMS.RowCount < 1 Then Exit Sub
         If GridViewITEMS.FocusedRowHandle < 0 Then Exit Sub
 
         If XtraMessageBox.Show("Desea eliminar el registro ?", "Eliminación", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.Cancel Then Exit Sub
+
+        ' ValidateRow has already saved the row, so it is deleted from [PAQ ITEMS] as in the grid's
+        ' KeyDown ("0" & a null ID_IC gives 0, which deletes nothing).
+        If Not EJECUTAR_SQL_PARAMETROS("delete from [PAQ ITEMS] where ID_IC=@p0", CInt("0" & GridViewITEMS.GetRowCellValue(GridViewITEMS.FocusedRowHandle, "ID_IC"))) Then Exit Sub
 
         GridViewITEMS.DeleteRow(GridViewITEMS.FocusedRowHandle)
         GridViewITEMS.LayoutChanged()
