@@ -764,6 +764,24 @@ Public Class TesoreriaTests
         Assert.Equal(250D, CDec(Assert.Single(Mov.Rows)("INGRESO")))
     End Sub
 
+    ''' <summary>An adjustment that cannot be posted (its account's type was left empty) says so, and the form stays open.</summary>
+    <Fact>
+    Public Sub UnAjusteBancarioQueNoSeAsientaLoDice()
+        Iniciar()
+        Dim Cuenta = NuevaCuentaPropia("BANCO AJUSTE SIN TIPO", "0110000000000000000053")
+        SesionDePrueba.Consultar("UPDATE [BANCO-CUENTA] SET ID_TCB=NULL WHERE ID_BC=@p0", Cuenta)
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.AjusteBancos
+            f.Show()
+            f.GridLookUpEditTITULARES.EditValue = Cuenta
+            f.txtImporte.EditValue = 250D
+            Pulsar(f.BOTONERA, "(F11) Ajustar y Cerrar")
+            Assert.StartsWith("REALIZAR_AJUSTE // ", Assert.Single(r.Textos))
+            Assert.True(f.Visible)
+            f.Dispose()
+        End Using
+    End Sub
+
     ''' <summary>After "Realiza Ajuste y Nuevo" the title bar's close posts nothing more, as before the save.</summary>
     <Fact>
     Public Sub TrasAjustarYNuevoLaCruzNoRepiteElAjuste()

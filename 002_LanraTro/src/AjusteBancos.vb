@@ -219,8 +219,9 @@ Public Class AjusteBancos
 
 #Region "REALIZAR AJUSTE"
     ''' <summary>
-    ''' Returns only the result of the bank movement. Any exception returns False, which makes
-    ''' FormClosing cancel the close.
+    ''' Returns False when the cash movement fails, before the bank movement is posted, and
+    ''' otherwise the result of the bank movement. Any exception is shown and returns False, which
+    ''' makes FormClosing cancel the close.
     ''' </summary>
     Private Function REALIZAR_AJUSTE() As Boolean
         Dim daux As New KRN_FuncionesGenerales.FuncionesGenerales
@@ -253,6 +254,7 @@ Public Class AjusteBancos
                         ' The cash direction flag is the opposite of EsIngreso: Ingreso (index 0)
                         ' passes False and Egreso passes True.
                         ResultadoConsultaCaja = SIS_FuncionesCaja.INGRESAR_MOVIMIENTO_CAJA(False, "Ajuste Nro: " & lblNroAjuste.Text, USR_SQL.DEVOLUCION_PRIMARIA("CONCEPTOS CAJA", "CC", "ID_CC", "AJUSTE BANCOS", True), IIf(RadioGroupTA.SelectedIndex = 0, False, True), USR_SQL.DEVOLUCION_PRIMARIA("TIPOS PAGO CAJA", "TP", "ID_TP", "EFECTIVO", True), txtFechaAjuste.Text, 1, 1.0, txtImporte.Text, Replace(txtObservaciones.Text, "'", "''"))
+                        If ResultadoConsultaCaja = False Then Return False
                     End If
                 Case "CAJA DIARIA"
                     If (txtFechaAjuste.Text <> daux.DEVOLVER_FECHA_SERVER(False)) Then
@@ -261,6 +263,7 @@ Public Class AjusteBancos
                     Else
                         USR_VariablesGlobalesProyecto.EnNegro = False
                         ResultadoConsultaCaja = SIS_FuncionesCaja.INGRESAR_MOVIMIENTO_CAJA(True, "Ajuste Nro: " & lblNroAjuste.Text, USR_SQL.DEVOLUCION_PRIMARIA("CONCEPTOS CAJA", "CC", "ID_CC", "AJUSTE BANCOS", True), IIf(RadioGroupTA.SelectedIndex = 0, False, True), USR_SQL.DEVOLUCION_PRIMARIA("TIPOS PAGO CAJA", "TP", "ID_TP", "EFECTIVO", True), txtFechaAjuste.Text, 1, 1.0, txtImporte.Text, Replace(txtObservaciones.Text, "'", "''"))
+                        If ResultadoConsultaCaja = False Then Return False
                     End If
                 Case "RETENCION"
                     MsgBox("En desarrollo...")
@@ -272,6 +275,7 @@ Public Class AjusteBancos
             daux = Nothing
             Return ResultadoConsultaBancos
         Catch ex As Exception
+            PROCESAR_ERROR("REALIZAR_AJUSTE", Err.Number, ex.Message, True, False)
             Return False
 
         End Try
