@@ -255,6 +255,48 @@ Public Class TallerTests
         Assert.Equal(CInt(ot.Rows(0)("NRO")) + 1, CInt(ot.Rows(1)("NRO")))
     End Sub
 
+    ''' <summary>
+    ''' With advanced tracking (OT_SEG_AVANZ), the quantity of a stored line that has not been
+    ''' ordered can be changed; once it is in the order note (NPD, PEDIR_B=1), it cannot.
+    ''' </summary>
+    <Fact>
+    Public Sub LaCantidadDeUnaLineaSeBloqueaSoloSiEstaPedida()
+        SesionDePrueba.Iniciar()
+        Dim Cliente = NuevaEntidad("CLIENTE NPD", "Particular")
+        Dim Seguro = NuevaEntidad("SEGURO NPD", "Seguro")
+        Dim Vehiculo = NuevoVehiculo("OTB222")
+        SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='S' WHERE CODIGO='OT_SEG_AVANZ'")
+        Try
+            Using r As New RespuestasDeMensajes()
+                USR_VariablesGlobalesProyecto.ModoAddSimple = True
+                USR_VariablesGlobalesProyecto.EsProveedor = False
+                Dim f = LanraTro.My.MyProject.Forms.OrdenTrabajo
+                f.Show()
+                f.GridLookUpEditEntidades.EditValue = Cliente.ToString()
+                f.GridLookUpEditSEGUROS.EditValue = Seguro.ToString()
+                f.GridLookUpEditVEHICULOS.EditValue = Vehiculo.ToString()
+                Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+                Assert.True(f.GridViewITEMS.UpdateCurrentRow())
+                For Each Pedida In {False, True}
+                    If Pedida Then SesionDePrueba.Consultar("INSERT INTO [NPD] (ID_ARTICULO, PEDIR_B, REFERENCIA) VALUES (2, 1, @p0)", "OTC-X-" & f.txtNroTalonario.Text & "-" & f.txtNroComprobante.Text)
+                    f.GridViewITEMS.FocusedRowHandle = 0
+                    f.GridViewITEMS.FocusedColumn = f.GridViewITEMS.Columns("CANTIDAD")
+                    f.GridViewITEMS.ShowEditor()
+                    f.GridViewITEMS.ActiveEditor.EditValue = 2D
+                    Dim e As New System.ComponentModel.CancelEventArgs()
+                    GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.GridViewITEMS.ActiveEditor, {e})
+                    Assert.Equal(Pedida, e.Cancel)
+                    f.GridViewITEMS.HideEditor()
+                Next
+                Assert.Equal({"La cantidad no se puede modificar, ya se encuentra en la Nota de Pedido."}, r.Textos)
+                f.Dispose()
+            End Using
+        Finally
+            USR_VariablesGlobalesProyecto.ModoAddSimple = False
+            SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='N' WHERE CODIGO='OT_SEG_AVANZ'")
+        End Try
+    End Sub
+
     ''' <summary>A work order made with "Nuevo" (no budget) is deleted from the orders' list.</summary>
     <Fact>
     Public Sub UnaOrdenSinPresupuestoSeEliminaDeSuLista()

@@ -272,8 +272,8 @@ Partial Public Class OrdenTrabajo
         If PARAMETRO_SISTEMA("OT_SEG_AVANZ") = "S" Then
             ' The new-item row is exempt; quantity locks apply only to saved items.
             If GridViewITEMS.IsNewItemRow(GridViewITEMS.FocusedRowHandle) = True Then Exit Sub
-            If CONTROL_PEDIDO() = False Then DevExpress.XtraEditors.XtraMessageBox.Show("La cantidad no se puede modificar, ya se encuentra en la Nota de Pedido.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : e.Cancel = True : Exit Sub
-            If CONTROL_RECIBIDO() = False Then DevExpress.XtraEditors.XtraMessageBox.Show("La cantidad no se puede modificar, ya se encuentra en el circuito de Mercadería en Tránsito.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : e.Cancel = True : Exit Sub
+            If CONTROL_PEDIDO() = True Then DevExpress.XtraEditors.XtraMessageBox.Show("La cantidad no se puede modificar, ya se encuentra en la Nota de Pedido.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : e.Cancel = True : Exit Sub
+            If CONTROL_RECIBIDO() = True Then DevExpress.XtraEditors.XtraMessageBox.Show("La cantidad no se puede modificar, ya se encuentra en el circuito de Mercadería en Tránsito.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : e.Cancel = True : Exit Sub
         End If
 
     End Sub
