@@ -768,4 +768,30 @@ Public Class TallerTests
         Assert.Contains("Datos de la reserva : Patente AAA111 ", Mensaje)
         SesionDePrueba.Consultar("DELETE FROM [Appointments]")
     End Sub
+
+    ''' <summary>
+    ''' A budget's "Enviar Email" whose mail dialog is left with Salir: nothing was sent, so the
+    ''' budget's events log no email.
+    ''' </summary>
+    <Fact>
+    Public Sub UnEmailDelPresupuestoCanceladoNoQuedaEnSusSucesos()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(8, 1D)
+        Dim Fotos = USR_VariablesGlobalesProyecto.PathIMGFOTOS
+        USR_VariablesGlobalesProyecto.PathIMGFOTOS = Path.Combine(Path.GetTempPath(), "fotos-" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar
+        Try
+            Using r As New RespuestasDeMensajes()
+                Dim f = AbrirPresupuesto(Id)
+                Using d As New EnDialogo(Of EnviarEmailPresupuesto)(Sub(m) Pulsar(m.BOTONERA, "(F12) Salir"))
+                    Pulsar(f.BOTONERA, "Enviar Email")
+                End Using
+                Assert.Empty(r.Textos)
+                f.Dispose()
+            End Using
+        Finally
+            If Directory.Exists(USR_VariablesGlobalesProyecto.PathIMGFOTOS) Then Directory.Delete(USR_VariablesGlobalesProyecto.PathIMGFOTOS, True)
+            USR_VariablesGlobalesProyecto.PathIMGFOTOS = Fotos
+        End Try
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID FROM [SUCESOS] WHERE REFERENCIA='PRC-X-0001-00000008' AND DESCRIPCION LIKE 'Envío%'").Rows.Count)
+    End Sub
 End Class

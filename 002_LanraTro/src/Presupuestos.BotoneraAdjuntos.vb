@@ -287,8 +287,12 @@ Partial Public Class Presupuestos
             End With
             '(MODIF-web)  17/10/2014 -----------------------------------------------------------
 
-            INGRESAR_SUCESO(msUsuarioActivo, "PRC-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text, "Envío Presupuesto vía Email: " & listaDestinatarios)
-            ACTUALIZAR_BOTON_SUCESOS()
+            ' The dialog's Salir (F12) leaves mbCancelar True and a send that went out leaves it
+            ' False, so only a send is logged.
+            If Not mbCancelar Then
+                INGRESAR_SUCESO(msUsuarioActivo, "PRC-X-" & txtNroTalonario.Text & "-" & txtNroComprobante.Text, "Envío Presupuesto vía Email: " & listaDestinatarios)
+                ACTUALIZAR_BOTON_SUCESOS()
+            End If
             EnviarEmailPresupuesto.Dispose()
 
         Case "Reabrir Presupuesto"
