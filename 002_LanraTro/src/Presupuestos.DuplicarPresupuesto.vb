@@ -176,7 +176,7 @@ Partial Public Class Presupuestos
             pSql = pSql & "[ID_EP]=" & USR_SQL.DEVOLUCION_PRIMARIA("ESTADOS PRE", "EP", "ID_EP", "N/A", True)
             pSql = pSql & " where ID_PRE=" & pId
             If Not EJECUTAR_SQL(pSql) Then
-                Stop
+                Return False
             End If
 
             '**************************************************************
@@ -223,7 +223,7 @@ Partial Public Class Presupuestos
                     CDbl(GridViewITEMS.GetRowCellValue(irow, "ID_ACCION")) & ")"
 
                     If Not EJECUTAR_SQL(pSql) Then
-                        Stop
+                        Return False
                     End If
 
                 Catch ex As Exception
