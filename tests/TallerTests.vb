@@ -130,6 +130,27 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' "Generar OT" of a budget whose second line was stored without an action (the column allows
+    ''' it): that line cannot be copied, so the error is shown and no order is left with the
+    ''' first line only, which the budget would later open as its order.
+    ''' </summary>
+    <Fact>
+    Public Sub UnaLineaQueNoPasaALaOrdenNoDejaUnaOrdenAMedias()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(7, 1D)
+        SesionDePrueba.Consultar("UPDATE [PRE ITEMS] SET ID_ACCION=NULL WHERE ID_PRE=@p0 AND DESCRIPCION='ALINEACION'", Id)
+        Using r As New RespuestasDeMensajes(DialogResult.Yes)
+            Dim f = AbrirPresupuesto(Id)
+            f.btnGenerarOT.PerformClick()
+            Assert.Equal(3, r.Textos.Count)
+            Assert.Equal("Hubo errores al generar la orden, comuníquese con el administrador .", r.Textos(2))
+            Assert.Equal("Generar OT", f.btnGenerarOT.Text)
+            f.Dispose()
+        End Using
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_OT FROM [OT] WHERE ID_PRE=@p0", Id).Rows.Count)
+    End Sub
+
+    ''' <summary>
     ''' Workshop reports, "Paños por Pintor": the filter hands the report the closed orders of the
     ''' painter chosen, delivered within the dates (both included), and names him in the subtitle.
     ''' </summary>

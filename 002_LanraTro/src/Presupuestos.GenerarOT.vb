@@ -67,13 +67,15 @@ Partial Public Class Presupuestos
             ' The loop stops one short of RowCount, so the grid's last row is never copied to the
             ' order.
             For ii = 0 To GridViewITEMS.RowCount - 2
-                ' An exception on any item returns False at once. The order header and the items
-                ' already inserted stay in place.
+                ' A failure on any item shows the error, deletes the order header and the items
+                ' already inserted, as OrdenTrabajo discards a new order, and returns False.
                 Try
 
                     IdProveedor = USR_SQL.DEVOLUCION_PRIMARIA("ARTICULOS", "ID_ARTICULO", "ID_PROVEEDOR", GridViewITEMS.GetRowCellValue(ii, "ID_ARTICULO"), False)
 
                     If USR_SQL.EJECUTAR_SQL("insert into [OT ITEMS] (ID_OT,ID_ARTICULO,DESCRIPCION,CANTIDAD,ASIGNADOA,FUERA_B,ID_ACCION,RECIBIDO_B) values (" & "" & IdOT & "," & CDbl(GridViewITEMS.GetRowCellValue(ii, "ID_ARTICULO")) & "," & "'" & Replace(GridViewITEMS.GetRowCellValue(ii, "DESCRIPCION") & "", "'", "''") & "'" & "," & SIS_FuncionesGenerales.FORMATO_IMPORTE(CDbl(GridViewITEMS.GetRowCellValue(ii, "CANTIDAD"))) & ",'Pintor'" & ",0" & "," & CDbl(GridViewITEMS.GetRowCellValue(ii, "ID_ACCION")) & ",0" & ")") = False Then
+                        USR_SQL.EJECUTAR_SQL_PARAMETROS("delete from [OT ITEMS] where ID_OT=@p0", IdOT)
+                        USR_SQL.EJECUTAR_SQL_PARAMETROS("delete from [OT] where ID_OT=@p0", IdOT)
                         Return False
                     End If
                     System.Threading.Thread.Sleep(50)
@@ -97,6 +99,10 @@ Partial Public Class Presupuestos
 
                     System.Threading.Thread.Sleep(50)
                 Catch ex As Exception
+                    MsgBox(Err.Description)
+                    Err.Clear()
+                    USR_SQL.EJECUTAR_SQL_PARAMETROS("delete from [OT ITEMS] where ID_OT=@p0", IdOT)
+                    USR_SQL.EJECUTAR_SQL_PARAMETROS("delete from [OT] where ID_OT=@p0", IdOT)
                     Return False
                 End Try
             Next

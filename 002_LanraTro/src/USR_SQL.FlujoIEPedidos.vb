@@ -322,7 +322,7 @@ Partial Module USR_SQL
 
     End Function
 
-    Private Function EJECUTAR_SQL_PARAMETROS(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Boolean
+    Friend Function EJECUTAR_SQL_PARAMETROS(ByVal SQL As String, ByVal ParamArray Valores() As Object) As Boolean
         Try
             Using vConn As New SqlConnection(CadenaConexionSQLWindows)
                 Using vCmd As New SqlCommand(SQL, vConn)
