@@ -141,6 +141,21 @@ Public Class VelnevexTests
     End Sub
 
     <Fact>
+    Public Sub Cmd1EnNotaDeDebitoAsociaLaFacturaConSuPuntoDeVenta()
+        ' A debit note B at point of sale 6 on the customer's invoice B 0004-00000003.
+        Dim IdCp As String = NuevaFacturaB(6, 121D, 21D, 21D, 0D, 1, 121D, 21D)
+        Consultar("insert into [CP] (ID_ENTIDAD, ID_TC, ID_TI, ID_MONEDA, LETRA, TALONARIO, NRO, REFERENCIA, FECHA, FECHA_VENC, TOTAL, SUBTOTAL, GRAVADO, IVA, IVA21, EXENTO, PER_IB_PCIA, DESCUENTO, OBSERVACIONES, PROVEEDOR_B) " &
+                  "values (@p0, 1, 1, 1, 'B', 4, 3, 'FCC-B-0004-00000003', @p1, @p1, 121, 121, 100, 21, 21, 0, 0, 0, '', 0)", IdEntidad, Date.Today)
+        Consultar("update [CP] set ID_TC=3, TAL_REFNC=4, NRO_REFNC=3, REFERENCIA='NDC-B-0006-00000000' where ID_CP=@p0", IdCp)
+        Consultar("update [CTACTE] set REF_CTACTE='NDC-B-0006-00000000' where ID_ENTIDAD=@p0", IdEntidad)
+
+        ' AFIP is told the invoice it affects: type 6, point of sale 4, number 3.
+        Assert.Matches("^\d{14}$", Velnevex("CMD=1", "IDCP=" & IdCp).GetString("FE", "CAE", ""))
+        Dim Asociado As Xml.Linq.XElement = Xml.Linq.XDocument.Load(Path.Combine(Afip.Carpeta, "datos.xml")).Descendants().Last(Function(x) x.Name.LocalName = "CbteAsoc")
+        Assert.Equal({"6", "4", "3"}, Asociado.Elements().Take(3).Select(Function(x) x.Value))
+    End Sub
+
+    <Fact>
     Public Sub Cmd2SinReferenciaContestaQueNoLaRecibio()
         Assert.Equal("?10", Velnevex("CMD=2").GetString("FE", "CAE", ""))
     End Sub

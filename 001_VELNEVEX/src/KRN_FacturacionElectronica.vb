@@ -701,9 +701,9 @@ Public Class KRN_FacturacionElectronica
                         Stop
                 End Select
                 mFecha = SIS_FuncionesGenerales.FORMATO_FECHA(USR_SQL.DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,FECHA FROM [CP] where REFERENCIA='" & mReferencia & "'", "FECHA"))
-                ' Here the linked voucher's point of sale is PtoVta. The FCE branch at 669 passes
-                ' Talonario instead. CInt requires mNC_Ref to be numeric.
-                wsfev1.agregaCbteAsoc(mTipoComp, PtoVta, CInt(mNC_Ref), CDbl(Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", "")), CDate(mFecha))
+                ' The linked voucher's point of sale is Talonario (TAL_REFNC), as in the FCE branch
+                ' below. CInt requires mNC_Ref to be numeric.
+                wsfev1.agregaCbteAsoc(mTipoComp, Talonario, CInt(mNC_Ref), CDbl(Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", "")), CDate(mFecha))
             End If
             '--------------------------------------------------------------------------
             'CARGA DE PARÁMETROS OPCIONALES PARA LA FC ELECTRÓNICA (CBU DE DEBITOS)
