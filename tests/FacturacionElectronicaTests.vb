@@ -190,6 +190,15 @@ Public Class FacturacionElectronicaTests
     End Sub
 
     <Fact>
+    Public Sub UnCaeQueNoEntraEnAfipNoQuedaAprobado()
+        ' config.ini [FE] names no PATHCRT, so the login fails.
+        KRN_FacturacionElectronica.INICIAR_FE()
+        Dim Hoy As String = Date.Today.ToString("dd/MM/yyyy")
+        Assert.False(KRN_FacturacionElectronica.AUTORIZAR_CAE("1", "Servicios", "FCA", Hoy, Hoy, "21", 210, 1000, 1210, 1210, 0, 0, 0, "PES", "A", 1, "CUIT", "20123456786"))
+        Assert.Equal("Error", KRN_FacturacionElectronica.StatusFE)
+    End Sub
+
+    <Fact>
     Public Sub ElPfxQueGeneraLaParametrizacionEntraEnAfipConLaClaveDeVelnevex()
         ' The company's key and certificate, and the folder openssl runs in, as run.sh leaves them.
         Afip.Certificado("generado", Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""), "otra")

@@ -741,7 +741,7 @@ Module KRN_FacturacionElectronica
             AvisoControlFE.Dispose()
             AvisoFE.Dispose()
             AvisoControlFE.Dispose()
-            StatusFE = "Aprobado"
+            StatusFE = "Error"
             ErrorFE = wsfev1.ErrorDesc
             Return False
         End If
