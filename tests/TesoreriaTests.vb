@@ -346,7 +346,8 @@ Public Class TesoreriaTests
         Dim Proveedor = NuevaEntidad("PROVEEDOR FACTURA ANULADA", "Proveedor")
         Dim Art = ComprobantesTests.NuevoArticulo("ANU1", 10D, 20D, 5D)
         Dim Id = NuevaFacturaCompra(Proveedor, "FCP-A-0001-00000001", 1210D)
-        SesionDePrueba.Consultar("INSERT INTO [CP ITEMS] (ID_CP, ID_ARTICULO, CANTIDAD) VALUES (@p0, @p1, 2)", Id, Art)
+        ' A fractional quantity: the stock goes back to 3.5, a decimal that the kardex update writes too.
+        SesionDePrueba.Consultar("INSERT INTO [CP ITEMS] (ID_CP, ID_ARTICULO, CANTIDAD) VALUES (@p0, @p1, 1.5)", Id, Art)
 
         USR_VariablesGlobalesProyecto.ValorNuevoSimple = "Compras"
         USR_VariablesGlobalesProyecto.EsProveedor = True
@@ -372,7 +373,8 @@ Public Class TesoreriaTests
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Proveedor).Rows.Count)
         Dim k = SesionDePrueba.Consultar("SELECT TIPO, EXISTENCIA, ID_ENTIDAD, DEPOSITO_COMPLETO FROM [KARDEX] WHERE ID_ARTICULO=@p0", Art).Rows
         Assert.Equal(1, k.Count)
-        Assert.Equal({"E", "3", CStr(Proveedor), ""}, {CStr(k(0)(0)), CDec(k(0)(1)).ToString("0"), CStr(k(0)(2)), CStr(k(0)(3))})
+        Assert.Equal({"E", "3.5", CStr(Proveedor), ""}, {CStr(k(0)(0)), CDec(k(0)(1)).ToString("0.0", Globalization.CultureInfo.InvariantCulture), CStr(k(0)(2)), CStr(k(0)(3))})
+        Assert.Equal(3.5D, CDec(SesionDePrueba.Consultar("SELECT EXISTENCIA_REAL FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Art).Rows(0)(0)))
     End Sub
 
     <Fact>

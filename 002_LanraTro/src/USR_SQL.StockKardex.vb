@@ -12,7 +12,8 @@ Partial Module USR_SQL
 
     ''' <summary>
     ''' Reverses the stock effect of every item on the document and writes one kardex row per item.
-    ''' Returns False only when an exception reaches the Catch.
+    ''' Returns False when an exception reaches the Catch or a stock update fails (EJECUTAR_SQL has
+    ''' reported it); the items before it keep their adjustment and kardex row.
     ''' </summary>
     Function AJUSTAR_STOCK_POR_ANULACION(ByVal IdComprobante As String) As Boolean
         Dim oCnn As SqlConnection = Nothing
@@ -64,7 +65,7 @@ Partial Module USR_SQL
                     ' This update must run before MOVIMIENTO_KARDEX. That call reloads the article
                     ' and derives the prior stock from the new one: stock 10, remove 3, write 7,
                     ' and the kardex row shows 7 with 10 as initial stock.
-                    If Not EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & (dStock.ToString) & " WHERE ID_ARTICULO=" & oRs("ID_ARTICULO")) Then Stop
+                    If Not EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & FORMATO_IMPORTE(dStock) & " WHERE ID_ARTICULO=" & oRs("ID_ARTICULO")) Then oCnn.Close() : Return False
                     If sTipoComprobante = "False" Or sTipoComprobante = "Falso" Then
                         If (Referencia.StartsWith("NC") Or Referencia.StartsWith("CI")) Then
                             ' Egreso must match the sign used above: True wherever the quantity
