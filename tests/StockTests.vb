@@ -479,6 +479,8 @@ Public Class StockTests
         Dim Programa = USR_VariablesGlobalesProyecto.PathPRG
         USR_VariablesGlobalesProyecto.PathPRG = Carpeta & Path.DirectorySeparatorChar
         Try
+            ' What PantallaPrincipal_Load reads: a company that is not CYLEBEX prints on the Zebra.
+            USR_VariablesGlobalesProyecto.msEmpresa = USR_SQL.PARAMETRO_SISTEMA("RAZONSOCIAL")
             USR_VariablesGlobalesProyecto.TextoNexo = "TOR51"
             Using r As New RespuestasDeMensajes()
                 Dim f = Formularios.CargaDeMercaderia
@@ -491,6 +493,11 @@ Public Class StockTests
                 Tecla(f, "CargaDeMercaderia_KeyDown", Keys.F10)
                 ' F10 again, with no code entered since: nothing is printed or stocked.
                 Tecla(f, "CargaDeMercaderia_KeyDown", Keys.F10)
+                ' The button takes the same path as the key: one more label on the Zebra.
+                f.txtCodArticulo.Text = "TOR51"
+                f.txtCodArticulo.Focus()
+                f.txtCantidad.Focus()
+                Pulsar(f.BOTONERA, "F10 Emitir Etiqueta")
                 f.Dispose()
                 Assert.Empty(r.Textos)
             End Using
@@ -499,10 +506,10 @@ Public Class StockTests
         End Try
 
         Dim Zpl = File.ReadAllText(Puerto)
-        Assert.Equal(2, Zpl.Split({"^XA"}, StringSplitOptions.None).Length - 1)
+        Assert.Equal(3, Zpl.Split({"^XA"}, StringSplitOptions.None).Length - 1)
         Assert.Contains("^FDREMITO 77^FS", Zpl)
         Assert.Contains("^BCN, 40, Y, N, N^FDTOR51^FS", Zpl)
-        Assert.Equal(2D, Existencia(Art))
+        Assert.Equal(3D, Existencia(Art))
         Assert.Equal("Carga de Mercadería", SesionDePrueba.Consultar("SELECT COMENTARIO FROM [KARDEX] WHERE ID_ARTICULO=@p0", Art).Rows(0)(0))
     End Sub
 
@@ -551,6 +558,7 @@ Public Class StockTests
         SesionDePrueba.Iniciar()
         Dim Art = NuevoRepuesto("TOR52", 10D)
         Emitir("E", NuevoDeposito("D52"), {New Object() {Art, 10}})
+        USR_VariablesGlobalesProyecto.msEmpresa = USR_SQL.PARAMETRO_SISTEMA("RAZONSOCIAL")
         USR_VariablesGlobalesProyecto.TextoNexo = "TOR52"
         Using r As New RespuestasDeMensajes(DialogResult.Yes)
             Dim f = Formularios.CargaDeMercaderia

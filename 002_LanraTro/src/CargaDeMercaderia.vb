@@ -28,7 +28,11 @@ Public Class CargaDeMercaderia
             Case "F8 Reiniciar"
                 REINICIAR()
             Case "F10 Emitir Etiqueta"
-                EMITIR_CYLEBEX()
+                If msEmpresa.ToUpper.Contains("CYLEBEX") Then
+                    EMITIR_CYLEBEX()
+                Else
+                    EMITIR()
+                End If
             Case "F12 Salir"
                 Me.Close()
         End Select
@@ -40,10 +44,14 @@ Public Class CargaDeMercaderia
                 REINICIAR()
             Case Keys.F10
                 ' F10 from the keyboard runs only while button 1 is visible, which RadioGroupMODO
-                ' index 0 (Manual) sets; this key path calls EMITIR, the button calls
-                ' EMITIR_CYLEBEX.
+                ' index 0 (Manual) sets; like the button and the automatic mode, a company name
+                ' containing CYLEBEX selects the label.exe path.
                 If BOTONERA.Properties.Buttons(1).Visible = True Then
-                    EMITIR()
+                    If msEmpresa.ToUpper.Contains("CYLEBEX") Then
+                        EMITIR_CYLEBEX()
+                    Else
+                        EMITIR()
+                    End If
                 End If
             
             Case Keys.F12
