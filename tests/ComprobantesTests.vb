@@ -233,6 +233,40 @@ Public Class ComprobantesTests
         Assert.Equal("61234567890123", Cp("CAI").ToString)
         Assert.Equal(484D, CDec(Cp("TOTAL")))
     End Sub
+
+    ''' <summary>A cash sale whose fiscal printing fails (the printer stops answering while the sale is
+    ''' paid) is deleted with its payment: no cash movement is left and its account entry is not settled.</summary>
+    <Fact>
+    Public Sub VentaDeContadoQueLaImpresoraFiscalNoImprimeNoDejaSuCobro()
+        Dim Cli = NuevaEntidad("CLIENTE CONTADO FISCAL", "Cliente", "30-71111111-1", True)
+        Dim Art = NuevoArticulo("VCF1", 100D, 200D, 10D)
+        USR_VariablesGlobalesProyecto.ModeloFiscal = "MODELO_P320"
+        USR_VariablesGlobalesProyecto.PuntoVenta = "3"
+        USR_VariablesGlobalesProyecto.mbFiscal = True
+        SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='S' WHERE CODIGO='EMITRECFAC'")
+        Try
+            Using r As New RespuestasDeMensajes(DialogResult.Yes), d As New Dialogos()
+                Dim f = NuevoComprobante(False, Cli)
+                d.Al("FormaPagoContado", Sub(x)
+                                             CType(x, FormaPagoContado).btnAsignarEfectivo.PerformClick()
+                                             f.AxHASAR1.Finalizar()
+                                             Dialogos.Boton(CType(x, FormaPagoContado).BOTONERA, "(F11)")
+                                         End Sub)
+                Item(f, Art)
+                Guardar(f)
+                Assert.True(f.Visible)
+                Assert.Contains("Corrobore el modelo de impresora fiscal ej: P330,p320,etc. Sino comuníquese con el administrador.", r.Textos)
+                f.Dispose()
+            End Using
+        Finally
+            USR_VariablesGlobalesProyecto.mbFiscal = False
+            SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='N' WHERE CODIGO='EMITRECFAC'")
+        End Try
+
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_CP FROM [CP] WHERE ID_ENTIDAD=@p0", Cli).Rows.Count)
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_MC FROM [MOV CAJAS] WHERE CONCEPTO LIKE @p0", "%CLIENTE CONTADO FISCAL%").Rows.Count)
+        Assert.False(CBool(Fila("SELECT SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Cli)("SALDADO_B")))
+    End Sub
     <Fact>
     Public Sub CompraPorConceptoDeContadoAsientaLaCaja()
         Dim Prov = NuevaEntidad("PROVEEDOR SERVICIOS", "Proveedor", "30-71234567-1", True, 1, "Servicios")
