@@ -199,6 +199,35 @@ Public Class FacturacionElectronicaTests
     End Sub
 
     <Fact>
+    Public Sub LaNotaDeDebitoAsociaLaFacturaConSuPuntoDeVenta()
+        ' A debit note A at point of sale 6 on invoice A 0004-00000003, as ComprobantesItem holds it.
+        Dim IdCp As String = FacturaPendiente()
+        Consultar("update [CP] set REFERENCIA='FCC-A-0004-00000003' where ID_CP=@p0", IdCp)
+        Dim f = LanraTro.My.MyProject.Forms.ComprobantesItem
+        f.txtLETRA.EditValue = "A"
+        f.txtNroTalonario.Text = "0006"
+        f.txtTalonarioRef.Text = "0004"
+        f.txtNumeroRef.Text = "00000003"
+        USR_VariablesGlobalesProyecto.TotalIva21 = 210
+        Dim Ini As New KRN_INI.ArchivosIni(USR_VariablesGlobalesProyecto.PathPRG & "config.ini")
+        Ini.WriteString("FE", "PATHCRT", Ini.GetString("FE", "PATHPFX", ""))
+        Ini.WriteString("FE", "PATHKEY", "CLAVE_PFX_PLACEHOLDER")
+        KRN_FacturacionElectronica.INICIAR_FE()
+        KRN_FacturacionElectronica.URLWSAA = Afip.Url("/ws/services/LoginCms") : KRN_FacturacionElectronica.URLWSW = Afip.Url("/wsfev1/service.asmx")
+        Dim Hoy As String = Date.Today.ToString("dd/MM/yyyy")
+        Using r As New RespuestasDeMensajes()
+            KRN_FacturacionElectronica.GENERAR_CAE("6", "Servicios", "NDA", Hoy, Hoy, "21", 210, 1000, 1210, 1210, 0, 0, 0, "PES", "CUIT", "20123456786", IdCp)
+        End Using
+        Ini.WriteString("FE", "PATHCRT", "?")
+        USR_VariablesGlobalesProyecto.TotalIva21 = 0
+        f.Dispose()
+
+        ' AFIP is told the invoice it affects: type 1, point of sale 4, number 3.
+        Dim Asociado As Xml.Linq.XElement = Xml.Linq.XDocument.Load(Path.Combine(Afip.Carpeta, "datos.xml")).Descendants().Last(Function(x) x.Name.LocalName = "CbteAsoc")
+        Assert.Equal({"1", "4", "3"}, Asociado.Elements().Take(3).Select(Function(x) x.Value))
+    End Sub
+
+    <Fact>
     Public Sub ElPfxQueGeneraLaParametrizacionEntraEnAfipConLaClaveDeVelnevex()
         ' The company's key and certificate, and the folder openssl runs in, as run.sh leaves them.
         Afip.Certificado("generado", Replace(USR_SQL.PARAMETRO_SISTEMA("CUIT"), "-", ""), "otra")

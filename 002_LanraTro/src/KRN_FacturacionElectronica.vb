@@ -375,7 +375,7 @@ Module KRN_FacturacionElectronica
                 ' Single quotes are doubled because the reference is placed inside an SQL string
                 ' literal. The stored date is sent as yyyyMMdd.
                 Dim fechaCbteAsociado As String = Format(Convert.ToDateTime(FORMATO_FECHA(DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,FECHA FROM [CP] where REFERENCIA='" & Replace(Referencia, "'", "''") & "'", "FECHA"))), "yyyyMMdd")
-                wsfev1.agregaCbteAsoc(TipoCompAsoc, CType(ComprobantesItem.txtNroTalonario.Text, Integer), CType(ComprobantesItem.txtNumeroRef.Text, Integer), Replace(PARAMETRO_SISTEMA("CUIT"), "-", ""), fechaCbteAsociado)
+                wsfev1.agregaCbteAsoc(TipoCompAsoc, CType(ComprobantesItem.txtTalonarioRef.Text, Integer), CType(ComprobantesItem.txtNumeroRef.Text, Integer), Replace(PARAMETRO_SISTEMA("CUIT"), "-", ""), fechaCbteAsociado)
             End If
 
             'PARA FACTURAS DE CREDITO ELECTRONICA
@@ -395,18 +395,18 @@ Module KRN_FacturacionElectronica
                 If TipoComprobante = "NCEA" Or TipoComprobante = "NCEB" Or TipoComprobante = "NCEC" Or TipoComprobante = "NDEA" Or TipoComprobante = "NDEB" Or TipoComprobante = "NDEC" Then
 
                     Select Case ComprobantesItem.txtLETRA.Text
-                        ' FCE notes link to FCE invoices (201, 206, 211). Here the reference is
-                        ' built from txtNroTalonario, not txtTalonarioRef.
-                        Case "A" : TipoCompElec = 201 : ReferenciaElec = "FCE-A-" & ComprobantesItem.txtNroTalonario.Text & "-" & ComprobantesItem.txtNumeroRef.Text
-                        Case "B" : TipoCompElec = 206 : ReferenciaElec = "FCE-B-" & ComprobantesItem.txtNroTalonario.Text & "-" & ComprobantesItem.txtNumeroRef.Text
-                        Case "C" : TipoCompElec = 211 : ReferenciaElec = "FCE-C-" & ComprobantesItem.txtNroTalonario.Text & "-" & ComprobantesItem.txtNumeroRef.Text
+                        ' FCE notes link to FCE invoices (201, 206, 211), at the invoice's own
+                        ' point of sale (txtTalonarioRef).
+                        Case "A" : TipoCompElec = 201 : ReferenciaElec = "FCE-A-" & ComprobantesItem.txtTalonarioRef.Text & "-" & ComprobantesItem.txtNumeroRef.Text
+                        Case "B" : TipoCompElec = 206 : ReferenciaElec = "FCE-B-" & ComprobantesItem.txtTalonarioRef.Text & "-" & ComprobantesItem.txtNumeroRef.Text
+                        Case "C" : TipoCompElec = 211 : ReferenciaElec = "FCE-C-" & ComprobantesItem.txtTalonarioRef.Text & "-" & ComprobantesItem.txtNumeroRef.Text
                         Case Else : Stop
                     End Select
 
                     Dim fechaCbteAsociado As String = Format(Convert.ToDateTime(FORMATO_FECHA(DEVOLUCION_PRIMARIA_SQL("Select REFERENCIA,FECHA FROM [CP] where REFERENCIA='" & Replace(ReferenciaElec, "'", "''") & "'", "FECHA"))), "yyyyMMdd")
                     ' After the link, optional field 22 is sent as "S" when the first motive
                     ' option is selected, and "N" otherwise.
-                    wsfev1.agregaCbteAsoc(TipoCompElec, CType(ComprobantesItem.txtNroTalonario.Text, Integer), CType(ComprobantesItem.txtNumeroRef.Text, Integer), Replace(PARAMETRO_SISTEMA("CUIT"), "-", ""), fechaCbteAsociado)
+                    wsfev1.agregaCbteAsoc(TipoCompElec, CType(ComprobantesItem.txtTalonarioRef.Text, Integer), CType(ComprobantesItem.txtNumeroRef.Text, Integer), Replace(PARAMETRO_SISTEMA("CUIT"), "-", ""), fechaCbteAsociado)
 
                     'parametro obligatorio FCE
                     If ComprobantesItem.RadioGroupMotivoNC.SelectedIndex = 0 Then : wsfev1.AgregaOpcional("22", "S") : Else : wsfev1.AgregaOpcional("22", "N") : End If
