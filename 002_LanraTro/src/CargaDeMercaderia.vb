@@ -87,10 +87,10 @@ Public Class CargaDeMercaderia
             Next
         End If
         If CheckEditTocaStock.Checked = True Then
-            ' The current EXISTENCIA_REAL is read and written back plus the quantity, e.g. 12 + 5 = 17,
-            ' then the kardex records the entry at the raised stock.
+            ' The quantity is added to EXISTENCIA_REAL in the update itself, e.g. 12 + 5 = 17, so a change
+            ' another user saved after the read is kept; then the kardex records the entry at the raised stock.
             Dim lExis As Double = CDbl(DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,EXISTENCIA_REAL from [ARTICULOS] where ID_ARTICULO="& mArticulo.IdArticulo,"EXISTENCIA_REAL"))
-            If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & FORMATO_IMPORTE(CStr(lExis+CDbl(txtCantidad.Text))) & " WHERE ID_ARTICULO=" & mArticulo.IdArticulo) = False then Exit Sub
+            If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=EXISTENCIA_REAL+(" & FORMATO_IMPORTE(CStr(CDbl(txtCantidad.Text))) & ") WHERE ID_ARTICULO=" & mArticulo.IdArticulo) = False then Exit Sub
             MOVIMIENTO_KARDEX(mArticulo.IdArticulo,CDbl(txtCantidad.Text), "", False, "Carga de Mercadería", False, 0, 1, "N/A", 0, "0", False)
             ' Mirrors the new stock on the AbmArticulos form.
             AbmArticulos.txtExistenciaReal.Text = CStr(lExis+CDbl(txtCantidad.Text))
@@ -118,7 +118,7 @@ Public Class CargaDeMercaderia
         End If
         If CheckEditTocaStock.Checked = True Then
             Dim lExis As Double = CDbl(DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,EXISTENCIA_REAL from [ARTICULOS] where ID_ARTICULO="& mArticulo.IdArticulo,"EXISTENCIA_REAL"))
-            If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & FORMATO_IMPORTE(CStr(lExis+CDbl(txtCantidad.Text))) & " WHERE ID_ARTICULO=" & mArticulo.IdArticulo) = False then Exit Sub
+            If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=EXISTENCIA_REAL+(" & FORMATO_IMPORTE(CStr(CDbl(txtCantidad.Text))) & ") WHERE ID_ARTICULO=" & mArticulo.IdArticulo) = False then Exit Sub
             MOVIMIENTO_KARDEX(mArticulo.IdArticulo,CDbl(txtCantidad.Text), "", False, "Carga de Mercadería", False, 0, 1, "N/A", 0, "0", False)
             AbmArticulos.txtExistenciaReal.Text = CStr(lExis+CDbl(txtCantidad.Text))
         End If

@@ -667,11 +667,12 @@ SALTO:
                     exi_real_prod = CDbl(DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,EXISTENCIA_REAL from [ARTICULOS] where ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO"), "EXISTENCIA_REAL"))
 
                     If signo Then
-                        ' Stock is written as the value read above minus the quantity. With 10 in
-                        ' stock and a quantity of 3, the result is 7.
-                        If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & FORMATO_IMPORTE(exi_real_prod - CDbl(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"))) & " WHERE ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) = False Then Return False
+                        ' The quantity is taken from the stock in the update itself, so a change
+                        ' another user saved after the read above is kept: 10 in stock and a
+                        ' quantity of 3 give 7.
+                        If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=EXISTENCIA_REAL-(" & FORMATO_IMPORTE(CDbl(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"))) & ") WHERE ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) = False Then Return False
                     Else
-                        If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & FORMATO_IMPORTE(exi_real_prod + CDbl(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"))) & " WHERE ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) = False Then Return False
+                        If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=EXISTENCIA_REAL+(" & FORMATO_IMPORTE(CDbl(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"))) & ") WHERE ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) = False Then Return False
                     End If
 
                     Dim art_kardex As String = DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,KARDEX_B from [ARTICULOS] WHERE ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO").ToString, "KARDEX_B")

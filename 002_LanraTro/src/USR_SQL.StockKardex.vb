@@ -35,6 +35,7 @@ Partial Module USR_SQL
                     ' Current stock is read fresh for each item, so two lines for the same article
                     ' build on each other's update.
                     dStock = DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,EXISTENCIA_REAL from [ARTICULOS] where ID_ARTICULO=" & oRs("ID_ARTICULO").ToString, "EXISTENCIA_REAL")
+                    Dim dLeido As Double = dStock
 
                     'TOMO DEL COMPROBANTE PRINCIPAL EL VALOR DEL CAMPO PROVEEDOR_B(TIPO DE DOCUMENTO) 
                     'EL QUE NOS INDICARA SI ES UNA FA,(COMPRA,VENTA) O UNA ND,NC,
@@ -64,8 +65,9 @@ Partial Module USR_SQL
 
                     ' This update must run before MOVIMIENTO_KARDEX. That call reloads the article
                     ' and derives the prior stock from the new one: stock 10, remove 3, write 7,
-                    ' and the kardex row shows 7 with 10 as initial stock.
-                    If Not EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=" & FORMATO_IMPORTE(dStock) & " WHERE ID_ARTICULO=" & oRs("ID_ARTICULO")) Then oCnn.Close() : Return False
+                    ' and the kardex row shows 7 with 10 as initial stock. The update moves the
+                    ' stock by the difference, so a change another user saved after the read is kept.
+                    If Not EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=EXISTENCIA_REAL+(" & FORMATO_IMPORTE(dStock - dLeido) & ") WHERE ID_ARTICULO=" & oRs("ID_ARTICULO")) Then oCnn.Close() : Return False
                     If sTipoComprobante = "False" Or sTipoComprobante = "Falso" Then
                         If (Referencia.StartsWith("NC") Or Referencia.StartsWith("CI")) Then
                             ' Egreso must match the sign used above: True wherever the quantity
