@@ -257,6 +257,13 @@ Public Class Reportes : Inherits DevExpress.XtraEditors.XtraForm
                 Me.Close()
         End Select
     End Sub
+    Private Sub Reportes_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' The report that ViewReport built is closed and disposed with the form, in every mode.
+        If TypeOf rptViewer.ReportSource Is ReportDocument Then
+            CType(rptViewer.ReportSource, ReportDocument).Close()
+            CType(rptViewer.ReportSource, ReportDocument).Dispose()
+        End If
+    End Sub
     Private Sub Reportes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The printing modes close the form from inside Load, so ShowDialog returns as soon as the
         ' report has been sent.

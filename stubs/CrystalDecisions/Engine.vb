@@ -13,6 +13,7 @@ Imports CrystalDecisions.Shared
 Namespace CrystalDecisions.CrystalReports.Engine
 
     Public Class ReportDocument
+        Inherits System.ComponentModel.Component
 
         Private sArchivo As String = ""
 
@@ -33,6 +34,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Database.Tables.Add(New Table(""))
             DataDefinition.ParameterFields.Clear()
             DataDefinition.ParameterFields.Item("REPORTE").ApplyCurrentValues(New ParameterValues From {New ParameterDiscreteValue With {.Value = filename}})
+        End Sub
+
+        ''' <summary>Lets go of the loaded report: its file, its tables and its parameters.</summary>
+        Public Sub Close()
+            sArchivo = ""
+            Database.Tables.Clear()
+            DataDefinition.ParameterFields.Clear()
         End Sub
 
         Public Sub ExportToDisk(ByVal formatType As ExportFormatType, ByVal fileName As String)
