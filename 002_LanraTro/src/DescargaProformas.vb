@@ -79,7 +79,8 @@ Public Class DescargaProformas
                                     dr.Item("ANIO") & ")"
                                 Application.DoEvents()
                                 If Not EJECUTAR_SQL(MyResultado) Then
-                                    Stop
+                                    ' EJECUTAR_SQL has shown the error; the request stays pending online.
+                                    Return False
                                 Else
                                     Application.DoEvents()
                                     txtFicheroXLS.Text = "Procesando Fotos ..."
@@ -110,7 +111,7 @@ Public Class DescargaProformas
                             ' ID_PRO check above stops a second local insert when it is downloaded
                             ' again.
                             If Not MODIFICAR_DATOS_LANRATRO("UPDATE `proformas` SET DESCARGADA=1 WHERE ID_PRO = '" & dr.Item("ID_PRO") & "'") Then
-                                Stop
+                                Return False
                             End If
                         End If
 
