@@ -513,8 +513,9 @@ Public Class TallerTests
     ''' <summary>
     ''' Online proformas: the download's timer (DescargaProformas, on the web database, here the test
     ''' database through MariaDB) meets a request it cannot store, with no date, then with no plate,
-    ''' then with no year (the local insert fails): the error is shown once, the request stays pending
-    ''' online and the window closes.
+    ''' then with no year (the local insert fails), then stored but without its photos (the FTP server
+    ''' can't be reached): the error is shown once, the request stays pending online, not stored
+    ''' locally, and the window closes.
     ''' </summary>
     <Fact>
     Public Sub UnaProformaOnlineQueNoSeGuardaQuedaPendienteYLaDescargaTermina()
@@ -529,7 +530,7 @@ Public Class TallerTests
             "CODTALLER VARCHAR(20), ASESOR VARCHAR(50), COBERTURA VARCHAR(50), MONTOFRANQUICIA DECIMAL(18,2), MARCA VARCHAR(50), MODELO VARCHAR(50), ANIO VARCHAR(10)); " &
             "INSERT INTO proformas VALUES (501, 0, NULL, 1, 'AB123CD', 'PEREZ JUAN', '', '', '" & USR_SQL.LEER_VARIABLE("WS") & "', '', '', 0, 'FIAT', 'PALIO', '2020')"))
         Try
-            For Each Cambio In {"", "UPDATE proformas SET FECHA_PRO=NOW(), PATENTE=NULL", "UPDATE proformas SET PATENTE='AB123CD', ANIO=''"}
+            For Each Cambio In {"", "UPDATE proformas SET FECHA_PRO=NOW(), PATENTE=NULL", "UPDATE proformas SET PATENTE='AB123CD', ANIO=''", "UPDATE proformas SET ANIO='2020'"}
                 If Cambio <> "" Then Assert.True(KRN_MySQLLanratro.MODIFICAR_DATOS_LANRATRO(Cambio))
                 Dim f As New DescargaProformas()
                 f.TimerDESCARGA.Enabled = False

@@ -91,7 +91,12 @@ Public Class DescargaProformas
 
                                     ' Photos are fetched only after the local insert succeeded, with the FTP login of config.ini [FTP].
                                     Dim ArchivoINI As New KRN_INI.ArchivosIni(PathPRG & "config.ini")
-                                    listarFTP_FOTOS_PRO(Patente, Referencia, "ftp://ftp.talleres.example/public_html/app/server/php/files/", ArchivoINI.GetString("FTP", "PRO_USUARIO", ""), ArchivoINI.GetString("FTP", "PRO_CLAVE", ""))
+                                    If Not listarFTP_FOTOS_PRO(Patente, Referencia, "ftp://ftp.talleres.example/public_html/app/server/php/files/", ArchivoINI.GetString("FTP", "PRO_USUARIO", ""), ArchivoINI.GetString("FTP", "PRO_CLAVE", "")) Then
+                                        ' The local row goes again, so the next run stores the request
+                                        ' anew and fetches the photos left on the server.
+                                        EJECUTAR_SQL_PARAMETROS("delete from [PROFORMAS] where ID_PRO=@p0", dr.Item("ID_PRO"))
+                                        Return False
+                                    End If
                                 End If
 
                                 Application.DoEvents()
@@ -107,9 +112,9 @@ Public Class DescargaProformas
 
                             Application.DoEvents()
                             ' This step runs last, after the local insert and the photo transfer.
-                            ' A failure before it leaves the request pending online, and the
-                            ' ID_PRO check above stops a second local insert when it is downloaded
-                            ' again.
+                            ' A failure before it leaves the request pending online and not stored
+                            ' locally. If this step fails, the ID_PRO check above stops a second
+                            ' local insert when it is downloaded again.
                             If Not MODIFICAR_DATOS_LANRATRO("UPDATE `proformas` SET DESCARGADA=1 WHERE ID_PRO = '" & dr.Item("ID_PRO") & "'") Then
                                 Return False
                             End If
@@ -142,7 +147,7 @@ Public Class DescargaProformas
         End If
     End Function
 #Region "LISTAR FTP"
-    Public Sub listarFTP_FOTOS_PRO(ByVal Patente As String, ByVal Referencia As String, ByVal dir As String, ByVal user As String, ByVal pass As String)
+    Public Function listarFTP_FOTOS_PRO(ByVal Patente As String, ByVal Referencia As String, ByVal dir As String, ByVal user As String, ByVal pass As String) As Boolean
         Try
             Dim i As Integer
             Dim MyContador As Integer = 0
@@ -247,13 +252,14 @@ Public Class DescargaProformas
                     End If
                 Next
             End If
+            Return True
         Catch ex As Exception
-            ' Errors are only shown, never rethrown. The caller then still marks the proforma as
-            ' downloaded, so photos left on the server are not fetched again for it.
+            ' Errors are shown and return False. The caller then leaves the proforma pending online,
+            ' so the photos left on the server are fetched on the next run.
             XtraMessageBox.Show("Hubo un error al descargar las fotos, inténtelo nuevamente o comuníquese con el administrador.", "Actualizaciones", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Exit Sub
+            Return False
         End Try
-    End Sub
+    End Function
 #End Region
 
     Private Sub TimerDESCARGA_Tick(sender As Object, e As EventArgs) Handles TimerDESCARGA.Tick
