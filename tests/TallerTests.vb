@@ -550,6 +550,32 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' The car diagram's import of the web catalogue (ITEMS, on the web database, here the test
+    ''' database through MariaDB) meets an item whose local insert fails (a name of 255 characters,
+    ''' too long once it takes its type's prefix): the error is shown, not a success.
+    ''' </summary>
+    <Fact>
+    Public Sub LaImportacionDeUnItemWebQueNoSeGuardaMuestraElError()
+        SesionDePrueba.Iniciar()
+        Dim WebAnterior = KRN_MySQLLanratro.CadenaConexionMySQLLanraTro
+        KRN_MySQLLanratro.CadenaConexionMySQLLanraTro = "Server=127.0.0.1;Port=3306;Database=" & SesionDePrueba.BaseDePrueba & ";Uid=" & USR_VariablesGlobalesProyecto.UserSQL & ";Pwd=" & USR_VariablesGlobalesProyecto.PasswordSQL & ";"
+        Assert.True(KRN_MySQLLanratro.MODIFICAR_DATOS_LANRATRO("CREATE TABLE ITEMS (ID INT, TIPO VARCHAR(5), CODIGO VARCHAR(20), ARTICULO VARCHAR(255), DESCRIPCION VARCHAR(255)); " &
+            "INSERT INTO ITEMS VALUES (1, 'P', '12', 'PARAGOLPE', ''), (2, 'P', '13', REPEAT('A', 255), '')"))
+        Dim f As New EsquemaAuto()
+        Try
+            f.Show()
+            Using r As New RespuestasDeMensajes()
+                f.GetType().GetMethod("btnBajada2_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+                Assert.Contains("BAJAR_ARTICULOS", Assert.Single(r.Textos))
+            End Using
+        Finally
+            f.Dispose()
+            KRN_MySQLLanratro.MODIFICAR_DATOS_LANRATRO("DROP TABLE ITEMS")
+            KRN_MySQLLanratro.CadenaConexionMySQLLanraTro = WebAnterior
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Online proformas: refreshing the pending list asks CloudConnect (PathPRG CloudConnect\, from the
     ''' working folder) for a sync and reads the list once it has answered (WS_PRO back to 0). The
     ''' stand-in works on the program's own database LanraTro, so the session here works there too.

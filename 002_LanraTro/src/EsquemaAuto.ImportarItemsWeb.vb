@@ -381,10 +381,12 @@ Partial Public Class EsquemaAuto
                                 ConexionIns.Close()
                             End Try
                             ' An item is counted only after its insert completes. A row whose
-                            ' insert throws is not counted, and the loop moves on to the next row.
+                            ' insert throws is not counted; its error is shown and ends the run.
                             ItemsNuevos += 1
                         Catch exip As Exception
-                            If System.Diagnostics.Debugger.IsAttached Then System.Diagnostics.Debugger.Break()
+                            PROCESAR_ERROR("EsquemaAuto.BAJAR_ARTICULOS", Err.Number, exip.Message, True, False)
+                            ErrorBajada = True
+                            Exit While
                         End Try
 
                     End If
