@@ -273,7 +273,7 @@ Partial Module USR_SQL
                 If Editar Then
                     mSQL = "update [CONTROL CLAVE] set NRO_N=@P0 where ID_CLAVE_T=@P1"
                     If EJECUTAR_SQL_PARAMETROS(mSQL, msResultado, Clave) = False Then
-                        System.Diagnostics.Debugger.Break()
+                        msResultado = "0"
                     End If
                 End If
             End If
