@@ -295,13 +295,14 @@ Partial Module USR_SQL
 
 #Region " MENSAJES "
 
-    Public Sub ENVIAR_CORREO(ByVal De As String, ByVal Para As String, ByVal Enviado As String, ByVal Asunto As String, ByVal IdImportancia As Integer, _
-                             ByVal Eliminado As Integer, ByVal Leido As Integer, ByVal Accion As Integer, ByVal Mensaje As String)
+    Public Function ENVIAR_CORREO(ByVal De As String, ByVal Para As String, ByVal Enviado As String, ByVal Asunto As String, ByVal IdImportancia As Integer, _
+                             ByVal Eliminado As Integer, ByVal Leido As Integer, ByVal Accion As Integer, ByVal Mensaje As String) As Boolean
         If EJECUTAR_SQL_PARAMETROS("insert into [CORREO] (DE,ENVIADO,ASUNTO,ID_IMPORTANCIA,ELIMINADO_B,LEIDO_B,PARA,ID_ACCION,MENSAJE) values (@P0,@P1,@P2,@P3,@P4,@P5,@P6,@P7,@P8)", _
                                    De, Enviado, Asunto, CStr(IdImportancia), CStr(Eliminado), CStr(Leido), Para, CStr(Accion), Mensaje) = False Then
-            System.Diagnostics.Debugger.Break()
+            Return False
         End If
-    End Sub
+        Return True
+    End Function
 
 #End Region
 
