@@ -235,6 +235,19 @@ Public Class TallerTests
         Assert.Equal(Colores, CInt(SesionDePrueba.Consultar("SELECT COUNT(*) FROM [COLORES]").Rows(0)(0)))
     End Sub
 
+    ''' <summary>OrdenTrabajo's "Nuevo" with its customer, insurer and vehicle, and article 2 in its new line.</summary>
+    Private Shared Function OrdenNueva(ByVal Cliente As Integer, ByVal Seguro As Integer, ByVal Vehiculo As Integer) As OrdenTrabajo
+        USR_VariablesGlobalesProyecto.ModoAddSimple = True
+        USR_VariablesGlobalesProyecto.EsProveedor = False
+        Dim f = LanraTro.My.MyProject.Forms.OrdenTrabajo
+        f.Show()
+        f.GridLookUpEditEntidades.EditValue = Cliente.ToString()
+        f.GridLookUpEditSEGUROS.EditValue = Seguro.ToString()
+        f.GridLookUpEditVEHICULOS.EditValue = Vehiculo.ToString()
+        Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+        Return f
+    End Function
+
     ''' <summary>
     ''' Work orders' "Nuevo": customer, insurer, vehicle and a line; F11 (the button, then the key)
     ''' stores each order with its line under the next number of the series (its first is CONTROL
@@ -248,14 +261,7 @@ Public Class TallerTests
         Dim Vehiculo = NuevoVehiculo("OTA111")
         For Orden As Integer = 1 To 2
             Using r As New RespuestasDeMensajes(DialogResult.No)
-                USR_VariablesGlobalesProyecto.ModoAddSimple = True
-                USR_VariablesGlobalesProyecto.EsProveedor = False
-                Dim f = LanraTro.My.MyProject.Forms.OrdenTrabajo
-                f.Show()
-                f.GridLookUpEditEntidades.EditValue = Cliente.ToString()
-                f.GridLookUpEditSEGUROS.EditValue = Seguro.ToString()
-                f.GridLookUpEditVEHICULOS.EditValue = Vehiculo.ToString()
-                Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+                Dim f = OrdenNueva(Cliente, Seguro, Vehiculo)
                 Cargar(f.GridViewITEMS, "DESCRIPCION", "PARAGOLPES " & Orden)
                 Assert.True(f.GridViewITEMS.UpdateCurrentRow())
                 If Orden = 2 Then
@@ -289,14 +295,7 @@ Public Class TallerTests
         SesionDePrueba.Consultar("UPDATE [PARAMETROS SISTEMA] SET VALOR='S' WHERE CODIGO='OT_SEG_AVANZ'")
         Try
             Using r As New RespuestasDeMensajes()
-                USR_VariablesGlobalesProyecto.ModoAddSimple = True
-                USR_VariablesGlobalesProyecto.EsProveedor = False
-                Dim f = LanraTro.My.MyProject.Forms.OrdenTrabajo
-                f.Show()
-                f.GridLookUpEditEntidades.EditValue = Cliente.ToString()
-                f.GridLookUpEditSEGUROS.EditValue = Seguro.ToString()
-                f.GridLookUpEditVEHICULOS.EditValue = Vehiculo.ToString()
-                Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
+                Dim f = OrdenNueva(Cliente, Seguro, Vehiculo)
                 Assert.True(f.GridViewITEMS.UpdateCurrentRow())
                 For Each Pedida In {False, True}
                     If Pedida Then SesionDePrueba.Consultar("INSERT INTO [NPD] (ID_ARTICULO, PEDIR_B, REFERENCIA) VALUES (2, 1, @p0)", "OTC-X-" & f.txtNroTalonario.Text & "-" & f.txtNroComprobante.Text)
