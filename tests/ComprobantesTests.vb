@@ -92,6 +92,11 @@ Public Class ComprobantesTests
             Dim f = NuevoComprobante(True, Prov)
             Assert.Equal("A", f.txtLETRA.Text)
             Item(f, Art, 3)
+            ' And the seeded service item, as the database is delivered, at 100.
+            f.GridViewITEMS.FocusedRowHandle = DevExpress.XtraGrid.GridControl.NewItemRowHandle
+            Cargar(f.GridViewITEMS, "ID_ARTICULO", Fila("SELECT ID_ARTICULO FROM [ARTICULOS] WHERE CODIGO='SV'")("ID_ARTICULO"))
+            Cargar(f.GridViewITEMS, "PUNIT", 100)
+            Assert.True(f.GridViewITEMS.UpdateCurrentRow())
             f.txtNroTalonario.Text = "7"
             f.txtNroComprobante.Text = "4321"
             Guardar(f)
@@ -100,8 +105,8 @@ Public Class ComprobantesTests
 
         Dim Cp = Fila("SELECT REFERENCIA, TOTAL, PROVEEDOR_B FROM [CP] WHERE ID_ENTIDAD=@p0", Prov)
         Assert.Equal("FCP-A-7-4321", Cp("REFERENCIA").ToString)
-        Assert.Equal(363D, CDec(Cp("TOTAL")))
-        Assert.Equal(363D, CDec(Fila("SELECT HABER FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Prov)("HABER")))
+        Assert.Equal(484D, CDec(Cp("TOTAL")))
+        Assert.Equal(484D, CDec(Fila("SELECT HABER FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Prov)("HABER")))
         Assert.Equal(5D, CDec(Fila("SELECT EXISTENCIA_REAL FROM [ARTICULOS] WHERE ID_ARTICULO=@p0", Art)("EXISTENCIA_REAL")))
     End Sub
     <Fact>

@@ -251,16 +251,17 @@ INSERT INTO [DEPOSITOS] (CODIGO, DEPOSITO, ID_LOCALIDAD, ACTIVO_B) VALUES ('000'
 INSERT INTO [ESTADOS COMPROBANTE] (EC) VALUES ('ABIERTO');
 INSERT INTO [ENTIDADES] (ENTIDAD, NRO_ENTIDAD, TIPO_ENTIDAD, CLASE_ENTIDAD, TP, CUIT, ID_LOCALIDAD, ID_COND_IVA, ACTIVO_B) VALUES
 ('N/A', '00000000', 'Cliente', 'N/A', 'N/A', '00-00000000-0', 1, 4, 1);
--- The fixed items the code looks up by CODIGO: adjustment lines, services and rentals.
-INSERT INTO [ARTICULOS] (CODIGO, ARTICULO, DESCRIPCION, ID_RUBRO, ID_SR, ID_MARCA, ID_MODELO, ID_MONEDA, ID_UM, ID_UT, ID_TI, ID_PROVEEDOR, ID_CCC, KARDEX_B, BAJA_B) VALUES
-('N/A', 'N/A', 'N/A', 1, 5, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0),
-('SV', 'SERVICIOS', 'SERVICIOS', 1, 3, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0),
-('CAJ', 'AJUSTE CHAPA', 'AJUSTE CHAPA', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0),
-('MAJ', 'AJUSTE MECANICA', 'AJUSTE MECANICA', 1, 4, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0),
-('RAJ', 'AJUSTE REPUESTOS', 'AJUSTE REPUESTOS', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0),
-('SAJ', 'AJUSTE SERVICIOS', 'AJUSTE SERVICIOS', 1, 3, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0),
-('OAJ', 'AJUSTE OTROS', 'AJUSTE OTROS', 1, 5, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0),
-('ALQUILER', 'ALQUILER', 'ALQUILER', 1, 5, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0);
+-- The fixed items the code looks up by CODIGO: adjustment lines, services and rentals. Each has
+-- a last cost date, as the item screens give a new item (a purchase compares it with its own date).
+INSERT INTO [ARTICULOS] (CODIGO, ARTICULO, DESCRIPCION, ID_RUBRO, ID_SR, ID_MARCA, ID_MODELO, ID_MONEDA, ID_UM, ID_UT, ID_TI, ID_PROVEEDOR, ID_CCC, KARDEX_B, BAJA_B, ULT_FECHA_COSTO) VALUES
+('N/A', 'N/A', 'N/A', 1, 5, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0, CURDATE()),
+('SV', 'SERVICIOS', 'SERVICIOS', 1, 3, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0, CURDATE()),
+('CAJ', 'AJUSTE CHAPA', 'AJUSTE CHAPA', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0, CURDATE()),
+('MAJ', 'AJUSTE MECANICA', 'AJUSTE MECANICA', 1, 4, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0, CURDATE()),
+('RAJ', 'AJUSTE REPUESTOS', 'AJUSTE REPUESTOS', 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0, CURDATE()),
+('SAJ', 'AJUSTE SERVICIOS', 'AJUSTE SERVICIOS', 1, 3, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0, CURDATE()),
+('OAJ', 'AJUSTE OTROS', 'AJUSTE OTROS', 1, 5, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0, CURDATE()),
+('ALQUILER', 'ALQUILER', 'ALQUILER', 1, 5, 1, 1, 1, 1, 1, 1, 1, 1, 0, 0, CURDATE());
 
 -- ---------------------------------------------------------------- workshop
 INSERT INTO [ESTADOS PRE] (EP, RGB, TXTBN, SISTEMA_B) VALUES ('N/A', -1, 0, 1);
