@@ -28,11 +28,7 @@ Public Class CargaDeMercaderia
             Case "F8 Reiniciar"
                 REINICIAR()
             Case "F10 Emitir Etiqueta"
-                If msEmpresa.ToUpper.Contains("CYLEBEX") Then
-                    EMITIR_CYLEBEX()
-                Else
-                    EMITIR()
-                End If
+                EMITIR_ETIQUETA()
             Case "F12 Salir"
                 Me.Close()
         End Select
@@ -44,14 +40,9 @@ Public Class CargaDeMercaderia
                 REINICIAR()
             Case Keys.F10
                 ' F10 from the keyboard runs only while button 1 is visible, which RadioGroupMODO
-                ' index 0 (Manual) sets; like the button and the automatic mode, a company name
-                ' containing CYLEBEX selects the label.exe path.
+                ' index 0 (Manual) sets.
                 If BOTONERA.Properties.Buttons(1).Visible = True Then
-                    If msEmpresa.ToUpper.Contains("CYLEBEX") Then
-                        EMITIR_CYLEBEX()
-                    Else
-                        EMITIR()
-                    End If
+                    EMITIR_ETIQUETA()
                 End If
             
             Case Keys.F12
@@ -152,15 +143,22 @@ Public Class CargaDeMercaderia
     End Sub
 
     Private Sub txtCantidad_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCantidad.LostFocus
-        ' In Automático mode, leaving the quantity box emits at once; a company name containing
-        ' CYLEBEX selects the label.exe path.
+        ' In Automático mode, leaving the quantity box emits at once.
         If RadioGroupMODO.SelectedIndex = 1 Then
-            If msEmpresa.ToUpper.Contains("CYLEBEX") Then
-                EMITIR_CYLEBEX()
-            Else
-                EMITIR()
-            End If
+            EMITIR_ETIQUETA()
             
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The button, the F10 key and the automatic mode emit alike: a company name containing
+    ''' CYLEBEX selects the label.exe path, any other the Zebra.
+    ''' </summary>
+    Private Sub EMITIR_ETIQUETA()
+        If msEmpresa.ToUpper.Contains("CYLEBEX") Then
+            EMITIR_CYLEBEX()
+        Else
+            EMITIR()
         End If
     End Sub
 

@@ -641,7 +641,6 @@ SALTO:
             End If
 
             'STOCK:
-            Dim exi_real_prod As Double
 
             Dim precio_costo_anterior As Double
 
@@ -664,12 +663,10 @@ SALTO:
                     ' of 30, the price is 130.
                     nuevo_pventa = precio_costo_anterior + (precio_costo_anterior * (margen_utilidad / 100))
 
-                    exi_real_prod = CDbl(DEVOLUCION_PRIMARIA_SQL("Select ID_ARTICULO,EXISTENCIA_REAL from [ARTICULOS] where ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO"), "EXISTENCIA_REAL"))
-
                     If signo Then
                         ' The quantity is taken from the stock in the update itself, so a change
-                        ' another user saved after the read above is kept: 10 in stock and a
-                        ' quantity of 3 give 7.
+                        ' another user saved meanwhile is kept: 10 in stock and a quantity of 3
+                        ' give 7.
                         If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=EXISTENCIA_REAL-(" & FORMATO_IMPORTE(CDbl(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"))) & ") WHERE ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) = False Then Return False
                     Else
                         If EJECUTAR_SQL("update [ARTICULOS] set EXISTENCIA_REAL=EXISTENCIA_REAL+(" & FORMATO_IMPORTE(CDbl(GridViewITEMS.GetRowCellValue(i, "CANTIDAD"))) & ") WHERE ID_ARTICULO=" & GridViewITEMS.GetRowCellValue(i, "ID_ARTICULO")) = False Then Return False
