@@ -270,7 +270,7 @@ Public Class ComprobantesTests
 
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_CP FROM [CP] WHERE ID_ENTIDAD=@p0", Cli).Rows.Count)
         Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_MC FROM [MOV CAJAS] WHERE CONCEPTO LIKE @p0", "%CLIENTE CONTADO FISCAL%").Rows.Count)
-        Assert.False(CBool(Fila("SELECT SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Cli)("SALDADO_B")))
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT ID_CTACTE FROM [CTACTE] WHERE ID_ENTIDAD=@p0", Cli).Rows.Count)
     End Sub
     <Fact>
     Public Sub CompraPorConceptoDeContadoAsientaLaCaja()

@@ -291,11 +291,11 @@ Partial Public Class ComprobantesItem
                                                 End If
                                             End If
 
-                                            ' The cash sale's payment booked above goes too: its cash movements, its cards and cheques
-                                            ' (VDT) and the settled mark of its account entry, which stays unsettled as on credit.
+                                            ' The voucher's account entry goes too, with the cash sale's payment booked above: its
+                                            ' cash movements and its cards and cheques (VDT). A new save books them again.
                                             If EJECUTAR_SQL_PARAMETROS("DELETE from [MOV CAJAS] where CONCEPTO LIKE @p0", "Pago Contado %" & Referencia & "%") = False Or _
                                                EJECUTAR_SQL_PARAMETROS("DELETE from [VDT] where REFERENCIA=@p0", Referencia) = False Or _
-                                               EJECUTAR_SQL_PARAMETROS("update [CTACTE] set SALDADO_B=0 where ID_ENTIDAD=@p0 and REFERENCIA=@p1", GridLookUpEditEntidades.EditValue, Referencia) = False Then
+                                               EJECUTAR_SQL_PARAMETROS("DELETE from [CTACTE] where ID_ENTIDAD=@p0 and REFERENCIA=@p1", GridLookUpEditEntidades.EditValue, Referencia) = False Then
                                                 XtraMessageBox.Show("Hubo al menos un error al realizar el movimiento en caja, contactese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                             End If
 
