@@ -372,16 +372,19 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
-    ''' Repair packages' "Nuevo": the name and a line are stored; the package is in force. A second
-    ''' line, removed with Delete in its item cell, is not stored.
+    ''' Repair packages' "Nuevo": the name and a line are stored under the number the form took,
+    ''' not its placeholder "-" number; the package is in force. A second line, removed with
+    ''' Delete in its item cell, is not stored.
     ''' </summary>
     <Fact>
     Public Sub UnPaqueteNuevoGuardaSusLineas()
         SesionDePrueba.Iniciar()
+        Dim Numero As Integer
         Using r As New RespuestasDeMensajes()
             USR_VariablesGlobalesProyecto.ModoAddSimple = True
             Dim f = LanraTro.My.MyProject.Forms.AbmPaquetes
             f.Show()
+            Numero = CInt(f.txtCONTROL.Text)
             f.txtPaquete.Text = "PUERTA DELANTERA"
             Cargar(f.GridViewITEMS, "ID_ARTICULO", "2")
             Cargar(f.GridViewITEMS, "DESCRIPCION", "CHAPA PUERTA")
@@ -399,8 +402,9 @@ Public Class TallerTests
             f.Dispose()
         End Using
         USR_VariablesGlobalesProyecto.ModoAddSimple = False
-        Dim p = SesionDePrueba.Consultar("SELECT q.VIGENTE_B, i.DESCRIPCION, i.PUNIT FROM [PAQ] q JOIN [PAQ ITEMS] i ON i.ID_PAQ = q.ID_PAQ WHERE q.PAQ='PUERTA DELANTERA'")
+        Dim p = SesionDePrueba.Consultar("SELECT q.VIGENTE_B, q.NRO, i.DESCRIPCION, i.PUNIT FROM [PAQ] q JOIN [PAQ ITEMS] i ON i.ID_PAQ = q.ID_PAQ WHERE q.PAQ='PUERTA DELANTERA'")
         Assert.Equal(1, p.Rows.Count)
+        Assert.Equal(Numero, CInt(p.Rows(0)("NRO")))
         Assert.Equal("CHAPA PUERTA", p.Rows(0)("DESCRIPCION"))
         Assert.Equal(5000D, CDec(p.Rows(0)("PUNIT")))
     End Sub

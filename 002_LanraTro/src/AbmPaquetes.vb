@@ -654,6 +654,7 @@ Public Class AbmPaquetes
 
             sql = "update [PAQ] SET "
             sql = sql & "[" & Campos(1) & "]=@PAQ,"
+            If mbAddNewFlag Then sql = sql & "[" & Campos(3) & "]=@NRO,"
 
             If CheckEditVIGENTE.CheckState = CheckState.Checked Then
                 sql = sql & "[VIGENTE_B]=1"
@@ -665,9 +666,10 @@ Public Class AbmPaquetes
 
             cn.Open()
             cm = New SqlCommand(sql, cn)
-            ' Only the name is passed as a parameter; the id and VIGENTE_B are literal values
-            ' built into the SQL.
+            ' The name and a new package's number (its placeholder NRO is "-" and that number) are
+            ' passed as parameters; the id and VIGENTE_B are literal values built into the SQL.
             cm.Parameters.AddWithValue("@PAQ", txtPaquete.Text)
+            If mbAddNewFlag Then cm.Parameters.AddWithValue("@NRO", CInt(txtCONTROL.Text))
             dr = cm.ExecuteReader
             cn.Close()
 
