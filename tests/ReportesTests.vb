@@ -90,7 +90,8 @@ Public Class ReportesTests
 
     ''' <summary>
     ''' The VAT sales book by dates: its header totals add up the invoices the report lists, the
-    ''' ones of the end date included (the formula's "in Date(..) to Date(..)").
+    ''' ones of the end date included (the formula's "in Date(..) to Date(..)"); with a customer
+    ''' chosen, the report lists its invoices only and the totals leave out another customer's.
     ''' </summary>
     <Fact>
     Public Sub LibroIvaVentasPorFechasSumaLasFacturasDelRangoConElUltimoDia()
@@ -107,6 +108,18 @@ Public Class ReportesTests
                                    f.txtHasta.EditValue = New Date(2031, 5, 31)
                                End Sub)
         Assert.Contains("{VISTA_CP.FECHA} in Date(2031,5,1 ) to Date(2031,5,31)", p.Formula)
+        Assert.Equal({1100D, 1100D}, {CDec(p.Parametros("S1")), CDec(p.Parametros("S3"))})
+
+        SesionDePrueba.Consultar("INSERT INTO [ENTIDADES] (ENTIDAD, TIPO_ENTIDAD, CUIT, ID_COND_IVA, ID_LOCALIDAD, ACTIVO_B) VALUES ('OTRO CLIENTE IVA RANGO', 'Cliente', '20-12345678-6', 1, 1, 1)")
+        SesionDePrueba.Consultar("INSERT INTO [CP] (ID_ENTIDAD, ID_TC, CONTROL, REFERENCIA, FECHA, GRAVADO, IVA, TOTAL, LETRA, NRO, TALONARIO, PROVEEDOR_B) " &
+                                 "SELECT MAX(ID_ENTIDAD), 1, 'FCC-A-0009-3', 'FCC-A-0009-3', '2031-05-20', 50, 0, 50, 'A', 3, 9, 0 FROM [ENTIDADES] WHERE ENTIDAD='OTRO CLIENTE IVA RANGO'")
+        p = LibroIvaVentas(Sub(f)
+                               f.GRUPO.SelectedIndex = 0
+                               f.txtDesde.EditValue = New Date(2031, 5, 1)
+                               f.txtHasta.EditValue = New Date(2031, 5, 31)
+                               f.GridLookUpEditENTIDAD.EditValue = Cliente
+                           End Sub)
+        Assert.Contains("{VISTA_CP.ID_ENTIDAD} = " & Cliente, p.Formula)
         Assert.Equal({1100D, 1100D}, {CDec(p.Parametros("S1")), CDec(p.Parametros("S3"))})
     End Sub
 

@@ -128,6 +128,7 @@ Public Class RPT_FiltroIva
         Dim DiaHasta As String
 
         Dim ExisteSolo As Boolean = False
+        Dim IdEntidad As Object = Nothing
 
         If PANEL_FECHAS.Enabled = True Then
 
@@ -163,6 +164,7 @@ Public Class RPT_FiltroIva
             filtro = "Sin Filtrar Entidad ;"
         Else
             where = where & " AND {VISTA_CP.ID_ENTIDAD} = " & GridLookUpEditENTIDAD.EditValue
+            IdEntidad = GridLookUpEditENTIDAD.EditValue
             filtro = "Entidad: " & GridLookUpEditENTIDAD.Text & ";"
         End If
 
@@ -225,82 +227,83 @@ Public Class RPT_FiltroIva
         Else
             SQLPagos = "PROVEEDOR_B = 1"
         End If
+        If IdEntidad IsNot Nothing Then SQLPagos = SQLPagos & " AND ID_ENTIDAD = @p0"
 
         'Facturas
         If GRUPO.SelectedIndex = 0 Then
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(1) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(1) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Monto Gravado ND
-            USR_VariablesGlobalesProyecto.S(1) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(1) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Monto Gravado NC
-            USR_VariablesGlobalesProyecto.S(1) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(1) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
         Else
-            USR_VariablesGlobalesProyecto.S(1) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(1) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
         End If
 
 
         'iva
         If GRUPO.SelectedIndex = 0 Then
             'Iva
-            USR_VariablesGlobalesProyecto.S(2) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(2) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Iva
-            USR_VariablesGlobalesProyecto.S(2) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(2) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Iva
-            USR_VariablesGlobalesProyecto.S(2) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(2) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
         Else
-            USR_VariablesGlobalesProyecto.S(2) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(2) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
         End If
 
 
         'total
         If GRUPO.SelectedIndex = 0 Then
             'Total
-            USR_VariablesGlobalesProyecto.S(3) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(3) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Total
-            USR_VariablesGlobalesProyecto.S(3) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(3) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Total
-            USR_VariablesGlobalesProyecto.S(3) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(3) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
         Else
-            USR_VariablesGlobalesProyecto.S(3) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(3) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND (LETRA='A' OR LETRA='M') AND COND_IVA='Responsable Inscripto' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
         End If
 
 
         ''FACTURA B
         If GRUPO.SelectedIndex = 0 Then
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(4) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(4) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(4) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(4) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(4) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(4) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
         Else
-            USR_VariablesGlobalesProyecto.S(4) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(4) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
         End If
 
 
         'iva
         If GRUPO.SelectedIndex = 0 Then
             'Iva
-            USR_VariablesGlobalesProyecto.S(5) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(5) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Iva
-            USR_VariablesGlobalesProyecto.S(5) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(5) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Iva
-            USR_VariablesGlobalesProyecto.S(5) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(5) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
         Else
-            USR_VariablesGlobalesProyecto.S(5) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(5) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
         End If
 
 
         'total
         If GRUPO.SelectedIndex = 0 Then
             'Total Total
-            USR_VariablesGlobalesProyecto.S(6) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(6) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Total Total
-            USR_VariablesGlobalesProyecto.S(6) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(6) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Total Total
-            USR_VariablesGlobalesProyecto.S(6) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(6) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
         Else
-            USR_VariablesGlobalesProyecto.S(6) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(6) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Consumidor Final' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
         End If
 
 
@@ -308,24 +311,24 @@ Public Class RPT_FiltroIva
         If GRUPO.SelectedIndex = 0 Then
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             Else
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Monto Gravado
-                USR_VariablesGlobalesProyecto.S(7) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             End If
         Else
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
-                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
             Else
-                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(7) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
             End If
         End If
 
@@ -333,24 +336,24 @@ Public Class RPT_FiltroIva
         If GRUPO.SelectedIndex = 0 Then
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             Else
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Iva
-                USR_VariablesGlobalesProyecto.S(8) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             End If
         Else
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
-                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
             Else
-                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(8) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
             End If
         End If
 
@@ -358,24 +361,24 @@ Public Class RPT_FiltroIva
         If GRUPO.SelectedIndex = 0 Then
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             Else
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
                 'Total Total
-                USR_VariablesGlobalesProyecto.S(9) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             End If
         Else
             If USR_SQL.PARAMETRO_SISTEMA("FAC_MON") = "S" Then
-                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='A' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
             Else
-                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+                USR_VariablesGlobalesProyecto.S(9) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Monotributo' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
             End If
         End If
 
@@ -383,37 +386,37 @@ Public Class RPT_FiltroIva
         ''FACTURA B
         If GRUPO.SelectedIndex = 0 Then
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(10) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(10) += USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Monto Gravado
-            USR_VariablesGlobalesProyecto.S(10) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(10) -= USR_SQL.SUMAR_SQL("SELECT SUM(GRAVADO) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
         Else
-            USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(10) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -GRAVADO ELSE GRAVADO END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
         End If
 
         'iva
         If GRUPO.SelectedIndex = 0 Then
             'Iva
-            USR_VariablesGlobalesProyecto.S(11) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(11) = USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Iva
-            USR_VariablesGlobalesProyecto.S(11) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(11) += USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Iva
-            USR_VariablesGlobalesProyecto.S(11) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(11) -= USR_SQL.SUMAR_SQL("SELECT SUM(IVA) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
         Else
-            USR_VariablesGlobalesProyecto.S(11) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(11) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -(IVA21+IVA27+IVA105) ELSE IVA21+IVA27+IVA105 END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
         End If
 
         'total
         If GRUPO.SelectedIndex = 0 Then
             'Total Total
-            USR_VariablesGlobalesProyecto.S(12) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(12) = USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='FC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Total Total
-            USR_VariablesGlobalesProyecto.S(12) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(12) += USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='ND' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
             'Total Total
-            USR_VariablesGlobalesProyecto.S(12) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(12) -= USR_SQL.SUMAR_SQL("SELECT SUM(TOTAL) from [VISTA CP] WHERE TC='NC' AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND FECHA >= '" & txtDesde.Text & "' AND FECHA <= '" & txtHasta.Text & "' AND REFERENCIA <> ''", IdEntidad)
         Else
-            USR_VariablesGlobalesProyecto.S(12) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''")
+            USR_VariablesGlobalesProyecto.S(12) = USR_SQL.SUMAR_SQL("SELECT SUM(CASE WHEN TC='NC' THEN -TOTAL ELSE TOTAL END) from [VISTA CP] WHERE TC IN ('FC','ND','NC') AND LETRA='B' AND COND_IVA='Exento' AND " & SQLPagos & " AND MES_FISCAL= " & txtMesFiscal.Text & " AND ANO_FISCAL = " & txtAñoFiscal.Text & " AND REFERENCIA <> ''", IdEntidad)
         End If
 
         txtFiltro.Text = where

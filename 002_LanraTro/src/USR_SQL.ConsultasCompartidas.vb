@@ -135,10 +135,11 @@ Partial Module USR_SQL
     End Function
 
    ''' <summary>
-   ''' Runs the given text as it is and returns the first column of the last row, rounded to 2
-   ''' decimals. No rows or a null gives 0, and an error gives -1.
+   ''' Runs the given text, with the values given bound as @p0, @p1..., and returns the first
+   ''' column of the last row, rounded to 2 decimals. No rows or a null gives 0, and an error
+   ''' gives -1.
    ''' </summary>
-   Function SUMAR_SQL(ByVal mSQL As String) As Double
+   Function SUMAR_SQL(ByVal mSQL As String, ByVal ParamArray Valores() As Object) As Double
       Dim cn As SqlConnection = Nothing
       Try
 
@@ -149,6 +150,9 @@ Partial Module USR_SQL
 
          cn.Open()
          cmd = New SqlCommand(mSQL, cn)
+         For i As Integer = 0 To Valores.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, If(Valores(i), DBNull.Value))
+         Next
          dr = cmd.ExecuteReader()
          Do While dr.Read()
             If IsDBNull(dr.Item(0)) Then
