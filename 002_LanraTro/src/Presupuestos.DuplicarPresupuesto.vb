@@ -223,11 +223,15 @@ Partial Public Class Presupuestos
                     CDbl(GridViewITEMS.GetRowCellValue(irow, "ID_ACCION")) & ")"
 
                     If Not EJECUTAR_SQL(pSql) Then
+                        USR_SQL.EJECUTAR_SQL_PARAMETROS("delete from [PRE ITEMS] where ID_PRE=@p0", IdDuplicado)
+                        USR_SQL.EJECUTAR_SQL_PARAMETROS("delete from [PRE] where ID_PRE=@p0", IdDuplicado)
                         Return False
                     End If
 
                 Catch ex As Exception
                     MsgBox(Err.Description)
+                    USR_SQL.EJECUTAR_SQL_PARAMETROS("delete from [PRE ITEMS] where ID_PRE=@p0", IdDuplicado)
+                    USR_SQL.EJECUTAR_SQL_PARAMETROS("delete from [PRE] where ID_PRE=@p0", IdDuplicado)
                     Return False
                 End Try
             Next
