@@ -26,11 +26,9 @@ Public Class KRN_Registro
     End Sub
     Sub LEER_SETEOS_FORM(ByVal NombreProducto As String, ByVal NombreFormulario As String, ByVal FORMULARIO As DevExpress.XtraEditors.XtraForm)
         Dim VarMaestra As RegistryKey
-        VarMaestra = Registry.LocalMachine.OpenSubKey("SOFTWARE\SistemasObrinia\" & NombreProducto, True)
-        VarMaestra.CreateSubKey(NombreFormulario).Close()
-        VarMaestra.Close()
+        VarMaestra = Registry.LocalMachine.OpenSubKey("SOFTWARE\SistemasObrinia\" & NombreProducto & "\" & NombreFormulario)
+        If VarMaestra Is Nothing Then Exit Sub
 
-        VarMaestra = Registry.LocalMachine.OpenSubKey("SOFTWARE\SistemasObrinia\" & NombreProducto & "\" & NombreFormulario, True)
         If VarMaestra.GetValue("Ancho", 0) > 100 Then
             FORMULARIO.Width = VarMaestra.GetValue("Ancho", 0)
             FORMULARIO.Height = VarMaestra.GetValue("Alto", 0)
