@@ -211,8 +211,8 @@ Partial Public Class GrillaPanel
                 Case "Movimientos"
                     VistaSQL = "SELECT * FROM [VISTA CS] WHERE " & Campos(0) & "=" & IDActual
 
-                ' No query is set here, so VistaSQL keeps the full list query for this kind.
-                Case "Seguimientos" 'no tiene vista
+                Case "Seguimientos"
+                    VistaSQL = "SELECT * FROM [VISTA SEGUIMIENTOS] WHERE " & Campos(0) & "=" & IDActual
 
                 Case "Recibos"
                     VistaSQL = "SELECT * FROM [VISTA REC] WHERE " & Campos(0) & "=" & IDActual
