@@ -174,6 +174,28 @@ Public Class TallerTests
             f.Dispose()
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Statistics, "Paños por Pintor": the chart gives each painter the paños of his orders of the
+    ''' period added up (orders of 2 and 3 paños give 5).
+    ''' </summary>
+    <Fact>
+    Public Sub ElGraficoDePanosPorPintorSumaLosPanosDeSusOrdenes()
+        SesionDePrueba.Iniciar()
+        SesionDePrueba.Consultar("INSERT INTO [PINTORES] (PINTOR) VALUES ('LOPEZ')")
+        SesionDePrueba.Consultar("INSERT INTO [OT] (ID_PINTOR, NRO_PAÑOS, FECHA) SELECT MAX(ID_PINTOR), 2, '2025-03-10' FROM [PINTORES] WHERE PINTOR='LOPEZ'; " &
+                                 "INSERT INTO [OT] (ID_PINTOR, NRO_PAÑOS, FECHA) SELECT MAX(ID_PINTOR), 3, '2025-03-20' FROM [PINTORES] WHERE PINTOR='LOPEZ'")
+        USR_VariablesGlobalesProyecto.NroGraficoEstadistico = 1
+        USR_VariablesGlobalesProyecto.DesdeEstadistico = #3/1/2025#
+        USR_VariablesGlobalesProyecto.HastaEstadistico = #3/31/2025#
+        Using r As New RespuestasDeMensajes()
+            Dim f = LanraTro.My.MyProject.Forms.Grafico
+            f.Show()
+            Assert.Empty(r.Textos)
+            Assert.Equal({5.0}, f.ChartControlGRAFICO.Series(0).Points.Single(Function(x) x.Argument = "LOPEZ").Values)
+            f.Dispose()
+        End Using
+    End Sub
     ''' <summary>
     ''' Vehicles' "Nuevo": plate, model and colour are stored with the paint brand left as N/A, and
     ''' the list opens the stored vehicle again with its paint brand lookup loaded.

@@ -38,9 +38,9 @@ Public Class Grafico
             oCnn.Open()
 
             Dim dr As SqlDataReader
-            ' COUNT counts work orders with a non-null NRO_PAÑOS, not the sum of panels. Both date
+            ' SUM adds up the panels of the orders: orders with 2 and 3 panels give 5. Both date
             ' bounds are inclusive.
-            Command = New SqlCommand("select PINTOR,COUNT (NRO_PAÑOS) AS PAÑOS from [VISTA OT] where FECHA >=@Desde" _
+            Command = New SqlCommand("select PINTOR,SUM (NRO_PAÑOS) AS PAÑOS from [VISTA OT] where FECHA >=@Desde" _
                                      & " and FECHA <=@Hasta GROUP BY PINTOR order by PINTOR", oCnn)
             Command.Parameters.AddWithValue("@Desde", DesdeEstadistico)
             Command.Parameters.AddWithValue("@Hasta", HastaEstadistico)
@@ -60,7 +60,7 @@ Public Class Grafico
             ChartControlGRAFICO.Series.AddRange(New Series() {series})
 
             ChartControlGRAFICO.Series(0).PointOptions.ValueNumericOptions.Format = CType(4, NumericFormat)
-            ' Precision 0 shows counts as whole numbers.
+            ' Precision 0 shows the totals as whole numbers.
             ChartControlGRAFICO.Series(0).PointOptions.ValueNumericOptions.Precision = 0
             ChartControlGRAFICO.Series(0).PointOptions.PointView = PointView.ArgumentAndValues
             ChartControlGRAFICO.Titles(0).Text = "Paños por Pintor asignados del " & vbLf _
