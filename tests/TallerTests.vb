@@ -751,6 +751,34 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' Appointments from a budget ("Turnos"): an appointment with no vehicle (ID_VEHICULO NULL),
+    ''' shown in the week the calendar opens on, is drawn like the others.
+    ''' </summary>
+    <Fact>
+    Public Sub UnTurnoSinVehiculoSeDibujaEnElCalendarioDelPresupuesto()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(9, 1D)
+        Dim Horario = Date.Today.AddDays(1).AddHours(10)
+        SesionDePrueba.Consultar("INSERT INTO [Appointments] (Type, StartDate, EndDate, Subject, Label, ResourceID, ID_VEHICULO, ID_PRE, PAÑOS) VALUES (0, @p0, @p1, 'REUNION', 0, 1, NULL, 0, 1)", Horario, Horario.AddMinutes(30))
+        Try
+            Using r As New RespuestasDeMensajes()
+                Dim p = AbrirPresupuesto(Id)
+                Dim f = LanraTro.My.MyProject.Forms.Turnos
+                f.Show()
+                f.SchedulerControl1.Start = Horario.Date
+                Using b As New System.Drawing.Bitmap(f.SchedulerControl1.Width, f.SchedulerControl1.Height)
+                    f.SchedulerControl1.DrawToBitmap(b, New System.Drawing.Rectangle(0, 0, b.Width, b.Height))
+                End Using
+                f.Dispose()
+                p.Dispose()
+                Assert.Empty(r.Textos)
+            End Using
+        Finally
+            SesionDePrueba.Consultar("DELETE FROM [Appointments]")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Appointments from a budget ("Turnos") that another workstation deleted after it was opened:
     ''' a new appointment finds no budget, so none is made, and the screen goes on.
     ''' </summary>

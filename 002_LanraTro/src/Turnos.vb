@@ -446,10 +446,10 @@ Public Class Turnos
         vViewInfo = e.ViewInfo
 
         '1)Obtengo el valor de los appointment cuyo "IdVehiculo" está seleccionado en el GridLookUpEditVEHICULO
-        Porciones = vViewInfo.Appointment.CustomFields("IdVehiculo").ToString
+        Porciones = "" & vViewInfo.Appointment.CustomFields("IdVehiculo")
 
         'SELECCIONAR VEHICULO
-        If Porciones = Presupuestos.GridLookUpEditVEHICULOS.EditValue Then
+        If Porciones = "" & Presupuestos.GridLookUpEditVEHICULOS.EditValue Then
 
             vViewInfo.Appearance.Options.UseBackColor = True
             vViewInfo.Appearance.BackColor = Color.LightGreen
