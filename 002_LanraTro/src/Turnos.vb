@@ -193,7 +193,7 @@ Public Class Turnos
         If e.Status = UpdateStatus.Continue AndAlso e.StatementType = StatementType.Insert Then
 
             Dim newAppointmentId As Integer = 0
-            Using cmd As New SqlCommand("SELECT IDENT_CURRENT('Appointments')", DXSchedulerConn)
+            Using cmd As New SqlCommand("SELECT @@IDENTITY", DXSchedulerConn)
                 newAppointmentId = Convert.ToInt32(cmd.ExecuteScalar())
 
             End Using
