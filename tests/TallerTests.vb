@@ -779,6 +779,23 @@ Public Class TallerTests
     End Sub
 
     ''' <summary>
+    ''' Appointments from a budget: "Gestión Turnos" on a budget whose paños field was left empty
+    ''' asks for at least one paño, as it does for 0, and the calendar does not open.
+    ''' </summary>
+    <Fact>
+    Public Sub UnPresupuestoSinPanosPideUnPanoParaSusTurnos()
+        SesionDePrueba.Iniciar()
+        Dim Id = NuevoPresupuesto(11, 1D)
+        Using r As New RespuestasDeMensajes()
+            Dim f = AbrirPresupuesto(Id)
+            f.txtNroPaños.Text = ""
+            f.btnGestionTurnos.PerformClick()
+            Assert.Equal({"Debe ingresar al menos un paño para continuar."}, r.Textos)
+            f.Dispose()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Appointments from a budget ("Turnos") that another workstation deleted after it was opened:
     ''' a new appointment finds no budget, so none is made, and the screen goes on.
     ''' </summary>

@@ -19,7 +19,7 @@ Partial Public Class Presupuestos
 
     Private Sub btnGestionTurnos_Click(sender As System.Object, e As System.EventArgs) Handles btnGestionTurnos.Click
         ' Booking needs at least one panel, since the weekly limit is counted in panels.
-        If Me.txtNroPaños.Text < 1 Then
+        If Me.txtNroPaños.Value < 1 Then
             If XtraMessageBox.Show("Debe ingresar al menos un paño para continuar.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
                 Me.txtNroPaños.Select()
                 Exit Sub
