@@ -622,6 +622,26 @@ Public Class TesoreriaTests
         Assert.Equal(Date.Today, CDate(Depositado("FECHA_DEPOSITO")).Date)
         Dim Boleta = SesionDePrueba.Consultar("SELECT ID_BP, IMPORTE FROM [MOV] WHERE COMPROBANTE='BOLETA 77'").Rows(0)
         Assert.Equal(700D, CDec(Boleta("IMPORTE")))
+
+        ' A cash deposit with the cost centre left empty is not recorded, and neither are its
+        ' cash and bank movements.
+        Using r As New RespuestasDeMensajes(), d As New DialogosDePrueba()
+            d.Al("DepositoEfectivo", Sub(v As DepositoEfectivo) Pulsar(v.BOTONERA, "(F11) Ingresar y Cerrar"))
+            Dim f = LanraTro.My.MyProject.Forms.DepositoBancos
+            f.Show()
+            f.GridLookUpEditBP.EditValue = Cuenta
+            f.GridLookUpEditCC.EditValue = Nothing
+            f.txtComprobante.Text = "BOLETA 78"
+            f.txtImporte.EditValue = 300D
+            Cargar(f.GridViewValores, "ID_TD", CInt(SesionDePrueba.Consultar("SELECT ID_TD FROM [TIPOS VALORES DEPOSITO] WHERE TD='Efectivo Caja'").Rows(0)(0)))
+            Assert.Equal({"DepositoEfectivo"}, d.Vistos)
+            Pulsar(f.BOTONERA, "(F11) Ingresar y Cerrar")
+            Assert.StartsWith("EJECUTAR_SQL // ", Assert.Single(r.Textos))
+            Pulsar(f.BOTONERA, "(F12) Salir")
+        End Using
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [MOV] WHERE COMPROBANTE='BOLETA 78'").Rows.Count)
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [MOV CAJAS] WHERE CONCEPTO LIKE '%BOLETA 78%'").Rows.Count)
+        Assert.Equal(0, SesionDePrueba.Consultar("SELECT * FROM [CTACTE BANCOS] WHERE CONCEPTO LIKE '%BOLETA 78%'").Rows.Count)
     End Sub
 
     <Fact>

@@ -272,6 +272,9 @@ Public Class DepositoBancos
         Dim nombremon As String = DEVOLUCION_PRIMARIA("MONEDAS", "NOMBRE", "ID_MONEDA", "1-" & "Pesos", True)
         GridViewValores.CancelUpdateCurrentRow()
         Dim i As Integer
+        ' The last cash and bank movements before this deposit's, for a header that fails below.
+        Dim UltimaCaja As Integer = DEVOLUCION_PRIMARIA_PARAMETROS("Select COALESCE(MAX(ID_MC),0) from [MOV CAJAS]")
+        Dim UltimoBanco As Integer = DEVOLUCION_PRIMARIA_PARAMETROS("Select COALESCE(MAX(ID_CB),0) from [CTACTE BANCOS]")
         For i = 0 To GridViewValores.RowCount - 2
             Dim nro As String
             Dim codcuenta As String
@@ -316,6 +319,9 @@ Public Class DepositoBancos
         Try
             If EJECUTAR_SQL("insert into [MOV] (ID_BP,COMPROBANTE,COMENTARIO,FECHA,FECHA_DEPOSITO,IMPORTE,ID_CC) values ( " &
                      GridLookUpEditBP.EditValue & ",'" & Replace(txtComprobante.Text, "'", "''") & "','" & Replace(txtComentario.Text, "'", "''") & "','" & txtFecha.Text & "','" & txtFechaDeposito.Text & "'," & FORMATO_IMPORTE(txtImporte.Text) & "," & GridLookUpEditCC.EditValue & ")") = False Then
+                ' The cash and bank movements the loop above wrote for this deposit go as well.
+                EJECUTAR_SQL_PARAMETROS("delete from [MOV CAJAS] where ID_MC>@p0 AND ID_USUARIO=@p1 AND CONCEPTO=@p2", UltimaCaja, IdUsuarioActivo, "Depósito Efectivo $, " & Replace(GridLookUpEditBP.Text, "'", "''") & " ,Comp. " & Replace(txtComprobante.Text, "'", "''") & " ," & Replace(txtComentario.Text, "'", "''"))
+                EJECUTAR_SQL_PARAMETROS("delete from [CTACTE BANCOS] where ID_CB>@p0 AND ID_BC=@p1 AND CONCEPTO=@p2", UltimoBanco, GridLookUpEditBP.EditValue, "Depósito EF.$ ," & Replace(GridLookUpEditBP.Text, "'", "''") & " ,Comp. " & Replace(txtComprobante.Text, "'", "''") & " ," & Replace(txtComentario.Text, "'", "''"))
                 Return False
             End If
             idmovimiento = DEVOLUCION_PRIMARIA_PARAMETROS("Select TOP 1 ID_MO from [MOV] WHERE ID_BP=@p0 AND COMPROBANTE=@p1 ORDER BY ID_MO DESC", GridLookUpEditBP.EditValue, txtComprobante.Text)
