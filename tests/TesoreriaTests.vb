@@ -223,6 +223,33 @@ Public Class TesoreriaTests
         Assert.False(CBool(Cuenta.Rows(0)(0)))
         Dim Caja = SesionDePrueba.Consultar("SELECT INGRESO FROM [MOV CAJAS] WHERE CONCEPTO=@p0", "Anulación " & Referencia)
         Assert.Equal(900D, CDec(Caja.Rows(0)("INGRESO")))
+
+        ' An order whose cash cannot be given back (the cash account Orden de Pago was renamed in
+        ' the tables screen) is not annulled: the order and the debt it paid stay as they were.
+        Dim SinCaja = NuevaEntidad("PROVEEDOR ANULA SIN CAJA", "Proveedor")
+        EmitirAviso(SinCaja, True, True, 300D)
+        EmitirOrdenDePago(SinCaja)
+        Dim Orden = CStr(SesionDePrueba.Consultar("SELECT REFERENCIA FROM [OP] WHERE ID_PROVEEDOR=@p0", SinCaja).Rows(0)(0))
+        SesionDePrueba.Consultar("UPDATE [CUENTAS CAJA] SET CC='Pagos' WHERE CC='Orden de Pago'")
+        Try
+            Using r As New RespuestasDeMensajes(DialogResult.Yes), d As New DialogosDePrueba()
+                d.AlValidar()
+                Dim f = LanraTro.My.MyProject.Forms.AnularOP
+                f.Show()
+                f.txtNroTalonario.Text = Orden.Substring(5, 4)
+                f.txtNroComprobante.Text = Orden.Substring(10)
+                Salir(f.txtNroComprobante)
+                f.BOTONERA.PerformClick(f.BOTONERA.Properties.Buttons(0))
+                Assert.Equal("Hubo al menos un error al realizar el movimiento en caja, contactese con el administrador.", r.Textos.Last())
+                Pulsar(f.BOTONERA, "(F12) Salir")
+            End Using
+        Finally
+            SesionDePrueba.Consultar("UPDATE [CUENTAS CAJA] SET CC='Orden de Pago' WHERE CC='Pagos'")
+        End Try
+        Assert.False(CBool(SesionDePrueba.Consultar("SELECT ANULADO_B FROM [OP] WHERE REFERENCIA=@p0", Orden).Rows(0)(0)))
+        Dim Pagada = SesionDePrueba.Consultar("SELECT SALDADO_B FROM [CTACTE] WHERE ID_ENTIDAD=@p0 ORDER BY ID_CTACTE", SinCaja)
+        Assert.Equal(2, Pagada.Rows.Count)
+        Assert.True(CBool(Pagada.Rows(0)(0)))
     End Sub
 
     ''' <summary>An advice as the ribbon's Aviso de Débito / de Crédito (Ventas or Compras) enters it. Gives its reference.</summary>

@@ -136,6 +136,7 @@ Public Class AnularOP
                                 If XtraMessageBox.Show("Hubo al menos un error al realizar el movimiento en caja, contactese con el administrador.", "Validación", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.OK Then
 
                                 End If
+                                Return False
                             End If
                             'TRANSFERENCIA *****************************************************
                         Case "Transferencia"
