@@ -289,6 +289,16 @@ Public Class TesoreriaTests
         Assert.Equal({1200D, 0D, 0D}, Cuenta.Rows.Cast(Of DataRow).Select(Function(c) CDec(c("DEBE"))))
         Assert.Equal({0D, 200D, 300D}, Cuenta.Rows.Cast(Of DataRow).Select(Function(c) CDec(c("HABER"))))
         Assert.True(CBool(Cuenta.Rows(2)("PROVEEDOR_B")))
+
+        ' A customer's debit entry booked on the supplier side, another note's, does not refuse
+        ' the notes that come after it.
+        SesionDePrueba.Consultar("INSERT INTO [CTACTE] (REFERENCIA, CONTROL, REF_CTACTE, PROVEEDOR_B, ID_ENTIDAD, DEBE, HABER, SALDADO_B) " &
+                                 "VALUES ('ADC-X-0009-00000001', 'ADC-X-0009-00000001', 'ADC-X-0009-00000001', 1, @p0, 10, 0, 0)", Proveedor)
+        Try
+            Assert.StartsWith("ADC-X-0001-", EmitirAviso(Cliente, True, False, 50D))
+        Finally
+            SesionDePrueba.Consultar("DELETE FROM [CTACTE] WHERE REFERENCIA='ADC-X-0009-00000001'")
+        End Try
     End Sub
 
     <Fact>

@@ -439,15 +439,15 @@ ReCargarAC:
             End If
 
             COMPONER_REFERENCIA()
-            ' These two checks are not limited to this note. Any row in VISTA CTACTE with an ADP-
-            ' reference and PROVEEDOR_B not 1, or an ADC- reference and PROVEEDOR_B = 1, blocks
-            ' every save.
-            If (USR_SQL.CANTIDAD_REGISTROS("SELECT PROVEEDOR_B, REFERENCIA FROM [VISTA CTACTE] WHERE (REFERENCIA LIKE N'ADP-%') AND (PROVEEDOR_B <> 1)") > 0) Then
+            ' These two checks look at this note's reference only: a row in VISTA CTACTE with it
+            ' that is an ADP- reference and PROVEEDOR_B not 1, or an ADC- reference and
+            ' PROVEEDOR_B = 1, blocks the save.
+            If (USR_SQL.DEVOLUCION_PRIMARIA_PARAMETROS("SELECT COUNT(*) FROM [VISTA CTACTE] WHERE (REFERENCIA LIKE N'ADP-%') AND (PROVEEDOR_B <> 1) AND REFERENCIA=@p0", Referencia) > 0) Then
                 If DevExpress.XtraEditors.XtraMessageBox.Show("La refencia del comprobante cliente es erroneo, cierre e intente nuevamente.", "Validación", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
                     Return False
                 End If
             End If
-            If (USR_SQL.CANTIDAD_REGISTROS("SELECT PROVEEDOR_B, REFERENCIA FROM [VISTA CTACTE] WHERE (REFERENCIA LIKE N'ADC-%') AND (PROVEEDOR_B = 1)") > 0) Then
+            If (USR_SQL.DEVOLUCION_PRIMARIA_PARAMETROS("SELECT COUNT(*) FROM [VISTA CTACTE] WHERE (REFERENCIA LIKE N'ADC-%') AND (PROVEEDOR_B = 1) AND REFERENCIA=@p0", Referencia) > 0) Then
                 If DevExpress.XtraEditors.XtraMessageBox.Show("La refencia del comprobante proveedor es erroneo, cierre e intente nuevamente.", "Validación", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning) = Windows.Forms.DialogResult.OK Then
                     Return False
                 End If
