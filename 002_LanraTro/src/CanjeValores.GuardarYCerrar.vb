@@ -204,7 +204,7 @@ Partial Public Class CanjeValores
                         End Select
                     Next
                 Catch ex As Exception
-                    Throw New Exception("system row: " & ex.ToString)
+                    KRN_ManejoDeErrores.PROCESAR_ERROR("CanjeValores_FormClosing", Err.Number, ex.Message, True, False)
                 End Try
 
 
