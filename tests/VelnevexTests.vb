@@ -170,8 +170,15 @@ Public Class VelnevexTests
             ws.agregaIVA(5, 100, 21)
             Assert.True(ws.autorizar(5, 1), ws.ErrorDesc)
         Next
+        Dim Cae As String = "", Vence As Date, Resultado As String = ""
+        ws.autorizarRespuesta(0, Cae, Vence, Resultado)
 
         Assert.Equal("2", Velnevex("CMD=5", "CMD1=FCC-A-0005").GetString("FE", "CMD2", ""))
         Assert.Equal("-1", Velnevex("CMD=5", "CMD1=FCC-a-0005").GetString("FE", "CMD2", ""))
+
+        ' A voucher that carries the authorised number 2, a sale of goods (no payment due date): its CAE is looked up.
+        Dim IdCp As String = NuevaFacturaB(5, 121D, 21D, 21D, 0D, 1, 121D, 21D)
+        Consultar("update [CP] set REFERENCIA='FCC-A-0005-00000002' where ID_CP=@p0", IdCp)
+        Assert.Equal(Cae, Velnevex("CMD=1", "IDCP=" & IdCp).GetString("FE", "CAE", ""))
     End Sub
 End Class

@@ -383,13 +383,13 @@ Public Class KRN_FacturacionElectronica
                     feCAE = mConsulta.ResultGet.CodAutorizacion
                     feVencimientoCAE = mConsulta.ResultGet.FchVto
                     ' The yyyyMMdd text is reordered into dd/MM/yyyy by position, which requires
-                    ' at least 8 characters. The same applies to the two dates below.
+                    ' at least 8 characters, as below; an empty payment due date (goods) stays empty.
                     feVencimientoCAE = feVencimientoCAE.Substring(6, 2) & "/" & feVencimientoCAE.Substring(4, 2) & "/" & feVencimientoCAE.Substring(0, 4)
                     TotalComp = mConsulta.ResultGet.ImpTotal
                     FechaComprobante = mConsulta.ResultGet.CbteFch
                     FechaComprobante = FechaComprobante.Substring(6, 2) & "/" & FechaComprobante.Substring(4, 2) & "/" & FechaComprobante.Substring(0, 4)
                     FechaVencimiento = mConsulta.ResultGet.FchVtoPago
-                    FechaVencimiento = FechaVencimiento.Substring(6, 2) & "/" & FechaVencimiento.Substring(4, 2) & "/" & FechaVencimiento.Substring(0, 4)
+                    If FechaVencimiento <> "" Then FechaVencimiento = FechaVencimiento.Substring(6, 2) & "/" & FechaVencimiento.Substring(4, 2) & "/" & FechaVencimiento.Substring(0, 4)
                     ' An unlisted document type leaves Documento as the caller passed it.
                     Select Case mConsulta.ResultGet.DocTipo
                         Case 80
