@@ -280,6 +280,13 @@ Public Class FacturacionElectronicaTests
         f.txtTotal.Text = "12100000"
         Using r As New RespuestasDeMensajes()
             Assert.True(KRN_FacturacionElectronica.GENERAR_QR(Path.Combine(Carpeta, "qr"), "12345678901234"), String.Join(" | ", r.Textos))
+            ' A qr2 that draws no image (its ZXing missing) gives no QR.
+            File.Move(Path.Combine(Programa, "zxing.dll"), Path.Combine(Programa, "zxing.dll.aparte"))
+            Try
+                Assert.False(KRN_FacturacionElectronica.GENERAR_QR(Path.Combine(Carpeta, "qr"), "12345678901234"))
+            Finally
+                File.Move(Path.Combine(Programa, "zxing.dll.aparte"), Path.Combine(Programa, "zxing.dll"))
+            End Try
         End Using
         f.Dispose()
 

@@ -1613,8 +1613,8 @@ SortieProc:
             End While
 
             If seg >= 150000 Then
-                Stop
                 System.IO.File.Delete(PathPRG & "qr.jpg")
+                Return False
             End If
 
             Return True
