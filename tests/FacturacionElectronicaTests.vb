@@ -190,6 +190,14 @@ Public Class FacturacionElectronicaTests
     End Sub
 
     <Fact>
+    Public Sub ElDetalleDeUnComprobanteQueNoExisteNoDevuelveElAnterior()
+        Assert.True(KRN_FacturacionElectronica.DEVOLUCION_DETALLE_CP(FacturaPendiente()))
+        Assert.Equal(1210, KRN_FacturacionElectronica.mCpFE.Total)
+        ' An ID_CP of no voucher reads nothing: the previous voucher's data may not pass for its own.
+        Assert.False(KRN_FacturacionElectronica.DEVOLUCION_DETALLE_CP("0"))
+    End Sub
+
+    <Fact>
     Public Sub UnCaeQueNoEntraEnAfipNoQuedaAprobado()
         ' config.ini [FE] names no PATHCRT, so the login fails.
         KRN_FacturacionElectronica.INICIAR_FE()

@@ -237,7 +237,7 @@ Public Class KRN_FacturacionElectronica
             Dim mDaDetalleCP As Data.Common.DbDataAdapter = New Data.SqlClient.SqlDataAdapter(mCmdDetalleCP)
             mDaDetalleCP.Fill(EnDetalleCP)
             Dim mDtDetalleCP As DataTable = EnDetalleCP.Tables(0)
-            ' Zero rows leave mCpFE unchanged and the method still returns True.
+            ' Zero rows leave mCpFE unchanged and the method returns False.
             If mDtDetalleCP.Rows.Count = 1 Then
                 mCpFE.Talonario = USR_SQL.MASCARA_CEROS(mDtDetalleCP.Rows(0)("TALONARIO").ToString, 4)
                 With mCpFE
@@ -260,6 +260,8 @@ Public Class KRN_FacturacionElectronica
                 End With
             ElseIf mDtDetalleCP.Rows.Count > 1 Then
                 Stop
+            Else
+                Return False
             End If
             mDtDetalleCP = Nothing
             EnDetalleCP = Nothing

@@ -616,6 +616,8 @@ Module KRN_FacturacionElectronica
                 mCpFE.NroComprobante = tb.Rows(0)("NRO")
             ElseIf tb.Rows.Count > 1 Then
                 Stop
+            Else
+                Return False
             End If
 
             tb = Nothing : mData = Nothing : myAdapter = Nothing : cn.Close() : cn = Nothing
